@@ -1,0 +1,583 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmMovementItemsCustomerOrProvider
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmMovementItemsCustomerOrProvider))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.DGVINVOICE = New System.Windows.Forms.DataGridView
+        Me.WareHouseID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.S = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.WarehouseName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OtyO = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyIn = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyOut = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyC = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Diff = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceCost = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Net = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.CmbCustomerName = New System.Windows.Forms.ComboBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.CmbProviderName = New System.Windows.Forms.ComboBox
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.CmbGroups = New System.Windows.Forms.ComboBox
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.CmbCompany = New System.Windows.Forms.ComboBox
+        Me.BtnPrint = New System.Windows.Forms.Button
+        Me.BtnShow = New System.Windows.Forms.Button
+        Me.BtnExit = New System.Windows.Forms.Button
+        Me.DTFrom = New Classes.NullableDateTimePicker1
+        Me.DTTo = New Classes.NullableDateTimePicker1
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.CmbWarehouse = New System.Windows.Forms.ComboBox
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.CmbClass = New System.Windows.Forms.ComboBox
+        Me.CmbOrder = New System.Windows.Forms.ComboBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.CmbItemName = New System.Windows.Forms.TextBox
+        Me.CmbItemToNo = New System.Windows.Forms.TextBox
+        Me.CmbItemFromNo = New System.Windows.Forms.TextBox
+        CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.BackColor = System.Drawing.Color.LightGray
+        Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label3.Name = "Label3"
+        Me.Label3.Tag = ""
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.BackColor = System.Drawing.Color.LightGray
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label2.Name = "Label2"
+        Me.Label2.Tag = ""
+        '
+        'DGVINVOICE
+        '
+        Me.DGVINVOICE.AllowUserToAddRows = False
+        Me.DGVINVOICE.AllowUserToDeleteRows = False
+        Me.DGVINVOICE.AllowUserToResizeColumns = False
+        Me.DGVINVOICE.AllowUserToResizeRows = False
+        resources.ApplyResources(Me.DGVINVOICE, "DGVINVOICE")
+        Me.DGVINVOICE.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.DGVINVOICE.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DGVINVOICE.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(67, Byte), Integer), CType(CType(123, Byte), Integer))
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.White
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.DGVINVOICE.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.DGVINVOICE.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.WareHouseID, Me.S, Me.ItemID, Me.ItemName, Me.WarehouseName, Me.OtyO, Me.QtyIn, Me.QtyOut, Me.QtyC, Me.Diff, Me.PriceCost, Me.Net})
+        Me.DGVINVOICE.Cursor = System.Windows.Forms.Cursors.Hand
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle6.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle6.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.DGVINVOICE.DefaultCellStyle = DataGridViewCellStyle6
+        Me.DGVINVOICE.EnableHeadersVisualStyles = False
+        Me.DGVINVOICE.GridColor = System.Drawing.Color.Gray
+        Me.DGVINVOICE.Name = "DGVINVOICE"
+        Me.DGVINVOICE.ReadOnly = True
+        Me.DGVINVOICE.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Times New Roman", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.RowHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.DGVINVOICE.RowHeadersVisible = False
+        Me.DGVINVOICE.RowTemplate.Height = 28
+        Me.DGVINVOICE.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'WareHouseID
+        '
+        Me.WareHouseID.DataPropertyName = "WareHouseID"
+        resources.ApplyResources(Me.WareHouseID, "WareHouseID")
+        Me.WareHouseID.Name = "WareHouseID"
+        Me.WareHouseID.ReadOnly = True
+        '
+        'S
+        '
+        Me.S.DataPropertyName = "S"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle3.BackColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(67, Byte), Integer), CType(CType(123, Byte), Integer))
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.White
+        Me.S.DefaultCellStyle = DataGridViewCellStyle3
+        resources.ApplyResources(Me.S, "S")
+        Me.S.Name = "S"
+        Me.S.ReadOnly = True
+        Me.S.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'ItemID
+        '
+        Me.ItemID.DataPropertyName = "ItemID"
+        DataGridViewCellStyle4.ForeColor = System.Drawing.Color.Navy
+        Me.ItemID.DefaultCellStyle = DataGridViewCellStyle4
+        resources.ApplyResources(Me.ItemID, "ItemID")
+        Me.ItemID.Name = "ItemID"
+        Me.ItemID.ReadOnly = True
+        Me.ItemID.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'ItemName
+        '
+        Me.ItemName.DataPropertyName = "ItemName"
+        DataGridViewCellStyle5.ForeColor = System.Drawing.Color.Navy
+        Me.ItemName.DefaultCellStyle = DataGridViewCellStyle5
+        resources.ApplyResources(Me.ItemName, "ItemName")
+        Me.ItemName.Name = "ItemName"
+        Me.ItemName.ReadOnly = True
+        Me.ItemName.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'WarehouseName
+        '
+        Me.WarehouseName.DataPropertyName = "WarehouseName"
+        resources.ApplyResources(Me.WarehouseName, "WarehouseName")
+        Me.WarehouseName.Name = "WarehouseName"
+        Me.WarehouseName.ReadOnly = True
+        Me.WarehouseName.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'OtyO
+        '
+        Me.OtyO.DataPropertyName = "OtyO"
+        resources.ApplyResources(Me.OtyO, "OtyO")
+        Me.OtyO.Name = "OtyO"
+        Me.OtyO.ReadOnly = True
+        Me.OtyO.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'QtyIn
+        '
+        Me.QtyIn.DataPropertyName = "QtyIn"
+        DataGridViewCellStyle7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        DataGridViewCellStyle7.Format = "N2"
+        DataGridViewCellStyle7.NullValue = Nothing
+        Me.QtyIn.DefaultCellStyle = DataGridViewCellStyle7
+        resources.ApplyResources(Me.QtyIn, "QtyIn")
+        Me.QtyIn.Name = "QtyIn"
+        Me.QtyIn.ReadOnly = True
+        Me.QtyIn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'QtyOut
+        '
+        Me.QtyOut.DataPropertyName = "QtyOut"
+        DataGridViewCellStyle8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        DataGridViewCellStyle8.Format = "N2"
+        DataGridViewCellStyle8.NullValue = Nothing
+        Me.QtyOut.DefaultCellStyle = DataGridViewCellStyle8
+        resources.ApplyResources(Me.QtyOut, "QtyOut")
+        Me.QtyOut.Name = "QtyOut"
+        Me.QtyOut.ReadOnly = True
+        Me.QtyOut.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'QtyC
+        '
+        Me.QtyC.DataPropertyName = "QtyC"
+        DataGridViewCellStyle9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.QtyC.DefaultCellStyle = DataGridViewCellStyle9
+        resources.ApplyResources(Me.QtyC, "QtyC")
+        Me.QtyC.Name = "QtyC"
+        Me.QtyC.ReadOnly = True
+        Me.QtyC.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Diff
+        '
+        Me.Diff.DataPropertyName = "Diff"
+        DataGridViewCellStyle10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        DataGridViewCellStyle10.Format = "N2"
+        Me.Diff.DefaultCellStyle = DataGridViewCellStyle10
+        resources.ApplyResources(Me.Diff, "Diff")
+        Me.Diff.Name = "Diff"
+        Me.Diff.ReadOnly = True
+        Me.Diff.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'PriceCost
+        '
+        Me.PriceCost.DataPropertyName = "PriceCost"
+        DataGridViewCellStyle11.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle11.Format = "N2"
+        DataGridViewCellStyle11.NullValue = Nothing
+        Me.PriceCost.DefaultCellStyle = DataGridViewCellStyle11
+        resources.ApplyResources(Me.PriceCost, "PriceCost")
+        Me.PriceCost.Name = "PriceCost"
+        Me.PriceCost.ReadOnly = True
+        Me.PriceCost.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Net
+        '
+        Me.Net.DataPropertyName = "Net"
+        DataGridViewCellStyle12.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        DataGridViewCellStyle12.Format = "N2"
+        DataGridViewCellStyle12.NullValue = Nothing
+        Me.Net.DefaultCellStyle = DataGridViewCellStyle12
+        resources.ApplyResources(Me.Net, "Net")
+        Me.Net.Name = "Net"
+        Me.Net.ReadOnly = True
+        Me.Net.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.BackColor = System.Drawing.Color.LightGray
+        Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label5.Name = "Label5"
+        Me.Label5.Tag = ""
+        '
+        'Label6
+        '
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.BackColor = System.Drawing.Color.LightGray
+        Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label6.Name = "Label6"
+        Me.Label6.Tag = ""
+        '
+        'CmbCustomerName
+        '
+        resources.ApplyResources(Me.CmbCustomerName, "CmbCustomerName")
+        Me.CmbCustomerName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbCustomerName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbCustomerName.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCustomerName.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCustomerName.FormattingEnabled = True
+        Me.CmbCustomerName.Name = "CmbCustomerName"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.BackColor = System.Drawing.Color.LightGray
+        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label1.Name = "Label1"
+        Me.Label1.Tag = ""
+        '
+        'CmbProviderName
+        '
+        resources.ApplyResources(Me.CmbProviderName, "CmbProviderName")
+        Me.CmbProviderName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbProviderName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbProviderName.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbProviderName.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbProviderName.FormattingEnabled = True
+        Me.CmbProviderName.Name = "CmbProviderName"
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.BackColor = System.Drawing.Color.LightGray
+        Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label4.Name = "Label4"
+        Me.Label4.Tag = ""
+        '
+        'CmbGroups
+        '
+        resources.ApplyResources(Me.CmbGroups, "CmbGroups")
+        Me.CmbGroups.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbGroups.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbGroups.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbGroups.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbGroups.FormattingEnabled = True
+        Me.CmbGroups.Name = "CmbGroups"
+        '
+        'Label7
+        '
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.BackColor = System.Drawing.Color.LightGray
+        Me.Label7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label7.Name = "Label7"
+        Me.Label7.Tag = ""
+        '
+        'Label8
+        '
+        resources.ApplyResources(Me.Label8, "Label8")
+        Me.Label8.BackColor = System.Drawing.Color.LightGray
+        Me.Label8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label8.Name = "Label8"
+        Me.Label8.Tag = ""
+        '
+        'CmbCompany
+        '
+        resources.ApplyResources(Me.CmbCompany, "CmbCompany")
+        Me.CmbCompany.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbCompany.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbCompany.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCompany.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbCompany.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCompany.FormattingEnabled = True
+        Me.CmbCompany.Name = "CmbCompany"
+        '
+        'BtnPrint
+        '
+        resources.ApplyResources(Me.BtnPrint, "BtnPrint")
+        Me.BtnPrint.BackColor = System.Drawing.Color.Transparent
+        Me.BtnPrint.ForeColor = System.Drawing.Color.Black
+        Me.BtnPrint.Image = My.Resources.Resources.print_32x32
+        Me.BtnPrint.Name = "BtnPrint"
+        Me.BtnPrint.UseVisualStyleBackColor = False
+        '
+        'BtnShow
+        '
+        resources.ApplyResources(Me.BtnShow, "BtnShow")
+        Me.BtnShow.BackColor = System.Drawing.Color.Transparent
+        Me.BtnShow.ForeColor = System.Drawing.Color.Black
+        Me.BtnShow.Image = My.Resources.Resources.lens_32x32
+        Me.BtnShow.Name = "BtnShow"
+        Me.BtnShow.UseVisualStyleBackColor = False
+        '
+        'BtnExit
+        '
+        resources.ApplyResources(Me.BtnExit, "BtnExit")
+        Me.BtnExit.BackColor = System.Drawing.Color.Transparent
+        Me.BtnExit.ForeColor = System.Drawing.Color.Black
+        Me.BtnExit.Image = My.Resources.Resources.Exit_32x32
+        Me.BtnExit.Name = "BtnExit"
+        Me.BtnExit.UseVisualStyleBackColor = False
+        '
+        'DTFrom
+        '
+        resources.ApplyResources(Me.DTFrom, "DTFrom")
+        Me.DTFrom.BackColor = System.Drawing.Color.Transparent
+        Me.DTFrom.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DTFrom.Name = "DTFrom"
+        Me.DTFrom.Value = Nothing
+        '
+        'DTTo
+        '
+        resources.ApplyResources(Me.DTTo, "DTTo")
+        Me.DTTo.BackColor = System.Drawing.Color.Transparent
+        Me.DTTo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DTTo.Name = "DTTo"
+        Me.DTTo.Value = Nothing
+        '
+        'Label9
+        '
+        resources.ApplyResources(Me.Label9, "Label9")
+        Me.Label9.BackColor = System.Drawing.Color.LightGray
+        Me.Label9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label9.Name = "Label9"
+        Me.Label9.Tag = ""
+        '
+        'Label12
+        '
+        resources.ApplyResources(Me.Label12, "Label12")
+        Me.Label12.BackColor = System.Drawing.Color.LightGray
+        Me.Label12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label12.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label12.Name = "Label12"
+        Me.Label12.Tag = ""
+        '
+        'CmbWarehouse
+        '
+        resources.ApplyResources(Me.CmbWarehouse, "CmbWarehouse")
+        Me.CmbWarehouse.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbWarehouse.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbWarehouse.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbWarehouse.FormattingEnabled = True
+        Me.CmbWarehouse.Name = "CmbWarehouse"
+        '
+        'Label10
+        '
+        resources.ApplyResources(Me.Label10, "Label10")
+        Me.Label10.BackColor = System.Drawing.Color.LightGray
+        Me.Label10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label10.Name = "Label10"
+        Me.Label10.Tag = ""
+        '
+        'CmbClass
+        '
+        resources.ApplyResources(Me.CmbClass, "CmbClass")
+        Me.CmbClass.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbClass.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbClass.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbClass.FormattingEnabled = True
+        Me.CmbClass.Name = "CmbClass"
+        '
+        'CmbOrder
+        '
+        resources.ApplyResources(Me.CmbOrder, "CmbOrder")
+        Me.CmbOrder.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbOrder.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbOrder.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbOrder.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbOrder.FormattingEnabled = True
+        Me.CmbOrder.Items.AddRange(New Object() {resources.GetString("CmbOrder.Items"), resources.GetString("CmbOrder.Items1")})
+        Me.CmbOrder.Name = "CmbOrder"
+        '
+        'Label11
+        '
+        resources.ApplyResources(Me.Label11, "Label11")
+        Me.Label11.BackColor = System.Drawing.Color.LightGray
+        Me.Label11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label11.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label11.Name = "Label11"
+        Me.Label11.Tag = ""
+        '
+        'CmbItemName
+        '
+        resources.ApplyResources(Me.CmbItemName, "CmbItemName")
+        Me.CmbItemName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.CmbItemName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
+        Me.CmbItemName.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbItemName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CmbItemName.ForeColor = System.Drawing.Color.Maroon
+        Me.CmbItemName.Name = "CmbItemName"
+        '
+        'CmbItemToNo
+        '
+        resources.ApplyResources(Me.CmbItemToNo, "CmbItemToNo")
+        Me.CmbItemToNo.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.CmbItemToNo.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
+        Me.CmbItemToNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbItemToNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CmbItemToNo.ForeColor = System.Drawing.Color.Navy
+        Me.CmbItemToNo.Name = "CmbItemToNo"
+        '
+        'CmbItemFromNo
+        '
+        resources.ApplyResources(Me.CmbItemFromNo, "CmbItemFromNo")
+        Me.CmbItemFromNo.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.CmbItemFromNo.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
+        Me.CmbItemFromNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbItemFromNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CmbItemFromNo.ForeColor = System.Drawing.Color.Navy
+        Me.CmbItemFromNo.Name = "CmbItemFromNo"
+        '
+        'FrmMovementItemsCustomerOrProvider
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.Controls.Add(Me.CmbItemName)
+        Me.Controls.Add(Me.CmbItemToNo)
+        Me.Controls.Add(Me.CmbItemFromNo)
+        Me.Controls.Add(Me.DGVINVOICE)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.CmbWarehouse)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.CmbClass)
+        Me.Controls.Add(Me.CmbOrder)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.CmbCompany)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.BtnPrint)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.CmbGroups)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.CmbProviderName)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.CmbCustomerName)
+        Me.Controls.Add(Me.DTTo)
+        Me.Controls.Add(Me.DTFrom)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.BtnShow)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.BtnExit)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.Name = "FrmMovementItemsCustomerOrProvider"
+        CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents BtnShow As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents DGVINVOICE As System.Windows.Forms.DataGridView
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents DTFrom As Classes.NullableDateTimePicker1
+    Friend WithEvents DTTo As Classes.NullableDateTimePicker1
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents CmbCustomerName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CmbProviderName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CmbGroups As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents CmbCompany As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents CmbWarehouse As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents CmbClass As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbOrder As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents CmbItemName As System.Windows.Forms.TextBox
+    Friend WithEvents CmbItemToNo As System.Windows.Forms.TextBox
+    Friend WithEvents CmbItemFromNo As System.Windows.Forms.TextBox
+    Friend WithEvents WareHouseID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents WarehouseName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OtyO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyIn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyOut As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Diff As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PriceCost As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Net As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

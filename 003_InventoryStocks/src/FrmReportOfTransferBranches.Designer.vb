@@ -1,0 +1,447 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmReportOfTransferBranches
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmReportOfTransferBranches))
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.TxtFromNo = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TxtToNo = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.DGVINVOICE = New System.Windows.Forms.DataGridView()
+        Me.CmbBranchTo = New System.Windows.Forms.ComboBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.CmbWarehouseTo = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.BtnShow = New System.Windows.Forms.Button()
+        Me.BtnPrint = New System.Windows.Forms.Button()
+        Me.BtnExit = New System.Windows.Forms.Button()
+        Me.DTTo = New Classes.NullableDateTimePicker1()
+        Me.DTFrom = New Classes.NullableDateTimePicker1()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.TxtOrderNo = New System.Windows.Forms.TextBox()
+        Me.CmbTypeOrder = New System.Windows.Forms.ComboBox()
+        Me.LabelCostCenter = New System.Windows.Forms.Label()
+        Me.CmbCostCenter = New System.Windows.Forms.ComboBox()
+        Me.S = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.InvoiceCode = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.InvoiceID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DateGr = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.BranchTo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Note = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Quantity = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.NetInv = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.BackColor = System.Drawing.Color.LightGray
+        Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label5.Name = "Label5"
+        Me.Label5.Tag = ""
+        '
+        'TxtFromNo
+        '
+        resources.ApplyResources(Me.TxtFromNo, "TxtFromNo")
+        Me.TxtFromNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtFromNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtFromNo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtFromNo.Name = "TxtFromNo"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.BackColor = System.Drawing.Color.LightGray
+        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label1.Name = "Label1"
+        Me.Label1.Tag = ""
+        '
+        'TxtToNo
+        '
+        resources.ApplyResources(Me.TxtToNo, "TxtToNo")
+        Me.TxtToNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtToNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtToNo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtToNo.Name = "TxtToNo"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.BackColor = System.Drawing.Color.LightGray
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label2.Name = "Label2"
+        Me.Label2.Tag = ""
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.BackColor = System.Drawing.Color.LightGray
+        Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label3.Name = "Label3"
+        Me.Label3.Tag = ""
+        '
+        'DGVINVOICE
+        '
+        Me.DGVINVOICE.AllowUserToAddRows = False
+        Me.DGVINVOICE.AllowUserToDeleteRows = False
+        Me.DGVINVOICE.AllowUserToResizeColumns = False
+        Me.DGVINVOICE.AllowUserToResizeRows = False
+        resources.ApplyResources(Me.DGVINVOICE, "DGVINVOICE")
+        Me.DGVINVOICE.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.DGVINVOICE.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DGVINVOICE.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle7.BackColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(67, Byte), Integer), CType(CType(123, Byte), Integer))
+        DataGridViewCellStyle7.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle7.ForeColor = System.Drawing.Color.White
+        DataGridViewCellStyle7.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle7.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle7.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle7
+        Me.DGVINVOICE.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.DGVINVOICE.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.S, Me.InvoiceCode, Me.InvoiceID, Me.DateGr, Me.BranchTo, Me.Note, Me.Quantity, Me.NetInv})
+        Me.DGVINVOICE.Cursor = System.Windows.Forms.Cursors.Hand
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle9.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle9.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle9.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle9.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.DGVINVOICE.DefaultCellStyle = DataGridViewCellStyle9
+        Me.DGVINVOICE.EnableHeadersVisualStyles = False
+        Me.DGVINVOICE.GridColor = System.Drawing.Color.Gray
+        Me.DGVINVOICE.Name = "DGVINVOICE"
+        Me.DGVINVOICE.ReadOnly = True
+        Me.DGVINVOICE.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle8.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle8.Font = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle8.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle8.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle8.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.RowHeadersDefaultCellStyle = DataGridViewCellStyle8
+        Me.DGVINVOICE.RowHeadersVisible = False
+        Me.DGVINVOICE.RowTemplate.Height = 28
+        Me.DGVINVOICE.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'CmbBranchTo
+        '
+        resources.ApplyResources(Me.CmbBranchTo, "CmbBranchTo")
+        Me.CmbBranchTo.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbBranchTo.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbBranchTo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbBranchTo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbBranchTo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbBranchTo.FormattingEnabled = True
+        Me.CmbBranchTo.Name = "CmbBranchTo"
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.BackColor = System.Drawing.Color.LightGray
+        Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label4.Name = "Label4"
+        Me.Label4.Tag = ""
+        '
+        'CmbWarehouseTo
+        '
+        resources.ApplyResources(Me.CmbWarehouseTo, "CmbWarehouseTo")
+        Me.CmbWarehouseTo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbWarehouseTo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbWarehouseTo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbWarehouseTo.FormattingEnabled = True
+        Me.CmbWarehouseTo.Name = "CmbWarehouseTo"
+        '
+        'Label6
+        '
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.BackColor = System.Drawing.Color.LightGray
+        Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label6.Name = "Label6"
+        Me.Label6.Tag = ""
+        '
+        'BtnShow
+        '
+        resources.ApplyResources(Me.BtnShow, "BtnShow")
+        Me.BtnShow.BackColor = System.Drawing.Color.Transparent
+        Me.BtnShow.ForeColor = System.Drawing.Color.Black
+        Me.BtnShow.Image = My.Resources.Resources.lens_32x32
+        Me.BtnShow.Name = "BtnShow"
+        Me.BtnShow.UseVisualStyleBackColor = False
+        '
+        'BtnPrint
+        '
+        resources.ApplyResources(Me.BtnPrint, "BtnPrint")
+        Me.BtnPrint.BackColor = System.Drawing.Color.Transparent
+        Me.BtnPrint.ForeColor = System.Drawing.Color.Black
+        Me.BtnPrint.Image = My.Resources.Resources.print_32x32
+        Me.BtnPrint.Name = "BtnPrint"
+        Me.BtnPrint.UseVisualStyleBackColor = False
+        '
+        'BtnExit
+        '
+        resources.ApplyResources(Me.BtnExit, "BtnExit")
+        Me.BtnExit.BackColor = System.Drawing.Color.Transparent
+        Me.BtnExit.ForeColor = System.Drawing.Color.Black
+        Me.BtnExit.Image = My.Resources.Resources.Exit_32x32
+        Me.BtnExit.Name = "BtnExit"
+        Me.BtnExit.UseVisualStyleBackColor = False
+        '
+        'DTTo
+        '
+        resources.ApplyResources(Me.DTTo, "DTTo")
+        Me.DTTo.BackColor = System.Drawing.Color.Transparent
+        Me.DTTo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DTTo.Name = "DTTo"
+        Me.DTTo.Value = Nothing
+        '
+        'DTFrom
+        '
+        resources.ApplyResources(Me.DTFrom, "DTFrom")
+        Me.DTFrom.BackColor = System.Drawing.Color.Transparent
+        Me.DTFrom.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DTFrom.Name = "DTFrom"
+        Me.DTFrom.Value = Nothing
+        '
+        'Label7
+        '
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.BackColor = System.Drawing.Color.LightGray
+        Me.Label7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label7.Name = "Label7"
+        Me.Label7.Tag = ""
+        '
+        'Label8
+        '
+        resources.ApplyResources(Me.Label8, "Label8")
+        Me.Label8.BackColor = System.Drawing.Color.LightGray
+        Me.Label8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label8.Name = "Label8"
+        Me.Label8.Tag = ""
+        '
+        'TxtOrderNo
+        '
+        resources.ApplyResources(Me.TxtOrderNo, "TxtOrderNo")
+        Me.TxtOrderNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtOrderNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtOrderNo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtOrderNo.Name = "TxtOrderNo"
+        Me.TxtOrderNo.ReadOnly = True
+        '
+        'CmbTypeOrder
+        '
+        resources.ApplyResources(Me.CmbTypeOrder, "CmbTypeOrder")
+        Me.CmbTypeOrder.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbTypeOrder.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbTypeOrder.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbTypeOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbTypeOrder.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbTypeOrder.FormattingEnabled = True
+        Me.CmbTypeOrder.Items.AddRange(New Object() {resources.GetString("CmbTypeOrder.Items"), resources.GetString("CmbTypeOrder.Items1"), resources.GetString("CmbTypeOrder.Items2"), resources.GetString("CmbTypeOrder.Items3")})
+        Me.CmbTypeOrder.Name = "CmbTypeOrder"
+        '
+        'LabelCostCenter
+        '
+        resources.ApplyResources(Me.LabelCostCenter, "LabelCostCenter")
+        Me.LabelCostCenter.BackColor = System.Drawing.Color.LightGray
+        Me.LabelCostCenter.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LabelCostCenter.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.LabelCostCenter.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LabelCostCenter.Name = "LabelCostCenter"
+        Me.LabelCostCenter.Tag = ""
+        '
+        'CmbCostCenter
+        '
+        resources.ApplyResources(Me.CmbCostCenter, "CmbCostCenter")
+        Me.CmbCostCenter.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbCostCenter.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbCostCenter.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCostCenter.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbCostCenter.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCostCenter.FormattingEnabled = True
+        Me.CmbCostCenter.Name = "CmbCostCenter"
+        '
+        'S
+        '
+        Me.S.DataPropertyName = "S"
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(67, Byte), Integer), CType(CType(123, Byte), Integer))
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.White
+        Me.S.DefaultCellStyle = DataGridViewCellStyle1
+        resources.ApplyResources(Me.S, "S")
+        Me.S.Name = "S"
+        Me.S.ReadOnly = True
+        Me.S.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'InvoiceCode
+        '
+        Me.InvoiceCode.DataPropertyName = "InvoiceCode"
+        resources.ApplyResources(Me.InvoiceCode, "InvoiceCode")
+        Me.InvoiceCode.Name = "InvoiceCode"
+        Me.InvoiceCode.ReadOnly = True
+        '
+        'InvoiceID
+        '
+        Me.InvoiceID.DataPropertyName = "InvoiceID"
+        resources.ApplyResources(Me.InvoiceID, "InvoiceID")
+        Me.InvoiceID.Name = "InvoiceID"
+        Me.InvoiceID.ReadOnly = True
+        Me.InvoiceID.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'DateGr
+        '
+        Me.DateGr.DataPropertyName = "DateGr"
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.DateGr.DefaultCellStyle = DataGridViewCellStyle2
+        resources.ApplyResources(Me.DateGr, "DateGr")
+        Me.DateGr.Name = "DateGr"
+        Me.DateGr.ReadOnly = True
+        Me.DateGr.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'BranchTo
+        '
+        Me.BranchTo.DataPropertyName = "BranchTo"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.BranchTo.DefaultCellStyle = DataGridViewCellStyle3
+        resources.ApplyResources(Me.BranchTo, "BranchTo")
+        Me.BranchTo.Name = "BranchTo"
+        Me.BranchTo.ReadOnly = True
+        Me.BranchTo.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Note
+        '
+        Me.Note.DataPropertyName = "Note"
+        resources.ApplyResources(Me.Note, "Note")
+        Me.Note.Name = "Note"
+        Me.Note.ReadOnly = True
+        Me.Note.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Quantity
+        '
+        Me.Quantity.DataPropertyName = "Quantity"
+        DataGridViewCellStyle4.ForeColor = System.Drawing.Color.Navy
+        Me.Quantity.DefaultCellStyle = DataGridViewCellStyle4
+        resources.ApplyResources(Me.Quantity, "Quantity")
+        Me.Quantity.Name = "Quantity"
+        Me.Quantity.ReadOnly = True
+        Me.Quantity.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'NetInv
+        '
+        Me.NetInv.DataPropertyName = "NetInv"
+        DataGridViewCellStyle5.ForeColor = System.Drawing.Color.Navy
+        DataGridViewCellStyle5.Format = "N2"
+        DataGridViewCellStyle5.NullValue = Nothing
+        Me.NetInv.DefaultCellStyle = DataGridViewCellStyle5
+        resources.ApplyResources(Me.NetInv, "NetInv")
+        Me.NetInv.Name = "NetInv"
+        Me.NetInv.ReadOnly = True
+        Me.NetInv.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'FrmReportOfTransferBranches
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.Controls.Add(Me.LabelCostCenter)
+        Me.Controls.Add(Me.CmbCostCenter)
+        Me.Controls.Add(Me.CmbTypeOrder)
+        Me.Controls.Add(Me.TxtOrderNo)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.DGVINVOICE)
+        Me.Controls.Add(Me.DTFrom)
+        Me.Controls.Add(Me.DTTo)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.CmbWarehouseTo)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.CmbBranchTo)
+        Me.Controls.Add(Me.BtnShow)
+        Me.Controls.Add(Me.BtnPrint)
+        Me.Controls.Add(Me.BtnExit)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.TxtToNo)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.TxtFromNo)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.Name = "FrmReportOfTransferBranches"
+        CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TxtFromNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TxtToNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents DGVINVOICE As System.Windows.Forms.DataGridView
+    Friend WithEvents BtnShow As System.Windows.Forms.Button
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents CmbBranchTo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CmbWarehouseTo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents DTTo As Classes.NullableDateTimePicker1
+    Friend WithEvents DTFrom As Classes.NullableDateTimePicker1
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TxtOrderNo As System.Windows.Forms.TextBox
+    Friend WithEvents CmbTypeOrder As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelCostCenter As System.Windows.Forms.Label
+    Friend WithEvents CmbCostCenter As System.Windows.Forms.ComboBox
+    Friend WithEvents S As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InvoiceCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InvoiceID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DateGr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BranchTo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Note As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Quantity As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NetInv As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,665 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmPricePurchaseItems
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmPricePurchaseItems))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.DGVINVOICE = New System.Windows.Forms.DataGridView()
+        Me.PageNoID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.S = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.InvoiceID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DateGr = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PCName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ItemID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ItemName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Groups = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Units = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Quantity = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.QuantityBouns = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Price = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.NetDetails = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TaxDetails = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.OtherPrice = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.FrmValue = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.CmbGroups = New System.Windows.Forms.ComboBox()
+        Me.CmbCustomerName = New System.Windows.Forms.ComboBox()
+        Me.CmbTypeInvoice = New System.Windows.Forms.ComboBox()
+        Me.DUOrder = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.BtnPrint = New System.Windows.Forms.Button()
+        Me.BtnExit = New System.Windows.Forms.Button()
+        Me.BtnShow = New System.Windows.Forms.Button()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.ToTime = New Classes.NullableDateTimePicker4()
+        Me.FromTime = New Classes.NullableDateTimePicker3()
+        Me.DTTo = New Classes.NullableDateTimePicker1()
+        Me.DTFrom = New Classes.NullableDateTimePicker1()
+        Me.CmbTypeDoc = New System.Windows.Forms.ComboBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.CmbClass = New System.Windows.Forms.ComboBox()
+        Me.LabelCostCenter = New System.Windows.Forms.Label()
+        Me.CmbCostCenter = New System.Windows.Forms.ComboBox()
+        Me.CmbCompany = New System.Windows.Forms.ComboBox()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.ChAddTax = New System.Windows.Forms.CheckBox()
+        Me.CmbItemName = New System.Windows.Forms.TextBox()
+        Me.CmbItemNo = New System.Windows.Forms.TextBox()
+        CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'DGVINVOICE
+        '
+        Me.DGVINVOICE.AllowUserToAddRows = False
+        Me.DGVINVOICE.AllowUserToDeleteRows = False
+        Me.DGVINVOICE.AllowUserToResizeColumns = False
+        Me.DGVINVOICE.AllowUserToResizeRows = False
+        resources.ApplyResources(Me.DGVINVOICE, "DGVINVOICE")
+        Me.DGVINVOICE.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.DGVINVOICE.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DGVINVOICE.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(67, Byte), Integer), CType(CType(123, Byte), Integer))
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.White
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.DGVINVOICE.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.DGVINVOICE.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PageNoID, Me.S, Me.InvoiceID, Me.DateGr, Me.PCName, Me.ItemID, Me.ItemName, Me.Groups, Me.Units, Me.Quantity, Me.QuantityBouns, Me.Price, Me.NetDetails, Me.TaxDetails, Me.OtherPrice, Me.FrmValue})
+        Me.DGVINVOICE.Cursor = System.Windows.Forms.Cursors.Hand
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle11.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle11.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle11.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle11.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle11.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle11.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.DefaultCellStyle = DataGridViewCellStyle11
+        Me.DGVINVOICE.EnableHeadersVisualStyles = False
+        Me.DGVINVOICE.GridColor = System.Drawing.Color.Gray
+        Me.DGVINVOICE.Name = "DGVINVOICE"
+        Me.DGVINVOICE.ReadOnly = True
+        Me.DGVINVOICE.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle13.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle13.Font = New System.Drawing.Font("Times New Roman", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle13.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle13.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle13.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle13.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.RowHeadersDefaultCellStyle = DataGridViewCellStyle13
+        Me.DGVINVOICE.RowHeadersVisible = False
+        Me.DGVINVOICE.RowTemplate.Height = 28
+        Me.DGVINVOICE.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'PageNoID
+        '
+        Me.PageNoID.DataPropertyName = "PageNoID"
+        resources.ApplyResources(Me.PageNoID, "PageNoID")
+        Me.PageNoID.Name = "PageNoID"
+        Me.PageNoID.ReadOnly = True
+        '
+        'S
+        '
+        Me.S.DataPropertyName = "S"
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(67, Byte), Integer), CType(CType(123, Byte), Integer))
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.White
+        Me.S.DefaultCellStyle = DataGridViewCellStyle2
+        resources.ApplyResources(Me.S, "S")
+        Me.S.Name = "S"
+        Me.S.ReadOnly = True
+        Me.S.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'InvoiceID
+        '
+        Me.InvoiceID.DataPropertyName = "InvoiceID"
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Navy
+        Me.InvoiceID.DefaultCellStyle = DataGridViewCellStyle3
+        resources.ApplyResources(Me.InvoiceID, "InvoiceID")
+        Me.InvoiceID.Name = "InvoiceID"
+        Me.InvoiceID.ReadOnly = True
+        Me.InvoiceID.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'DateGr
+        '
+        Me.DateGr.DataPropertyName = "DateGr"
+        DataGridViewCellStyle4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.DateGr.DefaultCellStyle = DataGridViewCellStyle4
+        resources.ApplyResources(Me.DateGr, "DateGr")
+        Me.DateGr.Name = "DateGr"
+        Me.DateGr.ReadOnly = True
+        Me.DateGr.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'PCName
+        '
+        Me.PCName.DataPropertyName = "PCName"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.PCName.DefaultCellStyle = DataGridViewCellStyle5
+        resources.ApplyResources(Me.PCName, "PCName")
+        Me.PCName.Name = "PCName"
+        Me.PCName.ReadOnly = True
+        Me.PCName.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'ItemID
+        '
+        Me.ItemID.DataPropertyName = "ItemID"
+        resources.ApplyResources(Me.ItemID, "ItemID")
+        Me.ItemID.Name = "ItemID"
+        Me.ItemID.ReadOnly = True
+        '
+        'ItemName
+        '
+        Me.ItemName.DataPropertyName = "ItemName"
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.ItemName.DefaultCellStyle = DataGridViewCellStyle6
+        resources.ApplyResources(Me.ItemName, "ItemName")
+        Me.ItemName.Name = "ItemName"
+        Me.ItemName.ReadOnly = True
+        Me.ItemName.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Groups
+        '
+        Me.Groups.DataPropertyName = "Groups"
+        resources.ApplyResources(Me.Groups, "Groups")
+        Me.Groups.Name = "Groups"
+        Me.Groups.ReadOnly = True
+        Me.Groups.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Units
+        '
+        Me.Units.DataPropertyName = "Units"
+        resources.ApplyResources(Me.Units, "Units")
+        Me.Units.Name = "Units"
+        Me.Units.ReadOnly = True
+        Me.Units.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Quantity
+        '
+        Me.Quantity.DataPropertyName = "Quantity"
+        DataGridViewCellStyle7.ForeColor = System.Drawing.Color.Maroon
+        Me.Quantity.DefaultCellStyle = DataGridViewCellStyle7
+        resources.ApplyResources(Me.Quantity, "Quantity")
+        Me.Quantity.Name = "Quantity"
+        Me.Quantity.ReadOnly = True
+        Me.Quantity.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'QuantityBouns
+        '
+        Me.QuantityBouns.DataPropertyName = "QuantityBouns"
+        DataGridViewCellStyle8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.QuantityBouns.DefaultCellStyle = DataGridViewCellStyle8
+        resources.ApplyResources(Me.QuantityBouns, "QuantityBouns")
+        Me.QuantityBouns.Name = "QuantityBouns"
+        Me.QuantityBouns.ReadOnly = True
+        Me.QuantityBouns.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Price
+        '
+        Me.Price.DataPropertyName = "Price"
+        DataGridViewCellStyle9.Format = "N2"
+        DataGridViewCellStyle9.NullValue = Nothing
+        Me.Price.DefaultCellStyle = DataGridViewCellStyle9
+        resources.ApplyResources(Me.Price, "Price")
+        Me.Price.Name = "Price"
+        Me.Price.ReadOnly = True
+        Me.Price.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'NetDetails
+        '
+        Me.NetDetails.DataPropertyName = "NetDetails"
+        DataGridViewCellStyle10.ForeColor = System.Drawing.Color.Navy
+        DataGridViewCellStyle10.Format = "N2"
+        DataGridViewCellStyle10.NullValue = Nothing
+        Me.NetDetails.DefaultCellStyle = DataGridViewCellStyle10
+        resources.ApplyResources(Me.NetDetails, "NetDetails")
+        Me.NetDetails.Name = "NetDetails"
+        Me.NetDetails.ReadOnly = True
+        Me.NetDetails.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'TaxDetails
+        '
+        Me.TaxDetails.DataPropertyName = "TaxDetails"
+        DataGridViewCellStyle12.ForeColor = System.Drawing.Color.Green
+        DataGridViewCellStyle12.Format = "N2"
+        DataGridViewCellStyle12.NullValue = Nothing
+        Me.TaxDetails.DefaultCellStyle = DataGridViewCellStyle12
+        resources.ApplyResources(Me.TaxDetails, "TaxDetails")
+        Me.TaxDetails.Name = "TaxDetails"
+        Me.TaxDetails.ReadOnly = True
+        Me.TaxDetails.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'OtherPrice
+        '
+        Me.OtherPrice.DataPropertyName = "OtherPrice"
+        DataGridViewCellStyle14.ForeColor = System.Drawing.Color.Navy
+        DataGridViewCellStyle14.Format = "N2"
+        DataGridViewCellStyle14.NullValue = Nothing
+        Me.OtherPrice.DefaultCellStyle = DataGridViewCellStyle14
+        resources.ApplyResources(Me.OtherPrice, "OtherPrice")
+        Me.OtherPrice.Name = "OtherPrice"
+        Me.OtherPrice.ReadOnly = True
+        Me.OtherPrice.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'FrmValue
+        '
+        Me.FrmValue.DataPropertyName = "FrmValue"
+        resources.ApplyResources(Me.FrmValue, "FrmValue")
+        Me.FrmValue.Name = "FrmValue"
+        Me.FrmValue.ReadOnly = True
+        '
+        'CmbGroups
+        '
+        resources.ApplyResources(Me.CmbGroups, "CmbGroups")
+        Me.CmbGroups.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbGroups.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbGroups.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbGroups.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbGroups.FormattingEnabled = True
+        Me.CmbGroups.Items.AddRange(New Object() {resources.GetString("CmbGroups.Items"), resources.GetString("CmbGroups.Items1"), resources.GetString("CmbGroups.Items2")})
+        Me.CmbGroups.Name = "CmbGroups"
+        '
+        'CmbCustomerName
+        '
+        resources.ApplyResources(Me.CmbCustomerName, "CmbCustomerName")
+        Me.CmbCustomerName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbCustomerName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbCustomerName.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCustomerName.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCustomerName.FormattingEnabled = True
+        Me.CmbCustomerName.Items.AddRange(New Object() {resources.GetString("CmbCustomerName.Items"), resources.GetString("CmbCustomerName.Items1"), resources.GetString("CmbCustomerName.Items2")})
+        Me.CmbCustomerName.Name = "CmbCustomerName"
+        '
+        'CmbTypeInvoice
+        '
+        resources.ApplyResources(Me.CmbTypeInvoice, "CmbTypeInvoice")
+        Me.CmbTypeInvoice.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbTypeInvoice.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbTypeInvoice.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbTypeInvoice.FormattingEnabled = True
+        Me.CmbTypeInvoice.Items.AddRange(New Object() {resources.GetString("CmbTypeInvoice.Items"), resources.GetString("CmbTypeInvoice.Items1"), resources.GetString("CmbTypeInvoice.Items2")})
+        Me.CmbTypeInvoice.Name = "CmbTypeInvoice"
+        '
+        'DUOrder
+        '
+        resources.ApplyResources(Me.DUOrder, "DUOrder")
+        Me.DUOrder.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.DUOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.DUOrder.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.DUOrder.FormattingEnabled = True
+        Me.DUOrder.Items.AddRange(New Object() {resources.GetString("DUOrder.Items"), resources.GetString("DUOrder.Items1"), resources.GetString("DUOrder.Items2"), resources.GetString("DUOrder.Items3"), resources.GetString("DUOrder.Items4"), resources.GetString("DUOrder.Items5"), resources.GetString("DUOrder.Items6")})
+        Me.DUOrder.Name = "DUOrder"
+        '
+        'Label6
+        '
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.BackColor = System.Drawing.Color.LightGray
+        Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label6.Name = "Label6"
+        Me.Label6.Tag = ""
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.BackColor = System.Drawing.Color.LightGray
+        Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label5.Name = "Label5"
+        Me.Label5.Tag = ""
+        '
+        'Label7
+        '
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.BackColor = System.Drawing.Color.LightGray
+        Me.Label7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label7.Name = "Label7"
+        Me.Label7.Tag = ""
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.BackColor = System.Drawing.Color.LightGray
+        Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label3.Name = "Label3"
+        Me.Label3.Tag = ""
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.BackColor = System.Drawing.Color.LightGray
+        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label1.Name = "Label1"
+        Me.Label1.Tag = ""
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.BackColor = System.Drawing.Color.LightGray
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label2.Name = "Label2"
+        Me.Label2.Tag = ""
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.BackColor = System.Drawing.Color.LightGray
+        Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label4.Name = "Label4"
+        Me.Label4.Tag = ""
+        '
+        'BtnPrint
+        '
+        resources.ApplyResources(Me.BtnPrint, "BtnPrint")
+        Me.BtnPrint.BackColor = System.Drawing.Color.Transparent
+        Me.BtnPrint.ForeColor = System.Drawing.Color.Black
+        Me.BtnPrint.Image = My.Resources.Resources.print_32x32
+        Me.BtnPrint.Name = "BtnPrint"
+        Me.BtnPrint.UseVisualStyleBackColor = False
+        '
+        'BtnExit
+        '
+        resources.ApplyResources(Me.BtnExit, "BtnExit")
+        Me.BtnExit.BackColor = System.Drawing.Color.Transparent
+        Me.BtnExit.ForeColor = System.Drawing.Color.Black
+        Me.BtnExit.Image = My.Resources.Resources.Exit_32x32
+        Me.BtnExit.Name = "BtnExit"
+        Me.BtnExit.UseVisualStyleBackColor = False
+        '
+        'BtnShow
+        '
+        resources.ApplyResources(Me.BtnShow, "BtnShow")
+        Me.BtnShow.BackColor = System.Drawing.Color.Transparent
+        Me.BtnShow.ForeColor = System.Drawing.Color.Black
+        Me.BtnShow.Image = My.Resources.Resources.lens_32x32
+        Me.BtnShow.Name = "BtnShow"
+        Me.BtnShow.UseVisualStyleBackColor = False
+        '
+        'Label8
+        '
+        resources.ApplyResources(Me.Label8, "Label8")
+        Me.Label8.BackColor = System.Drawing.Color.LightGray
+        Me.Label8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label8.Name = "Label8"
+        Me.Label8.Tag = ""
+        '
+        'ToTime
+        '
+        resources.ApplyResources(Me.ToTime, "ToTime")
+        Me.ToTime.BackColor = System.Drawing.Color.Transparent
+        Me.ToTime.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.ToTime.Name = "ToTime"
+        Me.ToTime.Value = Nothing
+        '
+        'FromTime
+        '
+        resources.ApplyResources(Me.FromTime, "FromTime")
+        Me.FromTime.BackColor = System.Drawing.Color.Transparent
+        Me.FromTime.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.FromTime.Name = "FromTime"
+        Me.FromTime.Value = Nothing
+        '
+        'DTTo
+        '
+        resources.ApplyResources(Me.DTTo, "DTTo")
+        Me.DTTo.BackColor = System.Drawing.Color.Transparent
+        Me.DTTo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DTTo.Name = "DTTo"
+        Me.DTTo.Value = Nothing
+        '
+        'DTFrom
+        '
+        resources.ApplyResources(Me.DTFrom, "DTFrom")
+        Me.DTFrom.BackColor = System.Drawing.Color.Transparent
+        Me.DTFrom.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DTFrom.Name = "DTFrom"
+        Me.DTFrom.Value = Nothing
+        '
+        'CmbTypeDoc
+        '
+        resources.ApplyResources(Me.CmbTypeDoc, "CmbTypeDoc")
+        Me.CmbTypeDoc.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbTypeDoc.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbTypeDoc.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbTypeDoc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbTypeDoc.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbTypeDoc.FormattingEnabled = True
+        Me.CmbTypeDoc.Items.AddRange(New Object() {resources.GetString("CmbTypeDoc.Items"), resources.GetString("CmbTypeDoc.Items1")})
+        Me.CmbTypeDoc.Name = "CmbTypeDoc"
+        '
+        'Label14
+        '
+        resources.ApplyResources(Me.Label14, "Label14")
+        Me.Label14.BackColor = System.Drawing.Color.LightGray
+        Me.Label14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label14.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label14.Name = "Label14"
+        Me.Label14.Tag = ""
+        '
+        'Label16
+        '
+        resources.ApplyResources(Me.Label16, "Label16")
+        Me.Label16.BackColor = System.Drawing.Color.LightGray
+        Me.Label16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label16.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label16.Name = "Label16"
+        Me.Label16.Tag = ""
+        '
+        'CmbClass
+        '
+        resources.ApplyResources(Me.CmbClass, "CmbClass")
+        Me.CmbClass.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbClass.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbClass.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbClass.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbClass.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbClass.FormattingEnabled = True
+        Me.CmbClass.Name = "CmbClass"
+        '
+        'LabelCostCenter
+        '
+        resources.ApplyResources(Me.LabelCostCenter, "LabelCostCenter")
+        Me.LabelCostCenter.BackColor = System.Drawing.Color.LightGray
+        Me.LabelCostCenter.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LabelCostCenter.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.LabelCostCenter.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LabelCostCenter.Name = "LabelCostCenter"
+        Me.LabelCostCenter.Tag = ""
+        '
+        'CmbCostCenter
+        '
+        resources.ApplyResources(Me.CmbCostCenter, "CmbCostCenter")
+        Me.CmbCostCenter.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbCostCenter.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbCostCenter.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCostCenter.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbCostCenter.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCostCenter.FormattingEnabled = True
+        Me.CmbCostCenter.Name = "CmbCostCenter"
+        '
+        'CmbCompany
+        '
+        resources.ApplyResources(Me.CmbCompany, "CmbCompany")
+        Me.CmbCompany.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbCompany.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbCompany.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCompany.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbCompany.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCompany.FormattingEnabled = True
+        Me.CmbCompany.Name = "CmbCompany"
+        '
+        'Label13
+        '
+        resources.ApplyResources(Me.Label13, "Label13")
+        Me.Label13.BackColor = System.Drawing.Color.LightGray
+        Me.Label13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label13.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label13.Name = "Label13"
+        Me.Label13.Tag = ""
+        '
+        'ChAddTax
+        '
+        resources.ApplyResources(Me.ChAddTax, "ChAddTax")
+        Me.ChAddTax.BackColor = System.Drawing.Color.LightGray
+        Me.ChAddTax.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.ChAddTax.Name = "ChAddTax"
+        Me.ChAddTax.UseVisualStyleBackColor = False
+        '
+        'CmbItemName
+        '
+        resources.ApplyResources(Me.CmbItemName, "CmbItemName")
+        Me.CmbItemName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.CmbItemName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
+        Me.CmbItemName.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbItemName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CmbItemName.ForeColor = System.Drawing.Color.Maroon
+        Me.CmbItemName.Name = "CmbItemName"
+        '
+        'CmbItemNo
+        '
+        resources.ApplyResources(Me.CmbItemNo, "CmbItemNo")
+        Me.CmbItemNo.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.CmbItemNo.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
+        Me.CmbItemNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbItemNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CmbItemNo.ForeColor = System.Drawing.Color.Navy
+        Me.CmbItemNo.Name = "CmbItemNo"
+        '
+        'FrmPricePurchaseItems
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.Controls.Add(Me.CmbItemName)
+        Me.Controls.Add(Me.CmbItemNo)
+        Me.Controls.Add(Me.DGVINVOICE)
+        Me.Controls.Add(Me.ChAddTax)
+        Me.Controls.Add(Me.Label16)
+        Me.Controls.Add(Me.CmbClass)
+        Me.Controls.Add(Me.LabelCostCenter)
+        Me.Controls.Add(Me.CmbCostCenter)
+        Me.Controls.Add(Me.CmbCompany)
+        Me.Controls.Add(Me.Label13)
+        Me.Controls.Add(Me.CmbTypeDoc)
+        Me.Controls.Add(Me.Label14)
+        Me.Controls.Add(Me.ToTime)
+        Me.Controls.Add(Me.FromTime)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.DTFrom)
+        Me.Controls.Add(Me.DTTo)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.CmbTypeInvoice)
+        Me.Controls.Add(Me.DUOrder)
+        Me.Controls.Add(Me.CmbCustomerName)
+        Me.Controls.Add(Me.CmbGroups)
+        Me.Controls.Add(Me.BtnShow)
+        Me.Controls.Add(Me.BtnPrint)
+        Me.Controls.Add(Me.BtnExit)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.Name = "FrmPricePurchaseItems"
+        CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents DGVINVOICE As System.Windows.Forms.DataGridView
+    Friend WithEvents CmbGroups As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnShow As System.Windows.Forms.Button
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents CmbCustomerName As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbTypeInvoice As System.Windows.Forms.ComboBox
+    Friend WithEvents DUOrder As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents DTTo As Classes.NullableDateTimePicker1
+    Friend WithEvents DTFrom As Classes.NullableDateTimePicker1
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ToTime As Classes.NullableDateTimePicker4
+    Friend WithEvents FromTime As Classes.NullableDateTimePicker3
+    Friend WithEvents CmbTypeDoc As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents CmbClass As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelCostCenter As System.Windows.Forms.Label
+    Friend WithEvents CmbCostCenter As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbCompany As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents ChAddTax As System.Windows.Forms.CheckBox
+    Friend WithEvents CmbItemName As System.Windows.Forms.TextBox
+    Friend WithEvents CmbItemNo As System.Windows.Forms.TextBox
+    Friend WithEvents PageNoID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InvoiceID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DateGr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PCName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Groups As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Units As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Quantity As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QuantityBouns As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Price As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NetDetails As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxDetails As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OtherPrice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FrmValue As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmReturnPurchasesInvoices
+    Inherits System.Windows.Forms.Form
+
+End Class

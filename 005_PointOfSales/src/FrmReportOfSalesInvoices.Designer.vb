@@ -1,0 +1,744 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmReportOfSalesInvoices
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmReportOfSalesInvoices))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.TxtFromNo = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TxtToNo = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.DGVINVOICE = New System.Windows.Forms.DataGridView()
+        Me.Sr = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.InvoiceID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.InvoiceCode = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DateGr = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PCName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Customer = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SalName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Type = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PayType = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Note = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TotalInv = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DiscountInv = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TaxAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.NetInv = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TimeIN = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.CmbStatus = New System.Windows.Forms.ComboBox()
+        Me.CmbTypeInvoice = New System.Windows.Forms.ComboBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.DUOrder = New System.Windows.Forms.ComboBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.CmbFund = New System.Windows.Forms.ComboBox()
+        Me.CmbCusomerBranch = New System.Windows.Forms.ComboBox()
+        Me.CmbNameSalesman = New System.Windows.Forms.ComboBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.CmbUserName = New System.Windows.Forms.ComboBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.BtnShow = New System.Windows.Forms.Button()
+        Me.BtnPrint = New System.Windows.Forms.Button()
+        Me.BtnExit = New System.Windows.Forms.Button()
+        Me.btnPrintCashier = New System.Windows.Forms.Button()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.TxtMobileCustomer = New System.Windows.Forms.TextBox()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.TxtCardNo = New System.Windows.Forms.TextBox()
+        Me.FromTime = New Classes.NullableDateTimePicker3()
+        Me.TxtCustomerName = New Classes.UserCustomer()
+        Me.DTTo = New Classes.NullableDateTimePicker1()
+        Me.DTFrom = New Classes.NullableDateTimePicker1()
+        Me.ToTime = New Classes.NullableDateTimePicker4()
+        Me.CmbCarName = New System.Windows.Forms.ComboBox()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.LabelCostCenter = New System.Windows.Forms.Label()
+        Me.CmbCostCenter = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.TxtWaybillNo = New System.Windows.Forms.TextBox()
+        CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.BackColor = System.Drawing.Color.LightGray
+        Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label5.Name = "Label5"
+        Me.Label5.Tag = ""
+        '
+        'TxtFromNo
+        '
+        resources.ApplyResources(Me.TxtFromNo, "TxtFromNo")
+        Me.TxtFromNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtFromNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtFromNo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtFromNo.Name = "TxtFromNo"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.BackColor = System.Drawing.Color.LightGray
+        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label1.Name = "Label1"
+        Me.Label1.Tag = ""
+        '
+        'TxtToNo
+        '
+        resources.ApplyResources(Me.TxtToNo, "TxtToNo")
+        Me.TxtToNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtToNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtToNo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtToNo.Name = "TxtToNo"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.BackColor = System.Drawing.Color.LightGray
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label2.Name = "Label2"
+        Me.Label2.Tag = ""
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.BackColor = System.Drawing.Color.LightGray
+        Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label3.Name = "Label3"
+        Me.Label3.Tag = ""
+        '
+        'DGVINVOICE
+        '
+        Me.DGVINVOICE.AllowUserToAddRows = False
+        Me.DGVINVOICE.AllowUserToDeleteRows = False
+        Me.DGVINVOICE.AllowUserToResizeColumns = False
+        Me.DGVINVOICE.AllowUserToResizeRows = False
+        resources.ApplyResources(Me.DGVINVOICE, "DGVINVOICE")
+        Me.DGVINVOICE.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.DGVINVOICE.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DGVINVOICE.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(67, Byte), Integer), CType(CType(123, Byte), Integer))
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.White
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.DGVINVOICE.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.DGVINVOICE.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Sr, Me.InvoiceID, Me.InvoiceCode, Me.DateGr, Me.PCName, Me.Customer, Me.SalName, Me.Type, Me.PayType, Me.Note, Me.TotalInv, Me.DiscountInv, Me.TaxAmount, Me.NetInv, Me.TimeIN})
+        Me.DGVINVOICE.Cursor = System.Windows.Forms.Cursors.Hand
+        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle18.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle18.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle18.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle18.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle18.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle18.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.DGVINVOICE.DefaultCellStyle = DataGridViewCellStyle18
+        Me.DGVINVOICE.EnableHeadersVisualStyles = False
+        Me.DGVINVOICE.GridColor = System.Drawing.Color.Gray
+        Me.DGVINVOICE.Name = "DGVINVOICE"
+        Me.DGVINVOICE.ReadOnly = True
+        Me.DGVINVOICE.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle9.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle9.Font = New System.Drawing.Font("Times New Roman", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle9.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle9.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGVINVOICE.RowHeadersDefaultCellStyle = DataGridViewCellStyle9
+        Me.DGVINVOICE.RowHeadersVisible = False
+        Me.DGVINVOICE.RowTemplate.Height = 28
+        Me.DGVINVOICE.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'Sr
+        '
+        Me.Sr.DataPropertyName = "Sr"
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle10.BackColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(67, Byte), Integer), CType(CType(123, Byte), Integer))
+        DataGridViewCellStyle10.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle10.ForeColor = System.Drawing.Color.White
+        Me.Sr.DefaultCellStyle = DataGridViewCellStyle10
+        resources.ApplyResources(Me.Sr, "Sr")
+        Me.Sr.Name = "Sr"
+        Me.Sr.ReadOnly = True
+        Me.Sr.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'InvoiceID
+        '
+        Me.InvoiceID.DataPropertyName = "InvoiceID"
+        resources.ApplyResources(Me.InvoiceID, "InvoiceID")
+        Me.InvoiceID.Name = "InvoiceID"
+        Me.InvoiceID.ReadOnly = True
+        Me.InvoiceID.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'InvoiceCode
+        '
+        Me.InvoiceCode.DataPropertyName = "InvoiceCode"
+        resources.ApplyResources(Me.InvoiceCode, "InvoiceCode")
+        Me.InvoiceCode.Name = "InvoiceCode"
+        Me.InvoiceCode.ReadOnly = True
+        '
+        'DateGr
+        '
+        Me.DateGr.DataPropertyName = "DateGr"
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.DateGr.DefaultCellStyle = DataGridViewCellStyle2
+        resources.ApplyResources(Me.DateGr, "DateGr")
+        Me.DateGr.Name = "DateGr"
+        Me.DateGr.ReadOnly = True
+        Me.DateGr.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'PCName
+        '
+        Me.PCName.DataPropertyName = "PCName"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.PCName.DefaultCellStyle = DataGridViewCellStyle3
+        resources.ApplyResources(Me.PCName, "PCName")
+        Me.PCName.Name = "PCName"
+        Me.PCName.ReadOnly = True
+        Me.PCName.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Customer
+        '
+        Me.Customer.DataPropertyName = "Customer"
+        resources.ApplyResources(Me.Customer, "Customer")
+        Me.Customer.Name = "Customer"
+        Me.Customer.ReadOnly = True
+        Me.Customer.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'SalName
+        '
+        Me.SalName.DataPropertyName = "SalName"
+        resources.ApplyResources(Me.SalName, "SalName")
+        Me.SalName.Name = "SalName"
+        Me.SalName.ReadOnly = True
+        Me.SalName.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'Type
+        '
+        Me.Type.DataPropertyName = "Type"
+        resources.ApplyResources(Me.Type, "Type")
+        Me.Type.Name = "Type"
+        Me.Type.ReadOnly = True
+        Me.Type.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'PayType
+        '
+        Me.PayType.DataPropertyName = "PayType"
+        resources.ApplyResources(Me.PayType, "PayType")
+        Me.PayType.Name = "PayType"
+        Me.PayType.ReadOnly = True
+        '
+        'Note
+        '
+        Me.Note.DataPropertyName = "Note"
+        resources.ApplyResources(Me.Note, "Note")
+        Me.Note.Name = "Note"
+        Me.Note.ReadOnly = True
+        '
+        'TotalInv
+        '
+        Me.TotalInv.DataPropertyName = "TotalInv"
+        DataGridViewCellStyle4.Format = "N2"
+        DataGridViewCellStyle4.NullValue = Nothing
+        Me.TotalInv.DefaultCellStyle = DataGridViewCellStyle4
+        resources.ApplyResources(Me.TotalInv, "TotalInv")
+        Me.TotalInv.Name = "TotalInv"
+        Me.TotalInv.ReadOnly = True
+        Me.TotalInv.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'DiscountInv
+        '
+        Me.DiscountInv.DataPropertyName = "DiscountInv"
+        DataGridViewCellStyle5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        DataGridViewCellStyle5.Format = "N2"
+        DataGridViewCellStyle5.NullValue = Nothing
+        Me.DiscountInv.DefaultCellStyle = DataGridViewCellStyle5
+        resources.ApplyResources(Me.DiscountInv, "DiscountInv")
+        Me.DiscountInv.Name = "DiscountInv"
+        Me.DiscountInv.ReadOnly = True
+        Me.DiscountInv.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'TaxAmount
+        '
+        Me.TaxAmount.DataPropertyName = "TaxAmount"
+        DataGridViewCellStyle6.ForeColor = System.Drawing.Color.Green
+        DataGridViewCellStyle6.Format = "N2"
+        DataGridViewCellStyle6.NullValue = Nothing
+        Me.TaxAmount.DefaultCellStyle = DataGridViewCellStyle6
+        resources.ApplyResources(Me.TaxAmount, "TaxAmount")
+        Me.TaxAmount.Name = "TaxAmount"
+        Me.TaxAmount.ReadOnly = True
+        Me.TaxAmount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'NetInv
+        '
+        Me.NetInv.DataPropertyName = "NetInv"
+        DataGridViewCellStyle7.ForeColor = System.Drawing.Color.Navy
+        DataGridViewCellStyle7.Format = "N2"
+        DataGridViewCellStyle7.NullValue = Nothing
+        Me.NetInv.DefaultCellStyle = DataGridViewCellStyle7
+        resources.ApplyResources(Me.NetInv, "NetInv")
+        Me.NetInv.Name = "NetInv"
+        Me.NetInv.ReadOnly = True
+        Me.NetInv.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'TimeIN
+        '
+        Me.TimeIN.DataPropertyName = "TimeIN"
+        resources.ApplyResources(Me.TimeIN, "TimeIN")
+        Me.TimeIN.Name = "TimeIN"
+        Me.TimeIN.ReadOnly = True
+        '
+        'CmbStatus
+        '
+        resources.ApplyResources(Me.CmbStatus, "CmbStatus")
+        Me.CmbStatus.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbStatus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbStatus.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbStatus.FormattingEnabled = True
+        Me.CmbStatus.Items.AddRange(New Object() {resources.GetString("CmbStatus.Items"), resources.GetString("CmbStatus.Items1"), resources.GetString("CmbStatus.Items2")})
+        Me.CmbStatus.Name = "CmbStatus"
+        '
+        'CmbTypeInvoice
+        '
+        resources.ApplyResources(Me.CmbTypeInvoice, "CmbTypeInvoice")
+        Me.CmbTypeInvoice.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbTypeInvoice.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbTypeInvoice.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbTypeInvoice.FormattingEnabled = True
+        Me.CmbTypeInvoice.Items.AddRange(New Object() {resources.GetString("CmbTypeInvoice.Items"), resources.GetString("CmbTypeInvoice.Items1"), resources.GetString("CmbTypeInvoice.Items2")})
+        Me.CmbTypeInvoice.Name = "CmbTypeInvoice"
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.BackColor = System.Drawing.Color.LightGray
+        Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label4.Name = "Label4"
+        Me.Label4.Tag = ""
+        '
+        'DUOrder
+        '
+        resources.ApplyResources(Me.DUOrder, "DUOrder")
+        Me.DUOrder.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.DUOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.DUOrder.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.DUOrder.FormattingEnabled = True
+        Me.DUOrder.Items.AddRange(New Object() {resources.GetString("DUOrder.Items"), resources.GetString("DUOrder.Items1"), resources.GetString("DUOrder.Items2"), resources.GetString("DUOrder.Items3"), resources.GetString("DUOrder.Items4"), resources.GetString("DUOrder.Items5"), resources.GetString("DUOrder.Items6"), resources.GetString("DUOrder.Items7")})
+        Me.DUOrder.Name = "DUOrder"
+        '
+        'Label7
+        '
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.BackColor = System.Drawing.Color.LightGray
+        Me.Label7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label7.Name = "Label7"
+        Me.Label7.Tag = ""
+        '
+        'CmbFund
+        '
+        resources.ApplyResources(Me.CmbFund, "CmbFund")
+        Me.CmbFund.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbFund.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbFund.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbFund.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CmbFund.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbFund.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbFund.FormattingEnabled = True
+        Me.CmbFund.Name = "CmbFund"
+        '
+        'CmbCusomerBranch
+        '
+        resources.ApplyResources(Me.CmbCusomerBranch, "CmbCusomerBranch")
+        Me.CmbCusomerBranch.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbCusomerBranch.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbCusomerBranch.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCusomerBranch.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CmbCusomerBranch.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbCusomerBranch.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCusomerBranch.FormattingEnabled = True
+        Me.CmbCusomerBranch.Name = "CmbCusomerBranch"
+        '
+        'CmbNameSalesman
+        '
+        resources.ApplyResources(Me.CmbNameSalesman, "CmbNameSalesman")
+        Me.CmbNameSalesman.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbNameSalesman.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbNameSalesman.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbNameSalesman.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbNameSalesman.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbNameSalesman.FormattingEnabled = True
+        Me.CmbNameSalesman.Name = "CmbNameSalesman"
+        '
+        'Label9
+        '
+        resources.ApplyResources(Me.Label9, "Label9")
+        Me.Label9.BackColor = System.Drawing.Color.LightGray
+        Me.Label9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label9.Name = "Label9"
+        Me.Label9.Tag = ""
+        '
+        'Label10
+        '
+        resources.ApplyResources(Me.Label10, "Label10")
+        Me.Label10.BackColor = System.Drawing.Color.LightGray
+        Me.Label10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label10.Name = "Label10"
+        Me.Label10.Tag = ""
+        '
+        'Label11
+        '
+        resources.ApplyResources(Me.Label11, "Label11")
+        Me.Label11.BackColor = System.Drawing.Color.LightGray
+        Me.Label11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label11.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label11.Name = "Label11"
+        Me.Label11.Tag = ""
+        '
+        'Label12
+        '
+        resources.ApplyResources(Me.Label12, "Label12")
+        Me.Label12.BackColor = System.Drawing.Color.LightGray
+        Me.Label12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label12.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label12.Name = "Label12"
+        Me.Label12.Tag = ""
+        '
+        'CmbUserName
+        '
+        resources.ApplyResources(Me.CmbUserName, "CmbUserName")
+        Me.CmbUserName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbUserName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbUserName.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbUserName.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CmbUserName.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbUserName.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbUserName.FormattingEnabled = True
+        Me.CmbUserName.Name = "CmbUserName"
+        '
+        'Label14
+        '
+        resources.ApplyResources(Me.Label14, "Label14")
+        Me.Label14.BackColor = System.Drawing.Color.LightGray
+        Me.Label14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label14.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label14.Name = "Label14"
+        Me.Label14.Tag = ""
+        '
+        'BtnShow
+        '
+        resources.ApplyResources(Me.BtnShow, "BtnShow")
+        Me.BtnShow.BackColor = System.Drawing.Color.Transparent
+        Me.BtnShow.ForeColor = System.Drawing.Color.Black
+        Me.BtnShow.Image = My.Resources.Resources.lens_32x32
+        Me.BtnShow.Name = "BtnShow"
+        Me.BtnShow.UseVisualStyleBackColor = False
+        '
+        'BtnPrint
+        '
+        resources.ApplyResources(Me.BtnPrint, "BtnPrint")
+        Me.BtnPrint.BackColor = System.Drawing.Color.Transparent
+        Me.BtnPrint.ForeColor = System.Drawing.Color.Black
+        Me.BtnPrint.Image = My.Resources.Resources.print_32x32
+        Me.BtnPrint.Name = "BtnPrint"
+        Me.BtnPrint.UseVisualStyleBackColor = False
+        '
+        'BtnExit
+        '
+        resources.ApplyResources(Me.BtnExit, "BtnExit")
+        Me.BtnExit.BackColor = System.Drawing.Color.Transparent
+        Me.BtnExit.ForeColor = System.Drawing.Color.Black
+        Me.BtnExit.Image = My.Resources.Resources.Exit_32x32
+        Me.BtnExit.Name = "BtnExit"
+        Me.BtnExit.UseVisualStyleBackColor = False
+        '
+        'btnPrintCashier
+        '
+        resources.ApplyResources(Me.btnPrintCashier, "btnPrintCashier")
+        Me.btnPrintCashier.BackColor = System.Drawing.Color.Transparent
+        Me.btnPrintCashier.ForeColor = System.Drawing.Color.Black
+        Me.btnPrintCashier.Image = My.Resources.Resources.printer_icon
+        Me.btnPrintCashier.Name = "btnPrintCashier"
+        Me.btnPrintCashier.UseVisualStyleBackColor = False
+        '
+        'Label17
+        '
+        resources.ApplyResources(Me.Label17, "Label17")
+        Me.Label17.BackColor = System.Drawing.Color.LightGray
+        Me.Label17.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label17.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label17.Name = "Label17"
+        Me.Label17.Tag = ""
+        '
+        'TxtMobileCustomer
+        '
+        resources.ApplyResources(Me.TxtMobileCustomer, "TxtMobileCustomer")
+        Me.TxtMobileCustomer.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtMobileCustomer.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtMobileCustomer.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtMobileCustomer.Name = "TxtMobileCustomer"
+        '
+        'Label18
+        '
+        resources.ApplyResources(Me.Label18, "Label18")
+        Me.Label18.BackColor = System.Drawing.Color.LightGray
+        Me.Label18.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label18.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label18.Name = "Label18"
+        Me.Label18.Tag = ""
+        '
+        'TxtCardNo
+        '
+        resources.ApplyResources(Me.TxtCardNo, "TxtCardNo")
+        Me.TxtCardNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtCardNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtCardNo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtCardNo.Name = "TxtCardNo"
+        '
+        'FromTime
+        '
+        resources.ApplyResources(Me.FromTime, "FromTime")
+        Me.FromTime.BackColor = System.Drawing.Color.Transparent
+        Me.FromTime.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.FromTime.Name = "FromTime"
+        Me.FromTime.Value = Nothing
+        '
+        'TxtCustomerName
+        '
+        resources.ApplyResources(Me.TxtCustomerName, "TxtCustomerName")
+        Me.TxtCustomerName.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtCustomerName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtCustomerName.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtCustomerName.Name = "TxtCustomerName"
+        '
+        'DTTo
+        '
+        resources.ApplyResources(Me.DTTo, "DTTo")
+        Me.DTTo.BackColor = System.Drawing.Color.Transparent
+        Me.DTTo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DTTo.Name = "DTTo"
+        Me.DTTo.Value = Nothing
+        '
+        'DTFrom
+        '
+        resources.ApplyResources(Me.DTFrom, "DTFrom")
+        Me.DTFrom.BackColor = System.Drawing.Color.Transparent
+        Me.DTFrom.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DTFrom.Name = "DTFrom"
+        Me.DTFrom.Value = Nothing
+        '
+        'ToTime
+        '
+        resources.ApplyResources(Me.ToTime, "ToTime")
+        Me.ToTime.BackColor = System.Drawing.Color.Transparent
+        Me.ToTime.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.ToTime.Name = "ToTime"
+        Me.ToTime.Value = Nothing
+        '
+        'CmbCarName
+        '
+        resources.ApplyResources(Me.CmbCarName, "CmbCarName")
+        Me.CmbCarName.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCarName.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbCarName.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCarName.FormattingEnabled = True
+        Me.CmbCarName.Name = "CmbCarName"
+        '
+        'Label21
+        '
+        resources.ApplyResources(Me.Label21, "Label21")
+        Me.Label21.BackColor = System.Drawing.Color.LightGray
+        Me.Label21.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label21.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label21.Name = "Label21"
+        Me.Label21.Tag = ""
+        '
+        'LabelCostCenter
+        '
+        resources.ApplyResources(Me.LabelCostCenter, "LabelCostCenter")
+        Me.LabelCostCenter.BackColor = System.Drawing.Color.LightGray
+        Me.LabelCostCenter.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LabelCostCenter.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.LabelCostCenter.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LabelCostCenter.Name = "LabelCostCenter"
+        Me.LabelCostCenter.Tag = ""
+        '
+        'CmbCostCenter
+        '
+        resources.ApplyResources(Me.CmbCostCenter, "CmbCostCenter")
+        Me.CmbCostCenter.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.CmbCostCenter.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CmbCostCenter.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.CmbCostCenter.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbCostCenter.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.CmbCostCenter.FormattingEnabled = True
+        Me.CmbCostCenter.Name = "CmbCostCenter"
+        '
+        'Label6
+        '
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.BackColor = System.Drawing.Color.LightGray
+        Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label6.Name = "Label6"
+        Me.Label6.Tag = ""
+        '
+        'TxtWaybillNo
+        '
+        resources.ApplyResources(Me.TxtWaybillNo, "TxtWaybillNo")
+        Me.TxtWaybillNo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TxtWaybillNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtWaybillNo.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.TxtWaybillNo.Name = "TxtWaybillNo"
+        '
+        'FrmReportOfSalesInvoices
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.TxtWaybillNo)
+        Me.Controls.Add(Me.TxtCustomerName)
+        Me.Controls.Add(Me.LabelCostCenter)
+        Me.Controls.Add(Me.CmbCostCenter)
+        Me.Controls.Add(Me.CmbCarName)
+        Me.Controls.Add(Me.Label21)
+        Me.Controls.Add(Me.ToTime)
+        Me.Controls.Add(Me.Label18)
+        Me.Controls.Add(Me.TxtCardNo)
+        Me.Controls.Add(Me.Label17)
+        Me.Controls.Add(Me.TxtMobileCustomer)
+        Me.Controls.Add(Me.FromTime)
+        Me.Controls.Add(Me.btnPrintCashier)
+        Me.Controls.Add(Me.DTTo)
+        Me.Controls.Add(Me.DTFrom)
+        Me.Controls.Add(Me.CmbUserName)
+        Me.Controls.Add(Me.Label14)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.CmbNameSalesman)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.CmbCusomerBranch)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.CmbFund)
+        Me.Controls.Add(Me.DUOrder)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.CmbStatus)
+        Me.Controls.Add(Me.CmbTypeInvoice)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.BtnShow)
+        Me.Controls.Add(Me.BtnPrint)
+        Me.Controls.Add(Me.BtnExit)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.TxtToNo)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.TxtFromNo)
+        Me.Controls.Add(Me.DGVINVOICE)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.Name = "FrmReportOfSalesInvoices"
+        CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TxtFromNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TxtToNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents DGVINVOICE As System.Windows.Forms.DataGridView
+    Friend WithEvents CmbStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbTypeInvoice As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Friend WithEvents BtnShow As System.Windows.Forms.Button
+    Friend WithEvents DUOrder As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents CmbFund As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbCusomerBranch As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbNameSalesman As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents CmbUserName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents DTFrom As Classes.NullableDateTimePicker1
+    Friend WithEvents DTTo As Classes.NullableDateTimePicker1
+    Friend WithEvents TxtCustomerName As Classes.UserCustomer
+    Friend WithEvents btnPrintCashier As System.Windows.Forms.Button
+    Friend WithEvents FromTime As Classes.NullableDateTimePicker3
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents TxtMobileCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TxtCardNo As System.Windows.Forms.TextBox
+    Friend WithEvents ToTime As Classes.NullableDateTimePicker4
+    Friend WithEvents CmbCarName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents LabelCostCenter As System.Windows.Forms.Label
+    Friend WithEvents CmbCostCenter As System.Windows.Forms.ComboBox
+    Friend WithEvents Sr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InvoiceID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InvoiceCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DateGr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PCName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Customer As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SalName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents [Type] As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PayType As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Note As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TotalInv As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DiscountInv As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxAmount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NetInv As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TimeIN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TxtWaybillNo As System.Windows.Forms.TextBox
+End Class

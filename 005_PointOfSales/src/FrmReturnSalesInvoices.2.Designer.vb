@@ -1,0 +1,56 @@
+Partial Class FrmReturnSalesInvoices
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CmbNameSalesman As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CmbFund As System.Windows.Forms.ComboBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents TxtInvoiceSalesNo As System.Windows.Forms.TextBox
+    Friend WithEvents CmbTypeReturn As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents LblCu As System.Windows.Forms.Label
+    Friend WithEvents TxtQtyFill As System.Windows.Forms.Label
+    Friend WithEvents TxtNetItems As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents RECORDSLABEL As System.Windows.Forms.Label
+    Friend WithEvents BtnFirst As System.Windows.Forms.Button
+    Friend WithEvents BtnLast As System.Windows.Forms.Button
+    Friend WithEvents BtnPrevious As System.Windows.Forms.Button
+    Friend WithEvents BtnNext As System.Windows.Forms.Button
+    Friend WithEvents CmbBranchCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents BtnBrowse As System.Windows.Forms.Button
+    Friend WithEvents DTInvoice As Classes.NullableDateTimePicker2
+    Friend WithEvents DTSalesman As Classes.NullableDateTimePicker1
+    Friend WithEvents TxtSalesmanNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents LblBranchCus As System.Windows.Forms.Label
+    Friend WithEvents LabelCostCenter As System.Windows.Forms.Label
+    Friend WithEvents CmbCostCenter As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents CmbCarName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents BtnCashier As System.Windows.Forms.Button
+    Friend WithEvents CmbTypePay As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtTaxTotal As System.Windows.Forms.TextBox
+    Friend WithEvents TxtTaxItem As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents TxtTaxPerItem As System.Windows.Forms.TextBox
+    Friend WithEvents LblPerTax As System.Windows.Forms.Label
+    Friend WithEvents BtnBrows As System.Windows.Forms.Button
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents TxtTaxPer As System.Windows.Forms.TextBox
+    Friend WithEvents LblTaxNo As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents LblSecurityInNo As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+End Class

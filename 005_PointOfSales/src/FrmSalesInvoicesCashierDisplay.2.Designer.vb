@@ -1,0 +1,53 @@
+Partial Class FrmSalesInvoicesCashierDisplay
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TxtIDDe As System.Windows.Forms.TextBox
+    Friend WithEvents CmbItemName As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtQty As System.Windows.Forms.TextBox
+    Friend WithEvents CmbUnitName As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbWarehoseName As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtPrice As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TxtNet As System.Windows.Forms.TextBox
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnSave As System.Windows.Forms.Button
+    Friend WithEvents CmbItemNo As System.Windows.Forms.ComboBox
+    Friend WithEvents LblType As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents TxtTotals As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TxtDiscountAmount As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TxtDiscountPer As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents CmbFund As System.Windows.Forms.ComboBox
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents TxtQtyFill As System.Windows.Forms.Label
+    Friend WithEvents TxtNetItems As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TxtQtyTotal As System.Windows.Forms.TextBox
+    Friend WithEvents CmbNameSalesman As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TxtCardNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents BtnCashier As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents BtnBrows As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents LblCashType As System.Windows.Forms.Label
+    Friend WithEvents LblInvoiceNo As System.Windows.Forms.Label
+    Friend WithEvents LblCashType1 As System.Windows.Forms.Label
+    Friend WithEvents TxtInvoiceNo As System.Windows.Forms.Label
+    Friend WithEvents LblInvoiceDate As System.Windows.Forms.Label
+    Friend WithEvents DTInvoice As System.Windows.Forms.Label
+    Friend WithEvents vbbhb As System.Windows.Forms.Label
+End Class

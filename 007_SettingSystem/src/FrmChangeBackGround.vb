@@ -1,0 +1,84 @@
+Public Class FrmChangeBackGround
+    Private Clsmain As New Classes.ClsClasses
+    Private Sub FrmChangeBackGround_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            ' If the saved path cannot be loaded, the designer's default picture stays.
+            PBImage.Image = Image.FromFile(Clsmain.GetRegValue(Clsmain.GetApplicationName, "BG"))
+        Catch Ex As Exception
+
+        End Try
+    End Sub
+  
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
+        If keyData = Keys.Enter Then
+            ' Enter moves focus to the next control.
+            SendKeys.Send("{TAB}")
+        End If
+        If keyData = Keys.Escape Then
+            Me.Close()
+            Exit Function
+        End If
+    End Function
+ 
+    Sub ChangeBachground()
+        Try
+            Dim Str, FileShortName, ShortFileName As String
+           
+            Str = "" : FileShortName = "" : ShortFileName = ""
+
+            OpenFileDialog1.Filter = "JPEGFILES(*.jpg)|*.jpg |ALLFILES(*.*)|*.*"
+            With OpenFileDialog1
+                .FilterIndex = 1
+                .Title = "SelectIamge"
+                .ShowDialog()
+                If Len(.FileName) > 0 Then
+                    PBImage.Image = Image.FromFile(OpenFileDialog1.FileName)
+                End If
+          
+            End With
+            If System.IO.Directory.Exists(Application.StartupPath & "\" & "Images") Then
+
+            Else
+                System.IO.Directory.CreateDirectory(Application.StartupPath & "\" & "Images")
+            End If
+
+            ' The trailing "\" makes CopyFile treat this as a folder, which must already exist;
+            ' True overwrites a file of the same name.
+            Str = Application.StartupPath & "\" & "Images" & "\"
+            With New Scripting.FileSystemObject
+                .CopyFile(OpenFileDialog1.FileName, Str, True)
+            End With
+
+
+            ' Splitting on "\" and keeping the last piece gives the bare file name, e.g.
+            ' "C:\Pics\sky.jpg" gives "sky.jpg".
+            Dim AR As Array = OpenFileDialog1.FileName.Split("\")
+            For i As Integer = 0 To AR.Length - 1
+                ShortFileName = AR(i)
+            Next
+            FileShortName = "\" & "Images" & "\" & ShortFileName
+            ' The saved setting is the copy's full path under the Images folder, not the path of
+            ' the picked file.
+            ShortFileName = Str & ShortFileName
+
+            Clsmain.SetCommCurrentUserVar(Clsmain.GetApplicationName, "BG", ShortFileName)
+
+
+        Catch Ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub BtnDefualt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDefualt.Click
+        Try
+            PBImage.Image = My.Resources.BgroundIn
+            Clsmain.SetCommCurrentUserVar(Clsmain.GetApplicationName, "BG", "")
+        Catch Ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub PBImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBImage.Click
+        ChangeBachground()
+    End Sub
+End Class
