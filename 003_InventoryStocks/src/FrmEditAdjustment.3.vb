@@ -193,7 +193,7 @@ Partial Public Class FrmEditAdjustment
             If e.ColumnIndex = DGVINVOICE.Columns("BrSer").Index Then
                 SerialNoR = DGVINVOICE.CurrentRow.Cells("SerialNo").Value.ToString
                 NotesItemR = DGVINVOICE.CurrentRow.Cells("NotesItem").Value.ToString
-                Dim viewImportData As New FrmInvoiceSerialNo
+                Dim viewImportData As New PointOfSales.FrmInvoiceSerialNo
 
                 If BtnSave.Enabled = True Then
                     viewImportData.DGVINVOICE.ReadOnly = False

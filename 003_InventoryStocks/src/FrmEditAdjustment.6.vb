@@ -319,7 +319,7 @@ Partial Public Class FrmEditAdjustment
             ' then rejected.
             If Clsmain.GetEnter4("Items", "StatusSerialNo", "ItemID", CmbItemNo.Text) = "True" Then
 
-                Dim F As New FrmInvoiceSerialNo
+                Dim F As New PointOfSales.FrmInvoiceSerialNo
                 F.ShowDialog()
 
             End If

@@ -44,7 +44,7 @@ Partial Public Class FrmInventoryStocks
                 Command.Parameters(0).Value = CInt(TxtID.Text)
                 Rowsaffected = Command.ExecuteNonQuery()
             ElseIf X = False Then
-                TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+                TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
             End If
             ' The delete left @InvoiceCode at position 0. It must be cleared because the header
             ' parameters below are filled by index.
@@ -102,9 +102,9 @@ Partial Public Class FrmInventoryStocks
             ' CalnderID decides which conversion fills DateHi. A value of 0 uses
             ' ConvertDateCalendarH, and any other value uses ConvertDateCalendarG.
             If CalnderID = 0 Then
-                Command.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                Command.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                Command.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                Command.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
             Command.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
             Command.Parameters(12).Value = MYTOTALNET
@@ -316,11 +316,11 @@ Partial Public Class FrmInventoryStocks
                 ' When the PostType setting is on, the document is always posted. Otherwise it is
                 ' posted only if a journal entry already exists for this number, branch, financial
                 ' year and type 7.
-                If GetEnter2("SettingSystem", "PostType") = True Then
-                    ValdationPostDoc(7, TxtID.Text, MYTOTALNET)
+                If Clsmain.GetEnter2("SettingSystem", "PostType") = True Then
+                    Clsmain.ValdationPostDoc(7, TxtID.Text, MYTOTALNET)
                 Else
-                    If CType(GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 7), Object).ToString <> "" Then
-                        ValdationPostDoc(7, TxtID.Text, MYTOTALNET)
+                    If CType(Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 7), Object).ToString <> "" Then
+                        Clsmain.ValdationPostDoc(7, TxtID.Text, MYTOTALNET)
                     End If
                 End If
 
@@ -332,22 +332,22 @@ Partial Public Class FrmInventoryStocks
 
                 ' Updating item prices from the count is optional and happens only on Yes, after
                 ' the document is already committed.
-                Dim YESNO As String = MessageBox.Show(GetMsg("UpdatePriceItemsStock"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                Dim YESNO As String = MessageBox.Show(Clsmain.GetMsg("UpdatePriceItemsStock"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If YESNO = vbYes Then
                     UPDATARECORDBALANCECARDACCOUNT()
                 End If
                 ' For a new document, the add is logged, the number list is refreshed and the form
                 ' moves to the last record.
                 If X = False Then
-                    SaveAllTransfer("إضافة جرد مخزني", 15, 0, TxtInvoiceNo.Text, BranchID)
-                    FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", 7, LisNo, TxtInvoiceNo.Text, PermissionString)
+                    Clsmain.SaveAllTransfer("إضافة جرد مخزني", 15, 0, TxtInvoiceNo.Text, BranchID)
+                    Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", 7, LisNo, TxtInvoiceNo.Text, PermissionString)
                     BTNLASTRECORD()
                     Beep()
 
                 Else
                     ' The before-values were captured in BTNEDITRECORD, so the log records the old
                     ' and new amount, line count and date side by side.
-                    SaveAllTransferDoc("تعديل جرد مخزني", 15, 1, TxtInvoiceNo.Text, BranchID, GetDisNo(AmountBefer), GetDisNo(TxtTotalInventory.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل جرد مخزني", 15, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotalInventory.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
 
                 End If
                 ' This runs after both a new save and an edit.
@@ -371,7 +371,7 @@ Partial Public Class FrmInventoryStocks
         ' "0" means no journal entry is linked, so there is nothing to open.
         If LblGaidNo.Text <> "0" Then
             ' Opening the entry requires permission 44. Without it, the click does nothing.
-            If HasPermission(PermissionString, 44) = True Then
+            If ClsPer.HasPermission(PermissionString, 44) = True Then
                 Dim FillCommand As New Accounting.FrmMovementsEntry
                 FillCommand.GetTypeAddj(0, LblGaidNo.Text)
                 FillCommand.MdiParent = Me.MdiParent
@@ -386,7 +386,7 @@ Partial Public Class FrmInventoryStocks
     ''' </summary>
     Private Sub LblUserNo_Click(sender As System.Object, e As System.EventArgs) Handles LblUserNo.Click
         If LblUserNo.Text <> "0" Then
-            If HasPermission(PermissionString, 477) = True Then
+            If ClsPer.HasPermission(PermissionString, 477) = True Then
                 Dim FillCommand As New BasicData.FrmReportOfAllTransUser
                 ' 15 is the type number this form passes to SaveAllTransfer, so the report lists
                 ' only this document's actions.
@@ -446,7 +446,7 @@ Partial Public Class FrmInventoryStocks
                     Command.ExecuteNonQuery()
                     ' The change is logged per item as type 14, and only if the update did not
                     ' throw.
-                    SaveAllTransfer("تعديل أسعار الاصناف", 14, 1, dgvnewcell.Cells("ItemID").Value.ToString, BranchID)
+                    Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, 1, dgvnewcell.Cells("ItemID").Value.ToString, BranchID)
                 Catch ex As Exception
 
 
@@ -463,12 +463,12 @@ Partial Public Class FrmInventoryStocks
     Private Sub BTNEDITRECORD()
         ' An empty number means no document is loaded, so there is nothing to edit.
         If TxtInvoiceNo.Text = "" Then
-            MessageBox.Show(GetMsg("SelectEditDocN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectEditDocN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
         End If
         ' Without permission 581, editing needs a confirmed PIN. The dialog returning P = 0
         ' cancels the edit.
-        If HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, 581) = False Then
             Dim Mycase As New Classes.FrmConfimPasswordPIN
             Mycase.ShowDialog()
             If Mycase.P = 0 Then
@@ -492,16 +492,16 @@ Partial Public Class FrmInventoryStocks
         ' A non-numeric number does not stop the checks that follow. The result is False, but
         ' later messages may still appear.
         If IsNumeric(TxtInvoiceNo.Text) = False Then
-            MessageBox.Show("StockNo", GetMsg("HeaderRepN"))
+            MessageBox.Show("StockNo", Clsmain.GetMsg("HeaderRepN"))
             TxtInvoiceNo.Focus()
             Validations = False
         Else
         End If
         ' Both account settings 11 and 15 must be configured, where "0" means unset, because the
         ' count is posted to those accounts.
-        If GetAccountPost(11) = "0" Or GetAccountPost(15) = "0" Then
+        If Clsmain.GetAccountPost(11) = "0" Or Clsmain.GetAccountPost(15) = "0" Then
             Validations = False
-            MessageBox.Show(GetMsg("InveStockAccN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("InveStockAccN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Function
         End If
         If Not IsDate(DTInvoice.Text) Then
@@ -511,9 +511,9 @@ Partial Public Class FrmInventoryStocks
         End If
         ' The date must lie within the current financial year. The first and last days are
         ' accepted.
-        If (DTInvoice.Text > GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID)) Then
+        If (DTInvoice.Text > Clsmain.GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID)) Then
 
-            MessageBox.Show(GetMsg("DateNotInYearN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("DateNotInYearN"), Clsmain.GetMsg("HeaderRepN"))
             DTInvoice.Focus()
             Validations = False
             Exit Function
@@ -523,9 +523,9 @@ Partial Public Class FrmInventoryStocks
         ' Only new documents are checked. The number must not already exist for type 7 in this
         ' branch and financial year. A count of "0" means it is free.
         If X = False Then
-            If (GetCount9("AllInvoices", "FrmValue", 7, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0") Then
+            If (Clsmain.GetCount9("AllInvoices", "FrmValue", 7, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0") Then
             Else
-                MessageBox.Show(GetMsg("NoFoundDocN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("NoFoundDocN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtInvoiceNo.Focus()
                 Validations = False
                 Exit Function

@@ -23,8 +23,8 @@ Partial Public Class FrmTransferBranches
         End If
         ' Without permission 342, a document that already has a posting number from DocmentPost is
         ' locked. The 5 is the same FrmValue used when numbering these documents in NEWRECORD.
-        If HasPermission(PermissionString, 342) = False Then
-            If DocmentPost(BranchID, FinancialID, TxtInvoiceNo.Text, 5) <> 0 Then
+        If ClsPer.HasPermission(PermissionString, 342) = False Then
+            If Clsmain.DocmentPost(BranchID, FinancialID, TxtInvoiceNo.Text, 5) <> 0 Then
                 BtnEdit.Enabled = False
                 BtnDelete.Enabled = False
             End If
@@ -32,13 +32,13 @@ Partial Public Class FrmTransferBranches
         ' This sub only disables buttons and never re-enables them, so the label shows the most
         ' permissive action still allowed. Delete is checked first because it implies Edit.
         If BtnDelete.Enabled = True Then
-            LblSecurityInNo.Text = GetMsg("LewSe")
+            LblSecurityInNo.Text = Clsmain.GetMsg("LewSe")
             LblSecurityInNo.BackColor = Color.Pink
         ElseIf BtnEdit.Enabled = True Then
-            LblSecurityInNo.Text = GetMsg("MidSe")
+            LblSecurityInNo.Text = Clsmain.GetMsg("MidSe")
             LblSecurityInNo.BackColor = Color.Khaki
         Else
-            LblSecurityInNo.Text = GetMsg("HiSe")
+            LblSecurityInNo.Text = Clsmain.GetMsg("HiSe")
             LblSecurityInNo.BackColor = Color.GreenYellow
         End If
     End Sub
@@ -101,7 +101,7 @@ Partial Public Class FrmTransferBranches
             ' The position is 1-based, so index 4 of 10 items shows 5 and 10. With no selection it
             ' shows 0.
             Dim recno As Integer = LisNo.SelectedIndex + 1
-            RECORDSLABEL.Text = GetMsg("FromN") & recno.ToString & GetMsg("ToN") & Count.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") & recno.ToString & Clsmain.GetMsg("ToN") & Count.ToString
             If LisNo.SelectedIndex > 0 Then
                 VarFirst = True
             End If
@@ -142,9 +142,9 @@ Partial Public Class FrmTransferBranches
         e.Handled = True
     End Sub
     Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbUnitName.SelectionChangeCommitted
-        TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
+        TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
         ' The price depends on the selected price level and is rounded to 3 decimals.
-        TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbPrice.SelectedIndex)), 3)
+        TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbPrice.SelectedIndex)), 3)
     End Sub
     Private Sub DGVINVOICE_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
         Try
@@ -153,7 +153,7 @@ Partial Public Class FrmTransferBranches
                 DeleteROW = ""
                 DeleteROW = e.RowIndex.ToString
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                    Dim ErrorAdgv As String = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    Dim ErrorAdgv As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                     If ErrorAdgv = vbYes Then
                         ' After removal, totals and derived data are recalculated from the
                         ' remaining rows.
@@ -174,7 +174,7 @@ Partial Public Class FrmTransferBranches
                     CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
                     CmbUnitName_SelectionChangeCommitted(sender, e)
                     CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
-                    Call GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                    Call Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                     CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                     TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString
                     TxtPrice.Text = Math.Round(Val(DGVINVOICE.CurrentRow.Cells("Price").Value.ToString), 3)
@@ -188,7 +188,7 @@ Partial Public Class FrmTransferBranches
             If e.ColumnIndex = DGVINVOICE.Columns("BrSer").Index Then
                 SerialNoR = DGVINVOICE.CurrentRow.Cells("SerialNo").Value.ToString
                 NotesItemR = DGVINVOICE.CurrentRow.Cells("NotesItem").Value.ToString
-                Dim FrmS As New FrmInvoiceSerialNo()
+                Dim FrmS As New PointOfSales.FrmInvoiceSerialNo()
                 If BtnSave.Enabled = True Then
                     FrmS.DGVINVOICE.ReadOnly = False
                     FrmS.TxtNote.ReadOnly = False
@@ -314,16 +314,16 @@ Partial Public Class FrmTransferBranches
         EnableTrueTextBox(Me)
         ' Permission 725 allows editing the invoice number, 221 allows changing price, and 726
         ' allows changing the date.
-        If HasPermission(PermissionString, 725) = False Then
+        If ClsPer.HasPermission(PermissionString, 725) = False Then
             TxtInvoiceNo.ReadOnly = True
         End If
-        If HasPermission(PermissionString, 221) = False Then
+        If ClsPer.HasPermission(PermissionString, 221) = False Then
             CmbPrice.Enabled = False 'disable combo
             TxtPrice.ReadOnly = True
         Else
             TxtPrice.ReadOnly = False
         End If
-        DTInvoice.Enabled = HasPermission(PermissionString, 726)
+        DTInvoice.Enabled = ClsPer.HasPermission(PermissionString, 726)
         Me.TxtTime.Enabled = False
         ClearText()
         LblBatchNo.Visible = False
@@ -377,10 +377,10 @@ Partial Public Class FrmTransferBranches
             CLEARDATA()
             Tb.Clear()
             TbD.Clear()
-            TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+            TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
             ' Invoice numbers run per FrmValue 5, branch and financial year. TxtID holds the
             ' separate internal code.
-            TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 5, "BranchID", ModInventory.BranchID, "FinancialID", ModInventory.FinancialID)
+            TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 5, "BranchID", ModInventory.BranchID, "FinancialID", ModInventory.FinancialID)
             TxtInvoiceNo.ReadOnly = False
             TxtTime.Text = Format(Now, "HH:mm")
             DTInvoice.Text = Format(Now, "yyyy/MM/dd")
@@ -400,12 +400,12 @@ Partial Public Class FrmTransferBranches
     Sub PostGaid(UserIDR As String)
         Try
             If TxtInvoiceNo.Text <> "" Then
-                Dim GaidNo As String = DocmentPost(ModInventory.BranchID, ModInventory.FinancialID, TxtInvoiceNo.Text, 5)
+                Dim GaidNo As String = Clsmain.DocmentPost(ModInventory.BranchID, ModInventory.FinancialID, TxtInvoiceNo.Text, 5)
                 If GaidNo <> 0 Then
-                    Me.Text = GetMsg("TransferBranches") & " | " & GetMsg("PostInvoice") & " : " & GaidNo & " | " & GetMsg("UserName") & " : " & GetEnter4("UsersData", "UserName", "UserID", UserIDR)
+                    Me.Text = Clsmain.GetMsg("TransferBranches") & " | " & Clsmain.GetMsg("PostInvoice") & " : " & GaidNo & " | " & Clsmain.GetMsg("UserName") & " : " & Clsmain.GetEnter4("UsersData", "UserName", "UserID", UserIDR)
                     BtnBrowseGaid.Enabled = True
                 Else
-                    Me.Text = GetMsg("TransferBranches") & " | " & GetMsg("NotPostInvoice") & " | " & GetMsg("UserName") & " : " & GetEnter4("UsersData", "UserName", "UserID", UserIDR)
+                    Me.Text = Clsmain.GetMsg("TransferBranches") & " | " & Clsmain.GetMsg("NotPostInvoice") & " | " & Clsmain.GetMsg("UserName") & " : " & Clsmain.GetEnter4("UsersData", "UserName", "UserID", UserIDR)
                     BtnBrowseGaid.Enabled = False
                 End If
                 LblGaidNo.Text = GaidNo
@@ -442,12 +442,12 @@ Partial Public Class FrmTransferBranches
             LbLItemQty.Text = Val(Rw.Cells("Quantity").Value) + Val(LbLItemQty.Text)
             TxtTotal.Text = Val(Rw.Cells("Quantity").Value) * Val(Rw.Cells("Price").Value) + Val(TxtTotal.Text)
         Next
-        LbLItemQty.Text = GetDis(Math.Round(Val(LbLItemQty.Text), 2))
-        LblProfit.Text = GetDis(Math.Round(Val(TxtTotal.Text) - Val(LblProfit.Text), 2))
+        LbLItemQty.Text = Clsmain.GetDis(Math.Round(Val(LbLItemQty.Text), 2))
+        LblProfit.Text = Clsmain.GetDis(Math.Round(Val(TxtTotal.Text) - Val(LblProfit.Text), 2))
         ' The total is rounded only after the profit has been taken from the unrounded value.
         TxtTotal.Text = Math.Round(Val(TxtTotal.Text), 2)
         ' Without permission 337 the margin is masked.
-        If HasPermission(PermissionString, 337) = False Then LblProfit.Text = "****"
+        If ClsPer.HasPermission(PermissionString, 337) = False Then LblProfit.Text = "****"
         FillGridUnit()
     End Sub
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
@@ -458,7 +458,7 @@ Partial Public Class FrmTransferBranches
             ' A document needs at least one line to be saved.
             If DGVINVOICE.Rows.Count > 0 Then
                 SaveRecord()
-            Else : MessageBox.Show(GetMsg("ENTREITEMN"), GetMsg("HeaderRepN"))
+            Else : MessageBox.Show(Clsmain.GetMsg("ENTREITEMN"), Clsmain.GetMsg("HeaderRepN"))
             End If
         End If
     End Sub
@@ -469,11 +469,11 @@ Partial Public Class FrmTransferBranches
             Dim ErrorD As String
             ' An empty TxtID means no document is loaded.
             If Not TxtID.Text = "" Then
-                ErrorD = MessageBox.Show(GetMsg("DeleteDocN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                ErrorD = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                 If ErrorD = vbYes Then
                     ' Without permission 581, deletion requires a PIN confirmation. A P value of 0
                     ' cancels.
-                    If HasPermission(PermissionString, 581) = False Then
+                    If ClsPer.HasPermission(PermissionString, 581) = False Then
                         Dim FrmP As New Classes.FrmConfimPasswordPIN
                         FrmP.ShowDialog()
                         If FrmP.P = 0 Then
@@ -485,7 +485,7 @@ Partial Public Class FrmTransferBranches
                     Exit Sub
                 End If
             Else
-                MessageBox.Show(GetMsg("SelectDeleteDocN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("SelectDeleteDocN"), Clsmain.GetMsg("HeaderRepN"))
             End If
         End If
     End Sub

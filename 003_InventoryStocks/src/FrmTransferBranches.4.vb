@@ -27,14 +27,14 @@ Partial Public Class FrmTransferBranches
             Command.Parameters(0).Value = CInt(TxtID.Text)
             Ty = Command.ExecuteNonQuery
             'Delete Journal
-            Dim CodeGaid As String = GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 5).ToString
+            Dim CodeGaid As String = Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 5).ToString
             ' An empty CodeGaid means no journal entry was found for this document number, branch
             ' and financial year, so no journal rows are touched.
             If CodeGaid <> "" Then
                 ' GetCountGaid returns a string. Only an exact "0" deletes the whole entry through
                 ' Delete_MoveGaid. Any other result removes just the detail lines for this
                 ' document number and general type 5.
-                If GetCountGaid(CodeGaid, BranchID, FinancialID, TxtInvoiceNo.Text, 5) = "0" Then
+                If Clsmain.GetCountGaid(CodeGaid, BranchID, FinancialID, TxtInvoiceNo.Text, 5) = "0" Then
                     Command.Parameters.Clear()
                     'MovementsEntryMaster
                     Command.CommandText = "Delete_MoveGaid"
@@ -60,17 +60,17 @@ Partial Public Class FrmTransferBranches
             ' are therefore outside the transaction. Note that CodeGaid may still be "" when it
             ' reaches UPDATERECORDGAIDDEBITORCREDIT.
             Trans.Commit()
-            UPDATERECORDGAIDDEBITORCREDIT(CodeGaid)
+            Clsmain.UPDATERECORDGAIDDEBITORCREDIT(CodeGaid)
             ' The log call depends on whether the destination branch equals the current branch.
             ' Only the cross-branch call receives the target branch.
             If CmbBranchTo.SelectedValue = BranchID Then
-                SaveAllTransferDoc("حذف تحويلات فروع", 27, EnumDoc.Delete, TxtInvoiceNo.Text, BranchID, GetDisNo(TxtTotal.Text), 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
+                Clsmain.SaveAllTransferDoc("حذف تحويلات فروع", 27, EnumDoc.Delete, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(TxtTotal.Text), 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
             Else
-                SaveAllTransferItemsDoc("حذف تحويلات فروع", 27, EnumDoc.Delete, TxtInvoiceNo.Text, BranchID, CmbBranchTo.SelectedValue, GetDisNo(TxtTotal.Text), 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
+                Clsmain.SaveAllTransferItemsDoc("حذف تحويلات فروع", 27, EnumDoc.Delete, TxtInvoiceNo.Text, BranchID, CmbBranchTo.SelectedValue, Clsmain.GetDisNo(TxtTotal.Text), 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
             End If
             ' Reloads the numbers for FrmValue 5 in this branch. The empty fifth-from-last
             ' argument means no number is preselected.
-            FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "5", LisNo, "", PermissionString)
+            Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "5", LisNo, "", PermissionString)
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
@@ -105,11 +105,11 @@ Partial Public Class FrmTransferBranches
             ElseIf X = False Then
 ' Retry target for new records whose header insert affected no rows.
 IdMax:
-                TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+                TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                 ' An editable number box means the user's own number is kept. Otherwise the next
                 ' number is counted within FrmValue 5, this branch and this financial year.
                 If TxtInvoiceNo.ReadOnly = True Then
-                    TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 5, "BranchID", BranchID, "FinancialID", FinancialID)
+                    TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 5, "BranchID", BranchID, "FinancialID", FinancialID)
                 End If
             End If
 
@@ -168,13 +168,13 @@ IdMax:
             ' CalnderID 0 fills @DateHi with ConvertDateCalendarH of the invoice date. Any other
             ' value uses ConvertDateCalendarG.
             If CalnderID = 0 Then
-                Command.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                Command.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                Command.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                Command.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
 
             Command.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            Command.Parameters(12).Value = GetDisNo(TxtTotal.Text)
+            Command.Parameters(12).Value = Clsmain.GetDisNo(TxtTotal.Text)
 
             Command.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
             Command.Parameters(13).Value = 0
@@ -182,7 +182,7 @@ IdMax:
             Command.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
             ' There is no discount on a transfer, so the net equals the total. With a total of
             ' 250, both @TotalInv and @NetInv get 250 and @DiscountInv gets 0.
-            Command.Parameters(14).Value = GetDisNo(TxtTotal.Text)
+            Command.Parameters(14).Value = Clsmain.GetDisNo(TxtTotal.Text)
 
             Command.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
             Command.Parameters(15).Value = CStr(TxtNote.Text)
@@ -416,11 +416,11 @@ IdMax:
                 ' When GetPostDoc("5") is true, the journal entry is always validated and posted.
                 ' Otherwise this happens only when an entry already exists for this document, so
                 ' that the existing entry follows the new total.
-                If GetPostDoc("5") = True Then
-                    ValdationPostDoc(5, TxtID.Text, GetDisNo(TxtTotal.Text))
+                If Clsmain.GetPostDoc("5") = True Then
+                    Clsmain.ValdationPostDoc(5, TxtID.Text, Clsmain.GetDisNo(TxtTotal.Text))
                 Else
-                    If Not (GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 5).ToString) = "" Then
-                        ValdationPostDoc(5, TxtID.Text, GetDisNo(TxtTotal.Text))
+                    If Not (Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 5).ToString) = "" Then
+                        Clsmain.ValdationPostDoc(5, TxtID.Text, Clsmain.GetDisNo(TxtTotal.Text))
                     End If
                 End If
 
@@ -430,19 +430,19 @@ IdMax:
                 ' and after the change.
                 If CmbBranchTo.SelectedValue = BranchID Then
                     If X = False Then
-                        SaveAllTransfer("إضافة تحويلات فروع", 27, EnumDoc.Save, TxtInvoiceNo.Text, BranchID)
-                        FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "5", LisNo, TxtInvoiceNo.Text, PermissionString)
+                        Clsmain.SaveAllTransfer("إضافة تحويلات فروع", 27, EnumDoc.Save, TxtInvoiceNo.Text, BranchID)
+                        Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "5", LisNo, TxtInvoiceNo.Text, PermissionString)
                         BTNLASTRECORD()
                     Else
-                        SaveAllTransferDoc("تعديل تحويلات فروع", 27, EnumDoc.Edit, TxtInvoiceNo.Text, BranchID, GetDisNo(AmountBefer), GetDisNo(TxtTotal.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                        Clsmain.SaveAllTransferDoc("تعديل تحويلات فروع", 27, EnumDoc.Edit, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotal.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
                     End If
                 Else
                     If X = False Then
-                        SaveAllTransferItems("إضافة تحويلات فروع", 27, EnumDoc.Save, TxtInvoiceNo.Text, BranchID, CmbBranchTo.SelectedValue)
-                        FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "5", LisNo, TxtInvoiceNo.Text, PermissionString)
+                        Clsmain.SaveAllTransferItems("إضافة تحويلات فروع", 27, EnumDoc.Save, TxtInvoiceNo.Text, BranchID, CmbBranchTo.SelectedValue)
+                        Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "5", LisNo, TxtInvoiceNo.Text, PermissionString)
                         BTNLASTRECORD()
                     Else
-                        SaveAllTransferItemsDoc("تعديل تحويلات فروع", 27, EnumDoc.Edit, TxtInvoiceNo.Text, BranchID, CmbBranchTo.SelectedValue, GetDisNo(AmountBefer), GetDisNo(TxtTotal.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                        Clsmain.SaveAllTransferItemsDoc("تعديل تحويلات فروع", 27, EnumDoc.Edit, TxtInvoiceNo.Text, BranchID, CmbBranchTo.SelectedValue, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotal.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
                     End If
                 End If
                 Beep()
@@ -462,7 +462,7 @@ IdMax:
         If LblGaidNo.Text = "0" Then
         Else
             ' The entry opens only with permission 44, as a child of the same MDI parent.
-            If HasPermission(PermissionString, 44) = True Then
+            If ClsPer.HasPermission(PermissionString, 44) = True Then
                 Dim frm = New FrmMovementsEntry
                 frm.GetTypeAddj(0, LblGaidNo.Text)
                 frm.MdiParent = Me.MdiParent

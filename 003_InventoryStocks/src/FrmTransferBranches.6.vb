@@ -139,7 +139,7 @@ Partial Public Class FrmTransferBranches
         Try
             ' Serialised items open the serial-number dialog modally before the line is built.
             If Clsmain.GetEnter4("Items", "StatusSerialNo", "ItemID", CmbItemNo.Text) = "True" Then
-                Dim FRMSerialItem As New FrmInvoiceSerialNo
+                Dim FRMSerialItem As New PointOfSales.FrmInvoiceSerialNo
                 FRMSerialItem.ShowDialog()
             End If
             If ValidationsData() = True Then

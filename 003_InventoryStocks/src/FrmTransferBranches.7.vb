@@ -21,7 +21,7 @@ Partial Public Class FrmTransferBranches
             ' The settings are compared as the strings "True" and "False". The report is shown on
             ' screen when transfer preview is on or invoice printing is off. Otherwise it goes
             ' straight to the invoice printer.
-            If (GetRegValue(GetApplicationName(), "ChprintTransfer") = "True") Or (GetRegValue(GetApplicationName(), "Chprintinvoice") = "False") Then
+            If (Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintTransfer") = "True") Or (Clsmain.GetRegValue(Clsmain.GetApplicationName(), "Chprintinvoice") = "False") Then
                 sql = "Select InvNo as InvoiceID ,* from ViewAllInvoice_InvoiceDetails where InvoiceCode=N'" & TxtID.Text.Replace("'", "''") & "' Order By ID"
                 Dim dadisco As String = ""
                 Dim cry As New ClsReport
@@ -40,7 +40,7 @@ Partial Public Class FrmTransferBranches
 
                 ' Inside this branch, "14" is reached only when invoice printing is set to
                 ' "False".
-                If GetRegValue(GetApplicationName(), "ChprintTransfer") = "True" Then
+                If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintTransfer") = "True" Then
                     flagReportType = "2"
                 Else
                     flagReportType = "14"
@@ -50,15 +50,15 @@ Partial Public Class FrmTransferBranches
                 ' the total is masked. The CO parameter below follows the same rule.
                 If CBool(TxtTotal.PasswordChar = "*") Then
                     If currentLanguage = "ar-Sa" Then
-                        f.GetValueHi(flagReportType, tafketArb(GetDis(TxtTotal.Text), CurrName, PartCurr), False)
+                        f.GetValueHi(flagReportType, Clsmain.tafketArb(Clsmain.GetDis(TxtTotal.Text), CurrName, PartCurr), False)
                     ElseIf currentLanguage = "en-Us" Then
-                        f.GetValueHi(flagReportType, tafketEng(GetDis(TxtTotal.Text), CurrName, PartCurr), False)
+                        f.GetValueHi(flagReportType, Clsmain.tafketEng(Clsmain.GetDis(TxtTotal.Text), CurrName, PartCurr), False)
                     End If
                 Else
                     If currentLanguage = "ar-Sa" Then
-                        f.GetValueHi(flagReportType, tafketArb(GetDis(TxtTotal.Text), CurrName, PartCurr), True)
+                        f.GetValueHi(flagReportType, Clsmain.tafketArb(Clsmain.GetDis(TxtTotal.Text), CurrName, PartCurr), True)
                     ElseIf currentLanguage = "en-Us" Then
-                        f.GetValueHi(flagReportType, tafketEng(GetDis(TxtTotal.Text), CurrName, PartCurr), True)
+                        f.GetValueHi(flagReportType, Clsmain.tafketEng(Clsmain.GetDis(TxtTotal.Text), CurrName, PartCurr), True)
                     End If
                 End If
                 f.Show()
@@ -94,9 +94,9 @@ Partial Public Class FrmTransferBranches
 
 
                 If currentLanguage = "ar-Sa" Then
-                    SetParameter(paramFields, "Per1", tafketArb(GetDis(TxtTotal.Text), CurrName, PartCurr))
+                    SetParameter(paramFields, "Per1", Clsmain.tafketArb(Clsmain.GetDis(TxtTotal.Text), CurrName, PartCurr))
                 ElseIf currentLanguage = "en-Us" Then
-                    SetParameter(paramFields, "Per1", tafketEng(GetDis(TxtTotal.Text), CurrName, PartCurr))
+                    SetParameter(paramFields, "Per1", Clsmain.tafketEng(Clsmain.GetDis(TxtTotal.Text), CurrName, PartCurr))
                 End If
 
                 ' Each optional parameter is set in its own Try, so a report without that
@@ -123,22 +123,22 @@ Partial Public Class FrmTransferBranches
                 Catch ex As Exception
                 End Try
 
-                Report.PrintOptions.PrinterName = GetRegValue(GetApplicationName(), "printinvoice")
+                Report.PrintOptions.PrinterName = Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printinvoice")
                 ' The paper size is looked up from the printer name, so it must be set after
                 ' PrinterName.
-                Report.PrintOptions.PaperSize = GetPapersizeID(Report.PrintOptions.PrinterName.ToString, "lanmebex")
+                Report.PrintOptions.PaperSize = Clsmain.GetPapersizeID(Report.PrintOptions.PrinterName.ToString, "lanmebex")
                 ' One copy, collated; a start and end page of 0 prints every page.
                 Report.PrintToPrinter(1, True, 0, 0)
 
             End If
             ' The copy count is stored against the invoice number after both the preview and the
             ' direct print.
-            UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "5")
+            Clsmain.UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "5")
             BtnPrint.Enabled = True
             ' The count was raised at the top of this method, so it is above zero here unless the
             ' label held a negative number. Without permission 781 the button therefore locks
             ' again after every print.
-            If Not HasPermission(PermissionString, 781) Then
+            If Not ClsPer.HasPermission(PermissionString, 781) Then
                 If Val(LblCopyNo.Text) > 0 Then
                     BtnPrint.Enabled = False
                 End If
@@ -288,7 +288,7 @@ Partial Public Class FrmTransferBranches
             Case Keys.Enter
                 ' When the text is a unit barcode, the unit was already resolved from it, so the
                 ' empty check is not needed.
-                If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                     CmbUnitName.Focus()
                     Exit Sub
                 End If
@@ -353,12 +353,12 @@ Partial Public Class FrmTransferBranches
                 CmbItemNo.Text = MyReader.Item("ItemID").ToString
                 If currentLanguage = "ar-Sa" Then
                     CmbItemName.Text = MyReader.Item("ItemName").ToString
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 ElseIf currentLanguage = "en-Us" Then
                     CmbItemName.Text = MyReader.Item("ItemNameEng").ToString
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 End If
 
                 CmbUnitName.SelectedValue = MyReader.Item("UnitID").ToString
@@ -369,7 +369,7 @@ Partial Public Class FrmTransferBranches
                     CmbWarehoseName.SelectedValue = WarehousePosID
                 End If
 
-                GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                 CmbBatchNo.SelectedValue = MyReader.Item("BatchNo").ToString
                 GetBarcodeUnitItems = True
             End If
@@ -385,15 +385,15 @@ Partial Public Class FrmTransferBranches
             If CmbItemNo.Text.Trim <> "" Then
                 Dim itemNaMEE As String = ""
                 If currentLanguage = "ar-Sa" Then
-                    itemNaMEE = GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
+                    itemNaMEE = Clsmain.GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    itemNaMEE = GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
+                    itemNaMEE = Clsmain.GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
                 End If
 
                 ' An unknown item ID is tried first as a unit barcode, then as a batch number.
                 ' Only after both fail does the search dialog open.
                 If itemNaMEE = "" Then
-                    If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                    If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                         GetBarcodeUnitItems("0")
                         CmbUnitName_SelectionChangeCommitted(sender, e)
                         Exit Sub
@@ -460,9 +460,9 @@ Partial Public Class FrmTransferBranches
                 If currentLanguage = "ar-Sa" Then
                     ' This is the reverse lookup: it returns the item ID for the typed name. An
                     ' empty result opens the search dialog with the name prefilled.
-                    itemNaMEE = GetEnter4("Items", "ItemID", "ItemName", CmbItemName.Text)
+                    itemNaMEE = Clsmain.GetEnter4("Items", "ItemID", "ItemName", CmbItemName.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    itemNaMEE = GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemName.Text)
+                    itemNaMEE = Clsmain.GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemName.Text)
                 End If
 
                 If itemNaMEE = "" Then

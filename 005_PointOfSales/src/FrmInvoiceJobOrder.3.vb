@@ -10,7 +10,6 @@ Imports PointOfSales.CashierDashboard
 Partial Public Class FrmInvoiceJobOrder
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents SmtpServer As SmtpClient
 
     Private Sub FrmInvoiceJobOrder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LblBrCode.Text = BranchCodeNo

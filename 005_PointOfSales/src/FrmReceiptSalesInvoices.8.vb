@@ -11,7 +11,6 @@ Imports BasicData
 Partial Public Class FrmReceiptSalesInvoices
     Inherits System.Windows.Forms.Form
 
-    Dim WareID As String
 
     ''' <summary>
     ''' Splits the discount text on "%" and, only when a "%" is present, replaces it with an amount.

@@ -15,7 +15,6 @@ Partial Public Class FrmReturnSalesInvoices
     Inherits System.Windows.Forms.Form
 
 #Region "  Send Email  "
-    Private WithEvents SmtpServer As SmtpClient
 #End Region
 #Region " FORM - EVENT  "
 

@@ -1,0 +1,30 @@
+#!/usr/bin/env bash
+# Starts the program's database on this machine: MariaDB (own data folder under out/), the database ERP
+# loaded from db/*.sql in name order when new, and the SQL Server stand-in (out/bin/SqlServer.exe) on port 1433.
+# Safe to call again while both run. Ports: ERP_SQL_PORT (1433), ERP_MARIADB_PORT (3307).
+set -e
+cd "$(dirname "$0")/.."
+D=$PWD/out/mariadb; S=$D/mysqld.sock; P=${ERP_MARIADB_PORT:-3307}; Q=${ERP_SQL_PORT:-1433}
+M="mariadb -S $S -u root"
+O="--user=root --datadir=$D/data --lower-case-table-names=1"
+if ! $M -e "select 1" >/dev/null 2>&1; then
+  mkdir -p $D
+  [ -d $D/data/mysql ] || mariadb-install-db --no-defaults $O --auth-root-authentication-method=normal --skip-test-db >$D/install.log 2>&1
+  setsid mariadbd --no-defaults $O --socket=$S --port=$P --bind-address=127.0.0.1 --pid-file=$D/mariadb.pid \
+    --sql-mode=NO_BACKSLASH_ESCAPES,NO_ENGINE_SUBSTITUTION --character-set-server=utf8mb4 \
+    --collation-server=utf8mb4_unicode_ci --log-error=$D/error.log </dev/null >/dev/null 2>&1 &
+  for i in $(seq 120); do $M -e "select 1" >/dev/null 2>&1 && break; sleep 0.5; done
+  $M -e "select 1" >/dev/null || { cat $D/error.log; exit 1; }
+fi
+if [ -z "$($M -N -e "show databases like 'erp'")" ]; then
+  $M -e "create database ERP"
+  for f in db/*.sql; do
+    [ -e "$f" ] || continue
+    $M erp <"$f" || { echo "loading $f failed"; $M -e "drop database ERP"; exit 1; }
+  done
+fi
+if ! (exec 3<>/dev/tcp/127.0.0.1/$Q) 2>/dev/null; then
+  setsid mono out/bin/SqlServer.exe $Q "Server=127.0.0.1;Port=$P;User ID=root;Password=" </dev/null >>$D/sqlserver.log 2>&1 &
+  for i in $(seq 60); do (exec 3<>/dev/tcp/127.0.0.1/$Q) 2>/dev/null && break; sleep 0.5; done
+  (exec 3<>/dev/tcp/127.0.0.1/$Q) 2>/dev/null || { tail $D/sqlserver.log; exit 1; }
+fi
