@@ -3,6 +3,7 @@
 # loaded from db/*.sql in name order when new, and the SQL Server stand-in (out/bin/SqlServer.exe) on port 1433.
 # Safe to call again while both run. Ports: ERP_SQL_PORT (1433), ERP_MARIADB_PORT (3307).
 set -e
+export PATH="$PATH:/usr/sbin:/usr/bin"
 cd "$(dirname "$0")/.."
 D=$PWD/out/mariadb; S=$D/mysqld.sock; P=${ERP_MARIADB_PORT:-3307}; Q=${ERP_SQL_PORT:-1433}
 M="mariadb -S $S -u root"

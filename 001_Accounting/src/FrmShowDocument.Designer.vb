@@ -18,5 +18,5 @@ Partial Class FrmShowDocument
         CType(Me.DGVINVOICE, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
     End Sub
-    Friend WithEvents DGVINVOICE As System.Windows.Forms.DataGridView
+    Protected Friend WithEvents DGVINVOICE As System.Windows.Forms.DataGridView
 End Class

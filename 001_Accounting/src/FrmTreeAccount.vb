@@ -40,7 +40,11 @@ Public Class FrmTreeAccount
     End Function
 
     Protected Overridable Sub Done()
-        If TreeViewAccount.SelectedNode IsNot Nothing Then AccNoR = TreeViewAccount.SelectedNode.Tag
+        ' The master data forms read the pick from their own module.
+        If TreeViewAccount.SelectedNode IsNot Nothing Then
+            AccNoR = TreeViewAccount.SelectedNode.Tag
+            BasicData.ModBaiscData.AccNoR = AccNoR
+        End If
         Me.Close()
     End Sub
 

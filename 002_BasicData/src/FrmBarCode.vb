@@ -18,6 +18,7 @@ Public Class FrmBarCode
     Dim ItemBarcodeName As String = ""
     Dim ItemPrice As String = ""
     Dim ShowTax As String = "False"
+    Dim InvoiceNo As String = "", Frm As String = "It", TyOr As String = "0"
     Private Const SRCCOPY As Integer = &HCC0020
 
     <System.Runtime.InteropServices.DllImport("gdi32.dll", EntryPoint:="BitBlt", CharSet:=System.Runtime.InteropServices.CharSet.Auto, SetLastError:=True)> _

@@ -888,8 +888,8 @@ Public Class FrmBranches
 #Region "ACCOUNT"
 
     Private Sub BtnBrowse_Click(sender As System.Object, e As System.EventArgs) Handles BtnBrowse.Click
-        Dim F As New FrmTreeAccount
-        F.ShowDialog()
+        Dim F As New Accounting.FrmTreeAccount
+        F.ShowDialog() : AccNoR = If(F.AccNoR, "0")
         ' AccNoR is filled by the account tree dialog. "0" means nothing was picked. It is reset
         ' to 0 afterwards so that the next browse starts empty.
         TxtAccountNo.Text = AccNoR

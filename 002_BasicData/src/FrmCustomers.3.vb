@@ -112,40 +112,40 @@ Partial Public Class FrmCustomers
         ' The result starts as True. Every failed check leaves with Return False, so reaching End
         ' Function means the record passed.
         Validations = True
-        If TxtCustomerNo.Text = "" Then MessageBox.Show(GetMsg("SelectNoN"), GetMsg("HeaderRepN")) : TxtCustomerNo.Focus() : Return False
+        If TxtCustomerNo.Text = "" Then MessageBox.Show(Clsmain.GetMsg("SelectNoN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNo.Focus() : Return False
 
         If currentLanguage = "ar-Sa" Then
-            If TxtCustomerNameArb.Text = "" Then MessageBox.Show(GetMsg("SelectNameN"), GetMsg("HeaderRepN")) : TxtCustomerNameArb.Focus() : Return False
+            If TxtCustomerNameArb.Text = "" Then MessageBox.Show(Clsmain.GetMsg("SelectNameN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNameArb.Focus() : Return False
         ElseIf currentLanguage = "en-Us" Then
-            If TxtCustomerNameEng.Text = "" Then MessageBox.Show(GetMsg("SelectNameN"), GetMsg("HeaderRepN")) : TxtCustomerNameEng.Focus() : Return False
+            If TxtCustomerNameEng.Text = "" Then MessageBox.Show(Clsmain.GetMsg("SelectNameN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNameEng.Focus() : Return False
         End If
 
         ' "0" counts as no account, so the later blocks that test for "0" and "" are only reached
         ' with a real account number.
-        If TxtAccountNo.Text = "" Or TxtAccountNo.Text = "0" Then MessageBox.Show(GetMsg("TxtAccountNoN"), GetMsg("HeaderRepN")) : TxtAccountNo.Focus() : Return False
+        If TxtAccountNo.Text = "" Or TxtAccountNo.Text = "0" Then MessageBox.Show(Clsmain.GetMsg("TxtAccountNoN"), Clsmain.GetMsg("HeaderRepN")) : TxtAccountNo.Focus() : Return False
 
         If X = False Then
             ' This check runs only for new records. The helpers return text, so a pass needs the
             ' exact string "0".
-            If GetCount7("ProviderCustomers", "PCName", "ProviderCustomerID", "FrmValueCust", "0", "BranchID", BranchID) = "0" Then
-            Else : MessageBox.Show(GetMsg("NoFoundN"), GetMsg("HeaderRepN")) : TxtCustomerNo.Focus() : Return False : End If
+            If Clsmain.GetCount7("ProviderCustomers", "PCName", "ProviderCustomerID", "FrmValueCust", "0", "BranchID", BranchID) = "0" Then
+            Else : MessageBox.Show(Clsmain.GetMsg("NoFoundN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNo.Focus() : Return False : End If
         End If
         If currentLanguage = "ar-Sa" Then
             ' Duplicate names are looked up with BranchID and FrmValueCust 0, the same values the
             ' save writes. Only the column for the current language is checked.
-            If GetCountNot9("ProviderCustomers", "PCName", TxtCustomerNameArb.Text, "BranchID", BranchID, "FrmValueCust", "0", "ProviderCustomerCode", TxtCustomerNo.Text) = "0" Then
-            Else : MessageBox.Show(GetMsg("NameFoundN"), GetMsg("HeaderRepN")) : TxtCustomerNameArb.Focus() : Return False : End If
+            If Clsmain.GetCountNot9("ProviderCustomers", "PCName", TxtCustomerNameArb.Text, "BranchID", BranchID, "FrmValueCust", "0", "ProviderCustomerCode", TxtCustomerNo.Text) = "0" Then
+            Else : MessageBox.Show(Clsmain.GetMsg("NameFoundN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNameArb.Focus() : Return False : End If
 
         ElseIf currentLanguage = "en-Us" Then
 
-            If GetCountNot9("ProviderCustomers", "PCNameEng", TxtCustomerNameEng.Text, "BranchID", BranchID, "FrmValueCust", "0", "ProviderCustomerCode", TxtCustomerNo.Text) = "0" Then
-            Else : MessageBox.Show(GetMsg("NameFoundN"), GetMsg("HeaderRepN")) : TxtCustomerNameEng.Focus() : Return False : End If
+            If Clsmain.GetCountNot9("ProviderCustomers", "PCNameEng", TxtCustomerNameEng.Text, "BranchID", BranchID, "FrmValueCust", "0", "ProviderCustomerCode", TxtCustomerNo.Text) = "0" Then
+            Else : MessageBox.Show(Clsmain.GetMsg("NameFoundN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNameEng.Focus() : Return False : End If
         End If
 
         If TxtAccountNo.Text <> "" Then
             If TxtAccountNo.Text <> "0" Then
-                If GetCountNot9("ProviderCustomers", "AccID", TxtAccountNo.Text, "BranchID", BranchID, "FrmValueCust", "0", "ProviderCustomerCode", TxtCustomerNo.Text) = "0" Then
-                Else : MessageBox.Show(GetMsg("ReAccNoN"), GetMsg("HeaderRepN")) : TxtCustomerNameArb.Focus() : Return False : End If
+                If Clsmain.GetCountNot9("ProviderCustomers", "AccID", TxtAccountNo.Text, "BranchID", BranchID, "FrmValueCust", "0", "ProviderCustomerCode", TxtCustomerNo.Text) = "0" Then
+                Else : MessageBox.Show(Clsmain.GetMsg("ReAccNoN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNameArb.Focus() : Return False : End If
             End If
         End If
 
@@ -154,19 +154,19 @@ Partial Public Class FrmCustomers
         ' account would be created or updated while the save is skipped.
         If TxtAccountNo.Text <> "0" Then
             If TxtAccountNo.Text.ToString <> "" Then
-                If GetCountNot9("ProviderCustomers", "AccID", TxtAccountNo.Text, "FrmValueCust", "0", "BranchID", BranchID, "ProviderCustomerCode", TxtCustomerNo.Text) = "0" Then
+                If Clsmain.GetCountNot9("ProviderCustomers", "AccID", TxtAccountNo.Text, "FrmValueCust", "0", "BranchID", BranchID, "ProviderCustomerCode", TxtCustomerNo.Text) = "0" Then
                     If X = False Then
                         ' A new account is placed under the main account of an existing
                         ' FrmValueCust 0 customer in this branch. The inner query picks one such
                         ' customer's AccID, and MainAccountNo is read from that account's
                         ' TreeAccount row.
-                        SaveAcc(TxtAccountNo.Text, TxtCustomerNameArb.Text, MaxAccount("Select MainAccountNo from TreeAccount where AccID=(select TOP 1 AccID as Max from ProviderCustomers where FrmValueCust =0 and BranchID=" & BranchID & ")"), True, TxtTaxNo.Text, TxtCustomerNameEng.Text, 0, 0)
+                        Clsmain.SaveAcc(TxtAccountNo.Text, TxtCustomerNameArb.Text, Clsmain.MaxAccount("Select MainAccountNo from TreeAccount where AccID=(select TOP 1 AccID as Max from ProviderCustomers where FrmValueCust =0 and BranchID=" & BranchID & ")"), True, TxtTaxNo.Text, TxtCustomerNameEng.Text, 0, 0)
                     Else
                         ' When editing, only the Arabic name, English name and tax number are
                         ' pushed to the existing account.
-                        UpdateAcc(TxtAccountNo.Text, TxtCustomerNameArb.Text, TxtTaxNo.Text, TxtCustomerNameEng.Text)
+                        Clsmain.UpdateAcc(TxtAccountNo.Text, TxtCustomerNameArb.Text, TxtTaxNo.Text, TxtCustomerNameEng.Text)
                     End If
-                Else : MessageBox.Show(GetMsg("ReAccNoN"), GetMsg("HeaderRepN")) : TxtCustomerNameArb.Focus() : Return False : End If
+                Else : MessageBox.Show(Clsmain.GetMsg("ReAccNoN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNameArb.Focus() : Return False : End If
             End If
         End If
     End Function
@@ -276,7 +276,7 @@ Partial Public Class FrmCustomers
             Cnt = mycmd.ExecuteNonQuery()
             ' The log entry is written before Cnt is checked, so it is recorded even when no row
             ' was affected. Here the third argument is 0; in UPDATERECORD it is 1.
-            SaveAllTransfer("إضافة عميل", 12, 0, TxtCustomerNo.Text, BranchID)
+            Clsmain.SaveAllTransfer("إضافة عميل", 12, 0, TxtCustomerNo.Text, BranchID)
 
             ' The form returns to view mode and the list is refilled only when a row was written.
             ' Otherwise it stays in edit mode with the entered data.
@@ -382,7 +382,7 @@ Partial Public Class FrmCustomers
 
             Cnt = mycmd.ExecuteNonQuery()
 
-            SaveAllTransfer("تعديل عميل", 12, 1, TxtCustomerNo.Text, BranchID)
+            Clsmain.SaveAllTransfer("تعديل عميل", 12, 1, TxtCustomerNo.Text, BranchID)
 
             If Cnt > 0 Then
                 ' The list position is taken before FillCom refills the list and put back by index
@@ -405,9 +405,9 @@ Partial Public Class FrmCustomers
     End Sub
 
     Sub BTNUPDATERECORD()
-        If TxtCustomerNo.Text = "" Then MessageBox.Show(GetMsg("SelectEditN"), GetMsg("HeaderRepN")) : Exit Sub
+        If TxtCustomerNo.Text = "" Then MessageBox.Show(Clsmain.GetMsg("SelectEditN"), Clsmain.GetMsg("HeaderRepN")) : Exit Sub
         ' Without permission 581 a PIN dialog is shown, and a P of 0 cancels the edit.
-        If Not HasPermission(PermissionString, 581) Then
+        If Not ClsPer.HasPermission(PermissionString, 581) Then
             Dim aa As New Classes.FrmConfimPasswordPIN : aa.ShowDialog()
             If aa.P = 0 Then Exit Sub
         End If

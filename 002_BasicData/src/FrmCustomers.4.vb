@@ -235,8 +235,8 @@ Partial Public Class FrmCustomers
         End If
     End Sub
     Private Sub BtnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowse.Click
-        Dim FTA As New FrmTreeAccount
-        FTA.ShowDialog()
+        Dim FTA As New Accounting.FrmTreeAccount
+        FTA.ShowDialog() : AccNoR = If(FTA.AccNoR, "0")
         TxtAccountNo.Text = AccNoR
         ' AccNoR holding "0" means no account was picked in the tree dialog.
         If TxtAccountNo.Text.ToString <> "0" Then

@@ -205,10 +205,10 @@ Partial Public Class FrmItems
     Public Sub BTNUPDATERECORD()
         OpenFileDialog1.FileName = ""
         If TxtItemNo.Text = "" Then
-            MessageBox.Show(GetMsg("SelectEditN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectEditN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
         End If
-        If HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, 581) = False Then
             Dim FormPassword As New Classes.FrmConfimPasswordPIN
             FormPassword.ShowDialog()
             ' P = 0 from the PIN dialog means it was not confirmed, so editing does not start.
@@ -227,7 +227,7 @@ Partial Public Class FrmItems
 
         FillData()
         ' The item number itself becomes editable only for users with this permission.
-        If HasPermission(PermissionString, 366) = True Then
+        If ClsPer.HasPermission(PermissionString, 366) = True Then
             TxtItemNo.ReadOnly = False
         Else
             TxtItemNo.ReadOnly = True
@@ -385,9 +385,9 @@ Partial Public Class FrmItems
     End Function
     Public Sub DELETEDRECORD()
         ' Confirmation is asked before the permission or PIN check.
-        Dim ssss As String = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim ssss As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
         If ssss = vbYes Then
-            If HasPermission(PermissionString, 581) = False Then
+            If ClsPer.HasPermission(PermissionString, 581) = False Then
                 Dim FormPassword As New Classes.FrmConfimPasswordPIN
                 FormPassword.ShowDialog()
                 If FormPassword.P = 0 Then Exit Sub
@@ -412,7 +412,7 @@ Partial Public Class FrmItems
                 Clsmain.FILLCOMBOBOXORDERUSER4("Items", "ItemID", "ID", LisNo, "", PermissionString)
                 BTNLASTRECORD()
             Catch ex As Exception
-                MessageBox.Show(GetMsg("NotDeleteN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("NotDeleteN"), Clsmain.GetMsg("HeaderRepN"))
             End Try
             cms.Dispose()
             cn.Close()
@@ -520,7 +520,7 @@ Partial Public Class FrmItems
             OpenFileDialog1.Filter = ("JPEGFILES(*.jpg)|*.jpg |ALLFILES(*.*)|*.*")
             With OpenFileDialog1
                 .FilterIndex = 1
-                .Title = GetMsg("SelectIamge")
+                .Title = Clsmain.GetMsg("SelectIamge")
                 .ShowDialog()
                 If Not Len(.FileName) = 0 Then
                     PBImageItem.Image = Image.FromFile(OpenFileDialog1.FileName)
@@ -558,7 +558,7 @@ Partial Public Class FrmItems
                 ' message.
                 If New System.IO.FileInfo(OpenFileDialog1.FileName).Length > 153600 Then 'Here the image size is set to 150Kb
                     PBImageItem.Image = Nothing
-                    MessageBox.Show(GetMsg("SelectImageSize"), GetMsg("HeaderRep"))
+                    MessageBox.Show(Clsmain.GetMsg("SelectImageSize"), Clsmain.GetMsg("HeaderRep"))
                 End If
                 FILEIMAGE = DESPATH & FILEIMAGE
                 ' TxtImageLog ends up holding the relative path, e.g. "\Images\tea.jpg".

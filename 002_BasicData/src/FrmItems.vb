@@ -148,11 +148,6 @@ Partial Public Class FrmItems
     Dim cmdA As SqlCommandBuilder
 #End Region
 
-    Dim ItemGroupAuto As String
-    Dim TaxPer As String
-    Dim SerialBatchNo As String
-    Dim RequstQty As String
-    Dim RU As String
 
 #End Region
 
@@ -187,7 +182,6 @@ Partial Public Class FrmItems
     ''' Nothing detaches them.
     ''' </summary>
     Private WithEvents m_PrintDocument As System.Drawing.Printing.PrintDocument
-    Dim RQ As String
 
 
 End Class

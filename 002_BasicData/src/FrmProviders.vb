@@ -822,8 +822,8 @@ Public Class FrmProviders
     ''' therefore reads 0 and leaves the fields unchanged.
     ''' </summary>
     Private Sub BtnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowse.Click
-        Dim myfrmAcc As New FrmTreeAccount
-        myfrmAcc.ShowDialog()
+        Dim myfrmAcc As New Accounting.FrmTreeAccount
+        myfrmAcc.ShowDialog() : AccNoR = If(myfrmAcc.AccNoR, "0")
         TxtAccountNo.Text = AccNoR
         If TxtAccountNo.Text.ToString <> "0" Then
             ' ShowData first fills the names from the account. ShowDataReady then replaces them

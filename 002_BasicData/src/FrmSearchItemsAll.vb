@@ -74,7 +74,7 @@ Public Class FrmSearchItemsAll
 
             ' Without cost permission, the three cost columns show asterisks matching the raw
             ' value's text length. The data itself stays in the grid.
-            If Not P.HasPermission(PermissionString, UserPermissionsEnum.EditDeleteProductCost) Then
+            If Not P.HasPermission(PermissionString, ePermissions.EditDeleteProductCost) Then
                 If DataGridViewUnit.Columns(e.ColumnIndex).Name.Equals("UnitPriceAverage") Or
                     DataGridViewUnit.Columns(e.ColumnIndex).Name.Equals("UnitPriceCost") Or
                     DataGridViewUnit.Columns(e.ColumnIndex).Name.Equals("UnitPriceCostOpen") Then

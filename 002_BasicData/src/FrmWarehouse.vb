@@ -562,8 +562,8 @@ Public Class FrmWarehouse
     End Sub
 
     Private Sub BtnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowse.Click
-        Dim _FrmTreeAccount As New FrmTreeAccount
-        _FrmTreeAccount.ShowDialog()
+        Dim _FrmTreeAccount As New Accounting.FrmTreeAccount
+        _FrmTreeAccount.ShowDialog() : AccNoR = If(_FrmTreeAccount.AccNoR, "0")
         ' AccNoR is filled by the tree dialog. It is reset to 0 afterwards so a later browse does
         ' not reuse an old choice.
         TxtAccountNo.Text = AccNoR

@@ -46,3 +46,14 @@ Public Enum ePermissions
     AssetUnitPrint = 818
     NotSaveVoucherWithMessageInventorySotres_UnitL1 = 819
 End Enum
+
+''' <summary>
+''' The rights of the item classes form (FrmGroupsSub).
+''' </summary>
+Public Enum Per
+    NewRec = 820
+    EditRec = 821
+    DeletRec = 822
+    PrintRec = 823
+    BdataPass = 581
+End Enum

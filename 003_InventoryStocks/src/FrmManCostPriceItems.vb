@@ -23,12 +23,12 @@ Public Class FrmManCostPriceItems
             ' default.
             If CmbGroups.SelectedValue = "0" Then
             Else
-                StrGroups = Clsmain.LoadTreeGroup(CmbGroups.SelectedValue, , 2)
+                StrGroups = Clsmain.LoadTreeGroup(CmbGroups.SelectedValue, "", 2)
                 Str = Str & " And MDCodeGroup  in (" & StrGroups & ") "
             End If
             If CmbCompany.SelectedValue = "0" Then
             Else
-                StrCompany = Clsmain.LoadTreeGroup(CmbCompany.SelectedValue, , 6)
+                StrCompany = Clsmain.LoadTreeGroup(CmbCompany.SelectedValue, "", 6)
                 Str = Str & " And MDCodeGroup1  in (" & StrCompany & ") "
             End If
             If CmbClass.SelectedValue = 0 Then
@@ -358,7 +358,7 @@ Public Class FrmManCostPriceItems
         Dim DSG, DSC, DSCM As New DataSet
         Dim StrC As String
 
-        Clsmain.SetAutoComplete(CmbItemFromNo, CmbItemToNo, CmbItemName)
+        Clsmain.SetAutoComplete(CmbItemFromNo, CmbItemToNo, CmbItemName, "")
         StrC = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=2"
         Clsmain.filldataset(CmbGroups, DSG, StrC, 1)
         CmbGroups.SelectedValue = 0

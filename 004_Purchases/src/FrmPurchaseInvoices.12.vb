@@ -19,7 +19,7 @@ Partial Public Class FrmPurchaseInvoices
             If CmbTypeInvoice.SelectedIndex = 1 Then
                 If CmbNameProvider.SelectedValue Is Nothing Then
 
-                    MessageBox.Show(GetMsg("ProviderFoundN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("ProviderFoundN"), Clsmain.GetMsg("HeaderRepN"))
                     CmbNameProvider.Text = ""
                     CmbNameProvider.Focus()
                 End If
@@ -32,7 +32,7 @@ Partial Public Class FrmPurchaseInvoices
                 LblProviderBalance.Text = 0
                 ProTax = "1"
             Else
-                ProTax = Val(GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue))
+                ProTax = Val(Clsmain.GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue))
             End If
         Else
             ProTax = "1"
@@ -56,7 +56,7 @@ Partial Public Class FrmPurchaseInvoices
             Return
         End If
 
-        If HasPermission(PermissionString, 608) Then
+        If ClsPer.HasPermission(PermissionString, 608) Then
             TxtNetItems.ReadOnly = False
         Else
             TxtNetItems.ReadOnly = True
@@ -205,7 +205,7 @@ Partial Public Class FrmPurchaseInvoices
 
         ' The batch list is reloaded only when the user commits a warehouse choice, using the
         ' current item number.
-        GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+        Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
 
     End Sub
 
@@ -373,7 +373,7 @@ Partial Public Class FrmPurchaseInvoices
             Case Keys.Enter
 
                 ' When GetUnitBarcode returns 1, Enter moves on even with an empty item number.
-                If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                     CmbUnitName.Focus()
                 Else
 
@@ -485,13 +485,13 @@ Partial Public Class FrmPurchaseInvoices
             Else
 
                 Dim AccID As String
-                AccID = GetEnter4("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameProvider.SelectedValue)
+                AccID = Clsmain.GetEnter4("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameProvider.SelectedValue)
 
-                LblProviderBalance.Text = GetDis(Val(GetEnter8("ViewChartOfAccount", "Balance", "AccID", AccID, "BranchID", BranchID, "FinancialID", FinancialID)))
+                LblProviderBalance.Text = Clsmain.GetDis(Val(Clsmain.GetEnter8("ViewChartOfAccount", "Balance", "AccID", AccID, "BranchID", BranchID, "FinancialID", FinancialID)))
 
                 ' Only the ProviderCustomers row with FrmValueCust = 1 supplies the provider
                 ' discount.
-                TxtPerCu.Text = Val(GetEnter8("ProviderCustomers", "DiscountPriceValue", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue, "FrmValueCust", 1))
+                TxtPerCu.Text = Val(Clsmain.GetEnter8("ProviderCustomers", "DiscountPriceValue", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue, "FrmValueCust", 1))
 
                 ' The credit limit and payment period load only while the invoice is editable.
                 If BtnSave.Enabled = True Then
@@ -500,7 +500,7 @@ Partial Public Class FrmPurchaseInvoices
 
                 ' The balance is shown in white when GetBalanceAcc returns True, and in navy
                 ' otherwise.
-                If GetBalanceAcc(AccID, PermissionStringAcc) = True Then
+                If Clsmain.GetBalanceAcc(AccID, PermissionStringAcc) = True Then
                     LblProviderBalance.ForeColor = Color.White
 
                 Else
@@ -527,11 +527,11 @@ Partial Public Class FrmPurchaseInvoices
                 com.CommandText = "SELECT AccPeriod,MaxBalance FROM TreeAccount WHERE  AccID= @AccID "
                 ' Val then CStr turns the account ID into plain digits, for example "0012" becomes
                 ' "12", before it is passed as a parameter.
-                com.Parameters.AddWithValue("@AccID", CStr(Val(GetEnter4("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameProvider.SelectedValue))))
+                com.Parameters.AddWithValue("@AccID", CStr(Val(Clsmain.GetEnter4("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameProvider.SelectedValue))))
                 Dim reader As SqlDataReader = com.ExecuteReader
                 If reader.Read Then
                     TsPeriodProvider.Text = Val(reader("AccPeriod").ToString)
-                    TsMaxCreditProvider.Text = GetDis(Round(Val(reader("MaxBalance").ToString), 2))
+                    TsMaxCreditProvider.Text = Clsmain.GetDis(Round(Val(reader("MaxBalance").ToString), 2))
 
                 Else
                     TsPeriodProvider.Text = "0"
@@ -587,13 +587,13 @@ Partial Public Class FrmPurchaseInvoices
 
             ' The amount is worked out from the percent first, so the cap check and the spread
             ' below use it. Totals 1,000 at 5% gives 50.
-            TxtDiscountAmount.Text = Math.Round((Val(GetDisNo(TxtTotals.Text)) * Val(TxtDiscountPer.Text) * 0.01), 3)
+            TxtDiscountAmount.Text = Math.Round((Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(TxtDiscountPer.Text) * 0.01), 3)
             If BtnSave.Enabled = True Then
 
                 ' The discount may not exceed the invoice totals. If it does, both the amount and
                 ' the percent go back to 0. This check runs only while editing.
-                If Val(TxtDiscountAmount.Text) > Val((GetDisNo(TxtTotals.Text))) Then
-                    MessageBox.Show(GetMsg("MaxDiscN"), GetMsg("HeaderRepN"))
+                If Val(TxtDiscountAmount.Text) > Val((Clsmain.GetDisNo(TxtTotals.Text))) Then
+                    MessageBox.Show(Clsmain.GetMsg("MaxDiscN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtDiscountAmount.Text = 0
                     TxtDiscountPer.Text = 0
                 End If
@@ -606,7 +606,7 @@ Partial Public Class FrmPurchaseInvoices
                 ' totals 1,000 gives a row of 200 a share of 10. Tax at 15% on 190 is 28.5, so the
                 ' net is 218.5. Each row is rounded to 3 places, so the row shares may not add up
                 ' exactly to the header discount.
-                Tui.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(GetDisNo(TxtTotals.Text)) * Val(Tui.Cells("TotalDetails").Value), 3)
+                Tui.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Tui.Cells("TotalDetails").Value), 3)
                 Tui.Cells("TaxDetails").Value = Math.Round(((Val(Tui.Cells("TotalDetails").Value) - Val(Tui.Cells("DiscountDetails").Value)) * Val(Tui.Cells("TaxPerItem").Value) * 0.01), 3)
 
                 Tui.Cells("NetDetails").Value = Math.Round(Val(Tui.Cells("TotalDetails").Value) - Val(Tui.Cells("DiscountDetails").Value) + Val(Tui.Cells("TaxDetails").Value), 3)
@@ -630,8 +630,8 @@ Partial Public Class FrmPurchaseInvoices
 
             If BtnSave.Enabled = True Then
                 ' Here the amount is entered directly, and the percent field is left as it was.
-                If Val(TxtDiscountAmount.Text) > Val((GetDisNo(TxtTotals.Text))) Then
-                    MessageBox.Show(GetMsg("MaxDiscN"), GetMsg("HeaderRepN"))
+                If Val(TxtDiscountAmount.Text) > Val((Clsmain.GetDisNo(TxtTotals.Text))) Then
+                    MessageBox.Show(Clsmain.GetMsg("MaxDiscN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtDiscountAmount.Text = 0
                     TxtDiscountPer.Text = 0
                 End If
@@ -640,7 +640,7 @@ Partial Public Class FrmPurchaseInvoices
 
             For Each Row As DataGridViewRow In DGVINVOICE.Rows
 
-                Row.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(GetDisNo(TxtTotals.Text)) * Val(Row.Cells("TotalDetails").Value), 3)
+                Row.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Row.Cells("TotalDetails").Value), 3)
                 Row.Cells("TaxDetails").Value = Math.Round(((Val(Row.Cells("TotalDetails").Value) - Val(Row.Cells("DiscountDetails").Value)) * Val(Row.Cells("TaxPerItem").Value) * 0.01), 3)
 
                 Row.Cells("NetDetails").Value = Math.Round(Val(Row.Cells("TotalDetails").Value) - Val(Row.Cells("DiscountDetails").Value) + Val(Row.Cells("TaxDetails").Value), 3)
@@ -668,11 +668,11 @@ Partial Public Class FrmPurchaseInvoices
 
                 If currentLanguage = "ar-Sa" Then
 
-                    FILLCOMBOBOX8("MainData", "MName", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
+                    Clsmain.FILLCOMBOBOX8("MainData", "MName", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
 
                 ElseIf currentLanguage = "en-Us" Then
 
-                    FILLCOMBOBOX8("MainData", "MNameEng", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
+                    Clsmain.FILLCOMBOBOX8("MainData", "MNameEng", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
 
                 End If
 
@@ -690,7 +690,7 @@ Partial Public Class FrmPurchaseInvoices
         ' 22.
         If BtnSave.Enabled = False Then
 
-            If HasPermission(PermissionString, 22) Then
+            If ClsPer.HasPermission(PermissionString, 22) Then
                 Dim Frm As New FrmItems
                 Frm.MdiParent = Me.MdiParent
                 Frm.GetItemNo(Me.DGVINVOICE.CurrentRow.Cells("ItemID").Value)

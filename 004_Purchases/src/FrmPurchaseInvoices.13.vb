@@ -39,8 +39,8 @@ Partial Public Class FrmPurchaseInvoices
                 ' The rate is rounded to 4 places, the same precision used when the currency is
                 ' changed.
                 TxtPriceTransfer.Text = Math.Round(Val(reader("TransferRateGeneral").ToString), 4)
-                Label9.Text = GetMsg("Price") + reader("CurrencyCode").ToString
-                Label3.Text = GetMsg("Net") + reader("CurrencyCode").ToString
+                Label9.Text = Clsmain.GetMsg("Price") + reader("CurrencyCode").ToString
+                Label3.Text = Clsmain.GetMsg("Net") + reader("CurrencyCode").ToString
                 DGVINVOICE.Columns("Price").HeaderText = Label9.Text
             End If
             reader.Close()
@@ -106,9 +106,9 @@ Partial Public Class FrmPurchaseInvoices
             ' The list is refilled only for the two languages tested. Under any other language the
             ' old list stays.
             If currentLanguage = "ar-Sa" Then
-                FILLCOMBOBOX8("ProviderCustomers", "PCName", "ProviderCustomerID", "BranchID", BranchID, "FrmValueCust", 1, CmbNameProvider)
+                Clsmain.FILLCOMBOBOX8("ProviderCustomers", "PCName", "ProviderCustomerID", "BranchID", BranchID, "FrmValueCust", 1, CmbNameProvider)
             ElseIf currentLanguage = "en-Us" Then
-                FILLCOMBOBOX8("ProviderCustomers", "PCNameEng", "ProviderCustomerID", "BranchID", BranchID, "FrmValueCust", 1, CmbNameProvider)
+                Clsmain.FILLCOMBOBOX8("ProviderCustomers", "PCNameEng", "ProviderCustomerID", "BranchID", BranchID, "FrmValueCust", 1, CmbNameProvider)
             End If
             CmbNameProvider.Text = CustProv
             CmbNameProvider.Focus()
@@ -173,7 +173,7 @@ Partial Public Class FrmPurchaseInvoices
     Public Sub UpdatePriceItems()
         If TxtID.Text <> "" Then
             If CmbUpdatePrice.SelectedIndex = 0 Then
-                Dim rr As String = MessageBox.Show(GetMsg("UpdatePriceItems"), GetMsg("HeaderRepN"), _
+                Dim rr As String = MessageBox.Show(Clsmain.GetMsg("UpdatePriceItems"), Clsmain.GetMsg("HeaderRepN"), _
                        MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
                        MessageBoxDefaultButton.Button3, _
                        MessageBoxOptions.RightAlign)
@@ -185,7 +185,7 @@ Partial Public Class FrmPurchaseInvoices
                     ' The ratio is expenses over the tax-free net, for example 50 / (1150 - 150) =
                     ' 0.05. It is read after LoadDisplayExp("1") has run and before the price
                     ' updates below that take it.
-                    Ratio = Val(GetDisNo(TxtExAmount.Text) / (GetDisNo(TxtNet.Text) - GetDisNo(TxtTaxTotal.Text)))
+                    Ratio = Val(Clsmain.GetDisNo(TxtExAmount.Text) / (Clsmain.GetDisNo(TxtNet.Text) - Clsmain.GetDisNo(TxtTaxTotal.Text)))
                     UpdateAllPrice(Ratio)
                     UpdatePriceAverAge(Ratio)
                     UpdatePriceCostOnly(Ratio)
@@ -200,7 +200,7 @@ Partial Public Class FrmPurchaseInvoices
                         ' The grid's placeholder new row is skipped because its ItemID cell may
                         ' hold no value to convert.
                         If Not vRow.IsNewRow Then
-                            SaveAllTransfer("تحديث أسعار الاصناف / فاتورة مشتريات", 63, 1, vRow.Cells("ItemID").Value.ToString, BranchID)
+                            Clsmain.SaveAllTransfer("تحديث أسعار الاصناف / فاتورة مشتريات", 63, 1, vRow.Cells("ItemID").Value.ToString, BranchID)
                         End If
                     Next
 
@@ -233,15 +233,15 @@ Partial Public Class FrmPurchaseInvoices
 
     Private Sub CmbCurr_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCurr.SelectedIndexChanged
         Try
-            Label26.Text = GetMsg("Price") + CmbCurr.Text
-            Label8.Text = GetMsg("Net") + CmbCurr.Text
+            Label26.Text = Clsmain.GetMsg("Price") + CmbCurr.Text
+            Label8.Text = Clsmain.GetMsg("Net") + CmbCurr.Text
             DGVINVOICE.Columns("PriceF").HeaderText = Label26.Text
 
 
             ' The rate is reloaded from the currency table only while saving is enabled, so an
             ' opened saved invoice keeps its own rate.
             If BtnSave.Enabled = True Then
-                TxtPriceTransfer.Text = Math.Round(Val(GetEnter4("Currency", "TransferRateGeneral", "CurrencyID", CmbCurr.SelectedValue)), 4)
+                TxtPriceTransfer.Text = Math.Round(Val(Clsmain.GetEnter4("Currency", "TransferRateGeneral", "CurrencyID", CmbCurr.SelectedValue)), 4)
                 If CmbCurr.SelectedValue = 1 Then
                     Label26.Visible = False
                     TxtPriceCurr.Visible = False
@@ -300,7 +300,7 @@ Partial Public Class FrmPurchaseInvoices
             Else
                 ' The foreign net is the local net divided by the rate, rounded to 2 places.
                 ' Example: 375 / 3.75 = 100.
-                TxtNetCurr.Text = GetDis(Math.Round(Val(TxtNet.Text / TxtPriceTransfer.Text), 2))
+                TxtNetCurr.Text = Clsmain.GetDis(Math.Round(Val(TxtNet.Text / TxtPriceTransfer.Text), 2))
             End If
         Catch ex As Exception
             TxtNetCurr.Text = 0
@@ -460,8 +460,8 @@ Partial Public Class FrmPurchaseInvoices
                 Dim FRR As New PointOfSales.FrmSalesInvoices
                 ' A stored width of "0" means no saved size, and the form keeps its designed
                 ' width.
-                If Not GetSizeWForm("Sales") = "0" Then
-                    FRR.Width = GetSizeWForm("Sales")
+                If Not Clsmain.GetSizeWForm("Sales") = "0" Then
+                    FRR.Width = Clsmain.GetSizeWForm("Sales")
                 End If
                 FRR.MdiParent = Me.MdiParent
                 FRR.GetOrderID(TxtID.Text)
@@ -477,8 +477,8 @@ Partial Public Class FrmPurchaseInvoices
         Try
             If TxtID.Text <> "" Then
                 Dim FRR As New Inventory_Stocks.FrmTransferBranches
-                If Not GetSizeWForm("TrRe") = "0" Then
-                    FRR.Width = GetSizeWForm("TrRe")
+                If Not Clsmain.GetSizeWForm("TrRe") = "0" Then
+                    FRR.Width = Clsmain.GetSizeWForm("TrRe")
                 End If
                 FRR.MdiParent = Me.MdiParent
                 FRR.GetOrderID(TxtID.Text)
@@ -494,8 +494,8 @@ Partial Public Class FrmPurchaseInvoices
         Try
             If TxtID.Text <> "" Then
                 Dim FRR As New Inventory_Stocks.FrmSalemanIncomingStocks
-                If Not GetSizeWForm("TrRe") = "0" Then
-                    FRR.Width = GetSizeWForm("TrRe")
+                If Not Clsmain.GetSizeWForm("TrRe") = "0" Then
+                    FRR.Width = Clsmain.GetSizeWForm("TrRe")
                 End If
                 FRR.MdiParent = Me.MdiParent
                 FRR.GetOrderID(TxtID.Text)
@@ -554,8 +554,8 @@ Partial Public Class FrmPurchaseInvoices
         If LblReturnInNo.Text <> "0" Then
             If ClsPer.HasPermission(PermissionString, 40) Then
                 Dim fr As New FrmReturnPurchasesInvoices
-                If Not GetSizeWForm("RPurch") = "0" Then
-                    fr.Width = GetSizeWForm("RPurch")
+                If Not Clsmain.GetSizeWForm("RPurch") = "0" Then
+                    fr.Width = Clsmain.GetSizeWForm("RPurch")
                 End If
                 fr.GetTypeAddj(0, LblReturnInNo.Text)
                 fr.MdiParent = Me.MdiParent
@@ -571,11 +571,11 @@ Partial Public Class FrmPurchaseInvoices
         Else
             ' The balance shown is for the account linked to the selected fund, limited to the
             ' current branch and financial period.
-            Dim FundAccNo As String = GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
-            LblProviderBalance.Text = GetDis(Val(GetEnter8("ViewChartOfAccount", "Balance", "AccID", FundAccNo, "BranchID", BranchID, "FinancialID", FinancialID)))
+            Dim FundAccNo As String = Clsmain.GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
+            LblProviderBalance.Text = Clsmain.GetDis(Val(Clsmain.GetEnter8("ViewChartOfAccount", "Balance", "AccID", FundAccNo, "BranchID", BranchID, "FinancialID", FinancialID)))
             ' The colour depends on GetBalanceAcc for the fund's account and the account
             ' permission string.
-            If GetBalanceAcc(FundAccNo, PermissionStringAcc) Then
+            If Clsmain.GetBalanceAcc(FundAccNo, PermissionStringAcc) Then
                 LblProviderBalance.ForeColor = Color.White
             Else
                 LblProviderBalance.ForeColor = Color.Navy
@@ -586,7 +586,7 @@ Partial Public Class FrmPurchaseInvoices
 
     Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click
         If TxtInvoiceNo.Text.Trim = "" Then
-            MessageBox.Show(GetMsg("SelectInvoiceReN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectInvoiceReN"), Clsmain.GetMsg("HeaderRepN"))
         Else
             NEWRECORD1()
 

@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Partial Public Class FrmPurchaseInvoices
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents SmtpServer As System.Net.Mail.SmtpClient
     ''' <summary>
     ''' Fills the invoice screen's lists and defaults for the current branch and language, then
     ''' loads the local currency's labels.

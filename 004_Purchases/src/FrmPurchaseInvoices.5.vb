@@ -61,11 +61,11 @@ Partial Public Class FrmPurchaseInvoices
                     If currentLanguage = "ar-Sa" Then
                         ' The provider name must be set first, because ProTax below reads
                         ' SelectedValue, which follows the item that the text matches.
-                        CmbNameProvider.Text = GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", dr.Item("PrCuID").ToString)
+                        CmbNameProvider.Text = Clsmain.GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", dr.Item("PrCuID").ToString)
                     ElseIf currentLanguage = "en-Us" Then
-                        CmbNameProvider.Text = GetEnter4("ProviderCustomers", "PCNameEng", "ProviderCustomerID", dr.Item("PrCuID").ToString)
+                        CmbNameProvider.Text = Clsmain.GetEnter4("ProviderCustomers", "PCNameEng", "ProviderCustomerID", dr.Item("PrCuID").ToString)
                     End If
-                    ProTax = Val(GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue))
+                    ProTax = Val(Clsmain.GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue))
                 Else
                     CmbNameProvider.SelectedValue = 0
                     CmbNameProvider.Text = dr.Item("CustomerName").ToString
@@ -128,7 +128,7 @@ Partial Public Class FrmPurchaseInvoices
             If dr.Read Then
                 ' SUM over no rows returns NULL, which reads as an empty string, and Val turns
                 ' that into 0.
-                TxtExAmount.Text = GetDis(Math.Round(Val(dr.Item("D").ToString), 2))
+                TxtExAmount.Text = Clsmain.GetDis(Math.Round(Val(dr.Item("D").ToString), 2))
             End If
             dr.Close()
             cn.Close()
@@ -180,7 +180,7 @@ Partial Public Class FrmPurchaseInvoices
             Dim COUNTC As Integer = LisNo.Items.Count
             Dim CurrentC As Integer
             CurrentC = LisNo.SelectedIndex + 1
-            RECORDSLABEL.Text = GetMsg("FromN") & CurrentC.ToString & GetMsg("ToN") & COUNTC.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") & CurrentC.ToString & Clsmain.GetMsg("ToN") & COUNTC.ToString
             If LisNo.SelectedIndex > 0 Then
                 BtnFIRSTB = True
             End If
@@ -224,8 +224,8 @@ Partial Public Class FrmPurchaseInvoices
 
     Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbUnitName.SelectionChangeCommitted
         ' TxtQtyFill takes the unit's quantity from UnitsItems for this item and branch.
-        TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
-        TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 1)), 3)
+        TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
+        TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 1)), 3)
     End Sub
 
     Private Sub DGVINVOICE_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
@@ -235,7 +235,7 @@ Partial Public Class FrmPurchaseInvoices
                 DeleteROW = ""
                 DeleteROW = e.RowIndex.ToString
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                    Dim Res As String = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    Dim Res As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                     If Res = vbYes Then
                         DGVINVOICE.Rows.RemoveAt(DeleteROW)
                         ' Totals are recomputed after the row goes so the footer matches the grid.
@@ -256,7 +256,7 @@ Partial Public Class FrmPurchaseInvoices
                     CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
                     ' Batches are loaded for the chosen warehouse before the row's batch can be
                     ' selected from them.
-                    GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                    Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                     CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                     TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString
                     TxtBounsQty.Text = DGVINVOICE.CurrentRow.Cells("QuantityBouns").Value.ToString
@@ -529,8 +529,8 @@ Partial Public Class FrmPurchaseInvoices
             TbD.Clear()
             ' TxtID is numbered over all invoices. The visible number is numbered per FrmValue 12,
             ' branch and financial year.
-            TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
-            TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 12, "BranchID", BranchID, "FinancialID", FinancialID)
+            TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
+            TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 12, "BranchID", BranchID, "FinancialID", FinancialID)
             ' ReadOnly is cleared before BtnEnableFalse so its permission check can set it back.
             TxtInvoiceNo.ReadOnly = False
             TxtTime.Text = Format(Now, "HH:mm")
@@ -557,8 +557,8 @@ Partial Public Class FrmPurchaseInvoices
     Private Sub NEWRECORD1()
         Try
             X = False
-            TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
-            TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 12, "BranchID", BranchID, "FinancialID", FinancialID)
+            TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
+            TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 12, "BranchID", BranchID, "FinancialID", FinancialID)
             TxtInvoiceNo.ReadOnly = False
             TxtTime.Text = Format(Now, "HH:mm")
             DTInvoice.Text = Format(Now, "yyyy/MM/dd")

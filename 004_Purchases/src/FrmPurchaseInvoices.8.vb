@@ -50,11 +50,11 @@ Partial Public Class FrmPurchaseInvoices
                 NumberRowsAffected = cmd.ExecuteNonQuery()
             ElseIf X = False Then
 
-1:              TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+1:              TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                 ' A number is drawn only while the field is read-only. A number the user typed is
                 ' saved as entered. Type 12 and the branch and financial period scope the draw.
                 If TxtInvoiceNo.ReadOnly = True Then
-                    TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 12, "BranchID", BranchID, "FinancialID", FinancialID)
+                    TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 12, "BranchID", BranchID, "FinancialID", FinancialID)
                 End If
             End If
 
@@ -109,7 +109,7 @@ Partial Public Class FrmPurchaseInvoices
                     ' Val turns a missing or non-numeric period into 0, so the due date then
                     ' equals the invoice date. Example: a period of 30 gives a date 30 days after
                     ' DTInvoice, formatted yyyy/MM/dd.
-                    Dim CustPeriod As String = Val(GetEnter8("ViewChartOfAccountCustomer", "AccPeriod", "ProviderCustomerID", CmbNameProvider.SelectedValue, "BranchID", BranchID, "FrmValueCust", "1"))
+                    Dim CustPeriod As String = Val(Clsmain.GetEnter8("ViewChartOfAccountCustomer", "AccPeriod", "ProviderCustomerID", CmbNameProvider.SelectedValue, "BranchID", BranchID, "FrmValueCust", "1"))
                     cmd.Parameters(7).Value = Format(DateAdd("d", CInt(CustPeriod), DTInvoice.Text), "yyyy/MM/dd")
                 Catch ex As Exception
                     cmd.Parameters(7).Value = DTInvoice.Text
@@ -126,17 +126,17 @@ Partial Public Class FrmPurchaseInvoices
             ' DateHi stores the invoice date converted to the other calendar. CalnderID chooses
             ' which converter applies.
             If CalnderID = 0 Then
-                cmd.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                cmd.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
 
             cmd.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(12).Value = GetDisNo(TxtTotals.Text)
+            cmd.Parameters(12).Value = Clsmain.GetDisNo(TxtTotals.Text)
             cmd.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(13).Value = GetDisNo(TxtDiscountAmount.Text)
+            cmd.Parameters(13).Value = Clsmain.GetDisNo(TxtDiscountAmount.Text)
             cmd.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(14).Value = GetDisNo(TxtNet.Text)
+            cmd.Parameters(14).Value = Clsmain.GetDisNo(TxtNet.Text)
             cmd.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
             cmd.Parameters(15).Value = TxtNote.Text
             cmd.Parameters.Add("@Done", SqlDbType.Bit).Direction = ParameterDirection.Input
@@ -207,7 +207,7 @@ Partial Public Class FrmPurchaseInvoices
             cmd.Parameters(45).Value = 0
 
             cmd.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(46).Value = GetDisNo(TxtTaxTotal.Text)
+            cmd.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
             cmd.Parameters.Add("@PerTaxAmount", SqlDbType.Float).Direction = ParameterDirection.Input
             cmd.Parameters(47).Value = 0
             cmd.Parameters.Add("@PCTaxNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
@@ -364,18 +364,18 @@ Partial Public Class FrmPurchaseInvoices
             cmd.Parameters(8).Value = 0
             ' The full net is recorded as paid and the remainder as 0, whatever the payment
             ' method.
-            cmd.Parameters(9).Value = GetDisNo(TxtNet.Text)
+            cmd.Parameters(9).Value = Clsmain.GetDisNo(TxtNet.Text)
             cmd.Parameters(10).Value = 0
             ' Method index 0 puts the whole net into cash and index 1 into bank. Example: net 500
             ' with index 1 gives AmountCash 0 and AmountVBank 500. Any other index leaves both at
             ' 0.
             If CmbPayments.SelectedIndex = 0 Then
-                cmd.Parameters(11).Value = GetDisNo(TxtNet.Text)
+                cmd.Parameters(11).Value = Clsmain.GetDisNo(TxtNet.Text)
             Else
                 cmd.Parameters(11).Value = 0
             End If
             If CmbPayments.SelectedIndex = 1 Then
-                cmd.Parameters(12).Value = GetDisNo(TxtNet.Text)
+                cmd.Parameters(12).Value = Clsmain.GetDisNo(TxtNet.Text)
             Else
                 cmd.Parameters(12).Value = 0
             End If
@@ -402,7 +402,7 @@ Partial Public Class FrmPurchaseInvoices
             cmd.Parameters(32).Value = 0
             cmd.Parameters(33).Value = 0
 
-            cmd.Parameters(34).Value = GetDisNo(TxtNetCurr.Text)
+            cmd.Parameters(34).Value = Clsmain.GetDisNo(TxtNetCurr.Text)
             ' The exchange rate is rounded to 4 decimals. For example, 3.756789 is stored as
             ' 3.7568.
             cmd.Parameters(35).Value = Math.Round(Val(TxtPriceTransfer.Text), 4)
@@ -419,10 +419,10 @@ Partial Public Class FrmPurchaseInvoices
                 ' The entry is posted when auto-posting is on for type 12. It is also posted when
                 ' a movement entry already exists for this invoice number in the branch and
                 ' period, so an edited, already posted invoice gets posted again with the new net.
-                If GetPostDoc("12") = True Then
-                    ValdationPostDoc(12, TxtID.Text, GetDisNo(TxtNet.Text))
-                ElseIf GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 12).ToString <> "" Then
-                    ValdationPostDoc(12, TxtID.Text, GetDisNo(TxtNet.Text))
+                If Clsmain.GetPostDoc("12") = True Then
+                    Clsmain.ValdationPostDoc(12, TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
+                ElseIf Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 12).ToString <> "" Then
+                    Clsmain.ValdationPostDoc(12, TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
                 End If
                 ' After a successful save the number is locked. A following save therefore draws
                 ' its own number again.
@@ -433,12 +433,12 @@ Partial Public Class FrmPurchaseInvoices
                 ' An edit logs the before and after amount, the line count and the dates, then
                 ' reselects the same number.
                 If X = False Then
-                    SaveAllTransfer("إضافة فاتوره مشتريات", 18, 0, TxtInvoiceNo.Text, BranchID)
-                    FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "12", LisNo, TxtInvoiceNo.Text, PermissionString)
+                    Clsmain.SaveAllTransfer("إضافة فاتوره مشتريات", 18, 0, TxtInvoiceNo.Text, BranchID)
+                    Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "12", LisNo, TxtInvoiceNo.Text, PermissionString)
                     BTNLASTRECORD()
                     Beep()
                 Else
-                    SaveAllTransferDoc("تعديل فاتوره مشتريات", 18, 1, TxtInvoiceNo.Text, BranchID, GetDisNo(AmountBefer), GetDisNo(TxtNet.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل فاتوره مشتريات", 18, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtNet.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
                     LisNo.Text = TxtInvoiceNo.Text
                     ListNoShow()
                 End If

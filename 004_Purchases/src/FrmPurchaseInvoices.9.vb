@@ -15,16 +15,16 @@ Partial Public Class FrmPurchaseInvoices
             If Not IsUpdate Then
                 ' Only the exact text "False" stops the email. Any other value, including an empty
                 ' one, lets it go ahead.
-                If GetEnter4("MainDataDefault", "AddEmailAuto", "MDDCode", Frm) = "False" Then
+                If Clsmain.GetEnter4("MainDataDefault", "AddEmailAuto", "MDDCode", Frm) = "False" Then
                     Exit Function
                 End If
             ElseIf IsUpdate Then
-                If GetEnter4("MainDataDefault", "UpdateEmailAuto", "MDDCode", Frm) = "False" Then
+                If Clsmain.GetEnter4("MainDataDefault", "UpdateEmailAuto", "MDDCode", Frm) = "False" Then
                     Exit Function
                 End If
             End If
             Dim ar1(2) As Object
-            ar1 = GetEmailData()
+            ar1 = Clsmain.GetEmailData()
             [Nameof] = ar1(0)
             Emailof = ar1(1)
             Passof = ar1(2)
@@ -34,7 +34,7 @@ Partial Public Class FrmPurchaseInvoices
             SmtpServer.Credentials = New Net.NetworkCredential(Emailof, Passof)
             ' Port 587 combined with EnableSsl uses STARTTLS.
             SmtpServer.Port = 587
-            SmtpServer.Host = GetSMDT(Emailof)
+            SmtpServer.Host = Clsmain.GetSMDT(Emailof)
             SmtpServer.EnableSsl = True
             Mail.From = New System.Net.Mail.MailAddress(Emailof, [Nameof], System.Text.Encoding.UTF8)
             ' The summary goes to the sender's own address.
@@ -45,7 +45,7 @@ Partial Public Class FrmPurchaseInvoices
             Else
                 Mail.Subject = "تعديل فاتورة مشتريات"
             End If
-            Subjectof += "<table border=1 bgcolor=oldlace   ><tr> <th align=Center  > اسم الفرع </th><th align=Center > " & GetEnter4("BranchsAndWarehouse", "BWBrWaName", "BWCode", BranchID) & " </th></tr>"
+            Subjectof += "<table border=1 bgcolor=oldlace   ><tr> <th align=Center  > اسم الفرع </th><th align=Center > " & Clsmain.GetEnter4("BranchsAndWarehouse", "BWBrWaName", "BWCode", BranchID) & " </th></tr>"
             Subjectof += "<tr><td align=Center> رقم الفاتورة </td><td align=Center>" & TxtInvoiceNo.Text & "</td>"
             Subjectof += "<tr><td align=Center> تاريخ الفاتورة </td><td align=Center>" & DTInvoice.Text & "  " & TxtTime.Text & "</td>"
             Subjectof += "<tr><td align=Center> نوع الفاتورة </td><td align=Center>" & CmbTypeInvoice.Text & "</td>"
@@ -80,9 +80,9 @@ Partial Public Class FrmPurchaseInvoices
             Dim MobileCustomer As String = ""
 
             If Not IsUpdate Then
-                TypeSend = GetEnter6("MainDataDefault", "TypeSMSAuto", "AddSMSAuto", "True", "MDDCode", Frm)
+                TypeSend = Clsmain.GetEnter6("MainDataDefault", "TypeSMSAuto", "AddSMSAuto", "True", "MDDCode", Frm)
             ElseIf IsUpdate Then
-                TypeSend = GetEnter6("MainDataDefault", "TypeSMSAuto", "UpdateSMSAuto", "True", "MDDCode", Frm)
+                TypeSend = Clsmain.GetEnter6("MainDataDefault", "TypeSMSAuto", "UpdateSMSAuto", "True", "MDDCode", Frm)
             End If
             ' Val of an empty setting is 0, so a missing setting sends nothing. 1 targets the
             ' supplier's number and 2 the branch mobile. Any other value leaves MobileCustomer
@@ -91,7 +91,7 @@ Partial Public Class FrmPurchaseInvoices
             If Val(TypeSend) = 1 Then
                 MobileCustomer = NewMobiePr
             ElseIf Val(TypeSend) = 2 Then
-                MobileCustomer = GetEnter6("BranchsAndWarehouse", "BWMobile", "BWType", "0", "BWCode", BranchID)
+                MobileCustomer = Clsmain.GetEnter6("BranchsAndWarehouse", "BWMobile", "BWType", "0", "BWCode", BranchID)
             End If
             If MobileCustomer <> "" Then
                 ' Index 0 gets the cash wording, and every other index gets the deferred wording.
@@ -110,7 +110,7 @@ Partial Public Class FrmPurchaseInvoices
 
                     End If
                 End If
-                Classes.ClsMain.SendMobile(CheckMobileCustomer(MobileCustomer), MessagesSend, "C")
+                Classes.ClsMain.SendMobile(Clsmain.CheckMobileCustomer(MobileCustomer), MessagesSend, "C")
             End If
         Catch ex As Exception
         End Try
@@ -121,7 +121,7 @@ Partial Public Class FrmPurchaseInvoices
     End Sub
     Private Sub BTNEDITRECORD()
         If TxtInvoiceNo.Text = "" Then
-            MessageBox.Show(GetMsg("SelectEditDocN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectEditDocN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
         Else
             ' Without permission 581 the user must confirm a PIN. P = 0 means it was not
@@ -150,43 +150,43 @@ Partial Public Class FrmPurchaseInvoices
     Public Function Validations() As Boolean
         Validations = True
         If Not IsNumeric(TxtInvoiceNo.Text) Then
-            MessageBox.Show(GetMsg("SelectDocNoN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectDocNoN"), Clsmain.GetMsg("HeaderRepN"))
             TxtInvoiceNo.Focus()
             Return False
         End If
         ' Index 1 needs a supplier picked from the list. Index 0 needs a cash fund instead.
         If CmbNameProvider.Text.Trim = "" And CmbTypeInvoice.SelectedIndex = 1 Then
-            MessageBox.Show(GetMsg("SelectProviderN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectProviderN"), Clsmain.GetMsg("HeaderRepN"))
             CmbNameProvider.Focus()
             Return False
         End If
         If CmbTypeInvoice.SelectedIndex = 1 Then
             If CmbNameProvider.SelectedValue Is Nothing Then
-                MessageBox.Show(GetMsg("ProviderFoundN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ProviderFoundN"), Clsmain.GetMsg("HeaderRepN"))
                 CmbNameProvider.Text = ""
                 CmbNameProvider.Focus()
                 Return False
             End If
         End If
         If CmbFund.Text.Trim = "" And CmbTypeInvoice.SelectedIndex = 0 Then
-            MessageBox.Show(GetMsg("CashFundN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CashFundN"), Clsmain.GetMsg("HeaderRepN"))
             CmbFund.Focus()
             Return False
         End If
         If CmbTypeInvoice.SelectedIndex = 0 Then
             ' This fails when either the cash-purchase posting account or the fund's account for
             ' this branch is unset, which is stored as "0".
-            If GetAccountPost(2) = "0" Or GetEnter8("MainData", "MAccID", "MDCode", CmbFund.SelectedValue, "MFrmValue", 0, "MBranchID", BranchID) = "0" Then
+            If Clsmain.GetAccountPost(2) = "0" Or Clsmain.GetEnter8("MainData", "MAccID", "MDCode", CmbFund.SelectedValue, "MFrmValue", 0, "MBranchID", BranchID) = "0" Then
                 Validations = False
-                MessageBox.Show(GetMsg("PurchasesCashN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("PurchasesCashN"), Clsmain.GetMsg("HeaderRepN"))
                 Exit Function
             End If
         Else
             ' This fails when either the credit-purchase posting account or the supplier's account
             ' for this branch is unset.
-            If GetAccountPost(3) = "0" Or GetEnter8("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameProvider.SelectedValue, "FrmValueCust", 1, "BranchID", BranchID) = "0" Then
+            If Clsmain.GetAccountPost(3) = "0" Or Clsmain.GetEnter8("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameProvider.SelectedValue, "FrmValueCust", 1, "BranchID", BranchID) = "0" Then
                 Validations = False
-                MessageBox.Show(GetMsg("PurchasesCreditN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("PurchasesCreditN"), Clsmain.GetMsg("HeaderRepN"))
                 Exit Function
             End If
         End If
@@ -197,8 +197,8 @@ Partial Public Class FrmPurchaseInvoices
             Validations = False
             Exit Function
         End If
-        If DTInvoice.Text > GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID) Then
-            MessageBox.Show(GetMsg("DateNotInYearN"), GetMsg("HeaderRepN"))
+        If DTInvoice.Text > Clsmain.GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID) Then
+            MessageBox.Show(Clsmain.GetMsg("DateNotInYearN"), Clsmain.GetMsg("HeaderRepN"))
             DTInvoice.Focus()
             Validations = False
             Exit Function
@@ -206,7 +206,7 @@ Partial Public Class FrmPurchaseInvoices
         If CmbPayments.SelectedIndex = 1 Then
             If TxtCheckNo.Text.ToString = "0" Or TxtCheckNo.Text = "" Then
                 Validations = False
-                MessageBox.Show(GetMsg("AddCheckN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("AddCheckN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtCheckNo.Focus()
                 Exit Function
             End If
@@ -219,9 +219,9 @@ Partial Public Class FrmPurchaseInvoices
         If Not TxtInvoiceNo.ReadOnly Then
             ' Only a number the user can type is checked for reuse within this branch, form value
             ' and financial year.
-            If GetCount9("AllInvoices", "FrmValue", 12, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
+            If Clsmain.GetCount9("AllInvoices", "FrmValue", 12, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
             Else
-                MessageBox.Show(GetMsg("NoFoundDocN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("NoFoundDocN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtInvoiceNo.Focus()
                 Validations = False
                 Exit Function
@@ -235,9 +235,9 @@ Partial Public Class FrmPurchaseInvoices
             ' The first check already confirmed TxtInvoiceNo is numeric. Excluding it keeps an
             ' invoice being edited from matching itself. "0" means no other invoice in this branch
             ' and year has the same supplier number.
-            Namerepeted = MaxAccount("Select InvoiceID from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and FrmValue=12 and InvoiceID<>" & TxtInvoiceNo.Text & " and ProvInvNo=N'" & TxtProvNo.Text.Replace("'", "''") & "' and PrCuID=" & CmbNameProvider.SelectedValue & "")
+            Namerepeted = Clsmain.MaxAccount("Select InvoiceID from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and FrmValue=12 and InvoiceID<>" & TxtInvoiceNo.Text & " and ProvInvNo=N'" & TxtProvNo.Text.Replace("'", "''") & "' and PrCuID=" & CmbNameProvider.SelectedValue & "")
             If Not Namerepeted = "0" Then
-                MessageBox.Show(GetMsg("ProviderNoRepet") & " : " & Namerepeted, GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ProviderNoRepet") & " : " & Namerepeted, Clsmain.GetMsg("HeaderRepN"))
                 TxtProvNo.Focus()
                 Validations = False
                 Exit Function
@@ -248,7 +248,7 @@ Partial Public Class FrmPurchaseInvoices
         BTNEDITRECORD()
     End Sub
     Private Sub BTNUNDORECORD()
-        Dim IsSave As String = MessageBox.Show(GetMsg("UndoDocNo"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim IsSave As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
         ' Yes leaves edit mode and reloads the last record in place of the one being edited.
         If IsSave = DialogResult.Yes Then
             IsUpdate = False
@@ -325,30 +325,30 @@ Partial Public Class FrmPurchaseInvoices
     End Function
     Public Function ValidationsData() As Boolean
         ValidationsData = True
-        If GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then
-            MessageBox.Show(GetMsg("CmbItemNameNotN"), GetMsg("HeaderRepN"))
+        If Clsmain.GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then
+            MessageBox.Show(Clsmain.GetMsg("CmbItemNameNotN"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemName.Focus()
             Return False
-        ElseIf GetEnter4("Items", "StatsItems", "ItemID", CmbItemNo.Text) = "1" Then
+        ElseIf Clsmain.GetEnter4("Items", "StatsItems", "ItemID", CmbItemNo.Text) = "1" Then
 
-            MessageBox.Show(GetMsg("NotActive"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("NotActive"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemNo.Focus()
             Return False
 
         ElseIf Len(CmbItemName.Text) = 0 Then
-            MessageBox.Show(GetMsg("CmbItemNameN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbItemNameN"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemName.Focus()
             Return False
         ElseIf Len(CmbUnitName.Text) = 0 Then
-            MessageBox.Show(GetMsg("CmbUnitN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbUnitN"), Clsmain.GetMsg("HeaderRepN"))
             CmbUnitName.Focus()
             Return False
         ElseIf Len(CmbWarehoseName.Text) = 0 Then
-            MessageBox.Show(GetMsg("CmbWareN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbWareN"), Clsmain.GetMsg("HeaderRepN"))
             CmbWarehoseName.Focus()
             Return False
         ElseIf Val(TxtQty.Text) = 0 Then
-            MessageBox.Show(GetMsg("EnterQunatityN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
             CmbWarehoseName.Focus()
             Return False
 
@@ -356,19 +356,19 @@ Partial Public Class FrmPurchaseInvoices
             ' Holders of permission 545 may enter a zero price, and only a negative one is
             ' refused. Without it, the ElseIf below requires a price above zero.
             If Val(TxtPrice.Text) < 0 Then
-                MessageBox.Show(GetMsg("EnterPriceItemN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtQty.Focus()
                 Return False
             End If
         ElseIf Val(TxtPrice.Text) <= 0 Then
-            MessageBox.Show(GetMsg("EnterPriceItemN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
             TxtQty.Focus()
             Return False
         End If
         ' This check sits outside the ElseIf chain, so it also runs after the permission 545
         ' branch.
         If Val(TxtQtyFill.Text) = 0 Then
-            MessageBox.Show(GetMsg("NotAddQuelZeroN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN"))
             TxtQtyFill.Focus()
             Return False
         End If

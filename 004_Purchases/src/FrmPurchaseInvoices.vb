@@ -126,7 +126,6 @@ Partial Public Class FrmPurchaseInvoices
     Friend WithEvents TaxPerItem As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents StatsTax As System.Windows.Forms.DataGridViewTextBoxColumn
 
-    Dim ClsPer As Classes.ClsPermissions
     Dim Ad As SqlDataAdapter
     ''' <summary>
     ''' A SqlCommandBuilder only builds commands for the one adapter it is constructed with. That

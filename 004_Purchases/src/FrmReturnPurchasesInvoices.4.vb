@@ -17,7 +17,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 ' BtnSave is enabled.
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
                     Dim Result As String
-                    Result = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    Result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                     If Result = DialogResult.Yes Then
                         ' Totals and dependent data are recalculated right after the removal, so
                         ' they never count the deleted row.
@@ -39,7 +39,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                     CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
                     ' This fills CmbBatchNo for the chosen item and warehouse, so it must run
                     ' before the batch value is selected.
-                    GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                    Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                     CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                     TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString
                     TxtBounsQty.Text = DGVINVOICE.CurrentRow.Cells("QuantityBouns").Value.ToString
@@ -205,12 +205,12 @@ Partial Public Class FrmReturnPurchasesInvoices
         DGVINVOICE.ColumnHeadersVisible = False
         BTNCONTRALFALSE()
         EnableTrueTextBox(Me)
-        If HasPermission(PermissionString, 717) = ("False") Then
+        If ClsPer.HasPermission(PermissionString, 717) = ("False") Then
             TxtInvoiceNo.ReadOnly = True
         End If
-        TxtTaxPerItem.Enabled = HasPermission(PermissionString, 596)
-        DTInvoice.Enabled = HasPermission(PermissionString, 718)
-        TxtBounsQty.Enabled = HasPermission(PermissionString, 660)
+        TxtTaxPerItem.Enabled = ClsPer.HasPermission(PermissionString, 596)
+        DTInvoice.Enabled = ClsPer.HasPermission(PermissionString, 718)
+        TxtBounsQty.Enabled = ClsPer.HasPermission(PermissionString, 660)
         TxtTime.Enabled = False
         ' A CostCenterPosID other than "0" fixes the cost center and locks the combo. The default
         ' is applied only while X is False, which NEWRECORD sets.
@@ -279,8 +279,8 @@ Partial Public Class FrmReturnPurchasesInvoices
             TbD.Clear()
             ' InvoiceCode is numbered over all invoices, while InvoiceID is numbered per branch,
             ' financial year and FrmValue 13.
-            TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
-            TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 13, "BranchID", BranchID, "FinancialID", FinancialID)
+            TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
+            TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 13, "BranchID", BranchID, "FinancialID", FinancialID)
             CmbTypeInvoice.SelectedIndex = 0
             CmbTypeReturn.SelectedIndex = 0
             TxtInvoiceNo.ReadOnly = False
@@ -362,13 +362,13 @@ Partial Public Class FrmReturnPurchasesInvoices
         Else
             TxtTaxPer.Text = Math.Round(Val(TxtTaxTotal.Text) * 100 / Val(VatWithIt), 1)
         End If
-        LbLItemQty.Text = GetDis(Math.Round(Val(LbLItemQty.Text), 2))
-        TxtTotals.Text = GetDis(Math.Round(Val(TxtTotals.Text), 2))
+        LbLItemQty.Text = Clsmain.GetDis(Math.Round(Val(LbLItemQty.Text), 2))
+        TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(TxtTotals.Text), 2))
         TxtDiscountAmount.Text = Math.Round(Val(TxtDiscountAmount.Text), 2)
-        TxtTaxTotal.Text = GetDis(Math.Round(Val(TxtTaxTotal.Text), 2))
-        TxtNet.Text = GetDis(Math.Round(Val(TxtNet.Text), 2))
-        TxtVat0.Text = GetDis(Math.Round(Val(TxtVat0.Text), 2))
-        TxtVat1.Text = GetDis(Math.Round(Val(TxtVat1.Text), 2))
+        TxtTaxTotal.Text = Clsmain.GetDis(Math.Round(Val(TxtTaxTotal.Text), 2))
+        TxtNet.Text = Clsmain.GetDis(Math.Round(Val(TxtNet.Text), 2))
+        TxtVat0.Text = Clsmain.GetDis(Math.Round(Val(TxtVat0.Text), 2))
+        TxtVat1.Text = Clsmain.GetDis(Math.Round(Val(TxtVat1.Text), 2))
         FillGridUnit()
     End Sub
 #End Region
@@ -382,7 +382,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             If DGVINVOICE.Rows.Count > 0 Then
                 SaveRecord()
             Else
-                MessageBox.Show(GetMsg("ENTREITEMN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ENTREITEMN"), Clsmain.GetMsg("HeaderRepN"))
             End If
         Else
             Exit Sub
@@ -394,11 +394,11 @@ Partial Public Class FrmReturnPurchasesInvoices
         'DELETERECORDmESSGE
         If Not TxtID.Text = "" Then
             Dim Result As String
-            Result = MessageBox.Show(GetMsg("DeleteDocN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Result = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
             If Result = DialogResult.Yes Then
                 ' Users without permission 581 must pass the PIN dialog. A P of 0 cancels the
                 ' delete.
-                If Not HasPermission(PermissionString, 581) Then
+                If Not ClsPer.HasPermission(PermissionString, 581) Then
                     Dim frmCardPass = New FrmConfimPasswordPIN
                     frmCardPass.ShowDialog()
                     If frmCardPass.P = 0 Then
@@ -410,7 +410,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 Exit Sub
             End If
         Else
-            MessageBox.Show(GetMsg("SelectDeleteDocN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectDeleteDocN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
         End If
     End Sub
@@ -446,13 +446,13 @@ Partial Public Class FrmReturnPurchasesInvoices
             defin = Com.ExecuteNonQuery
             ' The value 13 here, in the deletes below and in the FrmValue filters is the same
             ' value. Change all of them together.
-            Dim MoveID1 As String = GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 13).ToString
+            Dim MoveID1 As String = Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 13).ToString
 
             If Not MoveID1 = "" Then
                 ' When GetCountGaid returns "0", the whole entry MoveID1 is deleted. Otherwise
                 ' only its lines for this document number and type 13 are removed, and the rest of
                 ' the entry stays.
-                If GetCountGaid(MoveID1, BranchID, FinancialID, TxtInvoiceNo.Text, 13) = "0" Then
+                If Clsmain.GetCountGaid(MoveID1, BranchID, FinancialID, TxtInvoiceNo.Text, 13) = "0" Then
 
                     Com.Parameters.Clear()
                     Com.CommandText = "Delete_MoveGaid"
@@ -477,12 +477,12 @@ Partial Public Class FrmReturnPurchasesInvoices
             Tranf.Commit()
             ' Runs after the commit, so the rollback below does not undo it or the log line that
             ' follows.
-            UPDATERECORDGAIDDEBITORCREDIT(MoveID1)
-            SaveAllTransferDoc("حذف فاتوره مردود مشتريات", 19, 2, TxtInvoiceNo.Text, BranchID, GetDisNo(TxtNet.Text), 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
+            Clsmain.UPDATERECORDGAIDDEBITORCREDIT(MoveID1)
+            Clsmain.SaveAllTransferDoc("حذف فاتوره مردود مشتريات", 19, 2, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(TxtNet.Text), 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
 
             ' Reloads the invoice list and moves to the last record, because the deleted one no
             ' longer exists.
-            FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "13", LisNo, "", PermissionString)
+            Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "13", LisNo, "", PermissionString)
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception

@@ -35,9 +35,9 @@ Partial Public Class FrmReturnPurchasesInvoices
 GotoNext:
                 ' A new invoice gets the next code. The visible number is recomputed only while
                 ' the box is read-only, so a number the user typed is kept.
-                TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+                TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                 If TxtInvoiceNo.ReadOnly = True Then
-                    TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 13, "BranchID", ModPurchasesvb.BranchID, "FinancialID", FinancialID)
+                    TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 13, "BranchID", ModPurchasesvb.BranchID, "FinancialID", FinancialID)
                 End If
             End If
             ' Values are set by index, so each index must match the order of the Add calls that
@@ -92,16 +92,16 @@ GotoNext:
             ' DateHi is derived from the same picker text as DateGr. CalnderID decides which
             ' converter produces it.
             If (CalnderID = 0) Then
-                cmd.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                cmd.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
             cmd.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(12).Value = GetDisNo(TxtTotals.Text)
+            cmd.Parameters(12).Value = Clsmain.GetDisNo(TxtTotals.Text)
             cmd.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(13).Value = GetDisNo(TxtDiscountAmount.Text)
+            cmd.Parameters(13).Value = Clsmain.GetDisNo(TxtDiscountAmount.Text)
             cmd.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(14).Value = GetDisNo(TxtNet.Text)
+            cmd.Parameters(14).Value = Clsmain.GetDisNo(TxtNet.Text)
             cmd.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
             cmd.Parameters(15).Value = TxtNote.Text
             cmd.Parameters.Add("@Done", SqlDbType.Bit).Direction = ParameterDirection.Input
@@ -167,7 +167,7 @@ GotoNext:
             cmd.Parameters.Add("@BookingID", SqlDbType.Int).Direction = ParameterDirection.Input
             cmd.Parameters(45).Value = 0
             cmd.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(46).Value = GetDisNo(TxtTaxTotal.Text)
+            cmd.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
             cmd.Parameters.Add("@PerTaxAmount", SqlDbType.Float).Direction = ParameterDirection.Input
             cmd.Parameters(47).Value = 0
             cmd.Parameters.Add("@PCTaxNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
@@ -274,10 +274,10 @@ GotoNext:
             SQLtrans.Commit()
             If rowaffect > 0 Then
                 'PostingGaid OR Documantaion
-                If GetPostDoc("13") = True Then
-                    ValdationPostDoc(13, TxtID.Text, GetDisNo(TxtNet.Text))
-                ElseIf GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", ModPurchasesvb.BranchID, "FinancialID", ModPurchasesvb.FinancialID, "GaneralType", 13).ToString <> "" Then
-                    ValdationPostDoc(13, TxtID.Text, GetDisNo(TxtNet.Text))
+                If Clsmain.GetPostDoc("13") = True Then
+                    Clsmain.ValdationPostDoc(13, TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
+                ElseIf Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", ModPurchasesvb.BranchID, "FinancialID", ModPurchasesvb.FinancialID, "GaneralType", 13).ToString <> "" Then
+                    Clsmain.ValdationPostDoc(13, TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
                 End If
                 ' Once saved, the number is locked, so a later save keeps it.
                 TxtInvoiceNo.ReadOnly = True
@@ -288,13 +288,13 @@ GotoNext:
                 If X = False Then
 
                     'SaveAllTransfer
-                    SaveAllTransfer("إضافة فاتوره مردود مشتريات", 19, 0, TxtInvoiceNo.Text, ModPurchasesvb.BranchID)
-                    FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", ModPurchasesvb.BranchID, "FrmValue", "13", LisNo, TxtInvoiceNo.Text, PermissionString)
+                    Clsmain.SaveAllTransfer("إضافة فاتوره مردود مشتريات", 19, 0, TxtInvoiceNo.Text, ModPurchasesvb.BranchID)
+                    Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", ModPurchasesvb.BranchID, "FrmValue", "13", LisNo, TxtInvoiceNo.Text, PermissionString)
                     BTNLASTRECORD()
                     Beep()
                 Else
                     'SaveAllTransferDoc
-                    SaveAllTransferDoc("تعديل فاتوره مردود مشتريات", 19, 1, TxtInvoiceNo.Text, ModPurchasesvb.BranchID, GetDisNo(ModPurchasesvb.AmountBefer), GetDisNo(TxtNet.Text), ModPurchasesvb.RecordBefer, DGVINVOICE.Rows.Count, ModPurchasesvb.DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل فاتوره مردود مشتريات", 19, 1, TxtInvoiceNo.Text, ModPurchasesvb.BranchID, Clsmain.GetDisNo(ModPurchasesvb.AmountBefer), Clsmain.GetDisNo(TxtNet.Text), ModPurchasesvb.RecordBefer, DGVINVOICE.Rows.Count, ModPurchasesvb.DateBefer, DTInvoice.Text)
                     LisNo.Text = TxtInvoiceNo.Text
                     ListNoShow()
                 End If
@@ -350,19 +350,19 @@ GotoNext:
             If X = False Then
                 ' Only the exact string "False" stops sending. Any other stored value, including
                 ' an empty one, lets the mail go out.
-                If GetEnter4("MainDataDefault", "AddEmailAuto", "MDDCode", Frm) = "False" Then
+                If Clsmain.GetEnter4("MainDataDefault", "AddEmailAuto", "MDDCode", Frm) = "False" Then
                     Exit Function
                 End If
             ElseIf X = True Then
 
-                If GetEnter4("MainDataDefault", "UpdateEmailAuto", "MDDCode", Frm) = "False" Then
+                If Clsmain.GetEnter4("MainDataDefault", "UpdateEmailAuto", "MDDCode", Frm) = "False" Then
                     Exit Function
                 End If
             End If
             ' Index 0 is used as the sender's display name, 1 as the login and address, and 2 as
             ' the password.
             Dim DataSend(2) As Object
-            DataSend = GetEmailData()
+            DataSend = Clsmain.GetEmailData()
             EnterToSend = DataSend(0)
             UserSend = DataSend(1)
             PasswordSend = DataSend(2)
@@ -378,7 +378,7 @@ GotoNext:
             SmtpServer.Port = 587
             ' The host is taken from GetSMDT for the sender address, so the account and server
             ' stay paired.
-            SmtpServer.Host = GetSMDT(UserSend)
+            SmtpServer.Host = Clsmain.GetSMDT(UserSend)
             SmtpServer.EnableSsl = True
             Message.From = New System.Net.Mail.MailAddress(UserSend, EnterToSend, System.Text.Encoding.UTF8)
             Message.To.Add(UserSend)
@@ -390,7 +390,7 @@ GotoNext:
             End If
 
             ' Field values are placed into the HTML exactly as shown on screen.
-            HTMLText += "<table border=1 bgcolor=oldlace   >" & "<tr> <th align=Center  > اسم الفرع </th><th align=Center > " & GetEnter4("BranchsAndWarehouse", "BWBrWaName", "BWCode", ModPurchasesvb.BranchID) & " </th></tr>"
+            HTMLText += "<table border=1 bgcolor=oldlace   >" & "<tr> <th align=Center  > اسم الفرع </th><th align=Center > " & Clsmain.GetEnter4("BranchsAndWarehouse", "BWBrWaName", "BWCode", ModPurchasesvb.BranchID) & " </th></tr>"
             HTMLText += "<tr><td align=Center> رقم الفاتورة </td><td align=Center>" & TxtInvoiceNo.Text & "</td>"
             HTMLText += "<tr><td align=Center> تاريخ الفاتورة </td><td align=Center>" & DTInvoice.Text & "  " & TxtTime.Text & "</td>"
             HTMLText += "<tr><td align=Center> نوع الفاتورة </td><td align=Center>" & CmbTypeInvoice.Text & "</td>"

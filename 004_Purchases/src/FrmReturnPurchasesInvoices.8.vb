@@ -26,7 +26,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 ' for this item, unit, warehouse and batch, minus what type 13 returns already
                 ' hold (that lookup also takes this return's TxtID), minus SumQty for the same
                 ' item, warehouse, batch and unit.
-                CurrQty = GetQuantityReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 12, CmbBatchNo.SelectedValue) - GetQuantityReturnR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 13, CmbBatchNo.SelectedValue, TxtID.Text) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue, CmbUnitName.SelectedValue))
+                CurrQty = Clsmain.GetQuantityReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 12, CmbBatchNo.SelectedValue) - Clsmain.GetQuantityReturnR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 13, CmbBatchNo.SelectedValue, TxtID.Text) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue, CmbUnitName.SelectedValue))
 
                 Try
 
@@ -45,7 +45,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                     ' returns True only in that case, and False otherwise or on any error.
                     If Val(TxtQty.Text) > Val(FillQty) Then
 
-                        MessageBox.Show(GetMsg("QrtChekPurch") & vbNewLine & GetMsg("AtualQtyN") & FillQty, GetMsg("HeaderRepN"))
+                        MessageBox.Show(Clsmain.GetMsg("QrtChekPurch") & vbNewLine & Clsmain.GetMsg("AtualQtyN") & FillQty, Clsmain.GetMsg("HeaderRepN"))
                         TxtQty.Text = FillQty
                         CheckQty = True
                     End If
@@ -73,7 +73,7 @@ Partial Public Class FrmReturnPurchasesInvoices
 
                 ' Same rule as CheckQty, but for bonus quantities, using the bonus lookups and
                 ' SumQtyBouns.
-                CurrQty = GetQuantityReturnBouns(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 12, CmbBatchNo.SelectedValue) - GetQuantityReturnBounsR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 13, CmbBatchNo.SelectedValue, TxtID.Text) - Val(SumQtyBouns(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue, CmbUnitName.SelectedValue))
+                CurrQty = Clsmain.GetQuantityReturnBouns(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 12, CmbBatchNo.SelectedValue) - Clsmain.GetQuantityReturnBounsR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 13, CmbBatchNo.SelectedValue, TxtID.Text) - Val(SumQtyBouns(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue, CmbUnitName.SelectedValue))
 
                 Try
 
@@ -87,7 +87,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                     ' when it was reduced.
                     If Val(TxtBounsQty.Text) > Val(FillQty) Then
 
-                        MessageBox.Show(GetMsg("QrtChekBounsPurch") & vbNewLine & GetMsg("AtualQtyN") & FillQty, GetMsg("HeaderRepN"))
+                        MessageBox.Show(Clsmain.GetMsg("QrtChekBounsPurch") & vbNewLine & Clsmain.GetMsg("AtualQtyN") & FillQty, Clsmain.GetMsg("HeaderRepN"))
                         TxtBounsQty.Text = FillQty
                         CheckQtyBouns = True
                     End If
@@ -129,25 +129,25 @@ Partial Public Class FrmReturnPurchasesInvoices
         FRMRE.CopyNo = Val(LblCopyNo.Text)
             ' The registry flag chooses which report value slot, 2 or 14, gets the net amount in
             ' words.
-            If GetRegValue(GetApplicationName(), "ChprintRePurchases") = "True" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintRePurchases") = "True" Then
                 If currentLanguage = "ar-Sa" Then
-                    FRMRE.GetValue(2, tafketArb(GetDis(TxtNet.Text), CurrName, PartCurr))
+                    FRMRE.GetValue(2, Clsmain.tafketArb(Clsmain.GetDis(TxtNet.Text), CurrName, PartCurr))
                 ElseIf currentLanguage = "en-Us" Then
-                    FRMRE.GetValue(2, tafketEng(GetDis(TxtNet.Text), CurrName, PartCurr))
+                    FRMRE.GetValue(2, Clsmain.tafketEng(Clsmain.GetDis(TxtNet.Text), CurrName, PartCurr))
                 End If
             Else
                 If currentLanguage = "ar-Sa" Then
-                    FRMRE.GetValue(14, tafketArb(GetDis(TxtNet.Text), CurrName, PartCurr))
+                    FRMRE.GetValue(14, Clsmain.tafketArb(Clsmain.GetDis(TxtNet.Text), CurrName, PartCurr))
                 ElseIf currentLanguage = "en-Us" Then
-                    FRMRE.GetValue(14, tafketEng(GetDis(TxtNet.Text), CurrName, PartCurr))
+                    FRMRE.GetValue(14, Clsmain.tafketEng(Clsmain.GetDis(TxtNet.Text), CurrName, PartCurr))
                 End If
             End If
         FRMRE.Show()
             ' Stores the copy count under invoice type "13", matching the return type used in
             ' CheckQty.
-            UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "13")
+            Clsmain.UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "13")
             BtnPrint.Enabled = True
-            If HasPermission(PermissionString, 786) = False Then
+            If ClsPer.HasPermission(PermissionString, 786) = False Then
 
                 If Val(LblCopyNo.Text) > 0 Then
                     BtnPrint.Enabled = False
@@ -198,12 +198,12 @@ Partial Public Class FrmReturnPurchasesInvoices
                     CmbItemName.Text = Dr.Item("ItemName").ToString
                     ' The unit and warehouse lists must be filled before their SelectedValue is
                     ' set further down, or the selection has nothing to match.
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 ElseIf currentLanguage = "en-Us" Then
                     CmbItemName.Text = Dr.Item("ItemNameEng").ToString
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 End If
 
                 ' Tax per item is the item's AmountVan times ProTax.
@@ -216,7 +216,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 End If
                 ' The batch list depends on the selected warehouse, so it is loaded after the
                 ' warehouse is set and before the batch is selected.
-                GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                 CmbBatchNo.SelectedValue = Dr.Item("BatchNo").ToString
                 GetBarcodeUnitItems = True
 
@@ -249,9 +249,9 @@ Partial Public Class FrmReturnPurchasesInvoices
             If CmbItemName.Text <> "" Then
                 Dim ID As String = ""
                 If currentLanguage = "ar-Sa" Then
-                    ID = GetEnter4("Items", "ItemID", "ItemName", CmbItemName.Text)
+                    ID = Clsmain.GetEnter4("Items", "ItemID", "ItemName", CmbItemName.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    ID = GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemName.Text)
+                    ID = Clsmain.GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemName.Text)
                 End If
                 ' No exact name match opens the search dialog. An empty choice there sends focus
                 ' back to the name box.
@@ -278,16 +278,16 @@ Partial Public Class FrmReturnPurchasesInvoices
                     CmbItemNo.Text = ID
                     If currentLanguage = "ar-Sa" Then
 
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                     ElseIf currentLanguage = "en-Us" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                     End If
 
-                    TxtTaxPerItem.Text = Val(GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
+                    TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
 
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
@@ -309,15 +309,15 @@ Partial Public Class FrmReturnPurchasesInvoices
             If CmbItemNo.Text.Trim <> "" Then
                 Dim Name As String = ""
                 If currentLanguage = "ar-Sa" Then
-                    Name = GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
+                    Name = Clsmain.GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    Name = GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
+                    Name = Clsmain.GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
                 End If
                 If Name = "" Then
                     ' Lookup order for an unknown item code: unit barcode first, then batch
                     ' number, then the search dialog. The result of the barcode call is not
                     ' checked.
-                    If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                    If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                         GetBarcodeUnitItems("0")
                         CmbUnitName_SelectionChangeCommitted(sender, e)
                     ElseIf GetBarcodeUnitItems("1") = True Then
@@ -343,14 +343,14 @@ Partial Public Class FrmReturnPurchasesInvoices
                 Else
 
                     CmbItemName.Text = Name
-                    TxtTaxPerItem.Text = Val(GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
+                    TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
                     If currentLanguage = "ar-Sa" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                     ElseIf currentLanguage = "en-Us" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                     End If
 

@@ -30,13 +30,13 @@ Partial Public Class FrmReturnPurchasesInvoices
                 If DR6.Item("PrCuID").ToString <> 0 Then
 
                     If currentLanguage = "ar-Sa" Then
-                        CmbNameProvider.Text = GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", DR6.Item("PrCuID").ToString)
+                        CmbNameProvider.Text = Clsmain.GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", DR6.Item("PrCuID").ToString)
                     ElseIf currentLanguage = "en-Us" Then
-                        CmbNameProvider.Text = GetEnter4("ProviderCustomers", "PCNameEng", "ProviderCustomerID", DR6.Item("PrCuID").ToString)
+                        CmbNameProvider.Text = Clsmain.GetEnter4("ProviderCustomers", "PCNameEng", "ProviderCustomerID", DR6.Item("PrCuID").ToString)
                     End If
                     ' ProTax later multiplies each item's tax rate, so this provider's Taxable
                     ' flag decides whether items carry tax.
-                    ProTax = Val(GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue))
+                    ProTax = Val(Clsmain.GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue))
                 Else
                     CmbNameProvider.SelectedValue = 0
                     CmbNameProvider.Text = DR6.Item("CustomerName").ToString
@@ -49,7 +49,7 @@ Partial Public Class FrmReturnPurchasesInvoices
 
 
             Else
-                MessageBox.Show(GetMsg("ReturnInveNotFN") & TxtInvoiceSalesNo.Text, GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ReturnInveNotFN") & TxtInvoiceSalesNo.Text, Clsmain.GetMsg("HeaderRepN"))
                 TxtInvoiceSalesNo.Text = ""
                 TxtInvoiceSalesNo.Focus()
                 TbD.Clear()
@@ -73,7 +73,7 @@ Partial Public Class FrmReturnPurchasesInvoices
         End If
         ' Yes loads the invoice's remaining lines. No loads an empty grid with the same columns so
         ' lines can be added by hand.
-        Dim TT As String = MessageBox.Show(GetMsg("ReturnAllItems"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim TT As String = MessageBox.Show(Clsmain.GetMsg("ReturnAllItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
         If TT = vbYes Then
 
             Dim Retunqty As String
@@ -135,7 +135,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             DGVINVOICE.DataSource = TbD
             ' Every line on the invoice has already been returned in full.
             If TbD.Rows.Count = 0 Then
-                MessageBox.Show(GetMsg("ReturnAllItemsDone"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ReturnAllItemsDone"), Clsmain.GetMsg("HeaderRepN"))
                 TxtInvoiceSalesNo.Text = ""
                 TxtInvoiceSalesNo.Focus()
                 TbD.Clear()
@@ -155,7 +155,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             ' matches none is cleared.
             If CmbTypeInvoice.SelectedIndex = 1 Then
                 If CmbNameProvider.SelectedValue Is Nothing Then
-                    MessageBox.Show(GetMsg("ProviderFoundN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("ProviderFoundN"), Clsmain.GetMsg("HeaderRepN"))
                     CmbNameProvider.Text = ""
                     CmbNameProvider.Focus()
                 End If
@@ -165,7 +165,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 LblProviderBalance.Text = 0
                 ProTax = "1"
             Else
-                ProTax = Val(GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue))
+                ProTax = Val(Clsmain.GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameProvider.SelectedValue))
             End If
         Else
             ProTax = "1"
@@ -270,7 +270,7 @@ Partial Public Class FrmReturnPurchasesInvoices
     Private Sub CmbWarehoseName_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbWarehoseName.SelectionChangeCommitted
         ' Reloads batches for this item and warehouse. The Enter handler depends on this list's
         ' count.
-        GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+        Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
     End Sub
     Private Sub BtnAddItem_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles BtnAddItem.KeyUp
         On Error Resume Next
@@ -308,9 +308,9 @@ Partial Public Class FrmReturnPurchasesInvoices
                 Dim _CurrencyNumID As Integer
                 _CurrencyNumID = CmbFund.SelectedValue
                 If currentLanguage = "ar-Sa" Then
-                    FILLCOMBOBOX8("MainData", "MName", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
+                    Clsmain.FILLCOMBOBOX8("MainData", "MName", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
                 ElseIf currentLanguage = "en-Us" Then
-                    FILLCOMBOBOX8("MainData", "MNameEng", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
+                    Clsmain.FILLCOMBOBOX8("MainData", "MNameEng", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
                 End If
                 CmbFund.SelectedValue = _CurrencyNumID
         End Select
@@ -473,7 +473,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             Case Keys.Enter
                 ' A recognised unit barcode moves on to the unit. Otherwise a blank code keeps the
                 ' focus.
-                If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                     CmbUnitName.Focus()
                 ElseIf CmbItemNo.Text.Trim = "" Then
                     CmbItemNo.Focus()

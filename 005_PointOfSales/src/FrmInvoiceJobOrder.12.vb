@@ -201,7 +201,7 @@ Partial Public Class FrmInvoiceJobOrder
     End Sub
 
 
-    Private Sub CmbWarehoseName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbWarehoseName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbWarehoseName.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter

@@ -60,7 +60,7 @@ Partial Public Class FrmInvoiceJobOrder
             con = LisNo.Items.Count
             ' Cont is one-based for display; the third of ten entries shows 3 and 10.
             Cont = LisNo.SelectedIndex + 1
-            RECORDSLABEL.Text = GetMsg("FromN") & Cont.ToString & GetMsg("ToN") & con.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") & Cont.ToString & Clsmain.GetMsg("ToN") & con.ToString
             ' The first/previous buttons work only past the first entry, and next/last only before
             ' the last one. With an empty list the index is -1, so all four are disabled and the
             ' fields are cleared.
@@ -123,14 +123,14 @@ Partial Public Class FrmInvoiceJobOrder
                     DeleteROW = ""
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = DGVINVOICE.Columns.Item("Delete").Index Then
-                        YesNo = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        YesNo = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                         If YesNo = vbYes Then
                             ' Item and batch are read before RemoveAt, because CurrentRow moves to
                             ' another line after the removal.
                             itempNoCehck = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                             batchnoCheck = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                             DGVINVOICE.Rows.RemoveAt(DeleteROW)
-                            DeleteMulteRows(itempNoCehck, batchnoCheck)
+                            DeleteMulteRows(DGVINVOICE, itempNoCehck, batchnoCheck)
                             ' Totals are recalculated from the remaining grid rows before FillData
                             ' and ClearText run.
                             SumTotal()
@@ -377,13 +377,13 @@ Partial Public Class FrmInvoiceJobOrder
             If TxtInvoiceNo.Text <> "" Then
                 Dim totGaid As String
                 ' 30 matches the FrmValue used for this screen's invoice numbers in NEWRECORD.
-                totGaid = DocmentPost(BranchID, FinancialID, TxtInvoiceNo.Text, 30)
+                totGaid = Clsmain.DocmentPost(BranchID, FinancialID, TxtInvoiceNo.Text, 30)
                 ' A result of 0 is shown as not posted and disables browsing the entry.
                 If totGaid <> 0 Then
-                    Me.Text = GetMsg("BookingInvoice") & " | " & GetMsg("PostInvoice") & " : " & totGaid & " | " & GetMsg("UserName") & " : " & Clsmain.GetEnter4("UsersData", "UserName", "UserID", UserIDR)
+                    Me.Text = Clsmain.GetMsg("BookingInvoice") & " | " & Clsmain.GetMsg("PostInvoice") & " : " & totGaid & " | " & Clsmain.GetMsg("UserName") & " : " & Clsmain.GetEnter4("UsersData", "UserName", "UserID", UserIDR)
                     BtnBrowseGaid.Enabled = True
                 Else
-                    Me.Text = GetMsg("BookingInvoice") & " | " & GetMsg("NotPostInvoice") & " | " & GetMsg("UserName") & " : " & Clsmain.GetEnter4("UsersData", "UserName", "UserID", UserIDR)
+                    Me.Text = Clsmain.GetMsg("BookingInvoice") & " | " & Clsmain.GetMsg("NotPostInvoice") & " | " & Clsmain.GetMsg("UserName") & " : " & Clsmain.GetEnter4("UsersData", "UserName", "UserID", UserIDR)
                     BtnBrowseGaid.Enabled = False
                 End If
                 LblGaidNo.Text = totGaid
@@ -466,11 +466,11 @@ Partial Public Class FrmInvoiceJobOrder
             LblProfit.Text = (Val(my.Cells("CostPrice").Value)) * (Val(my.Cells("Quantity").Value) + Val(my.Cells("QuantityBouns").Value)) + Val(LblProfit.Text)
             LbLItemQty.Text = (Val(my.Cells("Quantity").Value)) + Val(LbLItemQty.Text)
         Next
-        LbLItemQty.Text = GetDis(Math.Round(Val(LbLItemQty.Text), 2))
+        LbLItemQty.Text = Clsmain.GetDis(Math.Round(Val(LbLItemQty.Text), 2))
         ' Profit reads TxtTotals before it is passed through GetDis on the next line.
         LblProfit.Text = Math.Round(Val(TxtTotals.Text) - Val(LblProfit.Text), 2)
-        TxtTotals.Text = GetDis(Math.Round(Val(TxtTotals.Text), 2))
-        TxtTaxTotal.Text = GetDis(Math.Round(Val(TxtTaxTotal.Text), 2))
+        TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(TxtTotals.Text), 2))
+        TxtTaxTotal.Text = Clsmain.GetDis(Math.Round(Val(TxtTaxTotal.Text), 2))
 
         ' Without permission 337 the profit is masked.
         If ClsPer.HasPermission(PermissionString, 337) = False Then LblProfit.Text = "****"
@@ -485,7 +485,7 @@ Partial Public Class FrmInvoiceJobOrder
             If DGVINVOICE.Rows.Count > 0 Then
                 SaveRecord()
             Else
-                MessageBox.Show(GetMsg("ENTREITEMN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ENTREITEMN"), Clsmain.GetMsg("HeaderRepN"))
             End If
         End If
     End Sub
@@ -494,7 +494,7 @@ Partial Public Class FrmInvoiceJobOrder
         If BtnDelete.Enabled = True Then
             If TxtID.Text <> "" Then
                 Dim msgW As String
-                msgW = MessageBox.Show(GetMsg("DeleteDocN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                msgW = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                 If msgW = vbYes Then
                     ' Without permission 581, deleting requires the PIN confirmation. A result of
                     ' P = 0 cancels the delete.
@@ -512,7 +512,7 @@ Partial Public Class FrmInvoiceJobOrder
                     Exit Sub
                 End If
             Else
-                MessageBox.Show(GetMsg("SelectDeleteDocN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("SelectDeleteDocN"), Clsmain.GetMsg("HeaderRepN"))
             End If
         End If
     End Sub

@@ -13,7 +13,7 @@ Partial Public Class FrmInvoiceJobOrder
             Dim FrmPaymentInvoice = New FrmPaymentInvoiceBooking
             ' The amount due is the item total plus the tax plus the TxtLoan amount, rounded to
             ' two places. For example, 100 + 15 + 2.5 gives 117.50.
-            FrmPaymentInvoice.NetInvP = Math.Round(Val(GetDisNo(TxtTotals.Text)) + Val(GetDisNo(TxtTaxTotal.Text)) + Val(GetDisNo(TxtLoan.Text)), 2)
+            FrmPaymentInvoice.NetInvP = Math.Round(Val(Clsmain.GetDisNo(TxtTotals.Text)) + Val(Clsmain.GetDisNo(TxtTaxTotal.Text)) + Val(Clsmain.GetDisNo(TxtLoan.Text)), 2)
             FrmPaymentInvoice.AccFIDP = CmbFund.SelectedValue
             ' A new invoice has no code yet, so the dialog gets an empty invoice number.
             If X = False Then
@@ -60,9 +60,9 @@ Partial Public Class FrmInvoiceJobOrder
                 ' read-only, counted within FrmValue 30, the branch and the financial year. Both
                 ' are fetched again on every retry.
                 If X = False Then
-                    TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+                    TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                     If TxtInvoiceNo.ReadOnly = True Then
-                        TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 30, "BranchID", BranchID, "FinancialID", FinancialID)
+                        TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 30, "BranchID", BranchID, "FinancialID", FinancialID)
                     End If
                 End If
                 Cmd.Parameters.Clear()
@@ -111,18 +111,18 @@ Partial Public Class FrmInvoiceJobOrder
                 ' The second date holds DTInvoice converted by ConvertDateCalendarH when CalnderID
                 ' is 0, and by ConvertDateCalendarG otherwise.
                 If CalnderID = 0 Then
-                    Cmd.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                    Cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
                 Else
-                    Cmd.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                    Cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
                 End If
                 Cmd.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-                Cmd.Parameters(12).Value = GetDisNo(TxtTotals.Text)
+                Cmd.Parameters(12).Value = Clsmain.GetDisNo(TxtTotals.Text)
                 Cmd.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
                 ' @DiscountInv receives the paid amount and @NetInv the remaining balance.
                 ' @BonusPercent below receives TxtLoan.
-                Cmd.Parameters(13).Value = GetDisNo(TxtPayment.Text)
+                Cmd.Parameters(13).Value = Clsmain.GetDisNo(TxtPayment.Text)
                 Cmd.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
-                Cmd.Parameters(14).Value = GetDisNo(TxtRemain.Text)
+                Cmd.Parameters(14).Value = Clsmain.GetDisNo(TxtRemain.Text)
                 Cmd.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
                 Cmd.Parameters(15).Value = TxtNote.Text
                 Cmd.Parameters.Add("@Done", SqlDbType.Bit).Direction = ParameterDirection.Input
@@ -155,7 +155,7 @@ Partial Public Class FrmInvoiceJobOrder
                 Cmd.Parameters.Add("@PofitInvoice", SqlDbType.Money).Direction = ParameterDirection.Input
                 Cmd.Parameters(28).Value = 0
                 Cmd.Parameters.Add("@BonusPercent", SqlDbType.Money).Direction = ParameterDirection.Input
-                Cmd.Parameters(29).Value = GetDisNo(TxtLoan.Text)
+                Cmd.Parameters(29).Value = Clsmain.GetDisNo(TxtLoan.Text)
                 Cmd.Parameters.Add("@CopyNo", SqlDbType.Int).Direction = ParameterDirection.Input
                 Cmd.Parameters(30).Value = 0
                 Cmd.Parameters.Add("@TimeIN", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
@@ -189,7 +189,7 @@ Partial Public Class FrmInvoiceJobOrder
                 Cmd.Parameters.Add("@BookingID", SqlDbType.Int).Direction = ParameterDirection.Input
                 Cmd.Parameters(45).Value = 0
                 Cmd.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
-                Cmd.Parameters(46).Value = GetDisNo(TxtTaxTotal.Text)
+                Cmd.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
                 Cmd.Parameters.Add("@PerTaxAmount", SqlDbType.Float).Direction = ParameterDirection.Input
                 Cmd.Parameters(47).Value = 0
                 Cmd.Parameters.Add("@PCTaxNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
@@ -415,7 +415,7 @@ Partial Public Class FrmInvoiceJobOrder
             If CmbTypeInvoice.SelectedIndex = 0 Then
                 Cmd.Parameters(20).Value = Val(ObIn(9))
             Else
-                Cmd.Parameters(20).Value = GetDisNo(TxtPayment.Text)
+                Cmd.Parameters(20).Value = Clsmain.GetDisNo(TxtPayment.Text)
             End If
 
             Cmd.Parameters(21).Value = Val(ObIn(6))
@@ -446,11 +446,11 @@ Partial Public Class FrmInvoiceJobOrder
                 ' With automatic posting on for type 30, the entry is posted with the paid amount.
                 ' With it off, the entry is posted only when one already exists for this number,
                 ' branch and financial year.
-                If GetPostDoc("30") = True Then
-                    ValdationPostDoc(30, TxtID.Text, GetDisNo(TxtPayment.Text))
+                If Clsmain.GetPostDoc("30") = True Then
+                    Clsmain.ValdationPostDoc(30, TxtID.Text, Clsmain.GetDisNo(TxtPayment.Text))
                 Else
-                    If GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 30).ToString <> "" Then
-                        ValdationPostDoc(30, TxtID.Text, GetDisNo(TxtPayment.Text))
+                    If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 30).ToString <> "" Then
+                        Clsmain.ValdationPostDoc(30, TxtID.Text, Clsmain.GetDisNo(TxtPayment.Text))
                     End If
                 End If
                 TxtInvoiceNo.ReadOnly = True
@@ -458,15 +458,15 @@ Partial Public Class FrmInvoiceJobOrder
                 ' A new invoice logs an add with flag 0, refills the number list and moves to the
                 ' last record.
                 If X = False Then
-                    SaveAllTransfer("إضافة أمر عمل", 204, 0, TxtInvoiceNo.Text, BranchID)
-                    FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "30", LisNo, TxtInvoiceNo.Text, PermissionString)
+                    Clsmain.SaveAllTransfer("إضافة أمر عمل", 204, 0, TxtInvoiceNo.Text, BranchID)
+                    Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "30", LisNo, TxtInvoiceNo.Text, PermissionString)
                     BTNLASTRECORD()
                     Beep()
                 Else
                     ' An edit logs the values captured before it against the new total. That total
                     ' is the same sum used for the dialog but without rounding, for example 100 +
                     ' 15 + 2.5 = 117.5.
-                    SaveAllTransferDoc("تعديل أمر عمل", 204, 1, TxtInvoiceNo.Text, BranchID, GetDisNo(AmountBefer), Val(GetDisNo(TxtTotals.Text)) + Val(GetDisNo(TxtTaxTotal.Text)) + Val(GetDisNo(TxtLoan.Text)), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل أمر عمل", 204, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Val(Clsmain.GetDisNo(TxtTotals.Text)) + Val(Clsmain.GetDisNo(TxtTaxTotal.Text)) + Val(Clsmain.GetDisNo(TxtLoan.Text)), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
                     LisNo.Text = TxtInvoiceNo.Text
                     ListNoShow()
                 End If

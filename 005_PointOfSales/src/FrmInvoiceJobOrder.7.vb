@@ -13,12 +13,12 @@ Partial Public Class FrmInvoiceJobOrder
             ' BTNUNDORECORD sets it False. The per-form setting read here must not be "False" for
             ' a notice to be sent.
             If X = False Then
-                If GetEnter4("MainDataDefault", "AddEmailAuto", "MDDCode", Frm) = "False" Then Exit Sub
+                If Clsmain.GetEnter4("MainDataDefault", "AddEmailAuto", "MDDCode", Frm) = "False" Then Exit Sub
             ElseIf X = True Then
-                If GetEnter4("MainDataDefault", "UpdateEmailAuto", "MDDCode", Frm) = "False" Then Exit Sub
+                If Clsmain.GetEnter4("MainDataDefault", "UpdateEmailAuto", "MDDCode", Frm) = "False" Then Exit Sub
             End If
             Dim GETS(2)
-            GETS = GetEmailData()
+            GETS = Clsmain.GetEmailData()
             Dim UNM, PWD, msg, UID As String
             UNM = GETS(0) : UID = GETS(1) : PWD = GETS(2)
             ' Without a sender account no mail is built. The same account is both sender and
@@ -27,7 +27,7 @@ Partial Public Class FrmInvoiceJobOrder
             Dim MyMailMessage As New System.Net.Mail.MailMessage()
             SmtpServer.Credentials = New System.Net.NetworkCredential(UID, PWD)
             SmtpServer.Port = 587
-            SmtpServer.Host = GetSMDT(UID)
+            SmtpServer.Host = Clsmain.GetSMDT(UID)
             SmtpServer.EnableSsl = True
             MyMailMessage.From = New System.Net.Mail.MailAddress(UID, UNM, System.Text.Encoding.UTF8)
             MyMailMessage.To.Add(UID) ' Email address you want to send your mail to
@@ -37,7 +37,7 @@ Partial Public Class FrmInvoiceJobOrder
             Else
                 MyMailMessage.Subject = "تعديل فاتورة أمر عمل"
             End If
-            msg += "<table border=1 bgcolor=oldlace   ><tr> <th align=Center  > اسم الفرع </th><th align=Center > " & GetEnter4("BranchsAndWarehouse", "BWBrWaName", "BWCode", BranchID) & " </th></tr>"
+            msg += "<table border=1 bgcolor=oldlace   ><tr> <th align=Center  > اسم الفرع </th><th align=Center > " & Clsmain.GetEnter4("BranchsAndWarehouse", "BWBrWaName", "BWCode", BranchID) & " </th></tr>"
             msg += "<tr><td align=Center> رقم الفاتورة </td><td align=Center>" & TxtInvoiceNo.Text & "</td>"
             msg += "<tr><td align=Center> تاريخ الفاتورة </td><td align=Center>" & DTInvoice.Text & "  " & TxtTime.Text & "</td>"
             msg += "<tr><td align=Center> نوع الفاتورة </td><td align=Center>" & CmbTypeInvoice.Text & "</td>"
@@ -51,7 +51,7 @@ Partial Public Class FrmInvoiceJobOrder
             msg += "<tr><td align=Center> مبلغ التأمين </td><td align=Center>" & TxtLoan.Text & "</td>"
             ' The net amount is totals plus tax rounded to 2 places, with TxtLoan left out.
             ' Example: 1000 + 150 = 1150.
-            msg += "<tr><td align=Center> المبلغ الصافي </td><td align=Center>" & Round(Val(GetDisNo(TxtTotals.Text)) + Val(GetDisNo(TxtTaxTotal.Text)), 2) & "</td>"
+            msg += "<tr><td align=Center> المبلغ الصافي </td><td align=Center>" & Round(Val(Clsmain.GetDisNo(TxtTotals.Text)) + Val(Clsmain.GetDisNo(TxtTaxTotal.Text)), 2) & "</td>"
             msg += "<tr><td align=Center> صافي الربح </td><td align=Center>" & LblProfit.Text & "</td>"
             msg += "<tr><td align=Center> أسم المستخدم </td><td align=Center>" & UserNameEnter & "</td>"
             msg += "<tr><td align=Center> رقم القيد </td><td align=Center>" & LblGaidNo.Text & "</td>"
@@ -71,14 +71,14 @@ Partial Public Class FrmInvoiceJobOrder
     Public Function SendMobile(ByVal Frm As String)
         Try
             ' Same net figure as the e-mail body: totals plus tax, rounded to 2 places.
-            Dim ValueCode As String = Round(Val(GetDisNo(TxtTotals.Text)) + Val(GetDisNo(TxtTaxTotal.Text)), 2)
+            Dim ValueCode As String = Round(Val(Clsmain.GetDisNo(TxtTotals.Text)) + Val(Clsmain.GetDisNo(TxtTaxTotal.Text)), 2)
             Dim TypeSMS = ""
             Dim msg = ""
             Dim Mobile = ""
             If X = False Then
-                TypeSMS = GetEnter6("MainDataDefault", "TypeSMSAuto", "AddSMSAuto", "True", "MDDCode", Frm)
+                TypeSMS = Clsmain.GetEnter6("MainDataDefault", "TypeSMSAuto", "AddSMSAuto", "True", "MDDCode", Frm)
             ElseIf X = True Then
-                TypeSMS = GetEnter6("MainDataDefault", "TypeSMSAuto", "UpdateSMSAuto", "True", "MDDCode", Frm)
+                TypeSMS = Clsmain.GetEnter6("MainDataDefault", "TypeSMSAuto", "UpdateSMSAuto", "True", "MDDCode", Frm)
             End If
             ' TypeSMS 0 sends nothing, 1 uses the customer mobile in TxtMobile and 2 uses the
             ' branch mobile. Any other value leaves Mobile empty, so nothing is sent.
@@ -87,7 +87,7 @@ Partial Public Class FrmInvoiceJobOrder
             ElseIf Val(TypeSMS) = 1 Then
                 Mobile = TxtMobile.Text
             ElseIf Val(TypeSMS) = 2 Then
-                Mobile = GetEnter6("BranchsAndWarehouse", "BWMobile", "BWType", "0", "BWCode", BranchID)
+                Mobile = Clsmain.GetEnter6("BranchsAndWarehouse", "BWMobile", "BWType", "0", "BWCode", BranchID)
             End If
             If Mobile <> "" Then
                 ' Index 0 is a cash invoice and any other index is credit, the same split
@@ -105,7 +105,7 @@ Partial Public Class FrmInvoiceJobOrder
                         msg = "تعديل فاتورة أمر عمل آجل :" + vbNewLine + CmbNameCustomers.Text + vbNewLine + " مبلغ الفاتورة " + ValueCode + CurrCode + " " + vbNewLine + " مبلغ الضريبة " + TxtTaxTotal.Text + " " + CurrCode + ""
                     End If
                 End If
-                Clsmain.SendMobile(CheckMobileCustomer(Mobile), msg, "C")
+                Clsmain.SendMobile(Clsmain.CheckMobileCustomer(Mobile), msg, "C")
             End If
         Catch ex As Exception
         End Try
@@ -123,7 +123,7 @@ Partial Public Class FrmInvoiceJobOrder
     Private Sub BTNEDITRECORD()
         ' An invoice must be loaded before it can be edited.
         If TxtInvoiceNo.Text = "" Then
-            MessageBox.Show(GetMsg("SelectEditDocN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectEditDocN"), Clsmain.GetMsg("HeaderRepN"))
         Else
             'Define No Return 
             GetReturnNo()
@@ -151,7 +151,7 @@ Partial Public Class FrmInvoiceJobOrder
                 DateBefer = DTInvoice.Text
                 ' This amount includes TxtLoan, unlike the net amount sent in the e-mail and SMS.
                 ' Example: 1000 + 150 + 50 = 1200.
-                AmountBefer = Val(GetDisNo(TxtTotals.Text)) + Val(GetDisNo(TxtTaxTotal.Text)) + Val(GetDisNo(TxtLoan.Text))
+                AmountBefer = Val(Clsmain.GetDisNo(TxtTotals.Text)) + Val(Clsmain.GetDisNo(TxtTaxTotal.Text)) + Val(Clsmain.GetDisNo(TxtLoan.Text))
                 RecordBefer = DGVINVOICE.Rows.Count
             End If
         End If
@@ -162,38 +162,38 @@ Partial Public Class FrmInvoiceJobOrder
         Validations = True
         ' The invoice number must be numeric before any other check runs.
         If Not IsNumeric(TxtInvoiceNo.Text) Then
-            MessageBox.Show(GetMsg("SelectDocNoN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectDocNoN"), Clsmain.GetMsg("HeaderRepN"))
             TxtInvoiceNo.Focus()
             Return False
         ElseIf CmbNameCustomers.Text.Trim = "" And CmbTypeInvoice.SelectedIndex = 1 Then
-            MessageBox.Show(GetMsg("CmbCustomerN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbCustomerN"), Clsmain.GetMsg("HeaderRepN"))
             CmbNameCustomers.Focus()
             Return False
         ElseIf CmbTypeInvoice.SelectedIndex = 1 Then
             If CmbNameCustomers.SelectedValue Is Nothing Then
-                MessageBox.Show(GetMsg("CustomerNoFoundN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("CustomerNoFoundN"), Clsmain.GetMsg("HeaderRepN"))
                 CmbNameCustomers.Text = "" : CmbNameCustomers.Focus() : Return False : End If
         End If
         '----------------------------------------------------------------------------
         If CmbTypeInvoice.SelectedIndex = 0 Then
             ' A cash invoice needs an account posting for 8 and an account on the chosen fund in
             ' this branch. If either returns "0" the invoice cannot be saved.
-            If GetAccountPost(8) = "0" Or GetEnter8("MainData", "MAccID", "MDCode", CmbFund.SelectedValue, "MFrmValue", 0, "MBranchID", BranchID) = "0" Then
+            If Clsmain.GetAccountPost(8) = "0" Or Clsmain.GetEnter8("MainData", "MAccID", "MDCode", CmbFund.SelectedValue, "MFrmValue", 0, "MBranchID", BranchID) = "0" Then
                 Validations = False
-                MessageBox.Show(GetMsg("AccCashSalesN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("AccCashSalesN"), Clsmain.GetMsg("HeaderRepN"))
                 Exit Function
             End If
         Else
             ' A credit invoice needs the selected customer to carry an account in this branch.
-            If GetAccountPost(8) = "0" Or GetEnter8("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameCustomers.SelectedValue, "FrmValueCust", 0, "BranchID", BranchID) = "0" Then
+            If Clsmain.GetAccountPost(8) = "0" Or Clsmain.GetEnter8("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameCustomers.SelectedValue, "FrmValueCust", 0, "BranchID", BranchID) = "0" Then
                 Validations = False
-                MessageBox.Show(GetMsg("AccCreditSalesN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("AccCreditSalesN"), Clsmain.GetMsg("HeaderRepN"))
                 Exit Function
             End If
         End If
         '-----------------------------------------
         If CmbFund.Text.Trim = "" And CmbTypeInvoice.SelectedIndex = 0 Then
-            MessageBox.Show(GetMsg("CashFundN"), GetMsg("HeaderRepN")) : CmbFund.Focus() : Return False
+            MessageBox.Show(Clsmain.GetMsg("CashFundN"), Clsmain.GetMsg("HeaderRepN")) : CmbFund.Focus() : Return False
         ElseIf DTBook.Text < DTInvoice.Text Then
             DTBook.Focus() : Return False
         Else
@@ -201,21 +201,21 @@ Partial Public Class FrmInvoiceJobOrder
             Else : DTInvoice.Focus() : Return False
             End If
             ' The invoice date must lie within the current financial year's bounds.
-            If DTInvoice.Text > GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID) Then
-                MessageBox.Show(GetMsg("DateNotInYearN"), GetMsg("HeaderRepN")) : DTInvoice.Focus() : Return False
+            If DTInvoice.Text > Clsmain.GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID) Then
+                MessageBox.Show(Clsmain.GetMsg("DateNotInYearN"), Clsmain.GetMsg("HeaderRepN")) : DTInvoice.Focus() : Return False
             Else
                 ' Salesman 0 is accepted only with permission 499.
                 If CmbNameSalesman.SelectedValue = 0 Then
                     If (Not (ClsPer.HasPermission(PermissionString, 499))) Then
-                        MessageBox.Show(GetMsg("SelectSalesmanN"), GetMsg("HeaderRepN")) : CmbNameSalesman.Focus() : Return False
+                        MessageBox.Show(Clsmain.GetMsg("SelectSalesmanN"), Clsmain.GetMsg("HeaderRepN")) : CmbNameSalesman.Focus() : Return False
                     End If
                 End If
                 ' A number typed by the user must not already exist for form value 30 in this
                 ' branch and financial year. A count of "0" means it is free.
                 If TxtInvoiceNo.ReadOnly = False Then
-                    If GetCount9("AllInvoices", "FrmValue", 30, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
+                    If Clsmain.GetCount9("AllInvoices", "FrmValue", 30, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
                     Else
-                        MessageBox.Show(GetMsg("NoFoundDocN"), GetMsg("HeaderRepN"))
+                        MessageBox.Show(Clsmain.GetMsg("NoFoundDocN"), Clsmain.GetMsg("HeaderRepN"))
                         TxtInvoiceNo.Focus() : Return False
                     End If
                 Else
@@ -229,7 +229,7 @@ Partial Public Class FrmInvoiceJobOrder
     End Sub
     'BTNUNDORECORD
     Private Sub BTNUNDORECORD()
-        Dim Answer = MessageBox.Show(GetMsg("UndoDocNo"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim Answer = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
         If Answer = DialogResult.Yes Then
             ' Yes leaves edit mode, re-enables the buttons and reloads the last record, discarding
             ' unsaved changes shown on screen.

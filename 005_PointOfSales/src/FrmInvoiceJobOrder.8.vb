@@ -136,42 +136,42 @@ Partial Public Class FrmInvoiceJobOrder
     Function ValidationsData() As Boolean
         Dim PS As Classes.ClsPermissions
         ValidationsData = True
-        If GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then
-            MessageBox.Show(GetMsg("CmbItemNameNotN"), GetMsg("HeaderRepN"))
+        If Clsmain.GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then
+            MessageBox.Show(Clsmain.GetMsg("CmbItemNameNotN"), Clsmain.GetMsg("HeaderRepN"))
             ValidationsData = False
-        ElseIf GetEnter4("Items", "StatsItems", "ItemID", CmbItemNo.Text) = "1" Then
-            MessageBox.Show(GetMsg("NotActive"), GetMsg("HeaderRepN"))
+        ElseIf Clsmain.GetEnter4("Items", "StatsItems", "ItemID", CmbItemNo.Text) = "1" Then
+            MessageBox.Show(Clsmain.GetMsg("NotActive"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemNo.Focus()
             ValidationsData = False
 
         ElseIf Len(CmbItemName.Text) = 0 Then
-            MessageBox.Show(GetMsg("CmbItemNameN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbItemNameN"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemName.Focus()
 
             ValidationsData = False
 
         ElseIf Len(CmbUnitName.Text) = 0 Then
-            MessageBox.Show(GetMsg("CmbUnitN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbUnitN"), Clsmain.GetMsg("HeaderRepN"))
             CmbUnitName.Focus()
             ValidationsData = False
 
         ElseIf CmbWarehoseName.Text.Trim = "" Then
-            MessageBox.Show(GetMsg("CmbWareN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbWareN"), Clsmain.GetMsg("HeaderRepN"))
             CmbWarehoseName.Focus()
             ValidationsData = False
 
         ElseIf Val(TxtQty.Text) = 0 Then
-            MessageBox.Show(GetMsg("EnterQunatityN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
             CmbWarehoseName.Focus()
             ValidationsData = False
 
         ElseIf Val(TxtPrice.Text) < 0 Then
-            MessageBox.Show(GetMsg("EnterPriceItemN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
             TxtQty.Focus()
             ValidationsData = False
 
         ElseIf Val(TxtQtyFill.Text) = 0 Then
-            MessageBox.Show(GetMsg("NotAddQuelZeroN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN"))
             TxtQtyFill.Focus()
             ValidationsData = False
         Else
@@ -187,8 +187,8 @@ Partial Public Class FrmInvoiceJobOrder
                 ' Permission 287 lets the user confirm a sale below cost; without it the line is
                 ' rejected and the remaining checks are skipped.
                 If PS.HasPermission(PermissionString, 287) Then
-                    Answer = MessageBox.Show(GetMsg("EnterCostN") & vbNewLine & _
-                                GetMsg("ConN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                    Answer = MessageBox.Show(Clsmain.GetMsg("EnterCostN") & vbNewLine & _
+                                Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     If Answer = vbYes Then
                     Else
                         ValidationsData = False
@@ -196,7 +196,7 @@ Partial Public Class FrmInvoiceJobOrder
 
                     End If
                 Else
-                    MessageBox.Show(GetMsg("EnterCostN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("EnterCostN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtPrice.Focus()
                     ValidationsData = False
                     Exit Function
@@ -211,8 +211,8 @@ Partial Public Class FrmInvoiceJobOrder
                 ' resets TxtPrice to that minimum and still returns False, so the user must press
                 ' Add again with the new price.
                 If PS.HasPermission(PermissionString, 577) Then
-                    Answer1 = MessageBox.Show(GetMsg("MinPrice") & vbNewLine & _
-                                GetMsg("ConN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                    Answer1 = MessageBox.Show(Clsmain.GetMsg("MinPrice") & vbNewLine & _
+                                Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     If Answer1 = vbYes Then
                     Else
                         TxtPrice.Text = (Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 3)), 3))
@@ -220,7 +220,7 @@ Partial Public Class FrmInvoiceJobOrder
 
                     End If
                 Else
-                    MessageBox.Show(GetMsg("MinPrice"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("MinPrice"), Clsmain.GetMsg("HeaderRepN"))
                     TxtPrice.Focus()
                     ValidationsData = False
 
@@ -234,7 +234,7 @@ Partial Public Class FrmInvoiceJobOrder
     End Function
     Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
         Dim s As Integer = 0
-        Dim ItemJoin As String = GetItemJoin(CmbItemNo.Text)
+        Dim ItemJoin As String = Clsmain.GetItemJoin(CmbItemNo.Text)
         Dim Answer1 As String = ""
         If CmbItemNo.Text.Trim = "" Then
             CmbItemNo.Focus()
@@ -243,7 +243,7 @@ Partial Public Class FrmInvoiceJobOrder
         Try
             ' For serialised items, the quantity is taken from the serial dialog and converted
             ' back to the selected unit, e.g. 24 serials with a fill of 12 gives 2.
-            If GetEnter4("Items", "StatusSerialNo", "ItemID", CmbItemNo.Text) = "True" Then
+            If Clsmain.GetEnter4("Items", "StatusSerialNo", "ItemID", CmbItemNo.Text) = "True" Then
                 Dim sfrm As New FrmInvoiceSerialNo
                 sfrm.IID = CmbItemNo.Text
                 sfrm.ShowDialog()
@@ -310,7 +310,7 @@ Partial Public Class FrmInvoiceJobOrder
 
                         If Val(ItemJoin) > 0 Then
 
-                            Answer1 = MessageBox.Show(GetMsg("ItemJoinAdd"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                            Answer1 = MessageBox.Show(Clsmain.GetMsg("ItemJoinAdd"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
                             If Answer1 = vbYes Then
                                 ' Linked items receive the base quantity, quantity times fill, not
@@ -332,7 +332,7 @@ Partial Public Class FrmInvoiceJobOrder
                         ' separate line, No merges.
                         If IsValisJoinItem(CmbItemNo.Text) = True Then
 
-                            Answer1 = MessageBox.Show(GetMsg("ItemRepetN") & vbNewLine & GetMsg("AddItemsN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                            Answer1 = MessageBox.Show(Clsmain.GetMsg("ItemRepetN") & vbNewLine & Clsmain.GetMsg("AddItemsN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
                             If Answer1 = vbYes Then
 
@@ -374,7 +374,7 @@ Partial Public Class FrmInvoiceJobOrder
 
                                 If Val(ItemJoin) > 0 Then
 
-                                    Answer1 = MessageBox.Show(GetMsg("ItemJoinAdd"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                                    Answer1 = MessageBox.Show(Clsmain.GetMsg("ItemJoinAdd"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
                                     If Answer1 = vbYes Then
                                         loadDispalyItemJoin(CmbItemNo.Text, Val(TxtQty.Text) * Val(TxtQtyFill.Text), CmbWarehoseName.SelectedValue, "0", CmbBatchNo.SelectedValue)

@@ -39,7 +39,7 @@ Partial Public Class FrmInvoiceJobOrder
 
             End If
 
-            Dim Price As String = GetPrice(0)
+            Dim Price As String = Clsmain.GetPrice(0)
 
             Dim ItemName As String = ""
 
@@ -279,7 +279,7 @@ Partial Public Class FrmInvoiceJobOrder
             ' When component lines exist, the user chooses whether they print. "No" keeps only
             ' main lines. Offer rows never appear here, because the receipt report prints them.
             If IsValisProPrint() = "1" Then
-                PrintSelect = MessageBox.Show(GetMsg("ItemJoinPrint"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                PrintSelect = MessageBox.Show(Clsmain.GetMsg("ItemJoinPrint"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If PrintSelect = vbYes Then
                     PrintQu = "Select InvNo as InvoiceID ,* from ViewAllInvoice_InvoiceDetails where InvoiceCode=" & SqlTextLiteral(TxtID.Text) & " and OfferItem='0' Order By ID"
                 Else
@@ -306,12 +306,12 @@ Partial Public Class FrmInvoiceJobOrder
 
             Main.CopyNo = Val(LblCopyNo.Text)
             If currentLanguage = "ar-Sa" Then
-                Main.GetValue(2, tafketArb(GetDis(TxtRemain.Text), CurrName, PartCurr))
+                Main.GetValue(2, Clsmain.tafketArb(Clsmain.GetDis(TxtRemain.Text), CurrName, PartCurr))
             ElseIf currentLanguage = "en-Us" Then
-                Main.GetValue(2, tafketEng(GetDis(TxtRemain.Text), CurrName, PartCurr))
+                Main.GetValue(2, Clsmain.tafketEng(Clsmain.GetDis(TxtRemain.Text), CurrName, PartCurr))
             End If
             Main.Show()
-            UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "30")
+            Clsmain.UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "30")
 
             BtnPrint.Enabled = True
             ' The copy count is at least 1 here, so users without permission 787 cannot print
@@ -440,13 +440,13 @@ Partial Public Class FrmInvoiceJobOrder
                 If currentLanguage = "ar-Sa" Then
 
                     CmbItemName.Text = Reader("ItemName").ToString
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                 ElseIf currentLanguage = "en-Us" Then
                     CmbItemName.Text = Reader("ItemNameEng").ToString
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                 End If
 
@@ -459,14 +459,14 @@ Partial Public Class FrmInvoiceJobOrder
 
                 ' Without a salesman, or with one who holds no goods, the user picks a warehouse.
                 ' A configured POS warehouse fixes that choice.
-                If (CmbNameSalesman.SelectedValue = "0") Or (CmbNameSalesman.SelectedValue <> "0" And (GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0)) Then
+                If (CmbNameSalesman.SelectedValue = "0") Or (CmbNameSalesman.SelectedValue <> "0" And (Clsmain.GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0)) Then
 
                     If currentLanguage = "ar-Sa" Then
 
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                     ElseIf currentLanguage = "en-Us" Then
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                     End If
                     CmbWarehoseName.Enabled = True
@@ -487,13 +487,13 @@ Partial Public Class FrmInvoiceJobOrder
 
 
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.Simple
-                    CmbWarehoseName.Text = GetMsg("SalesmanWareN")
+                    CmbWarehoseName.Text = Clsmain.GetMsg("SalesmanWareN")
                     CmbWarehoseName.SelectedValue = 0
                 End If
 
                 ' The batch list depends on the warehouse chosen above, so it must be filled after
                 ' that choice.
-                GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                 CmbBatchNo.SelectedValue = Reader("BatchNo").ToString
 
                 result = True

@@ -246,8 +246,8 @@ Public Class FrmMovementsSalesInvoice
             If DUPeriod.SelectedIndex = 0 Then
 
                 ' Daily mode writes one row per calendar day from DtFrom to DTTo, both inclusive.
-                While DTTo.Text >= Format(DateAdd("D", D, DtFrom.Text), "yyyy/MM/dd")
-                    DL = Format(DateAdd("D", D, DtFrom.Text), "yyyy/MM/dd")
+                While DTTo.Text >= Format(DateAdd("D", Val(D), DtFrom.Text), "yyyy/MM/dd")
+                    DL = Format(DateAdd("D", Val(D), DtFrom.Text), "yyyy/MM/dd")
                     Dim dr As DataRow : dr = Tb.Tables("ViewMovementsItems").NewRow()
                     dr("FromDate") = DL : dr("ToDate") = DL : dr("CASIN") = 0 : dr("CRSIN") = 0 : dr("CSRSIN") = 0 : dr("CRRSIN") = 0 : dr("NCACIN") = 0 : dr("NCRCIN") = 0 : dr("NETTotal") = 0
                     Tb.Tables("ViewMovementsItems").Rows.Add(dr) : D = D + 1
@@ -280,7 +280,7 @@ Public Class FrmMovementsSalesInvoice
                 ' never from the end of the previous period. So month-end clamping does not build
                 ' up: a period starting on the 31st keeps coming back to the 31st wherever that
                 ' month has one.
-                DL = Format(DateAdd("" & Add & "", D, DtFrom.Text), "yyyy/MM/dd")
+                DL = Format(DateAdd("" & Add & "", Val(D), DtFrom.Text), "yyyy/MM/dd")
                 DE = Format(DateAdd("" & Add & "", D + day, DtFrom.Text), "yyyy/MM/dd")
                 ' Dates are compared as strings. This matches date order only while DTTo.Text uses
                 ' the same yyyy/MM/dd form as DL and DE. If DTTo is before DtFrom, no rows are
@@ -291,7 +291,7 @@ Public Class FrmMovementsSalesInvoice
                     ' is cut at DTTo and the loop ends. Example, weekly from day 1 to day 20: rows
                     ' 1–7, 8–14, 15–20.
                     If DTTo.Text > DE Then
-                        DL = Format(DateAdd("" & Add & "", D, DtFrom.Text), "yyyy/MM/dd")
+                        DL = Format(DateAdd("" & Add & "", Val(D), DtFrom.Text), "yyyy/MM/dd")
                         DE = Format(DateAdd("" & Add & "", D + day, DtFrom.Text), "yyyy/MM/dd")
                         DE = Format(DateAdd("D", -1, DE), "yyyy/MM/dd")
                         Dim dr As DataRow
@@ -305,7 +305,7 @@ Public Class FrmMovementsSalesInvoice
 
                     ElseIf DTTo.Text <= DE Then
                         Dim dr As DataRow = Tb.Tables("ViewMovementsItems").NewRow()
-                        dr("FromDate") = Format(DateAdd("" & Add & "", D, DtFrom.Text), "yyyy/MM/dd") : dr("ToDate") = DTTo.Text : dr("CASIN") = 0 : dr("CRSIN") = 0
+                        dr("FromDate") = Format(DateAdd("" & Add & "", Val(D), DtFrom.Text), "yyyy/MM/dd") : dr("ToDate") = DTTo.Text : dr("CASIN") = 0 : dr("CRSIN") = 0
                         dr("CSRSIN") = 0 : dr("CRRSIN") = 0 : dr("NCACIN") = 0 : dr("NCRCIN") = 0 : dr("NETTotal") = 0
                         Tb.Tables("ViewMovementsItems").Rows.Add(dr)
                         Exit Sub

@@ -300,9 +300,9 @@ Public Class FrmMovementsSalesInvoiceProfit
                 ' Dates are compared as strings, so the loop relies on DTTo.Text and the formatted
                 ' dates both being yyyy/MM/dd. D counts days from DtFrom, giving one row per day
                 ' whose from and to are the same date.
-                While DTTo.Text >= Format(DateAdd("D", D, DtFrom.Text), "yyyy/MM/dd")
+                While DTTo.Text >= Format(DateAdd("D", Val(D), DtFrom.Text), "yyyy/MM/dd")
                     '1- Day
-                    DL = Format(DateAdd("D", D, DtFrom.Text), "yyyy/MM/dd")
+                    DL = Format(DateAdd("D", Val(D), DtFrom.Text), "yyyy/MM/dd")
 
                     newRow = Tb.Tables("ViewMovementsItemsProfit").NewRow
                     newRow.Item("FromDate") = DL
@@ -330,13 +330,13 @@ Public Class FrmMovementsSalesInvoiceProfit
                 ' period is cut at DTTo. Starting on the 15th of month 1 and ending on the 10th of
                 ' month 3 gives 15th of month 1 to 14th of month 2, then 15th of month 2 to 10th
                 ' of month 3.
-                DL = Format(DateAdd("" & Add & "", D, DtFrom.Text), "yyyy/MM/dd")
+                DL = Format(DateAdd("" & Add & "", Val(D), DtFrom.Text), "yyyy/MM/dd")
                 DE = Format(DateAdd("" & Add & "", D + day, DtFrom.Text), "yyyy/MM/dd")
 
                 While DTTo.Text >= DL
 
                     If DTTo.Text > DE Then
-                        DL = Format(DateAdd("" & Add & "", D, DtFrom.Text), "yyyy/MM/dd")
+                        DL = Format(DateAdd("" & Add & "", Val(D), DtFrom.Text), "yyyy/MM/dd")
                         DE = Format(DateAdd("" & Add & "", D + day, DtFrom.Text), "yyyy/MM/dd")
 
                         ' One day back from the next period's start keeps adjacent periods from
@@ -357,7 +357,7 @@ Public Class FrmMovementsSalesInvoiceProfit
 
                     ElseIf DTTo.Text <= DE Then
                         newRow = Tb.Tables("ViewMovementsItemsProfit").NewRow
-                        newRow.Item("FromDate") = Format(DateAdd("" & Add & "", D, DtFrom.Text), "yyyy/MM/dd")
+                        newRow.Item("FromDate") = Format(DateAdd("" & Add & "", Val(D), DtFrom.Text), "yyyy/MM/dd")
                         newRow.Item("ToDate") = DTTo.Text
                         newRow.Item("CASIN") = 0
                         newRow.Item("CRSIN") = 0

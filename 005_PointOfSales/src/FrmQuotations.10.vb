@@ -7,7 +7,7 @@ Partial Public Class FrmQuotations
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
-                If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                     CmbUnitName.Focus()
                 Else
                     If CmbItemNo.Text.Trim = "" Then
@@ -98,19 +98,19 @@ Partial Public Class FrmQuotations
         Try
             ' Percent becomes an amount on the current totals, rounded to 3 places. E.g. 5% of 200
             ' = 10.
-            Me.TxtDiscountAmount.Text = Math.Round((Val(GetDisNo(Me.TxtTotals.Text)) * Val(TxtDiscountPer.Text)) * 0.01, 3)
+            Me.TxtDiscountAmount.Text = Math.Round((Val(Clsmain.GetDisNo(Me.TxtTotals.Text)) * Val(TxtDiscountPer.Text)) * 0.01, 3)
             If BtnSave.Enabled = True Then
                 ' The cap only applies while the quote is editable. On overflow both the amount
                 ' and the percent reset to 0, and lines are then spread with no discount.
-                If Val(TxtDiscountAmount.Text) > Val(GetDisNo(Me.TxtTotals.Text)) Then
-                    MessageBox.Show(GetMsg("MaxDiscN"), GetMsg("HeaderRepN"))
+                If Val(TxtDiscountAmount.Text) > Val(Clsmain.GetDisNo(Me.TxtTotals.Text)) Then
+                    MessageBox.Show(Clsmain.GetMsg("MaxDiscN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtDiscountAmount.Text = 0
                     TxtDiscountPer.Text = 0
                 End If
             End If
             For Each r As DataGridViewRow In DGVINVOICE.Rows
 
-                r.Cells("DiscountDetails").Value = Math.Round((Val(Me.TxtDiscountAmount.Text) / Val(GetDisNo(Me.TxtTotals.Text))) * Val(r.Cells("TotalDetails").Value), 3)
+                r.Cells("DiscountDetails").Value = Math.Round((Val(Me.TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(Me.TxtTotals.Text))) * Val(r.Cells("TotalDetails").Value), 3)
                 ' Tax is charged on the line after its share of the discount, so the discount must
                 ' be set first.
                 r.Cells("TaxDetails").Value = Math.Round((Val(r.Cells("TotalDetails").Value) - Val(r.Cells("DiscountDetails").Value)) * Val(r.Cells("TaxPerItem").Value) * 0.01, 3)
@@ -137,14 +137,14 @@ Partial Public Class FrmQuotations
             Dim damount As String = "0"
 
             If BtnSave.Enabled = True Then
-                If Val(TxtDiscountAmount.Text) > Val(GetDisNo(Me.TxtTotals.Text)) Then
-                    MessageBox.Show(GetMsg("MaxDiscN"), GetMsg("HeaderRepN"))
+                If Val(TxtDiscountAmount.Text) > Val(Clsmain.GetDisNo(Me.TxtTotals.Text)) Then
+                    MessageBox.Show(Clsmain.GetMsg("MaxDiscN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtDiscountAmount.Text = 0
                     TxtDiscountPer.Text = 0
                 End If
             End If
             For Each r As DataGridViewRow In DGVINVOICE.Rows
-                r.Cells("DiscountDetails").Value = Math.Round((Val(Me.TxtDiscountAmount.Text) / Val(GetDisNo(Me.TxtTotals.Text))) * Val(r.Cells("TotalDetails").Value), 3)
+                r.Cells("DiscountDetails").Value = Math.Round((Val(Me.TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(Me.TxtTotals.Text))) * Val(r.Cells("TotalDetails").Value), 3)
                 r.Cells("TaxDetails").Value = Math.Round((Val(r.Cells("TotalDetails").Value) - Val(r.Cells("DiscountDetails").Value)) * Val(r.Cells("TaxPerItem").Value) * 0.01, 3)
                 r.Cells("NetDetails").Value = Math.Round(Val(r.Cells("TotalDetails").Value) - Val(r.Cells("DiscountDetails").Value) + Val(r.Cells("TaxDetails").Value), 3)
             Next
@@ -171,10 +171,10 @@ Partial Public Class FrmQuotations
                 ' afterwards.
                 Dim CmbID As Integer = CmbFund.SelectedValue
                 If currentLanguage = "ar-Sa" Then
-                    FILLCOMBOBOX8("MainData", "MName", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
+                    Clsmain.FILLCOMBOBOX8("MainData", "MName", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
                 Else
                     If currentLanguage = "en-Us" Then
-                        FILLCOMBOBOX8("MainData", "MNameEng", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
+                        Clsmain.FILLCOMBOBOX8("MainData", "MNameEng", "MDCode", "MFrmValue", "0", "MBranchID", BranchID, CmbFund)
                     End If
                 End If
                 CmbFund.SelectedValue = CmbID
@@ -204,10 +204,10 @@ Partial Public Class FrmQuotations
         Else
             ' The balance is read for the account linked to the chosen fund, within this branch
             ' and financial year.
-            Dim AccID As String = GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
-            TxtCustomerBalance.Text = GetDis(Val(GetEnter8("ViewChartOfAccount", "Balance", "AccID", AccID, "BranchID", BranchID, "FinancialID", FinancialID)))
+            Dim AccID As String = Clsmain.GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
+            TxtCustomerBalance.Text = Clsmain.GetDis(Val(Clsmain.GetEnter8("ViewChartOfAccount", "Balance", "AccID", AccID, "BranchID", BranchID, "FinancialID", FinancialID)))
             ' When GetBalanceAcc returns True the balance is masked with '*'.
-            If GetBalanceAcc(AccID, PermissionStringAcc) = True Then
+            If Clsmain.GetBalanceAcc(AccID, PermissionStringAcc) = True Then
                 TxtCustomerBalance.PasswordChar = "*"
             Else
 
@@ -257,10 +257,10 @@ Partial Public Class FrmQuotations
 
             ' Only ar-Sa and en-Us are handled; any other language leaves the list as it was.
             If currentLanguage = "ar-Sa" Then
-                FILLCOMBOBOX8("ProviderCustomers", "PCName", "ProviderCustomerID", "BranchID", BranchID, "FrmValueCust", "0", CmbNameCustomers)
+                Clsmain.FILLCOMBOBOX8("ProviderCustomers", "PCName", "ProviderCustomerID", "BranchID", BranchID, "FrmValueCust", "0", CmbNameCustomers)
             Else
                 If currentLanguage = "en-Us" Then
-                    FILLCOMBOBOX8("ProviderCustomers", "PCNameEng", "ProviderCustomerID", "BranchID", BranchID, "FrmValueCust", "0", CmbNameCustomers)
+                    Clsmain.FILLCOMBOBOX8("ProviderCustomers", "PCNameEng", "ProviderCustomerID", "BranchID", BranchID, "FrmValueCust", "0", CmbNameCustomers)
                 End If
             End If
             CmbNameCustomers.Text = CmbCustomer
@@ -277,9 +277,9 @@ Partial Public Class FrmQuotations
 
                 ' Looks for a sales invoice (FrmValue 9) whose OrderPurchase is this quote number
                 ' in this branch and year. Val turns a missing result into "0".
-                Dim IDNol As String = Val(GetEnter10("AllInvoices", "InvoiceID", "BranchID", BranchID, "FinancialID", FinancialID, "FrmValue", "9", "OrderPurchase", Me.TxtInvoiceNo.Text))
+                Dim IDNol As String = Val(Clsmain.GetEnter10("AllInvoices", "InvoiceID", "BranchID", BranchID, "FinancialID", FinancialID, "FrmValue", "9", "OrderPurchase", Me.TxtInvoiceNo.Text))
                 If IDNol <> "0" Then
-                    Dim Answer As String = MessageBox.Show(GetMsg("QuTrnsfer") & IDNol & vbNewLine & GetMsg("ConN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+                    Dim Answer As String = MessageBox.Show(Clsmain.GetMsg("QuTrnsfer") & IDNol & vbNewLine & Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
                     ' Only an explicit Yes lets a quote that already has an invoice be transferred
                     ' again.
                     If Answer = vbYes Then
@@ -291,7 +291,7 @@ Partial Public Class FrmQuotations
                 End If
                 QuotNo = TxtID.Text
                 Dim FrmSalesInvoice As New FrmSalesInvoices
-                If GetSizeWForm("Sales") <> "0" Then FrmSalesInvoice.Width = GetSizeWForm("Sales")
+                If Clsmain.GetSizeWForm("Sales") <> "0" Then FrmSalesInvoice.Width = Clsmain.GetSizeWForm("Sales")
                 FrmSalesInvoice.MdiParent = MdiParent
                 FrmSalesInvoice.Show()
             End If
@@ -403,7 +403,7 @@ Partial Public Class FrmQuotations
 
     Private Sub CmbWarehoseName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles CmbWarehoseName.SelectionChangeCommitted
         ' Batches are reloaded whenever the warehouse changes.
-        GetBatchNo(Me.CmbItemNo.Text, BranchID, Me.CmbWarehoseName.SelectedValue, CmbBatchNo)
+        Clsmain.GetBatchNo(Me.CmbItemNo.Text, BranchID, Me.CmbWarehoseName.SelectedValue, CmbBatchNo)
     End Sub
 
     Private Sub CmbNameSalesman_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles CmbNameSalesman.GotFocus
@@ -424,7 +424,7 @@ Partial Public Class FrmQuotations
 
                     ' Otherwise the change is refused when the new salesman has a nonzero
                     ' HisWarhouse. In both cases the value saved on focus is restored.
-                    If MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & Val(CmbNameSalesman.SelectedValue) & "") = 0 Then
+                    If Clsmain.MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & Val(CmbNameSalesman.SelectedValue) & "") = 0 Then
 
                     Else
                         CmbNameSalesman.SelectedValue = SaID
@@ -463,19 +463,19 @@ Partial Public Class FrmQuotations
                 CmbItemName.Text = FrmSearchItemsAlternative.ItemSearchName
 
                 If currentLanguage = "ar-Sa" Then
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
 
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 Else
                     If currentLanguage = "en-Us" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                     End If
                 End If
                 CmbWarehoseName.SelectedValue = FrmSearchItemsAlternative.WareSearchNo
                 ' The batch list depends on the warehouse, so it is reloaded before the batch is
                 ' selected.
-                GetBatchNo(Me.CmbItemNo.Text, BranchID, Me.CmbWarehoseName.SelectedValue, CmbBatchNo)
+                Clsmain.GetBatchNo(Me.CmbItemNo.Text, BranchID, Me.CmbWarehoseName.SelectedValue, CmbBatchNo)
                 Me.CmbBatchNo.SelectedValue = FrmSearchItemsAlternative.BacthSearchNo
                 TxtTaxPerItem.Text = Val(FrmSearchItemsAlternative.ItemTax) * Val(ProTax)
                 TxtQty.Focus()

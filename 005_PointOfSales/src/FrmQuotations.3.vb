@@ -9,7 +9,7 @@ Partial Public Class FrmQuotations
         ' The close prompt appears only in edit mode, and answering No cancels the close.
         If BtnSave.Enabled = True Then
             Dim result As String
-            result = MessageBox.Show(GetMsg("CloseFormN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
             If result = Windows.Forms.DialogResult.Yes Then
                 Exit Sub
             Else
@@ -23,7 +23,7 @@ Partial Public Class FrmQuotations
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         ' An item card opens only outside edit mode.
         If BtnSave.Enabled = True Then Exit Sub
-        If (HasPermission(PermissionString, 22) = False) Then Exit Sub
+        If (ClsPer.HasPermission(PermissionString, 22) = False) Then Exit Sub
         Dim st As New BasicData.FrmItems
         st.MdiParent = Me.MdiParent
         st.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
@@ -60,7 +60,7 @@ Partial Public Class FrmQuotations
     Public Sub PriceType()
         '//////////////////////////////////////////////////////////
         If CmbPrice.SelectedIndex = 2 Or CmbPrice.SelectedIndex = 1 Then
-            If HasPermission(PermissionString, 344) = True Then Exit Sub
+            If ClsPer.HasPermission(PermissionString, 344) = True Then Exit Sub
             '//////////////////////////////////////////////////////////////////////////////////////
             TxtPrice.PasswordChar = "*"
             '//////////////////////////////////////////////////////////////////////////////////////
@@ -84,10 +84,10 @@ Partial Public Class FrmQuotations
     Private Sub FrmQuotations_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Permission strings must be loaded first, because FILLCOMBOBOXUSER8 receives
         ' PermissionString.
-        PermissionString = GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
-        PermissionStringAcc = GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", BranchID)
+        PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
+        PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", BranchID)
         BTNENABLEDTRUE()
-        FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "8", LisNo, DocNoR, PermissionString)
+        Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "8", LisNo, DocNoR, PermissionString)
         ' DocNoR comes from GetTypeAddj and opens one stored quotation. If it is not in the list,
         ' the last record is shown instead.
         If DocNoR.ToString <> "" Then
@@ -98,7 +98,7 @@ Partial Public Class FrmQuotations
             If LisNo.Text.ToString = DocNoR.ToString And TxtID.Text <> "" Then
                 GetInvoiceShow()
             Else
-                MessageBox.Show(GetMsg("NotShowInvoie"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("NotShowInvoie"), Clsmain.GetMsg("HeaderRepN"))
                 BTNLASTRECORD()
             End If
         Else
@@ -217,13 +217,13 @@ Partial Public Class FrmQuotations
     End Sub
 
     Private Sub SetThisFormPermissions()
-        BtnNew.Enabled = HasPermission(PermissionString, 167)
-        BtnEdit.Enabled = HasPermission(PermissionString, 168)
-        BtnDelete.Enabled = HasPermission(PermissionString, 169)
-        BtnPrint.Enabled = HasPermission(PermissionString, 170)
-        BtnTransfer.Enabled = HasPermission(PermissionString, 171)
-        BtnBrows.Enabled = HasPermission(PermissionString, 18)
-        BtnFind.Enabled = HasPermission(PermissionString, 65)
+        BtnNew.Enabled = ClsPer.HasPermission(PermissionString, 167)
+        BtnEdit.Enabled = ClsPer.HasPermission(PermissionString, 168)
+        BtnDelete.Enabled = ClsPer.HasPermission(PermissionString, 169)
+        BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 170)
+        BtnTransfer.Enabled = ClsPer.HasPermission(PermissionString, 171)
+        BtnBrows.Enabled = ClsPer.HasPermission(PermissionString, 18)
+        BtnFind.Enabled = ClsPer.HasPermission(PermissionString, 65)
     End Sub
 
     ''' <summary>
@@ -270,11 +270,11 @@ Partial Public Class FrmQuotations
                 ' ProviderCustomers. ProTax is then fixed at "1".
                 If Datareader("PrCuID").ToString <> 0 Then
                     If currentLanguage = "ar-Sa" Then
-                        CmbNameCustomers.Text = GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", Datareader("PrCuID").ToString)
+                        CmbNameCustomers.Text = Clsmain.GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", Datareader("PrCuID").ToString)
                     ElseIf currentLanguage = "en-Us" Then
-                        CmbNameCustomers.Text = GetEnter4("ProviderCustomers", "PCNameEng", "ProviderCustomerID", Datareader("PrCuID").ToString)
+                        CmbNameCustomers.Text = Clsmain.GetEnter4("ProviderCustomers", "PCNameEng", "ProviderCustomerID", Datareader("PrCuID").ToString)
                     End If
-                    ProTax = Val(GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameCustomers.SelectedValue))
+                    ProTax = Val(Clsmain.GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameCustomers.SelectedValue))
                 Else
                     ProTax = "1"
                     CmbNameCustomers.SelectedValue = 0
@@ -284,10 +284,10 @@ Partial Public Class FrmQuotations
                 CmbNameSalesman.SelectedValue = Datareader("SalesManCode").ToString
                 DTEndDate.Text = Datareader("DateEnd").ToString
                 ' Header amounts are rounded to 2 places, while line amounts use 3.
-                TxtTotals.Text = GetDis(Math.Round(Val(Datareader("TotalInv").ToString), 2))
+                TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(Datareader("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(Datareader("DiscountInv").ToString), 2)
                 TxtTaxTotal.Text = Math.Round(Val(Datareader("TaxAmount").ToString), 2)
-                TxtNet.Text = GetDis(Math.Round(Val(Datareader("NetInv").ToString), 2))
+                TxtNet.Text = Clsmain.GetDis(Math.Round(Val(Datareader("NetInv").ToString), 2))
                 UserOldNo = Datareader("UserID").ToString
                 PostGaid(Datareader("UserID").ToString)
             End If
@@ -365,7 +365,7 @@ Partial Public Class FrmQuotations
             CurrentPosition = LisNo.SelectedIndex + 1
 
             ' Position is 1-based, for example 2 of 5.
-            RECORDSLABEL.Text = GetMsg("FromN") + CurrentPosition.ToString + GetMsg("ToN") + AllPositin.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") + CurrentPosition.ToString + Clsmain.GetMsg("ToN") + AllPositin.ToString
             '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
             If (LisNo.SelectedIndex > 0) Then AllowMoveFirst = True
             '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -425,11 +425,11 @@ Partial Public Class FrmQuotations
     Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbUnitName.SelectionChangeCommitted
 
         ' Index 5 prices by the selected customer, and every other index by the price list.
-        TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
+        TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
         If CmbPrice.SelectedIndex = 5 Then
-            TxtPrice.Text = Math.Round(Val(PricsCustomerItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbNameCustomers.SelectedValue)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsCustomerItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbNameCustomers.SelectedValue)), 3)
         Else
-            TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbPrice.SelectedIndex)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbPrice.SelectedIndex)), 3)
         End If
     End Sub
 
@@ -442,7 +442,7 @@ Partial Public Class FrmQuotations
                 DeleteROW = e.RowIndex.ToString
 
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                    result = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                     If result = Windows.Forms.DialogResult.Yes Then
                         ' Item and batch are read before RemoveAt, because CurrentRow points at
                         ' another row once this one is gone.
@@ -451,7 +451,7 @@ Partial Public Class FrmQuotations
                         BatchNo = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                         ' DeleteROW holds text and is converted to an Integer index here.
                         DGVINVOICE.Rows.RemoveAt(DeleteROW)
-                        DeleteMulteRows(ItmID, BatchNo)
+                        DeleteMulteRows(DGVINVOICE, ItmID, BatchNo)
 
                         SUMTotal()
                         FillData()
@@ -473,7 +473,7 @@ Partial Public Class FrmQuotations
                     CmbUnitName_SelectionChangeCommitted(sender, e)
                     CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
 
-                    GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                    Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                     CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
 
                     TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString

@@ -34,9 +34,9 @@ Partial Public Class FrmQuotations
 ' Jumped back to from the zero-row check after the header insert, so a new quotation gets a fresh
 ' code and number and the insert is tried again.
 GoToNext:
-                TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+                TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                 If TxtInvoiceNo.ReadOnly = True Then
-                    TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", "8", "BranchID", BranchID, "FinancialID", FinancialID)
+                    TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", "8", "BranchID", BranchID, "FinancialID", FinancialID)
                 End If
 
             End If
@@ -100,17 +100,17 @@ GoToNext:
             ' The second date column is filled from the same DTInvoice text, using the converter
             ' chosen by CalnderID.
             If CalnderID = 0 Then
-                cmd.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                cmd.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
             cmd.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(12).Value = GetDisNo(TxtTotals.Text)
+            cmd.Parameters(12).Value = Clsmain.GetDisNo(TxtTotals.Text)
             cmd.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(13).Value = GetDisNo(TxtDiscountAmount.Text)
+            cmd.Parameters(13).Value = Clsmain.GetDisNo(TxtDiscountAmount.Text)
 
             cmd.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(14).Value = GetDisNo(TxtNet.Text)
+            cmd.Parameters(14).Value = Clsmain.GetDisNo(TxtNet.Text)
 
             cmd.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
             cmd.Parameters(15).Value = TxtNote.Text
@@ -208,7 +208,7 @@ GoToNext:
             cmd.Parameters(45).Value = 0
 
             cmd.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
-            cmd.Parameters(46).Value = GetDisNo(TxtTaxTotal.Text)
+            cmd.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
 
             cmd.Parameters.Add("@PerTaxAmount", SqlDbType.Float).Direction = ParameterDirection.Input
             cmd.Parameters(47).Value = 0
@@ -329,14 +329,14 @@ GoToNext:
 
                     ' A new quotation is logged, the number list is refilled, and the last record
                     ' is shown.
-                    SaveAllTransfer("إضافة عرض سعر", 40, 0, TxtInvoiceNo.Text, BranchID)
-                    FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "8", LisNo, TxtInvoiceNo.Text, PermissionString)
+                    Clsmain.SaveAllTransfer("إضافة عرض سعر", 40, 0, TxtInvoiceNo.Text, BranchID)
+                    Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "8", LisNo, TxtInvoiceNo.Text, PermissionString)
                     BTNLASTRECORD()   ' عرض اخر مستند
                     Beep()
                 Else
                     ' The edit log compares the total, line count and date captured in
                     ' BTNEDITRECORD with the values being saved now.
-                    SaveAllTransferDoc("تعديل عرض سعر", 40, 1, TxtInvoiceNo.Text, BranchID, GetDisNo(AmountBefer), GetDisNo(TxtNet.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل عرض سعر", 40, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtNet.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
                     LisNo.Text = TxtInvoiceNo.Text
                     ListNoShow()  'عرض مستند
                 End If
@@ -360,7 +360,7 @@ GoToNext:
     End Sub
     Private Sub BTNEDITRECORD()
         If TxtInvoiceNo.Text = "" Then
-            MessageBox.Show((GetMsg("SelectEditDocN")), (GetMsg("HeaderRepN")))
+            MessageBox.Show((Clsmain.GetMsg("SelectEditDocN")), (Clsmain.GetMsg("HeaderRepN")))
             Exit Sub
         End If
 
@@ -393,7 +393,7 @@ GoToNext:
     Public Function Validations() As Boolean
         Dim Valid As Boolean = True
         If IsNumeric(TxtInvoiceNo.Text) = False Then
-            MessageBox.Show((GetMsg("SelectDocNoN")), (GetMsg("HeaderRepN")))
+            MessageBox.Show((Clsmain.GetMsg("SelectDocNoN")), (Clsmain.GetMsg("HeaderRepN")))
             TxtInvoiceNo.Focus()
             Valid = False
             Exit Function
@@ -402,14 +402,14 @@ GoToNext:
         ' Pay type index 1 needs a customer chosen from the list. Typed text alone is rejected by
         ' the SelectedValue check below.
         If CmbNameCustomers.Text.Trim = "" And CmbTypeInvoice.SelectedIndex = 1 Then
-            MessageBox.Show((GetMsg("CmbCustomerN")), (GetMsg("HeaderRepN")))
+            MessageBox.Show((Clsmain.GetMsg("CmbCustomerN")), (Clsmain.GetMsg("HeaderRepN")))
             CmbNameCustomers.Focus()
             Valid = False
             Exit Function
         End If
         If CmbTypeInvoice.SelectedIndex = 1 Then
             If CmbNameCustomers.SelectedValue Is Nothing Then
-                MessageBox.Show((GetMsg("CustomerNoFoundN")), (GetMsg("HeaderRepN")))
+                MessageBox.Show((Clsmain.GetMsg("CustomerNoFoundN")), (Clsmain.GetMsg("HeaderRepN")))
                 CmbNameCustomers.Text = ""
                 CmbNameCustomers.Focus()
                 Valid = False
@@ -417,7 +417,7 @@ GoToNext:
             End If
         End If
         If CmbFund.Text.Trim = "" And CmbTypeInvoice.SelectedIndex = 0 Then
-            MessageBox.Show((GetMsg("CashFundN")), (GetMsg("HeaderRepN")))
+            MessageBox.Show((Clsmain.GetMsg("CashFundN")), (Clsmain.GetMsg("HeaderRepN")))
             CmbFund.Focus()
             Valid = False
             Exit Function
@@ -430,9 +430,9 @@ GoToNext:
         End If
         ' The date must fall inside the current financial year's start and end values read for
         ' FinancialID.
-        If (DTInvoice.Text > GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID)) Or DTInvoice.Text < GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID) Then
+        If (DTInvoice.Text > Clsmain.GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID)) Or DTInvoice.Text < Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID) Then
 
-            MessageBox.Show((GetMsg("DateNotInYearN")), (GetMsg("HeaderRepN")))
+            MessageBox.Show((Clsmain.GetMsg("DateNotInYearN")), (Clsmain.GetMsg("HeaderRepN")))
             DTInvoice.Focus()
             Valid = False
             Exit Function
@@ -441,7 +441,7 @@ GoToNext:
         ' A quotation without a salesman is allowed only for users with permission 499.
         If CmbNameSalesman.SelectedValue = 0 Then
             If Not ClsPer.HasPermission(PermissionString, 499) Then
-                MessageBox.Show((GetMsg("SelectSalesmanN")), (GetMsg("HeaderRepN")))
+                MessageBox.Show((Clsmain.GetMsg("SelectSalesmanN")), (Clsmain.GetMsg("HeaderRepN")))
                 CmbNameSalesman.Focus()
                 Valid = False
                 Exit Function
@@ -451,10 +451,10 @@ GoToNext:
         ' count other than "0" rejects it.
         If TxtInvoiceNo.ReadOnly = False Then
 
-            If GetCount9("AllInvoices", "FrmValue", "8", "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
+            If Clsmain.GetCount9("AllInvoices", "FrmValue", "8", "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
 
             Else
-                MessageBox.Show(GetMsg("NoFoundDocN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("NoFoundDocN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtInvoiceNo.Focus()
                 Valid = False
             End If
@@ -473,7 +473,7 @@ GoToNext:
     Private Sub BTNUNDORECORD()
 
         Dim a As String
-        a = MessageBox.Show((GetMsg("UndoDocNo")), (GetMsg("HeaderRepN")), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        a = MessageBox.Show((Clsmain.GetMsg("UndoDocNo")), (Clsmain.GetMsg("HeaderRepN")), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
         If a = vbYes Then
             X = False
             BTNENABLEDTRUE()

@@ -191,40 +191,40 @@ Partial Public Class FrmQuotations
     Function ValidationsData() As Boolean
         ValidationsData = True
         Dim Msg = ""
-        If GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then MessageBox.Show(GetMsg("CmbItemNameNotN"), GetMsg("HeaderRepN")) : ValidationsData = False : Exit Function
-        If GetEnter4("Items", "StatsItems", "ItemID", CmbItemNo.Text) = "1" Then MessageBox.Show(GetMsg("NotActive"), GetMsg("HeaderRepN")) : CmbItemNo.Focus() : ValidationsData = False : Exit Function
-        If Len(CmbItemName.Text) = 0 Then MessageBox.Show(GetMsg("CmbItemNameN"), GetMsg("HeaderRepN")) : CmbItemName.Focus() : ValidationsData = False : Exit Function
-        If Len(CmbUnitName.Text) = 0 Then MessageBox.Show(GetMsg("CmbUnitN"), GetMsg("HeaderRepN")) : CmbUnitName.Focus() : ValidationsData = False : Exit Function
-        If CmbWarehoseName.Text.Trim = "" Then MessageBox.Show(GetMsg("CmbWareN"), GetMsg("HeaderRepN")) : CmbWarehoseName.Focus() : ValidationsData = False : Exit Function
+        If Clsmain.GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then MessageBox.Show(Clsmain.GetMsg("CmbItemNameNotN"), Clsmain.GetMsg("HeaderRepN")) : ValidationsData = False : Exit Function
+        If Clsmain.GetEnter4("Items", "StatsItems", "ItemID", CmbItemNo.Text) = "1" Then MessageBox.Show(Clsmain.GetMsg("NotActive"), Clsmain.GetMsg("HeaderRepN")) : CmbItemNo.Focus() : ValidationsData = False : Exit Function
+        If Len(CmbItemName.Text) = 0 Then MessageBox.Show(Clsmain.GetMsg("CmbItemNameN"), Clsmain.GetMsg("HeaderRepN")) : CmbItemName.Focus() : ValidationsData = False : Exit Function
+        If Len(CmbUnitName.Text) = 0 Then MessageBox.Show(Clsmain.GetMsg("CmbUnitN"), Clsmain.GetMsg("HeaderRepN")) : CmbUnitName.Focus() : ValidationsData = False : Exit Function
+        If CmbWarehoseName.Text.Trim = "" Then MessageBox.Show(Clsmain.GetMsg("CmbWareN"), Clsmain.GetMsg("HeaderRepN")) : CmbWarehoseName.Focus() : ValidationsData = False : Exit Function
         ' A zero quantity must stop here, because the price checks below divide by TxtQty.
-        If Val(TxtQty.Text) = 0 Then MessageBox.Show(GetMsg("EnterQunatityN"), GetMsg("HeaderRepN")) : TxtQty.Focus() : ValidationsData = False : Exit Function
+        If Val(TxtQty.Text) = 0 Then MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN")) : TxtQty.Focus() : ValidationsData = False : Exit Function
         ' Zero price is allowed, and only a negative price is rejected.
-        If Val(TxtPrice.Text) < 0 Then MessageBox.Show(GetMsg("EnterPriceItemN"), GetMsg("HeaderRepN")) : TxtPrice.Focus() : ValidationsData = False : Exit Function
-        If Val(TxtQtyFill.Text) = 0 Then MessageBox.Show(GetMsg("NotAddQuelZeroN"), GetMsg("HeaderRepN")) : TxtQtyFill.Focus() : ValidationsData = False : Exit Function
+        If Val(TxtPrice.Text) < 0 Then MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN")) : TxtPrice.Focus() : ValidationsData = False : Exit Function
+        If Val(TxtQtyFill.Text) = 0 Then MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN")) : TxtQtyFill.Focus() : ValidationsData = False : Exit Function
 
         Dim PR As New ClsPermissions
         ' Unit price before tax is (net - tax) / qty, rounded to 2 places. Example: net 115, tax
         ' 15, qty 4 gives 25.00. This is compared against price type 2.
         If Math.Round(((Val(TxtNetItems.Text) - Val(TxtTaxItem.Text)) / Val(TxtQty.Text)), 2) < Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 2) Then
             If PR.HasPermission(PermissionString, 287) = True Then
-                Msg = MessageBox.Show(GetMsg("EnterCostN") & vbCrLf & GetMsg("ConN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                Msg = MessageBox.Show(Clsmain.GetMsg("EnterCostN") & vbCrLf & Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 ' Answering Yes does not end validation, because the minimum-price check still
                 ' runs.
                 If Msg = vbYes Then : ValidationsData = True : Else : ValidationsData = False : Exit Function : End If
             Else
-                MessageBox.Show(GetMsg("EnterCostN"), GetMsg("HeaderRepN")) : TxtPrice.Focus() : ValidationsData = False : Exit Function
+                MessageBox.Show(Clsmain.GetMsg("EnterCostN"), Clsmain.GetMsg("HeaderRepN")) : TxtPrice.Focus() : ValidationsData = False : Exit Function
             End If
         End If
         ' Same unit price, compared against price type 3. Permission 566 allows going below it
         ' after a Yes/No prompt.
         If Math.Round(((Val(TxtNetItems.Text) - Val(TxtTaxItem.Text)) / Val(TxtQty.Text)), 2) < Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 3)), 2) Then
             If PR.HasPermission(PermissionString, 566) = True Then
-                Msg = MessageBox.Show(GetMsg("MinPrice") & vbCrLf & GetMsg("ConN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                Msg = MessageBox.Show(Clsmain.GetMsg("MinPrice") & vbCrLf & Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 ' On No, TxtPrice is reset to the type-3 price and False is returned without
                 ' exiting early. The function ends after this block either way.
                 If Msg = vbYes Then : ValidationsData = True : Else : TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 3)), 3) : ValidationsData = False : End If
             Else
-                MessageBox.Show(GetMsg("MinPrice"), GetMsg("HeaderRepN")) : TxtPrice.Focus() : ValidationsData = False : Exit Function
+                MessageBox.Show(Clsmain.GetMsg("MinPrice"), Clsmain.GetMsg("HeaderRepN")) : TxtPrice.Focus() : ValidationsData = False : Exit Function
             End If
         Else
             ValidationsData = True

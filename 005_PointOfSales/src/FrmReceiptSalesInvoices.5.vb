@@ -16,7 +16,7 @@ Partial Public Class FrmReceiptSalesInvoices
         Dim Validat As Boolean = True
 
         If Not IsNumeric(TxtInvoiceNo.Text) Then
-            MessageBox.Show(GetMsg("SelectDocNoN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectDocNoN"), Clsmain.GetMsg("HeaderRepN"))
             TxtInvoiceNo.Focus()
             Validat = False
 
@@ -24,18 +24,18 @@ Partial Public Class FrmReceiptSalesInvoices
             DTInvoice.Focus()
             Validat = False
 
-        ElseIf DTInvoice.Text > GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or _
-            (DTInvoice.Text < GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID)) Then
-            MessageBox.Show(GetMsg("DateNotInYearN"), GetMsg("HeaderRepN"))
+        ElseIf DTInvoice.Text > Clsmain.GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or _
+            (DTInvoice.Text < Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID)) Then
+            MessageBox.Show(Clsmain.GetMsg("DateNotInYearN"), Clsmain.GetMsg("HeaderRepN"))
             DTInvoice.Focus()
             Validat = False
         ElseIf TxtInvoiceNo.ReadOnly = False Then
             ' A count of "0" means no document with this number exists yet for this branch,
             ' financial year and FrmValue 20. Only an editable number is checked, so an existing
             ' document can be reopened.
-            If GetCount9("AllInvoices", "FrmValue", 20, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
+            If Clsmain.GetCount9("AllInvoices", "FrmValue", 20, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
             Else
-                MessageBox.Show(GetMsg("NoFoundDocN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("NoFoundDocN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtInvoiceNo.Focus()
                 Validat = False
             End If
@@ -49,7 +49,7 @@ Partial Public Class FrmReceiptSalesInvoices
     End Sub
 
     Private Sub BTNUNDORECORD()
-        Dim undo As String = MessageBox.Show(GetMsg("UndoDocNo"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
+        Dim undo As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
         MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
         ' Yes discards the pending changes and reloads the last record. No leaves the form as it
         ' is.
@@ -165,19 +165,19 @@ Partial Public Class FrmReceiptSalesInvoices
                     ' Cost and salesman price come from the source sales invoice (FrmValue 9) per
                     ' base unit, times this unit's QuantityFull. Example: cost 24 for QuantityFull
                     ' 12 is 2 per piece, so a unit of 6 costs 12.
-                    DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(GetEnter10("ViewAllInvoice_InvoiceDetails", "CostPrice/QuantityFull", "ItemID", DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "InvoiceID", TxtInvoiceSalesNo.Text, "FrmValue", "9", "BranchID", ModPointOfSales.BranchID)) * Val(TxtQtyFill.Text), 3)
-                    DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(GetEnter10("ViewAllInvoice_InvoiceDetails", "OtherPrice/QuantityFull", "ItemID", DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "InvoiceID", TxtInvoiceSalesNo.Text, "FrmValue", "9", "BranchID", ModPointOfSales.BranchID)) * Val(TxtQtyFill.Text), 3)
+                    DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(Clsmain.GetEnter10("ViewAllInvoice_InvoiceDetails", "CostPrice/QuantityFull", "ItemID", DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "InvoiceID", TxtInvoiceSalesNo.Text, "FrmValue", "9", "BranchID", ModPointOfSales.BranchID)) * Val(TxtQtyFill.Text), 3)
+                    DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(Clsmain.GetEnter10("ViewAllInvoice_InvoiceDetails", "OtherPrice/QuantityFull", "ItemID", DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "InvoiceID", TxtInvoiceSalesNo.Text, "FrmValue", "9", "BranchID", ModPointOfSales.BranchID)) * Val(TxtQtyFill.Text), 3)
                 Else
 
                     ' With no source invoice, price type 2 gives the cost and
                     ' ModPointOfSales.PriceSalesman gives the other price.
-                    DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, 2)), 3)
+                    DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, 2)), 3)
 
-                    DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, ModPointOfSales.PriceSalesman)), 3)
+                    DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, ModPointOfSales.PriceSalesman)), 3)
                 End If
                 ' StatsTax is rounded to a whole number because the row numbering only checks
                 ' whether it is zero.
-                DGVINVOICE.Rows(ROW).Cells("StatsTax").Value = Math.Round(Val(PricsItems(DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "", "", 10)), 0)
+                DGVINVOICE.Rows(ROW).Cells("StatsTax").Value = Math.Round(Val(Clsmain.PricsItems(DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "", "", 10)), 0)
             Else
                 DGVINVOICE.Rows(ROW).Cells("ItemID").Value = CmbItemNo.Text
                 If CmbBatchNo.SelectedValue = "" Then
@@ -204,15 +204,15 @@ Partial Public Class FrmReceiptSalesInvoices
                 DGVINVOICE.Rows(ROW).Cells("NetDetails").Value = Math.Round(Val(DGVINVOICE.Rows(ROW).Cells("TotalDetails").Value) - Val(DGVINVOICE.Rows(ROW).Cells("DiscountDetails").Value) + Val(DGVINVOICE.Rows(ROW).Cells("TaxDetails").Value), 3)
                 DGVINVOICE.Rows(ROW).Cells("QuantityFull").Value = Val(TxtQtyFill.Text)
                 If Not TxtInvoiceSalesNo.Text.Trim = "" Then
-                    DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(GetEnter10("ViewAllInvoice_InvoiceDetails", "CostPrice/QuantityFull", "ItemID", DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "InvoiceID", TxtInvoiceSalesNo.Text, "FrmValue", "9", "BranchID", ModPointOfSales.BranchID)) * Val(TxtQtyFill.Text), 3)
-                    DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(GetEnter10("ViewAllInvoice_InvoiceDetails", "OtherPrice/QuantityFull", "ItemID", DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "InvoiceID", TxtInvoiceSalesNo.Text, "FrmValue", "9", "BranchID", ModPointOfSales.BranchID)) * Val(TxtQtyFill.Text), 3)
+                    DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(Clsmain.GetEnter10("ViewAllInvoice_InvoiceDetails", "CostPrice/QuantityFull", "ItemID", DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "InvoiceID", TxtInvoiceSalesNo.Text, "FrmValue", "9", "BranchID", ModPointOfSales.BranchID)) * Val(TxtQtyFill.Text), 3)
+                    DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(Clsmain.GetEnter10("ViewAllInvoice_InvoiceDetails", "OtherPrice/QuantityFull", "ItemID", DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "InvoiceID", TxtInvoiceSalesNo.Text, "FrmValue", "9", "BranchID", ModPointOfSales.BranchID)) * Val(TxtQtyFill.Text), 3)
                 Else
 
-                    DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, 2)), 3)
+                    DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, 2)), 3)
 
-                    DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, ModPointOfSales.PriceSalesman)), 3)
+                    DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, ModPointOfSales.PriceSalesman)), 3)
                 End If
-                DGVINVOICE.Rows(ROW).Cells("StatsTax").Value = Math.Round(Val(PricsItems(DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "", "", 10)), 0)
+                DGVINVOICE.Rows(ROW).Cells("StatsTax").Value = Math.Round(Val(Clsmain.PricsItems(DGVINVOICE.Rows(ROW).Cells("ItemID").Value, "", "", 10)), 0)
             End If
 
 
@@ -233,31 +233,31 @@ Partial Public Class FrmReceiptSalesInvoices
 
         Dim Validat As Boolean = True
         If TxtInvoiceSalesNo.Text.Trim = "" Then
-            MessageBox.Show(GetMsg("SelectSalesInvoicesNo"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectSalesInvoicesNo"), Clsmain.GetMsg("HeaderRepN"))
             TxtInvoiceSalesNo.Focus()
             Validat = False
-        ElseIf GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then
-            MessageBox.Show(GetMsg("CmbItemNameNotN"), GetMsg("HeaderRepN"))
+        ElseIf Clsmain.GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then
+            MessageBox.Show(Clsmain.GetMsg("CmbItemNameNotN"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemName.Focus()
             Validat = False
         ElseIf Len(CmbItemName.Text) = 0 Then
-            MessageBox.Show(GetMsg("CmbItemNameN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbItemNameN"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemName.Focus()
             Validat = False
         ElseIf Len(CmbUnitName.Text) = 0 Then
-            MessageBox.Show(GetMsg("CmbUnitN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbUnitN"), Clsmain.GetMsg("HeaderRepN"))
             CmbUnitName.Focus()
             Validat = False
         ElseIf CmbWarehoseName.Text = "" Then
-            MessageBox.Show(GetMsg("CmbWareN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbWareN"), Clsmain.GetMsg("HeaderRepN"))
             CmbWarehoseName.Focus()
             Validat = False
         ElseIf Val(TxtQty.Text) = 0 Then
-            MessageBox.Show(GetMsg("EnterQunatityN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
             CmbWarehoseName.Focus()
             Validat = False
         ElseIf Val(TxtQtyFill.Text) = 0 Then
-            MessageBox.Show(GetMsg("NotAddQuelZeroN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN"))
             TxtQtyFill.Focus()
             Validat = False
 
@@ -367,8 +367,8 @@ Partial Public Class FrmReceiptSalesInvoices
     ''' posted (non-zero).
     ''' </summary>
     Public Sub PostDone()
-        If Not HasPermission(PermissionString, 342) Then
-            If DocmentPost(BranchID, FinancialID, TxtInvoiceNo.Text, 10) <> 0 Then
+        If Not ClsPer.HasPermission(PermissionString, 342) Then
+            If Clsmain.DocmentPost(BranchID, FinancialID, TxtInvoiceNo.Text, 10) <> 0 Then
                 Me.BtnEdit.Enabled = False
                 Me.BtnDelete.Enabled = False
 

@@ -24,14 +24,14 @@ Partial Public Class FrmReceiptSalesInvoices
                 ' Only these two language values are handled. Any other leaves VS empty and falls
                 ' through to the barcode path.
                 If currentLanguage = "ar-Sa" Then
-                    VS = GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
+                    VS = Clsmain.GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    VS = GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
+                    VS = Clsmain.GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
                 End If
                 ' If the text is neither an item code nor a usable barcode, both item fields are
                 ' cleared and focus returns to the code.
                 If VS = "" Then
-                    If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                    If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                         GetBarcodeUnitItems("0")
 
                         CmbUnitName_SelectionChangeCommitted(sender, e)
@@ -48,21 +48,21 @@ Partial Public Class FrmReceiptSalesInvoices
                     CmbItemName.Text = VS
                     ' TaxPerItem is AmountVan times ProTax, so a non-taxable customer (ProTax 0)
                     ' gets 0. AmountVan 15 with ProTax 1 gives 15.
-                    TxtTaxPerItem.Text = Val(GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
+                    TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
 
                     If currentLanguage = "ar-Sa" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName) ' Unit
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName) ' Unit
                     ElseIf currentLanguage = "en-Us" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName) ' Unit
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName) ' Unit
                     End If
                     ' The warehouse list is filled only when there is no salesman or the
                     ' salesman's GetSalesmanHisGoods result is 0. Otherwise the warehouse shows a
                     ' fixed message with value 0.
-                    If CmbNameSalesman.SelectedValue = "0" Or (CmbNameSalesman.SelectedValue <> "0" And GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0) Then
+                    If CmbNameSalesman.SelectedValue = "0" Or (CmbNameSalesman.SelectedValue <> "0" And Clsmain.GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0) Then
                         If currentLanguage = "ar-Sa" Then
-                            FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
+                            Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
                         ElseIf currentLanguage = "en-Us" Then
-                            FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
+                            Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
                         End If
                         ' WareID preselects a warehouse for one fill only and is then cleared.
                         If WareID <> "" Then
@@ -72,7 +72,7 @@ Partial Public Class FrmReceiptSalesInvoices
                         CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     Else
                         CmbWarehoseName.DropDownStyle = ComboBoxStyle.Simple
-                        CmbWarehoseName.Text = GetMsg("SalesmanWareN")
+                        CmbWarehoseName.Text = Clsmain.GetMsg("SalesmanWareN")
                         CmbWarehoseName.SelectedValue = 0
                     End If
                     ' These handlers run here so that price and stock fields follow the new item
@@ -104,32 +104,32 @@ Partial Public Class FrmReceiptSalesInvoices
             Else
                 Dim VS As String = ""
                 If currentLanguage = "ar-Sa" Then
-                    VS = GetEnter4("Items", "ItemID", "ItemName", CmbItemName.Text)
+                    VS = Clsmain.GetEnter4("Items", "ItemID", "ItemName", CmbItemName.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    VS = GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemName.Text)
+                    VS = Clsmain.GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemName.Text)
                 End If
                 If VS = "" Then
-                    MessageBox.Show(GetMsg("CmbItemNameNotN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("CmbItemNameNotN"), Clsmain.GetMsg("HeaderRepN"))
                     CmbItemNo.Text = ""
                     CmbItemName.Text = ""
                     CmbItemName.Focus()
                 Else
                     CmbItemNo.Text = VS
-                    TxtTaxPerItem.Text = Val(GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
+                    TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
 
 
                     If currentLanguage = "ar-Sa" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName) ' Unit
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName) ' Unit
                     ElseIf currentLanguage = "en-Us" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName) ' Unit
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName) ' Unit
                     End If
-                    If CmbNameSalesman.SelectedValue = "0" Or (CmbNameSalesman.SelectedValue <> "0" And GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0) Then
+                    If CmbNameSalesman.SelectedValue = "0" Or (CmbNameSalesman.SelectedValue <> "0" And Clsmain.GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0) Then
 
 
                         If currentLanguage = "ar-Sa" Then
-                            FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
+                            Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
                         ElseIf currentLanguage = "en-Us" Then
-                            FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
+                            Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
                         End If
                         If WareID <> "" Then
                             CmbWarehoseName.SelectedValue = WareID
@@ -138,7 +138,7 @@ Partial Public Class FrmReceiptSalesInvoices
                         CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     Else
                         CmbWarehoseName.DropDownStyle = ComboBoxStyle.Simple
-                        CmbWarehoseName.Text = GetMsg("SalesmanWareN")
+                        CmbWarehoseName.Text = Clsmain.GetMsg("SalesmanWareN")
                         CmbWarehoseName.SelectedValue = 0
                     End If
                     CmbUnitName_SelectionChangeCommitted(sender, e)
@@ -165,13 +165,13 @@ Partial Public Class FrmReceiptSalesInvoices
             If CmbNameSalesman.SelectedValue <> "0" Then
                 ' A salesman whose GetSalesmanHisGoods result is not 0 locks the warehouse. The
                 ' combo shows a message and carries value 0.
-                If GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0 Then
+                If Clsmain.GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0 Then
                     CmbWarehoseName.Enabled = True
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                 Else
                     CmbWarehoseName.Enabled = False
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.Simple
-                    CmbWarehoseName.Text = GetMsg("SalesmanWareN")
+                    CmbWarehoseName.Text = Clsmain.GetMsg("SalesmanWareN")
                     CmbWarehoseName.SelectedValue = 0
                 End If
             End If
@@ -194,7 +194,7 @@ Partial Public Class FrmReceiptSalesInvoices
             ' name.
             If CmbTypeInvoice.SelectedIndex = 1 Then
                 If CmbNameCustomers.SelectedValue Is Nothing Then
-                    MessageBox.Show(GetMsg("CustomerNoFoundN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("CustomerNoFoundN"), Clsmain.GetMsg("HeaderRepN"))
                     CmbNameCustomers.Text = ""
                     CmbNameCustomers.Focus()
                 End If
@@ -315,11 +315,11 @@ Partial Public Class FrmReceiptSalesInvoices
                 ' CustomerName, and tax applies with ProTax 1.
                 If dr("PrCuID").ToString <> 0 Then
                     If currentLanguage = "ar-Sa" Then
-                        CmbNameCustomers.Text = GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", dr("PrCuID").ToString)
+                        CmbNameCustomers.Text = Clsmain.GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", dr("PrCuID").ToString)
                     ElseIf currentLanguage = "en-Us" Then
-                        CmbNameCustomers.Text = GetEnter4("ProviderCustomers", "PCNameEng", "ProviderCustomerID", dr("PrCuID").ToString)
+                        CmbNameCustomers.Text = Clsmain.GetEnter4("ProviderCustomers", "PCNameEng", "ProviderCustomerID", dr("PrCuID").ToString)
                     End If
-                    ProTax = Val(GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameCustomers.SelectedValue))
+                    ProTax = Val(Clsmain.GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameCustomers.SelectedValue))
                 Else
                     ProTax = "1"
                     CmbNameCustomers.SelectedValue = 0
@@ -330,7 +330,7 @@ Partial Public Class FrmReceiptSalesInvoices
 
                 FillGridAdjuReturn(dr("InvoiceCode").ToString)
             Else
-                MessageBox.Show(GetMsg("ReturnInveNotFN") & TxtInvoiceSalesNo.Text, GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ReturnInveNotFN") & TxtInvoiceSalesNo.Text, Clsmain.GetMsg("HeaderRepN"))
 
                 TbD.Clear()
 
@@ -414,7 +414,7 @@ Partial Public Class FrmReceiptSalesInvoices
         ' An empty table after AcceptChanges means every line of the sales invoice is already
         ' returned.
         If TbD.Rows.Count = 0 Then
-            MessageBox.Show(GetMsg("ReturnAllItemsRec"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("ReturnAllItemsRec"), Clsmain.GetMsg("HeaderRepN"))
             TxtInvoiceSalesNo.Text = ""
             TxtInvoiceSalesNo.Focus()
             TbD.Clear()

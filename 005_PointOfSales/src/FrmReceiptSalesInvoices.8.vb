@@ -172,7 +172,7 @@ Partial Public Class FrmReceiptSalesInvoices
             Case Keys.F4
                 If CmbItemName.Text.Trim <> "" Then
                     Dim ItemSearch As New FrmSearchItemsAll
-                    ItemSearch.GETITEMSNO(CmbItemName.Text)
+                    ItemSearch.GETITEMSNO(CmbItemName.Text, "")
                     ItemSearch.ShowDialog()
                     ' An empty item number back from the search means nothing was picked, so the
                     ' item name field stays focused.

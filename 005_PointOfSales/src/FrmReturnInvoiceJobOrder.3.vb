@@ -69,14 +69,14 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     DeleteROW = ""
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                        Dim MSG As String = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        Dim MSG As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                         If MSG = vbYes Then
                             ' Item and batch are read before RemoveAt, because CurrentRow moves
                             ' once the row is gone.
                             Dim ItemCode As String = DGVINVOICE.CurrentRow.Cells.Item("ItemID").Value.ToString
                             Dim BatchNo As String = DGVINVOICE.CurrentRow.Cells.Item("BatchNo").Value.ToString
                             DGVINVOICE.Rows.RemoveAt(DeleteROW)
-                            DeleteMulteRows(ItemCode, BatchNo)
+                            DeleteMulteRows(DGVINVOICE, ItemCode, BatchNo)
                             ' Totals are recomputed only after the grid and the related rows are
                             ' removed.
                             SUMTotal()
@@ -96,7 +96,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                         CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells.Item("WarehouseID").Value.ToString
                         ' The batch list for the chosen warehouse must be loaded before the batch
                         ' value can be selected.
-                        GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                        Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                         CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells.Item("BatchNo").Value.ToString
                         TxtQty.Text = DGVINVOICE.CurrentRow.Cells.Item("Quantity").Value.ToString
                         ' Rounded to 3 places, so 12.34567 shows as 12.346.
@@ -147,9 +147,9 @@ Partial Public Class FrmReturnInvoiceJobOrder
     End Sub
 
     Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbUnitName.SelectionChangeCommitted
-        TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
+        TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
         ' The unit price is rounded to 3 places, as when a row is loaded.
-        TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 0)), 3)
+        TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 0)), 3)
     End Sub
 
     ''' <summary>
@@ -344,10 +344,10 @@ Partial Public Class FrmReturnInvoiceJobOrder
             X = False
             CLEARDATA()
             TbD.Clear()
-            TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+            TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
             ' Invoice numbers run per FrmValue 31, branch and financial year, while TxtID is a
             ' single sequence over all invoices.
-            TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", CStr(31), "BranchID", BranchID, "FinancialID", FinancialID)
+            TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", CStr(31), "BranchID", BranchID, "FinancialID", FinancialID)
             TxtTime.Text = Format(Now, "HH:mm")
             DTInvoice.Text = Format(Now, "yyyy/MM/dd")
             TxtInvoiceNo.ReadOnly = False
@@ -398,14 +398,14 @@ Partial Public Class FrmReturnInvoiceJobOrder
             LblProfit.Text = (Val(Rows.Cells("CostPrice").Value) * (Val(Rows.Cells("Quantity").Value) + Val(Rows.Cells("QuantityBouns").Value))) + Val(LblProfit.Text)
             LbLItemQty.Text = Val(Rows.Cells("Quantity").Value) + Val(LbLItemQty.Text)
         Next
-        LbLItemQty.Text = GetDis(Math.Round(Val(LbLItemQty.Text), 2))
+        LbLItemQty.Text = Clsmain.GetDis(Math.Round(Val(LbLItemQty.Text), 2))
         ' Profit must be worked out here, while TxtNet and TxtTaxTotal still hold raw sums, before
         ' GetDis reformats them below. Example: net 115, tax 15, cost 8, quantity 10, bonus 2
         ' gives 100 - 8 * 12 = 4.
         LblProfit.Text = Math.Round((Val(TxtNet.Text) - Val(TxtTaxTotal.Text)) - Val(LblProfit.Text), 2)
-        TxtTotals.Text = GetDis(Math.Round(Val(TxtTotals.Text), 2))
-        TxtTaxTotal.Text = GetDis(Math.Round(Val(TxtTaxTotal.Text), 2))
-        TxtNet.Text = GetDis(Math.Round(Val(TxtNet.Text), 2))
+        TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(TxtTotals.Text), 2))
+        TxtTaxTotal.Text = Clsmain.GetDis(Math.Round(Val(TxtTaxTotal.Text), 2))
+        TxtNet.Text = Clsmain.GetDis(Math.Round(Val(TxtNet.Text), 2))
         ' The profit mask is applied again after every recalculation; without it the figure would
         ' show to users lacking permission 337.
         If ClsPer.HasPermission(PermissionString, 337) = False Then LblProfit.Text = "****"
@@ -422,7 +422,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
             If DGVINVOICE.Rows.Count > 0 Then
                 SaveRecord()
             Else
-                MessageBox.Show(GetMsg("ENTREITEMN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ENTREITEMN"), Clsmain.GetMsg("HeaderRepN"))
                 Exit Sub
             End If
         End If
@@ -430,7 +430,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
     Private Sub DELETERECORDmESSGE()
         If TxtID.Text <> "" Then
-            Dim MSG As String = MessageBox.Show(GetMsg("DeleteDocN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Dim MSG As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
             If MSG = vbYes Then
                 ' Users without permission 581 must confirm with a PIN; a failed or cancelled
                 ' check stops the delete.
@@ -446,7 +446,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 Exit Sub
             End If
         Else
-            MessageBox.Show(GetMsg("SelectDeleteDocN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectDeleteDocN"), Clsmain.GetMsg("HeaderRepN"))
         End If
     End Sub
 

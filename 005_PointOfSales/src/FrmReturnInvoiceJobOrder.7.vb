@@ -38,7 +38,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                             DRow("DiscountDetails") = 0
                             DRow("NetDetails") = Math.Round(Val(TxtNetItems.Text), 3)
                             DRow("QuantityFull") = Val(TxtQtyFill.Text)
-                            DRow("CostPrice") = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
+                            DRow("CostPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
                             DRow("OtherPrice") = 0
                             DRow("OfferItem") = Val(TxtOfferNo.Text)
                             DRow("ProductItem") = 0
@@ -58,7 +58,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                             ' For items that allow repeats, the user chooses between a separate
                             ' line (Yes) and adding into the matching line (No).
                             If IsValisJoinItem(CmbItemNo.Text) = True Then
-                                Dim s As String = MessageBox.Show(GetMsg("ItemRepetN") & vbNewLine & GetMsg("AddItemsN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                                Dim s As String = MessageBox.Show(Clsmain.GetMsg("ItemRepetN") & vbNewLine & Clsmain.GetMsg("AddItemsN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                                 If s = vbYes Then
                                     Dim DRow As DataRow
                                     DRow = TbD.NewRow
@@ -76,7 +76,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                                     DRow("TotalDetails") = Math.Round(Val(TxtQty.Text) * Val(TxtPrice.Text), 3)
                                     DRow("DiscountDetails") = 0
                                     DRow("NetDetails") = Math.Round(Val(TxtNetItems.Text), 3)
-                                    DRow("CostPrice") = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
+                                    DRow("CostPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
                                     DRow("OtherPrice") = 0
                                     DRow("OfferItem") = Val(TxtOfferNo.Text)
                                     DRow("ProductItem") = 0
@@ -136,7 +136,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
     End Sub
     Sub PostDone()
         Dim DateNow As String = Format(Now(), "yyyy/MM/dd")
-        Dim PostDate As String = Format(DateAdd(DateInterval.Day, CInt(PostDayNo), DTInvoice.Text), "yyy/MM/dd")
+        Dim PostDate As String = Format(DateAdd(DateInterval.Day, CInt(PostDayNo), CDate(DTInvoice.Text)), "yyy/MM/dd")
         ' Both dates are compared as text, which only orders correctly because each is zero-padded
         ' and year-first. With PostDayNo = 3, edit and delete stay open through the third day
         ' after the invoice date and lock from the fourth.
@@ -146,8 +146,8 @@ Partial Public Class FrmReturnInvoiceJobOrder
         End If
         ' Users with permission 342 may still change a posted document. The day limit above
         ' applies to everyone.
-        If HasPermission(PermissionString, 342) = False Then
-            If DocmentPost(BranchID, FinancialID, TxtInvoiceNo.Text, 31) <> 0 Then
+        If ClsPer.HasPermission(PermissionString, 342) = False Then
+            If Clsmain.DocmentPost(BranchID, FinancialID, TxtInvoiceNo.Text, 31) <> 0 Then
                 BtnEdit.Enabled = False
                 BtnDelete.Enabled = False
             End If
@@ -156,15 +156,15 @@ Partial Public Class FrmReturnInvoiceJobOrder
         ' The label shows the resulting lock level: delete allowed is low, only edit allowed is
         ' medium, and neither allowed is high.
         If BtnDelete.Enabled = True Then
-            LblSecurityInNo.Text = GetMsg("LewSe")
+            LblSecurityInNo.Text = Clsmain.GetMsg("LewSe")
             LblSecurityInNo.BackColor = Color.Pink
 
         ElseIf BtnEdit.Enabled = True Then
-            LblSecurityInNo.Text = GetMsg("MidSe")
+            LblSecurityInNo.Text = Clsmain.GetMsg("MidSe")
             LblSecurityInNo.BackColor = Color.Khaki
 
         Else
-            LblSecurityInNo.Text = GetMsg("HiSe")
+            LblSecurityInNo.Text = Clsmain.GetMsg("HiSe")
             LblSecurityInNo.BackColor = Color.GreenYellow
 
         End If
@@ -242,24 +242,24 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
             If TxtNet.PasswordChar = "*" Then 'ForSecurity
                 If currentLanguage = "ar-Sa" Then
-                    Re.GetValueHi(14, tafketArb(GetDis(TxtNet.Text), CurrName, PartCurr), False)
+                    Re.GetValueHi(14, Clsmain.tafketArb(Clsmain.GetDis(TxtNet.Text), CurrName, PartCurr), False)
                 ElseIf currentLanguage = "en-Us" Then
-                    Re.GetValueHi(14, tafketEng(GetDis(TxtNet.Text), CurrName, PartCurr), False)
+                    Re.GetValueHi(14, Clsmain.tafketEng(Clsmain.GetDis(TxtNet.Text), CurrName, PartCurr), False)
                 End If
             ElseIf currentLanguage = "ar-Sa" Then
 
-                Re.GetValueHi(14, tafketEng(GetDis(TxtNet.Text), CurrName, PartCurr), True)
+                Re.GetValueHi(14, Clsmain.tafketEng(Clsmain.GetDis(TxtNet.Text), CurrName, PartCurr), True)
             ElseIf currentLanguage = "en-Us" Then
 
-                Re.GetValueHi(14, tafketEng(GetDis(TxtNet.Text), CurrName, PartCurr), True)
+                Re.GetValueHi(14, Clsmain.tafketEng(Clsmain.GetDis(TxtNet.Text), CurrName, PartCurr), True)
             End If
             Re.Show()
 
-            UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, 31)
+            Clsmain.UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, 31)
             BtnPrint.Enabled = True
             ' The count was just raised, so without permission 788 printing is always disabled
             ' after the first copy.
-            If HasPermission(PermissionString, 788) = False Then
+            If ClsPer.HasPermission(PermissionString, 788) = False Then
                 If Val(LblCopyNo.Text) > 0 Then
                     BtnPrint.Enabled = False
                 End If
@@ -275,7 +275,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
             Dim Check As String = "0"
             ' Returnable base quantity is what the sales invoice allows back for this item,
             ' warehouse and batch, minus what the grid already holds for the same key.
-            Qtt = GetQuantityReturn(CmbItemNo.Text, "", CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 30, CmbBatchNo.SelectedValue) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue))
+            Qtt = Clsmain.GetQuantityReturn(CmbItemNo.Text, "", CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 30, CmbBatchNo.SelectedValue) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue))
             If Val(TxtQtyFill.Text) = "0" Then
             Else
                 ' Converts base units to the selected unit. For example, 24 left with 12 per unit
@@ -284,7 +284,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 Check = Math.Round(Val(Val(Qtt) / Val(TxtQtyFill.Text)), 2)
             End If
             If Val(TxtQty.Text) > Val(Check) Then
-                MessageBox.Show(GetMsg("QrtChekSales") & vbNewLine & GetMsg("AtualQtyN") & Check, GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("QrtChekSales") & vbNewLine & Clsmain.GetMsg("AtualQtyN") & Check, Clsmain.GetMsg("HeaderRepN"))
                 TxtQty.Text = Check
                 ' True means the quantity was capped, not that it passed.
                 CheckQty = True
@@ -326,24 +326,24 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 CmbItemNo.Text = Reader("ItemID").ToString
                 If currentLanguage = "ar-Sa" Then
                     CmbItemName.Text = Reader("ItemName").ToString
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 ElseIf currentLanguage = "en-Us" Then
                     CmbItemName.Text = Reader("ItemNameEng").ToString
-                    FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                    FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                    Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                    Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 End If
                 TxtTaxPerItem.Text = Val(Reader("AmountVan").ToString) * Val(ProTax)
                 CmbUnitName.SelectedValue = Reader("UnitID").ToString
 
                 ' With no salesman, or one who holds no goods of his own, the item's branch
                 ' warehouses are offered. A fixed point-of-sale warehouse then locks the choice.
-                If CmbNameSalesman.SelectedValue = "0" Or (CmbNameSalesman.SelectedValue <> "0" And GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0) Then
+                If CmbNameSalesman.SelectedValue = "0" Or (CmbNameSalesman.SelectedValue <> "0" And Clsmain.GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0) Then
 
                     If currentLanguage = "ar-Sa" Then
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                     ElseIf currentLanguage = "en-Us" Then
-                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                     End If
                     CmbWarehoseName.Enabled = True
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
@@ -358,12 +358,12 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     ' warehouse value 0.
                     CmbWarehoseName.Enabled = False
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.Simple
-                    CmbWarehoseName.Text = GetMsg("SalesmanWareN")
+                    CmbWarehoseName.Text = Clsmain.GetMsg("SalesmanWareN")
                     CmbWarehoseName.SelectedValue = 0
                 End If
                 ' Batches depend on the warehouse chosen above, so this must run after it. The
                 ' scanned row's batch is selected afterwards.
-                GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
 
 
                 CmbBatchNo.SelectedValue = Reader("BatchNo").ToString

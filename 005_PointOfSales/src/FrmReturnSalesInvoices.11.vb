@@ -418,7 +418,7 @@ Partial Public Class FrmReturnSalesInvoices
                 ' Returns stay allowed only while today is strictly before the invoice date plus
                 ' Da days. An invoice dated day 1 with Da = 7 gives day 8, so returns pass through
                 ' day 7 and fail from day 8.
-                If DateTime.Compare(DateTime.Today, DateAdd("d", Tables("Da").ToString, DATEINVOICE)) < 0 Then
+                If DateTime.Compare(DateTime.Today, DateAdd("d", Val(Tables("Da").ToString), DATEINVOICE)) < 0 Then
                     GETRETURNSALES = "YES"
                 Else
                     GETRETURNSALES = "NO"

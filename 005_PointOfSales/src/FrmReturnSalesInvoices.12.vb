@@ -15,7 +15,7 @@ Partial Public Class FrmReturnSalesInvoices
         ElseIf currentLanguage = "en-Us" Then
             billItem = "ItemNameEng"
         End If
-        Dim ch As String = MessageBox.Show(GetMsg("ReturnAllItems"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim ch As String = MessageBox.Show(Clsmain.GetMsg("ReturnAllItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
         If ch = vbYes Then
 
             ' Quantity already returned against this sales invoice by other return invoices
@@ -65,7 +65,7 @@ Partial Public Class FrmReturnSalesInvoices
             ' No row left means every item on this invoice was already returned. The invoice
             ' number is cleared so another can be entered.
             If TbD.Rows.Count = 0 Then
-                MessageBox.Show(GetMsg("ReturnAllItemsDone"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("ReturnAllItemsDone"), Clsmain.GetMsg("HeaderRepN"))
                 TxtInvoiceSalesNo.Text = ""
                 TxtInvoiceSalesNo.Focus()
                 TbD.Clear()
@@ -170,8 +170,8 @@ Partial Public Class FrmReturnSalesInvoices
             ' The cap applies only while saving is allowed: a discount larger than the invoice
             ' total is reset to 0.
             If BtnSave.Enabled = True Then
-                If Val(TxtDiscountAmount.Text) > Val(GetDisNo(TxtTotals.Text)) Then
-                    MessageBox.Show(GetMsg("MaxDiscN"), GetMsg("HeaderRepN"))
+                If Val(TxtDiscountAmount.Text) > Val(Clsmain.GetDisNo(TxtTotals.Text)) Then
+                    MessageBox.Show(Clsmain.GetMsg("MaxDiscN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtDiscountAmount.Text = 0
 
                 End If
@@ -180,7 +180,7 @@ Partial Public Class FrmReturnSalesInvoices
                 ' Each line's share follows its part of the invoice total: total 200, discount 20,
                 ' line total 50 gives 5. Shares are rounded to 3 decimals, so they can sum to a
                 ' few thousandths off the entered amount.
-                Row.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(GetDisNo(TxtTotals.Text)) * Val(Row.Cells("TotalDetails").Value), 3)
+                Row.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Row.Cells("TotalDetails").Value), 3)
                 Row.Cells("TaxDetails").Value = Math.Round(((Val(Row.Cells("TotalDetails").Value)) - ((Val(Row.Cells("DiscountDetails").Value)))) * (Val(Row.Cells("TaxPerItem").Value)) * 0.01, 3)
                 Row.Cells("NetDetails").Value = Math.Round((Val(Row.Cells("TotalDetails").Value)) - (Val(Row.Cells("DiscountDetails").Value)) + (Val(Row.Cells("TaxDetails").Value)), 3)
             Next
@@ -377,7 +377,7 @@ Partial Public Class FrmReturnSalesInvoices
             Case Keys.F10
                 If CmbItemName.Text.Trim <> "" Then
                     Dim frm As New BasicData.FrmSearchItemsAll
-                    frm.GETITEMSNO(CmbItemName.Text)
+                    frm.GETITEMSNO(CmbItemName.Text, "")
                     frm.ShowDialog()
                     If frm.ItemSearchNo.Trim = "" Then
                         CmbItemName.Focus()
@@ -423,7 +423,7 @@ Partial Public Class FrmReturnSalesInvoices
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
-                If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                     CmbUnitName.Focus()
                 Else
                     If CmbItemNo.Text.Trim = "" Then
@@ -477,10 +477,10 @@ Partial Public Class FrmReturnSalesInvoices
                 ' is not refreshed here.
                 Dim ID = CmbFund.SelectedValue
                 If currentLanguage = "ar-Sa" Then
-                    FILLCOMBOBOX8(DATABASEN & ".dbo.MainData", "MName", "MDCode", "MFrmValue", 0, "MBranchID", BranchID, CmbFund)
+                    Clsmain.FILLCOMBOBOX8(DATABASEN & ".dbo.MainData", "MName", "MDCode", "MFrmValue", 0, "MBranchID", BranchID, CmbFund)
 
                 ElseIf currentLanguage = "en-Us" Then
-                    FILLCOMBOBOX8(DATABASEN & ".dbo.MainData", "MNameEng", "MDCode", "MFrmValue", 0, "MBranchID", BranchID, CmbFund)
+                    Clsmain.FILLCOMBOBOX8(DATABASEN & ".dbo.MainData", "MNameEng", "MDCode", "MFrmValue", 0, "MBranchID", BranchID, CmbFund)
 
                 End If
 
@@ -502,9 +502,9 @@ Partial Public Class FrmReturnSalesInvoices
         If CmbNameCustomers.SelectedValue Is Nothing Then
             LblCustomerBalance.Text = 0
         Else
-            Dim AccID As String = GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
-            LblCustomerBalance.Text = GetDis(Val(GetEnter8("ViewChartOfAccount", "Balance", "AccID", AccID, "BranchID", BranchID, "FinancialID", FinancialID)))
-            If GetBalanceAcc(AccID, PermissionStringAcc) = True Then
+            Dim AccID As String = Clsmain.GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
+            LblCustomerBalance.Text = Clsmain.GetDis(Val(Clsmain.GetEnter8("ViewChartOfAccount", "Balance", "AccID", AccID, "BranchID", BranchID, "FinancialID", FinancialID)))
+            If Clsmain.GetBalanceAcc(AccID, PermissionStringAcc) = True Then
                 LblCustomerBalance.ForeColor = Color.White
             Else
                 LblCustomerBalance.ForeColor = Color.Navy

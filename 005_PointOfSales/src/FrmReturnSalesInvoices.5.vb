@@ -38,7 +38,7 @@ Partial Public Class FrmReturnSalesInvoices
                             BatchNo = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString()
 
                             DGVINVOICE.Rows.RemoveAt(DeleteROW)
-                            DeleteMulteRows(ItemID, BatchNo)
+                            DeleteMulteRows(DGVINVOICE, ItemID, BatchNo)
                             ' Totals are recomputed from the rows that remain, so they must run
                             ' after the removal.
                             SUMTotal()
@@ -61,7 +61,7 @@ Partial Public Class FrmReturnSalesInvoices
                         ' The batch list depends on the warehouse, so it is refilled after the
                         ' warehouse is set and before the batch is selected. Otherwise the batch
                         ' value has no matching entry.
-                        Call GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                        Call Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
 
                         CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString()
                         TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString()
@@ -130,7 +130,7 @@ Partial Public Class FrmReturnSalesInvoices
         End Try
     End Sub
     Private Sub CmbWarehoseName_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles CmbWarehoseName.SelectionChangeCommitted
-        Call GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+        Call Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
 
     End Sub
     ''' <summary>
@@ -355,9 +355,9 @@ Partial Public Class FrmReturnSalesInvoices
             X = False
             CLEARDATA()
             TbD.Clear()
-            TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+            TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
             ' The invoice number is taken per FrmValue 10, BranchID and FinancialID.
-            TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 10, "BranchID", BranchID, "FinancialID", FinancialID)
+            TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 10, "BranchID", BranchID, "FinancialID", FinancialID)
             TxtTime.Text = Format(Now, "HH:mm")
             DTInvoice.Text = Format(Now, "yyyy/MM/dd")
             DTSalesman.Text = Format(Now, "yyyy/MM/dd")
@@ -454,17 +454,17 @@ Partial Public Class FrmReturnSalesInvoices
             TxtTaxPer.Text = Math.Round(Val(TxtTaxTotal.Text) * 100 / Val(Vat1), 1)
         End If
         '================================================================================
-        LbLItemQty.Text = GetDis(Math.Round(Val(LbLItemQty.Text), 2))
+        LbLItemQty.Text = Clsmain.GetDis(Math.Round(Val(LbLItemQty.Text), 2))
 
-        LblProfit.Text = GetDis(Math.Round(Val(TxtNet.Text) - Val(TxtTaxTotal.Text) - Val(LblProfit.Text), 2))
+        LblProfit.Text = Clsmain.GetDis(Math.Round(Val(TxtNet.Text) - Val(TxtTaxTotal.Text) - Val(LblProfit.Text), 2))
         '============================================================================================
-        TxtTotals.Text = GetDis(Math.Round(Val(TxtTotals.Text), 2))
+        TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(TxtTotals.Text), 2))
         TxtDiscountAmount.Text = Math.Round(Val(TxtDiscountAmount.Text), 2)
-        TxtTaxTotal.Text = GetDis(Math.Round(Val(TxtTaxTotal.Text), 2))
-        TxtNet.Text = GetDis(Math.Round(Val(TxtNet.Text), 2))
+        TxtTaxTotal.Text = Clsmain.GetDis(Math.Round(Val(TxtTaxTotal.Text), 2))
+        TxtNet.Text = Clsmain.GetDis(Math.Round(Val(TxtNet.Text), 2))
 
-        TxtVat0.Text = GetDis(Math.Round(Val(TxtVat0.Text), 2))
-        TxtVat1.Text = GetDis(Math.Round(Val(TxtVat1.Text), 2))
+        TxtVat0.Text = Clsmain.GetDis(Math.Round(Val(TxtVat0.Text), 2))
+        TxtVat1.Text = Clsmain.GetDis(Math.Round(Val(TxtVat1.Text), 2))
         ' Profit is still calculated but is shown masked unless the user has permission 337.
         If Not (ClsPer.HasPermission(PermissionString, 337)) Then
             LblProfit.Text = "****"

@@ -58,13 +58,13 @@ Partial Public Class FrmReturnSalesInvoices
                 End If
             End If
             Trans.Commit()
-            UPDATERECORDGAIDDEBITORCREDIT(IDMOVE)
+            Clsmain.UPDATERECORDGAIDDEBITORCREDIT(IDMOVE)
 
             ' Logged with operation code 2. The old net amount, line count and date are recorded,
             ' with 0, 0 and an empty date as the new values.
-            Clsmain.SaveAllTransferDoc("حذف فاتوره مردود المبيعات", 17, 2, TxtInvoiceNo.Text, BranchID, GetDisNo(TxtNet.Text), 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
+            Clsmain.SaveAllTransferDoc("حذف فاتوره مردود المبيعات", 17, 2, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(TxtNet.Text), 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
             ' The list is refilled with no selection because this invoice no longer exists.
-            FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "10", LisNo, "", PermissionString)
+            Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "10", LisNo, "", PermissionString)
             BTNLASTRECORD()
             Beep()
         Catch Ex As Exception
@@ -194,11 +194,11 @@ Partial Public Class FrmReturnSalesInvoices
             End If
 
             Com.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            Com.Parameters(12).Value = GetDisNo(TxtTotals.Text)
+            Com.Parameters(12).Value = Clsmain.GetDisNo(TxtTotals.Text)
             Com.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            Com.Parameters(13).Value = GetDisNo(TxtDiscountAmount.Text)
+            Com.Parameters(13).Value = Clsmain.GetDisNo(TxtDiscountAmount.Text)
             Com.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            Com.Parameters(14).Value = GetDisNo(TxtNet.Text)
+            Com.Parameters(14).Value = Clsmain.GetDisNo(TxtNet.Text)
             Com.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
             Com.Parameters(15).Value = TxtNote.Text
             Com.Parameters.Add("@Done", SqlDbType.Bit).Direction = ParameterDirection.Input
@@ -276,7 +276,7 @@ Partial Public Class FrmReturnSalesInvoices
             Com.Parameters(45).Value = 0
 
             Com.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
-            Com.Parameters(46).Value = GetDisNo(TxtTaxTotal.Text)
+            Com.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
             Com.Parameters.Add("@PerTaxAmount", SqlDbType.Float).Direction = ParameterDirection.Input
             Com.Parameters(47).Value = 0
             Com.Parameters.Add("@PCTaxNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
@@ -393,15 +393,15 @@ Partial Public Class FrmReturnSalesInvoices
                 ' When posting is on for type 10, the invoice is always posted. Otherwise it is
                 ' only re-posted if a journal movement already exists for this invoice number, so
                 ' an edited, already-posted return keeps its entry in step.
-                If GetPostDoc("10") Then
+                If Clsmain.GetPostDoc("10") Then
 
-                    ValdationPostDoc(10, TxtID.Text, GetDisNo(TxtNet.Text))
+                    Clsmain.ValdationPostDoc(10, TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
 
                 Else
 
-                    If GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 10).ToString <> "" Then
+                    If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 10).ToString <> "" Then
 
-                        ValdationPostDoc(10, TxtID.Text, GetDisNo(TxtNet.Text))
+                        Clsmain.ValdationPostDoc(10, TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
 
                     End If
                 End If
@@ -416,14 +416,14 @@ Partial Public Class FrmReturnSalesInvoices
 
                     ' Operation codes passed to the log: 0 for add, 1 for edit, 2 for delete.
                     Clsmain.SaveAllTransfer("إضافة فاتوره مردود المبيعات", 17, 0, TxtInvoiceNo.Text, BranchID)
-                    FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "10", LisNo, TxtInvoiceNo.Text, PermissionString)
+                    Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "10", LisNo, TxtInvoiceNo.Text, PermissionString)
                     BTNLASTRECORD()
                     Beep()
                 Else
 
                     ' An edit is logged with operation code 1. It records the amount, line count
                     ' and date captured before editing next to the current values.
-                    Clsmain.SaveAllTransferDoc("تعديل فاتوره مردود المبيعات", 17, 1, TxtInvoiceNo.Text, BranchID, GetDisNo(AmountBefer), GetDisNo(TxtNet.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل فاتوره مردود المبيعات", 17, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtNet.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
 
                     ' After an edit, the current number is selected and shown again instead of
                     ' refilling the list.

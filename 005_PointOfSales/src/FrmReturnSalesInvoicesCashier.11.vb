@@ -29,7 +29,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             If reader.Read Then
                 ' Strict less-than: with 7 days, an invoice from day 1 can be returned through day
                 ' 7 but not on day 8. The invoice date string is converted to a date by DateAdd.
-                If Date.Today < DateAdd("d", (reader("Da").ToString()), DATEINVOICE) Then
+                If Date.Today < DateAdd("d", Val(reader("Da").ToString()), DATEINVOICE) Then
                     Value = ("YES")
                 Else
                     Value = ("NO")

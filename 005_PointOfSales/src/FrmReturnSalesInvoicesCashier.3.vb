@@ -9,7 +9,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
 
     Sub PostGaid(ByVal UserIDR As String)
         Try
-            Me.Text = GetMsg("RSalesInvoice") & " | " & GetMsg("UserName") & " : " & GetEnter4("UsersData", "UserName", "UserID", UserIDR)
+            Me.Text = Clsmain.GetMsg("RSalesInvoice") & " | " & Clsmain.GetMsg("UserName") & " : " & Clsmain.GetEnter4("UsersData", "UserName", "UserID", UserIDR)
         Catch ex As Exception
 
         End Try
@@ -20,16 +20,16 @@ Partial Public Class FrmReturnSalesInvoicesCashier
     ''' editable.
     ''' </summary>
     Sub PriceType()
-        If HasPermission(PermissionString, 241) = False Then
+        If ClsPer.HasPermission(PermissionString, 241) = False Then
             TxtPrice.ReadOnly = True
         End If
 
 
-        If HasPermission(PermissionString, 608) = True Then
+        If ClsPer.HasPermission(PermissionString, 608) = True Then
             TxtNetItems.ReadOnly = False
         End If
 
-        If HasPermission(PermissionString, 413) = False Then
+        If ClsPer.HasPermission(PermissionString, 413) = False Then
             TxtDiscountItems.ReadOnly = True
             TxtDiscountAmount.ReadOnly = True
             TxtDiscountPer.ReadOnly = True
@@ -39,19 +39,19 @@ Partial Public Class FrmReturnSalesInvoicesCashier
     Private Sub FrmReturnSalesInvoicesCashier_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' PermissionString must be loaded before SetThisFormPermissions and NEWRECORD, because
         ' both check permissions through it.
-        PermissionString = GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
+        PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
         NEWRECORD()
         TxtInvoiceSalesNo.Focus()
         ' This runs after NEWRECORD, which may have locked fund and salesman to the POS values. It
         ' unlocks them again for users of type 0.
-        If GetEnter4("UsersData", "TypeUser", "UserID", UserLoginID) = 0 Then
+        If Clsmain.GetEnter4("UsersData", "TypeUser", "UserID", UserLoginID) = 0 Then
             CmbFund.Enabled = True
             CmbNameSalesman.Enabled = True
         End If
     End Sub
     Private Sub SetThisFormPermissions()
-        CmbTypePay.Visible = HasPermission(PermissionString, 544)
+        CmbTypePay.Visible = ClsPer.HasPermission(PermissionString, 544)
     End Sub
     Function GetTypeAddj(ByVal Addj As String, ByVal DocNo As String)
         adjuR = Addj
@@ -95,21 +95,21 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         End If
     End Sub
     Sub FillUnitPrice()
-        TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
+        TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
         ' With no original invoice number the price comes from the item price list and the
         ' discount is zero. Otherwise price, discount and tax come from the returned invoice. All
         ' values are rounded to three decimals.
         If TxtInvoiceSalesNo.Text = "" Then
-            TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 0)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 0)), 3)
             TxtDiscountItems.Text = 0
         Else
-            TxtPrice.Text = Math.Round(Val(GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, "9", "PR")), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, "9", "PR")), 3)
             ' The "DR" value is treated as a percentage of quantity times price. For example, DR
             ' 10, quantity 2 and price 50 give 10 * (2 * 50 * 0.01) = 10. This line reads
             ' TxtPrice, so it must run after the price line above. It also reads TxtQty, so the
             ' quantity has to be set before FillUnitPrice is called.
-            TxtDiscountItems.Text = Math.Round(Val(GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, "9", "DR")) * (Val(TxtQty.Text) * Val(TxtPrice.Text) * Val(0.01)), 3)
-            TxtTaxPerItem.Text = Math.Round(Val(GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, "9", "V")), 3)
+            TxtDiscountItems.Text = Math.Round(Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, "9", "DR")) * (Val(TxtQty.Text) * Val(TxtPrice.Text) * Val(0.01)), 3)
+            TxtTaxPerItem.Text = Math.Round(Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, "9", "V")), 3)
         End If
 
     End Sub
@@ -132,7 +132,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     DeleteROW = ""
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                        result = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                         If result = vbYes Then
                             DeleteROW = e.RowIndex.ToString
                             itemno = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
@@ -141,7 +141,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                             ' The grid row is removed before DeleteMulteRows runs, and the totals
                             ' are recalculated afterwards. Rows are matched by item and batch
                             ' number.
-                            DeleteMulteRows(itemno, itemsn)
+                            DeleteMulteRows(DGVINVOICE, itemno, itemsn)
                             SUMTotal()
                             FillData()
                             ClearText()
@@ -158,13 +158,13 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                             TxtIDDe.Text = DGVINVOICE.CurrentRow.Cells("ID").Value.ToString
                             CmbItemNo.Text = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                             If currentLanguage = "ar-Sa" Then
-                                CmbItemName.Text = GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
-                                FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                                FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                                CmbItemName.Text = Clsmain.GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
+                                Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                                Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                             ElseIf currentLanguage = "en-Us" Then
-                                CmbItemName.Text = GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
-                                FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                                FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                                CmbItemName.Text = Clsmain.GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
+                                Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                                Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                             End If
                             ' FillUnitPrice runs before the row's unit, quantity and prices are
                             ' loaded. The price, discount and tax fields it fills are overwritten
@@ -172,7 +172,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                             CmbUnitName_SelectionChangeCommitted(sender, e)
                             CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
                             CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
-                            GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                            Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                             CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                             TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString
                             TxtPrice.Text = Math.Round(Val(DGVINVOICE.CurrentRow.Cells("Price").Value.ToString), 3)
@@ -319,14 +319,14 @@ Partial Public Class FrmReturnSalesInvoicesCashier
 
                                 Dim itemname As String = ""
                                 If currentLanguage = "ar-Sa" Then
-                                    itemname = GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
+                                    itemname = Clsmain.GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
                                 ElseIf currentLanguage = "en-Us" Then
-                                    itemname = GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
+                                    itemname = Clsmain.GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
                                 End If
                                 ' An empty name means the text is not an item number, so it is
                                 ' tried as a unit barcode and then as a weight item.
                                 If itemname = "" Then
-                                    If GetUnitBarcode(CmbItemNo.Text) = 1 Then
+                                    If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                                         GetBarcodeUnitItems("0")
                                         FillUnitPrice()
                                     ElseIf GetBarcodeUnitItems("1") = True Then
@@ -342,13 +342,13 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                                     CmbItemName.Text = itemname
                                     ' Tax per item is the item's AmountVan times ProTax; NEWRECORD
                                     ' resets ProTax to "1".
-                                    TxtTaxPerItem.Text = Val(GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text) * Val(ProTax))
+                                    TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text) * Val(ProTax))
                                     If currentLanguage = "ar-Sa" Then
-                                        FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                                     ElseIf currentLanguage = "en-Us" Then
-                                        FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
-                                        FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
+                                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
+                                        Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                                     End If
                                     ' "0" means no fixed warehouse. Otherwise the POS warehouse is
                                     ' forced and locked. WareID is used once and then cleared.
@@ -363,7 +363,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                                     TxtQty.Text = 1
 
                                     FillUnitPrice()
-                                    GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                                    Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                                 End If
 
                                 ' When BarCodeAdd is "True" the line is added right away without
@@ -420,9 +420,9 @@ Partial Public Class FrmReturnSalesInvoicesCashier
 
         DTInvoice.Enabled = False
         TxtTime.Enabled = False
-        CmbTypeInvoice.Enabled = HasPermission(PermissionString, 497)
-        CmbNameCustomers.Enabled = HasPermission(PermissionString, 497)
-        BtnPrint.Enabled = HasPermission(PermissionString, 593)
+        CmbTypeInvoice.Enabled = ClsPer.HasPermission(PermissionString, 497)
+        CmbNameCustomers.Enabled = ClsPer.HasPermission(PermissionString, 497)
+        BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 593)
         ' "0" means no fixed salesman for this POS; any other value is forced and locked.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.SelectedValue = SalesmanPosID
@@ -492,7 +492,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             FillGridAdju()
 
 
-            TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 10, "BranchID", BranchID, "FinancialID", FinancialID)
+            TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 10, "BranchID", BranchID, "FinancialID", FinancialID)
 
             TxtTime.Text = Format(Now, "HH:mm")
 

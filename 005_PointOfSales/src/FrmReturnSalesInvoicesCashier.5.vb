@@ -11,10 +11,10 @@ Partial Public Class FrmReturnSalesInvoicesCashier
 
 Get_DataCode:
         ' Both codes are fetched again on every attempt, including after a retry.
-        TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+        TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
         ' The number is scoped by FrmValue 10, branch and financial year. The same 10 is written
         ' to @FrmValue below.
-        TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 10, "BranchID", BranchID, "FinancialID", FinancialID)
+        TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 10, "BranchID", BranchID, "FinancialID", FinancialID)
 
 
         Dim ServerConnection As New SqlConnection
@@ -74,16 +74,16 @@ Get_DataCode:
             CMD.Parameters.Add("@DateHi", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
             ' CalnderID picks which conversion fills @DateHi from the same DTInvoice text.
             If CalnderID = 0 Then
-                CMD.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                CMD.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                CMD.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                CMD.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
             CMD.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            CMD.Parameters(12).Value = GetDisNo(TxtTotals.Text)
+            CMD.Parameters(12).Value = Clsmain.GetDisNo(TxtTotals.Text)
             CMD.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            CMD.Parameters(13).Value = GetDisNo(TxtDiscountAmount.Text)
+            CMD.Parameters(13).Value = Clsmain.GetDisNo(TxtDiscountAmount.Text)
             CMD.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            CMD.Parameters(14).Value = GetDisNo(TxtNet.Text)
+            CMD.Parameters(14).Value = Clsmain.GetDisNo(TxtNet.Text)
             CMD.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
             CMD.Parameters(15).Value = ""
             CMD.Parameters.Add("@Done", SqlDbType.Bit).Direction = ParameterDirection.Input
@@ -156,7 +156,7 @@ Get_DataCode:
             CMD.Parameters.Add("@BookingID", SqlDbType.Int).Direction = ParameterDirection.Input
             CMD.Parameters(45).Value = 0
             CMD.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
-            CMD.Parameters(46).Value = GetDisNo(TxtTaxTotal.Text)
+            CMD.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
             CMD.Parameters.Add("@PerTaxAmount", SqlDbType.Float).Direction = ParameterDirection.Input
             CMD.Parameters(47).Value = 0
             CMD.Parameters.Add("@PCTaxNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
@@ -265,11 +265,11 @@ Get_DataCode:
                 If result > 0 Then
 
 
-                    SaveAllTransfer("إضافة فاتوره مردود المبيعات", 17, 0, TxtInvoiceNo.Text, BranchID)
+                    Clsmain.SaveAllTransfer("إضافة فاتوره مردود المبيعات", 17, 0, TxtInvoiceNo.Text, BranchID)
                     ' Posting runs only when it is enabled for form value 10. It uses the same net
                     ' amount saved on the invoice.
-                    If GetPostDoc("10") = True Then
-                        ValdationPostDoc(10, TxtID.Text, (GetDisNo(TxtNet.Text)))
+                    If Clsmain.GetPostDoc("10") = True Then
+                        Clsmain.ValdationPostDoc(10, TxtID.Text, (Clsmain.GetDisNo(TxtNet.Text)))
                     End If
 
                     TxtInvoiceNo.ReadOnly = True
@@ -307,10 +307,10 @@ Get_DataCode:
 
             ' Points apply only when objDis(2) is 1 and the total reaches objDis(1). Otherwise, or
             ' on any error, the result is 0.
-            If objDis(2) = 1 And Val(GetDisNo(TxtTotals.Text)) >= Val(objDis(1)) Then
+            If objDis(2) = 1 And Val(Clsmain.GetDisNo(TxtTotals.Text)) >= Val(objDis(1)) Then
                 ' Points are a percentage of net minus tax, rounded to two places. Net 115, tax 15
                 ' and a rate of 2 give (100 × 2) / 100 = 2.00.
-                RslPoint = Math.Round(((GetDisNo(TxtNet.Text) - GetDisNo(TxtTaxTotal.Text)) * Val(objDis(0))) / 100, 2)
+                RslPoint = Math.Round(((Clsmain.GetDisNo(TxtNet.Text) - Clsmain.GetDisNo(TxtTaxTotal.Text)) * Val(objDis(0))) / 100, 2)
             End If
 
         Catch ex As Exception
@@ -364,15 +364,15 @@ Get_DataCode:
     Function Validations() As Boolean
         Validations = True
         If Not IsNumeric(TxtInvoiceNo.Text) Then
-            MessageBox.Show(GetMsg("SelectDocNoN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectDocNoN"), Clsmain.GetMsg("HeaderRepN"))
             TxtInvoiceNo.Focus()
             Validations = False
         ElseIf CmbNameCustomers.SelectedValue = "0" And CmbTypeInvoice.SelectedIndex = 1 Then
-            MessageBox.Show(GetMsg("CmbCustomerN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbCustomerN"), Clsmain.GetMsg("HeaderRepN"))
             CmbNameCustomers.Focus()
             Validations = False
         ElseIf CmbFund.Text.Trim = "" And CmbTypeInvoice.SelectedIndex = 0 Then
-            MessageBox.Show(GetMsg("CashFundN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CashFundN"), Clsmain.GetMsg("HeaderRepN"))
             CmbFund.Focus()
             Validations = False
         Else
@@ -386,8 +386,8 @@ Get_DataCode:
             End If
 
             ' The date must fall between the start and end of the current financial year.
-            If (DTInvoice.Text > GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID)) Then
-                MessageBox.Show(GetMsg("DateNotInYearN"), GetMsg("HeaderRepN"))
+            If (DTInvoice.Text > Clsmain.GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID)) Then
+                MessageBox.Show(Clsmain.GetMsg("DateNotInYearN"), Clsmain.GetMsg("HeaderRepN"))
                 DTInvoice.Focus()
                 Validations = False
             Else
@@ -395,7 +395,7 @@ Get_DataCode:
                 If CmbNameSalesman.SelectedValue = 0 Then
 
                     If ClsPer.HasPermission(PermissionString, 499) = False Then
-                        MessageBox.Show(GetMsg("SelectSalesmanN"), GetMsg("HeaderRepN"))
+                        MessageBox.Show(Clsmain.GetMsg("SelectSalesmanN"), Clsmain.GetMsg("HeaderRepN"))
                         CmbNameSalesman.Focus()
                         Validations = False
                         Exit Function
@@ -405,11 +405,11 @@ Get_DataCode:
 
                 ' Either offer check failing blocks the save with the same message.
                 If CheckOfferQty() Then
-                    MessageBox.Show(GetMsg("SpecialOffer"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("SpecialOffer"), Clsmain.GetMsg("HeaderRepN"))
                     Validations = False
                     CmbItemNo.Focus()
                 ElseIf CheckOfferQtyFree() Then
-                    MessageBox.Show(GetMsg("SpecialOffer"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("SpecialOffer"), Clsmain.GetMsg("HeaderRepN"))
                     Validations = False
                     CmbItemNo.Focus()
                 End If

@@ -8,7 +8,7 @@ Partial Public Class FrmSalesInvoices
     Private Sub BtnAddItem_Click(sender As Object, e As EventArgs) Handles BtnAddItem.Click
         Dim ItemJoin As String
         Dim OfferM As Integer = 0
-        ItemJoin = GetItemJoin(CmbItemNo.Text)
+        ItemJoin = Clsmain.GetItemJoin(CmbItemNo.Text)
         Dim TypeJ As String = ""
         ' Check And Insert Data In DataGridview
         If CmbItemNo.Text.Trim = "" Then
@@ -18,7 +18,7 @@ Partial Public Class FrmSalesInvoices
             Try
                 ShowAmountPercent(TxtDiscountItems.Text)
 
-                If GetEnter4("Items", "StatusSerialNo", "ItemID", CmbItemNo.Text) = "True" Then
+                If Clsmain.GetEnter4("Items", "StatusSerialNo", "ItemID", CmbItemNo.Text) = "True" Then
                     Dim frm As New FrmInvoiceSerialNo
                     frm.CID = CmbCarName.SelectedValue
                     frm.IID = CmbItemNo.Text
@@ -79,13 +79,13 @@ Partial Public Class FrmSalesInvoices
 
                             ' StatsTax is read through PricsItems with selector 10 and rounded to
                             ' a whole number. RowsAdded uses it to pick the row prefix.
-                            ROW("StatsTax") = Math.Round(Val(PricsItems(CmbItemNo.Text, "", "", 10)), 0)
+                            ROW("StatsTax") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, "", "", 10)), 0)
                             TbD.Rows.Add(ROW)
                             DGVINVOICE.DataSource = TbD
 
                             FillData()
                             If Val(ItemJoin) > 0 Then
-                                TypeJ = MessageBox.Show(GetMsg("ItemJoinAdd"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                                TypeJ = MessageBox.Show(Clsmain.GetMsg("ItemJoinAdd"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                                 If TypeJ = DialogResult.Yes Then
                                     ' Components are sized in base units, so 2 units with a fill
                                     ' of 12 requests 24 bundles' worth.
@@ -106,7 +106,7 @@ Partial Public Class FrmSalesInvoices
                             ' instead.
                             If IsValisJoinItem(CmbItemNo.Text) = True Then
                                 Dim TypeJT As String
-                                TypeJT = MessageBox.Show(GetMsg("ItemRepetN") & vbCrLf & GetMsg("AddItemsN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                                TypeJT = MessageBox.Show(Clsmain.GetMsg("ItemRepetN") & vbCrLf & Clsmain.GetMsg("AddItemsN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                                 ' Yes adds a duplicate line, and No merges into the matching row.
                                 If TypeJT = DialogResult.Yes Then
                                     Dim ROW As DataRow
@@ -143,13 +143,13 @@ Partial Public Class FrmSalesInvoices
                                     ROW("PriceS") = 0
                                     ROW("St") = "0"
 
-                                    ROW("StatsTax") = Math.Round(Val(PricsItems(CmbItemNo.Text, "", "", 10)), 0)
+                                    ROW("StatsTax") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, "", "", 10)), 0)
                                     TbD.Rows.Add(ROW)
                                     DGVINVOICE.DataSource = TbD
 
                                     FillData()
                                     If Val(ItemJoin) > 0 Then
-                                        TypeJ = MessageBox.Show(GetMsg("ItemJoinAdd"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                                        TypeJ = MessageBox.Show(Clsmain.GetMsg("ItemJoinAdd"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                                         If TypeJ = DialogResult.Yes Then
                                             loadDispalyItemJoin(CmbItemNo.Text, Val(TxtQty.Text) * Val(TxtQtyFill.Text), CmbWarehoseName.SelectedValue, "0", CmbBatchNo.SelectedValue)
                                         End If
@@ -238,7 +238,7 @@ Partial Public Class FrmSalesInvoices
 
             ' The price column is taken from the selected price list and concatenated into the
             ' query.
-            Dim TypePrice As String = GetPrice(CmbPrice.SelectedIndex)
+            Dim TypePrice As String = Clsmain.GetPrice(CmbPrice.SelectedIndex)
             Dim NoItem As String = ""
             Dim sqlcon As New SqlClient.SqlConnection
             sqlcon.ConnectionString = SqlConstring
@@ -295,7 +295,7 @@ Partial Public Class FrmSalesInvoices
                     ROW("NetDetails") = Math.Round(Val(ROW("TotalDetails")) + Val(ROW("TaxDetails")), 3)
                     ROW("QuantityFull") = Val(RS("QuantityFullJ").ToString)
                     ROW("CostPrice") = Math.Round(Val(RS("CostPriceJ").ToString), 3)
-                    ROW("OtherPrice") = Math.Round(Val(PricsItems(ROW("ItemID"), ROW("UnitID"), BranchID, PriceSalesman)), 3)
+                    ROW("OtherPrice") = Math.Round(Val(Clsmain.PricsItems(ROW("ItemID"), ROW("UnitID"), BranchID, PriceSalesman)), 3)
                     ROW("OfferItem") = 0
                     ' A component row carries its parent's ItemID, while top-level rows carry 0.
                     ' IsValisJoinItem and IsValisProPrint rely on this.

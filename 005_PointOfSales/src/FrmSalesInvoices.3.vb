@@ -362,7 +362,7 @@ Partial Public Class FrmSalesInvoices
         ' Both dates are formatted year-first so that string order matches date order. "yyy" still
         ' writes a four-digit year in full.
         Dim D As String = Format(Now, "yyyy/MM/dd")
-        Dim DayNo As String = Format(DateAdd(DateInterval.Day, PostDayNo, DTInvoice.Text), "yyy/MM/dd")
+        Dim DayNo As String = Format(DateAdd(DateInterval.Day, Val(PostDayNo), CDate(DTInvoice.Text)), "yyy/MM/dd")
         ' Once today is past the invoice date plus PostDayNo days, editing and deleting are
         ' locked. For example, with PostDayNo 3, an invoice locks on the fourth day.
         If D > DayNo Then

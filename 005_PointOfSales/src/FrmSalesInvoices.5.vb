@@ -76,10 +76,10 @@ Partial Public Class FrmSalesInvoices
                         ' example, (20 - 2.4) * 15 * 0.01 = 2.64.
                         TbD.Rows(k)("TaxDetails") = Math.Round(((Val(TbD.Rows(k)("TotalDetails")) - Val(TbD.Rows(k)("DiscountDetails"))) * Val(TbD.Rows(k)("TaxPerItem")) * Val(0.01)), 3)
                         TbD.Rows(k)("NetDetails") = Math.Round(Val(TbD.Rows(k)("TotalDetails")) - Val(TbD.Rows(k)("DiscountDetails")) + Val(TbD.Rows(k)("TaxDetails")), 3)
-                        ItemNameNo = ItemNameNo & vbCr & GetMsg("ItemNotTransferdLoss") & TbD.Rows(k)("ItemID") & ":" & TbD.Rows(k)("CmbItemNameD") & "=" & Val(Qty) - Val(TbD.Rows(k)("Quantity"))
+                        ItemNameNo = ItemNameNo & vbCr & Clsmain.GetMsg("ItemNotTransferdLoss") & TbD.Rows(k)("ItemID") & ":" & TbD.Rows(k)("CmbItemNameD") & "=" & Val(Qty) - Val(TbD.Rows(k)("Quantity"))
                     End If
                 Else
-                    ItemNameNo = ItemNameNo & vbCr & GetMsg("ItemNotTransferZero") & TbD.Rows(k)("ItemID") & ":" & TbD.Rows(k)("CmbItemNameD") & "=" & Val(TbD.Rows(k)("Quantity"))
+                    ItemNameNo = ItemNameNo & vbCr & Clsmain.GetMsg("ItemNotTransferZero") & TbD.Rows(k)("ItemID") & ":" & TbD.Rows(k)("CmbItemNameD") & "=" & Val(TbD.Rows(k)("Quantity"))
                     TbD.Rows(k).BeginEdit()
                     TbD.Rows(k).Delete()
                 End If
@@ -96,7 +96,7 @@ Partial Public Class FrmSalesInvoices
         FillData()
 
         If ItemNameNo <> "" Then
-            MessageBox.Show(GetMsg("ItemNotTransferd") & vbCr & ItemNameNo, GetMsg("HeaderRepN"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(Clsmain.GetMsg("ItemNotTransferd") & vbCr & ItemNameNo, Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
     Private Sub LoadDisplayExp()
@@ -118,7 +118,7 @@ Partial Public Class FrmSalesInvoices
             If MyRead.Read() Then
                 ' SUM over no rows returns NULL. ToString then gives an empty string, and Val
                 ' turns that into 0.
-                TxtExAmount.Text = GetDis(Math.Round(Val(MyRead("D").ToString), 2))
+                TxtExAmount.Text = Clsmain.GetDis(Math.Round(Val(MyRead("D").ToString), 2))
             End If
             cmd.Dispose()
             MyRead.Close()
@@ -162,7 +162,7 @@ Partial Public Class FrmSalesInvoices
             Dim Count As Integer = LisNo.Items.Count
             ' The position is shown 1-based. For example, index 0 of 5 items reads as 1 and 5.
             Dim Pose As Integer = LisNo.SelectedIndex + 1
-            RECORDSLABEL.Text = GetMsg("FromN") + Pose.ToString + GetMsg("ToN") + Count.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") + Pose.ToString + Clsmain.GetMsg("ToN") + Count.ToString
             ' First means there is a record before this one, and Last means there is one after it.
             If LisNo.SelectedIndex > 0 Then
                 First = True
@@ -223,17 +223,17 @@ Partial Public Class FrmSalesInvoices
     End Sub
 
     Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbUnitName.SelectionChangeCommitted
-        TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", Me.CmbUnitName.SelectedValue, "BranchID", BranchID))
+        TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", Me.CmbUnitName.SelectedValue, "BranchID", BranchID))
 
         ' Price index 5 uses the customer's own price for the item. Any other index is passed
         ' through as the price level.
         If CmbPrice.SelectedIndex = 5 Then
-            TxtPrice.Text = Math.Round(Val(PricsCustomerItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbNameCustomers.SelectedValue)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsCustomerItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbNameCustomers.SelectedValue)), 3)
         Else
-            TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbPrice.SelectedIndex)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, CmbPrice.SelectedIndex)), 3)
         End If
-        TxtPriceCost.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
-        TxtPriceSalsman.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
+        TxtPriceCost.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
+        TxtPriceSalsman.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
     End Sub
     Private Sub DGVINVOICE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
 
@@ -250,7 +250,7 @@ Partial Public Class FrmSalesInvoices
                     DeleteROW = e.RowIndex.ToString
 
                     If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                        Result = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        Result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                         If Result = vbYes Then
 
 
@@ -261,7 +261,7 @@ Partial Public Class FrmSalesInvoices
                             DGVINVOICE.Rows.RemoveAt(DeleteROW)
                             ' DeleteMulteRows runs after the clicked row is gone. It is given that
                             ' row's item and batch.
-                            DeleteMulteRows(ItemNo, ItemBatch)
+                            DeleteMulteRows(DGVINVOICE, ItemNo, ItemBatch)
 
                             ItemNo = ""
                             SUMTotal()
@@ -284,7 +284,7 @@ Partial Public Class FrmSalesInvoices
                         ' below then overwrites TxtPrice.
                         CmbUnitName_SelectionChangeCommitted(sender, e)
                         CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
-                        GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+                        Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                         CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
 
                         TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString
@@ -349,7 +349,7 @@ Partial Public Class FrmSalesInvoices
         End Try
     End Sub
     Private Sub CmbWarehoseName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbWarehoseName.SelectionChangeCommitted
-        GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
+        Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
     End Sub
     Private Sub DGVINVOICE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DGVINVOICE.DataError
         Try

@@ -55,8 +55,8 @@ Partial Public Class FrmSalesInvoices
                                 ' The invoice date may not be later than the start date plus the
                                 ' period in days. With a 30-day period, day 31 after the start is
                                 ' rejected.
-                                If CDate(DTInvoice.Text) > DateAdd("d", PerID, FromDate) And Me.CmbTypeInvoice.SelectedIndex = 1 Then
-                                    MessageBox.Show(Clsmain.GetMsg("CreditPeriodLimit") & vbNewLine & Clsmain.GetMsg("CreditPeriod") & "=" & DateAdd("d", PerID, FromDate), Clsmain.GetMsg("CreditPeriod"))
+                                If CDate(DTInvoice.Text) > DateAdd("d", Val(PerID), FromDate) And Me.CmbTypeInvoice.SelectedIndex = 1 Then
+                                    MessageBox.Show(Clsmain.GetMsg("CreditPeriodLimit") & vbNewLine & Clsmain.GetMsg("CreditPeriod") & "=" & DateAdd("d", Val(PerID), FromDate), Clsmain.GetMsg("CreditPeriod"))
                                     Exit Sub
                                 End If
                             End If

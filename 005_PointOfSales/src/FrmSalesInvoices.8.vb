@@ -19,7 +19,7 @@ Partial Public Class FrmSalesInvoices
         ' dialog. The payment insert reads the split amounts from ObIn.
         If CmbTypeInvoice.SelectedIndex = 0 And CmbPayments.SelectedIndex = 3 Then
             Dim frm11 As New FrmPaymentInvoice
-            frm11.NetInvP = GetDisNo(TxtNet.Text)
+            frm11.NetInvP = Clsmain.GetDisNo(TxtNet.Text)
             frm11.AccFIDP = CmbFund.SelectedValue
             frm11.BookIDP = Val(TxtBookID.Text)
             ' A new invoice has no number yet, so the dialog gets an empty string.
@@ -70,9 +70,9 @@ Partial Public Class FrmSalesInvoices
 ' generated only when the number box is read-only, and it is counted per form value 9, branch and
 ' financial year.
 Addmax:
-                TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+                TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                 If TxtInvoiceNo.ReadOnly = True Then
-                    TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", "9", "BranchID", BranchID, "FinancialID", FinancialID)
+                    TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", "9", "BranchID", BranchID, "FinancialID", FinancialID)
                 End If
 
 
@@ -134,7 +134,7 @@ Addmax:
             Else
                 Try
                     Dim Cust4 As String
-                    Cust4 = Val(GetEnter8("ViewChartOfAccountCustomer", "AccPeriod", "ProviderCustomerID", CmbNameCustomers.SelectedValue, "BranchID", BranchID, "FrmValueCust", "0"))
+                    Cust4 = Val(Clsmain.GetEnter8("ViewChartOfAccountCustomer", "AccPeriod", "ProviderCustomerID", CmbNameCustomers.SelectedValue, "BranchID", BranchID, "FrmValueCust", "0"))
                     CMD.Parameters(7).Value = Format(DateAdd("d", CInt(Cust4), DTInvoice.Text), "yyyy/MM/dd")
                 Catch ex As Exception
                     CMD.Parameters(7).Value = DTInvoice.Text
@@ -157,16 +157,16 @@ Addmax:
             ' @DateHi holds the invoice date in the other calendar. ConvertDateCalendarH is used
             ' when CalnderID is 0, otherwise ConvertDateCalendarG.
             If CalnderID = 0 Then
-                CMD.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                CMD.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                CMD.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                CMD.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
             CMD.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            CMD.Parameters(12).Value = GetDisNo(TxtTotals.Text)
+            CMD.Parameters(12).Value = Clsmain.GetDisNo(TxtTotals.Text)
             CMD.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            CMD.Parameters(13).Value = GetDisNo(TxtDiscountAmount.Text)
+            CMD.Parameters(13).Value = Clsmain.GetDisNo(TxtDiscountAmount.Text)
             CMD.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            CMD.Parameters(14).Value = GetDisNo(TxtNet.Text)
+            CMD.Parameters(14).Value = Clsmain.GetDisNo(TxtNet.Text)
             CMD.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
             CMD.Parameters(15).Value = TxtNote.Text
 
@@ -246,7 +246,7 @@ Addmax:
             CMD.Parameters(45).Value = Val(TxtBookID.Text)
 
             CMD.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
-            CMD.Parameters(46).Value = GetDisNo(TxtTaxTotal.Text)
+            CMD.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
             CMD.Parameters.Add("@PerTaxAmount", SqlDbType.Float).Direction = ParameterDirection.Input
             CMD.Parameters(47).Value = 0
             CMD.Parameters.Add("@PCTaxNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
@@ -452,10 +452,10 @@ Addmax:
                 If CmbPayments.SelectedIndex = 3 Then
                     CMD.Parameters(11).Value = Val(ObIn(0))
                 Else
-                    CMD.Parameters(11).Value = GetDisNo(TxtNet.Text)
+                    CMD.Parameters(11).Value = Clsmain.GetDisNo(TxtNet.Text)
                 End If
             Else
-                CMD.Parameters(11).Value = GetDisNo(TxtNet.Text)
+                CMD.Parameters(11).Value = Clsmain.GetDisNo(TxtNet.Text)
             End If
 
             CMD.Parameters(12).Value = Val(ObIn(1))
@@ -472,10 +472,10 @@ Addmax:
                 If CmbPayments.SelectedIndex = 3 Then
                     CMD.Parameters(20).Value = Val(ObIn(9))
                 Else
-                    CMD.Parameters(20).Value = GetDisNo(TxtNet.Text)
+                    CMD.Parameters(20).Value = Clsmain.GetDisNo(TxtNet.Text)
                 End If
             Else
-                CMD.Parameters(20).Value = GetDisNo(TxtNet.Text)
+                CMD.Parameters(20).Value = Clsmain.GetDisNo(TxtNet.Text)
             End If
             CMD.Parameters(21).Value = Val(ObIn(6))
             CMD.Parameters(22).Value = Val(ObIn(7))
@@ -507,11 +507,11 @@ Addmax:
                 ' If automatic posting is on for form 9, the entry is posted. If it is off, the
                 ' entry is posted again only when one already exists for this invoice number,
                 ' which keeps an edited invoice's entry in line with the new net amount.
-                If GetPostDoc("9") = True Then
-                    ValdationPostDoc("9", TxtID.Text, GetDisNo(TxtNet.Text))
+                If Clsmain.GetPostDoc("9") = True Then
+                    Clsmain.ValdationPostDoc("9", TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
                 Else
-                    If GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", "9").ToString() <> "" Then
-                        ValdationPostDoc("9", TxtID.Text, GetDisNo(TxtNet.Text))
+                    If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", "9").ToString() <> "" Then
+                        Clsmain.ValdationPostDoc("9", TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
                     End If
                 End If
                 TxtInvoiceNo.ReadOnly = True
@@ -521,12 +521,12 @@ Addmax:
                 ' moves to the last record. An edit is logged with the amount, record, row count
                 ' and date from before and after the change, and the list is moved to this number.
                 If X = False Then
-                    SaveAllTransfer("إضافة فاتورة مبيعات", 16, 0, TxtInvoiceNo.Text, BranchID)
-                    FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "9", LisNo, TxtInvoiceNo.Text, PermissionString)
+                    Clsmain.SaveAllTransfer("إضافة فاتورة مبيعات", 16, 0, TxtInvoiceNo.Text, BranchID)
+                    Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "9", LisNo, TxtInvoiceNo.Text, PermissionString)
                     BTNLASTRECORD()
                     Beep()
                 Else
-                    SaveAllTransferDoc("تعديل فاتورة مبيعات", 16, 1, TxtInvoiceNo.Text, BranchID, GetDisNo(AmountBefer), GetDisNo(TxtNet.Text), RecordBefer, CInt(DGVINVOICE.Rows.Count), DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل فاتورة مبيعات", 16, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtNet.Text), RecordBefer, CInt(DGVINVOICE.Rows.Count), DateBefer, DTInvoice.Text)
                     LisNo.Text = TxtInvoiceNo.Text
                     ListNoShow()
                 End If

@@ -94,8 +94,8 @@ Partial Public Class FrmSalesInvoicesCashier
                                     pwd("TaxPerItem") = Math.Round(Val(dr("AmountVan").ToString), 3)
                                     pwd("NetDetails") = Math.Round(Val(pwd("TotalDetails")) - Val(pwd("DiscountDetails")) + Val(pwd("TaxDetails")), 3)
                                     pwd("QuantityFull") = Val(TxtQtyFill.Text).ToString
-                                    pwd("CostPrice") = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
-                                    pwd("OtherPrice") = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
+                                    pwd("CostPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
+                                    pwd("OtherPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
                                     ' OfferItem ties the bonus line back to the bought item.
                                     pwd("OfferItem") = pwd("ItemID")
                                     pwd("ProductItem") = 0
@@ -195,8 +195,8 @@ Partial Public Class FrmSalesInvoicesCashier
                                     pwd1("QuantityFull") = Val(TxtQtyFill.Text).ToString
                                     ' Cost and other prices are read for the free item itself, not
                                     ' for the bought item.
-                                    pwd1("CostPrice") = Math.Round(Val(PricsItems(CStr(pwd1("ItemID")), CStr(pwd1("UnitID")), BranchID, 2)), 3)
-                                    pwd1("OtherPrice") = Math.Round(Val(PricsItems(CStr(pwd1("ItemID")), CStr(pwd1("UnitID")), BranchID, PriceSalesman)), 3)
+                                    pwd1("CostPrice") = Math.Round(Val(Clsmain.PricsItems(CStr(pwd1("ItemID")), CStr(pwd1("UnitID")), BranchID, 2)), 3)
+                                    pwd1("OtherPrice") = Math.Round(Val(Clsmain.PricsItems(CStr(pwd1("ItemID")), CStr(pwd1("UnitID")), BranchID, PriceSalesman)), 3)
                                     ' OfferItem records the bought item, which links the free
                                     ' item's line back to it.
                                     pwd1("OfferItem") = dr("ItemID").ToString

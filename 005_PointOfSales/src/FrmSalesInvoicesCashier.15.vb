@@ -552,7 +552,7 @@ Partial Public Class FrmSalesInvoicesCashier
                         Dim itemd As String = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                         Dim batc As String = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                         DGVINVOICE.Rows.RemoveAt(DeleteROW)
-                        DeleteMulteRows(itemd, batc)
+                        DeleteMulteRows(DGVINVOICE, itemd, batc)
                         ' Offer prices are worked out again before totals, since removing a line
                         ' can change which offers apply.
                         GetOfferPrice("D")

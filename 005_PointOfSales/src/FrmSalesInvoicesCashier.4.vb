@@ -35,7 +35,7 @@ Partial Public Class FrmSalesInvoicesCashier
                             ' DeleteROW holds the row index as text and is converted back to a
                             ' number here.
                             DGVINVOICE.Rows.RemoveAt(DeleteROW)
-                            Call DeleteMulteRows(RowItemID, BatchNo)
+                            Call DeleteMulteRows(DGVINVOICE, RowItemID, BatchNo)
                             ' Offer prices are recomputed before SUMTotal, so the totals are
                             ' summed after any offer changes. Keep this order.
                             GetOfferPrice("D")

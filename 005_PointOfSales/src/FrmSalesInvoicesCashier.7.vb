@@ -17,7 +17,7 @@ Partial Public Class FrmSalesInvoicesCashier
             If ShowPa = "True" Then
                 BookNo = ""
                 Dim frm As New FrmPaymentInvoice
-                frm.NetInvP = GetDisNo(TxtNet.Text)
+                frm.NetInvP = Clsmain.GetDisNo(TxtNet.Text)
                 frm.AccFIDP = CmbFund.SelectedValue
                 frm.InvoiceNoP = ""
                 frm.BookIDP = "0"
@@ -33,10 +33,10 @@ Partial Public Class FrmSalesInvoicesCashier
         End If
 ' A header insert that reports no affected row jumps back here to take fresh numbers.
 SaveNew:
-        TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode")
+        TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
         ' The invoice number is counted per FrmValue 9, branch and financial period, the same
         ' FrmValue that is stored with the header below.
-        TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 9, "BranchID", BranchID, "FinancialID", FinancialID)
+        TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 9, "BranchID", BranchID, "FinancialID", FinancialID)
 
         Dim Bulk As Integer
         Dim ser As SqlConnection
@@ -110,19 +110,19 @@ SaveNew:
             ' CalnderID picks which conversion fills @DateHi from the same DTInvoice text that
             ' goes into @DateGr.
             If CalnderID = 0 Then
-                Com.Parameters(11).Value = ConvertDateCalendarH(DTInvoice.Text)
+                Com.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                Com.Parameters(11).Value = ConvertDateCalendarG(DTInvoice.Text)
+                Com.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
 
             Com.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            Com.Parameters(12).Value = GetDisNo(TxtTotals.Text)
+            Com.Parameters(12).Value = Clsmain.GetDisNo(TxtTotals.Text)
 
             Com.Parameters.Add("@DiscountInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            Com.Parameters(13).Value = GetDisNo(TxtDiscountAmount.Text)
+            Com.Parameters(13).Value = Clsmain.GetDisNo(TxtDiscountAmount.Text)
 
             Com.Parameters.Add("@NetInv", SqlDbType.Money).Direction = ParameterDirection.Input
-            Com.Parameters(14).Value = GetDisNo(TxtNet.Text)
+            Com.Parameters(14).Value = Clsmain.GetDisNo(TxtNet.Text)
 
             Com.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
             Com.Parameters(15).Value = TxtCardNo.Text
@@ -236,7 +236,7 @@ SaveNew:
             Com.Parameters(45).Value = 0
 
             Com.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
-            Com.Parameters(46).Value = GetDisNo(TxtTaxTotal.Text)
+            Com.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
 
             Com.Parameters.Add("@PerTaxAmount", SqlDbType.Float).Direction = ParameterDirection.Input
             Com.Parameters(47).Value = 0
@@ -428,7 +428,7 @@ SaveNew:
             If CmbTypeInvoice.SelectedIndex = 0 Then
                 Com.Parameters(11).Value = Val(ObIn(0))
             Else
-                Com.Parameters(11).Value = GetDisNo(TxtNet.Text)
+                Com.Parameters(11).Value = Clsmain.GetDisNo(TxtNet.Text)
             End If
 
             Com.Parameters(12).Value = Val(ObIn(1))
@@ -445,7 +445,7 @@ SaveNew:
             If CmbTypeInvoice.SelectedIndex = 0 Then
                 Com.Parameters(20).Value = Val(ObIn(9))
             Else
-                Com.Parameters(20).Value = GetDisNo(TxtNet.Text)
+                Com.Parameters(20).Value = Clsmain.GetDisNo(TxtNet.Text)
             End If
 
             Com.Parameters(21).Value = Val(ObIn(6))
@@ -474,7 +474,7 @@ SaveNew:
             ''----------------------------------------------
             If Bulk > 0 Then
                 ''-----------------------------------
-                SaveAllTransfer("إضافة فاتورة مبيعات", 16, 0, TxtInvoiceNo.Text, BranchID)
+                Clsmain.SaveAllTransfer("إضافة فاتورة مبيعات", 16, 0, TxtInvoiceNo.Text, BranchID)
                 ' Parameters(19) and (20) here are the payment command's @PaymentAmount and
                 ' @RemainAmount. They still hold the values just saved because the parameters are
                 ' not cleared after the payment insert.
@@ -482,7 +482,7 @@ SaveNew:
 
                 ' Posting runs only when GetPostDoc reports it is required for document type 9,
                 ' the same FrmValue used for this invoice.
-                If GetPostDoc("9") = True Then ValdationPostDoc(9, TxtID.Text, GetDisNo(TxtNet.Text))
+                If Clsmain.GetPostDoc("9") = True Then Clsmain.ValdationPostDoc(9, TxtID.Text, Clsmain.GetDisNo(TxtNet.Text))
                 Display4CustomerTotal()
                 TxtInvoiceNo.ReadOnly = True
                 BTNENABLEDTRUE()

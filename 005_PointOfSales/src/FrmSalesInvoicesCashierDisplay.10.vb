@@ -105,8 +105,8 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
 
                                     newrow.Item("NetDetails") = CDbl(Math.Round(Val(newrow.Item("TotalDetails")) - Val(newrow.Item("DiscountDetails")) + Val(newrow.Item("TaxDetails")), 3))
                                     newrow.Item("QuantityFull") = (Val(Me.TxtQtyFill.Text)).ToString
-                                    newrow.Item("CostPrice") = CDbl(Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3))
-                                    newrow.Item("OtherPrice") = CDbl(Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3))
+                                    newrow.Item("CostPrice") = CDbl(Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3))
+                                    newrow.Item("OtherPrice") = CDbl(Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3))
                                     newrow.Item("OfferItem") = newrow.Item("ItemID")
                                     newrow.Item("ProductItem") = 0
 
@@ -225,8 +225,8 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                     newrow.Item("QuantityFull") = (Val(Me.TxtQtyFill.Text)).ToString
                                     ' Cost and other price are those of the free item, not the
                                     ' bought one.
-                                    newrow.Item("CostPrice") = CDbl(Math.Round(Val(PricsItems(newrow.Item("ItemID"), newrow.Item("UnitID"), BranchID, 2)), 3))
-                                    newrow.Item("OtherPrice") = CDbl(Math.Round(Val(PricsItems(newrow.Item("ItemID"), newrow.Item("UnitID"), BranchID, PriceSalesman)), 3))
+                                    newrow.Item("CostPrice") = CDbl(Math.Round(Val(Clsmain.PricsItems(newrow.Item("ItemID"), newrow.Item("UnitID"), BranchID, 2)), 3))
+                                    newrow.Item("OtherPrice") = CDbl(Math.Round(Val(Clsmain.PricsItems(newrow.Item("ItemID"), newrow.Item("UnitID"), BranchID, PriceSalesman)), 3))
                                     ' OfferItem records which bought item produced this bonus
                                     ' line.
                                     newrow.Item("OfferItem") = Reader("ItemID").ToString

@@ -351,7 +351,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                     ' CurrentRow moves once the row is gone. DeleteROW is a string and is
                     ' converted to the row index here.
                     DGVINVOICE.Rows.RemoveAt(DeleteROW)
-                    DeleteMulteRows(ItemIDA, BatchNoA)
+                    DeleteMulteRows(DGVINVOICE, ItemIDA, BatchNoA)
                     GetOfferPrice("D")
                     ItemIDA = ""
                     Call SUMTotal()

@@ -46,7 +46,7 @@ Partial Public Class FrmSpecialOffers
             Dim result As String
             ' Closing is questioned only in edit mode, when Save is on. Any answer other than Yes
             ' cancels the close.
-            result = MessageBox.Show(GetMsg("CloseFormN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
             If result = DialogResult.Yes Then
             Else
                 e.Cancel = True 'Do not close, continue with Form
@@ -56,9 +56,9 @@ Partial Public Class FrmSpecialOffers
     Private Sub FrmSpecialOffers_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' The permission string must be loaded before BTNENABLEDTRUE, because that calls
         ' SetThisFormPermissions, which reads it.
-        PermissionString = GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
+        PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         BTNENABLEDTRUE()
-        FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "21", LisNo, DocNoR, PermissionString)
+        Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "21", LisNo, DocNoR, PermissionString)
         ' DocNoR is set through GetTypeAddj before the form is shown. If the list cannot select
         ' that document, the user is told and the last one is shown instead.
         If Not DocNoR.ToString = "" Then
@@ -66,7 +66,7 @@ Partial Public Class FrmSpecialOffers
             If LisNo.Text.ToString = DocNoR.ToString And Not TxtID.Text = "" Then
                 GetInvoiceShow()
             Else
-                MessageBox.Show(GetMsg("NotShowInvoie"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("NotShowInvoie"), Clsmain.GetMsg("HeaderRepN"))
                 BTNLASTRECORD()
             End If
         Else
@@ -94,9 +94,9 @@ Partial Public Class FrmSpecialOffers
         End If
     End Sub
     Private Sub SetThisFormPermissions()
-        BtnNew.Enabled = HasPermission(PermissionString, 406) : BtnEdit.Enabled = HasPermission(PermissionString, 407)
-        BtnDelete.Enabled = HasPermission(PermissionString, 408) : BtnPrint.Enabled = HasPermission(PermissionString, 409)
-        BtnFind.Enabled = HasPermission(PermissionString, 410)
+        BtnNew.Enabled = ClsPer.HasPermission(PermissionString, 406) : BtnEdit.Enabled = ClsPer.HasPermission(PermissionString, 407)
+        BtnDelete.Enabled = ClsPer.HasPermission(PermissionString, 408) : BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 409)
+        BtnFind.Enabled = ClsPer.HasPermission(PermissionString, 410)
     End Sub
     ''' <summary>
     ''' Only stores the two values for the Shown handler, so it must be called before the form is
@@ -235,7 +235,7 @@ Partial Public Class FrmSpecialOffers
             Dim isAtFirstRecord As Boolean = False : Dim isAtLastRecord As Boolean = False
             Dim countCur As Integer = LisNo.Items.Count : Dim countnow As Integer = 0
             countnow = LisNo.SelectedIndex + 1
-            RECORDSLABEL.Text = GetMsg("FromN") + countnow.ToString + GetMsg("ToN") + countCur.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") + countnow.ToString + Clsmain.GetMsg("ToN") + countCur.ToString
             If LisNo.SelectedIndex > 0 Then
                 isAtFirstRecord = True
             End If
@@ -280,13 +280,13 @@ Partial Public Class FrmSpecialOffers
         End If
     End Sub
     Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbUnitName.SelectionChangeCommitted
-        TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
+        TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
         ' The unit quantity always comes from the offer item. The price comes from the offer item
         ' for type 0 and from the bonus item otherwise, rounded to 3 places whatever Price3D is.
         If CmbTypeInvoice.SelectedIndex = 0 Then
-            TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 0)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 0)), 3)
         Else
-            TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemSpNo.Text, CmbUnitSpName.SelectedValue, BranchID, 0)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemSpNo.Text, CmbUnitSpName.SelectedValue, BranchID, 0)), 3)
         End If
     End Sub
     Private Sub DGVINVOICE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
@@ -296,7 +296,7 @@ Partial Public Class FrmSpecialOffers
                 DeleteROW = "" : DeleteROW = e.RowIndex.ToString
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
                     Dim result As String
-                    result = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                     If result = DialogResult.Yes Then
                         ' FillData runs again once the row is gone, then the entry fields are
                         ' reset for the next item.
@@ -313,7 +313,7 @@ Partial Public Class FrmSpecialOffers
                     TxtPrice.Text = Math.Round(Val(DGVINVOICE.CurrentRow.Cells("Price").Value.ToString), 3) : TxtDiscountItems.Text = Math.Round(Val(DGVINVOICE.CurrentRow.Cells("DiscountDetails").Value.ToString), 3)
                     CmbItemSpNo.Text = DGVINVOICE.CurrentRow.Cells("ItemspID").Value.ToString : CmbItemSpNo_Leave(sender, e)
                     CmbUnitSpName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitspID").Value.ToString
-                    GetBatchNo(CmbItemSpNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNoSp)
+                    Clsmain.GetBatchNo(CmbItemSpNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNoSp)
                     CmbBatchNoSp.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                     TxtQty.Focus()
                 End If
@@ -401,10 +401,10 @@ Partial Public Class FrmSpecialOffers
         BTNCONTRALFALSE()
         ' Without permission 733 the number turns read-only even after NEWRECORD made it writable.
         ' With the permission, whatever ReadOnly state the caller left is kept.
-        If HasPermission(PermissionString, 733) = "False" Then
+        If ClsPer.HasPermission(PermissionString, 733) = "False" Then
             TxtInvoiceNo.ReadOnly = True
         End If
-        DTInvoice.Enabled = HasPermission(PermissionString, 734)
+        DTInvoice.Enabled = ClsPer.HasPermission(PermissionString, 734)
     End Sub
     ''' <summary>
     ''' The recursion reaches nested containers. Only TextBox and ComboBox are changed, which is why
@@ -440,7 +440,7 @@ Partial Public Class FrmSpecialOffers
             X = False
             ' The invoice number restarts per form 21, branch and financial period, while the code
             ' is taken across the whole table.
-            CLEARDATA() : TbD.Clear() : TxtID.Text = MaxRecord2("AllInvoices", "InvoiceCode") : TxtInvoiceNo.Text = MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 21, "BranchID", BranchID, "FinancialID", FinancialID)
+            CLEARDATA() : TbD.Clear() : TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode") : TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 21, "BranchID", BranchID, "FinancialID", FinancialID)
             ' ReadOnly is cleared before BtnEnableFalse, which may set it again by permission 733.
             DTInvoice.Text = Format(Now, "yyyy/MM/dd") : DTTo.Text = Format(Now, "yyyy/MM/dd") : TxtInvoiceNo.ReadOnly = False : BtnEnableFalse() : TxtInvoiceNo.Focus()
             CmbItemNo.Text = "" : CmbItemName.Text = "" : CmbItemSpNo.Text = "" : CmbItemSpName.Text = "" : TxtInvoiceNo.SelectAll() : CmbTypeInvoice.SelectedIndex = 0 : CmbBatchNo.SelectedIndex = 0

@@ -11,15 +11,15 @@ Partial Public Class FrmSpecialOffers
     Public Function Validations() As Boolean
         Validations = True
         If Not IsNumeric(TxtInvoiceNo.Text) Then
-            MessageBox.Show(GetMsg("SelectDocNoN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("SelectDocNoN"), Clsmain.GetMsg("HeaderRepN"))
             TxtInvoiceNo.Focus()
             Validations = False
         ElseIf Not IsDate(DTInvoice.Text) Then
             DTInvoice.Focus()
             Validations = False
             Exit Function
-        ElseIf DTInvoice.Text > GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID) Then
-            MessageBox.Show(GetMsg("DateNotInYearN"), GetMsg("HeaderRepN"))
+        ElseIf DTInvoice.Text > Clsmain.GetEnter4("FinancialYear", "EndingFYGr", "FinancialID", FinancialID) Or DTInvoice.Text < Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID) Then
+            MessageBox.Show(Clsmain.GetMsg("DateNotInYearN"), Clsmain.GetMsg("HeaderRepN"))
             DTInvoice.Focus()
             Validations = False
         ElseIf DTInvoice.Text > DTTo.Text Then
@@ -30,9 +30,9 @@ Partial Public Class FrmSpecialOffers
                 ' Runs only while the number is editable, meaning a new document. The number must
                 ' have a count of "0" for kind 21 in this branch and year, so an existing number
                 ' is refused.
-                If GetCount9("AllInvoices", "FrmValue", 21, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
+                If Clsmain.GetCount9("AllInvoices", "FrmValue", 21, "BranchID", BranchID, "FinancialID", FinancialID, "InvoiceID", TxtInvoiceNo.Text) = "0" Then
                 Else
-                    MessageBox.Show(GetMsg("NoFoundDocN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("NoFoundDocN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtInvoiceNo.Focus()
                     Validations = False
                     Exit Function
@@ -42,12 +42,12 @@ Partial Public Class FrmSpecialOffers
             ' price must not be negative, so a zero price is allowed.
             If CmbTypeInvoice.SelectedIndex = 2 Then
                 If Val(TxtQtyIn.Text) = 0 Then
-                    MessageBox.Show(GetMsg("EnterQunatityN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtQtyIn.Focus()
                     Validations = False
                 ElseIf Val(TxtPriceIn.Text) < 0 Then
 
-                    MessageBox.Show(GetMsg("EnterPriceItemN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
                     TxtPriceIn.Focus()
                     Validations = False
                 Else
@@ -69,7 +69,7 @@ Partial Public Class FrmSpecialOffers
         Dim Answer As String
         ' Yes resets X, re-enables the buttons and reloads the last record, dropping unsaved
         ' edits. No leaves everything as it is.
-        Answer = MessageBox.Show(GetMsg("UndoDocNo"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Answer = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
         If Answer = vbYes Then
             X = False
             BTNENABLEDTRUE()
@@ -118,8 +118,8 @@ Partial Public Class FrmSpecialOffers
                 DGVINVOICE.Rows(ROW).Cells("NetDetails").Value = Math.Round(Val(DGVINVOICE.Rows(ROW).Cells("Price").Value) - Val(DGVINVOICE.Rows(ROW).Cells("DiscountDetails").Value), 3)
 
                 DGVINVOICE.Rows(ROW).Cells("QuantityFull").Value = Val(TxtQtyFill.Text)
-                DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
-                DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
+                DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
+                DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
 
             Else
                 ' Merge path: Quantity and QuantityBouns accumulate, while price, discount and
@@ -132,8 +132,8 @@ Partial Public Class FrmSpecialOffers
                 DGVINVOICE.Rows(ROW).Cells("NetDetails").Value = Math.Round(Val(DGVINVOICE.Rows(ROW).Cells("Price").Value) - Val(DGVINVOICE.Rows(ROW).Cells("DiscountDetails").Value), 3)
 
                 DGVINVOICE.Rows(ROW).Cells("QuantityFull").Value = Val(TxtQtyFill.Text)
-                DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
-                DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
+                DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
+                DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
             End If
 
             ' The inputs are cleared only after every cell is written. An exception skips this and
@@ -212,53 +212,53 @@ Partial Public Class FrmSpecialOffers
         End If
         ValidationsData = True
 
-        If GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then
-            MessageBox.Show(GetMsg("CmbItemNameNotN"), GetMsg("HeaderRepN"))
+        If Clsmain.GetEnter4("Items", "ItemID", "ItemID", CmbItemNo.Text) = "" Then
+            MessageBox.Show(Clsmain.GetMsg("CmbItemNameNotN"), Clsmain.GetMsg("HeaderRepN"))
             ValidationsData = False
-        ElseIf GetEnter4("Items", "StatsItems", "ItemID", CmbItemNo.Text) = "1" Then
-            MessageBox.Show(GetMsg("NotActive"), GetMsg("HeaderRepN"))
+        ElseIf Clsmain.GetEnter4("Items", "StatsItems", "ItemID", CmbItemNo.Text) = "1" Then
+            MessageBox.Show(Clsmain.GetMsg("NotActive"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemNo.Focus()
             ValidationsData = False
         ElseIf CmbItemName.Text.Length = 0 Then
-            MessageBox.Show(GetMsg("CmbItemNameN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbItemNameN"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemName.Focus()
             ValidationsData = False
         ElseIf CmbUnitName.Text.Length = 0 Then
-            MessageBox.Show(GetMsg("CmbUnitN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbUnitN"), Clsmain.GetMsg("HeaderRepN"))
             CmbUnitName.Focus()
             ValidationsData = False
         ElseIf CmbWarehoseName.Text.Trim = "" Then
 
-            MessageBox.Show(GetMsg("CmbWareN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("CmbWareN"), Clsmain.GetMsg("HeaderRepN"))
             CmbWarehoseName.Focus()
             ValidationsData = False
         ElseIf Val(TxtQty.Text) = 0 Then
 
-            MessageBox.Show(GetMsg("EnterQunatityN"), GetMsg("HeaderRepN"))
+            MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
             CmbWarehoseName.Focus()
             ValidationsData = False
 
         Else
             ' Type 1 also needs a valid, active special item with a name and unit.
             If CmbTypeInvoice.SelectedIndex = 1 Then
-                If GetEnter4("Items", "ItemID", "ItemID", CmbItemSpNo.Text) = "" Then
-                    MessageBox.Show(GetMsg("CmbItemNameNotN"), GetMsg("HeaderRepN"))
+                If Clsmain.GetEnter4("Items", "ItemID", "ItemID", CmbItemSpNo.Text) = "" Then
+                    MessageBox.Show(Clsmain.GetMsg("CmbItemNameNotN"), Clsmain.GetMsg("HeaderRepN"))
                     CmbItemSpNo.Focus()
                     ValidationsData = False
                     Exit Function
-                ElseIf GetEnter4("Items", "StatsItems", "ItemID", CmbItemSpNo.Text) = "1" Then
-                    MessageBox.Show(GetMsg("NotActive"), GetMsg("HeaderRepN"))
+                ElseIf Clsmain.GetEnter4("Items", "StatsItems", "ItemID", CmbItemSpNo.Text) = "1" Then
+                    MessageBox.Show(Clsmain.GetMsg("NotActive"), Clsmain.GetMsg("HeaderRepN"))
                     CmbItemSpNo.Focus()
                     ValidationsData = False
                     Exit Function
 
                 ElseIf CmbItemSpName.Text.Length = 0 Then
-                    MessageBox.Show(GetMsg("CmbItemNameN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("CmbItemNameN"), Clsmain.GetMsg("HeaderRepN"))
                     CmbItemSpName.Focus()
                     ValidationsData = False
                     Exit Function
                 ElseIf CmbUnitSpName.Text.Length = 0 Then
-                    MessageBox.Show(GetMsg("CmbUnitN"), GetMsg("HeaderRepN"))
+                    MessageBox.Show(Clsmain.GetMsg("CmbUnitN"), Clsmain.GetMsg("HeaderRepN"))
                     CmbUnitSpName.Focus()
                     ValidationsData = False
                     Exit Function
@@ -267,17 +267,17 @@ Partial Public Class FrmSpecialOffers
             End If
 
             If Val(TxtPrice.Text) < 0 Then
-                MessageBox.Show(GetMsg("EnterPriceItemN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtQty.Focus()
                 ValidationsData = False
             ElseIf Val(TxtNetItems.Text) < 0 Then
 
-                MessageBox.Show(GetMsg("EnterPriceItemN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtNetItems.Focus()
                 ValidationsData = False
             ElseIf Val(TxtQtyFill.Text) = 0 Then
 
-                MessageBox.Show(GetMsg("NotAddQuelZeroN"), GetMsg("HeaderRepN"))
+                MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN"))
                 TxtQtyFill.Focus()
                 ValidationsData = False
             Else
@@ -286,7 +286,7 @@ Partial Public Class FrmSpecialOffers
                     ' For example, 3 with bonus 3 fails and 4 with bonus 3 passes.
                     If CmbItemNo.Text = CmbItemSpNo.Text Then
                         If Val(TxtQty.Text) <= Val(TxtQtyBouns.Text) Then
-                            MessageBox.Show(GetMsg("FreeQty"), GetMsg("HeaderRepN"))
+                            MessageBox.Show(Clsmain.GetMsg("FreeQty"), Clsmain.GetMsg("HeaderRepN"))
                             TxtQty.Focus()
                             ValidationsData = False
 
@@ -335,8 +335,8 @@ Partial Public Class FrmSpecialOffers
                         Row1("TotalDetails") = Math.Round((Val(TxtPrice.Text) - Val(TxtDiscountItems.Text)), 3)
                         Row1("NetDetails") = Math.Round((Val(TxtPrice.Text) - Val(TxtDiscountItems.Text)), 3)
                         Row1("QuantityFull") = Val(TxtQtyFill.Text)
-                        Row1("CostPrice") = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
-                        Row1("OtherPrice") = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
+                        Row1("CostPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
+                        Row1("OtherPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
                         ' OfferItem and ProductItem always start at 0.
                         Row1("OfferItem") = 0
                         Row1("ProductItem") = 0

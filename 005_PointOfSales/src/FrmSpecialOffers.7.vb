@@ -280,15 +280,15 @@ Partial Public Class FrmSpecialOffers
                 ' Only ar-Sa and en-Us look the number up; any other language leaves BothIDS
                 ' empty, so the text is handled as an unknown number.
                 If currentLanguage = "ar-Sa" Then
-                    BothIDS = GetEnter4("Items", "ItemName", "ItemID", CmbItemSpNo.Text)
+                    BothIDS = Clsmain.GetEnter4("Items", "ItemName", "ItemID", CmbItemSpNo.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    BothIDS = GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemSpNo.Text)
+                    BothIDS = Clsmain.GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemSpNo.Text)
                 End If
 
                 ' Not an item number: first try it as a barcode, and only if that fails open the
                 ' search window.
                 If BothIDS = "" Then
-                    If GetUnitBarcode(CmbItemSpNo.Text) = 1 Then
+                    If Clsmain.GetUnitBarcode(CmbItemSpNo.Text) = 1 Then
                         GetBarcodeUnitItemSp("0")
                         CmbUnitSpName_SelectionChangeCommitted(sender, e)
                         Exit Sub
@@ -315,9 +315,9 @@ Partial Public Class FrmSpecialOffers
                     If currentLanguage = "ar-Sa" Then
                         ' The unit list must be filled before the price step, which reads the
                         ' selected unit.
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemSpNo.Text, "BranchID", BranchID, "Qty", CmbUnitSpName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemSpNo.Text, "BranchID", BranchID, "Qty", CmbUnitSpName)
                     ElseIf currentLanguage = "en-Us" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemSpNo.Text, "BranchID", BranchID, "Qty", CmbUnitSpName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemSpNo.Text, "BranchID", BranchID, "Qty", CmbUnitSpName)
 
                     End If
                     CmbUnitSpName_SelectionChangeCommitted(sender, e)
@@ -366,9 +366,9 @@ Partial Public Class FrmSpecialOffers
                 If currentLanguage = "ar-Sa" Then
                     ' Reverse lookup: gets the item number for the typed name in the current
                     ' language.
-                    IDS = GetEnter4("Items", "ItemID", "ItemName", CmbItemSpName.Text)
+                    IDS = Clsmain.GetEnter4("Items", "ItemID", "ItemName", CmbItemSpName.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    IDS = GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemSpName.Text)
+                    IDS = Clsmain.GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemSpName.Text)
 
                 End If
 
@@ -392,10 +392,10 @@ Partial Public Class FrmSpecialOffers
                 Else
                     CmbItemSpNo.Text = IDS
                     If currentLanguage = "ar-Sa" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemSpNo.Text, "BranchID", BranchID, "Qty", CmbUnitSpName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemSpNo.Text, "BranchID", BranchID, "Qty", CmbUnitSpName)
 
                     ElseIf currentLanguage = "en-Us" Then
-                        FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemSpNo.Text, "BranchID", BranchID, "Qty", CmbUnitSpName)
+                        Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemSpNo.Text, "BranchID", BranchID, "Qty", CmbUnitSpName)
 
                     End If
                     CmbUnitSpName_SelectionChangeCommitted(sender, e)
@@ -435,9 +435,9 @@ Partial Public Class FrmSpecialOffers
     Private Sub CmbUnitSpName_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles CmbUnitSpName.SelectionChangeCommitted
         ' A discount offer prices the main item and unit; other types price the offer item.
         If CmbTypeInvoice.SelectedIndex = 0 Then
-            TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 0)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 0)), 3)
         Else
-            TxtPrice.Text = Math.Round(Val(PricsItems(CmbItemSpNo.Text, CmbUnitSpName.SelectedValue, BranchID, 0)), 3)
+            TxtPrice.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemSpNo.Text, CmbUnitSpName.SelectedValue, BranchID, 0)), 3)
         End If
     End Sub
 

@@ -110,4 +110,28 @@ Module ModPointOfSales
         ' Apply the current values to the parameter field
         paramFieldDef.ApplyCurrentValues(paramVals)
     End Sub
+
+    ''' <summary>
+    ''' The database the session is connected to, for names written as DATABASEN.dbo.Table.
+    ''' </summary>
+    Public ReadOnly Property DATABASEN As String
+        Get
+            Return New System.Data.SqlClient.SqlConnectionStringBuilder(SqlConstring).InitialCatalog
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' After an invoice line is deleted, removes the lines that belonged to it: the components of a
+    ''' joined item (ProductItem = ItemID) and the offer lines of the same item and batch.
+    ''' </summary>
+    Public Sub DeleteMulteRows(ByVal Grid As DataGridView, ByVal ItemID As String, ByVal BatchNo As String)
+        For i As Integer = Grid.Rows.Count - 1 To 0 Step -1
+            Dim R As DataGridViewRow = Grid.Rows(i)
+            If R.IsNewRow Then Continue For
+            If Convert.ToString(R.Cells("ProductItem").Value) = ItemID Or
+               (Convert.ToString(R.Cells("OfferItem").Value) <> "0" And Convert.ToString(R.Cells("ItemID").Value) = ItemID And Convert.ToString(R.Cells("BatchNo").Value) = BatchNo) Then
+                Grid.Rows.RemoveAt(i)
+            End If
+        Next
+    End Sub
 End Module

@@ -51,5 +51,6 @@ Public Class FrmPrintes
         Clsmain.Setvalues(ConString, UserID, Branch, Financial, S("FYear"), Language, S("BeginDate"), S("EndDate"))
         ModSetting.SqlConstring = ConString : ModSetting.UserLoginID = UserID : ModSetting.BranchID = Branch
         ModSetting.FinancialID = Financial : ModSetting.currentLanguage = Language
+        Reports.ModReports.SqlConstring = ConString
     End Sub
 End Class

@@ -224,9 +224,6 @@ Partial Public Class ClsClasses
         End Try
 
     End Function
-    Private Declare Auto Function InternetGetConnectedStateEx Lib "wininet.dll" (ByRef lpdwFlags As Integer, _
-             ByVal lpszConnectionName _
-              As String, ByVal dwNameLen As Integer, ByVal dwReserved As Integer) As Boolean
     Public Function ConnectToInternet() As Boolean
         Dim Stat As Integer
         Dim strConName As String = Space(256)

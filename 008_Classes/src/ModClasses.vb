@@ -33,13 +33,13 @@ Partial Public Class ClsClasses
 
         End Try
     End Sub
+End Class
 
-   
     ''' <summary>
     ''' The numbers are set explicitly, so the order of the lines does not matter; the next new
-    ''' permission takes 65.
+    ''' permission takes 69.
     ''' </summary>
-    Enum Permissions
+    Public Enum Permissions
         Login = 1
         Property_definition = 2
         Upload = 3
@@ -111,9 +111,11 @@ Partial Public Class ClsClasses
         Add_Backup = 62
         Backup_Backup = 63
         Restore_Backup = 64
-
+        EditInvoices = 65
+        DeleteInvoices = 66
+        EditDeleteWithoutPassword = 67
+        ViewItemprice = 68
     End Enum
-End Class
 
 Public Class ClsItems
     Public ItemCodeID As String = ""
