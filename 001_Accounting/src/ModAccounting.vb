@@ -2,7 +2,10 @@
 ''' Session values of the accounting forms, set by the start.
 ''' </summary>
 Module ModAccounting
-    Public SqlConstring As String
+    ''' <summary>
+    ''' A property, so that it also reads as SqlConstring().
+    ''' </summary>
+    Public Property SqlConstring As String
     Public UserLoginID As String
     Public BranchID As String
     Public FinancialID As String

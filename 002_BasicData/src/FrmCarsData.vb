@@ -414,7 +414,7 @@ Public Class FrmCarsData
             REader = cmd.ExecuteReader
             If REader.Read Then
                 TxtID.Text = REader("NoID").ToString
-                CmbEmpName.SelectedValue = Val(REader("EmployeeCode").ToString)
+                CmbEmpName.SelectedValue = REader("EmployeeCode")
                 DtOrder.Text = REader("LicenseDate").ToString
                 TxtModuleCar.Text = REader("ModelCar").ToString
                 TxtPlantNo.Text = REader("PlantNo").ToString

@@ -95,14 +95,14 @@ Partial Public Class FrmCustomers
                 TxtBarcodeNo.Text = objdr2.Item("BarcodeNo").ToString
                 ' CountryID is passed as text; salesman and group below are passed as numbers
                 ' through Val.
-                CmbCountry.SelectedValue = objdr2.Item("CountryID").ToString
+                CmbCountry.SelectedValue = objdr2.Item("CountryID")
                 ' Order matters: set the country, then FillCity, then the city. CityID is applied
                 ' only after the city list is rebuilt for this country.
                 FillCity()
-                CmbCity.SelectedValue = objdr2.Item("CityID").ToString
+                CmbCity.SelectedValue = objdr2.Item("CityID")
                 ' Val turns an empty or null column into 0.
-                CmbNameSalesman.SelectedValue = Val(objdr2.Item("SalemanID").ToString)
-                CmbCustomerGroup.SelectedValue = Val(objdr2.Item("GroupNo").ToString)
+                CmbNameSalesman.SelectedValue = objdr2.Item("SalemanID")
+                CmbCustomerGroup.SelectedValue = objdr2.Item("GroupNo")
                 ' SelectedIndex is assigned from text by implicit conversion. Any exception here
                 ' or below goes to the outer Catch, which silently skips the remaining fields,
                 ' ShowDataBalance and FillBranchCustomer.
@@ -197,14 +197,14 @@ Partial Public Class FrmCustomers
                 TxtDiscountCash.Text = Val(objdr2.Item("DiscountPriceValue").ToString)
                 TxtNotes.Text = objdr2.Item("Notes1").ToString
                 TxtBarcodeNo.Text = objdr2.Item("BarcodeNo").ToString
-                CmbCountry.SelectedValue = objdr2.Item("CountryID").ToString
+                CmbCountry.SelectedValue = objdr2.Item("CountryID")
                 FillCity()
-                CmbCity.SelectedValue = objdr2.Item("CityID").ToString
+                CmbCity.SelectedValue = objdr2.Item("CityID")
                 CmbPrice.SelectedIndex = objdr2.Item("DiscountPriceType").ToString
                 TxtTaxNo.Text = objdr2.Item("TaxNo").ToString
                 ChAddTax.Checked = objdr2.Item("Taxable").ToString
                 CmbType.SelectedIndex = Val(objdr2.Item("PCType").ToString)
-                CmbCustomerGroup.SelectedValue = Val(objdr2.Item("GroupNo").ToString)
+                CmbCustomerGroup.SelectedValue = objdr2.Item("GroupNo")
                 TxtIdnitityNo.Text = objdr2.Item("IdnitityNo").ToString
             End If
 
@@ -384,7 +384,7 @@ Partial Public Class FrmCustomers
         FillCountry()
         ' An empty COID means no country was chosen; the list is still refreshed.
         If FCT.COID <> "" Then
-            CmbCountry.SelectedValue = FCT.COID
+            CmbCountry.SelectedValue = CInt(FCT.COID)
         End If
         FillCity()
     End Sub
@@ -393,7 +393,7 @@ Partial Public Class FrmCustomers
         FCTR.ShowDialog()
         FillCity()
         If FCTR.CIID <> "" Then
-            CmbCity.SelectedValue = FCTR.CIID
+            CmbCity.SelectedValue = CInt(FCTR.CIID)
         End If
     End Sub
 

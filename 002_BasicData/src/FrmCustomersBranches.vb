@@ -585,7 +585,7 @@ Public Class FrmCustomersBranches
             r = cmd.ExecuteReader
             If r.Read Then
                 TxtCustomerID.Text = r("ID").ToString
-                CmbNameCustomers.SelectedValue = r("CustomerID").ToString
+                CmbNameCustomers.SelectedValue = r("CustomerID")
                 TxtCustomerNameArb.Text = r("PCName").ToString
                 TxtCustomerContactArb.Text = r("PCPerson").ToString
                 TxtCustomerAddressArb.Text = r("PCAddress").ToString
@@ -600,9 +600,9 @@ Public Class FrmCustomersBranches
                 ' selected. Without that, the city would not be in the list.
                 ' SelectionChangeCommitted does not fire for this code-driven change, so FillCity
                 ' is called here.
-                CmbCountry.SelectedValue = r("CountryID").ToString
+                CmbCountry.SelectedValue = r("CountryID")
                 FillCity()
-                CmbCity.SelectedValue = r("CityID").ToString
+                CmbCity.SelectedValue = r("CityID")
                 TxtTaxNo.Text = r("TaxNo").ToString
             Else
                 CLEARDATA()
@@ -637,7 +637,7 @@ Public Class FrmCustomersBranches
         ' ID is then selected, and the cities are rebuilt for that country.
         Call FillCountry()
         If FrmC.COID <> "" Then
-            CmbCountry.SelectedValue = FrmC.COID
+            CmbCountry.SelectedValue = CInt(FrmC.COID)
         End If
         Call FillCity()
     End Sub
@@ -649,7 +649,7 @@ Public Class FrmCustomersBranches
         ' selected.
         Call FillCity()
         If FrmC.CIID <> "" Then
-            CmbCity.SelectedValue = FrmC.CIID
+            CmbCity.SelectedValue = CInt(FrmC.CIID)
         End If
     End Sub
 

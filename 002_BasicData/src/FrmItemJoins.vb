@@ -976,7 +976,7 @@ Public Class FrmItemJoins
                     Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
 
                 End If
-                CmbUnitName.SelectedValue = dr("UnitID").ToString
+                CmbUnitName.SelectedValue = dr("UnitID")
                 Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbBatchNo)
                 CmbBatchNo.SelectedValue = dr("BatchNo").ToString
                 GetBarcodeUnitItems = True

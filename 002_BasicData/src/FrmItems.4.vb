@@ -347,7 +347,7 @@ Partial Public Class FrmItems
             Dim Read As SqlClient.SqlDataReader = cmd.ExecuteReader
             If Read.Read() Then
                 TxtItemNo.Text = Read("ItemID").ToString
-                CmbUnitName.SelectedValue = Val(Read("MDCodeUnit").ToString)
+                CmbUnitName.SelectedValue = Read("MDCodeUnit")
                 TxtItemNameArb.Text = Read("ItemName").ToString
                 TxtItemNameEng.Text = Read("ItemNameEng").ToString
                 TxtManufactureNo.Text = Read("FactoryNo").ToString
@@ -357,10 +357,10 @@ Partial Public Class FrmItems
                 TxtProfit.Text = Math.Round(Val(Read("ProfitSales").ToString), 2)
                 TxtLocation.Text = Read("Location").ToString
                 TxtWeight.Text = Read("IteWeight").ToString
-                CmbGruopName.SelectedValue = Read("MDCodeGroup").ToString
-                CmbCompany.SelectedValue = Read("MDCodeGroup1").ToString
-                CmbGruopNameS.SelectedValue = Read("MDCodeGroup2").ToString
-                CmbModeName.SelectedValue = Read("MDCodeGroup5").ToString
+                CmbGruopName.SelectedValue = Read("MDCodeGroup")
+                CmbCompany.SelectedValue = Read("MDCodeGroup1")
+                CmbGruopNameS.SelectedValue = Read("MDCodeGroup2")
+                CmbModeName.SelectedValue = Read("MDCodeGroup5")
                 ' The stored numbers are used as list positions. A value outside the combo's item
                 ' range throws and skips everything after it.
                 CmbType.SelectedIndex = Val(Read("TypeItems").ToString)

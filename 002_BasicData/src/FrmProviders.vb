@@ -777,13 +777,13 @@ Public Class FrmProviders
                 ' The country must be selected and FillCity run before the city is set. Otherwise
                 ' the city list would still belong to the previous country and the CityID would
                 ' find no entry.
-                CmbCountry.SelectedValue = DR("CountryID").ToString
+                CmbCountry.SelectedValue = DR("CountryID")
                 FillCity()
-                CmbCity.SelectedValue = DR("CityID").ToString
+                CmbCity.SelectedValue = DR("CityID")
                 TxtTaxNo.Text = DR("TaxNo").ToString
                 ChAddTax.Checked = DR("Taxable").ToString
                 CmbType.SelectedIndex = Val(DR("PCType").ToString)
-                CmbProviderGroup.SelectedValue = Val(DR("GroupNo").ToString)
+                CmbProviderGroup.SelectedValue = DR("GroupNo")
 
                 TxtIdnitityNo.Text = DR("IdnitityNo").ToString
 
@@ -886,9 +886,9 @@ Public Class FrmProviders
                 TxtPhone.Text = DR("Phone").ToString
 
                 TxtNotes.Text = DR("Notes1").ToString
-                CmbCountry.SelectedValue = DR("CountryID").ToString
+                CmbCountry.SelectedValue = DR("CountryID")
                 FillCity()
-                CmbCity.SelectedValue = DR("CityID").ToString
+                CmbCity.SelectedValue = DR("CityID")
                 ChAddTax.Checked = DR("Taxable").ToString
                 CmbType.SelectedIndex = Val(DR("PCType").ToString)
                 TxtTaxNo.Text = DR("TaxNo").ToString
@@ -1056,7 +1056,7 @@ Public Class FrmProviders
         FrmCou.ShowDialog()
         FillCountry()
         If FrmCou.COID <> "" Then
-            CmbCountry.SelectedValue = FrmCou.COID
+            CmbCountry.SelectedValue = CInt(FrmCou.COID)
 
         End If
         FillCity()
@@ -1067,7 +1067,7 @@ Public Class FrmProviders
         FrmCI.ShowDialog()
         FillCity()
         If FrmCI.CIID <> "" Then
-            CmbCity.SelectedValue = FrmCI.CIID
+            CmbCity.SelectedValue = CInt(FrmCI.CIID)
         End If
 
     End Sub

@@ -2,10 +2,11 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Pick list that the other forms open with Ctrl: the caller sets Frm to the list wanted, shows
 ''' the dialog and reads NOR (the chosen code, "0" when nothing was chosen) and NAMER (its name).
+''' NOR keeps the code's own type, the one the callers' lists hold as their values.
 ''' </summary>
 Public Class FrmSearchData
     Public Frm As String = ""
-    Public NOR As String = "0"
+    Public NOR As Object = "0"
     Public NAMER As String = ""
     ''' <summary>
     ''' The customer whose branches list 7 shows.
@@ -61,8 +62,9 @@ Public Class FrmSearchData
             Ad.Fill(T)
             Tb.Columns.Add("Code", GetType(String))
             Tb.Columns.Add("Name", GetType(String))
+            Tb.Columns.Add("Value", GetType(Object))
             For Each R As DataRow In T.Rows
-                Tb.Rows.Add(R(0).ToString, If(currentLanguage = "en-Us", R(2), R(1)).ToString)
+                Tb.Rows.Add(R(0).ToString, If(currentLanguage = "en-Us", R(2), R(1)).ToString, R(0))
             Next
             DGV.DataSource = Tb.DefaultView
         Catch ex As Exception
@@ -80,7 +82,7 @@ Public Class FrmSearchData
     ''' </summary>
     Private Sub ChooseRow()
         If DGV.CurrentRow Is Nothing Then Exit Sub
-        NOR = DGV.CurrentRow.Cells("ColCode").Value.ToString
+        NOR = CType(DGV.CurrentRow.DataBoundItem, DataRowView)("Value")
         NAMER = DGV.CurrentRow.Cells("ColName").Value.ToString
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()

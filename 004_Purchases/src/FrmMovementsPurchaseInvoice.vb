@@ -18,7 +18,7 @@ Public Class FrmMovementsPurchaseInvoice
     ''' InsertDate uses these as scratch state. D counts the Add units already stepped past DTFrom.
     ''' DL and DE are the current period's start and end as yyyy/MM/dd text.
     ''' </summary>
-    Dim D, DL, DE, Add As String
+    Dim DL, DE, Add As String, D As Integer
     ''' <summary>
     ''' Holds the number of Add units in one period, not days: 1, 3 or 6 months, or 1 year.
     ''' </summary>

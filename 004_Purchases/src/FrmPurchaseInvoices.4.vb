@@ -386,7 +386,7 @@ Partial Public Class FrmPurchaseInvoices
         ' Both dates are zero-padded year/month/day strings, so the string comparison orders them
         ' by date.
         D = Format(Now, "yyyy/MM/dd")
-        D2 = Format(DateAdd(DateInterval.Day, CInt(PostDayNo), DTInvoice.Text), "yyy/MM/dd")
+        D2 = Format(DateAdd("d", CInt(PostDayNo), DTInvoice.Text), "yyy/MM/dd")
         ' The test is strictly greater, so edit and delete stay open on the last allowed day. With
         ' PostDayNo 0 the invoice locks from the day after its date.
         If D > D2 Then

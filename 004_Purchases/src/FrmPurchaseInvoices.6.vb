@@ -158,7 +158,7 @@ Partial Public Class FrmPurchaseInvoices
     End Function
     Private Sub BTNSAVEANDUPDATERECORD()
         Dim OLdDateDue As String = 0
-        Dim OBLPERIOD As String = 0
+        Dim OBLPERIOD As Double = 0
         Dim MaxCredit As String = 0
 
         Dim msg = ""

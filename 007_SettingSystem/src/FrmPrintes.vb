@@ -42,7 +42,8 @@ Public Class FrmPrintes
     ''' Reads the connection and the session from the settings file and hands them to every part.
     ''' </summary>
     Friend Shared Sub StartSession()
-        Dim S As Specialized.NameValueCollection = ConfigurationManager.AppSettings
+        Dim Settings As KeyValueConfigurationCollection = ConfigurationManager.OpenExeConfiguration(GetType(FrmPrintes).Assembly.Location).AppSettings.Settings
+        Dim S As Func(Of String, String) = Function(Key) Settings(Key).Value
         Dim ConString As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") &
             ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
         Dim UserID As String = S("UserID"), Branch As String = S("BranchID"), Financial As String = S("FinancialID")

@@ -84,7 +84,7 @@ Partial Public Class ClsClasses
                     Dim A As String = "'" & Todo.Dequeue.Replace("'", "''") & "'"
                     If L.Contains(A) Then Continue While
                     L.Add(A)
-                    Using Cmd As New SqlCommand("SELECT AccID FROM TreeAccount WHERE MainAccNo=@A", Cn)
+                    Using Cmd As New SqlCommand("SELECT AccID FROM TreeAccount WHERE MainAccountNo=@A", Cn)
                         Cmd.Parameters.AddWithValue("@A", A.Substring(1, A.Length - 2).Replace("''", "'"))
                         Using R = Cmd.ExecuteReader
                             While R.Read
@@ -134,27 +134,27 @@ Partial Public Class ClsClasses
         FILLCOMBOBOX6(TABLE, FIELD, FIELD1, FIELD2, FIELD3, "", COMBO)
     End Sub
 
-    ''' <summary>Like FILLCOMBOBOX6, with a first row of value 0 for the top of the tree.</summary>
+    ''' <summary>Like FILLCOMBOBOX6, listing only the groups that have no groups under them.</summary>
     Public Sub FILLCOMBOBOX6TREE(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal COMBO As Object)
-        FillList("SELECT 0 AS " & FIELD1 & ",@P2 AS " & FIELD & " UNION ALL SELECT " & FIELD1 & "," & FIELD & " FROM " & TABLE & " WHERE " & FIELD2 & "=@P1", FIELD, FIELD1, COMBO, FIELD3, GetMsg("MainGroup"))
+        FillList("SELECT " & FIELD & "," & FIELD1 & " FROM " & TABLE & " WHERE " & FIELD2 & "=@P1 AND " & FIELD1 & " NOT IN (SELECT PerNo FROM " & TABLE & " WHERE " & FIELD2 & "=@P1 AND PerNo IS NOT NULL) ORDER BY " & FIELD1, FIELD, FIELD1, COMBO, FIELD3)
     End Sub
 
     Public Sub FILLCOMBOBOXORDERBY6(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal COMBO As Object)
         FillList("SELECT " & FIELD & "," & FIELD1 & " FROM " & TABLE & " WHERE " & FIELD2 & "=@P1 ORDER BY " & FIELD1, FIELD, FIELD1, COMBO, FIELD3)
     End Sub
 
-    ''' <summary>The accounts of TABLE that take entries (no account names them as its main account).</summary>
+    ''' <summary>The record list of the chart of accounts: account numbers, valued by row ID.</summary>
     Public Sub FILLCOMBOBOXACC4(ByVal TABLE As String, ByVal COMBO As Object)
-        FillList("SELECT AccID," & If(currentLanguage = "en-Us", "AccNameEng", "AccName") & " AS AccName FROM " & TABLE & " WHERE AccID NOT IN (SELECT MainAccNo FROM " & TABLE & " WHERE MainAccNo IS NOT NULL) ORDER BY AccID", "AccName", "AccID", COMBO)
+        FillList("SELECT AccID,ID FROM " & TABLE & " ORDER BY AccID", "AccID", "ID", COMBO)
     End Sub
 
-    ''' <summary>The document numbers of TABLE for this branch and form, or only No when it is given.</summary>
+    ''' <summary>The record list of a document form: FIELD shown, FIELD1 as value, for one branch and form.</summary>
     Public Sub FILLCOMBOBOXUSER8(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD5 As String, ByVal COMBO As Object, ByVal No As String, ByVal PermissionString As String)
-        FillList("SELECT " & FIELD & "," & FIELD1 & " FROM " & TABLE & " WHERE " & FIELD2 & "=@P1 AND " & FIELD4 & "=@P2" & If(No = "", "", " AND " & FIELD1 & "=@P3") & " ORDER BY " & FIELD, FIELD1, FIELD, COMBO, FIELD3, FIELD5, No)
+        FillList("SELECT " & FIELD & "," & FIELD1 & " FROM " & TABLE & " WHERE " & FIELD2 & "=@P1 AND " & FIELD4 & "=@P2 ORDER BY " & FIELD1, FIELD, FIELD1, COMBO, FIELD3, FIELD5)
     End Sub
 
     Public Sub FILLCOMBOBOXORDERUSER4(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal COMBO As Object, ByVal No As String, ByVal PermissionString As String)
-        FillList("SELECT " & FIELD & "," & FIELD1 & " FROM " & TABLE & If(No = "", "", " WHERE " & FIELD & "=@P1") & " ORDER BY " & FIELD1, FIELD, FIELD1, COMBO, No)
+        FillList("SELECT " & FIELD & "," & FIELD1 & " FROM " & TABLE & " ORDER BY " & FIELD1, FIELD, FIELD1, COMBO)
     End Sub
 
     Public Sub FillCostCenter(ByVal COMBO As Object, ByVal BraID As String)
@@ -164,13 +164,7 @@ Partial Public Class ClsClasses
     ''' <summary>Binds COMBO (a combo or list box) to Sql, whose @P1, @P2... are Values.</summary>
     Private Sub FillList(ByVal Sql As String, ByVal Display As String, ByVal ValueField As String, ByVal COMBO As Object, ByVal ParamArray Values() As Object)
         Try
-            Dim Tb As New DataTable
-            Using DA As New SqlDataAdapter(Sql, SqlConstring)
-                For I As Integer = 0 To Values.Length - 1
-                    DA.SelectCommand.Parameters.AddWithValue("@P" & (I + 1), If(Values(I), ""))
-                Next
-                DA.Fill(Tb)
-            End Using
+            Dim Tb As DataTable = Table(Sql, Values)
             COMBO.DataSource = Nothing
             COMBO.DisplayMember = Display
             COMBO.ValueMember = ValueField
@@ -179,85 +173,217 @@ Partial Public Class ClsClasses
         End Try
     End Sub
 
+    Private Function Table(ByVal Sql As String, ByVal ParamArray Values() As Object) As DataTable
+        Dim Tb As New DataTable
+        Using DA As New SqlDataAdapter(Sql, SqlConstring)
+            For I As Integer = 0 To Values.Length - 1
+                DA.SelectCommand.Parameters.AddWithValue("@P" & (I + 1), If(Values(I), ""))
+            Next
+            DA.Fill(Tb)
+        End Using
+        Return Tb
+    End Function
+
+    Private Function Cell(ByVal Sql As String, ByVal ParamArray Values() As Object) As String
+        Try
+            Dim Tb As DataTable = Table(Sql, Values)
+            If Tb.Rows.Count > 0 Then Return Tb.Rows(0)(0).ToString
+        Catch ex As Exception
+        End Try
+        Return ""
+    End Function
+
     ''' <summary>GetSetting("D"): the first day the reports show (the start of the financial year); GetSetting(N): account setting N.</summary>
     Public Function GetSetting(ByVal N As Object) As String
         If Convert.ToString(N) = "D" Then
-            Dim D As String = Convert.ToString(GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID))
+            Dim D As String = Cell("SELECT BeginingFYGr FROM FinancialYear WHERE FinancialID=@P1", FinancialID)
             Return If(D = "", BGINDATE, D)
         End If
         Return GetAccountPost(N)
     End Function
 
+    ''' <summary>Account setting N (see GetAllSetting); "0" when it is not set.</summary>
     Public Function GetAccountPost(ByVal N As Object) As String
         GetAllSetting()
-        Dim V = objSettAcc(CInt(N))
-        Return If(V Is Nothing OrElse IsDBNull(V), "0", V.ToString)
+        Return objSettAcc(CInt(N)).ToString
     End Function
 
+    ''' <summary>
+    ''' Loads the posting accounts: row SettNo of SettingAccount (SettType 0) into objSettAcc, of
+    ''' SettType 1 into objSettAccHR; a number with no row is "0".
+    ''' </summary>
     Public Sub GetAllSetting()
+        LoadSettings(objSettAcc, 0)
     End Sub
 
     Public Sub GetAllSettingHR()
+        LoadSettings(objSettAccHR, 1)
     End Sub
 
-    ''' <summary>True when the balance of account AccID is hidden from the user.</summary>
+    Private Sub LoadSettings(ByVal Arr() As Object, ByVal T As Integer)
+        For I As Integer = 0 To Arr.Length - 1
+            Arr(I) = "0"
+        Next
+        Try
+            For Each R As DataRow In Table("SELECT SettNo,AccID FROM SettingAccount WHERE SettType=@P1", T).Rows
+                Dim I As Integer = CInt(R(0))
+                If I >= 0 And I < Arr.Length And R(1).ToString <> "" Then Arr(I) = R(1).ToString
+            Next
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>True when the balance of account AccID is hidden from the user: PermissionStringAcc lists the hidden accounts, comma separated.</summary>
     Public Function GetBalanceAcc(ByVal AccID As Object, ByVal PermissionStringAcc As String) As Boolean
-        Return False
+        If PermissionStringAcc Is Nothing Then Return False
+        Return Array.IndexOf(PermissionStringAcc.Split(","c).Select(Function(S) S.Trim).ToArray, Convert.ToString(AccID).Trim) >= 0
     End Function
 
+    ''' <summary>The user's highest discount percent: cash invoices for T 0, credit invoices for T 1.</summary>
     Public Function DiscountUser(ByVal UserID As String, ByVal Field As String, ByVal T As Object) As String
-        Return "0"
+        Dim D As String = Cell("SELECT " & If(Val(T) = 1, "DiscountCredit", "DiscountCash") & " FROM UsersData WHERE UserID=@P1", UserID)
+        Return If(D = "", "0", D)
     End Function
 
+    ''' <summary>The Hijri date as yyyy/MM/dd (computed here: not every runtime lets an Arabic culture take HijriCalendar).</summary>
     Public Function ConvertDateCalendarH(ByVal D As Object) As String
-        Return ConvertDateCalendar(CDate(D), "Hijri", "ar-SA")
+        Dim H As New Globalization.HijriCalendar, T As Date = ToDate(D)
+        Return String.Format("{0:0000}/{1:00}/{2:00}", H.GetYear(T), H.GetMonth(T), H.GetDayOfMonth(T))
     End Function
 
     Public Function ConvertDateCalendarG(ByVal D As Object) As String
-        Return ConvertDateCalendar(CDate(D), "Gregorian", "en-US")
+        Return ConvertDateCalendar(ToDate(D), "Gregorian", "en-US")
     End Function
 
+    Private Shared Function ToDate(ByVal D As Object) As Date
+        If TypeOf D Is Date Then Return CDate(D)
+        Return Date.Parse(Convert.ToString(D), Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>From the item's line in the invoice returned: its price (T "PR"), tax (T "V") or discount percent (T "DR").</summary>
     Public Function GetPriceReturn(ByVal ItemNo As String, ByVal UnitID As Object, ByVal WareNo As Object, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal T As String) As String
-        Return "0"
+        Dim Col As String = If(T = "PR", "Price", If(T = "V", "TaxPerItem", "CASE WHEN Quantity*Price=0 THEN 0 ELSE DiscountDetails*100/(Quantity*Price) END"))
+        Dim V As String = Cell("SELECT " & Col & " FROM ViewAllInvoice_InvoiceDetails WHERE ItemID=@P1 AND UnitID=@P2 AND WareHouseID=@P3 AND BranchID=@P4 AND InvoiceID=@P5 AND FinancialID=@P6 AND FrmValue=@P7", ItemNo, UnitID, WareNo, BraNo, InvoiceNo, Fy, Frm)
+        Return If(V = "", "0", V)
     End Function
 
+    ''' <summary>Counts one more printed copy of the document.</summary>
     Public Sub UpdateCopayInNo(ByVal InvoiceNo As String, ByVal BraID As String, ByVal Frm As String)
+        Execute("UPDATE AllInvoices SET CopyNo=ISNULL(CopyNo,0)+1 WHERE InvoiceID=@P1 AND BranchID=@P2 AND FrmValue=@P3", InvoiceNo, BraID, Frm)
     End Sub
 
+    ''' <summary>
+    ''' After an entry is saved or deleted, sets the debit and credit totals of the accounts of this
+    ''' branch and year from their entry lines.
+    ''' </summary>
     Public Sub UPDATERECORDGAIDDEBITORCREDIT(ByVal MoveID As String)
+        Execute("UPDATE AccountBalance SET " &
+                "BalanceDebit=ISNULL((SELECT SUM(D.DebitLocal) FROM MoveGaidDetails D INNER JOIN MoveGaid M ON M.MoveID=D.MovementID WHERE D.AccID=AccountBalance.AccID AND M.BranchID=AccountBalance.BranchID AND M.FinancialID=AccountBalance.FinancialID),0)," &
+                "BalanceCredit=ISNULL((SELECT SUM(D.CreditLocal) FROM MoveGaidDetails D INNER JOIN MoveGaid M ON M.MoveID=D.MovementID WHERE D.AccID=AccountBalance.AccID AND M.BranchID=AccountBalance.BranchID AND M.FinancialID=AccountBalance.FinancialID),0) " &
+                "WHERE BranchID=@P1 AND FinancialID=@P2", BranchID, FinancialID)
     End Sub
 
+    Private Function Execute(ByVal Sql As String, ByVal ParamArray Values() As Object) As Integer
+        Try
+            Using Cn As New SqlConnection(SqlConstring), Cmd As New SqlCommand(Sql, Cn)
+                For I As Integer = 0 To Values.Length - 1
+                    Cmd.Parameters.AddWithValue("@P" & (I + 1), If(Values(I), ""))
+                Next
+                Cn.Open()
+                Return Cmd.ExecuteNonQuery
+            End Using
+        Catch ex As Exception
+            writeDebug(ex.Message)
+        End Try
+        Return 0
+    End Function
+
+    ''' <summary>Whether saved documents are posted to the accounts at once (SettingSystem.PostType).</summary>
     Public Function GetPostDoc(ByVal Frm As String) As Boolean
-        Return False
+        Dim V As String = Cell("SELECT PostType FROM SettingSystem")
+        Return V = "1" Or V.Equals("True", StringComparison.OrdinalIgnoreCase)
     End Function
 
+    ''' <summary>The item of a batch barcode; "" when the code is no batch number.</summary>
     Public Function GetBatchBarcode(ByVal Barcode As String) As String
-        Return ""
+        Return Cell("SELECT ItemID FROM Quantity WHERE BatchNo=@P1", Barcode)
     End Function
 
+    ''' <summary>For a unit barcode: its item (T "I") or the unit's quantity (T "U"); "" when unknown.</summary>
     Public Function GetUnitBarcode(ByVal Barcode As String, ByVal T As String) As String
-        Return ""
+        Return Cell("SELECT " & If(T = "U", "Qty", "ItemID") & " FROM UnitsItems WHERE UnitBarcode=@P1", Barcode)
     End Function
 
+    ''' <summary>The UnitsItems price column of a price list index (as in PricsItems).</summary>
     Public Function GetPrice(ByVal Index As Object) As String
-        Return "0"
+        Dim Cols() As String = {"UnitSalesPrice", "UnitPriceCost", "UnitPriceAverage", "UnitMinSalesPrice", "UnitWholePrice"}
+        Dim I As Integer = CInt(Val(Index))
+        Return Cols(If(I >= 0 And I < Cols.Length, I, 0))
     End Function
 
+    ''' <summary>The level of a new account under MainAccNo.</summary>
     Public Function ShowLevelAccount(ByVal MainAccNo As String) As String
-        Return "1"
+        Return (Val(Cell("SELECT LevelAccount FROM TreeAccount WHERE AccID=@P1", MainAccNo)) + 1).ToString
     End Function
 
+    ''' <summary>Keeps the from (T "F") or to (T "T") time of the last cash count.</summary>
     Public Sub GetTimeSave(ByVal T As String, ByVal TimeText As String)
+        SetCommCurrentUserVar(GetApplicationName, "CashTime" & T, TimeText)
     End Sub
 
+    ''' <summary>An expiry date as yyyy/MM/dd; "" when none is given.</summary>
     Public Function GETEXPIRDATE(ByVal DateText As String) As String
-        Return DateText
+        Dim D As Date
+        If Date.TryParse(DateText, D) Then Return D.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
+        Return ""
     End Function
 
+    ''' <summary>
+    ''' Posts a document: one entry (MoveGaid, GaneralType Frm, DocNo) debiting AcDepit and
+    ''' crediting AcCredit with Net; a document posted before keeps its entry number and gets new
+    ''' lines. Nothing is posted without two different accounts.
+    ''' </summary>
     Public Function SAVERECORD(ByVal DateR As String, ByVal TypeR As Integer, ByVal Tb As DataTable, ByVal Net As Object, ByVal AcDepit As Object, ByVal AcCredit As Object, ByVal Frm As Object, ByVal DocNo As String) As Boolean
-        Return False
+        Dim De As String = Convert.ToString(AcDepit), Cr As String = Convert.ToString(AcCredit)
+        If De = "" Or Cr = "" Or De = "0" Or Cr = "0" Or De = Cr Then Return False
+        Dim Cost As Object = 0
+        If Tb IsNot Nothing AndAlso Tb.Rows.Count > 0 AndAlso Tb.Columns.Contains("CostCenterID") Then Cost = If(IsDBNull(Tb.Rows(0)("CostCenterID")), 0, Tb.Rows(0)("CostCenterID"))
+        Using Cn As New SqlConnection(SqlConstring)
+            Cn.Open()
+            Dim Tr As SqlTransaction = Cn.BeginTransaction
+            Try
+                Dim Run = Function(Sql As String, V() As Object) As Object
+                              Using Cmd As New SqlCommand(Sql, Cn, Tr)
+                                  For I As Integer = 0 To V.Length - 1
+                                      Cmd.Parameters.AddWithValue("@P" & (I + 1), V(I))
+                                  Next
+                                  Return Cmd.ExecuteScalar
+                              End Using
+                          End Function
+                Dim MoveID As Object = Run("SELECT MoveID FROM MoveGaid WHERE DocNo=@P1 AND GaneralType=@P2 AND BranchID=@P3 AND FinancialID=@P4", {DocNo, Frm, BranchID, FinancialID})
+                If MoveID Is Nothing OrElse IsDBNull(MoveID) Then
+                    MoveID = Run("SELECT ISNULL(MAX(MoveID),0)+1 FROM MoveGaid", {})
+                    Run("INSERT INTO MoveGaid (MoveID,MoveCode,DateGr,BranchID,FinancialID,GaneralType,DocNo) VALUES (@P1,@P1,@P2,@P3,@P4,@P5,@P6)", {MoveID, DateR, BranchID, FinancialID, Frm, DocNo})
+                Else
+                    Run("DELETE FROM MoveGaidDetails WHERE MovementID=@P1", {MoveID})
+                End If
+                Dim Line As String = "INSERT INTO MoveGaidDetails (MovementID,AccID,DebitLocal,CreditLocal,DateGr,CostCenterID,DocNo,GaneralType,BranchID,FinancialID) VALUES (@P1,@P2,@P3,@P4,@P5,@P6,@P7,@P8,@P9,@P10)"
+                Run(Line, {MoveID, De, Val(Net), 0, DateR, Cost, DocNo, Frm, BranchID, FinancialID})
+                Run(Line, {MoveID, Cr, 0, Val(Net), DateR, Cost, DocNo, Frm, BranchID, FinancialID})
+                Tr.Commit()
+            Catch ex As Exception
+                Tr.Rollback()
+                writeDebug(ex.Message)
+                Return False
+            End Try
+        End Using
+        UpdateBalance(0, 0, 0, De, BranchID, FinancialID)
+        UpdateBalance(0, 0, 0, Cr, BranchID, FinancialID)
+        UPDATERECORDGAIDDEBITORCREDIT("")
+        Return True
     End Function
 
+    ''' <summary>SMS gateways are outside services; nothing is sent from here and "" is returned.</summary>
     Public Function SendMessageMobiley(ByVal UserName As String, ByVal Password As String, ByVal Msg As String, ByVal Sender As String, ByVal Numbers As String, ByVal T As String) As String
         Return ""
     End Function

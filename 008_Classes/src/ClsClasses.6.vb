@@ -239,7 +239,7 @@ Partial Public Class ClsClasses
     End Sub
 
 
-    Public Sub SetAutoComplete(ByRef CobBox As Object, ByRef CobBox1 As Object, ByRef CobBox2 As Object, Optional ByVal BrID As String = "")
+    Public Sub SetAutoComplete(ByRef CobBox As Object, ByRef CobBox1 As Object, ByRef CobBox2 As Object, ByVal BrID As String)
         Try
             Dim Auto As New AutoCompleteStringCollection
             Dim Auto1 As New AutoCompleteStringCollection

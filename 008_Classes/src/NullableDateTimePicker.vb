@@ -1,13 +1,15 @@
 Imports System.ComponentModel
 Imports System.Globalization
 ''' <summary>
-''' A date picker that may be empty: Value is Nothing and Text is "" then; otherwise Text is the
-''' date as yyyy/MM/dd. Delete or Backspace empties it.
+''' A date picker that may be empty: Value is Nothing and Text is the blank mask ("    /  /  ") then;
+''' otherwise Text is the date as yyyy/MM/dd (the time as HH:mm for the time pickers 3 to 5).
+''' Delete or Backspace empties it.
 ''' </summary>
 Public Class NullableDateTimePicker
     Inherits UserControl
     Private WithEvents Dtp As New DateTimePicker With {.Dock = DockStyle.Fill, .Format = DateTimePickerFormat.Custom, .CustomFormat = " "}
     Private mValue As Date?
+    Protected Mask As String = "yyyy/MM/dd"
     Private Setting As Boolean
 
     Public Sub New()
@@ -21,10 +23,10 @@ Public Class NullableDateTimePicker
             Return mValue
         End Get
         Set(ByVal v As Date?)
-            mValue = If(v.HasValue, v.Value.Date, v)
+            mValue = If(v.HasValue AndAlso Mask <> "HH:mm", v.Value.Date, v)
             Setting = True
             If v.HasValue Then Dtp.Value = v.Value
-            Dtp.CustomFormat = If(v.HasValue, "yyyy/MM/dd", " ")
+            Dtp.CustomFormat = If(v.HasValue, Mask, " ")
             Setting = False
             OnTextChanged(EventArgs.Empty)
         End Set
@@ -33,7 +35,7 @@ Public Class NullableDateTimePicker
     <Browsable(True), DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)>
     Public Overrides Property Text As String
         Get
-            Return If(mValue.HasValue, mValue.Value.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture), "")
+            Return If(mValue.HasValue, mValue.Value.ToString(Mask, CultureInfo.InvariantCulture), System.Text.RegularExpressions.Regex.Replace(Mask, "\w", " "))
         End Get
         Set(ByVal v As String)
             Dim D As Date
@@ -78,12 +80,21 @@ End Class
 
 Public Class NullableDateTimePicker3
     Inherits NullableDateTimePicker
+    Public Sub New()
+        Mask = "HH:mm"
+    End Sub
 End Class
 
 Public Class NullableDateTimePicker4
     Inherits NullableDateTimePicker
+    Public Sub New()
+        Mask = "HH:mm"
+    End Sub
 End Class
 
 Public Class NullableDateTimePicker5
     Inherits NullableDateTimePicker
+    Public Sub New()
+        Mask = "HH:mm"
+    End Sub
 End Class

@@ -1,0 +1,69 @@
+Imports System.Configuration
+Imports System.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' The rules of namespace Classes that the jobs rest on. Rows of MainData with MFrmValue 96
+''' belong to these tests.
+''' </summary>
+Public Class ClassesTests
+    Implements IDisposable
+
+    Private ReadOnly ConString As String
+    Private ReadOnly Cls As New Classes.ClsClasses
+
+    Public Sub New()
+        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(ClassesTests).Assembly.Location).AppSettings.Settings
+        Dim S = Function(Key As String) Settings(Key).Value
+        ConString = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
+        Cls.Setvalues(ConString, S("UserID"), S("BranchID"), S("FinancialID"), S("FYear"), "en-Us", S("BeginDate"), S("EndDate"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Exec("DELETE FROM MainData WHERE MFrmValue = 96")
+    End Sub
+
+    Private Sub Exec(Sql As String)
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            Con.Open()
+            Cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PermissionIsTheCharacterAtItsNumber()
+        Dim P As New Classes.ClsPermissions
+        Assert.True(P.HasPermission("1011", 1))
+        Assert.False(P.HasPermission("1011", 2))
+        Assert.True(P.HasPermission("1011", 4))
+        Assert.False(P.HasPermission("1011", 5))
+        Assert.False(P.HasPermission("", 1))
+        Assert.True(P.HasPermission(New String("1"c, 1000), Classes.Permissions.ViewItemprice))
+    End Sub
+
+    <Fact>
+    Public Sub QrTextIsTagLengthValueInBase64()
+        Dim B = Convert.FromBase64String(Classes.TLV.ToText("Shop", "300000000000003", "2024-03-05 14:07:09", "115.00", "15.00"))
+        Assert.Equal({1, 4, AscW("S"c), AscW("h"c), AscW("o"c), AscW("p"c), 2, 15}, B.Take(8).Select(Function(X) CInt(X)).ToArray())
+        Assert.Equal(5 * 2 + 4 + 15 + 19 + 6 + 5, B.Length)
+        Dim Png = New Classes.TLV().toQrCode("Shop", "300000000000003", "2024-03-05 14:07:09", "115.00", "15.00")
+        Assert.Equal({&H89, &H50, &H4E, &H47}, Png.Take(4).Select(Function(X) CInt(X)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub CalendarConversion()
+        Assert.Equal("1445/09/02", Cls.ConvertDateCalendarH("2024/03/11"))
+        Assert.Equal("2024/03/11", Cls.ConvertDateCalendarG(New Date(2024, 3, 11)))
+    End Sub
+
+    <Fact>
+    Public Sub ComboFillerAddsTheAllRow()
+        Exec("INSERT INTO MainData (MDCode, MDCodeID, MName, MNameEng, MFrmValue) VALUES (9601, 9601, N'أ', 'First', 96), (9602, 9602, N'ب', 'Second', 96)")
+        Dim Combo As New ComboBox
+        Cls.filldataset(Combo, Nothing, "SELECT MDCode,MName,MNameEng FROM MainData WHERE MFrmValue=96 ORDER BY MDCode", "1")
+        Dim T = CType(Combo.DataSource, DataTable)
+        Assert.Equal("MNameEng", Combo.DisplayMember)
+        Assert.Equal({"All", "First", "Second"}, T.Rows.Cast(Of DataRow).Select(Function(R) CStr(R("MNameEng"))).ToArray())
+        Assert.Equal(0, CInt(T.Rows(0)("MDCode")))
+    End Sub
+End Class
