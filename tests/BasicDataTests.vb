@@ -5,31 +5,28 @@ Imports Xunit
 ''' <summary>
 ''' The master data jobs through their own forms, against the database stand-in (db/start.sh):
 ''' each test opens the form as the main window does, fills its controls, clicks its buttons and
-''' reads the database back. Message boxes are answered Yes and their texts kept in Shown.
+''' reads the database back. Message boxes are answered Yes (or OK) and their texts kept in Shown.
 ''' </summary>
 Public Class BasicDataTests
     Implements IDisposable
 
-    Private Shared ReadOnly ConString As String = MakeSession()
+    Private Shared ReadOnly Settings As KeyValueConfigurationCollection = ConfigurationManager.OpenExeConfiguration(GetType(BasicDataTests).Assembly.Location).AppSettings.Settings
+    Private Shared ReadOnly ConString As String = "Data Source=" & Settings("Server").Value & "," & Settings("Port").Value & ";Initial Catalog=" & Settings("Database").Value &
+        ";User ID=" & Settings("User").Value & ";Password=" & Settings("Password").Value & ";"
     Private ReadOnly Shown As New List(Of String)
     Private WithEvents Answer As New Timer With {.Interval = 50}
     Private ReadOnly Opened As New List(Of Form)
 
-    Private Shared Function MakeSession() As String
-        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(BasicDataTests).Assembly.Location).AppSettings.Settings
-        Dim S = Function(Key As String) Settings(Key).Value
-        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
-        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
-        BasicData.ModBaiscData.SqlConstring = Con
-        BasicData.ModBaiscData.UserLoginID = S("UserID")
-        BasicData.ModBaiscData.BranchID = S("BranchID")
-        BasicData.ModBaiscData.FinancialID = S("FinancialID")
+    ''' <summary>The session of a user of the current (open) year, in English.</summary>
+    Public Sub New()
+        Call New Classes.ClsClasses().Setvalues(ConString, Settings("UserID").Value, Settings("BranchID").Value, Settings("FinancialID").Value, "False", "en-Us", Settings("BeginDate").Value, Settings("EndDate").Value)
+        BasicData.ModBaiscData.SqlConstring = ConString
+        BasicData.ModBaiscData.UserLoginID = Settings("UserID").Value
+        BasicData.ModBaiscData.BranchID = Settings("BranchID").Value
+        BasicData.ModBaiscData.FinancialID = Settings("FinancialID").Value
         BasicData.ModBaiscData.FYear = False
         BasicData.ModBaiscData.currentLanguage = "en-Us"
-        Return Con
-    End Function
-
-    Public Sub New()
+        Reports.ModReports.SqlConstring = ConString
         Answer.Start()
     End Sub
 
@@ -40,13 +37,14 @@ Public Class BasicDataTests
         Next
     End Sub
 
-    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
+    ''' <summary>Answers every open message box Yes (or OK) and keeps its text.</summary>
     Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
         For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If F.GetType().Name.Contains("MessageBox") Then
                 Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
                 Shown.Add(String.Join("|", Texts))
-                F.DialogResult = DialogResult.Yes
+                Dim Buttons = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(MessageBoxButtons)).Select(Function(X) CType(X.GetValue(F), MessageBoxButtons)).FirstOrDefault()
+                F.DialogResult = If(Buttons = MessageBoxButtons.OK OrElse Buttons = MessageBoxButtons.OKCancel, DialogResult.OK, DialogResult.Yes)
             End If
         Next
     End Sub
@@ -232,6 +230,9 @@ Public Class BasicDataTests
         Assert.Equal(Group, Scalar("SELECT MDCodeGroup FROM Items WHERE ItemID='99001'"))
         F.BtnDelete.PerformClick()
         Assert.Equal(0, Count("Items WHERE ItemID='99001'"))
+        For Each T In {"UnitsItems", "Quantity"}
+            Scalar("DELETE FROM " & T & " WHERE ItemID='99001'")
+        Next
     End Sub
 
     <Fact>
@@ -348,5 +349,212 @@ Public Class BasicDataTests
         F.CKBWareHouse.SetItemChecked(I, False)
         Assert.Equal(0, Count("BaracnhAndWarehouseReleted WHERE WarehouseID=@P0", Store))
         Scalar("DELETE FROM BranchsAndWarehouse WHERE BWCode=@P0", Store)
+    End Sub
+
+    Private Shared Sub AddTestItems(ParamArray Nos() As String)
+        For Each No In Nos
+            Scalar("DELETE FROM Items WHERE ItemID=@P0", No)
+            Scalar("INSERT INTO Items (ItemID,ItemName,ItemNameEng,MDCodeGroup,MDCodeUnit,StatsItems,TypeItems) VALUES (@P0,@P1,@P1,3,2,0,0)", No, "Test item " & No)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AlternativeItemAddedAndSaved()
+        AddTestItems("99011", "99012")
+        Scalar("DELETE FROM ItemsAlternative WHERE AlterItem='99011'")
+        Dim F As New BasicData.FrmItemAlternative
+        Opened.Add(F)
+        F.GetItemNo("99011")
+        F.Show()
+        Application.DoEvents()
+        F.BtnEdit.PerformClick()
+        F.CmbItemNo.Text = "99012"
+        F.CmbItemName.Text = "Test item 99012"
+        F.BtnAddItem.PerformClick()
+        Assert.Equal(1, F.DGVINVOICE.Rows.Count)
+        F.BtnSave.PerformClick()
+        Assert.Empty(Shown)
+        Assert.Equal(1, Count("ItemsAlternative WHERE AlterItem='99011' AND ItemID='99012'"))
+        Scalar("DELETE FROM ItemsAlternative WHERE AlterItem='99011'")
+        Scalar("DELETE FROM Items WHERE ItemID IN ('99011','99012')")
+    End Sub
+
+    <Fact>
+    Public Sub UnitsPrintShowsTheUnitsReport()
+        Dim F = Open(Of BasicData.FrmUnits)()
+        F.BtnPrint.PerformClick()
+        Dim R = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
+        Opened.Add(R)
+        Dim Names = R.ReportTable().Rows.Cast(Of DataRow)().Select(Function(X) X("MNameEng").ToString).ToList()
+        Assert.Equal(Count("MainData WHERE MFrmValue=1"), Names.Count)
+        Assert.Contains(CStr(Scalar("SELECT MNameEng FROM MainData WHERE MFrmValue=1")), Names)
+    End Sub
+
+    <Fact>
+    Public Sub ItemUnitsCopiedToAnotherBranch()
+        AddTestItems("99021")
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99021'")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99021'")
+        Scalar("DELETE FROM BaracnhAndWarehouseReleted WHERE BranchID IN (SELECT BWCode FROM BranchsAndWarehouse WHERE BWBrWaNameEng LIKE 'Test copy%')")
+        Scalar("DELETE FROM BranchsAndWarehouse WHERE BWBrWaNameEng LIKE 'Test copy%'")
+        Dim Branch = CInt(Scalar("SELECT MAX(BWCode) FROM BranchsAndWarehouse")) + 1, Store = Branch + 1
+        Scalar("INSERT INTO BranchsAndWarehouse (BWCode,BwCodeID,BWBrWaName,BWBrWaNameEng,BWType) VALUES (@P0,@P0,'Test copy branch','Test copy branch',0),(@P1,@P1,'Test copy store','Test copy store',1)", Branch, Store)
+        Scalar("INSERT INTO BaracnhAndWarehouseReleted (BranchID,WarehouseID) VALUES (@P0,@P1)", Branch, Store)
+        Dim Home = CInt(BasicData.ModBaiscData.BranchID)
+        Scalar("INSERT INTO UnitsItems (ItemID,UnitID,Qty,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice,UnitBarcode,UnitPriceCost,UnitPriceAverage,UnitPriceCostOpen,BranchID,UnitDefaut) VALUES ('99021',2,1,12.5,10,11,'',8,8,8,@P0,'True')", Home)
+        Scalar("INSERT INTO Quantity (WareHouseID,ItemID,BranchID,QuantityAv,QuantityIn,Note,ExpireDate,RequestQuantity,RequestPoint,ExpireDayNo,BatchNo,ColorID,SizeID) SELECT WarehouseID,'99021',BranchID,0,0,'','',0,0,0,'',0,0 FROM BaracnhAndWarehouseReleted WHERE BranchID=@P0", Home)
+        Dim F = Open(Of BasicData.FrmCopyItems)()
+        F.CmbBranchFrom.SelectedValue = Home
+        F.CmbItemFromNo.Text = "99021"
+        F.BtnShow.PerformClick()
+        Assert.Equal(1, F.DataGridViewU.Rows.Count)
+        F.CmbBranchTo.SelectedValue = Branch
+        GetType(BasicData.FrmCopyItems).GetMethod("CmbBranchTo_SelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.CmbBranchTo, EventArgs.Empty})
+        F.CmbWarehouseTo.SelectedValue = Store
+        F.BtnRun.PerformClick()
+        Assert.Equal(12.5, CDbl(Scalar("SELECT UnitSalesPrice FROM UnitsItems WHERE ItemID='99021' AND BranchID=@P0", Branch)))
+        Assert.Equal(1, Count("Quantity WHERE ItemID='99021' AND BranchID=@P0 AND WareHouseID=@P1", Branch, Store))
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99021'")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99021'")
+        Scalar("DELETE FROM Items WHERE ItemID='99021'")
+        Scalar("DELETE FROM BaracnhAndWarehouseReleted WHERE BranchID=@P0", Branch)
+        Scalar("DELETE FROM BranchsAndWarehouse WHERE BWCode IN (@P0,@P1)", Branch, Store)
+    End Sub
+
+    <Fact>
+    Public Sub ChosenItemsDeletedTogether()
+        AddTestItems("99031", "99032", "99033")
+        Dim F = Open(Of BasicData.FrmDeleteMulteItems)()
+        F.BtnDelete.PerformClick()
+        Assert.Single(Shown)
+        F.CmbItemFromNo.Text = "99031"
+        F.CmbItemToNo.Text = "99033"
+        F.BtnShow.PerformClick()
+        Assert.Equal(3, F.DGVINVOICE.Rows.Count)
+        F.BtnSelectAll.PerformClick()
+        F.DGVINVOICE.Rows(1).Cells("DeleteItems").Value = False
+        F.BtnDelete.PerformClick()
+        Dim Until = Now.AddSeconds(20)
+        Do While Count("Items WHERE ItemID IN ('99031','99033')") > 0 AndAlso Now < Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.Equal(1, Count("Items WHERE ItemID IN ('99031','99032','99033')"))
+        Assert.Equal(1, Count("Items WHERE ItemID='99032'"))
+        Scalar("DELETE FROM Items WHERE ItemID IN ('99031','99032','99033')")
+    End Sub
+
+    <Fact>
+    Public Sub ItemSearchFindsAndHandsBackTheItem()
+        AddTestItems("99041")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99041'")
+        Scalar("INSERT INTO Quantity (WareHouseID,ItemID,BranchID,QuantityAv,QuantityIn,Note,ExpireDate,RequestQuantity,RequestPoint,ExpireDayNo,BatchNo,ColorID,SizeID) SELECT WarehouseID,'99041',BranchID,7,7,'','',0,0,0,'',0,0 FROM BaracnhAndWarehouseReleted WHERE BranchID=@P0", BasicData.ModBaiscData.BranchID)
+        Dim F As New BasicData.FrmSearchItemsAll
+        Opened.Add(F)
+        F.GETITEMSNO("", "99041")
+        F.Show()
+        Application.DoEvents()
+        Assert.Equal(1, F.DGVINVOICE.Rows.Count)
+        F.DGVINVOICE.Rows(0).Selected = True
+        F.BtnOk.PerformClick()
+        Assert.Equal("99041", F.ItemSearchNo)
+        Assert.Equal("Test item 99041", F.ItemSearchName)
+        Scalar("DELETE FROM Quantity WHERE ItemID='99041'")
+        Scalar("DELETE FROM Items WHERE ItemID='99041'")
+    End Sub
+
+    <Fact>
+    Public Sub DocumentLogAndArchiveOfARecord()
+        Dim Cls As New Classes.ClsClasses
+        Dim No As String = "T" & Now.Ticks Mod 100000
+        Cls.SaveAllTransfer("Test document", 16, 0, No, BasicData.ModBaiscData.BranchID)
+        Cls.SaveAllTransferDoc("Test document", 16, 1, No, BasicData.ModBaiscData.BranchID, 10, 12, 1, 2, "2026/01/01", "2026/01/02")
+        Dim L As New BasicData.FrmReportOfAllTransUser With {.FrmTypeID = 16, .FrmInINo = No}
+        Opened.Add(L)
+        L.Show()
+        Assert.Equal(2, L.DGV.Rows.Count)
+        Assert.Equal("12", L.DGV.Rows(1).Cells("AfterAmountDoc").Value.ToString)
+        Scalar("DELETE FROM AllTransUser WHERE No=@P0", No)
+
+        Scalar("DELETE FROM DocumentArchive WHERE FrmValue=9 AND DocNo=99051")
+        Dim F As New BasicData.FrmScanerDoc With {.DocNoR = "99051", .FrmR = 9}
+        Opened.Add(F)
+        F.Show()
+        F.BtnAdd.PerformClick()
+        Assert.Single(Shown)
+        Assert.Equal(0, F.DGV.Rows.Count)
+        Dim Path = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(Path, "scan")
+        Cls.SaveDocmentArchvie("99051", "Contract", "signed", "9", Path, "")
+        F.FillGrid()
+        Assert.Equal(1, F.DGV.Rows.Count)
+        Assert.Equal("Contract", F.DGV.Rows(0).Cells("TitelDoc").Value.ToString)
+        F.BtnDelete.PerformClick()
+        Assert.Equal(0, Count("DocumentArchive WHERE FrmValue=9 AND DocNo=99051"))
+    End Sub
+
+    <Fact>
+    Public Sub CustomerBranchAddedForTheChosenCustomer()
+        Scalar("DELETE FROM CustomersBranch WHERE PCName LIKE 'Test branch%'")
+        Dim Customer = Scalar("SELECT ProviderCustomerID FROM ProviderCustomers WHERE FrmValueCust=0 AND BranchID=@P0", BasicData.ModBaiscData.BranchID)
+        BasicData.ModBaiscData.CustomerID = Customer.ToString
+        Dim F = Open(Of BasicData.FrmCustomersBranches)()
+        BasicData.ModBaiscData.CustomerID = ""
+        Assert.Equal(Customer, F.CmbNameCustomers.SelectedValue)
+        F.BtnNew.PerformClick()
+        F.BtnSave.PerformClick()
+        Assert.Single(Shown)
+        F.TxtCustomerNameArb.Text = "Test branch"
+        F.BtnSave.PerformClick()
+        Assert.Single(Shown)
+        Assert.Equal(1, Count("CustomersBranch WHERE PCName='Test branch' AND CustomerID=@P0", Customer))
+        Scalar("DELETE FROM CustomersBranch WHERE PCName LIKE 'Test branch%'")
+    End Sub
+
+    <Fact>
+    Public Sub JoinedItemMadeOfAnotherItem()
+        AddTestItems("99061", "99062")
+        Scalar("DELETE FROM ItemsJoin WHERE JoinItem='99061'")
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99062'")
+        Scalar("INSERT INTO UnitsItems (ItemID,UnitID,Qty,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice,UnitBarcode,UnitPriceCost,UnitPriceAverage,UnitPriceCostOpen,BranchID,UnitDefaut) VALUES ('99062',2,1,5,5,5,'',3,3,3,@P0,'True')", BasicData.ModBaiscData.BranchID)
+        Dim F As New BasicData.FrmItemJoins
+        Opened.Add(F)
+        F.GetItemNo("99061")
+        F.Show()
+        Application.DoEvents()
+        F.BtnEdit.PerformClick()
+        F.CmbItemNo.Text = "99062"
+        GetType(BasicData.FrmItemJoins).GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.CmbItemNo, EventArgs.Empty})
+        Assert.Equal("Test item 99062", F.CmbItemName.Text)
+        F.TxtQty.Text = "2"
+        F.BtnAddItem.PerformClick()
+        Assert.Equal(1, F.DGVINVOICE.Rows.Count)
+        F.BtnSave.PerformClick()
+        Assert.Empty(Shown)
+        Assert.Equal(2.0, CDbl(Scalar("SELECT Quantity FROM ItemsJoin WHERE JoinItem='99061' AND ItemID='99062'")))
+        Scalar("DELETE FROM ItemsJoin WHERE JoinItem='99061'")
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99062'")
+        Scalar("DELETE FROM Items WHERE ItemID IN ('99061','99062')")
+    End Sub
+
+    <Fact>
+    Public Sub CustomersImportedFromAFile()
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test imported'")
+        Scalar("DELETE FROM TreeAccount WHERE AccID='110299'")
+        Dim Path = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(Path, {"AccID;PCName;PCNameEng;PCPerson;Phone;Fax;Mobile;PCAddress;Email;TaxNo;OpenBalance",
+                                     "110299;Test imported;Test imported;Ali;011;012;055;Riyadh;a@b.c;300;0"})
+        Dim F = Open(Of BasicData.FrmImportCustomer)()
+        ' What Browse does once the file is chosen.
+        F.TxtPath.Text = Path
+        GetType(BasicData.FrmImportCustomer).GetMethod("FillDataCustomer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
+        F.ReadFileSql()
+        Assert.Equal(1, F.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
+        F.BtnOkDevice.PerformClick()
+        Assert.Single(Shown)
+        Assert.Equal(1, Count("ProviderCustomers WHERE FrmValueCust=0 AND PCNameEng='Test imported' AND AccID='110299' AND Mobile='055'"))
+        Assert.Equal(1, Count("TreeAccount WHERE AccID='110299'"))
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test imported'")
+        Scalar("DELETE FROM TreeAccount WHERE AccID='110299'")
     End Sub
 End Class

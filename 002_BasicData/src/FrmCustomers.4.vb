@@ -431,7 +431,7 @@ Partial Public Class FrmCustomers
         ' CustomerID is set by the opener before showing the form. Selecting that value fires
         ' SelectedIndexChanged, which loads the record.
         If CustomerID <> "" Then
-            LisBSearch.SelectedValue = CustomerID
+            LisBSearch.SelectedValue = CInt(CustomerID)
         End If
     End Sub
 

@@ -19,7 +19,7 @@ Public Class FrmCustomersBranches
         ' The customer must be chosen before FillCom, which lists branches for
         ' CmbNameCustomers.SelectedValue.
         If CustomerID <> "" Then
-            CmbNameCustomers.SelectedValue = CustomerID
+            CmbNameCustomers.SelectedValue = CInt(CustomerID)
         End If
 
         ' FillCountry must run before FillCity, because the cities are filtered by the selected

@@ -199,7 +199,7 @@ Public Class FrmItemJoins
                     ' Runs the item lookup first so the unit list is refilled for this item before
                     ' its UnitID is selected.
                     CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value
                     Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbBatchNo)
                     TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString
                     TxtQty.Focus()

@@ -1086,7 +1086,7 @@ Public Class FrmProviders
     ''' </summary>
     Private Sub FrmProviders_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If CustomerID <> "" Then
-            LisBSearch.SelectedValue = CustomerID
+            LisBSearch.SelectedValue = CInt(CustomerID)
         End If
     End Sub
 

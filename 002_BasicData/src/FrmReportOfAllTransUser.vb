@@ -13,7 +13,7 @@ Public Class FrmReportOfAllTransUser
             Me.Text = "Document transactions"
         End If
         Try
-            Dim Ad As New SqlDataAdapter("Select A.DateCreate,A.TimeCreate,U.UserName,A.DisForm,A.PcName from AllTransUser A left join UsersData U on U.UserID=A.UserID " &
+            Dim Ad As New SqlDataAdapter("Select A.DateCreate,A.TimeCreate,U.UserName,A.DisForm,A.PcName,A.BeforAmountDoc,A.AfterAmountDoc,A.BeforCountReDoc,A.AfterCountReDoc,A.BeforDateDoc,A.AfterDateDoc from AllTransUser A left join UsersData U on U.UserID=A.UserID " &
                                          "where A.TypeForm=@TypeForm and A.No=@No and A.BranchID=@BranchID Order By A.DateCreate,A.TimeCreate", SqlConstring)
             Ad.SelectCommand.Parameters.AddWithValue("@TypeForm", FrmTypeID)
             Ad.SelectCommand.Parameters.AddWithValue("@No", FrmInINo)

@@ -9,8 +9,6 @@ Module ModBaiscData
     Public FinancialID As String
     Public FYear As Boolean = False
     Public currentLanguage As String = ""
-    Public BGINDATE As String = ""
-    Public ENDDATE As String = ""
     Public PermissionString As String = ""
     Public PermissionStringAcc As String = ""
     Public WarehousePosID As String = "0"

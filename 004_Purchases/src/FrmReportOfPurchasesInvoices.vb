@@ -1,29 +1,29 @@
 ''' <summary>
-''' The search of purchase invoices: the purchase and sales invoices report set to purchases.
+''' The purchase invoices (FrmValue 12) of this branch and year; a double-click opens one.
 ''' </summary>
 Public Class FrmReportOfPurchasesInvoices
-    Inherits FrmReportOfPurchase_SalesInvoices
-
-    Public Sub GetTypeAddjR(ByVal T As Integer)
-        adjuR = "0"
-    End Sub
-End Class
-
-''' <summary>
-''' The return purchase invoices (FrmValue 13) of this branch and year; a double-click opens one.
-''' </summary>
-Public Class FrmReportOfReturnPurchasesInvoices
     Inherits Accounting.FrmShowDocument
+    Protected FrmValue As Integer = 12
 
     Public Sub GetTypeAddjR(ByVal T As Integer)
-        ShowRows("Select InvoiceID,InvoiceCode,DateGr,CustomerName,TotalInv,DiscountInv,TaxAmount,NetInv from AllInvoices where FrmValue=13 and BranchID=@p0 and FinancialID=@p1 Order by InvoiceCode", BranchID, FinancialID)
+        ShowRows("Select a.InvoiceID,a.InvoiceCode,a.DateGr,p.PCName,p.PCNameEng,a.CustomerName,a.TotalInv,a.DiscountInv,a.TaxAmount,a.NetInv from AllInvoices a left join ProviderCustomers p on p.ProviderCustomerID=a.PrCuID and p.FrmValueCust=1 and p.BranchID=a.BranchID where a.FrmValue=@p0 and a.BranchID=@p1 and a.FinancialID=@p2 Order by a.InvoiceCode", FrmValue, BranchID, FinancialID)
     End Sub
 
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
-        Dim Frm As New FrmReturnPurchasesInvoices
+        Dim Frm As Object = If(FrmValue = 12, New FrmPurchaseInvoices, CType(New FrmReturnPurchasesInvoices, Form))
         Frm.GetTypeAddj(0, DGVINVOICE.CurrentRow.Cells("InvoiceID").Value.ToString)
         Frm.MdiParent = Me.MdiParent
         Frm.Show()
+    End Sub
+End Class
+
+''' <summary>
+''' The return purchase invoices (FrmValue 13), listed and opened as the purchase invoices are.
+''' </summary>
+Public Class FrmReportOfReturnPurchasesInvoices
+    Inherits FrmReportOfPurchasesInvoices
+    Public Sub New()
+        FrmValue = 13
     End Sub
 End Class

@@ -142,7 +142,7 @@ Public Class FrmCommissarySalesmanSales
 
         SqlString = "SELECT EmployeeCode,EmployeeNameA,EmployeeNameE FROM ViewEmployessStatus "
         Clsmain.filldataset(CmbEmpName, dataset, SqlString, "1")
-        CmbEmpName.SelectedValue = 0
+        CmbEmpName.SelectedValue = "0"
         ' Likewise, a POS salesman other than "0" fixes the salesman filter.
         If SalesmanPosID <> "0" Then
             Me.CmbNameSalesman.Enabled = False

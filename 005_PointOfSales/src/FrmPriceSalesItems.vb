@@ -219,7 +219,7 @@ Public Class FrmPriceSalesItems
         'Employes
         Str = "SELECT EmployeeCode,EmployeeNameA,EmployeeNameE FROM ViewEmployessStatus "
         Clsmain.filldataset(Me.CmbEmpName, DS1, Str, "1")
-        CmbEmpName.SelectedValue = 0
+        CmbEmpName.SelectedValue = "0"
     End Sub
     Private Sub SetThisFormPermissions()
         Dim ClsPermObj As New Classes.ClsPermissions

@@ -76,12 +76,12 @@ Public Class FrmReportOfBookingCustomer
             ' A picker whose trimmed text is "/  /" counts as unset. Each range is applied only
             ' when both of its ends are set.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
-                StrSearch = StrSearch & "And DateGr  BETWEEN @DateFrom AND @DateTo"
+                StrSearch = StrSearch & " And DateGr  BETWEEN @DateFrom AND @DateTo"
                 Params.Add(New SqlParameter("@DateFrom", DTFrom.Text))
                 Params.Add(New SqlParameter("@DateTo", DTTo.Text))
             End If
             If DTFromEnd.Text.Trim <> "/  /" And DTToEnd.Text.Trim <> "/  /" Then
-                StrSearch = StrSearch & "And DateDelivery  BETWEEN @DeliveryFrom AND @DeliveryTo"
+                StrSearch = StrSearch & " And DateDelivery  BETWEEN @DeliveryFrom AND @DeliveryTo"
                 Params.Add(New SqlParameter("@DeliveryFrom", DTFromEnd.Text))
                 Params.Add(New SqlParameter("@DeliveryTo", DTToEnd.Text))
             End If

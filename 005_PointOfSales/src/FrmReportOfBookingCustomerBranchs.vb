@@ -68,13 +68,13 @@ Public Class FrmReportOfBookingCustomerBranchs
             ' "/  /" is the picker's text when no date is set. Both ends must be set, or this date
             ' filter is skipped.
             If DTFrom.Text.Trim <> ("/  /") And DTTo.Text.Trim <> ("/  /") Then
-                Wclause = Wclause & "And DateGr  BETWEEN @DateGrFrom AND @DateGrTo"
+                Wclause = Wclause & " And DateGr  BETWEEN @DateGrFrom AND @DateGrTo"
                 SqlParams.Add(New SqlClient.SqlParameter("@DateGrFrom", DTFrom.Text))
                 SqlParams.Add(New SqlClient.SqlParameter("@DateGrTo", DTTo.Text))
             End If
 
             If DTFromEnd.Text.Trim <> ("/  /") And DTToEnd.Text.Trim <> ("/  /") Then
-                Wclause = Wclause & "And DateDelivery  BETWEEN @DateDeliveryFrom AND @DateDeliveryTo"
+                Wclause = Wclause & " And DateDelivery  BETWEEN @DateDeliveryFrom AND @DateDeliveryTo"
                 SqlParams.Add(New SqlClient.SqlParameter("@DateDeliveryFrom", DTFromEnd.Text))
                 SqlParams.Add(New SqlClient.SqlParameter("@DateDeliveryTo", DTToEnd.Text))
             End If

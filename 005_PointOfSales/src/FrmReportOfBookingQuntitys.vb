@@ -111,7 +111,7 @@ Public Class FrmReportOfBookingQuntitys
         Clsmain.SetAutoComplete(CmbItemNo, CmbItemName, "")
         Dim sql As String = "SELECT EmployeeCode,EmployeeNameA,EmployeeNameE FROM ViewEmployessStatus "
         Clsmain.filldataset(CmbEmpName, TbTempComBox, sql, "1")
-        CmbEmpName.SelectedValue = 0
+        CmbEmpName.SelectedValue = "0"
 
         sql = "SELECT ProviderCustomerID,PCName,PCNameEng FROM ProviderCustomers where BranchID=" & BranchID & " and FrmValueCust=0"
         Clsmain.filldataset(CmbCustomerName, TbTempComBox, sql, "1")

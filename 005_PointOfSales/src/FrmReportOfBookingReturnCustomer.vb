@@ -72,7 +72,7 @@ Public Class FrmReportOfBookingReturnCustomer
             ' A picker whose text is just "/  /" counts as empty. The date range applies only when
             ' both dates are set.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
-                Wh = Wh & "And DateGr  BETWEEN @DateFrom AND @DateTo"
+                Wh = Wh & " And DateGr  BETWEEN @DateFrom AND @DateTo"
             End If
             ' This condition is added to every query, whatever other filters are chosen.
             Wh = Wh & "  And FrmValue=31"

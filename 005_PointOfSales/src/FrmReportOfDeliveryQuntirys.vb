@@ -79,7 +79,7 @@ Public Class FrmReportOfDeliveryQuntirys
 
         SqlS = "SELECT EmployeeCode,EmployeeNameA,EmployeeNameE FROM ViewEmployessStatus "
         Clsmain.filldataset(CmbEmpName, DT, SqlS, "1")
-        CmbEmpName.SelectedValue = 0
+        CmbEmpName.SelectedValue = "0"
 
         SqlS = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
         Clsmain.filldataset(CmbNameSalesman, DT, SqlS, "1")
@@ -248,7 +248,7 @@ Public Class FrmReportOfDeliveryQuntirys
             ' "/  /" is the picker's empty text. The date filter applies only when both dates are
             ' set. DTTo starts empty, so the first search has no date filter.
             If ((DTFrom.Text.Trim <> "/  /") And (DTTo.Text.Trim <> "/  /")) Then
-                SqlTxT = SqlTxT + "And DateGr  BETWEEN @DateFrom AND @DateTo"
+                SqlTxT = SqlTxT + " And DateGr  BETWEEN @DateFrom AND @DateTo"
             End If
 
 

@@ -97,7 +97,7 @@ Public Class FrmReportOfDueDateCustomer
             End If
             ' The date filter applies only when neither picker shows its empty text "/  /".
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
-                Str = Str & "And DueDate  BETWEEN @FromDate AND @ToDate"
+                Str = Str & " And DueDate  BETWEEN @FromDate AND @ToDate"
             End If
             Str = Str & "  And FrmValue=9"
             If TxtCustomerName.Text.Trim = "" Then

@@ -122,7 +122,7 @@ Public Class FrmReportOfSpecailOffer
             ' Dates filter only when neither picker shows "/  /", so one date on its own adds no
             ' date condition.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
-                ADDS1 = ADDS1 & "And DateGr  BETWEEN @DateFrom AND @DateTo"
+                ADDS1 = ADDS1 & " And DateGr  BETWEEN @DateFrom AND @DateTo"
                 Params.Add(New SqlParameter("@DateFrom", CObj(DTFrom.Text)))
                 Params.Add(New SqlParameter("@DateTo", CObj(DTTo.Text)))
             End If

@@ -10,6 +10,12 @@ Public Class FrmPrintes
 
     ''' <summary>The job forms of each part, by the menu that lists them.</summary>
     Friend Shared ReadOnly Jobs As New Dictionary(Of String, Type()) From {
+        {"Basic data", {GetType(BasicData.FrmItems), GetType(BasicData.FrmGroups), GetType(BasicData.FrmGroupsSub), GetType(BasicData.FrmCompanys), GetType(BasicData.FrmUnits),
+            GetType(BasicData.FrmGroupsAsset), GetType(BasicData.FrmCurrency), GetType(BasicData.FrmCostCenters), GetType(BasicData.FrmBranches), GetType(BasicData.FrmWarehouse),
+            GetType(BasicData.FrmReleltedBranch), GetType(BasicData.FrmCustomers), GetType(BasicData.FrmGroupsCustomer), GetType(BasicData.FrmProviders), GetType(BasicData.FrmGroupsProvider),
+            GetType(BasicData.FrmCarsData), GetType(BasicData.FrmItemAlternative), GetType(BasicData.FrmItemJoins), GetType(BasicData.FrmCopyItems), GetType(BasicData.FrmCopyTaxAllItems),
+            GetType(BasicData.FrmDeleteMulteItems), GetType(BasicData.FrmBarCode), GetType(BasicData.FrmBarcodeSetting), GetType(BasicData.FrmImportItems), GetType(BasicData.FrmImportCustomer),
+            GetType(BasicData.FrmImportSupplier), GetType(BasicData.FrmImportEmployees)}},
         {"Settings", {GetType(FrmChangeBackGround), GetType(FrmDiscountCards), GetType(FrmDisplayCustomer), GetType(FrmSettingEmail)}}
     }
 
@@ -50,6 +56,18 @@ Public Class FrmPrintes
         Dim FYear As Boolean = CBool(S("FYear")), Language As String = S("Language")
         Dim Clsmain As New Classes.ClsClasses
         Clsmain.Setvalues(ConString, UserID, Branch, Financial, S("FYear"), Language, S("BeginDate"), S("EndDate"))
+        Accounting.ModAccounting.SqlConstring = ConString : Accounting.ModAccounting.UserLoginID = UserID : Accounting.ModAccounting.BranchID = Branch
+        Accounting.ModAccounting.FinancialID = Financial : Accounting.ModAccounting.FYear = FYear : Accounting.ModAccounting.currentLanguage = Language
+        Accounting.ModAccounting.BGINDATE = S("BeginDate") : Accounting.ModAccounting.ENDDATE = S("EndDate")
+        BasicData.ModBaiscData.SqlConstring = ConString : BasicData.ModBaiscData.UserLoginID = UserID : BasicData.ModBaiscData.BranchID = Branch
+        BasicData.ModBaiscData.FinancialID = Financial : BasicData.ModBaiscData.FYear = FYear : BasicData.ModBaiscData.currentLanguage = Language
+        Inventory_Stocks.ModInventory.SqlConstring = ConString : Inventory_Stocks.ModInventory.UserLoginID = UserID : Inventory_Stocks.ModInventory.BranchID = Branch
+        Inventory_Stocks.ModInventory.FinancialID = Financial : Inventory_Stocks.ModInventory.FYear = FYear : Inventory_Stocks.ModInventory.currentLanguage = Language
+        Purchases.ModPurchasesvb.SqlConstring = ConString : Purchases.ModPurchasesvb.UserLoginID = UserID : Purchases.ModPurchasesvb.BranchID = Branch
+        Purchases.ModPurchasesvb.FinancialID = Financial : Purchases.ModPurchasesvb.FYear = FYear : Purchases.ModPurchasesvb.currentLanguage = Language
+        Purchases.ModPurchasesvb.BGINDATE = S("BeginDate") : Purchases.ModPurchasesvb.ENDDATE = S("EndDate")
+        PointOfSales.ModPointOfSales.SqlConstring = ConString : PointOfSales.ModPointOfSales.UserLoginID = UserID : PointOfSales.ModPointOfSales.BranchID = Branch
+        PointOfSales.ModPointOfSales.FinancialID = Financial : PointOfSales.ModPointOfSales.FYear = FYear : PointOfSales.ModPointOfSales.currentLanguage = Language
         ModSetting.SqlConstring = ConString : ModSetting.UserLoginID = UserID : ModSetting.BranchID = Branch
         ModSetting.FinancialID = Financial : ModSetting.currentLanguage = Language
         Reports.ModReports.SqlConstring = ConString

@@ -13,8 +13,9 @@ Public Class GridDateCell
     Inherits DataGridViewTextBoxCell
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' The text cell's own setup would put a text box in place of the date editor.
         Dim Ctl = CType(DataGridView.EditingControl, GridDateEditor)
+        Ctl.ApplyCellStyleToEditingControl(dataGridViewCellStyle)
         Dim D As Date
         Ctl.Value = If(Date.TryParse(Convert.ToString(Value), D), D, Date.Today)
     End Sub

@@ -1,0 +1,250 @@
+Imports System.Configuration
+Imports System.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' The accounting jobs through their own forms, against the database stand-in (db/start.sh): each
+''' test opens the form as the main window does, fills its controls, clicks its buttons and reads
+''' the database or the form back. Accounts 11029x, journal entry and document 91001 belong to
+''' these tests. Message boxes are answered Yes and their texts kept in Shown.
+''' </summary>
+Public Class AccountingTests
+    Implements IDisposable
+
+    Private Shared ReadOnly ConString As String = MakeSession()
+    Private ReadOnly Shown As New List(Of String)
+    Private WithEvents Answer As New Timer With {.Interval = 50}
+    Private ReadOnly Opened As New List(Of Form)
+
+    Private Shared Function MakeSession() As String
+        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(AccountingTests).Assembly.Location).AppSettings.Settings
+        Dim S = Function(Key As String) Settings(Key).Value
+        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
+        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
+        Accounting.ModAccounting.SqlConstring = Con
+        Accounting.ModAccounting.UserLoginID = S("UserID")
+        Accounting.ModAccounting.BranchID = S("BranchID")
+        Accounting.ModAccounting.FinancialID = S("FinancialID")
+        Accounting.ModAccounting.FYear = False
+        Accounting.ModAccounting.currentLanguage = "en-Us"
+        Reports.ModReports.SqlConstring = Con
+        Return Con
+    End Function
+
+    Public Sub New()
+        Clean()
+        Exec("INSERT INTO MoveGaid (MoveID, MoveCode, BranchID, FinancialID, Done, DateGr, DocNo, GaneralType, TypeNameGaid, TypeNameGaidEng) VALUES (91001, 91001, 1, 1, 'True', '2026/02/01', '91001', 16, N'قيد', 'Entry')")
+        Exec("INSERT INTO MoveGaidDetails (MovementID, AccID, DebitLocal, CreditLocal, DateGr, Details, BranchID, FinancialID, DocNo, GaneralType) VALUES (91001, '1101', 150, 0, '2026/02/01', 'Test', 1, 1, '91001', 16)")
+        Exec("INSERT INTO MoveGaidDetails (MovementID, AccID, DebitLocal, CreditLocal, DateGr, Details, BranchID, FinancialID, DocNo, GaneralType) VALUES (91001, '31', 0, 150, '2026/02/01', 'Test', 1, 1, '91001', 16)")
+        Answer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer.Stop()
+        For Each F In Opened.Concat(Application.OpenForms.Cast(Of Form)().Where(Function(X) TypeOf X Is Accounting.FrmShowDocument)).ToList()
+            F.Dispose()
+        Next
+        Clean()
+    End Sub
+
+    Private Shared Sub Clean()
+        Exec("DELETE FROM MoveGaidDetails WHERE MovementID = 91001")
+        Exec("DELETE FROM MoveGaid WHERE MoveID = 91001")
+        Exec("DELETE FROM AccountBalance WHERE AccID LIKE '11029_'")
+        Exec("DELETE FROM TreeAccount WHERE AccID LIKE '11029_'")
+        Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 91001")
+    End Sub
+
+    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
+    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If F.GetType().Name.Contains("MessageBox") Then
+                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
+                Shown.Add(String.Join("|", Texts))
+                F.DialogResult = DialogResult.Yes
+            End If
+        Next
+    End Sub
+
+    Private Function Open(Of T As {Form, New})() As T
+        Dim F As New T
+        Opened.Add(F)
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+
+    ''' <summary>A control of the form by its name, at any depth.</summary>
+    Private Shared Function C(F As Form, Name As String) As Object
+        Return F.Controls.Find(Name, True).First()
+    End Function
+
+    Private Shared Sub Click(F As Form, Name As String)
+        CType(C(F, Name), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Integer
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            For I = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
+            Next
+            Con.Open()
+            Return Cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    Private Shared Function Scalar(Sql As String, ParamArray Values() As Object) As Object
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            For I = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
+            Next
+            Con.Open()
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Count(Sql As String, ParamArray Values() As Object) As Integer
+        Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
+    End Function
+
+    Private Shared Function Rows(F As Form) As List(Of DataGridViewRow)
+        Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()
+    End Function
+
+    Private Shared Function Node(T As TreeView, Key As String) As TreeNode
+        Return T.Nodes.Find(Key, True).First()
+    End Function
+
+    <Fact>
+    Public Sub ChartOfAccountsAddsFindsEditsAndDeletesAnAccount()
+        Dim F = Open(Of Accounting.FrmChartAccount)()
+        Click(F, "BtnNew")
+        C(F, "TxtMainAccountNo").Text = "1102"
+        C(F, "TxtAccountNo").Text = "110291"
+        C(F, "TxtAccountNameEng").Text = "Test Account 91"
+        Click(F, "BtnSave")
+        Assert.Equal("Test Account 91", CStr(Scalar("SELECT AccName FROM TreeAccount WHERE AccID = '110291'")))
+        Assert.Equal("1102", CStr(Scalar("SELECT MainAccountNo FROM TreeAccount WHERE AccID = '110291'")))
+        Assert.Equal(1, Count("AccountBalance WHERE AccID = '110291' AND BranchID = 1 AND FinancialID = 1"))
+
+        ' Found again as the tree's double-click finds it.
+        C(F, "LisNo").Text = "110291"
+        F.GetAccShow()
+        Assert.Equal("Test Account 91", C(F, "TxtAccountNameEng").Text)
+
+        Click(F, "BtnEdit")
+        If C(F, "CmbFinalAccount").SelectedIndex < 0 Then C(F, "CmbFinalAccount").SelectedIndex = 0
+        C(F, "TxtAccountNameEng").Text = "Test Account 91 edited"
+        Click(F, "BtnSave")
+        Assert.Equal("Test Account 91 edited", CStr(Scalar("SELECT AccNameEng FROM TreeAccount WHERE AccID = '110291'")))
+
+        Click(F, "BtnDelete")
+        Assert.Equal(0, Count("TreeAccount WHERE AccID = '110291'"))
+        Assert.Equal(0, Count("AccountBalance WHERE AccID = '110291'"))
+    End Sub
+
+    <Fact>
+    Public Sub ChartOfAccountsRefusesAnAccountWithoutANameOrWithATakenNumber()
+        Dim F = Open(Of Accounting.FrmChartAccount)()
+        Click(F, "BtnNew")
+        C(F, "TxtMainAccountNo").Text = "1102"
+        C(F, "TxtAccountNo").Text = "110292"
+        C(F, "TxtAccountNameArb").Text = ""
+        C(F, "TxtAccountNameEng").Text = ""
+        Click(F, "BtnSave")
+        Assert.Equal(0, Count("TreeAccount WHERE AccID = '110292'"))
+        Assert.Single(Shown)
+
+        C(F, "TxtAccountNo").Text = "1101"
+        C(F, "TxtAccountNameEng").Text = "Test Account 92"
+        Click(F, "BtnSave")
+        Assert.Equal(1, Count("TreeAccount WHERE AccID = '1101'"))
+        Assert.Equal(0, Count("TreeAccount WHERE AccNameEng = 'Test Account 92'"))
+        Assert.Equal(2, Shown.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AccountTreeDialogsPickOneOrSeveralAccounts()
+        Dim F = Open(Of Accounting.FrmTreeAccount)()
+        F.TreeViewAccount.SelectedNode = Node(F.TreeViewAccount, "1101")
+        Click(F, "BtnOK")
+        Assert.Equal("1101", F.AccNoR)
+        Assert.Equal("1101", BasicData.ModBaiscData.AccNoR)
+
+        Dim S = Open(Of Accounting.FrmTreeAccountSelect)()
+        Node(S.TreeViewAccount, "1101").Checked = True
+        Node(S.TreeViewAccount, "1102").Checked = True
+        Click(S, "BtnOK")
+        Assert.Equal("'1101','1102'", S.SqlAcc)
+    End Sub
+
+    <Fact>
+    Public Sub AccountTreeDeletesOnlyTickedAccountsWithoutSubAccounts()
+        Exec("INSERT INTO TreeAccount (AccID, AccName, AccNameEng, MainAccountNo, MainOrSub, LevelAccount) VALUES ('110293', 'T93', 'T93', '1102', 1, 4)")
+        Exec("INSERT INTO AccountBalance (AccID, FinancialID, BranchID, MainAccountNo) VALUES ('110293', 1, 1, '1102')")
+        Dim F = Open(Of Accounting.FrmTreeAccountDelete)()
+        Node(F.TreeViewAccount, "110293").Checked = True
+        Node(F.TreeViewAccount, "1102").Checked = True
+        Click(F, "BtnOK")
+        Assert.Equal(0, Count("TreeAccount WHERE AccID = '110293'"))
+        Assert.Equal(1, Count("TreeAccount WHERE AccID = '1102'"))
+    End Sub
+
+    <Fact>
+    Public Sub CopyingTheChartToABranchGivesItTheMissingBalanceRows()
+        Exec("INSERT INTO TreeAccount (AccID, AccName, AccNameEng, MainAccountNo, MainOrSub, LevelAccount) VALUES ('110294', 'T94', 'T94', '1102', 1, 4)")
+        Dim F = Open(Of Accounting.FrmTreeAccountCopyBranch)()
+        C(F, "CmbBranchName").SelectedIndex = 0
+        Click(F, "BtnCopy")
+        Assert.Equal(1, Count("AccountBalance WHERE AccID = '110294' AND BranchID = 1 AND FinancialID = 1"))
+        Assert.Equal(1, Count("AccountBalance WHERE AccID = '1101' AND BranchID = 1 AND FinancialID = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub StatementOfAccountListsTheAccountsEntries()
+        Dim F = Open(Of Accounting.FrmReportOfStatmentAccount)()
+        C(F, "CmbAccountName").Text = "1101"
+        C(F, "CmbBranch").Text = "1"
+        C(F, "DTFrom").Text = "2026/01/01"
+        C(F, "DTTo").Text = "2026/12/31"
+        Click(F, "BtnShow")
+        Dim Entry = Rows(F).Single(Function(R) R.Cells("MoveCode").Value.ToString() = "91001")
+        Assert.Equal(150.0, Val(Entry.Cells("DebitLocal").Value))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentFormsShowTheEntryAndTheOpeningBalance()
+        Dim M = Open(Of Accounting.FrmMovementsEntry)()
+        M.GetTypeAddj(0, "91001")
+        Assert.Equal({"1101", "31"}, Rows(M).Select(Function(R) CStr(R.Cells("AccID").Value)).OrderBy(Function(X) X).ToArray())
+
+        Dim B As New Accounting.FrmOpeningBalance With {.AccRID = "1101"}
+        Opened.Add(B)
+        B.Show()
+        Application.DoEvents()
+        Assert.Equal("1101", CStr(Rows(B).Single().Cells("AccID").Value))
+    End Sub
+
+    <Fact>
+    Public Sub SearchOfDocumentsFindsANumberAndOpensItsDocument()
+        Exec("INSERT INTO AllInvoices (InvoiceCode, InvoiceID, FrmValue, BranchID, FinancialID, DateGr, NetInv) VALUES (91001, 91001, 16, 1, 1, '2026/02/01', 150)")
+        Dim F = Open(Of Accounting.FrmSearchDocumnets)()
+        C(F, "CmbTypeSearch").SelectedIndex = 2
+        Dim Box As TextBox = C(F, "TxtSearchBy")
+        Box.Focus()
+        Box.Text = "91001"
+        CType(C(F, "DGVINVOICE"), DataGridView).Focus()
+        Application.DoEvents()
+        Dim Found = Rows(F).Single()
+        Assert.Equal("91001", CStr(Found.Cells("DocNo").Value))
+
+        ' A double-click on the row opens its document: here the journal entry.
+        Dim Grid As DataGridView = C(F, "DGVINVOICE")
+        Grid.CurrentCell = Found.Cells("DocNo")
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Found.Cells("DocNo").ColumnIndex, Found.Index)})
+        Application.DoEvents()
+        Dim Doc = Application.OpenForms.OfType(Of Accounting.FrmMovementsEntry)().Single()
+        Assert.Equal(2, Rows(Doc).Count)
+    End Sub
+End Class

@@ -1,0 +1,252 @@
+Imports System.Configuration
+Imports System.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' The sales report jobs of PointOfSales through their own forms, against the database stand-in
+''' (db/start.sh): each test writes its documents (AllInvoices codes 99100 to 99199, today's date),
+''' opens the form as the main window does, sets its filters, clicks Show and Print and reads the
+''' grid and the report form back. Message boxes are answered Yes and their texts kept in Shown.
+''' </summary>
+Public Class PointOfSalesReportsTests
+    Implements IDisposable
+
+    Private Shared ReadOnly ConString As String = MakeSession()
+    Private Shared ReadOnly Today As String = Date.Today.ToString("yyyy/MM/dd")
+    Private ReadOnly Shown As New List(Of String)
+    Private WithEvents Answer As New Timer With {.Interval = 50}
+    Private ReadOnly Opened As New List(Of Form)
+
+    Private Shared Function MakeSession() As String
+        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(PointOfSalesReportsTests).Assembly.Location).AppSettings.Settings
+        Dim S = Function(Key As String) Settings(Key).Value
+        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
+        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
+        PointOfSales.ModPointOfSales.SqlConstring = Con
+        PointOfSales.ModPointOfSales.UserLoginID = S("UserID")
+        PointOfSales.ModPointOfSales.BranchID = S("BranchID")
+        PointOfSales.ModPointOfSales.FinancialID = S("FinancialID")
+        PointOfSales.ModPointOfSales.FYear = False
+        PointOfSales.ModPointOfSales.currentLanguage = "en-Us"
+        Reports.ModReports.SqlConstring = Con
+        Return Con
+    End Function
+
+    Public Sub New()
+        Clean()
+        Answer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer.Stop()
+        For Each F In Opened
+            F.Dispose()
+        Next
+        For Each R In Application.OpenForms.OfType(Of Reports.FrmMainReport)().ToList()
+            R.Dispose()
+        Next
+        Clean()
+    End Sub
+
+    Private Shared Sub Clean()
+        For Each T In {"AllInvoices", "AllInvoicesDetails", "AllInvoicesDetailsPayment"}
+            Exec("DELETE FROM " & T & " WHERE InvoiceCode BETWEEN 99100 AND 99199")
+        Next
+    End Sub
+
+    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
+    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If F.GetType().Name.Contains("MessageBox") Then
+                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
+                Shown.Add(String.Join("|", Texts))
+                F.DialogResult = DialogResult.Yes
+            End If
+        Next
+    End Sub
+
+    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Object
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            For I = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
+            Next
+            Con.Open()
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' A document of today: FrmValue 9 sale, 10 return, 8 quotation, 30 job order (its lines'
+    ''' OtherPrice is the quantity delivered), 31 job order return, 20 delivery.
+    ''' </summary>
+    Private Shared Sub AddInvoice(Code As Integer, FrmValue As Integer, Optional PayType As Integer = 0, Optional Item As String = "1", Optional Quantity As Double = 2, Optional Price As Double = 50, Optional Cost As Double = 30)
+        Dim Total = Quantity * Price, Tax = Total * 0.15
+        Exec("INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,DateGr,TimeIN,DueDate,DateDelivery,PrCuID,SalesManCode,CostCenterID,PayType,TotalInv,TaxAmount,NetInv,UserID,CashierID,Note) VALUES (@P0,@P0,@P1,1,1,@P2,'10:00',@P2,@P2,1,1,4,@P3,@P4,@P5,@P6,1,1,'test')",
+             Code, FrmValue, Today, PayType, Total, Tax, Total + Tax)
+        Exec("INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,Quantity,QuantityFull,Price,TotalDetails,NetDetails,TaxDetails,OtherPrice,CostPrice,EmployeeID) VALUES (@P0,@P1,2,2,@P2,1,@P3,@P4,@P4,@P5,@P6,@P6,'0')",
+             Code, Item, Quantity, Price, Total, Tax, Cost)
+        Exec("INSERT INTO AllInvoicesDetailsPayment (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,AccCashID,AmountCash,PaymentInv,RemainInv) VALUES (@P0,@P0,@P1,1,1,1,@P2,@P2,@P3)",
+             Code, FrmValue, If(PayType = 0, Total + Tax, 0), If(PayType = 0, 0, Total + Tax))
+    End Sub
+
+    ''' <summary>Opens the form, sets its period to the whole financial year up to today and shows it.</summary>
+    Private Function Open(Of T As {Form, New})() As T
+        Dim F As New T
+        Opened.Add(F)
+        F.Show()
+        Application.DoEvents()
+        For Each Name In {"DTTo", "DTToEnd"}
+            If F.Controls.Find(Name, True).Any() Then C(F, Name).Text = Today
+        Next
+        If F.Controls.Find("DTFromEnd", True).Any() Then C(F, "DTFromEnd").Text = "2026/01/01"
+        If F.Controls.Find("FromTime", True).Any() Then C(F, "FromTime").Text = "00:00"
+        If F.Controls.Find("ToTime", True).Any() Then C(F, "ToTime").Text = "23:59"
+        Return F
+    End Function
+
+    ''' <summary>A control of the form by its name, at any depth.</summary>
+    Private Shared Function C(F As Form, Name As String) As Control
+        Return F.Controls.Find(Name, True).First()
+    End Function
+
+    Private Shared Sub Click(F As Form, Name As String)
+        CType(C(F, Name), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The values of one column of the rows the form's grid shows.</summary>
+    Private Shared Function Column(F As Form, Name As String, Optional Grid As String = "DGVINVOICE") As List(Of String)
+        Dim G = CType(C(F, Grid), DataGridView)
+        Dim T = TryCast(G.DataSource, DataTable)
+        If T Is Nothing OrElse Not T.Columns.Contains(Name) Then Return New List(Of String)
+        Return T.Rows.Cast(Of DataRow)().Select(Function(R) Convert.ToString(R(Name))).ToList()
+    End Function
+
+    ''' <summary>Clicks the print button and returns the rows of the report form it opens.</summary>
+    Private Function Print(F As Form, Optional Button As String = "BtnPrint") As Reports.FrmMainReport
+        Dim Before = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Count()
+        Click(F, Button)
+        Dim All = Application.OpenForms.OfType(Of Reports.FrmMainReport)().ToList()
+        Assert.True(All.Count > Before, "no report form opened")
+        Return All.Last()
+    End Function
+
+    Private Shared Function ReportColumn(R As Reports.FrmMainReport, Name As String) As List(Of String)
+        Return R.ReportTable().Rows.Cast(Of DataRow)().Select(Function(X) Convert.ToString(X(Name))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub SalesInvoicesReportListsPrintsAndFilters()
+        AddInvoice(99101, 9)
+        AddInvoice(99102, 10)
+        Dim F = Open(Of PointOfSales.FrmReportOfSalesInvoices)()
+        Click(F, "BtnShow")
+        Dim Ids = Column(F, "InvoiceID")
+        Assert.Contains("99101", Ids)
+        Assert.DoesNotContain("99102", Ids)
+        Assert.Contains("115", Column(F, "NetInv"))
+        Assert.Contains("99101", ReportColumn(Print(F), "InvoiceID"))
+        C(F, "TxtCustomerName").Text = "No such customer"
+        Click(F, "BtnShow")
+        Assert.DoesNotContain("99101", Column(F, "InvoiceID"))
+        Assert.Empty(Shown)
+    End Sub
+
+    <Fact>
+    Public Sub ReturnSalesInvoicesReportListsReturns()
+        AddInvoice(99103, 10)
+        AddInvoice(99104, 9)
+        Dim F = Open(Of PointOfSales.FrmReportOfReturnSalesInvoices)()
+        Click(F, "BtnShow")
+        Assert.Contains("99103", Column(F, "InvoiceID"))
+        Assert.DoesNotContain("99104", Column(F, "InvoiceID"))
+        Assert.Contains("99103", ReportColumn(Print(F), "InvoiceID"))
+    End Sub
+    <Fact>
+    Public Sub QuotationsReportListsQuotations()
+        AddInvoice(99105, 8)
+        Dim F = Open(Of PointOfSales.FrmReportOfQuotation)()
+        Click(F, "BtnShow")
+        Assert.Contains("99105", Column(F, "InvoiceID"))
+        Assert.Contains("99105", ReportColumn(Print(F), "InvoiceID"))
+    End Sub
+
+    <Fact>
+    Public Sub JobOrdersReportsListOrdersReturnsAndQuantities()
+        AddInvoice(99106, 30, Item:="2", Quantity:=4, Cost:=0)
+        AddInvoice(99107, 31, Item:="2", Quantity:=1, Cost:=0)
+
+        Dim F = Open(Of PointOfSales.FrmReportOfBookingCustomer)()
+        Click(F, "BtnShow")
+        Assert.Contains("99106", Column(F, "InvoiceID"))
+        Assert.Contains("99106", ReportColumn(Print(F), "InvoiceID"))
+        Dim B = Open(Of PointOfSales.FrmReportOfBookingCustomerBranchs)()
+        Click(B, "BtnShow")
+        Assert.Contains("99106", Column(B, "InvoiceID"))
+        Dim R = Open(Of PointOfSales.FrmReportOfBookingReturnCustomer)()
+        Click(R, "BtnShow")
+        Assert.Contains("99107", Column(R, "InvoiceID"))
+        Assert.DoesNotContain("99106", Column(R, "InvoiceID"))
+        Dim Q = Open(Of PointOfSales.FrmReportOfBookingQuntitys)()
+        Click(Q, "BtnShow")
+        Assert.Contains("99106", Column(Q, "InvoiceID"))
+        Assert.NotEmpty(ReportColumn(Print(Q), "InvoiceID"))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryReportsListDeliveriesAndQuantities()
+        AddInvoice(99108, 20)
+        AddInvoice(99109, 9, Item:="3", Quantity:=5)
+        Dim F = Open(Of PointOfSales.FrmReportOfDeliverySalesInvoices)()
+        Click(F, "BtnShow")
+        Assert.Contains("99108", Column(F, "InvoiceID"))
+        Assert.Contains("99108", ReportColumn(Print(F), "InvoiceID"))
+        Dim Q = Open(Of PointOfSales.FrmReportOfDeliveryQuntirys)()
+        Click(Q, "BtnShow")
+        Assert.Contains("99109", Column(Q, "InvoiceID"))
+        Assert.NotEmpty(ReportColumn(Print(Q), "InvoiceID"))
+    End Sub
+
+    <Fact>
+    Public Sub DueDateReportListsUnpaidCreditInvoices()
+        AddInvoice(99110, 9, PayType:=1)
+        Dim F = Open(Of PointOfSales.FrmReportOfDueDateCustomer)()
+        Click(F, "BtnShow")
+        Assert.Contains("99110", Column(F, "InvoiceID"))
+        Assert.Contains("99110", ReportColumn(Print(F), "InvoiceID"))
+    End Sub
+
+    <Fact>
+    Public Sub SalesInvoicesProfitPaymentCommissionReportsListTheSale()
+        AddInvoice(99111, 9, PayType:=1)
+        For Each T In {GetType(PointOfSales.FrmReportOfSalesInvoicesProfit), GetType(PointOfSales.FrmReportOfSalesInvoicesPayment), GetType(PointOfSales.FrmReportOfSalesInvoicesComission)}
+            Dim F = CType(Activator.CreateInstance(T), Form)
+            Opened.Add(F)
+            F.Show()
+            Application.DoEvents()
+            C(F, "DTTo").Text = Today
+            If F.Controls.Find("ToTime", True).Any() Then C(F, "FromTime").Text = "00:00" : C(F, "ToTime").Text = "23:59"
+            Click(F, "BtnShow")
+            Assert.True(Column(F, "InvoiceID").Contains("99111"), T.Name)
+            Assert.True(ReportColumn(Print(F), "InvoiceID").Contains("99111"), T.Name)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CashPaymentReportsListTheCashSale()
+        AddInvoice(99112, 9)
+        Dim F = Open(Of PointOfSales.FrmReportOfSalesInvoicesDetailsPayment)()
+        C(F, "DTFrom").Text = Today
+        Click(F, "BtnShow")
+        Assert.Contains("99112", Column(F, "InvoiceID"))
+        Assert.Contains("99112", ReportColumn(Print(F), "InvoiceID"))
+        Dim B = Open(Of PointOfSales.FrmReportOfSalesInvoicesTotalPaymentBranches)()
+        C(B, "DTFrom").Text = Today
+        Click(B, "BtnShow")
+        Assert.NotEmpty(ReportColumn(Print(B, "btnPrintCashier"), "NetInv"))
+        Dim T = Open(Of PointOfSales.FrmReportOfSalesInvoicesTotalPayment)()
+        C(T, "DTFrom").Text = Today
+        Click(T, "BtnShow")
+        Assert.NotEmpty(ReportColumn(Print(T, "btnPrintCashier"), "Amount"))
+    End Sub
+End Class

@@ -1,0 +1,210 @@
+Imports System.Configuration
+Imports System.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' The purchase jobs through their own forms, against the database stand-in (db/start.sh): each
+''' test opens the form as the main window does, fills its controls, clicks its buttons and reads
+''' the database or the form back. The invoices a test saves, and purchase order 92001, are removed
+''' again. Message boxes are answered Yes and their texts kept in Shown.
+''' </summary>
+Public Class PurchasesTests
+    Implements IDisposable
+
+    Private Shared ReadOnly ConString As String = MakeSession()
+    Private ReadOnly Shown As New List(Of String)
+    Private WithEvents Answer As New Timer With {.Interval = 50}
+    Private ReadOnly Opened As New List(Of Form)
+    Private ReadOnly Saved As New List(Of String)
+
+    Private Shared Function MakeSession() As String
+        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(PurchasesTests).Assembly.Location).AppSettings.Settings
+        Dim S = Function(Key As String) Settings(Key).Value
+        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
+        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
+        Purchases.ModPurchasesvb.SqlConstring = Con
+        Purchases.ModPurchasesvb.UserLoginID = S("UserID")
+        Purchases.ModPurchasesvb.BranchID = S("BranchID")
+        Purchases.ModPurchasesvb.FinancialID = S("FinancialID")
+        Purchases.ModPurchasesvb.FYear = False
+        Purchases.ModPurchasesvb.currentLanguage = "en-Us"
+        Accounting.ModAccounting.SqlConstring = Con
+        Accounting.ModAccounting.BranchID = S("BranchID")
+        Accounting.ModAccounting.FinancialID = S("FinancialID")
+        Reports.ModReports.SqlConstring = Con
+        Return Con
+    End Function
+
+    Public Sub New()
+        Answer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer.Stop()
+        For Each F In Opened.Concat(Application.OpenForms.Cast(Of Form)().Where(Function(X) X.GetType().Namespace = "Purchases")).ToList()
+            F.Dispose()
+        Next
+        For Each Code In Saved.Concat({"92001"})
+            Exec("DELETE FROM AllInvoicesDetails WHERE InvoiceCode = @P0", Code)
+            Exec("DELETE FROM AllInvoicesDetailsPayment WHERE InvoiceCode = @P0", Code)
+            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0", Code)
+        Next
+    End Sub
+
+    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
+    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If F.GetType().Name.Contains("MessageBox") Then
+                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
+                Shown.Add(String.Join("|", Texts))
+                F.DialogResult = DialogResult.Yes
+            End If
+        Next
+    End Sub
+
+    Private Function Open(Of T As {Form, New})() As T
+        Return Open(New T)
+    End Function
+
+    Private Function Open(Of T As Form)(F As T) As T
+        Opened.Add(F)
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+
+    ''' <summary>A control of the form by its name, at any depth.</summary>
+    Private Shared Function C(F As Form, Name As String) As Object
+        Return F.Controls.Find(Name, True).First()
+    End Function
+
+    Private Shared Sub Click(F As Form, Name As String)
+        CType(C(F, Name), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Integer
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            For I = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
+            Next
+            Con.Open()
+            Return Cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    Private Shared Function Scalar(Sql As String, ParamArray Values() As Object) As Object
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            For I = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
+            Next
+            Con.Open()
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Count(Sql As String, ParamArray Values() As Object) As Integer
+        Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
+    End Function
+
+    Private Shared Function Rows(F As Form) As List(Of DataGridViewRow)
+        Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()
+    End Function
+
+    ''' <summary>Enters one line as a user does: the item number, leaving it, then quantity and price.</summary>
+    Private Shared Sub AddLine(F As Form, Item As String, Qty As String, Price As String)
+        CType(C(F, "CmbItemNo"), Control).Focus()
+        C(F, "CmbItemNo").Text = Item
+        CType(C(F, "TxtQty"), Control).Focus()
+        Application.DoEvents()
+        C(F, "TxtQty").Text = Qty
+        C(F, "TxtPrice").Text = Price
+        Click(F, "BtnAddItem")
+    End Sub
+
+    ''' <summary>A new invoice of the General Supplier with one line of 4 x 5 of item 1; returns its InvoiceCode.</summary>
+    Private Function NewInvoice(F As Purchases.FrmPurchaseInvoices) As String
+        Click(F, "BtnNew")
+        Dim Code As String = C(F, "TxtID").Text
+        Saved.Add(Code)
+        C(F, "CmbNameProvider").Text = "General Supplier"
+        AddLine(F, "1", "4", "5")
+        Return Code
+    End Function
+
+    <Fact>
+    Public Sub PurchaseInvoiceIsSavedFoundAgainAndDeleted()
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        Dim Code = NewInvoice(F)
+        Dim No As String = C(F, "TxtInvoiceNo").Text
+        Assert.Single(Rows(F))
+        Click(F, "BtnSave")
+        Assert.Equal(12, CInt(Scalar("SELECT FrmValue FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(No, CStr(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(CInt(Scalar("SELECT ProviderCustomerID FROM ProviderCustomers WHERE PCNameEng = 'General Supplier' AND FrmValueCust = 1")), CInt(Scalar("SELECT PrCuID FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(20.0, CDbl(Scalar("SELECT TotalInv FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(4.0, CDbl(Scalar("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode = @P0 AND ItemID = '1'", Code)))
+
+        ' Found again as the document search opens it.
+        Dim G As New Purchases.FrmPurchaseInvoices
+        G.GetTypeAddj(0, No)
+        Open(G)
+        Assert.Equal(No, C(G, "TxtInvoiceNo").Text)
+        Assert.Equal("1", CStr(Rows(G).Single().Cells("ItemID").Value))
+
+        Click(G, "BtnDelete")
+        Assert.Equal(0, Count("AllInvoices WHERE InvoiceCode = @P0", Code))
+        Assert.Equal(0, Count("AllInvoicesDetails WHERE InvoiceCode = @P0", Code))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseInvoiceNeedsALineAndALineNeedsAQuantity()
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        Click(F, "BtnNew")
+        Dim Code As String = C(F, "TxtID").Text
+        Saved.Add(Code)
+        AddLine(F, "1", "", "5")
+        Assert.Empty(Rows(F))
+        Assert.Single(Shown)
+        Click(F, "BtnSave")
+        Assert.Equal(0, Count("AllInvoices WHERE InvoiceCode = @P0", Code))
+        Assert.Equal(2, Shown.Count)
+    End Sub
+
+    <Fact>
+    Public Sub SearchOfPurchaseInvoicesListsTheSavedInvoice()
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        NewInvoice(F)
+        Dim No As String = C(F, "TxtInvoiceNo").Text
+        Click(F, "BtnSave")
+        Click(F, "BtnFind")
+        Dim R = Application.OpenForms.OfType(Of Purchases.FrmReportOfPurchasesInvoices)().Single()
+        Dim Found = Rows(R).Single(Function(X) X.Cells("InvoiceID").Value.ToString() = No)
+        Assert.Equal("General Supplier", Found.Cells("PCNameEng").Value.ToString())
+
+        ' A double-click opens the invoice.
+        Dim Grid As DataGridView = C(R, "DGVINVOICE")
+        Grid.CurrentCell = Found.Cells("InvoiceID")
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Found.Cells("InvoiceID").ColumnIndex, Found.Index)})
+        Application.DoEvents()
+        Dim G = Application.OpenForms.OfType(Of Purchases.FrmPurchaseInvoices)().Single(Function(X) X.Visible)
+        Assert.Equal(No, C(G, "TxtInvoiceNo").Text)
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderIsShownAndHandedToANewInvoice()
+        Exec("INSERT INTO AllInvoices (InvoiceCode, InvoiceID, FrmValue, BranchID, FinancialID, DateGr, PrCuID, PayType, TotalInv, NetInv) VALUES (92001, 92001, 11, 1, 1, '2026/03/01', 1, 0, 30, 30)")
+        Exec("INSERT INTO AllInvoicesDetails (InvoiceCode, ItemID, UnitID, WarehouseID, Quantity, QuantityFull, Price, TotalDetails, NetDetails) VALUES (92001, '2', 2, 2, 3, 1, 10, 30, 30)")
+        Dim O As New Purchases.FrmOrderPurchase
+        O.GetTypeAddj(0, "92001")
+        Open(O)
+        Assert.Equal("2", CStr(Rows(O).Single().Cells("ItemID").Value))
+
+        Click(O, "BtnTransfer")
+        Dim F = Application.OpenForms.OfType(Of Purchases.FrmPurchaseInvoices)().Single()
+        Saved.Add(C(F, "TxtID").Text)
+        Assert.Equal("92001", C(F, "TxtOrderNo").Text)
+        Assert.Equal("2", CStr(Rows(F).Single().Cells("ItemID").Value))
+    End Sub
+End Class
