@@ -249,4 +249,125 @@ Public Class PointOfSalesReportsTests
         Click(T, "BtnShow")
         Assert.NotEmpty(ReportColumn(Print(T, "btnPrintCashier"), "Amount"))
     End Sub
+    <Fact>
+    Public Sub SalesmanBalanceAndCommissionListTheSalesmansSale()
+        AddInvoice(99113, 9)
+        Dim F = Open(Of PointOfSales.FrmAccountSalesmanBalance)()
+        Click(F, "BtnShow")
+        Assert.Contains("1", Column(F, "SalesManCode"))
+        Assert.Contains("1", ReportColumn(Print(F), "SalesManCode"))
+        Dim M = Open(Of PointOfSales.FrmCommissarySalesmanSales)()
+        Click(M, "BtnShow")
+        Assert.Contains("99113", Column(M, "InvoiceID"))
+        Assert.Contains("99113", ReportColumn(Print(M), "InvoiceID"))
+    End Sub
+
+    <Fact>
+    Public Sub SalesmanStockIsSavedForTheChosenSalesmanOnly()
+        Exec("DELETE FROM SalesmanQuantity WHERE SalesmanID=1 AND BranchID=1")
+        Exec("INSERT INTO SalesmanQuantity (BranchID,ItemID,Quantity,SalesmanID) VALUES (1,'1',10,1)")
+        AddInvoice(99114, 9, Item:="1", Quantity:=3)
+        Dim F = Open(Of PointOfSales.FrmMovementSalesman)()
+        Click(F, "BtnSave")
+        Assert.Single(Shown)
+        Assert.Equal(10.0, CDbl(Exec("SELECT Quantity FROM SalesmanQuantity WHERE SalesmanID=1 AND ItemID='1'")))
+        CType(C(F, "CmbNameSalesman"), ComboBox).SelectedValue = 1
+        Click(F, "BtnSave")
+        Assert.Equal(2, Shown.Count)
+        Dim G = CType(C(F, "DGVINVOICE"), DataGridView)
+        Dim Remain = G.Rows.Cast(Of DataGridViewRow)().First(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "1").Cells("OtyRemain").Value
+        Assert.True(CDbl(Remain) <= -3)
+        Assert.Equal(CDbl(Remain), CDbl(Exec("SELECT Quantity FROM SalesmanQuantity WHERE SalesmanID=1 AND ItemID='1'")))
+        Exec("DELETE FROM SalesmanQuantity WHERE SalesmanID=1 AND BranchID=1")
+    End Sub
+
+    <Fact>
+    Public Sub SalesMovementsByPeriodClassAndProfitCountTheSale()
+        AddInvoice(99115, 9)
+        Dim F = Open(Of PointOfSales.FrmMovementsSalesInvoice)()
+        Click(F, "BtnShow")
+        Dim Cash = Column(F, "CASIN").Select(Function(X) Val(X)).ToList()
+        Assert.True(Cash.Max() >= 115)
+        Assert.NotEmpty(ReportColumn(Print(F), "CASIN"))
+        Dim K = Open(Of PointOfSales.FrmMovementsSalesInvoiceClasses)()
+        Click(K, "BtnShow")
+        Assert.True(Column(K, "CASIN").Select(Function(X) Val(X)).Max() >= 115)
+        Dim P = Open(Of PointOfSales.FrmMovementsSalesInvoiceProfit)()
+        Click(P, "BtnShow")
+        Assert.True(Column(P, "CASIN").Select(Function(X) Val(X)).Max() > 0)
+        Assert.NotEmpty(ReportColumn(Print(P), "CASIN"))
+    End Sub
+
+    <Fact>
+    Public Sub PriceOfSalesItemsListsTheSoldItem()
+        AddInvoice(99116, 9, Item:="2", Quantity:=4, Price:=12.5)
+        Dim F = Open(Of PointOfSales.FrmPriceSalesItems)()
+        Click(F, "BtnShow")
+        Assert.Contains("99116", Column(F, "InvoiceID"))
+        Assert.Contains("99116", ReportColumn(Print(F), "InvoiceID"))
+    End Sub
+
+    <Fact>
+    Public Sub SpecialOffersReportListsTheOfferAndFiltersByItem()
+        AddInvoice(99117, 21, Item:="1")
+        Dim F = Open(Of PointOfSales.FrmReportOfSpecailOffer)()
+        Click(F, "BtnShow")
+        Assert.Contains("99117", Column(F, "InvoiceID"))
+        Assert.Contains("99117", ReportColumn(Print(F), "InvoiceID"))
+        C(F, "CmbItemNo").Text = "3"
+        Click(F, "BtnShow")
+        Assert.DoesNotContain("99117", Column(F, "InvoiceID"))
+    End Sub
+
+    <Fact>
+    Public Sub CustomerPointsListTheCardAndItsMovement()
+        Exec("DELETE FROM CustomersPoints WHERE PoCustomerCardNo='99101'")
+        Exec("INSERT INTO CustomersPoints (PoCustomerNo,PoCustomerName,PoCustomerCardNo,PoCustomerMobile,PoOpenBalance,PoMoveBalance,PoBranchNo,PoDateCreate) VALUES (99101,'Test points','99101','0500000001',50,10,1,@P0)", Today)
+        Dim F = Open(Of PointOfSales.FrmReportOfCustomerPoint)()
+        Click(F, "BtnShow")
+        Assert.Contains("99101", Column(F, "PoCustomerCardNo"))
+        Assert.Contains("99101", ReportColumn(Print(F), "PoCustomerCardNo"))
+        Dim M = Open(Of PointOfSales.FrmMovementCustomerPoint)()
+        Shown.Clear()
+        Click(M, "BtnShow")
+        Assert.Single(Shown)
+        C(M, "CmbSubCardNo").Text = "99101"
+        Click(M, "BtnShow")
+        Assert.Equal("99101", Column(M, "ItemID").First())
+        Assert.Equal(50.0, Val(Column(M, "QtyIn").First()))
+        Exec("DELETE FROM CustomersPoints WHERE PoCustomerCardNo='99101'")
+    End Sub
+
+    <Fact>
+    Public Sub CashCountIsSavedLockedAndDeleted()
+        Const Day As String = "2026/02/03"
+        Exec("DELETE FROM ChecksInventory WHERE DateDayin=@P0", Day)
+        Dim F = Open(Of PointOfSales.FrmReportOfInventoryCash)()
+        C(F, "DTFrom").Text = Day
+        Click(F, "BtnDetails")
+        Dim G = CType(C(F, "DataGridView1"), DataGridView)
+        Assert.Equal(14, G.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
+        G.CurrentCell = G.Rows(0).Cells("Number")
+        G.Rows(0).Cells("Number").Value = 2
+        G.CurrentCell = G.Rows(9).Cells("Number")
+        G.Rows(9).Cells("Number").Value = 100
+        Assert.Equal(900.0, Val(G.Rows(13).Cells("AmountCa").Value))
+        Click(F, "BtnSave")
+        Assert.Single(Shown)
+        Assert.Equal(14, CInt(Exec("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0", Day)))
+        Assert.Equal(1000.0, CDbl(Exec("SELECT Amount FROM ChecksInventory WHERE DateDayin=@P0 AND GroupName='500'", Day)))
+        Assert.False(CType(C(F, "BtnSave"), Button).Enabled)
+        Assert.Equal(16, G.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
+        Click(F, "BtnDelete")
+        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0", Day)))
+    End Sub
+
+    <Fact>
+    Public Sub ItemByModelNumberShowsTheItemAndItsStock()
+        Dim F = Open(Of PointOfSales.FrmShowItemModeNo)()
+        C(F, "TxtBarcodeNo").Text = "1"
+        F.ShowItems()
+        Assert.Equal("Item One", C(F, "LblItemName").Text)
+        Assert.NotEmpty(Column(F, "QuantityAv"))
+    End Sub
 End Class

@@ -207,4 +207,34 @@ Public Class PurchasesTests
         Assert.Equal("92001", C(F, "TxtOrderNo").Text)
         Assert.Equal("2", CStr(Rows(F).Single().Cells("ItemID").Value))
     End Sub
+    <Fact>
+    Public Sub ReturnOfAPurchaseInvoiceTakesItsLinesAndIsSaved()
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        NewInvoice(F)
+        Dim No As String = C(F, "TxtInvoiceNo").Text
+        Click(F, "BtnSave")
+
+        Dim R = Open(Of Purchases.FrmReturnPurchasesInvoices)()
+        Click(R, "BtnNew")
+        Dim Code As String = C(R, "TxtID").Text
+        Saved.Add(Code)
+        Dim Inv As TextBox = C(R, "TxtInvoiceSalesNo")
+        Inv.Focus()
+        Inv.Text = No
+        CType(C(R, "CmbItemNo"), Control).Focus()
+        Application.DoEvents()
+        ' "Return all items?" is answered Yes: the invoice's line comes over.
+        Assert.Equal("1", CStr(Rows(R).Single().Cells("ItemID").Value))
+
+        ' More than was bought is refused.
+        AddLine(R, "1", "1", "5")
+        Assert.Single(Rows(R))
+        Assert.Equal(2, Shown.Count)
+
+        Click(R, "BtnSave")
+        Assert.Equal(13, CInt(Scalar("SELECT FrmValue FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(No, CStr(Scalar("SELECT ReturnInvoiceID FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(4.0, CDbl(Scalar("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode = @P0", Code)))
+    End Sub
 End Class

@@ -10,7 +10,7 @@ Public Class FrmAccountCustomerBalance
     Dim cmd As SqlCommandBuilder
     Private Sub FrmAccountCustomerBalance_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call FillComboBoxes()
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         ' Index 1 sorts by CurrentBalance, highest first.
         DUOrder.SelectedIndex = 1
         ' Setting the index also fires CmbBalance_SelectedIndexChanged, which resets TxtBalance to
@@ -126,7 +126,7 @@ Public Class FrmAccountCustomerBalance
         sql = "SELECT AccID,AccName,AccNameEng from TreeAccount where " & _
               "AccID in (select AccID from ProviderCustomers where FrmValueCust=0)"
         Call Clsmain.filldataset(CmbNameCustomers, Ds, sql, "1")
-        CmbNameCustomers.SelectedValue = 0
+        CmbNameCustomers.SelectedValue = "0"
 
         sql = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=7"
         Call Clsmain.filldataset(CmbCustomerGroup, Ds, sql, "1")

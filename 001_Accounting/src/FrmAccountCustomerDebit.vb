@@ -9,7 +9,7 @@ Public Class FrmAccountCustomerDebit
 
         FillComboBoxes()
         ' FillComboBoxes sets the branch to 0 first; this then selects the user's branch.
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         DUOrder.SelectedIndex = 1
         ' Index 1 sorts by CurBal descending. Index 2 keeps balances not equal to TxtBalance,
         ' which CmbBalance_SelectedIndexChanged resets to 0, so zero balances are hidden by
@@ -107,7 +107,7 @@ Public Class FrmAccountCustomerDebit
         CmbCity.SelectedValue = 0
         Str = "SELECT AccID,AccName,AccNameEng from TreeAccount where AccID in (select AccID from ProviderCustomers where FrmValueCust=0)"
         Clsmain.filldataset(CmbNameCustomers, Ds, Str, "1")
-        CmbNameCustomers.SelectedValue = 0
+        CmbNameCustomers.SelectedValue = "0"
         Str = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=7"
         Clsmain.filldataset(CmbCustomerGroup, Ds, Str, "1")
         CmbCustomerGroup.SelectedValue = 0

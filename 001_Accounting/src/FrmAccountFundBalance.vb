@@ -13,7 +13,7 @@ Public Class FrmAccountFundBalance
     Private Sub FrmAccountFundBalance_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FillComboBoxes()
         ' This must run after FillComboBoxes, which resets the selection to 0.
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         ' By default the list is sorted by current balance, largest first.
         DUOrder.SelectedIndex = 1
     End Sub
@@ -66,7 +66,7 @@ Public Class FrmAccountFundBalance
         Dim DsBankName As New DataSet
         Dim StrBankName As String = "SELECT AccID,AccName,AccNameEng from TreeAccount where AccID in (select MAccID from MainData where MFrmValue=0)"
         Clsmain.filldataset(CmbBankName, DsBankName, StrBankName, "1")
-        CmbBankName.SelectedValue = 0
+        CmbBankName.SelectedValue = "0"
 
     End Sub
     Private Sub SetThisFormPermissions()

@@ -20,7 +20,7 @@ Public Class FrmAccountProviderBalance
         DUOrder.SelectedIndex = 1
         CmbBalance.SelectedIndex = 2
         CmbType.SelectedIndex = 0
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
     End Sub
 
     ''' <summary>
@@ -110,7 +110,7 @@ Public Class FrmAccountProviderBalance
 
         SqlCommand = "SELECT AccID,AccName,AccNameEng from TreeAccount where AccID in (select AccID from ProviderCustomers where FrmValueCust=1)"
         Clsmain.filldataset(CmbNameCustomers, T, SqlCommand, "1")
-        CmbNameCustomers.SelectedValue = 0
+        CmbNameCustomers.SelectedValue = "0"
 
         SqlCommand = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=20"
         Clsmain.filldataset(CmbProviderGroup, T, SqlCommand, "1")

@@ -11,7 +11,7 @@ Public Class FrmAccountProviderCredit
 
     Private Sub FrmAccountProviderCredit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Call FillComboBoxes()
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         DUOrder.SelectedIndex = 1
         CmbBalance.SelectedIndex = 2
         CmbType.SelectedIndex = 0
@@ -83,7 +83,7 @@ Public Class FrmAccountProviderCredit
         CmbCity.SelectedValue = 0
         q = "SELECT AccID,AccName,AccNameEng from TreeAccount where AccID in (select AccID from ProviderCustomers where FrmValueCust=1)"
         Clsmain.filldataset(CmbNameCustomers, Ds, q, "1")
-        CmbNameCustomers.SelectedValue = 0
+        CmbNameCustomers.SelectedValue = "0"
         q = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=20"
         Clsmain.filldataset(CmbProviderGroup, Ds, q, "1")
         CmbProviderGroup.SelectedValue = 0

@@ -872,7 +872,7 @@ Public Class FrmChartAccount
                 Me.TxtAccountNo.Text = DR("AccID").ToString
                 Me.TxtAccountNameArb.Text = DR("AccName").ToString
                 Me.TxtAccountNameEng.Text = DR("AccNameEng").ToString
-                Me.CmbFinalAccount.SelectedValue = DR("MainFinalAccount").ToString
+                Me.CmbFinalAccount.SelectedValue = CInt(Val(DR("MainFinalAccount").ToString))
 
                 ' The maximum balance is shown rounded to 2 decimals.
                 Me.TxtMaximum.Text = Math.Round(Val(DR("MaxBalance").ToString), 2)
@@ -994,7 +994,7 @@ Public Class FrmChartAccount
             Dim DR As SqlDataReader
             DR = cmd.ExecuteReader
             If DR.Read() Then
-                Me.CmbFinalAccount.SelectedValue = Val(DR("MainFinalAccount").ToString)
+                Me.CmbFinalAccount.SelectedValue = CInt(Val(DR("MainFinalAccount").ToString))
                 ' A child sits one level below its parent, e.g. parent level 2 gives 3. An unknown
                 ' parent gives level 1 with default combo values.
                 Me.TxtLevel.Text = Val(DR("LevelAccount").ToString) + 1
@@ -1043,7 +1043,7 @@ Public Class FrmChartAccount
             ' AccNoR is reset once used, so a later add does not reuse a stale parent.
             AccNoR = 0
             TxtLevel.Text = Clsmain.ShowLevelAccount(Me.TxtMainAccountNo.Text)
-            CmbFinalAccount.SelectedValue = Clsmain.GetEnter4("TreeAccount", "MainFinalAccount", "AccID", Me.TxtMainAccountNo.Text)
+            CmbFinalAccount.SelectedValue = CInt(Val(Clsmain.GetEnter4("TreeAccount", "MainFinalAccount", "AccID", Me.TxtMainAccountNo.Text)))
             Me.TxtAccountNameArb.Focus()
         Catch ex As Exception
         End Try

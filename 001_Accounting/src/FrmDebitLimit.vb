@@ -69,7 +69,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             Clsmain.FILLCOMBOBOX6("BranchsAndWarehouse", "BWBrWaNameEng", "BWCode", _
             "BWType", "0", Me.CmbBranchName)
         End If
-        Me.CmbBranchName.SelectedValue = BranchID
+        Me.CmbBranchName.SelectedValue = CInt(BranchID)
     End Sub
     Private Sub SetThisFormPermissions()
         CmbBranchName.Enabled = ClsPer.HasPermission(PermissionString _
@@ -497,7 +497,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             PsangE = "SELECT AccID,AccName,AccNameEng FROM TreeAccount " & _
             "where AccID<>'0'" & PsangE
             Clsmain.filldataset(CmbAccountName, DtBranch, PsangE, "1")
-            CmbAccountName.SelectedValue = 0
+            CmbAccountName.SelectedValue = "0"
 
             Dim DtBranch2 As New DataSet
             ' Branch "0" lists all salesmen. Otherwise the list uses the session BranchID.

@@ -35,7 +35,7 @@ Partial Public Class FrmPurchaseInvoices
             ' Only the first currency with LocalOrForiegn = 0 is used. When there is none, the
             ' currency, rate and labels keep their current values.
             If (reader.Read()) Then
-                CmbCurr.SelectedValue = reader("CurrencyID").ToString
+                CmbCurr.SelectedValue = CInt(Val(reader("CurrencyID").ToString))
                 ' The rate is rounded to 4 places, the same precision used when the currency is
                 ' changed.
                 TxtPriceTransfer.Text = Math.Round(Val(reader("TransferRateGeneral").ToString), 4)

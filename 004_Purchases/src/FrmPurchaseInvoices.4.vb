@@ -300,7 +300,7 @@ Partial Public Class FrmPurchaseInvoices
                     LblProviderBalance.Text = 0
                 End If
 
-                CmbFund.SelectedValue = Reader("CashierID").ToString()
+                CmbFund.SelectedValue = CInt(Val(Reader("CashierID").ToString()))
 
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(Reader("TotalInv").ToString()), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(Reader("DiscountInv").ToString()), 2)
@@ -315,7 +315,7 @@ Partial Public Class FrmPurchaseInvoices
                 UpdatePrice()
                 CmbPayments.SelectedIndex = Val(Reader("QutationID").ToString())
 
-                CmbCostCenter.SelectedValue = Reader("CostCenterID").ToString()
+                CmbCostCenter.SelectedValue = CInt(Val(Reader("CostCenterID").ToString()))
 
                 TxtOrderNo.Text = Val(Reader("OrderPurchase").ToString())
                 TaxNoPr = Reader("PCTaxNo").ToString()
@@ -365,7 +365,7 @@ Partial Public Class FrmPurchaseInvoices
                 NewMobiePr = Reader("MobileCustomer").ToString()
                 NewAddrePr = Reader("AddressCustomer").ToString()
 
-                CmbCurr.SelectedValue = (Reader("CurrencyID").ToString())
+                CmbCurr.SelectedValue = CInt(Val(Reader("CurrencyID").ToString()))
                 TxtPriceTransfer.Text = Math.Round(Val(Reader("Transfer").ToString()), 4)
             Else
 

@@ -54,7 +54,7 @@ Partial Public Class FrmPurchaseInvoices
                 ' The note carries a fixed label followed by the purchase order number.
                 TxtNote.Text = "رقم طلب الشراء / " & dr.Item("InvoiceID").ToString
                 CmbTypeInvoice.SelectedIndex = dr.Item("PayType").ToString
-                CmbFund.SelectedValue = dr.Item("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(dr.Item("CashierID").ToString))
                 ' A nonzero PrCuID is a saved provider. Zero means a typed customer name, and
                 ' ProTax is then always "1".
                 If dr.Item("PrCuID").ToString <> 0 Then

@@ -194,14 +194,14 @@ Partial Public Class FrmReturnPurchasesInvoices
                     CmbNameProvider.Text = Td("CustomerName").ToString
                     LblProviderBalance.Text = 0
                 End If
-                CmbFund.SelectedValue = Td("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(Td("CashierID").ToString))
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(Td("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(Td("DiscountInv").ToString), 2)
                 TxtTaxTotal.Text = Math.Round(Val(Td("TaxAmount").ToString), 2)
                 TxtNet.Text = Clsmain.GetDis(Math.Round(Val(Td("NetInv").ToString), 2))
                 LblProviderBalance.Text = Clsmain.GetDis(Math.Round(Val(LblProviderBalance.Text), 2))
 
-                CmbCostCenter.SelectedValue = Td("CostCenterID").ToString
+                CmbCostCenter.SelectedValue = CInt(Val(Td("CostCenterID").ToString))
                 CmbTypeReturn.SelectedIndex = Td("UpdatePrice").ToString
                 TxtInvoiceSalesNo.Text = Td("ReturnInvoiceID").ToString
                 TxtTaxNo.Text = Td("PCTaxNo").ToString

@@ -20,10 +20,10 @@ Partial Public Class FrmReturnPurchasesInvoices
 
                 ' Fund and cost center come from the invoice only when CashierPosID or
                 ' CostCenterPosID is "0"; otherwise the current selection stays.
-                If CashierPosID = "0" Then CmbFund.SelectedValue = (DR6.Item("CashierID").ToString)
-                If CostCenterPosID = "0" Then CmbCostCenter.SelectedValue = (DR6.Item("CostCenterID").ToString)
+                If CashierPosID = "0" Then CmbFund.SelectedValue = CInt(Val(DR6.Item("CashierID").ToString))
+                If CostCenterPosID = "0" Then CmbCostCenter.SelectedValue = CInt(Val(DR6.Item("CostCenterID").ToString))
 
-                CmbNameProvider.SelectedValue = DR6.Item("PrCuID").ToString
+                CmbNameProvider.SelectedValue = CInt(Val(DR6.Item("PrCuID").ToString))
                 ' A nonzero PrCuID is a listed provider, whose name comes from the record in the
                 ' current language. Zero takes the free-text CustomerName and always treats the
                 ' provider as taxable.
