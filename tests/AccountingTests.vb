@@ -53,6 +53,8 @@ Public Class AccountingTests
         Exec("DELETE FROM AccountBalance WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM TreeAccount WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 91001")
+        Exec("UPDATE AccountBalance SET StartDebit = 0, StartCredit = 0 WHERE AccID IN ('1101', '110201', '2101') AND BranchID = 1 AND FinancialID = 1")
+        Exec("UPDATE TreeAccount SET MaxBalance = 0 WHERE AccID = '110201'")
     End Sub
 
     ''' <summary>Answers every open message box Yes and keeps its text.</summary>
@@ -246,5 +248,34 @@ Public Class AccountingTests
         Application.DoEvents()
         Dim Doc = Application.OpenForms.OfType(Of Accounting.FrmMovementsEntry)().Single()
         Assert.Equal(2, Rows(Doc).Count)
+    End Sub
+    <Fact>
+    Public Sub BalancesOfFundsCustomersAndSuppliersShowTheirAccounts()
+        Exec("UPDATE AccountBalance SET StartDebit = 250 WHERE AccID = '1101' AND BranchID = 1 AND FinancialID = 1")
+        Exec("UPDATE AccountBalance SET StartDebit = 70 WHERE AccID = '110201' AND BranchID = 1 AND FinancialID = 1")
+        Exec("UPDATE AccountBalance SET StartCredit = 40 WHERE AccID = '2101' AND BranchID = 1 AND FinancialID = 1")
+        Dim Expected As New Dictionary(Of Form, String()) From {
+            {Open(Of Accounting.FrmAccountFundBalance)(), {"1101", "250"}},
+            {Open(Of Accounting.FrmAccountCustomerBalance)(), {"110201", "70"}},
+            {Open(Of Accounting.FrmAccountProviderBalance)(), {"2101", "-40"}}}
+        For Each F In Expected
+            Click(F.Key, "BtnShow")
+            Dim Row = Rows(F.Key).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = F.Value(0))
+            Assert.Equal(Val(F.Value(1)), Val(Row.Cells("CurrentBalance").Value))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DebitLimitOfACustomerIsEditedAndSaved()
+        Dim F = Open(Of Accounting.FrmDebitLimit)()
+        C(F, "CmbBalance").SelectedIndex = 0
+        Click(F, "BtnShow")
+        Click(F, "BtnEdit")
+        Dim Grid As DataGridView = C(F, "DGVINVOICE")
+        Dim Row = Rows(F).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "110201")
+        Grid.CurrentCell = Row.Cells("MaxBalance")
+        Row.Cells("MaxBalance").Value = 500
+        Click(F, "BtnSave")
+        Assert.Equal(500.0, CDbl(Scalar("SELECT MaxBalance FROM TreeAccount WHERE AccID = '110201'")))
     End Sub
 End Class

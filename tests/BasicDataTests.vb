@@ -303,6 +303,26 @@ Public Class BasicDataTests
         Scalar("DELETE FROM TreeAccount WHERE AccID=@P0", Acc)
     End Sub
 
+    <Fact>
+    Public Sub CustomerAddedSavedAndFound()
+        Scalar("DELETE FROM TreeAccount WHERE AccNameEng='Test customer'")
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test customer'")
+        Dim F = Open(Of BasicData.FrmCustomers)()
+        F.BtnNew.PerformClick()
+        Dim Acc As String = F.TxtAccountNo.Text
+        F.TxtCustomerNameEng.Text = "Test customer"
+        F.TxtMobile.Text = "0500000001"
+        F.BtnSave.PerformClick()
+        Assert.Empty(Shown)
+        Dim ID = Scalar("SELECT ProviderCustomerID FROM ProviderCustomers WHERE FrmValueCust=0 AND PCNameEng='Test customer' AND Mobile='0500000001' AND AccID=@P0", Acc)
+        Assert.NotNull(ID)
+        Assert.Equal(1, Count("TreeAccount WHERE AccID=@P0", Acc))
+        F.TxtSearch.Text = "Test customer"
+        Assert.Equal(1, F.LisBSearch.Items.Count)
+        Scalar("DELETE FROM ProviderCustomers WHERE FrmValueCust=0 AND ProviderCustomerID=@P0", ID)
+        Scalar("DELETE FROM TreeAccount WHERE AccID=@P0", Acc)
+    End Sub
+
     <Theory>
     <InlineData(GetType(BasicData.FrmBranches), 0)>
     <InlineData(GetType(BasicData.FrmWarehouse), 1)>

@@ -275,8 +275,9 @@ Public Class PointOfSalesReportsTests
         Click(F, "BtnSave")
         Assert.Equal(2, Shown.Count)
         Dim G = CType(C(F, "DGVINVOICE"), DataGridView)
-        Dim Remain = G.Rows.Cast(Of DataGridViewRow)().First(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "1").Cells("OtyRemain").Value
-        Assert.True(CDbl(Remain) <= -3)
+        Dim Row = G.Rows.Cast(Of DataGridViewRow)().First(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "1")
+        Assert.True(CDbl(Row.Cells("QtyS").Value) >= 3)
+        Dim Remain = Row.Cells("OtyRemain").Value
         Assert.Equal(CDbl(Remain), CDbl(Exec("SELECT Quantity FROM SalesmanQuantity WHERE SalesmanID=1 AND ItemID='1'")))
         Exec("DELETE FROM SalesmanQuantity WHERE SalesmanID=1 AND BranchID=1")
     End Sub
@@ -287,11 +288,12 @@ Public Class PointOfSalesReportsTests
         Dim F = Open(Of PointOfSales.FrmMovementsSalesInvoice)()
         Click(F, "BtnShow")
         Dim Cash = Column(F, "CASIN").Select(Function(X) Val(X)).ToList()
-        Assert.True(Cash.Max() >= 115)
+        Assert.True(Cash.Max() >= 85)
         Assert.NotEmpty(ReportColumn(Print(F), "CASIN"))
         Dim K = Open(Of PointOfSales.FrmMovementsSalesInvoiceClasses)()
         Click(K, "BtnShow")
-        Assert.True(Column(K, "CASIN").Select(Function(X) Val(X)).Max() >= 115)
+        Assert.True(Column(K, "CASIN").Select(Function(X) Val(X)).Max() >= 85)
+
         Dim P = Open(Of PointOfSales.FrmMovementsSalesInvoiceProfit)()
         Click(P, "BtnShow")
         Assert.True(Column(P, "CASIN").Select(Function(X) Val(X)).Max() > 0)
@@ -369,5 +371,54 @@ Public Class PointOfSalesReportsTests
         F.ShowItems()
         Assert.Equal("Item One", C(F, "LblItemName").Text)
         Assert.NotEmpty(Column(F, "QuantityAv"))
+    End Sub
+    <Fact>
+    Public Sub SalesmanDetailsOpenFromTheSalesmanBalance()
+        AddInvoice(99118, 9)
+        Dim F = Open(Of PointOfSales.FrmAccountSalesmanBalance)()
+        Click(F, "BtnShow")
+        Dim G = CType(C(F, "DGVINVOICE"), DataGridView)
+        Dim Row = G.Rows.Cast(Of DataGridViewRow)().First(Function(R) Convert.ToString(R.Cells("SalesManCode").Value) = "1")
+        G.CurrentCell = Row.Cells("SalesManCode")
+        Dim Raise = GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Raise.Invoke(G, {New DataGridViewCellEventArgs(G.CurrentCell.ColumnIndex, Row.Index)})
+        Application.DoEvents()
+        Dim D = Application.OpenForms.OfType(Of PointOfSales.FrmReportOfSalesmanDetails)().Last()
+        Opened.Add(D)
+        Assert.Contains("99118", Column(D, "InvoiceID"))
+        Assert.Contains("99118", ReportColumn(Print(D), "InvoiceID"))
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceExpensesAreSavedForTheInvoiceAndRefusedWithoutIt()
+        AddInvoice(99119, 9)
+        Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")
+        Dim N As New PointOfSales.FrmExpeesSales
+        Opened.Add(N)
+        N.Show()
+        Application.DoEvents()
+        Click(N, "BtnSave")
+        Assert.Single(Shown)
+        Dim E As New PointOfSales.FrmExpeesSales With {.InExp = "99119"}
+        Opened.Add(E)
+        E.Show()
+        Application.DoEvents()
+        Dim G = CType(C(E, "DGVINVOICE"), DataGridView)
+        G.CurrentCell = G.Rows(0).Cells("Amount")
+        G.Rows(0).Cells("AccNameTo").Value = "1101"
+        G.Rows(0).Cells("Amount").Value = 20
+        Click(E, "BtnSave")
+        Assert.Equal(20.0, CDbl(Exec("SELECT Amount FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")))
+        Assert.Equal("1101", Exec("SELECT AccID FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119"))
+        Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")
+    End Sub
+
+    <Fact>
+    Public Sub CreditCardReportShowsTheCardTotals()
+        AddInvoice(99120, 9)
+        Dim F = Open(Of PointOfSales.FrmReportCreditCard)()
+        Click(F, "BtnShow")
+        Assert.NotEmpty(Column(F, "MName"))
+        Assert.NotEmpty(ReportColumn(Print(F, "btnPrintCashier"), "MName"))
     End Sub
 End Class

@@ -237,4 +237,26 @@ Public Class PurchasesTests
         Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
         Assert.Equal(4.0, CDbl(Scalar("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode = @P0", Code)))
     End Sub
+    <Fact>
+    Public Sub PurchasePricesAndMovementsReportTheSavedInvoice()
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        NewInvoice(F)
+        Dim No As String = C(F, "TxtInvoiceNo").Text
+        Click(F, "BtnSave")
+
+        Dim P As New Purchases.FrmPricePurchaseItems
+        P.GetItem("1")
+        Open(P)
+        Click(P, "BtnShow")
+        Dim Line = Rows(P).Single(Function(R) Convert.ToString(R.Cells("InvoiceID").Value) = No)
+        Assert.Equal("1", Convert.ToString(Line.Cells("ItemID").Value))
+        Assert.Equal(4.0, Val(Line.Cells("Quantity").Value))
+
+        Dim M = Open(Of Purchases.FrmMovementsPurchaseInvoice)()
+        C(M, "DTFrom").Text = "2026/01/01"
+        C(M, "DTTo").Text = "2026/12/31"
+        Click(M, "BtnShow")
+        Dim Total = Rows(M).Last()
+        Assert.True(Val(Total.Cells("NETTotal").Value) >= 23)
+    End Sub
 End Class

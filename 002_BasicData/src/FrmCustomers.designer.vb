@@ -319,18 +319,18 @@ Partial Class FrmCustomers
         '
         'BtnBrowse
         '
-        Me.BtnBrowse.Location = New System.Drawing.Point(392, 96)
+        Me.BtnBrowse.Location = New System.Drawing.Point(392, 95)
         Me.BtnBrowse.Name = "BtnBrowse"
-        Me.BtnBrowse.Size = New System.Drawing.Size(28, 21)
+        Me.BtnBrowse.Size = New System.Drawing.Size(30, 23)
         Me.BtnBrowse.TabIndex = 7
         Me.BtnBrowse.Text = "..."
         Me.BtnBrowse.UseVisualStyleBackColor = True
         '
         'TxtAccountNo
         '
-        Me.TxtAccountNo.Location = New System.Drawing.Point(424, 96)
+        Me.TxtAccountNo.Location = New System.Drawing.Point(426, 96)
         Me.TxtAccountNo.Name = "TxtAccountNo"
-        Me.TxtAccountNo.Size = New System.Drawing.Size(162, 20)
+        Me.TxtAccountNo.Size = New System.Drawing.Size(160, 20)
         Me.TxtAccountNo.TabIndex = 8
         '
         'Label7
@@ -376,9 +376,9 @@ Partial Class FrmCustomers
         '
         'BtnCountry
         '
-        Me.BtnCountry.Location = New System.Drawing.Point(392, 180)
+        Me.BtnCountry.Location = New System.Drawing.Point(392, 179)
         Me.BtnCountry.Name = "BtnCountry"
-        Me.BtnCountry.Size = New System.Drawing.Size(28, 21)
+        Me.BtnCountry.Size = New System.Drawing.Size(30, 23)
         Me.BtnCountry.TabIndex = 14
         Me.BtnCountry.Text = "+"
         Me.BtnCountry.UseVisualStyleBackColor = True
@@ -387,9 +387,9 @@ Partial Class FrmCustomers
         '
         Me.CmbCountry.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CmbCountry.FormattingEnabled = True
-        Me.CmbCountry.Location = New System.Drawing.Point(424, 180)
+        Me.CmbCountry.Location = New System.Drawing.Point(426, 180)
         Me.CmbCountry.Name = "CmbCountry"
-        Me.CmbCountry.Size = New System.Drawing.Size(162, 21)
+        Me.CmbCountry.Size = New System.Drawing.Size(160, 21)
         Me.CmbCountry.TabIndex = 15
         '
         'Label39
@@ -403,9 +403,9 @@ Partial Class FrmCustomers
         '
         'BtnCity
         '
-        Me.BtnCity.Location = New System.Drawing.Point(392, 208)
+        Me.BtnCity.Location = New System.Drawing.Point(392, 207)
         Me.BtnCity.Name = "BtnCity"
-        Me.BtnCity.Size = New System.Drawing.Size(28, 21)
+        Me.BtnCity.Size = New System.Drawing.Size(30, 23)
         Me.BtnCity.TabIndex = 17
         Me.BtnCity.Text = "+"
         Me.BtnCity.UseVisualStyleBackColor = True
@@ -414,9 +414,9 @@ Partial Class FrmCustomers
         '
         Me.CmbCity.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CmbCity.FormattingEnabled = True
-        Me.CmbCity.Location = New System.Drawing.Point(424, 208)
+        Me.CmbCity.Location = New System.Drawing.Point(426, 208)
         Me.CmbCity.Name = "CmbCity"
-        Me.CmbCity.Size = New System.Drawing.Size(162, 21)
+        Me.CmbCity.Size = New System.Drawing.Size(160, 21)
         Me.CmbCity.TabIndex = 18
         '
         'Label35

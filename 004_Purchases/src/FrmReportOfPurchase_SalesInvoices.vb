@@ -82,7 +82,7 @@ Public Class FrmReportOfPurchase_SalesInvoices
             ' "/  /" is the text of an empty date picker. Both dates must be set for the date
             ' filter to apply.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
-                Search = Search & "And DateGr  BETWEEN @DateFrom AND @DateTo"
+                Search = Search & " And DateGr  BETWEEN @DateFrom AND @DateTo"
                 SearchParams.Add(New SqlParameter("@DateFrom", DTFrom.Text))
                 SearchParams.Add(New SqlParameter("@DateTo", DTTo.Text))
             End If

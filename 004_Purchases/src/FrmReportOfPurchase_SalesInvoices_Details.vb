@@ -43,7 +43,7 @@ Public Class FrmReportOfPurchase_SalesInvoices_Details
 
         sql = "SELECT AccID,AccName,AccNameEng FROM TreeAccount where AccID in (Select AccPurchasesID from MainAccPurExp) and AccID<>'0'"
         Clsmain.filldataset(CmbExp, dt, sql, "1")
-        CmbExp.SelectedValue = 0
+        CmbExp.SelectedValue = "0"
 
         sql = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
         Clsmain.filldataset(CmbCostCenter, dt, sql, "1")
@@ -91,14 +91,14 @@ Public Class FrmReportOfPurchase_SalesInvoices_Details
             ' Both numbers give a range. Only the first gives an exact match. Only the second adds
             ' no number filter.
             If Me.TxtFromNo.Text <> "" And Me.TxtToNo.Text <> "" Then
-                WFromNo = "And InvoiceID  BETWEEN @FromNo AND @ToNo "
+                WFromNo = " And InvoiceID  BETWEEN @FromNo AND @ToNo "
             ElseIf Me.TxtFromNo.Text <> "" Then
-                WFromNo = "And InvoiceID  = @FromNo "
+                WFromNo = " And InvoiceID  = @FromNo "
             End If
             '---------------
             If Me.DTFrom.Text.Trim <> "/  /" And Me.DTTo.Text.Trim <> "/  /" Then
                 ' Added only when both pickers differ from the empty mask text.
-                WFromNo = WFromNo & "And DateGr  BETWEEN @DateFrom AND @DateTo "
+                WFromNo = WFromNo & " And DateGr  BETWEEN @DateFrom AND @DateTo "
             End If
             ' Index 0 (FrmValue=12) pairs with FrmPurchaseInvoices on double-click. The other
             ' index (FrmValue=9) pairs with FrmSalesInvoices.
