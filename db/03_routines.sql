@@ -39,7 +39,8 @@ IF EXISTS(SELECT 1 FROM ChecksInventory c WHERE c.DateDayin=DateFrom AND c.Branc
 ELSE
  SELECT CAST(g AS CHAR(50)) AS DetailsC,g AS GroupAmount,0.0 AS Number,0.0 AS AmountCa FROM (SELECT 500.0 g UNION ALL SELECT 200 UNION ALL SELECT 100 UNION ALL SELECT 50 UNION ALL SELECT 20 UNION ALL SELECT 10 UNION ALL SELECT 5 UNION ALL SELECT 1 UNION ALL SELECT 0.5) d
  UNION ALL SELECT IF(Ln=1,'Opening balance','رصيد أول المدة'),1,0,0 UNION ALL SELECT IF(Ln=1,'Net cash','صافي النقدية'),0,0,0
- UNION ALL SELECT IF(Ln=1,'Card payments','مدفوعات الشبكة'),1,0,0 UNION ALL SELECT IF(Ln=1,'Total expenses','إجمالي المصروفات'),1,0,0 UNION ALL SELECT IF(Ln=1,'Total','الإجمالي'),0,0,0;
+ UNION ALL SELECT IF(Ln=1,'Card payments','مدفوعات الشبكة'),1,0,0 UNION ALL SELECT IF(Ln=1,'Total expenses','إجمالي المصروفات'),1,0,0 UNION ALL SELECT 'إجمالي صافي المبيعات / البائع',0,0,0;
+
 END IF$$
 CREATE PROCEDURE MovementSalesman(SalesmanID VARCHAR(50),FromDate VARCHAR(50),ToDate VARCHAR(50),FromNo VARCHAR(50),ToNo VARCHAR(50),BranchID VARCHAR(50),FileYear VARCHAR(50),`Order` INT,Amount DOUBLE,TypeDoc INT,Ln INT)
 SELECT ROW_NUMBER() OVER(ORDER BY IF(`Order`=1,a.InvoiceID,0),IF(`Order`=2,a.NetInv,0),a.DateGr,a.InvoiceCode) AS Sr,a.InvoiceCode AS DocNo,a.FrmValue,a.InvoiceID,a.DateGr,DesInvoice(a.FrmValue,Ln) AS TypeNameGaid,

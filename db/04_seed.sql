@@ -34,3 +34,6 @@ INSERT INTO Items(ItemID,ItemName,ItemNameEng,MDCodeGroup,MDCodeGroup1,MDCodeGro
 INSERT INTO UnitsItems(BranchID,ItemID,UnitID,Qty,UnitBarcode,UnitDefaut,UnitPriceCostOpen,UnitPriceCost,UnitPriceAverage,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice)
 SELECT 1,ItemID,2,1,CONCAT('100',ItemID),'True',ItemID*5,ItemID*5,ItemID*5,ItemID*10,ItemID*8,ItemID*9 FROM Items;
 INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) SELECT ItemID,1,2,'',100,100 FROM Items;
+-- Posting accounts (SettType 0, by setting number): sales, purchases, their returns, transfers, stock, cost, tax.
+INSERT INTO SettingAccount(SettType,SettNo,AccID) VALUES(0,0,'41'),(0,1,'41'),(0,2,'51'),(0,3,'51'),(0,4,'41'),(0,5,'41'),(0,6,'51'),(0,7,'51'),
+(0,9,'110401'),(0,10,'110401'),(0,11,'110301'),(0,12,'52'),(0,15,'52'),(0,32,'22'),(0,33,'22');

@@ -52,7 +52,7 @@ Public Class AccountingTests
         Exec("DELETE FROM MoveGaid WHERE MoveID = 91001")
         Exec("DELETE FROM AccountBalance WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM TreeAccount WHERE AccID LIKE '11029_'")
-        Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 91001")
+        Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 91001 AND FrmValue = 16")
         Exec("UPDATE AccountBalance SET StartDebit = 0, StartCredit = 0 WHERE AccID IN ('1101', '110201', '2101') AND BranchID = 1 AND FinancialID = 1")
         Exec("UPDATE TreeAccount SET MaxBalance = 0 WHERE AccID = '110201'")
     End Sub
@@ -172,7 +172,6 @@ Public Class AccountingTests
         F.TreeViewAccount.SelectedNode = Node(F.TreeViewAccount, "1101")
         Click(F, "BtnOK")
         Assert.Equal("1101", F.AccNoR)
-        Assert.Equal("1101", BasicData.ModBaiscData.AccNoR)
 
         Dim S = Open(Of Accounting.FrmTreeAccountSelect)()
         Node(S.TreeViewAccount, "1101").Checked = True
@@ -213,6 +212,15 @@ Public Class AccountingTests
         Click(F, "BtnShow")
         Dim Entry = Rows(F).Single(Function(R) R.Cells("MoveCode").Value.ToString() = "91001")
         Assert.Equal(150.0, Val(Entry.Cells("DebitLocal").Value))
+
+        ' The statement of several accounts takes them as the account tree's selection gives them.
+        Dim M = Open(Of Accounting.FrmReportOfStatmentAccountMult)()
+        C(M, "CmbAccountName").Text = "'1101','31'"
+        C(M, "CmbBranch").Text = "1"
+        C(M, "DTFrom").Text = "2026/01/01"
+        C(M, "DTTo").Text = "2026/12/31"
+        Click(M, "BtnShow")
+        Assert.Equal(2, Rows(M).Where(Function(R) R.Cells("MoveCode").Value.ToString() = "91001").Count())
     End Sub
 
     <Fact>
@@ -262,6 +270,17 @@ Public Class AccountingTests
             Click(F.Key, "BtnShow")
             Dim Row = Rows(F.Key).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = F.Value(0))
             Assert.Equal(Val(F.Value(1)), Val(Row.Cells("CurrentBalance").Value))
+        Next
+
+        ' The customers' debit and suppliers' credit lists, aged up to the chosen date.
+        Dim Aged As New Dictionary(Of Form, String()) From {
+            {Open(Of Accounting.FrmAccountCustomerDebit)(), {"110201", "70"}},
+            {Open(Of Accounting.FrmAccountProviderCredit)(), {"2101", "-40"}}}
+        For Each F In Aged
+            C(F.Key, "DTTo").Text = "2026/12/31"
+            Click(F.Key, "BtnShow")
+            Dim Row = Rows(F.Key).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = F.Value(0))
+            Assert.Equal(Val(F.Value(1)), Val(Row.Cells("CurBal").Value))
         Next
     End Sub
 

@@ -4,12 +4,12 @@ Public Class MainWindowTests
     <Fact>
     Public Sub MainWindowListsEveryJobFormAndOpensIt()
         Using Main As New SettingSystem.FrmPrintes
-            Dim Entries = Main.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().SelectMany(Function(M) M.DropDownItems.Cast(Of ToolStripItem)()).Select(Function(I) I.Text).ToList()
-            Dim Expected = SettingSystem.FrmPrintes.Jobs.Values.SelectMany(Function(T) T).Select(Function(T) T.Name).ToList()
-            Assert.Equal(Expected, Entries)
-            Assert.Contains("FrmDiscountCards", Entries)
-            Dim Child As Form = Main.OpenJob(GetType(SettingSystem.FrmDiscountCards))
-            Assert.Same(Main, Child.MdiParent)
+            Dim Entries = Main.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().SelectMany(Function(M) M.DropDownItems.Cast(Of ToolStripItem)()).ToList()
+            ' One entry a job form; the adjustment form has two, increase and decrease.
+            Assert.Equal(SettingSystem.FrmPrintes.Jobs.Values.Sum(Function(T) T.Length) + 1, Entries.Count)
+            Dim Cards = Entries.First(Function(I) I.Text = "Discount Cards")
+            Cards.PerformClick()
+            Assert.IsType(Of SettingSystem.FrmDiscountCards)(Main.MdiChildren.Single())
             Assert.True(Main.IsMdiContainer)
         End Using
     End Sub

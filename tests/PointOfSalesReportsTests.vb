@@ -79,10 +79,11 @@ Public Class PointOfSalesReportsTests
     ''' A document of today: FrmValue 9 sale, 10 return, 8 quotation, 30 job order (its lines'
     ''' OtherPrice is the quantity delivered), 31 job order return, 20 delivery.
     ''' </summary>
-    Private Shared Sub AddInvoice(Code As Integer, FrmValue As Integer, Optional PayType As Integer = 0, Optional Item As String = "1", Optional Quantity As Double = 2, Optional Price As Double = 50, Optional Cost As Double = 30)
+    Private Shared Sub AddInvoice(Code As Integer, FrmValue As Integer, Optional PayType As Integer = 0, Optional Item As String = "1", Optional Quantity As Double = 2, Optional Price As Double = 50, Optional Cost As Double = 30, Optional User As Integer = 1)
         Dim Total = Quantity * Price, Tax = Total * 0.15
-        Exec("INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,DateGr,TimeIN,DueDate,DateDelivery,PrCuID,SalesManCode,CostCenterID,PayType,TotalInv,TaxAmount,NetInv,UserID,CashierID,Note) VALUES (@P0,@P0,@P1,1,1,@P2,'10:00',@P2,@P2,1,1,4,@P3,@P4,@P5,@P6,1,1,'test')",
-             Code, FrmValue, Today, PayType, Total, Tax, Total + Tax)
+        Exec("INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,DateGr,TimeIN,DueDate,DateDelivery,PrCuID,SalesManCode,CostCenterID,PayType,TotalInv,TaxAmount,NetInv,UserID,CashierID,Note) VALUES (@P0,@P0,@P1,1,1,@P2,'10:00',@P2,@P2,1,1,4,@P3,@P4,@P5,@P6,@P7,1,'test')",
+             Code, FrmValue, Today, PayType, Total, Tax, Total + Tax, User)
+
         Exec("INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,Quantity,QuantityFull,Price,TotalDetails,NetDetails,TaxDetails,OtherPrice,CostPrice,EmployeeID) VALUES (@P0,@P1,2,2,@P2,1,@P3,@P4,@P4,@P5,@P6,@P6,'0')",
              Code, Item, Quantity, Price, Total, Tax, Cost)
         Exec("INSERT INTO AllInvoicesDetailsPayment (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,AccCashID,AmountCash,PaymentInv,RemainInv) VALUES (@P0,@P0,@P1,1,1,1,@P2,@P2,@P3)",
@@ -341,11 +342,13 @@ Public Class PointOfSalesReportsTests
     End Sub
 
     <Fact>
-    Public Sub CashCountIsSavedLockedAndDeleted()
-        Const Day As String = "2026/02/03"
-        Exec("DELETE FROM ChecksInventory WHERE DateDayin=@P0", Day)
+    Public Sub CashCountIsSavedListedLockedAndDeleted()
+        Dim Day As String = Today
+        Exec("DELETE FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1", Day)
+        AddInvoice(99121, 9)
         Dim F = Open(Of PointOfSales.FrmReportOfInventoryCash)()
         C(F, "DTFrom").Text = Day
+        CType(C(F, "CmbUserName"), ComboBox).SelectedValue = 1
         Click(F, "BtnDetails")
         Dim G = CType(C(F, "DataGridView1"), DataGridView)
         Assert.Equal(14, G.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
@@ -356,12 +359,20 @@ Public Class PointOfSalesReportsTests
         Assert.Equal(900.0, Val(G.Rows(13).Cells("AmountCa").Value))
         Click(F, "BtnSave")
         Assert.Single(Shown)
-        Assert.Equal(14, CInt(Exec("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0", Day)))
-        Assert.Equal(1000.0, CDbl(Exec("SELECT Amount FROM ChecksInventory WHERE DateDayin=@P0 AND GroupName='500'", Day)))
+        Assert.Equal(14, CInt(Exec("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1", Day)))
+        Assert.Equal(1000.0, CDbl(Exec("SELECT Amount FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1 AND GroupName='500'", Day)))
         Assert.False(CType(C(F, "BtnSave"), Button).Enabled)
         Assert.Equal(16, G.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
+        Dim D = Open(Of PointOfSales.FrmReportOfInventoryCashDetails)()
+        C(D, "DTFrom").Text = Day
+        Click(D, "BtnShow")
+        Dim Users = CType(CType(C(D, "DGVINVOICE"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)()
+        Dim Mine = Users.First(Function(R) Convert.ToString(R("C")) = "14")
+        Assert.Equal(900.0, Val(Mine("AmounFund")))
+        Assert.NotEmpty(ReportColumn(Print(D), "UserName"))
         Click(F, "BtnDelete")
-        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0", Day)))
+        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1", Day)))
+
     End Sub
 
     <Fact>
@@ -420,5 +431,133 @@ Public Class PointOfSalesReportsTests
         Click(F, "BtnShow")
         Assert.NotEmpty(Column(F, "MName"))
         Assert.NotEmpty(ReportColumn(Print(F, "btnPrintCashier"), "MName"))
+    End Sub
+    <Fact>
+    Public Sub ItemByBarcodeShowsNameAndPrices()
+        Dim F = Open(Of PointOfSales.FrmShowItemBarCode)()
+        C(F, "TxtBarcodeNo").Text = "1"
+        F.ShowItems()
+        Assert.Equal("1", C(F, "ItemNo").Text)
+        Assert.Equal("Item One", C(F, "ItemName").Text)
+        Assert.True(Val(C(F, "PriceWithTax").Text) >= Val(C(F, "PriceNotTax").Text))
+    End Sub
+
+    <Fact>
+    Public Sub ItemsMapHandsBackTheClickedFavouriteItem()
+        Exec("UPDATE Items SET FavoritesItems='True' WHERE ItemID='3'")
+        Try
+            Dim F = Open(Of PointOfSales.FrmItemsMap)()
+            Dim Item = CType(C(F, "Panel2").Controls.Find("3", False).Single(), Button)
+            Assert.Equal(Exec("SELECT ItemName FROM Items WHERE ItemID='3'"), Item.Text)
+            Item.PerformClick()
+            Assert.Equal("3", F.ItemNo)
+            Assert.False(F.Visible)
+        Finally
+            Exec("UPDATE Items SET FavoritesItems='False' WHERE ItemID='3'")
+        End Try
+    End Sub
+    <Fact>
+    Public Sub CustomerDetailsHandBackTheCustomerAndRegisterItsCardOnce()
+        Exec("DELETE FROM CustomersPoints WHERE PoCustomerMobile='0500099102'")
+        ' The calling sales screen has read the user's permissions (415 lets this form register a card).
+        PointOfSales.ModPointOfSales.PermissionString = CStr(Exec("SELECT PermssisonString FROM UserDataPermission WHERE UserID=1 AND BranchID=1"))
+        For Each Name In {"Test card customer", "Same mobile again"}
+
+            Dim F = Open(Of PointOfSales.FrmDetailCustomer)()
+            C(F, "TxtMobileNo").Text = "0500099102"
+            C(F, "TxtCustomerName").Text = Name
+            C(F, "TxtCardNo").Text = "99102"
+            Click(F, "BtnSave")
+            Assert.False(F.Visible)
+            Assert.Equal(Name, PointOfSales.ModPointOfSales.NewCusName)
+            Assert.Equal("0500099102", PointOfSales.ModPointOfSales.NewMobieCu)
+        Next
+        Assert.Equal(1, CInt(Exec("SELECT COUNT(*) FROM CustomersPoints WHERE PoCustomerMobile='0500099102'")))
+        Assert.Equal("Test card customer", Exec("SELECT PoCustomerName FROM CustomersPoints WHERE PoCustomerMobile='0500099102'"))
+        Exec("DELETE FROM CustomersPoints WHERE PoCustomerMobile='0500099102'")
+    End Sub
+    <Fact>
+    Public Sub OfferItemsPickerHandsBackDiscountedItemsAndRefusesFreeQuantityAboveQuantity()
+        Dim Refused As New PointOfSales.FrmItemsSpecialOffers With {.Ty = "1"}
+        Opened.Add(Refused)
+        Refused.Show()
+        Application.DoEvents()
+        C(Refused, "TxtQty").Text = "1"
+        C(Refused, "TxtQtyBouns").Text = "2"
+        Click(Refused, "BtnShow")
+        Assert.Single(Shown)
+        Assert.True(Refused.Visible)
+        Dim F As New PointOfSales.FrmItemsSpecialOffers With {.Ty = "0"}
+        Opened.Add(F)
+        F.Show()
+        Application.DoEvents()
+        C(F, "TxtDiscount").Text = "10"
+        Click(F, "BtnShow")
+        Assert.False(F.Visible)
+        Dim Items = PointOfSales.ModPointOfSales.TbAddItems.Rows.Cast(Of DataRow)().ToList()
+        Assert.Contains("1", Items.Select(Function(R) Convert.ToString(R("ItemID"))))
+        Dim One = Items.First(Function(R) Convert.ToString(R("ItemID")) = "1")
+        Assert.Equal(Math.Round(Val(One("price")) * 0.9, 2), Math.Round(Val(One("NetDetails")), 2))
+        PointOfSales.ModPointOfSales.TbAddItems.Clear()
+    End Sub
+    <Fact>
+    Public Sub BlankToDateMeansNoDateFilterAndTimesBoundTheDay()
+        AddInvoice(99122, 9)
+        Dim F As New PointOfSales.FrmReportOfSalesInvoices
+        Opened.Add(F)
+        F.Show()
+        Application.DoEvents()
+        Assert.Equal("/  /", C(F, "DTTo").Text.Trim)
+        Click(F, "BtnShow")
+        Assert.Contains("99122", Column(F, "InvoiceID"))
+        C(F, "DTFrom").Text = Today
+        C(F, "DTTo").Text = Today
+        C(F, "FromTime").Text = "10:30"
+        C(F, "ToTime").Text = "23:59"
+        Assert.Equal("10:30", C(F, "FromTime").Text)
+        Click(F, "BtnShow")
+        Assert.DoesNotContain("99122", Column(F, "InvoiceID"))
+        C(F, "FromTime").Text = "09:59"
+        Click(F, "BtnShow")
+        Assert.Contains("99122", Column(F, "InvoiceID"))
+    End Sub
+    <Fact>
+    Public Sub OwnResourcesAndSettingsLoad()
+        Dim Props = GetType(PointOfSales.My.Resources.Resources).GetProperties(Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Where(Function(P) P.PropertyType IsNot GetType(Globalization.CultureInfo) AndAlso P.PropertyType IsNot GetType(Resources.ResourceManager)).ToList()
+        Assert.Equal(45, Props.Count)
+        For Each P In Props
+            Assert.True(P.GetValue(Nothing) IsNot Nothing, P.Name)
+        Next
+        Assert.Equal("0", PointOfSales.My.MySettings.Default.X)
+    End Sub
+    <Fact>
+    Public Sub UserWithoutAllUsersRightSeesOnlyOwnInvoices()
+        Exec("DELETE FROM UsersData WHERE UserID=99101")
+        Exec("DELETE FROM UserDataPermission WHERE UserID=99101")
+        Exec("INSERT INTO UsersData (UserID,UserName) VALUES (99101,'Test clerk')")
+        Exec("INSERT INTO UserDataPermission (UserID,BranchID,PermssisonString) VALUES (99101,1,@P0)", New String("1"c, 133) & "0" & New String("1"c, 866))
+        AddInvoice(99123, 9)
+        AddInvoice(99124, 9, User:=99101)
+        PointOfSales.ModPointOfSales.UserLoginID = "99101"
+        Try
+            For Each T In {GetType(PointOfSales.FrmReportOfSalesInvoices), GetType(PointOfSales.FrmReportOfSalesInvoicesPayment), GetType(PointOfSales.FrmReportOfSalesInvoicesProfit)}
+                Dim F = CType(Activator.CreateInstance(T), Form)
+                Opened.Add(F)
+                F.Show()
+                Application.DoEvents()
+                C(F, "DTTo").Text = Today
+                If F.Controls.Find("ToTime", True).Any() Then C(F, "FromTime").Text = "00:00" : C(F, "ToTime").Text = "23:59"
+                Dim Users = CType(C(F, "CmbUserName"), ComboBox)
+                Assert.False(Users.Enabled, T.Name)
+                Assert.Equal(99101, CInt(Users.SelectedValue))
+                Click(F, "BtnShow")
+                Assert.True(Column(F, "InvoiceID").Contains("99124"), T.Name)
+                Assert.False(Column(F, "InvoiceID").Contains("99123"), T.Name)
+            Next
+        Finally
+            PointOfSales.ModPointOfSales.UserLoginID = "1"
+            Exec("DELETE FROM UsersData WHERE UserID=99101")
+            Exec("DELETE FROM UserDataPermission WHERE UserID=99101")
+        End Try
     End Sub
 End Class

@@ -45,9 +45,11 @@ Public Class PurchasesTests
             F.Dispose()
         Next
         For Each Code In Saved.Concat({"92001"})
-            Exec("DELETE FROM AllInvoicesDetails WHERE InvoiceCode = @P0", Code)
-            Exec("DELETE FROM AllInvoicesDetailsPayment WHERE InvoiceCode = @P0", Code)
-            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0", Code)
+            Dim Ours = " WHERE InvoiceCode = @P0 AND InvoiceCode IN (SELECT InvoiceCode FROM AllInvoices WHERE FrmValue IN (11, 12, 13))"
+            Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm = 12 AND InvoiceID = @P0", Code)
+            Exec("DELETE FROM AllInvoicesDetails" & Ours, Code)
+            Exec("DELETE FROM AllInvoicesDetailsPayment" & Ours, Code)
+            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0 AND FrmValue IN (11, 12, 13)", Code)
         Next
     End Sub
 
@@ -116,7 +118,9 @@ Public Class PurchasesTests
         CType(C(F, "CmbItemNo"), Control).Focus()
         C(F, "CmbItemNo").Text = Item
         CType(C(F, "TxtQty"), Control).Focus()
-        Application.DoEvents()
+        For I = 1 To 5
+            Application.DoEvents()
+        Next
         C(F, "TxtQty").Text = Qty
         C(F, "TxtPrice").Text = Price
         Click(F, "BtnAddItem")
@@ -129,6 +133,7 @@ Public Class PurchasesTests
         Saved.Add(Code)
         C(F, "CmbNameProvider").Text = "General Supplier"
         AddLine(F, "1", "4", "5")
+        Assert.True(Rows(F).Count = 1, String.Join(" / ", Shown))
         Return Code
     End Function
 
@@ -258,5 +263,42 @@ Public Class PurchasesTests
         Click(M, "BtnShow")
         Dim Total = Rows(M).Last()
         Assert.True(Val(Total.Cells("NETTotal").Value) >= 23)
+    End Sub
+    <Fact>
+    Public Sub RequiredQuantitiesGoToANewPurchaseOrder()
+        Exec("UPDATE Quantity SET RequestQuantity = 10, RequestPoint = 200 WHERE ItemID = '3' AND BranchID = 1")
+        Try
+            Dim F = Open(Of Purchases.FrmItemRequierdQuantity)()
+            Click(F, "BtnShow")
+            Assert.Contains("3", Rows(F).Select(Function(R) Convert.ToString(R.Cells("ItemID").Value)))
+            Click(F, "BtnTransfer")
+            Dim O = Application.OpenForms.OfType(Of Purchases.FrmOrderPurchase)().Single()
+            Dim Line = Rows(O).Single(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "3")
+            Assert.Equal(10.0, Val(Line.Cells("Quantity").Value))
+        Finally
+            Exec("UPDATE Quantity SET RequestQuantity = 0, RequestPoint = 0 WHERE ItemID = '3' AND BranchID = 1")
+        End Try
+    End Sub
+    <Fact>
+    Public Sub ExpensesOfAPurchaseInvoiceAreSaved()
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        Dim Code = NewInvoice(F)
+        Click(F, "BtnSave")
+        Dim E As New Purchases.FrmExpPurchases_Sales With {.InExp = C(F, "TxtInvoiceNo").Text}
+        Open(E)
+        Dim Grid As DataGridView = C(E, "DGVINVOICE")
+        Dim Row = Rows(E).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "51")
+        Grid.CurrentCell = Row.Cells("Amount")
+        Row.Cells("AccNameTo").Value = "1101"
+        Row.Cells("Amount").Value = 10
+        Click(E, "BtnSave")
+        Assert.Equal(10.0, CDbl(Scalar("SELECT Amount FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code)))
+        Assert.Equal("1101", CStr(Scalar("SELECT AccID FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code)))
+
+        ' The report of purchase invoices' expenses lists the invoice with them.
+        Dim Report = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices)()
+        Click(Report, "BtnShow")
+        Dim Line = Rows(Report).Single(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code)
+        Assert.Equal(10.0, Val(Line.Cells("TotalInv").Value))
     End Sub
 End Class

@@ -70,7 +70,7 @@ Public Class FrmAccountCustomerBalance
                 ' A NOR of "0" means nothing was picked in the search dialog, and the current
                 ' selection is kept.
                 If Fm.NOR <> "0" Then
-                    CmbNameSalesman.SelectedValue = Fm.NOR
+                    CmbNameSalesman.SelectedValue = CInt(Val(Fm.NOR))
                 End If
         End Select
     End Sub
@@ -82,7 +82,7 @@ Public Class FrmAccountCustomerBalance
                 Fm.Frm = "19"
                 Fm.ShowDialog()
                 If Fm.NOR <> "0" Then
-                    CmbCustomerGroup.SelectedValue = Fm.NOR
+                    CmbCustomerGroup.SelectedValue = CInt(Val(Fm.NOR))
                 End If
                 CmbCustomerGroup.Focus()
         End Select
@@ -95,7 +95,7 @@ Public Class FrmAccountCustomerBalance
                 Fm.Frm = "16"
                 Fm.ShowDialog()
                 If Fm.NOR <> "0" Then
-                    CmbBranchName.SelectedValue = Fm.NOR
+                    CmbBranchName.SelectedValue = CInt(Val(Fm.NOR))
                 End If
         End Select
     End Sub

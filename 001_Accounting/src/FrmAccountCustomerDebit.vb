@@ -44,7 +44,7 @@ Public Class FrmAccountCustomerDebit
                 Fm2.ShowDialog()
                 ' NOR "0" means nothing was picked, and the current selection is kept.
                 If Fm2.NOR <> "0" Then
-                    CmbNameSalesman.SelectedValue = Fm2.NOR
+                    CmbNameSalesman.SelectedValue = CInt(Val(Fm2.NOR))
                 Else
                 End If
         End Select
@@ -59,7 +59,7 @@ Public Class FrmAccountCustomerDebit
                 Fm2.Frm = "19"
                 Fm2.ShowDialog()
                 If Fm2.NOR <> "0" Then
-                    CmbCustomerGroup.SelectedValue = Fm2.NOR
+                    CmbCustomerGroup.SelectedValue = CInt(Val(Fm2.NOR))
                 Else
                 End If
                 CmbCustomerGroup.Focus()
@@ -75,7 +75,7 @@ Public Class FrmAccountCustomerDebit
                 Fm2.Frm = "16"
                 Fm2.ShowDialog()
                 If Fm2.NOR <> "0" Then
-                    CmbBranchName.SelectedValue = Fm2.NOR
+                    CmbBranchName.SelectedValue = CInt(Val(Fm2.NOR))
                 Else
                 End If
         End Select

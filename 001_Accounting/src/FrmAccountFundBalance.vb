@@ -49,7 +49,7 @@ Public Class FrmAccountFundBalance
                 FSearch.ShowDialog()
                 ' A result of "0" leaves the current branch selection unchanged.
                 If FSearch.NOR <> "0" Then
-                    CmbBranchName.SelectedValue = FSearch.NOR
+                    CmbBranchName.SelectedValue = CInt(Val(FSearch.NOR))
                 End If
         End Select
 

@@ -36,7 +36,7 @@ Public Class FrmAccountProviderBalance
                 MySearch.Frm = 27
                 MySearch.ShowDialog()
                 If MySearch.NOR <> "0" Then
-                    CmbProviderGroup.SelectedValue = MySearch.NOR
+                    CmbProviderGroup.SelectedValue = CInt(Val(MySearch.NOR))
                 End If
                 CmbProviderGroup.Focus()
         End Select
@@ -52,7 +52,7 @@ Public Class FrmAccountProviderBalance
                 MySearch.Frm = 16
                 MySearch.ShowDialog()
                 If MySearch.NOR <> "0" Then
-                    CmbBranchName.SelectedValue = MySearch.NOR
+                    CmbBranchName.SelectedValue = CInt(Val(MySearch.NOR))
                 End If
         End Select
 

@@ -36,7 +36,7 @@ Public Class FrmAccountProviderCredit
                 Fr.Frm = "27"
                 Fr.ShowDialog()
                 If Fr.NOR <> "0" Then
-                    CmbProviderGroup.SelectedValue = Fr.NOR
+                    CmbProviderGroup.SelectedValue = CInt(Val(Fr.NOR))
                 End If
                 CmbProviderGroup.Focus()
         End Select
@@ -52,7 +52,7 @@ Public Class FrmAccountProviderCredit
                 Fr.Frm = "16"
                 Fr.ShowDialog()
                 If Fr.NOR <> "0" Then
-                    CmbBranchName.SelectedValue = Fr.NOR
+                    CmbBranchName.SelectedValue = CInt(Val(Fr.NOR))
                 End If
         End Select
 

@@ -527,7 +527,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
                 MyFrmSearchData.Frm = "26"
                 MyFrmSearchData.ShowDialog()
                 If MyFrmSearchData.NOR <> "0" Then
-                    CmbNameSalesman.SelectedValue = MyFrmSearchData.NOR
+                    CmbNameSalesman.SelectedValue = CInt(Val(MyFrmSearchData.NOR))
                 End If
         End Select
     End Sub
@@ -555,7 +555,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
                 MyFrmSearchData.Frm = "16"
                 MyFrmSearchData.ShowDialog()
                 If MyFrmSearchData.NOR <> "0" Then
-                    CmbBranchName.SelectedValue = MyFrmSearchData.NOR
+                    CmbBranchName.SelectedValue = CInt(Val(MyFrmSearchData.NOR))
                 End If
         End Select
     End Sub

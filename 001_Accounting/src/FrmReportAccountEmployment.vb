@@ -44,7 +44,7 @@ Public Class FrmReportAccountEmployment
         Dim DtaTb4 As New DataSet
         sql = "SELECT EmployeeCode,EmployeeNameA,EmployeeNameE FROM EmployeesDetails"
         Clsmain.filldataset(CmbNameEmp, DtaTb1, sql, "1")
-        CmbNameEmp.SelectedValue = 0
+        CmbNameEmp.SelectedValue = "0"
         sql = "SELECT DepartmentID,DepartmentNameA,DepartmentNameE FROM Departments"
         Clsmain.filldataset(CmbJobDepartment, DtaTb2, sql, "1")
         CmbJobDepartment.SelectedValue = 0

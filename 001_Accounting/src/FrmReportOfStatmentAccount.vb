@@ -847,7 +847,7 @@ Public Class FrmReportOfStatmentAccount
                 Frm.Frm = "1"
 
                 Frm.ShowDialog()
-                If Not Frm.NOR = "0" Then CmbCostCenter.SelectedValue = Frm.NOR
+                If Not Frm.NOR = "0" Then CmbCostCenter.SelectedValue = CInt(Val(Frm.NOR))
                 CmbCostCenter.Focus()
         End Select
     End Sub

@@ -664,7 +664,7 @@ Public Class FrmReportOfStatmentAccountMult
                 FrmSearch.Frm = "1"
                 FrmSearch.ShowDialog()
                 If FrmSearch.NOR <> "0" Then
-                    CmbCostCenter.SelectedValue = FrmSearch.NOR
+                    CmbCostCenter.SelectedValue = CInt(Val(FrmSearch.NOR))
                 End If
                 CmbCostCenter.Focus()
         End Select

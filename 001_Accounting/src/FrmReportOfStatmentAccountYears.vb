@@ -796,7 +796,7 @@ Public Class FrmReportOfStatmentAccountYears
                 Frm.Frm = "1"
                 Frm.ShowDialog()
                 If Frm.NOR <> "0" Then
-                    CmbCostCenter.SelectedValue = Frm.NOR
+                    CmbCostCenter.SelectedValue = CInt(Val(Frm.NOR))
                 End If
                 CmbCostCenter.Focus()
         End Select

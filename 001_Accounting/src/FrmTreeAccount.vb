@@ -40,11 +40,7 @@ Public Class FrmTreeAccount
     End Function
 
     Protected Overridable Sub Done()
-        ' The master data forms read the pick from their own module.
-        If TreeViewAccount.SelectedNode IsNot Nothing Then
-            AccNoR = TreeViewAccount.SelectedNode.Tag
-            BasicData.ModBaiscData.AccNoR = AccNoR
-        End If
+        If TreeViewAccount.SelectedNode IsNot Nothing Then AccNoR = TreeViewAccount.SelectedNode.Tag
         Me.Close()
     End Sub
 

@@ -7,7 +7,7 @@ Public Class FrmPaymentVouchers
     Protected VoucherType As Integer = 0
 
     Public Sub GetTypeAddj(ByVal T As Integer, ByVal VoucherNo As String)
-        Me.Text = Me.Text & " " & VoucherNo
+        Me.Text = VoucherNo
         ShowRows("Select * from ViewAllVouchers_VouchersDetails where VoucherCode=@p0 and FrmValueVoucher=@p1 and BranchID=@p2 and FinancialID=@p3", VoucherNo, VoucherType, BranchID, FinancialID)
     End Sub
 End Class

@@ -56,7 +56,7 @@ Public Class FrmItemRequierdQuantity
                 frmser.ShowDialog()
                 ' A result of "0" means nothing was picked, so the current selection is kept.
                 If (frmser.NOR <> "0") Then
-                    Me.CmbGroups.SelectedValue = frmser.NOR
+                    Me.CmbGroups.SelectedValue = CInt(Val(frmser.NOR))
                 End If
 
         End Select
@@ -69,7 +69,7 @@ Public Class FrmItemRequierdQuantity
                 frmser.Frm = "11"
                 frmser.ShowDialog()
                 If (frmser.NOR <> "0") Then
-                    Me.CmbClass.SelectedValue = frmser.NOR
+                    Me.CmbClass.SelectedValue = CInt(Val(frmser.NOR))
                 End If
 
         End Select
@@ -82,7 +82,7 @@ Public Class FrmItemRequierdQuantity
                 frmser.Frm = "12"
                 frmser.ShowDialog()
                 If (frmser.NOR <> "0") Then
-                    Me.CmbModelName.SelectedValue = frmser.NOR
+                    Me.CmbModelName.SelectedValue = CInt(Val(frmser.NOR))
                 End If
 
         End Select
@@ -95,7 +95,7 @@ Public Class FrmItemRequierdQuantity
                 frmser.Frm = "13"
                 frmser.ShowDialog()
                 If (frmser.NOR <> "0") Then
-                    Me.CmbCompany.SelectedValue = frmser.NOR
+                    Me.CmbCompany.SelectedValue = CInt(Val(frmser.NOR))
                 End If
         End Select
     End Sub
@@ -108,7 +108,7 @@ Public Class FrmItemRequierdQuantity
                 frmser.Frm = "14"
                 frmser.ShowDialog()
                 If (frmser.NOR <> "0") Then
-                    Me.CmbWarehouse.SelectedValue = frmser.NOR
+                    Me.CmbWarehouse.SelectedValue = CInt(Val(frmser.NOR))
                 End If
         End Select
     End Sub

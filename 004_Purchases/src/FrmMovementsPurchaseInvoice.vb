@@ -81,7 +81,7 @@ Public Class FrmMovementsPurchaseInvoice
                 Dim SH As New BasicData.FrmSearchData
                 SH.Frm = "10"
                 SH.ShowDialog()
-                If SH.NOR <> "0" Then CmbGroups.SelectedValue = SH.NOR
+                If SH.NOR <> "0" Then CmbGroups.SelectedValue = CInt(Val(SH.NOR))
         End Select
     End Sub
     Private Sub CmbClass_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbClass.KeyUp
@@ -91,7 +91,7 @@ Public Class FrmMovementsPurchaseInvoice
                 Dim SH As New BasicData.FrmSearchData
                 SH.Frm = "11"
                 SH.ShowDialog()
-                If SH.NOR <> "0" Then CmbClass.SelectedValue = SH.NOR
+                If SH.NOR <> "0" Then CmbClass.SelectedValue = CInt(Val(SH.NOR))
         End Select
     End Sub
     Private Sub CmbCompany_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCompany.KeyUp
@@ -101,7 +101,7 @@ Public Class FrmMovementsPurchaseInvoice
                 Dim SH As New BasicData.FrmSearchData
                 SH.Frm = "13"
                 SH.ShowDialog()
-                If SH.NOR <> "0" Then CmbCompany.SelectedValue = SH.NOR
+                If SH.NOR <> "0" Then CmbCompany.SelectedValue = CInt(Val(SH.NOR))
         End Select
     End Sub
     Private Sub CmbCostCenter_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyUp
@@ -111,7 +111,7 @@ Public Class FrmMovementsPurchaseInvoice
                 Dim SH As New BasicData.FrmSearchData
                 SH.Frm = "1"
                 SH.ShowDialog()
-                If SH.NOR <> "0" Then CmbCostCenter.SelectedValue = SH.NOR
+                If SH.NOR <> "0" Then CmbCostCenter.SelectedValue = CInt(Val(SH.NOR))
         End Select
     End Sub
     Private Sub CmbCustomerName_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCustomerName.KeyUp
@@ -121,7 +121,7 @@ Public Class FrmMovementsPurchaseInvoice
                 Dim SH As New BasicData.FrmSearchData
                 SH.Frm = "21"
                 SH.ShowDialog()
-                If SH.NOR <> "0" Then CmbCustomerName.SelectedValue = SH.NOR
+                If SH.NOR <> "0" Then CmbCustomerName.SelectedValue = CInt(Val(SH.NOR))
         End Select
     End Sub
     Public Sub FillComboBoxes()

@@ -81,7 +81,7 @@ Public Class FrmMovementsPurchaseInvoiceClass
                 ' The search returns "0" when nothing was picked, and the current selection is
                 ' kept.
                 If FrmSearch.NOR <> "0" Then
-                    CmbGroups.SelectedValue = FrmSearch.NOR
+                    CmbGroups.SelectedValue = CInt(Val(FrmSearch.NOR))
                 End If
                 Exit Select
         End Select
@@ -94,7 +94,7 @@ Public Class FrmMovementsPurchaseInvoiceClass
                 FrmSearch.Frm = "11"
                 FrmSearch.ShowDialog()
                 If FrmSearch.NOR <> "0" Then
-                    CmbClass.SelectedValue = FrmSearch.NOR
+                    CmbClass.SelectedValue = CInt(Val(FrmSearch.NOR))
                 End If
                 Exit Select
         End Select
@@ -107,7 +107,7 @@ Public Class FrmMovementsPurchaseInvoiceClass
                 FrmSearch.Frm = "13"
                 FrmSearch.ShowDialog()
                 If FrmSearch.NOR <> "0" Then
-                    CmbCompany.SelectedValue = FrmSearch.NOR
+                    CmbCompany.SelectedValue = CInt(Val(FrmSearch.NOR))
                 End If
                 Exit Select
         End Select
@@ -120,7 +120,7 @@ Public Class FrmMovementsPurchaseInvoiceClass
                 FrmSearch.Frm = "1"
                 FrmSearch.ShowDialog()
                 If FrmSearch.NOR <> "0" Then
-                    CmbCostCenter.SelectedValue = FrmSearch.NOR
+                    CmbCostCenter.SelectedValue = CInt(Val(FrmSearch.NOR))
                 End If
                 Exit Select
         End Select
@@ -134,7 +134,7 @@ Public Class FrmMovementsPurchaseInvoiceClass
                 FrmSearch.Frm = "21"
                 FrmSearch.ShowDialog()
                 If FrmSearch.NOR <> "0" Then
-                    CmbCustomerName.SelectedValue = FrmSearch.NOR
+                    CmbCustomerName.SelectedValue = CInt(Val(FrmSearch.NOR))
                 End If
                 Exit Select
         End Select

@@ -91,7 +91,7 @@ Public Class FrmPricePurchaseItems
                 FRMS.Frm = "10"
                 FRMS.ShowDialog()
                 If FRMS.NOR <> "0" Then
-                    Me.CmbGroups.SelectedValue = FRMS.NOR
+                    Me.CmbGroups.SelectedValue = CInt(Val(FRMS.NOR))
                 End If
 
         End Select
@@ -106,7 +106,7 @@ Public Class FrmPricePurchaseItems
                 FRMS.Frm = "11"
                 FRMS.ShowDialog()
                 If FRMS.NOR <> "0" Then
-                    Me.CmbClass.SelectedValue = FRMS.NOR
+                    Me.CmbClass.SelectedValue = CInt(Val(FRMS.NOR))
 
                 End If
 
@@ -121,7 +121,7 @@ Public Class FrmPricePurchaseItems
                 FRMS.Frm = "13"
                 FRMS.ShowDialog()
                 If FRMS.NOR <> "0" Then
-                    Me.CmbCompany.SelectedValue = FRMS.NOR
+                    Me.CmbCompany.SelectedValue = CInt(Val(FRMS.NOR))
 
                 End If
 
@@ -137,7 +137,7 @@ Public Class FrmPricePurchaseItems
                 FRMS.Frm = "21"
                 FRMS.ShowDialog()
                 If FRMS.NOR <> "0" Then
-                    Me.CmbCustomerName.SelectedValue = FRMS.NOR
+                    Me.CmbCustomerName.SelectedValue = CInt(Val(FRMS.NOR))
 
                 End If
 
@@ -152,7 +152,7 @@ Public Class FrmPricePurchaseItems
                 FRMS.Frm = "1"
                 FRMS.ShowDialog()
                 If FRMS.NOR <> "0" Then
-                    Me.CmbCostCenter.SelectedValue = FRMS.NOR
+                    Me.CmbCostCenter.SelectedValue = CInt(Val(FRMS.NOR))
                 End If
                 Me.CmbCostCenter.Focus()
 

@@ -248,7 +248,7 @@ Partial Public Class FrmPurchaseInvoices
                                 Me.CmbItemNo.Text = FrmSearch.ItemSearchNo
                                 Me.CmbItemName.Text = FrmSearch.ItemSearchName
                                 Me.CmbItemNo.Focus()
-                                Me.CmbWarehoseName.SelectedValue = FrmSearch.WareSearchNo
+                                Me.CmbWarehoseName.SelectedValue = CInt(Val(FrmSearch.WareSearchNo))
                                 Me.TxtTaxPerItem.Text = Val(FrmSearch.ItemTax) * Val(ProTax)
                                 Me.CmbUnitName.Focus()
                                 Me.CmbBatchNo.SelectedValue = FrmSearch.BacthSearchNo
@@ -357,7 +357,7 @@ Partial Public Class FrmPurchaseInvoices
                         Me.CmbItemNo.Text = FrmSearch.ItemSearchNo
                         Me.CmbItemName.Text = FrmSearch.ItemSearchName
                         Me.CmbItemNo.Focus()
-                        Me.CmbWarehoseName.SelectedValue = FrmSearch.WareSearchNo
+                        Me.CmbWarehoseName.SelectedValue = CInt(Val(FrmSearch.WareSearchNo))
                         Me.TxtTaxPerItem.Text = Val(FrmSearch.ItemTax) * Val(ProTax)
                         Me.CmbUnitName.Focus()
                         Me.CmbBatchNo.SelectedValue = FrmSearch.BacthSearchNo

@@ -324,7 +324,7 @@ Partial Public Class FrmPurchaseInvoices
                 Else
                     CmbItemNo.Text = Frm.ItemSearchNo
                     CmbItemName.Text = Frm.ItemSearchName
-                    CmbWarehoseName.SelectedValue = Frm.WareSearchNo
+                    CmbWarehoseName.SelectedValue = CInt(Val(Frm.WareSearchNo))
                     ' The tax percent is the item tax times ProTax. A provider whose lookup
                     ' returns 0 zeroes the item tax, so ItemTax 15 with ProTax 0 gives 0.
                     TxtTaxPerItem.Text = Val(Frm.ItemTax) * Val(ProTax)
@@ -397,7 +397,7 @@ Partial Public Class FrmPurchaseInvoices
                 Else
                     CmbItemNo.Text = Frm.ItemSearchNo
                     CmbItemName.Text = Frm.ItemSearchName
-                    CmbWarehoseName.SelectedValue = Frm.WareSearchNo
+                    CmbWarehoseName.SelectedValue = CInt(Val(Frm.WareSearchNo))
                     TxtTaxPerItem.Text = Val(Frm.ItemTax) * Val(ProTax)
                     CmbUnitName.Focus()
                     CmbBatchNo.SelectedValue = Frm.BacthSearchNo
@@ -455,7 +455,7 @@ Partial Public Class FrmPurchaseInvoices
                     CmbNameProvider.Focus()
 
                 Else
-                    CmbNameProvider.SelectedValue = Frm.CustSearchNo
+                    CmbNameProvider.SelectedValue = CInt(Val(Frm.CustSearchNo))
                     CmbNameProvider.Text = Frm.CustSearchName
                 End If
 

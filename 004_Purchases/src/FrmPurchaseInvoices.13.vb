@@ -163,7 +163,7 @@ Partial Public Class FrmPurchaseInvoices
                 ' The search form returns "0" when nothing was chosen, and then the cost center is
                 ' left unchanged.
                 If Fr.NOR <> "0" Then
-                    CmbCostCenter.SelectedValue = Fr.NOR
+                    CmbCostCenter.SelectedValue = CInt(Val(Fr.NOR))
                 End If
         End Select
     End Sub

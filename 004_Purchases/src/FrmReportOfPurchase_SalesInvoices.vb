@@ -356,7 +356,7 @@ Public Class FrmReportOfPurchase_SalesInvoices
                 ' "0" means nothing was picked in the search form, so the current cost center
                 ' stays.
                 If SearchFrm.NOR <> "0" Then
-                    CmbCostCenter.SelectedValue = SearchFrm.NOR
+                    CmbCostCenter.SelectedValue = CInt(Val(SearchFrm.NOR))
                 End If
                 CmbCostCenter.Focus()
         End Select

@@ -243,7 +243,7 @@ Public Class FrmReportOfPurchase_SalesInvoices_Details
                 frm.ShowDialog()
                 ' NOR "0" leaves the current selection unchanged.
                 If frm.NOR <> "0" Then
-                    Me.CmbCostCenter.SelectedValue = frm.NOR
+                    Me.CmbCostCenter.SelectedValue = CInt(Val(frm.NOR))
                 End If
 
                 Me.CmbCostCenter.Focus()

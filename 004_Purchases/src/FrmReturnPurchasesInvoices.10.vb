@@ -89,7 +89,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 GL.ShowDialog()
                 ' "0" means the search was closed without a choice.
                 If GL.NOR <> "0" Then
-                    Me.CmbCostCenter.SelectedValue = GL.NOR
+                    Me.CmbCostCenter.SelectedValue = CInt(Val(GL.NOR))
                 End If
         End Select
     End Sub

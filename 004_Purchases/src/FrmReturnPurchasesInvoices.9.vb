@@ -347,7 +347,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 If Proname.CustSearchNo.Trim = "" Then
                     CmbNameProvider.Focus()
                 Else
-                    CmbNameProvider.SelectedValue = Proname.CustSearchNo
+                    CmbNameProvider.SelectedValue = CInt(Val(Proname.CustSearchNo))
                     CmbNameProvider.Text = Proname.CustSearchName
                 End If
         End Select

@@ -32,8 +32,6 @@ Module ModPurchasesvb
     Public OrderNo As String = ""
     Public SqlOrderQty As String = ""
     Public IsUpdate As Boolean = False
-    Public SerialNoR As String = ""
-    Public NotesItemR As String = ""
     Public CurrName As String = ""
     Public CurrCode As String = ""
     Public PartCurr As String = ""
@@ -45,6 +43,27 @@ Module ModPurchasesvb
     Public AmountBefer As String = ""
     Public RecordBefer As Integer = 0
     Public paramFields As ParameterFieldDefinitions
+
+    ''' <summary>
+    ''' The serial numbers and note of an invoice line: the ones the line dialog
+    ''' (PointOfSales.FrmInvoiceSerialNo) reads and fills.
+    ''' </summary>
+    Public Property SerialNoR As String
+        Get
+            Return PointOfSales.ModPointOfSales.SerialNoR
+        End Get
+        Set(ByVal value As String)
+            PointOfSales.ModPointOfSales.SerialNoR = value
+        End Set
+    End Property
+    Public Property NotesItemR As String
+        Get
+            Return PointOfSales.ModPointOfSales.NotesItemR
+        End Get
+        Set(ByVal value As String)
+            PointOfSales.ModPointOfSales.NotesItemR = value
+        End Set
+    End Property
 
     Public Sub SetKeyboardLanguage(ByVal culName As String)
         Dim _culture As System.Globalization.CultureInfo = New System.Globalization.CultureInfo(culName)

@@ -119,7 +119,7 @@ Public Class FrmDetailCustomer
                 TxtAddressCus.Text = DR("AddressCustomer").ToString
                 TxtCustomerName.Text = DR("CustomerName").ToString
                 TxtTaxNo.Text = DR("PCTaxNo").ToString
-                CmbCarName.SelectedValue = DR("CarID").ToString
+                CmbCarName.SelectedValue = DR("CarID")
                 DTDateInc.Text = DR("DateDelivery").ToString
                 TMInc.Text = DR("TimeDelivery").ToString
                 TxtWaybillNo.Text = DR("WaybillNo").ToString

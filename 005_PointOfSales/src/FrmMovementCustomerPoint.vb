@@ -454,7 +454,7 @@ Public Class FrmMovementCustomerPoint
         Dim Ds As New DataSet
         Dim selectCommand As String = "SELECT BWCode,BWBrWaName,BWBrWaNameEng FROM BranchsAndWarehouse where BWType=0"
         Clsmain.filldataset(Me.CmbBranchName, Ds, selectCommand, "1")
-        Me.CmbBranchName.SelectedValue = BranchID
+        Me.CmbBranchName.SelectedValue = CInt(BranchID)
     End Sub
     Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
         BTNPRINTED()

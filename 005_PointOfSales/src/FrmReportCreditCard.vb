@@ -47,7 +47,7 @@ Public Class FrmReportCreditCard
         ' Without permission 134 the user filter is locked to the logged-in user.
         If ClsPer.HasPermission(PermissionString, 134) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
 
         ' A user tied to a salesman can only report on that salesman.

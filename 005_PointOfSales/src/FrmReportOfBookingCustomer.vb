@@ -43,7 +43,7 @@ Public Class FrmReportOfBookingCustomer
         CmbUserName.SelectedValue = 0
         If ClsPer.HasPermission(PermissionString, 134) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
 
         End If
     End Sub

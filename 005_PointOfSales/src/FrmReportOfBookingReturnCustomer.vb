@@ -27,7 +27,7 @@ Public Class FrmReportOfBookingReturnCustomer
         ' Without RUser the user is pinned to their own ID and cannot change it.
         If Not ClsPer.HasPermission(PermissionString, FrmPermission.RUser) Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
 
     End Sub

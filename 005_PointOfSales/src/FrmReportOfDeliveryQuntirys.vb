@@ -90,7 +90,7 @@ Public Class FrmReportOfDeliveryQuntirys
         ' Without permission 134, the user filter is locked to the logged-in user.
         If Not ClsPer.HasPermission(PermissionString, 134) Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
         ' A user tied to a POS salesman can only report on that salesman.
         If SalesmanPosID <> "0" Then

@@ -43,7 +43,7 @@ Public Class FrmReportOfInventoryCash
         ' Without permission 134 the user list is locked to the logged-in user.
         If ClsPer.HasPermission(PermissionString, 134) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
         ' A SalesmanPosID other than "0" pins the salesman and disables the choice.
         If SalesmanPosID <> "0" Then

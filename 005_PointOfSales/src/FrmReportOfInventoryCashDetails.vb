@@ -27,7 +27,7 @@ Public Class FrmReportOfInventoryCashDetails
         ' else.
         If ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
 
         ' When a POS salesman is set, the salesman filter is locked to that value.

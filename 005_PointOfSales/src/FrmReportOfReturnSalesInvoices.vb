@@ -84,7 +84,7 @@ Public Class FrmReportOfReturnSalesInvoices
         ' UserID filter always applies to that user.
         If ClsPer.HasPermission(PermissionString, PermissionsEnumInterface.ViewAllInvoiceSales) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
         sql = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
         Clsmain.filldataset(CmbCostCenter, ds, sql, "1")

@@ -41,7 +41,7 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
         ' Without permission 134 the user filter is locked to the logged-in user.
         If ClsPer.HasPermission(PermissionString, 134) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
 
         ' A login tied to a salesman is locked to that salesman.

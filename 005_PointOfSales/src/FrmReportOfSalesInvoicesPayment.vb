@@ -98,7 +98,7 @@ Public Class FrmReportOfSalesInvoicesPayment
         ' to that user's invoices.
         If ClsPer.HasPermission(PermissionString, 134) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
         SQL = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
         Clsmain.filldataset(CmbCostCenter, Tb, SQL, "1")

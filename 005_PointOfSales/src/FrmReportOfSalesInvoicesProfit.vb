@@ -102,7 +102,7 @@ Public Class FrmReportOfSalesInvoicesProfit
         ' changed.
         If ClsPer.HasPermission(PermissionString, 134) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
         stQr = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
         Clsmain.filldataset(CmbNameSalesman, Tb_A, stQr, "1")

@@ -58,7 +58,7 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
         ' Without permission 134 the filter is locked to the logged-in user.
         If ClsPer.HasPermission(PermissionString, 134) = False Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
 
         ' A POS tied to a salesperson locks the salesperson filter to it.

@@ -33,7 +33,7 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
         CmbUserName.SelectedValue = 0
         sql = "SELECT BWCode,BWBrWaName,BWBrWaNameEng FROM BranchsAndWarehouse where BWType=0"
         Clsmain.filldataset(CmbBranchName, Tb, sql, "1")
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
 
     End Sub
 
@@ -296,7 +296,7 @@ Gd:
         ' Without permission 134, the cashier filter is fixed to the logged-in user.
         If Not ClsPer.HasPermission(PermissionString, 134) Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
 
     End Sub

@@ -30,7 +30,7 @@ Public Class FrmReportOfSalesmanDetails
         If SalesmanID = "" Then
             CmbNameSalesman.SelectedValue = 0
         Else
-            CmbNameSalesman.SelectedValue = SalesmanID
+            CmbNameSalesman.SelectedValue = CInt(SalesmanID)
             DTFrom.Text = FromDateSalesman
             DTTo.Text = TODateSalesman
         End If

@@ -34,7 +34,7 @@ Public Class FrmReportOfSpecailOffer
 
         If Not ClsPer.HasPermission(PermissionString, 134) Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
 
     End Sub

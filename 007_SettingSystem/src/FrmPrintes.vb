@@ -16,6 +16,15 @@ Public Class FrmPrintes
             GetType(BasicData.FrmCarsData), GetType(BasicData.FrmItemAlternative), GetType(BasicData.FrmItemJoins), GetType(BasicData.FrmCopyItems), GetType(BasicData.FrmCopyTaxAllItems),
             GetType(BasicData.FrmDeleteMulteItems), GetType(BasicData.FrmBarCode), GetType(BasicData.FrmBarcodeSetting), GetType(BasicData.FrmImportItems), GetType(BasicData.FrmImportCustomer),
             GetType(BasicData.FrmImportSupplier), GetType(BasicData.FrmImportEmployees)}},
+        {"Inventory", {GetType(Inventory_Stocks.FrmInventoryStocks), GetType(Inventory_Stocks.FrmInventoryFirstStocks), GetType(Inventory_Stocks.FrmInventoryStockBarcode),
+            GetType(Inventory_Stocks.FrmInventoryPages), GetType(Inventory_Stocks.FrmTransferBranches), GetType(Inventory_Stocks.FrmEditAdjustment), GetType(Inventory_Stocks.FrmAllMovementItems),
+            GetType(Inventory_Stocks.FrmAllMovementItemsBranches), GetType(Inventory_Stocks.FrmMovementItems), GetType(Inventory_Stocks.FrmMovementItemsCustomer),
+            GetType(Inventory_Stocks.FrmMovementItemsProvider), GetType(Inventory_Stocks.FrmMovementItemsCustomerOrProvider), GetType(Inventory_Stocks.FrmMovementItemsOnly),
+            GetType(Inventory_Stocks.FrmEditMovementItems), GetType(Inventory_Stocks.FrmInderxOfItems), GetType(Inventory_Stocks.FrmInderxOfItemsSum), GetType(Inventory_Stocks.FrmProfitItemsSum),
+            GetType(Inventory_Stocks.FrmProfitItemsSumBranches), GetType(Inventory_Stocks.FrmItemExpiredDate), GetType(Inventory_Stocks.FrmItemStagnant),
+            GetType(Inventory_Stocks.FrmItemRequierdQuantitySales), GetType(Inventory_Stocks.FrmReportItemsExport), GetType(Inventory_Stocks.FrmReportJoinItems),
+            GetType(Inventory_Stocks.FrmStockInventory), GetType(Inventory_Stocks.FrmReportOfTransferBranches), GetType(Inventory_Stocks.FrmReportOfReceiveBranches),
+            GetType(Inventory_Stocks.FrmEditPriceItems), GetType(Inventory_Stocks.FrmMantenPriceItems), GetType(Inventory_Stocks.FrmManCostPriceItems)}},
         {"Settings", {GetType(FrmChangeBackGround), GetType(FrmDiscountCards), GetType(FrmDisplayCustomer), GetType(FrmSettingEmail)}}
     }
 
@@ -27,8 +36,14 @@ Public Class FrmPrintes
         For Each Part In Jobs
             Dim Menu As New ToolStripMenuItem(Part.Key)
             For Each T As Type In Part.Value
-                Dim FormType As Type = T
-                Menu.DropDownItems.Add(FormType.Name, Nothing, Sub() OpenJob(FormType))
+                Dim FormType As Type = T, Caption As String = Text.RegularExpressions.Regex.Replace(T.Name.Substring(3), "(?<=[a-z])(?=[A-Z])", " ")
+                If FormType Is GetType(Inventory_Stocks.FrmEditAdjustment) Then
+                    ' The adjustment form is told its kind, increase or decrease, before it shows.
+                    Menu.DropDownItems.Add(Caption & " (increase)", Nothing, Sub() OpenJob(FormType, "0"))
+                    Menu.DropDownItems.Add(Caption & " (decrease)", Nothing, Sub() OpenJob(FormType, "1"))
+                Else
+                    Menu.DropDownItems.Add(Caption, Nothing, Sub() OpenJob(FormType))
+                End If
             Next
             MainMenu.Items.Add(Menu)
         Next
@@ -37,8 +52,9 @@ Public Class FrmPrintes
     End Sub
 
     ''' <summary>Opens a job form as a child of this window.</summary>
-    Friend Function OpenJob(ByVal FormType As Type) As Form
+    Friend Function OpenJob(ByVal FormType As Type, Optional ByVal Kind As String = Nothing) As Form
         Dim F As Form = CType(Activator.CreateInstance(FormType), Form)
+        If Kind IsNot Nothing Then CType(F, Inventory_Stocks.FrmEditAdjustment).GetTypeAddj(Kind, "")
         F.MdiParent = Me
         F.Show()
         Return F

@@ -1,0 +1,271 @@
+Imports System.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' The stock jobs through their own forms, against the database stand-in (db/start.sh): each test
+''' opens the form, fills its controls, clicks its buttons and reads the database or the form back.
+''' Documents a test saves, and the warehouse 93 it adds to branch 1, are removed again. Message
+''' boxes are answered Yes and their texts kept in Shown.
+''' </summary>
+Public Class InventoryTests
+    Implements IDisposable
+
+    Private Shared ReadOnly ConString As String = MakeSession()
+    Private ReadOnly Shown As New List(Of String)
+    Private WithEvents Answer As New Timer With {.Interval = 50}
+    Private ReadOnly Opened As New List(Of Form)
+    Private ReadOnly Saved As New List(Of String)
+    ''' <summary>Posting accounts the stock documents need: transfers, inventory, adjustments, differences.</summary>
+    Private Shared ReadOnly Posting As New Dictionary(Of Integer, String) From {{9, "110401"}, {11, "110301"}, {12, "52"}, {15, "52"}}
+    Private ReadOnly Added As New List(Of Integer)
+    Private ReadOnly Stock As New DataTable
+
+    Private Shared Function MakeSession() As String
+        SettingSystem.FrmPrintes.StartSession()
+        Return Inventory_Stocks.ModInventory.SqlConstring
+    End Function
+
+    Public Sub New()
+        Answer.Start()
+        Using Ad As New SqlDataAdapter("SELECT ItemID, BranchID, WareHouseID, BatchNo, QuantityAv, QuantityIn FROM Quantity", ConString)
+            Ad.Fill(Stock)
+        End Using
+        Exec("DELETE FROM BranchsAndWarehouse WHERE BWCode = 93")
+        Exec("DELETE FROM BaracnhAndWarehouseReleted WHERE WarehouseID = 93")
+        Exec("INSERT INTO BranchsAndWarehouse (BWCode, BwCodeID, BWAccID, BWBrWaName, BWBrWaNameEng, BWType) VALUES (93, '93', '110301', 'Store 93', 'Store 93', 1)")
+        Exec("INSERT INTO BaracnhAndWarehouseReleted (BranchID, WarehouseID) VALUES (1, 93)")
+        For Each P In Posting
+            If Count("SettingAccount WHERE SettType = 0 AND SettNo = @P0", P.Key) = 0 Then
+                Exec("INSERT INTO SettingAccount (SettType, SettNo, AccID) VALUES (0, @P0, @P1)", P.Key, P.Value)
+                Added.Add(P.Key)
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer.Stop()
+        For Each F In Opened.Concat(Application.OpenForms.Cast(Of Form)().Where(Function(X) X.GetType().Namespace = "Inventory_Stocks")).ToList()
+            F.Dispose()
+        Next
+        For Each Code In Saved
+            Exec("DELETE FROM AllInvoicesDetails WHERE InvoiceCode = @P0", Code)
+            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0", Code)
+        Next
+        Exec("DELETE FROM BaracnhAndWarehouseReleted WHERE WarehouseID = 93")
+        Exec("DELETE FROM BranchsAndWarehouse WHERE BWCode = 93")
+        For Each R As DataRow In Stock.Rows
+            Exec("UPDATE Quantity SET QuantityAv = @P0, QuantityIn = @P5 WHERE ItemID = @P1 AND BranchID = @P2 AND WareHouseID = @P3 AND BatchNo = @P4", R(4), R(0), R(1), R(2), R(3), R(5))
+        Next
+        For Each N In Added
+            Exec("DELETE FROM SettingAccount WHERE SettType = 0 AND SettNo = @P0", N)
+        Next
+    End Sub
+
+    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
+    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If F.GetType().Name.Contains("MessageBox") Then
+                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
+                Shown.Add(String.Join("|", Texts))
+                F.DialogResult = DialogResult.Yes
+            ElseIf TypeOf F Is Inventory_Stocks.FrmInventorySearchItems AndAlso F.Visible Then
+                Click(F, "BtnShow")
+            End If
+        Next
+    End Sub
+
+    Private Function Open(Of T As Form)(F As T) As T
+        Opened.Add(F)
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+
+    ''' <summary>A control of the form by its name, at any depth.</summary>
+    Private Shared Function C(F As Form, Name As String) As Object
+        Return F.Controls.Find(Name, True).First()
+    End Function
+
+    Private Shared Sub Click(F As Form, Name As String)
+        CType(C(F, Name), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Integer
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            For I = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
+            Next
+            Con.Open()
+            Return Cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    Private Shared Function Scalar(Sql As String, ParamArray Values() As Object) As Object
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            For I = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
+            Next
+            Con.Open()
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Count(Sql As String, ParamArray Values() As Object) As Integer
+        Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
+    End Function
+
+    Private Shared Function Rows(F As Form) As List(Of DataGridViewRow)
+        Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()
+    End Function
+
+    ''' <summary>Enters one line as a user does: the item number, leaving it, then the quantity.</summary>
+    Private Shared Sub AddLine(F As Form, Item As String, Qty As String)
+        CType(C(F, "CmbItemNo"), Control).Focus()
+        C(F, "CmbItemNo").Text = Item
+        CType(C(F, "TxtQty"), Control).Focus()
+        Application.DoEvents()
+        C(F, "TxtQty").Text = Qty
+        Click(F, "BtnAddItem")
+    End Sub
+
+    ''' <summary>A new transfer of 3 of item 1 to warehouse To of branch 1; returns its InvoiceCode.</summary>
+    Private Function NewTransfer(F As Inventory_Stocks.FrmTransferBranches, ToWarehouse As Integer) As String
+        Click(F, "BtnNew")
+        Dim Code As String = C(F, "TxtID").Text
+        Saved.Add(Code)
+        C(F, "CmbBranchTo").SelectedValue = 1
+        CType(C(F, "CmbWarehouseTo"), ComboBox).SelectedValue = ToWarehouse
+        AddLine(F, "1", "3")
+        Return Code
+    End Function
+
+    <Fact>
+    Public Sub TransferIsSavedFoundAgainAndDeleted()
+        Dim F = Open(New Inventory_Stocks.FrmTransferBranches)
+        Dim Code = NewTransfer(F, 93)
+        Dim No As String = C(F, "TxtInvoiceNo").Text
+        Assert.Single(Rows(F))
+        Click(F, "BtnSave")
+        Assert.Equal(5, CInt(Scalar("SELECT FrmValue FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(No, CStr(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(3.0, CDbl(Scalar("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode = @P0 AND ItemID = '1'", Code)))
+        Assert.Equal(2, CInt(Scalar("SELECT WarehouseID FROM AllInvoicesDetails WHERE InvoiceCode = @P0", Code)))
+
+        ' Found again as the document search opens it.
+        Dim G As New Inventory_Stocks.FrmTransferBranches
+        G.GetTypeAddj(0, No)
+        Open(G)
+        Assert.Equal(No, C(G, "TxtInvoiceNo").Text)
+        Assert.Equal("1", CStr(Rows(G).Single().Cells("ItemID").Value))
+
+        Click(G, "BtnDelete")
+        Assert.Equal(0, Count("AllInvoices WHERE InvoiceCode = @P0", Code))
+        Assert.Equal(0, Count("AllInvoicesDetails WHERE InvoiceCode = @P0", Code))
+    End Sub
+
+    <Fact>
+    Public Sub TransferToItsOwnWarehouseIsRefused()
+        Dim F = Open(New Inventory_Stocks.FrmTransferBranches)
+        Dim Code = NewTransfer(F, 2)
+        Assert.Single(Rows(F))
+        Shown.Clear()
+        Click(F, "BtnSave")
+        Assert.Single(Shown)
+        Assert.Equal(0, Count("AllInvoices WHERE InvoiceCode = @P0", Code))
+    End Sub
+
+    <Fact>
+    Public Sub TransferReportListsTheSavedTransfer()
+        Dim F = Open(New Inventory_Stocks.FrmTransferBranches)
+        NewTransfer(F, 93)
+        Dim No As String = C(F, "TxtInvoiceNo").Text
+        Click(F, "BtnSave")
+        Dim R = Open(New Inventory_Stocks.FrmReportOfTransferBranches)
+        Click(R, "BtnShow")
+        Assert.Contains(Rows(R), Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
+    End Sub
+
+    <Fact>
+    Public Sub IncreaseAdjustmentIsSavedAndListedBySearch()
+        Dim F As New Inventory_Stocks.FrmEditAdjustment
+        F.GetTypeAddj(0, "")
+        Open(F)
+        Click(F, "BtnNew")
+        Dim Code As String = C(F, "TxtID").Text
+        Saved.Add(Code)
+        AddLine(F, "2", "4")
+        Assert.Single(Rows(F))
+        Click(F, "BtnSave")
+        Assert.Equal(1, CInt(Scalar("SELECT FrmValue FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(4.0, CDbl(Scalar("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode = @P0 AND ItemID = '2'", Code)))
+        Dim No As String = C(F, "TxtInvoiceNo").Text
+
+        Click(F, "BtnFind")
+        Dim R = Application.OpenForms.OfType(Of Inventory_Stocks.FrmReportEditAdjustment)().Single()
+        Opened.Add(R)
+        Application.DoEvents()
+        Assert.Equal(0, CType(C(R, "CmbTypeEdit"), ComboBox).SelectedIndex)
+        Assert.Contains(Rows(R), Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
+    End Sub
+
+    <Fact>
+    Public Sub AdjustmentWithoutLinesIsNotSaved()
+        Dim F As New Inventory_Stocks.FrmEditAdjustment
+        F.GetTypeAddj(1, "")
+        Open(F)
+        Click(F, "BtnNew")
+        Dim Code As String = C(F, "TxtID").Text
+        Saved.Add(Code)
+        Shown.Clear()
+        Click(F, "BtnSave")
+        Assert.NotEmpty(Shown)
+        Assert.Equal(0, Count("AllInvoices WHERE InvoiceCode = @P0", Code))
+    End Sub
+
+    <Fact>
+    Public Sub StockCountIsSavedWithTheCountedQuantities()
+        Dim F = Open(New Inventory_Stocks.FrmInventoryStocks)
+        Click(F, "BtnNew")
+        Dim Code As String = C(F, "TxtID").Text
+        Saved.Add(Code)
+        Click(F, "BtnInventorySearchItems")
+        Dim Line = Rows(F).First(Function(X) Convert.ToString(X.Cells("ItemID").Value) = "1")
+        Line.Cells("QuantityBouns").Value = 97
+        Shown.Clear()
+        Click(F, "BtnSave")
+        Assert.Equal(7, CInt(Scalar("SELECT FrmValue FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(97.0, CDbl(Scalar("SELECT QuantityBouns FROM AllInvoicesDetails WHERE InvoiceCode = @P0 AND ItemID = '1'", Code)))
+    End Sub
+
+    <Fact>
+    Public Sub FirstPeriodStockIsSaved()
+        Dim F = Open(New Inventory_Stocks.FrmInventoryFirstStocks)
+        Click(F, "BtnInventorySearchItems")
+        Click(F, "BtnEdit")
+        Rows(F).First(Function(X) Convert.ToString(X.Cells("ItemID").Value) = "3").Cells("QuantityIn").Value = 120
+        Shown.Clear()
+        Click(F, "BtnSave")
+        Assert.Equal(120.0, CDbl(Scalar("SELECT QuantityIn FROM Quantity WHERE ItemID = '3' AND BranchID = 1 AND WareHouseID = 2")))
+    End Sub
+
+    <Fact>
+    Public Sub StockDocumentsOpenedFromOtherFormsShowTheirLines()
+        Exec("INSERT INTO AllInvoices (InvoiceCode, InvoiceID, FrmValue, BranchID, FinancialID, DateGr, NetInv, Note) VALUES (93001, 93001, 6, 1, 1, '2026/03/01', 15, 'received')")
+        Exec("INSERT INTO AllInvoicesDetails (InvoiceCode, ItemID, UnitID, WarehouseID, Quantity, QuantityFull, Price, NetDetails) VALUES (93001, '3', 2, 2, 1, 1, 15, 15)")
+        Saved.Add("93001")
+        Dim F As New Inventory_Stocks.FrmReceivesBranches
+        F.GetTypeAddj(0, "93001")
+        Open(F)
+        Assert.Equal("3", CStr(Rows(F).Single().Cells("ItemID").Value))
+        Assert.Contains("received", CStr(C(F, "LblDoc").Text))
+
+        ' A number of another document type is not shown.
+        Dim G As New Inventory_Stocks.FrmSalemanOutStocks
+        G.GetTypeAddj(1, "93001")
+        Shown.Clear()
+        Open(G)
+        Assert.Empty(Rows(G))
+        Assert.Single(Shown)
+    End Sub
+End Class
