@@ -25,6 +25,17 @@ Public Class FrmPrintes
             GetType(Inventory_Stocks.FrmItemRequierdQuantitySales), GetType(Inventory_Stocks.FrmReportItemsExport), GetType(Inventory_Stocks.FrmReportJoinItems),
             GetType(Inventory_Stocks.FrmStockInventory), GetType(Inventory_Stocks.FrmReportOfTransferBranches), GetType(Inventory_Stocks.FrmReportOfReceiveBranches),
             GetType(Inventory_Stocks.FrmEditPriceItems), GetType(Inventory_Stocks.FrmMantenPriceItems), GetType(Inventory_Stocks.FrmManCostPriceItems)}},
+        {"Sales reports", {GetType(PointOfSales.FrmReportOfSalesInvoices), GetType(PointOfSales.FrmReportOfReturnSalesInvoices), GetType(PointOfSales.FrmReportOfSalesInvoicesComission),
+            GetType(PointOfSales.FrmReportOfSalesInvoicesDetailsPayment), GetType(PointOfSales.FrmReportOfSalesInvoicesPayment),
+            GetType(PointOfSales.FrmReportOfSalesInvoicesProfit), GetType(PointOfSales.FrmReportOfSalesInvoicesTotalPayment),
+            GetType(PointOfSales.FrmReportOfSalesInvoicesTotalPaymentBranches), GetType(PointOfSales.FrmReportOfQuotation),
+            GetType(PointOfSales.FrmReportOfBookingCustomer), GetType(PointOfSales.FrmReportOfBookingCustomerBranchs), GetType(PointOfSales.FrmReportOfBookingQuntitys),
+            GetType(PointOfSales.FrmReportOfBookingReturnCustomer), GetType(PointOfSales.FrmReportOfDeliverySalesInvoices),
+            GetType(PointOfSales.FrmReportOfDeliveryQuntirys), GetType(PointOfSales.FrmReportOfDueDateCustomer), GetType(PointOfSales.FrmReportCreditCard),
+            GetType(PointOfSales.FrmReportOfInventoryCash), GetType(PointOfSales.FrmReportOfInventoryCashDetails), GetType(PointOfSales.FrmReportOfCustomerPoint),
+            GetType(PointOfSales.FrmReportOfSpecailOffer), GetType(PointOfSales.FrmAccountSalesmanBalance), GetType(PointOfSales.FrmCommissarySalesmanSales),
+            GetType(PointOfSales.FrmMovementSalesman), GetType(PointOfSales.FrmMovementsSalesInvoice), GetType(PointOfSales.FrmMovementsSalesInvoiceClasses),
+            GetType(PointOfSales.FrmMovementsSalesInvoiceProfit), GetType(PointOfSales.FrmPriceSalesItems), GetType(PointOfSales.FrmShowItemModeNo)}},
         {"Settings", {GetType(FrmChangeBackGround), GetType(FrmDiscountCards), GetType(FrmDisplayCustomer), GetType(FrmSettingEmail)}}
     }
 
