@@ -28,7 +28,7 @@ INSERT INTO MainData(MDCode,MDCodeID,MBranchID,MName,MNameEng,MFrmValue,MAccID) 
 (4,1,1,'مركز التكلفة الرئيسي','Main Cost Center',5,0),(5,1,1,'شركة عامة','General Company',6,0),(6,1,1,'فئة عامة','General Class',17,0),(7,1,1,'عملاء عامون','General Customers',7,0),(8,1,1,'موردون عامون','General Suppliers',20,0);
 INSERT INTO SalesManInfo(SalesManCode,SalName,SalNameEng,BranchID,AccID,SalType,HisWarhouse) VALUES(1,'مندوب','Salesman',1,'',0,0);
 INSERT INTO ProviderCustomers(ProviderCustomerID,ProviderCustomerCode,BranchID,PCName,PCNameEng,AccID,FrmValueCust,CityID,CountryID,GroupNo,SalemanID,Taxable,BarcodeNo) VALUES
-(1,1,1,'عميل نقدي','Cash Customer','110201',0,1,1,7,1,'True',1),(1,1,1,'مورد عام','General Supplier','2101',1,1,1,8,0,'True',2);
+(1,1,1,'عميل نقدي','Cash Customer','110201',0,1,1,7,1,'True',1),(2,1,1,'مورد عام','General Supplier','2101',1,1,1,8,0,'True',2);
 INSERT INTO Items(ItemID,ItemName,ItemNameEng,MDCodeGroup,MDCodeGroup1,MDCodeGroup2,MDCodeUnit,AmountVan,TypeItems,StatsItems) VALUES
 ('1','صنف أول','Item One',3,5,6,2,15,0,0),('2','صنف ثاني','Item Two',3,5,6,2,15,0,0),('3','صنف ثالث','Item Three',3,5,6,2,15,0,0);
 INSERT INTO UnitsItems(BranchID,ItemID,UnitID,Qty,UnitBarcode,UnitDefaut,UnitPriceCostOpen,UnitPriceCost,UnitPriceAverage,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice)

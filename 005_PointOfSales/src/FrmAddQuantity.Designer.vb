@@ -6,6 +6,9 @@ Partial Class FrmAddQuantity
         Me.LblTitle = New System.Windows.Forms.Label
         Me.TxtQty = New System.Windows.Forms.TextBox
         Me.BtnOk = New System.Windows.Forms.Button
+        Me.LblTitle.Name = "LblTitle"
+        Me.TxtQty.Name = "TxtQty"
+        Me.BtnOk.Name = "BtnOk"
         Me.LblTitle.SetBounds(12, 15, 90, 20)
         Me.TxtQty.SetBounds(105, 12, 120, 24)
         Me.BtnOk.SetBounds(105, 45, 120, 28)

@@ -6,6 +6,9 @@ Partial Class FrmDeleteItemCashier
         Me.Label1 = New System.Windows.Forms.Label
         Me.TxtPassword = New System.Windows.Forms.TextBox
         Me.BtnOk = New System.Windows.Forms.Button
+        Me.Label1.Name = "Label1"
+        Me.TxtPassword.Name = "TxtPassword"
+        Me.BtnOk.Name = "BtnOk"
         Me.Label1.SetBounds(12, 15, 90, 20)
         Me.Label1.Text = "Password"
         Me.TxtPassword.SetBounds(105, 12, 150, 24)

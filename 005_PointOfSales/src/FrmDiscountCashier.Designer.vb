@@ -8,6 +8,11 @@ Partial Class FrmDiscountCashier
         Me.TxtDiscount = New System.Windows.Forms.TextBox
         Me.TxtPassword = New System.Windows.Forms.TextBox
         Me.BtnOk = New System.Windows.Forms.Button
+        Me.Label1.Name = "Label1"
+        Me.Label2.Name = "Label2"
+        Me.TxtDiscount.Name = "TxtDiscount"
+        Me.TxtPassword.Name = "TxtPassword"
+        Me.BtnOk.Name = "BtnOk"
         Me.Label1.SetBounds(12, 15, 90, 20)
         Me.Label1.Text = "Discount %"
         Me.Label2.SetBounds(12, 45, 90, 20)

@@ -4,6 +4,7 @@ Partial Class FrmQRCodeInvoice
 
     Private Sub InitializeComponent()
         Me.PicQr = New System.Windows.Forms.PictureBox
+        Me.PicQr.Name = "PicQr"
         Me.PicQr.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PicQr.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.ClientSize = New System.Drawing.Size(300, 300)

@@ -5,6 +5,8 @@ Partial Class FrmSearchCustomerAll
     Private Sub InitializeComponent()
         Me.TxtSearch = New System.Windows.Forms.TextBox
         Me.DGVINVOICE = New System.Windows.Forms.DataGridView
+        Me.TxtSearch.Name = "TxtSearch"
+        Me.DGVINVOICE.Name = "DGVINVOICE"
         Me.TxtSearch.Dock = System.Windows.Forms.DockStyle.Top
         Me.DGVINVOICE.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGVINVOICE.ReadOnly = True

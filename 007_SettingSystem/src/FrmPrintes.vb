@@ -10,6 +10,10 @@ Public Class FrmPrintes
 
     ''' <summary>The job forms of each part, by the menu that lists them.</summary>
     Friend Shared ReadOnly Jobs As New Dictionary(Of String, Type()) From {
+        {"Accounting", {GetType(Accounting.FrmChartAccount), GetType(Accounting.FrmAccountCustomerBalance), GetType(Accounting.FrmAccountProviderBalance),
+            GetType(Accounting.FrmAccountFundBalance), GetType(Accounting.FrmAccountCustomerDebit), GetType(Accounting.FrmAccountProviderCredit),
+            GetType(Accounting.FrmDebitLimit), GetType(Accounting.FrmReportAccountEmployment), GetType(Accounting.FrmReportOfStatmentAccount),
+            GetType(Accounting.FrmReportOfStatmentAccountMult), GetType(Accounting.FrmReportOfStatmentAccountYears), GetType(Accounting.FrmSearchDocumnets)}},
         {"Basic data", {GetType(BasicData.FrmItems), GetType(BasicData.FrmGroups), GetType(BasicData.FrmGroupsSub), GetType(BasicData.FrmCompanys), GetType(BasicData.FrmUnits),
             GetType(BasicData.FrmGroupsAsset), GetType(BasicData.FrmCurrency), GetType(BasicData.FrmCostCenters), GetType(BasicData.FrmBranches), GetType(BasicData.FrmWarehouse),
             GetType(BasicData.FrmReleltedBranch), GetType(BasicData.FrmCustomers), GetType(BasicData.FrmGroupsCustomer), GetType(BasicData.FrmProviders), GetType(BasicData.FrmGroupsProvider),
@@ -25,6 +29,9 @@ Public Class FrmPrintes
             GetType(Inventory_Stocks.FrmItemRequierdQuantitySales), GetType(Inventory_Stocks.FrmReportItemsExport), GetType(Inventory_Stocks.FrmReportJoinItems),
             GetType(Inventory_Stocks.FrmStockInventory), GetType(Inventory_Stocks.FrmReportOfTransferBranches), GetType(Inventory_Stocks.FrmReportOfReceiveBranches),
             GetType(Inventory_Stocks.FrmEditPriceItems), GetType(Inventory_Stocks.FrmMantenPriceItems), GetType(Inventory_Stocks.FrmManCostPriceItems)}},
+        {"Purchases", {GetType(Purchases.FrmPurchaseInvoices), GetType(Purchases.FrmReturnPurchasesInvoices), GetType(Purchases.FrmItemRequierdQuantity),
+            GetType(Purchases.FrmMovementsPurchaseInvoice), GetType(Purchases.FrmMovementsPurchaseInvoiceClass), GetType(Purchases.FrmPricePurchaseItems),
+            GetType(Purchases.FrmReportOfPurchase_SalesInvoices), GetType(Purchases.FrmReportOfPurchase_SalesInvoices_Details)}},
         {"Sales reports", {GetType(PointOfSales.FrmReportOfSalesInvoices), GetType(PointOfSales.FrmReportOfReturnSalesInvoices), GetType(PointOfSales.FrmReportOfSalesInvoicesComission),
             GetType(PointOfSales.FrmReportOfSalesInvoicesDetailsPayment), GetType(PointOfSales.FrmReportOfSalesInvoicesPayment),
             GetType(PointOfSales.FrmReportOfSalesInvoicesProfit), GetType(PointOfSales.FrmReportOfSalesInvoicesTotalPayment),

@@ -1,0 +1,352 @@
+Imports System.Configuration
+Imports System.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' The selling jobs of PointOfSales through their own forms, against the database stand-in
+''' (db/start.sh): each test opens the form as the main window does, fills its controls, clicks its
+''' buttons and reads the database or the form back. The documents a test saves are removed again.
+''' Message boxes are answered Yes and their texts kept in Shown.
+''' </summary>
+Public Class PointOfSalesTests
+    Implements IDisposable
+
+    Private Shared ReadOnly ConString As String = MakeSession()
+    Private ReadOnly Shown As New List(Of String)
+    Private WithEvents Answer As New Timer With {.Interval = 50}
+    Private ReadOnly Opened As New List(Of Form)
+    Private ReadOnly Saved As New List(Of String)
+
+    Private Shared Function MakeSession() As String
+        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(PointOfSalesTests).Assembly.Location).AppSettings.Settings
+        Dim S = Function(Key As String) Settings(Key).Value
+        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
+        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
+        PointOfSales.ModPointOfSales.SqlConstring = Con
+        PointOfSales.ModPointOfSales.UserLoginID = S("UserID")
+        PointOfSales.ModPointOfSales.BranchID = S("BranchID")
+        PointOfSales.ModPointOfSales.FinancialID = S("FinancialID")
+        PointOfSales.ModPointOfSales.FYear = False
+        PointOfSales.ModPointOfSales.currentLanguage = "en-Us"
+        PointOfSales.ModPointOfSales.BranchCodeNo = S("BranchID")
+        PointOfSales.ModPointOfSales.SalesmanPosID = "0"
+        PointOfSales.ModPointOfSales.CashierPosID = "0"
+        PointOfSales.ModPointOfSales.WarehousePosID = "0"
+        PointOfSales.ModPointOfSales.CostCenterPosID = "0"
+        Reports.ModReports.SqlConstring = Con
+        Return Con
+    End Function
+
+    Public Sub New()
+        Answer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer.Stop()
+        For Each F In Opened
+            F.Dispose()
+        Next
+        For Each Code In Saved
+            For Each T In {"AllInvoices", "AllInvoicesDetails", "AllInvoicesDetailsPayment"}
+                Exec("DELETE FROM " & T & " WHERE InvoiceCode=@P0", Code)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Answers every open message box Yes and keeps its text; confirms the payment dialog as it stands.</summary>
+    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If TypeOf F Is PointOfSales.FrmPaymentInvoiceBooking AndAlso F.Modal Then CType(F, PointOfSales.FrmPaymentInvoiceBooking).BtnOk.PerformClick()
+            If F.GetType().Name.Contains("MessageBox") Then
+                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
+                Shown.Add(String.Join("|", Texts))
+                F.DialogResult = DialogResult.Yes
+            End If
+        Next
+    End Sub
+
+    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Object
+        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
+            For I = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
+            Next
+            Con.Open()
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Function Open(Of T As {Form, New})() As T
+        Dim F As New T
+        Opened.Add(F)
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+
+    ''' <summary>A control of the form by its name, at any depth.</summary>
+    Private Shared Function C(F As Form, Name As String) As Control
+        Return F.Controls.Find(Name, True).First()
+    End Function
+
+    Private Shared Sub Click(F As Form, Name As String)
+        CType(C(F, Name), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types an item number and leaves the box, as the cashier does.</summary>
+    Private Shared Sub EnterItem(F As Form, Item As String, Qty As String)
+        C(F, "CmbItemNo").Text = Item
+        F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Application.DoEvents()
+        C(F, "TxtQty").Text = Qty
+    End Sub
+
+    Private Shared Function Rows(F As Form) As Integer
+        Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow)
+    End Function
+
+    ''' <summary>The newest document of a form value: its code, or "" when there is none.</summary>
+    Private Shared Function LastCode(FrmValue As Integer) As String
+        Return Convert.ToString(Exec("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=@P0 AND BranchID=1", FrmValue))
+    End Function
+
+    <Fact>
+    Public Sub SalesInvoiceSavesFindsAndDeletes()
+        Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
+        Click(F, "BtnNew")
+        Click(F, "BtnSave")
+        Assert.Contains(Shown, Function(S) S.Contains(New Classes.ClsClasses().GetMsg("ENTREITEMN")))
+        Dim Before = LastCode(9)
+
+        F.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(F, "1", "3")
+        Assert.Equal("Item One", F.CmbItemName.Text)
+        Click(F, "BtnAddItem")
+        Assert.Equal(1, Rows(F))
+        Assert.Equal(34.5, Val(F.TxtNet.Text))
+        Click(F, "BtnSave")
+        Dim Code = LastCode(9)
+        Assert.NotEqual(Before, Code)
+        Saved.Add(Code)
+        Assert.Equal(34.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(34.5, CDbl(Exec("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
+        Assert.Equal("1", Convert.ToString(Exec("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+
+        Click(F, "BtnFirst")
+        Click(F, "BtnLast")
+        Assert.Equal(Code, F.TxtID.Text)
+        Assert.Equal(1, Rows(F))
+
+        Dim Qr As New PointOfSales.FrmQRCodeInvoice With {.ID = Code}
+        Opened.Add(Qr)
+        Qr.Show()
+        Assert.NotNull(Qr.PicQr.Image)
+        Dim Pay As New PointOfSales.FrmPaymentInvoice With {.InvoiceNoP = Code, .NetInvP = "50", .AccFIDP = "1"}
+        Opened.Add(Pay)
+        Pay.Show()
+        Application.DoEvents()
+        Assert.Equal(34.5, Val(Pay.TxtAmountCash.Text))
+
+        Click(F, "BtnDelete")
+        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+    End Sub
+
+    <Fact>
+    Public Sub EditPaymentRewritesTheInvoicePayment()
+        Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
+        Click(S, "BtnNew")
+        S.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(S, "1", "3")
+        Click(S, "BtnAddItem")
+        Click(S, "BtnSave")
+        Dim Code = LastCode(9)
+        Saved.Add(Code)
+        Dim No = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+
+        Dim F = Open(Of PointOfSales.FrmEditPaymentSalesInovice)()
+        F.TxtFromNo.Text = No
+        Click(F, "BtnShow")
+        Dim G = F.DGVINVOICE
+        Dim Row = G.Rows.Cast(Of DataGridViewRow)().First(Function(R) Convert.ToString(R.Cells("InvoiceCode").Value) = Code)
+        G.CurrentCell = Row.Cells("InvoiceCode")
+        F.GetType().GetMethod("DGVINVOICE_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {G, New DataGridViewCellEventArgs(0, Row.Index)})
+        Application.DoEvents()
+        Assert.Equal(1, CInt(Exec("SELECT COUNT(*) FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
+        Assert.Equal(34.5, CDbl(Exec("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
+        Assert.Equal(3, CInt(Exec("SELECT UpdatePrice FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+    End Sub
+
+    <Fact>
+    Public Sub ReturnOfASalesInvoiceSaves()
+        Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
+        Click(S, "BtnNew")
+        S.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(S, "1", "3")
+        Click(S, "BtnAddItem")
+        Click(S, "BtnSave")
+        Dim Code = LastCode(9)
+        Saved.Add(Code)
+        Dim Before = LastCode(10)
+
+        Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
+        Click(F, "BtnNew")
+        F.CmbTypeReturn.SelectedIndex = 0
+        F.TxtInvoiceSalesNo.Text = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Application.DoEvents()
+        Assert.Equal(1, Rows(F))
+        Assert.Equal(34.5, Val(F.TxtNet.Text))
+        F.CmbFund.SelectedIndex = 0
+        Click(F, "BtnSave")
+        Dim Ret = LastCode(10)
+        Assert.NotEqual(Before, Ret)
+        Saved.Add(Ret)
+        Assert.Equal(34.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryOfASalesInvoiceSaves()
+        Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
+        Click(S, "BtnNew")
+        S.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(S, "1", "3")
+        Click(S, "BtnAddItem")
+        Click(S, "BtnSave")
+        Dim Code = LastCode(9)
+        Saved.Add(Code)
+        Dim Before = LastCode(20)
+
+        Dim F = Open(Of PointOfSales.FrmReceiptSalesInvoices)()
+        Click(F, "BtnNew")
+        F.TxtInvoiceSalesNo.Text = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Application.DoEvents()
+        Assert.Equal(1, Rows(F))
+        Click(F, "BtnSave")
+        Dim Receipt = LastCode(20)
+        Assert.NotEqual(Before, Receipt)
+        Saved.Add(Receipt)
+        Assert.Equal(3.0, CDbl(Exec("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Receipt)))
+    End Sub
+
+    <Fact>
+    Public Sub SpecialOfferSaves()
+        Dim Before = LastCode(21)
+        Dim F = Open(Of PointOfSales.FrmSpecialOffers)()
+        Click(F, "BtnNew")
+        F.CmbTypeInvoice.SelectedIndex = 0
+        F.DTTo.Text = Format(Now, "yyyy/MM/dd")
+        EnterItem(F, "3", "2")
+        F.TxtPrice.Text = "25"
+        Click(F, "BtnAddItem")
+        Assert.Equal(1, Rows(F))
+        Click(F, "BtnSave")
+        Dim Code = LastCode(21)
+        Assert.NotEqual(Before, Code)
+        Saved.Add(Code)
+        Assert.Equal("3", Convert.ToString(Exec("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+    End Sub
+
+    <Fact>
+    Public Sub QuotationSaves()
+        Dim F = Open(Of PointOfSales.FrmQuotations)()
+        Click(F, "BtnNew")
+        F.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(F, "1", "2")
+        Click(F, "BtnAddItem")
+        Click(F, "BtnSave")
+        Dim Code = LastCode(8)
+        Assert.NotEqual("", Code)
+        Saved.Add(Code)
+        Assert.Equal(23.0, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+    End Sub
+
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub CashierScreensSave(ByVal Display As Boolean)
+        Dim F As Form
+        If Display Then F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)() Else F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+        Dim Before = LastCode(9)
+        EnterItem(F, "2", "1")
+        If Display Then
+            F.GetType().GetMethod("BtnAddItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
+        Else
+            Click(F, "BtnAddItem")
+        End If
+        Application.DoEvents()
+        Assert.Equal(1, Rows(F))
+        Click(F, "BtnSave")
+        Dim Code = LastCode(9)
+        Assert.NotEqual(Before, Code)
+        Saved.Add(Code)
+        Assert.Equal(23.0, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+    End Sub
+
+    <Fact>
+    Public Sub SupervisorPasswordApprovesDeleteAndDiscount()
+        Dim Old = Convert.ToString(Exec("SELECT PassWordUser FROM SettingSystem"))
+        Exec("UPDATE SettingSystem SET PassWordUser=@P0", "4321")
+        Try
+            Dim D = Open(Of PointOfSales.FrmDeleteItemCashier)()
+            D.TxtPassword.Text = "1"
+            Click(D, "BtnOk")
+            Assert.Equal("", PointOfSales.ModPointOfSales.DeleteDone)
+            D.TxtPassword.Text = "4321"
+            Click(D, "BtnOk")
+            Assert.Equal("1", PointOfSales.ModPointOfSales.DeleteDone)
+            PointOfSales.ModPointOfSales.DeleteDone = ""
+
+            Dim S = Open(Of PointOfSales.FrmDiscountCashier)()
+            S.TxtDiscount.Text = "100"
+            Click(S, "BtnOk")
+            Assert.Equal("0", S.DisPer)
+            S.TxtPassword.Text = "4321"
+            Click(S, "BtnOk")
+            Assert.Equal("100", S.DisPer)
+        Finally
+            Exec("UPDATE SettingSystem SET PassWordUser=@P0", Old)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub QuantityDialogHandsBackItsNumber()
+        Dim F = Open(Of PointOfSales.FrmAddQuantity)()
+        F.TxtQty.Text = "7"
+        Click(F, "BtnOk")
+        Assert.Equal("7", PointOfSales.ModPointOfSales.QtyNo)
+        PointOfSales.ModPointOfSales.QtyNo = "0"
+    End Sub
+
+    <Fact>
+    Public Sub CustomerSearchReturnsThePickedCustomer()
+        Dim F As New PointOfSales.FrmSearchCustomerAll
+        Opened.Add(F)
+        F.GETTypeNO("1")
+        F.Show()
+        Application.DoEvents()
+        F.TxtSearch.Text = "Cash Customer"
+        Application.DoEvents()
+        Dim Row = F.DGVINVOICE.Rows.Cast(Of DataGridViewRow)().First(Function(R) R.Cells("PCName").Value.ToString = "Cash Customer")
+        F.DGVINVOICE.CurrentCell = Row.Cells(0)
+        F.GetType().GetMethod("GetDataSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
+        Assert.Equal("1", F.CustSearchNo)
+        Assert.Equal("Cash Customer", F.CustSearchName)
+    End Sub
+
+    <Fact>
+    Public Sub JoinedAndOfferLinesGoWithTheirItem()
+        Dim G As New DataGridView
+        For Each N In {"ItemID", "BatchNo", "OfferItem", "ProductItem"}
+            G.Columns.Add(N, N)
+        Next
+        G.AllowUserToAddRows = False
+        G.Rows.Add("5", "", "0", "5")
+        G.Rows.Add("5", "", "3", "0")
+        G.Rows.Add("5", "B", "3", "0")
+        G.Rows.Add("6", "", "0", "0")
+        PointOfSales.ModPointOfSales.DeleteMulteRows(G, "5", "")
+        Assert.Equal({"5|B", "6|"}, G.Rows.Cast(Of DataGridViewRow)().Select(Function(R) R.Cells(0).Value & "|" & R.Cells(1).Value).ToArray())
+        Assert.Equal(New SqlConnectionStringBuilder(ConString).InitialCatalog, PointOfSales.ModPointOfSales.DATABASEN)
+    End Sub
+End Class
