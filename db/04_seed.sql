@@ -36,4 +36,8 @@ SELECT 1,ItemID,2,1,CONCAT('100',ItemID),'True',ItemID*5,ItemID*5,ItemID*5,ItemI
 INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) SELECT ItemID,1,2,'',100,100 FROM Items;
 -- Posting accounts (SettType 0, by setting number): sales, purchases, their returns, transfers, stock, cost, tax.
 INSERT INTO SettingAccount(SettType,SettNo,AccID) VALUES(0,0,'41'),(0,1,'41'),(0,2,'51'),(0,3,'51'),(0,4,'41'),(0,5,'41'),(0,6,'51'),(0,7,'51'),
-(0,9,'110401'),(0,10,'110401'),(0,11,'110301'),(0,12,'52'),(0,15,'52'),(0,32,'22'),(0,33,'22');
+(0,8,'41'),(0,9,'110401'),(0,10,'110401'),(0,11,'110301'),(0,12,'52'),(0,15,'52'),(0,24,'52'),(0,32,'22'),(0,33,'22');
+-- The barcode label layout the barcode forms start from (sizes in label units of 50 pixels).
+INSERT INTO SettingBarcode(Alignment,RotItems,SizeW,SizeH,SizeW1,SizeH1,BarPosX,BarPosY,ItemIDPosX,ItemIDPosY,HPosX,HPosY,FPosX,FPosY,PricePosX,PricePosY,OtherPosX,OtherPosY,ExpirPosX,ExpirPosY,WeiPosX,WeiPosY,
+ShowItemsNo,ShowItemName,ShowText,ShowPrice,ShowOtherData,ShowExpireDate,ShowWeight,ShowCurrency,LabLocation)
+VALUES('1','RotateNoneFlipNone','4','1','5','2','20','30','5','5','5','15','20','85','120','5','5','100','60','100','100','100','True','True','True','True','False','False','False','False',0);

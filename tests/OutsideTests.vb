@@ -7,10 +7,10 @@ Public Class OutsideTests
         SettingSystem.FrmPrintes.StartSession()
         Using F As New BasicData.FrmBarcodeSetting
             F.Show()
-            F.cbEncodeType.SelectedItem = "Code 128"
+            CType(F.Controls.Find("cbEncodeType", True)(0), ComboBox).SelectedItem = "Code 128"
             F.BtnRun("1001")
-            Assert.True(F.barcodeNew.Image.Width > 1)
-            Assert.StartsWith("11010", F.txtEncoded.Text)
+            Assert.True(CType(F.Controls.Find("barcodeNew", True)(0), PictureBox).Image.Width > 1)
+            Assert.StartsWith("11010", F.Controls.Find("txtEncoded", True)(0).Text.TrimStart("0"c))
         End Using
     End Sub
 

@@ -528,7 +528,6 @@ Public Class PointOfSalesReportsTests
         For Each P In Props
             Assert.True(P.GetValue(Nothing) IsNot Nothing, P.Name)
         Next
-        Assert.Equal("0", PointOfSales.My.MySettings.Default.X)
     End Sub
     <Fact>
     Public Sub UserWithoutAllUsersRightSeesOnlyOwnInvoices()

@@ -248,6 +248,36 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub JobOrderAndItsReturnSave()
+        Dim Before = LastCode(30)
+        Dim F = Open(Of PointOfSales.FrmInvoiceJobOrder)()
+        Click(F, "BtnNew")
+        F.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(F, "1", "1")
+        Click(F, "BtnAddItem")
+        Assert.Equal(1, Rows(F))
+        Click(F, "BtnSave")
+        Dim Code = LastCode(30)
+        Assert.NotEqual(Before, Code)
+        Saved.Add(Code)
+        Assert.Equal(11.5, CDbl(Exec("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0", Code)))
+
+        Dim BeforeRet = LastCode(31)
+        Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
+        Click(R, "BtnNew")
+        R.TxtInvoiceSalesNo.Text = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        R.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(R, {R, EventArgs.Empty})
+        Application.DoEvents()
+        Assert.Equal(1, Rows(R))
+        R.CmbFund.SelectedIndex = 0
+        Click(R, "BtnSave")
+        Dim Ret = LastCode(31)
+        Assert.NotEqual(BeforeRet, Ret)
+        Saved.Add(Ret)
+        Assert.Equal(11.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+    End Sub
+
+    <Fact>
     Public Sub QuotationSaves()
         Dim F = Open(Of PointOfSales.FrmQuotations)()
         Click(F, "BtnNew")

@@ -406,6 +406,7 @@ Partial Public Class FrmInvoiceJobOrder
             ' within FrmValue 30, this branch and this financial year.
             TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
             TxtInvoiceNo.Text = Clsmain.MaxRecord8("AllInvoices", "InvoiceID", "FrmValue", 30, "BranchID", BranchID, "FinancialID", FinancialID)
+            FillGridAdju()
             FillGridSalesInvoice()
             FillGridMat()
             TxtTime.Text = Format(Now, "HH:mm")

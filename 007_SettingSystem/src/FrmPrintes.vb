@@ -54,7 +54,7 @@ Public Class FrmPrintes
         For Each Part In Jobs
             Dim Menu As New ToolStripMenuItem(Part.Key)
             For Each T As Type In Part.Value
-                Dim FormType As Type = T, Caption As String = Text.RegularExpressions.Regex.Replace(T.Name.Substring(3), "(?<=[a-z])(?=[A-Z])", " ")
+                Dim FormType As Type = T, Caption As String = System.Text.RegularExpressions.Regex.Replace(T.Name.Substring(3), "(?<=[a-z])(?=[A-Z])", " ")
                 If FormType Is GetType(Inventory_Stocks.FrmEditAdjustment) Then
                     ' The adjustment form is told its kind, increase or decrease, before it shows.
                     Menu.DropDownItems.Add(Caption & " (increase)", Nothing, Sub() OpenJob(FormType, "0"))
