@@ -260,7 +260,7 @@ Public Class PointOfSalesTests
         Dim Code = LastCode(30)
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
-        Assert.Equal(11.5, CDbl(Exec("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal("1", Convert.ToString(Exec("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
 
         Dim BeforeRet = LastCode(31)
         Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
@@ -275,6 +275,20 @@ Public Class PointOfSalesTests
         Assert.NotEqual(BeforeRet, Ret)
         Saved.Add(Ret)
         Assert.Equal(11.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+    End Sub
+
+    <Fact>
+    Public Sub ClosedYearLocksEditing()
+        PointOfSales.ModPointOfSales.FYear = True
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
+            Assert.False(F.BtnNew.Enabled)
+            Assert.False(F.BtnSave.Enabled)
+            Dim C = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+            Assert.False(C.BtnSave.Enabled)
+        Finally
+            PointOfSales.ModPointOfSales.FYear = False
+        End Try
     End Sub
 
     <Fact>

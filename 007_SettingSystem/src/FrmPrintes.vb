@@ -50,6 +50,7 @@ Public Class FrmPrintes
         StartSession()
         Text = "ERP"
         IsMdiContainer = True
+        Bounds = Screen.PrimaryScreen.WorkingArea
         WindowState = FormWindowState.Maximized
         For Each Part In Jobs
             Dim Menu As New ToolStripMenuItem(Part.Key)
