@@ -8,7 +8,7 @@ INSERT INTO BaracnhAndWarehouseReleted(BranchID,WarehouseID) VALUES(1,2);
 INSERT INTO FinancialYear(FinancialID,FYName,BeginingFYGr,EndingFYGr,DateEditSales) VALUES(1,'2026','2026/01/01','2026/12/31','9999/12/31');
 INSERT INTO UsersData(UserID,UserName,TypeUser,Password) VALUES(1,'admin','0','admin');
 INSERT INTO UserDataPermission(UserID,BranchID,PermssisonString,PermssisonStringAcc,UserGroupID,CashierID,SalesmanID,CostCenterID,WareHouseID,BranchFromID,WarehouseFromID) VALUES(1,1,REPEAT('1',1000),'',1,0,1,4,2,1,2);
-INSERT INTO SettingSystem(PriceDeci,QtyDeci,TypeCalendarNo,PerSalesTax,DayNoEditInvoice) VALUES(2,2,0,15,30);
+INSERT INTO SettingSystem(PriceDeci,QtyDeci,TypeCalendarNo,PerSalesTax,DayNoEditInvoice) VALUES('0.00','0.00',0,15,30);
 INSERT INTO SettingSystemHR(OpenPeriodOne) VALUES(0);
 INSERT INTO SettingColor(ID,NameColor) VALUES(1,'WhiteSmoke'),(2,'WhiteSmoke'),(3,'WhiteSmoke'),(4,'WhiteSmoke'),(5,'WhiteSmoke'),(6,'WhiteSmoke'),(7,'WhiteSmoke');
 INSERT INTO SMSSettings(TypeID,UserName,Password,SenderName) VALUES(0,'','','');

@@ -46,6 +46,9 @@ Public Class PointOfSalesTests
         For Each F In Opened
             F.Dispose()
         Next
+        For Each R In Application.OpenForms.OfType(Of Reports.FrmMainReport)().ToList()
+            R.Dispose()
+        Next
         For Each Code In Saved
             For Each T In {"AllInvoices", "AllInvoicesDetails", "AllInvoicesDetailsPayment"}
                 Exec("DELETE FROM " & T & " WHERE InvoiceCode=@P0", Code)
@@ -53,10 +56,14 @@ Public Class PointOfSalesTests
         Next
     End Sub
 
-    ''' <summary>Answers every open message box Yes and keeps its text; confirms the payment dialog as it stands.</summary>
+    ''' <summary>Answers every open message box Yes and keeps its text; confirms the payment dialog as it stands and takes every line the original invoice offers for return.</summary>
     Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
         For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If TypeOf F Is PointOfSales.FrmPaymentInvoiceBooking AndAlso F.Modal Then CType(F, PointOfSales.FrmPaymentInvoiceBooking).BtnOk.PerformClick()
+            If TypeOf F Is PointOfSales.FrmShowOragnalInvoice AndAlso F.Modal Then
+                CType(F, PointOfSales.FrmShowOragnalInvoice).BtnSelectAll.PerformClick()
+                CType(F, PointOfSales.FrmShowOragnalInvoice).BtnAdd.PerformClick()
+            End If
             If F.GetType().Name.Contains("MessageBox") Then
                 Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
                 Shown.Add(String.Join("|", Texts))
@@ -110,6 +117,19 @@ Public Class PointOfSalesTests
         Return Convert.ToString(Exec("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=@P0 AND BranchID=1", FrmValue))
     End Function
 
+    ''' <summary>A cash sales invoice of 3 x item 1 (34.5 with tax), saved through the form; returns its code.</summary>
+    Private Function NewSalesInvoice() As String
+        Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
+        Click(S, "BtnNew")
+        S.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(S, "1", "3")
+        Click(S, "BtnAddItem")
+        Click(S, "BtnSave")
+        Dim Code = LastCode(9)
+        Saved.Add(Code)
+        Return Code
+    End Function
+
     <Fact>
     Public Sub SalesInvoiceSavesFindsAndDeletes()
         Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
@@ -147,20 +167,17 @@ Public Class PointOfSalesTests
         Application.DoEvents()
         Assert.Equal(34.5, Val(Pay.TxtAmountCash.Text))
 
+        Click(F, "BtnPrint")
+        Dim Printed = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
+        Assert.Equal("1", Convert.ToString(Printed.ReportTable().Rows(0)("ItemID")))
+
         Click(F, "BtnDelete")
         Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
     End Sub
 
     <Fact>
     Public Sub EditPaymentRewritesTheInvoicePayment()
-        Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
-        Click(S, "BtnNew")
-        S.CmbTypeInvoice.SelectedIndex = 0
-        EnterItem(S, "1", "3")
-        Click(S, "BtnAddItem")
-        Click(S, "BtnSave")
-        Dim Code = LastCode(9)
-        Saved.Add(Code)
+        Dim Code = NewSalesInvoice()
         Dim No = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
 
         Dim F = Open(Of PointOfSales.FrmEditPaymentSalesInovice)()
@@ -178,14 +195,7 @@ Public Class PointOfSalesTests
 
     <Fact>
     Public Sub ReturnOfASalesInvoiceSaves()
-        Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
-        Click(S, "BtnNew")
-        S.CmbTypeInvoice.SelectedIndex = 0
-        EnterItem(S, "1", "3")
-        Click(S, "BtnAddItem")
-        Click(S, "BtnSave")
-        Dim Code = LastCode(9)
-        Saved.Add(Code)
+        Dim Code = NewSalesInvoice()
         Dim Before = LastCode(10)
 
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
@@ -205,15 +215,25 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub CashierReturnTakesTheLinesOfTheOriginalInvoice()
+        Dim Code = NewSalesInvoice()
+        Dim Before = LastCode(10)
+
+        Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
+        F.TxtInvoiceSalesNo.Text = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Application.DoEvents()
+        Assert.Equal(1, Rows(F))
+        Click(F, "BtnSave")
+        Dim Ret = LastCode(10)
+        Assert.NotEqual(Before, Ret)
+        Saved.Add(Ret)
+        Assert.Equal(34.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+    End Sub
+
+    <Fact>
     Public Sub DeliveryOfASalesInvoiceSaves()
-        Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
-        Click(S, "BtnNew")
-        S.CmbTypeInvoice.SelectedIndex = 0
-        EnterItem(S, "1", "3")
-        Click(S, "BtnAddItem")
-        Click(S, "BtnSave")
-        Dim Code = LastCode(9)
-        Saved.Add(Code)
+        Dim Code = NewSalesInvoice()
         Dim Before = LastCode(20)
 
         Dim F = Open(Of PointOfSales.FrmReceiptSalesInvoices)()
