@@ -1,5 +1,3 @@
-Imports System.Configuration
-Imports System.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
@@ -9,41 +7,17 @@ Imports Xunit
 ''' these tests. Message boxes are answered Yes and their texts kept in Shown.
 ''' </summary>
 Public Class AccountingTests
-    Implements IDisposable
-
-    Private Shared ReadOnly ConString As String = MakeSession()
-    Private ReadOnly Shown As New List(Of String)
-    Private WithEvents Answer As New Timer With {.Interval = 50}
-    Private ReadOnly Opened As New List(Of Form)
-
-    Private Shared Function MakeSession() As String
-        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(AccountingTests).Assembly.Location).AppSettings.Settings
-        Dim S = Function(Key As String) Settings(Key).Value
-        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
-        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
-        Accounting.ModAccounting.SqlConstring = Con
-        Accounting.ModAccounting.UserLoginID = S("UserID")
-        Accounting.ModAccounting.BranchID = S("BranchID")
-        Accounting.ModAccounting.FinancialID = S("FinancialID")
-        Accounting.ModAccounting.FYear = False
-        Accounting.ModAccounting.currentLanguage = "en-Us"
-        Reports.ModReports.SqlConstring = Con
-        Return Con
-    End Function
+    Inherits JobTest
 
     Public Sub New()
         Clean()
         Exec("INSERT INTO MoveGaid (MoveID, MoveCode, BranchID, FinancialID, Done, DateGr, DocNo, GaneralType, TypeNameGaid, TypeNameGaidEng) VALUES (91001, 91001, 1, 1, 'True', '2026/02/01', '91001', 16, N'قيد', 'Entry')")
         Exec("INSERT INTO MoveGaidDetails (MovementID, AccID, DebitLocal, CreditLocal, DateGr, Details, BranchID, FinancialID, DocNo, GaneralType) VALUES (91001, '1101', 150, 0, '2026/02/01', 'Test', 1, 1, '91001', 16)")
         Exec("INSERT INTO MoveGaidDetails (MovementID, AccID, DebitLocal, CreditLocal, DateGr, Details, BranchID, FinancialID, DocNo, GaneralType) VALUES (91001, '31', 0, 150, '2026/02/01', 'Test', 1, 1, '91001', 16)")
-        Answer.Start()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Answer.Stop()
-        For Each F In Opened.Concat(Application.OpenForms.Cast(Of Form)().Where(Function(X) TypeOf X Is Accounting.FrmShowDocument)).ToList()
-            F.Dispose()
-        Next
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         Clean()
     End Sub
 
@@ -56,63 +30,6 @@ Public Class AccountingTests
         Exec("UPDATE AccountBalance SET StartDebit = 0, StartCredit = 0 WHERE AccID IN ('1101', '110201', '2101') AND BranchID = 1 AND FinancialID = 1")
         Exec("UPDATE TreeAccount SET MaxBalance = 0 WHERE AccID = '110201'")
     End Sub
-
-    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
-    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
-        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If F.GetType().Name.Contains("MessageBox") Then
-                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
-                Shown.Add(String.Join("|", Texts))
-                F.DialogResult = DialogResult.Yes
-            End If
-        Next
-    End Sub
-
-    Private Function Open(Of T As {Form, New})() As T
-        Dim F As New T
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
-        Return F
-    End Function
-
-    ''' <summary>A control of the form by its name, at any depth.</summary>
-    Private Shared Function C(F As Form, Name As String) As Object
-        Return F.Controls.Find(Name, True).First()
-    End Function
-
-    Private Shared Sub Click(F As Form, Name As String)
-        CType(C(F, Name), Button).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Integer
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
-    Private Shared Function Scalar(Sql As String, ParamArray Values() As Object) As Object
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Function Count(Sql As String, ParamArray Values() As Object) As Integer
-        Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
-    End Function
-
-    Private Shared Function Rows(F As Form) As List(Of DataGridViewRow)
-        Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()
-    End Function
 
     Private Shared Function Node(T As TreeView, Key As String) As TreeNode
         Return T.Nodes.Find(Key, True).First()
@@ -229,10 +146,7 @@ Public Class AccountingTests
         M.GetTypeAddj(0, "91001")
         Assert.Equal({"1101", "31"}, Rows(M).Select(Function(R) CStr(R.Cells("AccID").Value)).OrderBy(Function(X) X).ToArray())
 
-        Dim B As New Accounting.FrmOpeningBalance With {.AccRID = "1101"}
-        Opened.Add(B)
-        B.Show()
-        Application.DoEvents()
+        Dim B = Open(New Accounting.FrmOpeningBalance With {.AccRID = "1101"})
         Assert.Equal("1101", CStr(Rows(B).Single().Cells("AccID").Value))
     End Sub
 

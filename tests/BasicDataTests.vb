@@ -1,5 +1,3 @@
-Imports System.Configuration
-Imports System.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
@@ -8,73 +6,7 @@ Imports Xunit
 ''' reads the database back. Message boxes are answered Yes (or OK) and their texts kept in Shown.
 ''' </summary>
 Public Class BasicDataTests
-    Implements IDisposable
-
-    Private Shared ReadOnly Settings As KeyValueConfigurationCollection = ConfigurationManager.OpenExeConfiguration(GetType(BasicDataTests).Assembly.Location).AppSettings.Settings
-    Private Shared ReadOnly ConString As String = "Data Source=" & Settings("Server").Value & "," & Settings("Port").Value & ";Initial Catalog=" & Settings("Database").Value &
-        ";User ID=" & Settings("User").Value & ";Password=" & Settings("Password").Value & ";"
-    Private ReadOnly Shown As New List(Of String)
-    Private WithEvents Answer As New Timer With {.Interval = 50}
-    Private ReadOnly Opened As New List(Of Form)
-
-    ''' <summary>The session of a user of the current (open) year, in English.</summary>
-    Public Sub New()
-        Call New Classes.ClsClasses().Setvalues(ConString, Settings("UserID").Value, Settings("BranchID").Value, Settings("FinancialID").Value, "False", "en-Us", Settings("BeginDate").Value, Settings("EndDate").Value)
-        BasicData.ModBaiscData.SqlConstring = ConString
-        BasicData.ModBaiscData.UserLoginID = Settings("UserID").Value
-        BasicData.ModBaiscData.BranchID = Settings("BranchID").Value
-        BasicData.ModBaiscData.FinancialID = Settings("FinancialID").Value
-        BasicData.ModBaiscData.FYear = False
-        BasicData.ModBaiscData.currentLanguage = "en-Us"
-        Reports.ModReports.SqlConstring = ConString
-        Answer.Start()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Answer.Stop()
-        For Each F In Opened
-            F.Dispose()
-        Next
-    End Sub
-
-    ''' <summary>Answers every open message box Yes (or OK) and keeps its text.</summary>
-    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
-        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If F.GetType().Name.Contains("MessageBox") Then
-                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
-                Shown.Add(String.Join("|", Texts))
-                Dim Buttons = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(MessageBoxButtons)).Select(Function(X) CType(X.GetValue(F), MessageBoxButtons)).FirstOrDefault()
-                F.DialogResult = If(Buttons = MessageBoxButtons.OK OrElse Buttons = MessageBoxButtons.OKCancel, DialogResult.OK, DialogResult.Yes)
-            End If
-        Next
-    End Sub
-
-    Private Function Open(Of T As {Form, New})() As T
-        Dim F As New T
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
-        Return F
-    End Function
-
-    ''' <summary>A control of the form by its name, at any depth.</summary>
-    Private Shared Function C(F As Form, Name As String) As Object
-        Return F.Controls.Find(Name, True).First()
-    End Function
-
-    Private Shared Function Scalar(Sql As String, ParamArray Values() As Object) As Object
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Function Count(Sql As String, ParamArray Values() As Object) As Integer
-        Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
-    End Function
+    Inherits JobTest
 
     <Fact>
     Public Sub UnitsAddFindEditDelete()
@@ -182,10 +114,7 @@ Public Class BasicDataTests
     <InlineData(GetType(BasicData.FrmCostCenters), 5)>
     Public Sub MainDataListAddEditDelete(FormType As Type, FrmValue As Integer)
         Scalar("DELETE FROM MainData WHERE MFrmValue=@P0 AND MNameEng LIKE 'Test entry%'", FrmValue)
-        Dim F As Form = CType(Activator.CreateInstance(FormType), Form)
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
+        Dim F = Open(CType(Activator.CreateInstance(FormType), Form))
         C(F, "BtnNew").PerformClick()
         Dim No As String = C(F, "TxtUnitNo").Text
         C(F, "TxtUnitEng").Text = "Test entry A"
@@ -329,10 +258,7 @@ Public Class BasicDataTests
     Public Sub BranchOrWarehouseAddEditDelete(FormType As Type, BWType As Integer)
         Scalar("DELETE FROM TreeAccount WHERE AccNameEng LIKE 'Test place%'")
         Scalar("DELETE FROM BranchsAndWarehouse WHERE BWBrWaNameEng LIKE 'Test place%'")
-        Dim F As Form = CType(Activator.CreateInstance(FormType), Form)
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
+        Dim F = Open(CType(Activator.CreateInstance(FormType), Form))
         C(F, "BtnNew").PerformClick()
         Dim Acc As String = C(F, "TxtAccountNo").Text
         C(F, "TxtBranchNameEng").Text = "Test place"
@@ -383,10 +309,8 @@ Public Class BasicDataTests
         AddTestItems("99011", "99012")
         Scalar("DELETE FROM ItemsAlternative WHERE AlterItem='99011'")
         Dim F As New BasicData.FrmItemAlternative
-        Opened.Add(F)
         F.GetItemNo("99011")
-        F.Show()
-        Application.DoEvents()
+        Open(F)
         F.BtnEdit.PerformClick()
         F.CmbItemNo.Text = "99012"
         F.CmbItemName.Text = "Test item 99012"
@@ -470,10 +394,8 @@ Public Class BasicDataTests
         Scalar("DELETE FROM Quantity WHERE ItemID='99041'")
         Scalar("INSERT INTO Quantity (WareHouseID,ItemID,BranchID,QuantityAv,QuantityIn,Note,ExpireDate,RequestQuantity,RequestPoint,ExpireDayNo,BatchNo,ColorID,SizeID) SELECT WarehouseID,'99041',BranchID,7,7,'','',0,0,0,'',0,0 FROM BaracnhAndWarehouseReleted WHERE BranchID=@P0", BasicData.ModBaiscData.BranchID)
         Dim F As New BasicData.FrmSearchItemsAll
-        Opened.Add(F)
         F.GETITEMSNO("", "99041")
-        F.Show()
-        Application.DoEvents()
+        Open(F)
         Assert.Equal(1, F.DGVINVOICE.Rows.Count)
         F.DGVINVOICE.Rows(0).Selected = True
         F.BtnOk.PerformClick()
@@ -538,10 +460,8 @@ Public Class BasicDataTests
         Scalar("DELETE FROM UnitsItems WHERE ItemID='99062'")
         Scalar("INSERT INTO UnitsItems (ItemID,UnitID,Qty,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice,UnitBarcode,UnitPriceCost,UnitPriceAverage,UnitPriceCostOpen,BranchID,UnitDefaut) VALUES ('99062',2,1,5,5,5,'',3,3,3,@P0,'True')", BasicData.ModBaiscData.BranchID)
         Dim F As New BasicData.FrmItemJoins
-        Opened.Add(F)
         F.GetItemNo("99061")
-        F.Show()
-        Application.DoEvents()
+        Open(F)
         F.BtnEdit.PerformClick()
         F.CmbItemNo.Text = "99062"
         GetType(BasicData.FrmItemJoins).GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.CmbItemNo, EventArgs.Empty})

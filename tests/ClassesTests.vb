@@ -1,5 +1,3 @@
-Imports System.Configuration
-Imports System.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
@@ -7,27 +5,13 @@ Imports Xunit
 ''' belong to these tests.
 ''' </summary>
 Public Class ClassesTests
-    Implements IDisposable
+    Inherits JobTest
 
-    Private ReadOnly ConString As String
     Private ReadOnly Cls As New Classes.ClsClasses
 
-    Public Sub New()
-        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(ClassesTests).Assembly.Location).AppSettings.Settings
-        Dim S = Function(Key As String) Settings(Key).Value
-        ConString = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
-        Cls.Setvalues(ConString, S("UserID"), S("BranchID"), S("FinancialID"), S("FYear"), "en-Us", S("BeginDate"), S("EndDate"))
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         Exec("DELETE FROM MainData WHERE MFrmValue = 96")
-    End Sub
-
-    Private Sub Exec(Sql As String)
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            Con.Open()
-            Cmd.ExecuteNonQuery()
-        End Using
     End Sub
 
     <Fact>

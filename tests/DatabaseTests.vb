@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.Data.SqlClient
 Imports Xunit
 
@@ -7,35 +6,20 @@ Imports Xunit
 ''' (stubs/SqlServer, started by db/start.sh). Rows of MainData with MFrmValue 97 belong to these tests.
 ''' </summary>
 Public Class DatabaseTests
-    Implements IDisposable
+    Inherits JobTest
 
-    Private ReadOnly ConString As String
     Private ReadOnly Cls As New Classes.ClsClasses
 
     Public Sub New()
-        ' The program's settings file, as this assembly's own config (the test runner has another).
-        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(DatabaseTests).Assembly.Location).AppSettings.Settings
-        Dim S = Function(Key As String) Settings(Key).Value
-        ConString = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
-        Cls.Setvalues(ConString, S("UserID"), S("BranchID"), S("FinancialID"), S("FYear"), S("Language"), S("BeginDate"), S("EndDate"))
         Exec("DELETE FROM MainData WHERE MFrmValue = 97")
         Exec("INSERT INTO MainData (MDCode, MDCodeID, MName, MNameEng, MNotes, MFrmValue) VALUES (9704, 9704, N'صندوق', 'Box', NULL, 97)")
         Exec("INSERT INTO MainData (MDCode, MDCodeID, MName, MNameEng, MNotes, MFrmValue) VALUES (9705, 9705, 'Crate', 'crate', 'n', 97)")
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         Exec("DELETE FROM MainData WHERE MFrmValue = 97")
     End Sub
-
-    Private Function Exec(Sql As String, ParamArray Values() As Object) As Integer
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteNonQuery()
-        End Using
-    End Function
 
     <Fact>
     Public Sub ParameterisedInsertAndSelect()

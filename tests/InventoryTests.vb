@@ -8,25 +8,14 @@ Imports Xunit
 ''' boxes are answered Yes and their texts kept in Shown.
 ''' </summary>
 Public Class InventoryTests
-    Implements IDisposable
+    Inherits JobTest
 
-    Private Shared ReadOnly ConString As String = MakeSession()
-    Private ReadOnly Shown As New List(Of String)
-    Private WithEvents Answer As New Timer With {.Interval = 50}
-    Private ReadOnly Opened As New List(Of Form)
-    Private ReadOnly Saved As New List(Of String)
     ''' <summary>Posting accounts the stock documents need: transfers, inventory, adjustments, differences.</summary>
     Private Shared ReadOnly Posting As New Dictionary(Of Integer, String) From {{9, "110401"}, {11, "110301"}, {12, "52"}, {15, "52"}}
     Private ReadOnly Added As New List(Of Integer)
     Private ReadOnly Stock As New DataTable
 
-    Private Shared Function MakeSession() As String
-        SettingSystem.FrmPrintes.StartSession()
-        Return Inventory_Stocks.ModInventory.SqlConstring
-    End Function
-
     Public Sub New()
-        Answer.Start()
         Using Ad As New SqlDataAdapter("SELECT ItemID, BranchID, WareHouseID, BatchNo, QuantityAv, QuantityIn FROM Quantity", ConString)
             Ad.Fill(Stock)
         End Using
@@ -42,11 +31,8 @@ Public Class InventoryTests
         Next
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Answer.Stop()
-        For Each F In Opened.Concat(Application.OpenForms.Cast(Of Form)().Where(Function(X) X.GetType().Namespace = "Inventory_Stocks")).ToList()
-            F.Dispose()
-        Next
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         For Each Code In Saved
             Exec("DELETE FROM AllInvoicesDetails WHERE InvoiceCode = @P0", Code)
             Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0", Code)
@@ -61,63 +47,10 @@ Public Class InventoryTests
         Next
     End Sub
 
-    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
-    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
-        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If F.GetType().Name.Contains("MessageBox") Then
-                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
-                Shown.Add(String.Join("|", Texts))
-                F.DialogResult = DialogResult.Yes
-            ElseIf TypeOf F Is Inventory_Stocks.FrmInventorySearchItems AndAlso F.Visible Then
-                Click(F, "BtnShow")
-            End If
-        Next
+    ''' <summary>Runs the search of the inventory's items form as soon as it shows.</summary>
+    Protected Overrides Sub AnswerForm(F As Form)
+        If TypeOf F Is Inventory_Stocks.FrmInventorySearchItems AndAlso F.Visible Then Click(F, "BtnShow")
     End Sub
-
-    Private Function Open(Of T As Form)(F As T) As T
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
-        Return F
-    End Function
-
-    ''' <summary>A control of the form by its name, at any depth.</summary>
-    Private Shared Function C(F As Form, Name As String) As Object
-        Return F.Controls.Find(Name, True).First()
-    End Function
-
-    Private Shared Sub Click(F As Form, Name As String)
-        CType(C(F, Name), Button).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Integer
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
-    Private Shared Function Scalar(Sql As String, ParamArray Values() As Object) As Object
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Function Count(Sql As String, ParamArray Values() As Object) As Integer
-        Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
-    End Function
-
-    Private Shared Function Rows(F As Form) As List(Of DataGridViewRow)
-        Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()
-    End Function
 
     ''' <summary>Enters one line as a user does: the item number, leaving it, then the quantity.</summary>
     Private Shared Sub AddLine(F As Form, Item As String, Qty As String)

@@ -1,5 +1,3 @@
-Imports System.Configuration
-Imports System.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
@@ -9,42 +7,16 @@ Imports Xunit
 ''' grid and the report form back. Message boxes are answered Yes and their texts kept in Shown.
 ''' </summary>
 Public Class PointOfSalesReportsTests
-    Implements IDisposable
+    Inherits JobTest
 
-    Private Shared ReadOnly ConString As String = MakeSession()
     Private Shared ReadOnly Today As String = Date.Today.ToString("yyyy/MM/dd")
-    Private ReadOnly Shown As New List(Of String)
-    Private WithEvents Answer As New Timer With {.Interval = 50}
-    Private ReadOnly Opened As New List(Of Form)
-
-    Private Shared Function MakeSession() As String
-        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(PointOfSalesReportsTests).Assembly.Location).AppSettings.Settings
-        Dim S = Function(Key As String) Settings(Key).Value
-        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
-        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
-        PointOfSales.ModPointOfSales.SqlConstring = Con
-        PointOfSales.ModPointOfSales.UserLoginID = S("UserID")
-        PointOfSales.ModPointOfSales.BranchID = S("BranchID")
-        PointOfSales.ModPointOfSales.FinancialID = S("FinancialID")
-        PointOfSales.ModPointOfSales.FYear = False
-        PointOfSales.ModPointOfSales.currentLanguage = "en-Us"
-        Reports.ModReports.SqlConstring = Con
-        Return Con
-    End Function
 
     Public Sub New()
         Clean()
-        Answer.Start()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Answer.Stop()
-        For Each F In Opened
-            F.Dispose()
-        Next
-        For Each R In Application.OpenForms.OfType(Of Reports.FrmMainReport)().ToList()
-            R.Dispose()
-        Next
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         Clean()
     End Sub
 
@@ -53,27 +25,6 @@ Public Class PointOfSalesReportsTests
             Exec("DELETE FROM " & T & " WHERE InvoiceCode BETWEEN 99100 AND 99199")
         Next
     End Sub
-
-    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
-    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
-        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If F.GetType().Name.Contains("MessageBox") Then
-                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
-                Shown.Add(String.Join("|", Texts))
-                F.DialogResult = DialogResult.Yes
-            End If
-        Next
-    End Sub
-
-    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Object
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
 
     ''' <summary>
     ''' A document of today: FrmValue 9 sale, 10 return, 8 quotation, 30 job order (its lines'
@@ -91,11 +42,8 @@ Public Class PointOfSalesReportsTests
     End Sub
 
     ''' <summary>Opens the form, sets its period to the whole financial year up to today and shows it.</summary>
-    Private Function Open(Of T As {Form, New})() As T
-        Dim F As New T
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
+    Private Overloads Function Open(Of T As {Form, New})() As T
+        Dim F = Open(New T)
         For Each Name In {"DTTo", "DTToEnd"}
             If F.Controls.Find(Name, True).Any() Then C(F, Name).Text = Today
         Next
@@ -104,16 +52,6 @@ Public Class PointOfSalesReportsTests
         If F.Controls.Find("ToTime", True).Any() Then C(F, "ToTime").Text = "23:59"
         Return F
     End Function
-
-    ''' <summary>A control of the form by its name, at any depth.</summary>
-    Private Shared Function C(F As Form, Name As String) As Control
-        Return F.Controls.Find(Name, True).First()
-    End Function
-
-    Private Shared Sub Click(F As Form, Name As String)
-        CType(C(F, Name), Button).PerformClick()
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>The values of one column of the rows the form's grid shows.</summary>
     Private Shared Function Column(F As Form, Name As String, Optional Grid As String = "DGVINVOICE") As List(Of String)
@@ -221,10 +159,7 @@ Public Class PointOfSalesReportsTests
     Public Sub SalesInvoicesProfitPaymentCommissionReportsListTheSale()
         AddInvoice(99111, 9, PayType:=1)
         For Each T In {GetType(PointOfSales.FrmReportOfSalesInvoicesProfit), GetType(PointOfSales.FrmReportOfSalesInvoicesPayment), GetType(PointOfSales.FrmReportOfSalesInvoicesComission)}
-            Dim F = CType(Activator.CreateInstance(T), Form)
-            Opened.Add(F)
-            F.Show()
-            Application.DoEvents()
+            Dim F = Open(CType(Activator.CreateInstance(T), Form))
             C(F, "DTTo").Text = Today
             If F.Controls.Find("ToTime", True).Any() Then C(F, "FromTime").Text = "00:00" : C(F, "ToTime").Text = "23:59"
             Click(F, "BtnShow")
@@ -271,7 +206,7 @@ Public Class PointOfSalesReportsTests
         Dim F = Open(Of PointOfSales.FrmMovementSalesman)()
         Click(F, "BtnSave")
         Assert.Single(Shown)
-        Assert.Equal(10.0, CDbl(Exec("SELECT Quantity FROM SalesmanQuantity WHERE SalesmanID=1 AND ItemID='1'")))
+        Assert.Equal(10.0, CDbl(Scalar("SELECT Quantity FROM SalesmanQuantity WHERE SalesmanID=1 AND ItemID='1'")))
         CType(C(F, "CmbNameSalesman"), ComboBox).SelectedValue = 1
         Click(F, "BtnSave")
         Assert.Equal(2, Shown.Count)
@@ -279,7 +214,7 @@ Public Class PointOfSalesReportsTests
         Dim Row = G.Rows.Cast(Of DataGridViewRow)().First(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "1")
         Assert.True(CDbl(Row.Cells("QtyS").Value) >= 3)
         Dim Remain = Row.Cells("OtyRemain").Value
-        Assert.Equal(CDbl(Remain), CDbl(Exec("SELECT Quantity FROM SalesmanQuantity WHERE SalesmanID=1 AND ItemID='1'")))
+        Assert.Equal(CDbl(Remain), CDbl(Scalar("SELECT Quantity FROM SalesmanQuantity WHERE SalesmanID=1 AND ItemID='1'")))
         Exec("DELETE FROM SalesmanQuantity WHERE SalesmanID=1 AND BranchID=1")
     End Sub
 
@@ -359,8 +294,8 @@ Public Class PointOfSalesReportsTests
         Assert.Equal(900.0, Val(G.Rows(13).Cells("AmountCa").Value))
         Click(F, "BtnSave")
         Assert.Single(Shown)
-        Assert.Equal(14, CInt(Exec("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1", Day)))
-        Assert.Equal(1000.0, CDbl(Exec("SELECT Amount FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1 AND GroupName='500'", Day)))
+        Assert.Equal(14, CInt(Scalar("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1", Day)))
+        Assert.Equal(1000.0, CDbl(Scalar("SELECT Amount FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1 AND GroupName='500'", Day)))
         Assert.False(CType(C(F, "BtnSave"), Button).Enabled)
         Assert.Equal(16, G.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
         Dim D = Open(Of PointOfSales.FrmReportOfInventoryCashDetails)()
@@ -371,7 +306,7 @@ Public Class PointOfSalesReportsTests
         Assert.Equal(900.0, Val(Mine("AmounFund")))
         Assert.NotEmpty(ReportColumn(Print(D), "UserName"))
         Click(F, "BtnDelete")
-        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1", Day)))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1", Day)))
 
     End Sub
 
@@ -404,23 +339,17 @@ Public Class PointOfSalesReportsTests
     Public Sub InvoiceExpensesAreSavedForTheInvoiceAndRefusedWithoutIt()
         AddInvoice(99119, 9)
         Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")
-        Dim N As New PointOfSales.FrmExpeesSales
-        Opened.Add(N)
-        N.Show()
-        Application.DoEvents()
+        Dim N = Open(New PointOfSales.FrmExpeesSales)
         Click(N, "BtnSave")
         Assert.Single(Shown)
-        Dim E As New PointOfSales.FrmExpeesSales With {.InExp = "99119"}
-        Opened.Add(E)
-        E.Show()
-        Application.DoEvents()
+        Dim E = Open(New PointOfSales.FrmExpeesSales With {.InExp = "99119"})
         Dim G = CType(C(E, "DGVINVOICE"), DataGridView)
         G.CurrentCell = G.Rows(0).Cells("Amount")
         G.Rows(0).Cells("AccNameTo").Value = "1101"
         G.Rows(0).Cells("Amount").Value = 20
         Click(E, "BtnSave")
-        Assert.Equal(20.0, CDbl(Exec("SELECT Amount FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")))
-        Assert.Equal("1101", Exec("SELECT AccID FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119"))
+        Assert.Equal(20.0, CDbl(Scalar("SELECT Amount FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")))
+        Assert.Equal("1101", Scalar("SELECT AccID FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119"))
         Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")
     End Sub
 
@@ -447,8 +376,8 @@ Public Class PointOfSalesReportsTests
         Exec("UPDATE Items SET FavoritesItems='True' WHERE ItemID='3'")
         Try
             Dim F = Open(Of PointOfSales.FrmItemsMap)()
-            Dim Item = CType(C(F, "Panel2").Controls.Find("3", False).Single(), Button)
-            Assert.Equal(Exec("SELECT ItemName FROM Items WHERE ItemID='3'"), Item.Text)
+            Dim Item = CType(CType(C(F, "Panel2"), Control).Controls.Find("3", False).Single(), Button)
+            Assert.Equal(Scalar("SELECT ItemName FROM Items WHERE ItemID='3'"), Item.Text)
             Item.PerformClick()
             Assert.Equal("3", F.ItemNo)
             Assert.False(F.Visible)
@@ -460,7 +389,7 @@ Public Class PointOfSalesReportsTests
     Public Sub CustomerDetailsHandBackTheCustomerAndRegisterItsCardOnce()
         Exec("DELETE FROM CustomersPoints WHERE PoCustomerMobile='0500099102'")
         ' The calling sales screen has read the user's permissions (415 lets this form register a card).
-        PointOfSales.ModPointOfSales.PermissionString = CStr(Exec("SELECT PermssisonString FROM UserDataPermission WHERE UserID=1 AND BranchID=1"))
+        PointOfSales.ModPointOfSales.PermissionString = CStr(Scalar("SELECT PermssisonString FROM UserDataPermission WHERE UserID=1 AND BranchID=1"))
         For Each Name In {"Test card customer", "Same mobile again"}
 
             Dim F = Open(Of PointOfSales.FrmDetailCustomer)()
@@ -472,25 +401,19 @@ Public Class PointOfSalesReportsTests
             Assert.Equal(Name, PointOfSales.ModPointOfSales.NewCusName)
             Assert.Equal("0500099102", PointOfSales.ModPointOfSales.NewMobieCu)
         Next
-        Assert.Equal(1, CInt(Exec("SELECT COUNT(*) FROM CustomersPoints WHERE PoCustomerMobile='0500099102'")))
-        Assert.Equal("Test card customer", Exec("SELECT PoCustomerName FROM CustomersPoints WHERE PoCustomerMobile='0500099102'"))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM CustomersPoints WHERE PoCustomerMobile='0500099102'")))
+        Assert.Equal("Test card customer", Scalar("SELECT PoCustomerName FROM CustomersPoints WHERE PoCustomerMobile='0500099102'"))
         Exec("DELETE FROM CustomersPoints WHERE PoCustomerMobile='0500099102'")
     End Sub
     <Fact>
     Public Sub OfferItemsPickerHandsBackDiscountedItemsAndRefusesFreeQuantityAboveQuantity()
-        Dim Refused As New PointOfSales.FrmItemsSpecialOffers With {.Ty = "1"}
-        Opened.Add(Refused)
-        Refused.Show()
-        Application.DoEvents()
+        Dim Refused = Open(New PointOfSales.FrmItemsSpecialOffers With {.Ty = "1"})
         C(Refused, "TxtQty").Text = "1"
         C(Refused, "TxtQtyBouns").Text = "2"
         Click(Refused, "BtnShow")
         Assert.Single(Shown)
         Assert.True(Refused.Visible)
-        Dim F As New PointOfSales.FrmItemsSpecialOffers With {.Ty = "0"}
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
+        Dim F = Open(New PointOfSales.FrmItemsSpecialOffers With {.Ty = "0"})
         C(F, "TxtDiscount").Text = "10"
         Click(F, "BtnShow")
         Assert.False(F.Visible)
@@ -503,10 +426,7 @@ Public Class PointOfSalesReportsTests
     <Fact>
     Public Sub BlankToDateMeansNoDateFilterAndTimesBoundTheDay()
         AddInvoice(99122, 9)
-        Dim F As New PointOfSales.FrmReportOfSalesInvoices
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
+        Dim F = Open(New PointOfSales.FrmReportOfSalesInvoices)
         Assert.Equal("/  /", C(F, "DTTo").Text.Trim)
         Click(F, "BtnShow")
         Assert.Contains("99122", Column(F, "InvoiceID"))
@@ -540,10 +460,7 @@ Public Class PointOfSalesReportsTests
         PointOfSales.ModPointOfSales.UserLoginID = "99101"
         Try
             For Each T In {GetType(PointOfSales.FrmReportOfSalesInvoices), GetType(PointOfSales.FrmReportOfSalesInvoicesPayment), GetType(PointOfSales.FrmReportOfSalesInvoicesProfit)}
-                Dim F = CType(Activator.CreateInstance(T), Form)
-                Opened.Add(F)
-                F.Show()
-                Application.DoEvents()
+                Dim F = Open(CType(Activator.CreateInstance(T), Form))
                 C(F, "DTTo").Text = Today
                 If F.Controls.Find("ToTime", True).Any() Then C(F, "FromTime").Text = "00:00" : C(F, "ToTime").Text = "23:59"
                 Dim Users = CType(C(F, "CmbUserName"), ComboBox)

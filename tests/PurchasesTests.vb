@@ -1,5 +1,3 @@
-Imports System.Configuration
-Imports System.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
@@ -9,41 +7,10 @@ Imports Xunit
 ''' again. Message boxes are answered Yes and their texts kept in Shown.
 ''' </summary>
 Public Class PurchasesTests
-    Implements IDisposable
+    Inherits JobTest
 
-    Private Shared ReadOnly ConString As String = MakeSession()
-    Private ReadOnly Shown As New List(Of String)
-    Private WithEvents Answer As New Timer With {.Interval = 50}
-    Private ReadOnly Opened As New List(Of Form)
-    Private ReadOnly Saved As New List(Of String)
-
-    Private Shared Function MakeSession() As String
-        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(PurchasesTests).Assembly.Location).AppSettings.Settings
-        Dim S = Function(Key As String) Settings(Key).Value
-        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
-        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
-        Purchases.ModPurchasesvb.SqlConstring = Con
-        Purchases.ModPurchasesvb.UserLoginID = S("UserID")
-        Purchases.ModPurchasesvb.BranchID = S("BranchID")
-        Purchases.ModPurchasesvb.FinancialID = S("FinancialID")
-        Purchases.ModPurchasesvb.FYear = False
-        Purchases.ModPurchasesvb.currentLanguage = "en-Us"
-        Accounting.ModAccounting.SqlConstring = Con
-        Accounting.ModAccounting.BranchID = S("BranchID")
-        Accounting.ModAccounting.FinancialID = S("FinancialID")
-        Reports.ModReports.SqlConstring = Con
-        Return Con
-    End Function
-
-    Public Sub New()
-        Answer.Start()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Answer.Stop()
-        For Each F In Opened.Concat(Application.OpenForms.Cast(Of Form)().Where(Function(X) X.GetType().Namespace = "Purchases")).ToList()
-            F.Dispose()
-        Next
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         For Each Code In Saved.Concat({"92001"})
             Dim Ours = " WHERE InvoiceCode = @P0 AND InvoiceCode IN (SELECT InvoiceCode FROM AllInvoices WHERE FrmValue IN (11, 12, 13))"
             Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm = 12 AND InvoiceID = @P0", Code)
@@ -52,66 +19,6 @@ Public Class PurchasesTests
             Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0 AND FrmValue IN (11, 12, 13)", Code)
         Next
     End Sub
-
-    ''' <summary>Answers every open message box Yes and keeps its text.</summary>
-    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
-        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If F.GetType().Name.Contains("MessageBox") Then
-                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
-                Shown.Add(String.Join("|", Texts))
-                F.DialogResult = DialogResult.Yes
-            End If
-        Next
-    End Sub
-
-    Private Function Open(Of T As {Form, New})() As T
-        Return Open(New T)
-    End Function
-
-    Private Function Open(Of T As Form)(F As T) As T
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
-        Return F
-    End Function
-
-    ''' <summary>A control of the form by its name, at any depth.</summary>
-    Private Shared Function C(F As Form, Name As String) As Object
-        Return F.Controls.Find(Name, True).First()
-    End Function
-
-    Private Shared Sub Click(F As Form, Name As String)
-        CType(C(F, Name), Button).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Integer
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
-    Private Shared Function Scalar(Sql As String, ParamArray Values() As Object) As Object
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Function Count(Sql As String, ParamArray Values() As Object) As Integer
-        Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
-    End Function
-
-    Private Shared Function Rows(F As Form) As List(Of DataGridViewRow)
-        Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()
-    End Function
 
     ''' <summary>Enters one line as a user does: the item number, leaving it, then quantity and price.</summary>
     Private Shared Sub AddLine(F As Form, Item As String, Qty As String, Price As String)

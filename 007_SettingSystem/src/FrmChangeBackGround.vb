@@ -42,17 +42,17 @@ Public Class FrmChangeBackGround
                 System.IO.Directory.CreateDirectory(Application.StartupPath & "\" & "Images")
             End If
 
-            ' The trailing "\" makes CopyFile treat this as a folder, which must already exist;
+            ' The trailing separator makes CopyFile treat this as a folder, which must already exist;
             ' True overwrites a file of the same name.
-            Str = Application.StartupPath & "\" & "Images" & "\"
+            Str = IO.Path.Combine(Application.StartupPath, "Images") & IO.Path.DirectorySeparatorChar
             With New Scripting.FileSystemObject
                 .CopyFile(OpenFileDialog1.FileName, Str, True)
             End With
 
 
-            ' Splitting on "\" and keeping the last piece gives the bare file name, e.g.
+            ' Splitting on the separators and keeping the last piece gives the bare file name, e.g.
             ' "C:\Pics\sky.jpg" gives "sky.jpg".
-            Dim AR As Array = OpenFileDialog1.FileName.Split("\")
+            Dim AR As Array = OpenFileDialog1.FileName.Split("\"c, IO.Path.DirectorySeparatorChar)
             For i As Integer = 0 To AR.Length - 1
                 ShortFileName = AR(i)
             Next

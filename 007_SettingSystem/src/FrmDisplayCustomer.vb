@@ -31,6 +31,9 @@ Public Class FrmDisplayCustomer
                 Dim Rdo As RadioButton = CType(Ctrl, RadioButton)
                 If Rdo.Checked = True Then HandShaking = Rdo.Name
             Next
+            For Each Rdo As RadioButton In {rdoNonePartiy, rdoOdd, rdoEven, rdoMark, rdoSpace}
+                If Rdo.Checked = True Then ParityNo = Rdo.Name
+            Next
             Clsmain.SetCommCurrentUserVar(Clsmain.GetApplicationName, "ZParityNo", ParityNo)
             Clsmain.SetCommCurrentUserVar(Clsmain.GetApplicationName, "ZDataBit", DataBit)
             Clsmain.SetCommCurrentUserVar(Clsmain.GetApplicationName, "ZStopBit", StopBit)
@@ -84,6 +87,9 @@ Public Class FrmDisplayCustomer
                 If Rdo.Name.Trim = HandShaking.Trim Then
                     Rdo.Checked = True
                 End If
+            Next
+            For Each Rdo As RadioButton In {rdoNonePartiy, rdoOdd, rdoEven, rdoMark, rdoSpace}
+                If Rdo.Name.Trim = ParityNo.Trim Then Rdo.Checked = True
             Next
         Catch ex As Exception
         End Try

@@ -70,6 +70,13 @@ Public Class FrmPrintes
             Next
             MainMenu.Items.Add(Menu)
         Next
+        Try
+            ' The background chosen in FrmChangeBackGround; its Default is the program's own picture.
+            Dim Clsmain As New Classes.ClsClasses
+            BackgroundImage = Image.FromFile(Clsmain.GetRegValue(Clsmain.GetApplicationName, "BG"))
+        Catch Ex As Exception
+            BackgroundImage = My.Resources.BgroundIn
+        End Try
         MainMenuStrip = MainMenu
         Controls.Add(MainMenu)
     End Sub
