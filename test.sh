@@ -6,4 +6,4 @@ bash build.sh
 bash db/start.sh
 export MONO_IOMAP=all
 RUNNER=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" out/bin/Tests.dll -noappdomain -parallel none "$@"
+timeout 3000 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" out/bin/Tests.dll -noappdomain -parallel none "$@"

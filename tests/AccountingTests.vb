@@ -4,7 +4,7 @@ Imports Xunit
 ''' The accounting jobs through their own forms, against the database stand-in (db/start.sh): each
 ''' test opens the form as the main window does, fills its controls, clicks its buttons and reads
 ''' the database or the form back. Accounts 11029x, journal entry and document 91001 belong to
-''' these tests. Message boxes are answered Yes and their texts kept in Shown.
+''' these tests. Message boxes are answered Yes (or OK) and their texts kept in Shown.
 ''' </summary>
 Public Class AccountingTests
     Inherits JobTest

@@ -5,7 +5,7 @@ Imports Xunit
 ''' The stock jobs through their own forms, against the database stand-in (db/start.sh): each test
 ''' opens the form, fills its controls, clicks its buttons and reads the database or the form back.
 ''' Documents a test saves, and the warehouse 93 it adds to branch 1, are removed again. Message
-''' boxes are answered Yes and their texts kept in Shown.
+''' boxes are answered Yes (or OK) and their texts kept in Shown.
 ''' </summary>
 Public Class InventoryTests
     Inherits JobTest

@@ -4,7 +4,7 @@ Imports Xunit
 ''' The sales report jobs of PointOfSales through their own forms, against the database stand-in
 ''' (db/start.sh): each test writes its documents (AllInvoices codes 99100 to 99199, today's date),
 ''' opens the form as the main window does, sets its filters, clicks Show and Print and reads the
-''' grid and the report form back. Message boxes are answered Yes and their texts kept in Shown.
+''' grid and the report form back. Message boxes are answered Yes (or OK) and their texts kept in Shown.
 ''' </summary>
 Public Class PointOfSalesReportsTests
     Inherits JobTest

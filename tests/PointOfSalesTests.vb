@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.Data.SqlClient
 Imports Xunit
 
@@ -9,46 +8,10 @@ Imports Xunit
 ''' Message boxes are answered Yes and their texts kept in Shown.
 ''' </summary>
 Public Class PointOfSalesTests
-    Implements IDisposable
+    Inherits JobTest
 
-    Private Shared ReadOnly ConString As String = MakeSession()
-    Private ReadOnly Shown As New List(Of String)
-    Private WithEvents Answer As New Timer With {.Interval = 50}
-    Private ReadOnly Opened As New List(Of Form)
-    Private ReadOnly Saved As New List(Of String)
-
-    Private Shared Function MakeSession() As String
-        Dim Settings = ConfigurationManager.OpenExeConfiguration(GetType(PointOfSalesTests).Assembly.Location).AppSettings.Settings
-        Dim S = Function(Key As String) Settings(Key).Value
-        Dim Con As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") & ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
-        Call New Classes.ClsClasses().Setvalues(Con, S("UserID"), S("BranchID"), S("FinancialID"), "False", "en-Us", S("BeginDate"), S("EndDate"))
-        PointOfSales.ModPointOfSales.SqlConstring = Con
-        PointOfSales.ModPointOfSales.UserLoginID = S("UserID")
-        PointOfSales.ModPointOfSales.BranchID = S("BranchID")
-        PointOfSales.ModPointOfSales.FinancialID = S("FinancialID")
-        PointOfSales.ModPointOfSales.FYear = False
-        PointOfSales.ModPointOfSales.currentLanguage = "en-Us"
-        PointOfSales.ModPointOfSales.BranchCodeNo = S("BranchID")
-        PointOfSales.ModPointOfSales.SalesmanPosID = "0"
-        PointOfSales.ModPointOfSales.CashierPosID = "0"
-        PointOfSales.ModPointOfSales.WarehousePosID = "0"
-        PointOfSales.ModPointOfSales.CostCenterPosID = "0"
-        Reports.ModReports.SqlConstring = Con
-        Return Con
-    End Function
-
-    Public Sub New()
-        Answer.Start()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Answer.Stop()
-        For Each F In Opened
-            F.Dispose()
-        Next
-        For Each R In Application.OpenForms.OfType(Of Reports.FrmMainReport)().ToList()
-            R.Dispose()
-        Next
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         For Each Code In Saved
             For Each T In {"AllInvoices", "AllInvoicesDetails", "AllInvoicesDetailsPayment"}
                 Exec("DELETE FROM " & T & " WHERE InvoiceCode=@P0", Code)
@@ -56,48 +19,13 @@ Public Class PointOfSalesTests
         Next
     End Sub
 
-    ''' <summary>Answers every open message box Yes and keeps its text; confirms the payment dialog as it stands and takes every line the original invoice offers for return.</summary>
-    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
-        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If TypeOf F Is PointOfSales.FrmPaymentInvoiceBooking AndAlso F.Modal Then CType(F, PointOfSales.FrmPaymentInvoiceBooking).BtnOk.PerformClick()
-            If TypeOf F Is PointOfSales.FrmShowOragnalInvoice AndAlso F.Modal Then
-                CType(F, PointOfSales.FrmShowOragnalInvoice).BtnSelectAll.PerformClick()
-                CType(F, PointOfSales.FrmShowOragnalInvoice).BtnAdd.PerformClick()
-            End If
-            If F.GetType().Name.Contains("MessageBox") Then
-                Dim Texts = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))
-                Shown.Add(String.Join("|", Texts))
-                F.DialogResult = DialogResult.Yes
-            End If
-        Next
-    End Sub
-
-    Private Shared Function Exec(Sql As String, ParamArray Values() As Object) As Object
-        Using Con As New SqlConnection(ConString), Cmd As New SqlCommand(Sql, Con)
-            For I = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@P" & I, Values(I))
-            Next
-            Con.Open()
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Function Open(Of T As {Form, New})() As T
-        Dim F As New T
-        Opened.Add(F)
-        F.Show()
-        Application.DoEvents()
-        Return F
-    End Function
-
-    ''' <summary>A control of the form by its name, at any depth.</summary>
-    Private Shared Function C(F As Form, Name As String) As Control
-        Return F.Controls.Find(Name, True).First()
-    End Function
-
-    Private Shared Sub Click(F As Form, Name As String)
-        CType(C(F, Name), Button).PerformClick()
-        Application.DoEvents()
+    ''' <summary>Confirms the payment dialog as it stands and takes every line the original invoice offers for return.</summary>
+    Protected Overrides Sub AnswerForm(F As Form)
+        If TypeOf F Is PointOfSales.FrmPaymentInvoiceBooking AndAlso F.Modal Then CType(F, PointOfSales.FrmPaymentInvoiceBooking).BtnOk.PerformClick()
+        If TypeOf F Is PointOfSales.FrmShowOragnalInvoice AndAlso F.Modal Then
+            CType(F, PointOfSales.FrmShowOragnalInvoice).BtnSelectAll.PerformClick()
+            CType(F, PointOfSales.FrmShowOragnalInvoice).BtnAdd.PerformClick()
+        End If
     End Sub
 
     ''' <summary>Types an item number and leaves the box, as the cashier does.</summary>
@@ -108,13 +36,9 @@ Public Class PointOfSalesTests
         C(F, "TxtQty").Text = Qty
     End Sub
 
-    Private Shared Function Rows(F As Form) As Integer
-        Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow)
-    End Function
-
     ''' <summary>The newest document of a form value: its code, or "" when there is none.</summary>
     Private Shared Function LastCode(FrmValue As Integer) As String
-        Return Convert.ToString(Exec("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=@P0 AND BranchID=1", FrmValue))
+        Return Convert.ToString(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=@P0 AND BranchID=1", FrmValue))
     End Function
 
     ''' <summary>A cash sales invoice of 3 x item 1 (34.5 with tax), saved through the form; returns its code.</summary>
@@ -142,20 +66,20 @@ Public Class PointOfSalesTests
         EnterItem(F, "1", "3")
         Assert.Equal("Item One", F.CmbItemName.Text)
         Click(F, "BtnAddItem")
-        Assert.Equal(1, Rows(F))
+        Assert.Equal(1, Rows(F).Count)
         Assert.Equal(34.5, Val(F.TxtNet.Text))
         Click(F, "BtnSave")
         Dim Code = LastCode(9)
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
-        Assert.Equal(34.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
-        Assert.Equal(34.5, CDbl(Exec("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
-        Assert.Equal("1", Convert.ToString(Exec("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(34.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(34.5, CDbl(Scalar("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
+        Assert.Equal("1", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
 
         Click(F, "BtnFirst")
         Click(F, "BtnLast")
         Assert.Equal(Code, F.TxtID.Text)
-        Assert.Equal(1, Rows(F))
+        Assert.Equal(1, Rows(F).Count)
 
         Dim Qr As New PointOfSales.FrmQRCodeInvoice With {.ID = Code}
         Opened.Add(Qr)
@@ -172,13 +96,13 @@ Public Class PointOfSalesTests
         Assert.Equal("1", Convert.ToString(Printed.ReportTable().Rows(0)("ItemID")))
 
         Click(F, "BtnDelete")
-        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
     End Sub
 
     <Fact>
     Public Sub EditPaymentRewritesTheInvoicePayment()
         Dim Code = NewSalesInvoice()
-        Dim No = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        Dim No = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
 
         Dim F = Open(Of PointOfSales.FrmEditPaymentSalesInovice)()
         F.TxtFromNo.Text = No
@@ -188,9 +112,9 @@ Public Class PointOfSalesTests
         G.CurrentCell = Row.Cells("InvoiceCode")
         F.GetType().GetMethod("DGVINVOICE_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {G, New DataGridViewCellEventArgs(0, Row.Index)})
         Application.DoEvents()
-        Assert.Equal(1, CInt(Exec("SELECT COUNT(*) FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
-        Assert.Equal(34.5, CDbl(Exec("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
-        Assert.Equal(3, CInt(Exec("SELECT UpdatePrice FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
+        Assert.Equal(34.5, CDbl(Scalar("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
+        Assert.Equal(3, CInt(Scalar("SELECT UpdatePrice FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
     End Sub
 
     <Fact>
@@ -201,17 +125,17 @@ Public Class PointOfSalesTests
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
         Click(F, "BtnNew")
         F.CmbTypeReturn.SelectedIndex = 0
-        F.TxtInvoiceSalesNo.Text = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        F.TxtInvoiceSalesNo.Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
         F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
         Application.DoEvents()
-        Assert.Equal(1, Rows(F))
+        Assert.Equal(1, Rows(F).Count)
         Assert.Equal(34.5, Val(F.TxtNet.Text))
         F.CmbFund.SelectedIndex = 0
         Click(F, "BtnSave")
         Dim Ret = LastCode(10)
         Assert.NotEqual(Before, Ret)
         Saved.Add(Ret)
-        Assert.Equal(34.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+        Assert.Equal(34.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
     End Sub
 
     <Fact>
@@ -220,15 +144,15 @@ Public Class PointOfSalesTests
         Dim Before = LastCode(10)
 
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
-        F.TxtInvoiceSalesNo.Text = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        F.TxtInvoiceSalesNo.Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
         F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
         Application.DoEvents()
-        Assert.Equal(1, Rows(F))
+        Assert.Equal(1, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Ret = LastCode(10)
         Assert.NotEqual(Before, Ret)
         Saved.Add(Ret)
-        Assert.Equal(34.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+        Assert.Equal(34.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
     End Sub
 
     <Fact>
@@ -238,15 +162,15 @@ Public Class PointOfSalesTests
 
         Dim F = Open(Of PointOfSales.FrmReceiptSalesInvoices)()
         Click(F, "BtnNew")
-        F.TxtInvoiceSalesNo.Text = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        F.TxtInvoiceSalesNo.Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
         F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
         Application.DoEvents()
-        Assert.Equal(1, Rows(F))
+        Assert.Equal(1, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Receipt = LastCode(20)
         Assert.NotEqual(Before, Receipt)
         Saved.Add(Receipt)
-        Assert.Equal(3.0, CDbl(Exec("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Receipt)))
+        Assert.Equal(3.0, CDbl(Scalar("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Receipt)))
     End Sub
 
     <Fact>
@@ -259,12 +183,12 @@ Public Class PointOfSalesTests
         EnterItem(F, "3", "2")
         F.TxtPrice.Text = "25"
         Click(F, "BtnAddItem")
-        Assert.Equal(1, Rows(F))
+        Assert.Equal(1, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Code = LastCode(21)
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
-        Assert.Equal("3", Convert.ToString(Exec("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal("3", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
     End Sub
 
     <Fact>
@@ -275,26 +199,26 @@ Public Class PointOfSalesTests
         F.CmbTypeInvoice.SelectedIndex = 0
         EnterItem(F, "1", "1")
         Click(F, "BtnAddItem")
-        Assert.Equal(1, Rows(F))
+        Assert.Equal(1, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Code = LastCode(30)
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
-        Assert.Equal("1", Convert.ToString(Exec("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal("1", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
 
         Dim BeforeRet = LastCode(31)
         Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
         Click(R, "BtnNew")
-        R.TxtInvoiceSalesNo.Text = Convert.ToString(Exec("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        R.TxtInvoiceSalesNo.Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
         R.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(R, {R, EventArgs.Empty})
         Application.DoEvents()
-        Assert.Equal(1, Rows(R))
+        Assert.Equal(1, Rows(R).Count)
         R.CmbFund.SelectedIndex = 0
         Click(R, "BtnSave")
         Dim Ret = LastCode(31)
         Assert.NotEqual(BeforeRet, Ret)
         Saved.Add(Ret)
-        Assert.Equal(11.5, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+        Assert.Equal(11.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
     End Sub
 
     <Fact>
@@ -322,7 +246,7 @@ Public Class PointOfSalesTests
         Dim Code = LastCode(8)
         Assert.NotEqual("", Code)
         Saved.Add(Code)
-        Assert.Equal(23.0, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
     End Sub
 
     <Theory>
@@ -339,17 +263,17 @@ Public Class PointOfSalesTests
             Click(F, "BtnAddItem")
         End If
         Application.DoEvents()
-        Assert.Equal(1, Rows(F))
+        Assert.Equal(1, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Code = LastCode(9)
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
-        Assert.Equal(23.0, CDbl(Exec("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
     End Sub
 
     <Fact>
     Public Sub SupervisorPasswordApprovesDeleteAndDiscount()
-        Dim Old = Convert.ToString(Exec("SELECT PassWordUser FROM SettingSystem"))
+        Dim Old = Convert.ToString(Scalar("SELECT PassWordUser FROM SettingSystem"))
         Exec("UPDATE SettingSystem SET PassWordUser=@P0", "4321")
         Try
             Dim D = Open(Of PointOfSales.FrmDeleteItemCashier)()

@@ -4,7 +4,7 @@ Imports Xunit
 ''' The purchase jobs through their own forms, against the database stand-in (db/start.sh): each
 ''' test opens the form as the main window does, fills its controls, clicks its buttons and reads
 ''' the database or the form back. The invoices a test saves, and purchase order 92001, are removed
-''' again. Message boxes are answered Yes and their texts kept in Shown.
+''' again. Message boxes are answered Yes (or OK) and their texts kept in Shown.
 ''' </summary>
 Public Class PurchasesTests
     Inherits JobTest
