@@ -236,7 +236,7 @@ Partial Public Class ClsClasses
     ''' <summary>True when the balance of account AccID is hidden from the user: PermissionStringAcc lists the hidden accounts, comma separated.</summary>
     Public Function GetBalanceAcc(ByVal AccID As Object, ByVal PermissionStringAcc As String) As Boolean
         If PermissionStringAcc Is Nothing Then Return False
-        Return Array.IndexOf(PermissionStringAcc.Split(","c).Select(Function(S) S.Trim).ToArray, Convert.ToString(AccID).Trim) >= 0
+        Return Array.IndexOf(PermissionStringAcc.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(S) S.Trim).ToArray, Convert.ToString(AccID).Trim) >= 0
     End Function
 
     ''' <summary>The user's highest discount percent: cash invoices for T 0, credit invoices for T 1.</summary>
