@@ -592,7 +592,7 @@ Public Class FrmAllMovementItems
         SqlStr = "SELECT BWCode,BWBrWaName,BWBrWaNameEng FROM BranchsAndWarehouse where BWType=0"
         Clsmain.filldataset(CmbBranchName, ComboDataSet, SqlStr, "1")
         ' Branch defaults to the login branch; the other combos default to 0, meaning all.
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         '=======================================================================
         SqlStr = "SELECT ProviderCustomerID,PCName,PCNameEng FROM ProviderCustomers where BranchID=" & BranchID & " and FrmValueCust=0"
         Clsmain.filldataset(CmbCustomerName, ComboDataSet, SqlStr, "1")

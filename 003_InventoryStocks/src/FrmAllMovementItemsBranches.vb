@@ -488,7 +488,7 @@ Public Class FrmAllMovementItemsBranches
 
         Str = "SELECT BWCode,BWBrWaName,BWBrWaNameEng FROM BranchsAndWarehouse where BWType=0"
         Clsmain.filldataset(CmbBranchName, Ds, Str, "1")
-        Me.CmbBranchName.SelectedValue = BranchID
+        Me.CmbBranchName.SelectedValue = CInt(BranchID)
 
         Str = "SELECT ProviderCustomerID,PCName,PCNameEng FROM ProviderCustomers where  FrmValueCust=0"
         Clsmain.filldataset(CmbCustomerName, Ds, Str, "1")

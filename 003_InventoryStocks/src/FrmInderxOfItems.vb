@@ -213,7 +213,7 @@ Public Class FrmInderxOfItems
         Clsmain.filldataset(CmbBranchName, Ds, SqlString, "1")
         ' The branch starts on the login branch rather than on 0, so the first search is already
         ' filtered by branch.
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
 
         SqlString = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=6"
         Clsmain.filldataset(CmbCompany, Ds, SqlString, "1")

@@ -220,7 +220,7 @@ Public Class FrmInderxOfItemsSum
         Clsmain.filldataset(CmbBranchName, Ds, sqlSTR, "1")
         ' Branch defaults to the user's branch rather than 0, so the first search is limited to
         ' that branch.
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         sqlSTR = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=6"
         Clsmain.filldataset(CmbCompany, Ds, sqlSTR, "1")
         CmbCompany.SelectedValue = 0

@@ -317,7 +317,7 @@ Public Class FrmManCostPriceItems
         End If
         ' Branch must be set before any query, because every subquery embeds
         ' CmbBranchName.SelectedValue.
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         CmbTypeMan.SelectedIndex = 0
         CmbHideItems.SelectedIndex = 0
 

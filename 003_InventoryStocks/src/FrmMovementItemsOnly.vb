@@ -706,7 +706,7 @@ Public Class FrmMovementItemsOnly
         CmbUnit.SelectedValue = 0
         Str = "SELECT BWCode,BWBrWaName,BWBrWaNameEng FROM BranchsAndWarehouse where BWType=0"
         Clsmain.filldataset(CmbBranchName, DT, Str, "1")
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
     End Sub
     ''' <summary>
     ''' Reloads the cost centre, warehouse and salesman lists for the branch choice, and runs again

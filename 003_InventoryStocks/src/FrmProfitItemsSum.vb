@@ -225,7 +225,7 @@ Public Class FrmProfitItemsSum
 
         str = "SELECT EmployeeCode,EmployeeNameA,EmployeeNameE FROM ViewEmployessStatus "
         Clsmain.filldataset(CmbEmpName, Tb, str, "1")
-        CmbEmpName.SelectedValue = 0
+        CmbEmpName.SelectedValue = "0"
 
         str = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
         Clsmain.filldataset(CmbNameSalesman, Tb, str, "1")

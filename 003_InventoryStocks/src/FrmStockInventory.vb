@@ -622,7 +622,7 @@ Public Class FrmStockInventory
         End If
         ' The branch is set before FillComboBoxes, because the warehouse list is loaded for the
         ' selected branch.
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         DTFrom.Text = Clsmain.GetSetting("D")
         CmbPrice.SelectedIndex = 2
         CmbQtyBalance.SelectedIndex = 0
