@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' Supervisor approval for a cashier without the delete permission: the password kept in
 ''' SettingSystem.PassWordUser sets DeleteDone to "1"; closing without it leaves DeleteDone empty.
@@ -10,15 +9,7 @@ Public Class FrmDeleteItemCashier
     End Sub
 
     Private Sub BtnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOk.Click
-        Dim Pass As String = ""
-        Try
-            Using Cn As New SqlConnection(SqlConstring)
-                Cn.Open()
-                Pass = Convert.ToString(New SqlCommand("Select PassWordUser from SettingSystem", Cn).ExecuteScalar())
-            End Using
-        Catch ex As Exception
-        End Try
-        If Pass <> "" And TxtPassword.Text = Pass Then
+        If New Classes.ClsClasses().SupervisorPassword(TxtPassword.Text) Then
             DeleteDone = "1"
             Me.Close()
         Else

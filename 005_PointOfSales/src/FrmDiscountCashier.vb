@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' Discount percentage for a cashier whose discount box is locked. Up to the user's own limit for
 ''' the invoice type (TypeIn: 0 cash, 1 credit) it is taken as entered; above it the supervisor
@@ -17,15 +16,7 @@ Public Class FrmDiscountCashier
             Limit = Clsmain.DiscountUser(UserLoginID, "DiscountCredit", 1)
         End If
         If Val(TxtDiscount.Text) > Val(Limit) Then
-            Dim Pass As String = ""
-            Try
-                Using Cn As New SqlConnection(SqlConstring)
-                    Cn.Open()
-                    Pass = Convert.ToString(New SqlCommand("Select PassWordUser from SettingSystem", Cn).ExecuteScalar())
-                End Using
-            Catch ex As Exception
-            End Try
-            If Pass = "" Or TxtPassword.Text <> Pass Then
+            If Not Clsmain.SupervisorPassword(TxtPassword.Text) Then
                 MessageBox.Show(Clsmain.GetMsg("DiscountNoN") & Val(Limit), Clsmain.GetMsg("HeaderRepN"))
                 TxtPassword.Focus()
                 Exit Sub

@@ -65,44 +65,26 @@ Partial Public Class ClsClasses
 
     ''' <summary>The codes of a MainData group (MFrmValue T) and of all groups under it, comma separated.</summary>
     Public Function LoadTreeGroup(ByVal ID As Object, ByVal Path As String, ByVal T As Object) As String
-        Return LoadTree("SELECT MDCode FROM MainData WHERE MFrmValue=@T AND PerNo=@ID", ID, T)
+        Return LoadTree("SELECT MDCode FROM MainData WHERE MFrmValue=@T AND PerNo=@ID", Val(Convert.ToString(ID)).ToString, T)
     End Function
 
     Public Function LoadTreeCostCenter(ByVal ID As Object, ByVal Path As String) As String
-        Return LoadTree("SELECT MDCode FROM MainData WHERE MFrmValue=@T AND PerNo=@ID", ID, 5)
+        Return LoadTreeGroup(ID, Path, 5)
     End Function
 
     ''' <summary>The account AccNo and all accounts under it, each quoted, comma separated.</summary>
     Public Function LoadTreeDate(ByVal AllText As String, ByVal AccNo As String, ByVal Path As String) As String
-        Dim L As New List(Of String)
-        Dim Todo As New Queue(Of String)
-        Todo.Enqueue(AccNo)
-        Try
-            Using Cn As New SqlConnection(SqlConstring)
-                Cn.Open()
-                While Todo.Count > 0
-                    Dim A As String = "'" & Todo.Dequeue.Replace("'", "''") & "'"
-                    If L.Contains(A) Then Continue While
-                    L.Add(A)
-                    Using Cmd As New SqlCommand("SELECT AccID FROM TreeAccount WHERE MainAccountNo=@A", Cn)
-                        Cmd.Parameters.AddWithValue("@A", A.Substring(1, A.Length - 2).Replace("''", "'"))
-                        Using R = Cmd.ExecuteReader
-                            While R.Read
-                                Todo.Enqueue(R(0).ToString)
-                            End While
-                        End Using
-                    End Using
-                End While
-            End Using
-        Catch ex As Exception
-        End Try
-        Return String.Join(",", L)
+        Return LoadTree("SELECT AccID FROM TreeAccount WHERE MainAccountNo=@ID", AccNo, Nothing)
     End Function
 
-    Private Function LoadTree(ByVal Sql As String, ByVal ID As Object, ByVal T As Object) As String
+    ''' <summary>
+    ''' The code First and every code under it, walking Sql (@ID the parent, @T the kind). Numeric codes
+    ''' (a kind is given) are listed as numbers; account numbers (no kind) are listed quoted.
+    ''' </summary>
+    Private Function LoadTree(ByVal Sql As String, ByVal First As String, ByVal T As Object) As String
         Dim L As New List(Of String)
         Dim Todo As New Queue(Of String)
-        Todo.Enqueue(Val(Convert.ToString(ID)).ToString)
+        Todo.Enqueue(First)
         Try
             Using Cn As New SqlConnection(SqlConstring)
                 Cn.Open()
@@ -111,11 +93,11 @@ Partial Public Class ClsClasses
                     If L.Contains(C) Then Continue While
                     L.Add(C)
                     Using Cmd As New SqlCommand(Sql, Cn)
-                        Cmd.Parameters.AddWithValue("@T", T)
+                        If T IsNot Nothing Then Cmd.Parameters.AddWithValue("@T", T)
                         Cmd.Parameters.AddWithValue("@ID", C)
                         Using R = Cmd.ExecuteReader
                             While R.Read
-                                Todo.Enqueue(Val(R(0).ToString).ToString)
+                                Todo.Enqueue(If(T Is Nothing, R(0).ToString, Val(R(0).ToString).ToString))
                             End While
                         End Using
                     End Using
@@ -123,7 +105,7 @@ Partial Public Class ClsClasses
             End Using
         Catch ex As Exception
         End Try
-        Return String.Join(",", L)
+        Return String.Join(",", L.Select(Function(C) If(T Is Nothing, "'" & C.Replace("'", "''") & "'", C)))
     End Function
 
     Public Sub FILLCOMBOBOX4(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal COMBO As Object)
@@ -182,6 +164,12 @@ Partial Public Class ClsClasses
             DA.Fill(Tb)
         End Using
         Return Tb
+    End Function
+
+    ''' <summary>True when Text is the supervisor password kept in SettingSystem.PassWordUser (never when none is kept).</summary>
+    Public Function SupervisorPassword(ByVal Text As String) As Boolean
+        Dim Pass As String = Cell("Select PassWordUser from SettingSystem")
+        Return Pass <> "" And Text = Pass
     End Function
 
     Private Function Cell(ByVal Sql As String, ByVal ParamArray Values() As Object) As String

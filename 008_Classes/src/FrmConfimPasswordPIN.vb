@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' Supervisor approval: P is 1 once the password kept in SettingSystem.PassWordUser is entered,
 ''' and stays 0 when the dialog is closed without it.
@@ -21,15 +20,7 @@ Public Class FrmConfimPasswordPIN
     End Sub
 
     Private Sub BtnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOk.Click
-        Dim Pass As String = ""
-        Try
-            Using Cn As New SqlConnection(SqlConstring)
-                Cn.Open()
-                Pass = Convert.ToString(New SqlCommand("Select PassWordUser from SettingSystem", Cn).ExecuteScalar())
-            End Using
-        Catch ex As Exception
-        End Try
-        If Pass <> "" And TxtPassword.Text = Pass Then
+        If New ClsClasses().SupervisorPassword(TxtPassword.Text) Then
             P = 1
             Close()
         Else
