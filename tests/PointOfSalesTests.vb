@@ -37,6 +37,13 @@ Public Class PointOfSalesTests
     End Sub
 
     ''' <summary>The newest document of a form value: its code, or "" when there is none.</summary>
+    ''' <summary>Enters the number of the invoice Code in the form's invoice box and leaves it, as a user does.</summary>
+    Private Shared Sub TakeInvoice(F As Form, Code As String)
+        F.Controls.Find("TxtInvoiceSalesNo", True)(0).Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
     Private Shared Function LastCode(FrmValue As Integer) As String
         Return Convert.ToString(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=@P0 AND BranchID=1", FrmValue))
     End Function
@@ -125,9 +132,7 @@ Public Class PointOfSalesTests
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
         Click(F, "BtnNew")
         F.CmbTypeReturn.SelectedIndex = 0
-        F.TxtInvoiceSalesNo.Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
-        F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
-        Application.DoEvents()
+        TakeInvoice(F, Code)
         Assert.Equal(1, Rows(F).Count)
         Assert.Equal(34.5, Val(F.TxtNet.Text))
         F.CmbFund.SelectedIndex = 0
@@ -144,9 +149,7 @@ Public Class PointOfSalesTests
         Dim Before = LastCode(10)
 
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
-        F.TxtInvoiceSalesNo.Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
-        F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
-        Application.DoEvents()
+        TakeInvoice(F, Code)
         Assert.Equal(1, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Ret = LastCode(10)
@@ -162,9 +165,7 @@ Public Class PointOfSalesTests
 
         Dim F = Open(Of PointOfSales.FrmReceiptSalesInvoices)()
         Click(F, "BtnNew")
-        F.TxtInvoiceSalesNo.Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
-        F.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
-        Application.DoEvents()
+        TakeInvoice(F, Code)
         Assert.Equal(1, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Receipt = LastCode(20)
@@ -209,9 +210,7 @@ Public Class PointOfSalesTests
         Dim BeforeRet = LastCode(31)
         Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
         Click(R, "BtnNew")
-        R.TxtInvoiceSalesNo.Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
-        R.GetType().GetMethod("TxtInvoiceSalesNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(R, {R, EventArgs.Empty})
-        Application.DoEvents()
+        TakeInvoice(R, Code)
         Assert.Equal(1, Rows(R).Count)
         R.CmbFund.SelectedIndex = 0
         Click(R, "BtnSave")
