@@ -62,6 +62,13 @@ Public Class InventoryTests
         Click(F, "BtnAddItem")
     End Sub
 
+    ''' <summary>A document of branch 1 and year 1 with one line of Qty of Item, removed again.</summary>
+    Private Sub AddDocument(Code As Integer, FrmValue As Integer, Item As String, Qty As Double, DateGr As String)
+        Exec("INSERT INTO AllInvoices (InvoiceCode, InvoiceID, FrmValue, BranchID, FinancialID, DateGr, TimeIN, PrCuID, NetInv) VALUES (@P0, @P0, @P1, 1, 1, @P2, '10:00', 1, @P3)", Code, FrmValue, DateGr, Qty * 10)
+        Exec("INSERT INTO AllInvoicesDetails (InvoiceCode, ItemID, UnitID, WarehouseID, Quantity, QuantityFull, Price, NetDetails, OtherPrice) VALUES (@P0, @P1, 2, 2, @P2, 1, 10, @P3, 5)", Code, Item, Qty, Qty * 10)
+        Saved.Add(Code.ToString())
+    End Sub
+
     ''' <summary>A new transfer of 3 of item 1 to warehouse To of branch 1; returns its InvoiceCode.</summary>
     Private Function NewTransfer(F As Inventory_Stocks.FrmTransferBranches, ToWarehouse As Integer) As String
         Click(F, "BtnNew")
@@ -200,5 +207,23 @@ Public Class InventoryTests
         Open(G)
         Assert.Empty(Rows(G))
         Assert.Single(Shown)
+    End Sub
+
+    <Fact>
+    Public Sub ProfitItemsSumBranchesListsAndPrintsTheDatesTyped()
+        Dim Today = Date.Today.ToString("yyyy/MM/dd")
+        AddDocument(93101, 9, "1", 3, Today)
+        Dim F = Open(New Inventory_Stocks.FrmProfitItemsSumBranches)
+        C(F, "DTFrom").Text = Today : C(F, "DTTo").Text = Today
+        C(F, "FromTime").Text = "00:00" : C(F, "ToTime").Text = "23:59"
+        Click(F, "BtnShow")
+        Assert.Contains(Rows(F), Function(R) Convert.ToString(R.Cells("BranchIDR").Value) = "1")
+        Click(F, "BtnPrint")
+        Dim Report = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
+        Assert.Contains("From Date : " & Today & " 00:00 To Date : " & Today & " 23:59", Report.Report.DataDefinition.ParameterFields("Per1").ValueText)
+
+        C(F, "DTFrom").Text = "2025/01/01" : C(F, "DTTo").Text = "2025/01/31"
+        Click(F, "BtnShow")
+        Assert.DoesNotContain(Rows(F), Function(R) Convert.ToString(R.Cells("BranchIDR").Value) = "1")
     End Sub
 End Class
