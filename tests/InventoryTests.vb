@@ -226,4 +226,18 @@ Public Class InventoryTests
         Click(F, "BtnShow")
         Assert.DoesNotContain(Rows(F), Function(R) Convert.ToString(R.Cells("BranchIDR").Value) = "1")
     End Sub
+
+    <Fact>
+    Public Sub ItemRequierdQuantitySalesShowsMonthlyAveragesOnceToIsTyped()
+        AddDocument(93102, 12, "3", 10, "2026/03/01")
+        AddDocument(93103, 9, "3", 2, "2026/03/01")
+        Dim F = Open(New Inventory_Stocks.FrmItemRequierdQuantitySales)
+        ' The fill as the form opens, with To still blank, leaves Show to be clicked.
+        Assert.True(CType(C(F, "BtnShow"), Button).Enabled)
+        C(F, "DTFrom").Text = "2026/01/01" : C(F, "DTTo").Text = "2026/12/31"
+        C(F, "CmbItemFromNo").Text = "3"
+        Click(F, "BtnShow")
+        Dim Line = Rows(F).Single(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "3")
+        Assert.Equal({10.0, 0.83, 2.0, 0.17, 8.0, 0.16}, {"QtyIn", "QtyMuIn", "QtyOut", "QtyMuOut", "QtyC", "QtyR"}.Select(Function(N) CDbl(Line.Cells(N).Value)))
+    End Sub
 End Class

@@ -122,8 +122,8 @@ Public Class FrmItemRequierdQuantitySales
             Comm.CommandText = "Select ItemID," & NField2 & " as ItemName," _
                                & "(Select " & NField1 & " from MainData where MainData.MDCode=Items.MDCodeUnit and MFrmValue=1) as Units," _
                                & "(Select " & NField & "  from MainData where MainData.MDCode=Items.MDCodeGroup and MFrmValue=2) as Groups," _
-                               & "isnull(Round( " & GetSum("I") & ",2),0)  as QtyIn,0 as QtyMuIn," _
-                               & "isnull(Round( " & GetSum("O") & ",2),0)  as QtyOut,0 as QtyMuOut,0 as QtyC,0 as QtyR from Items where  ID<> 0" & Inv & ""
+                               & "isnull(Round( " & GetSum("I") & ",2),0)  as QtyIn,0.00 as QtyMuIn," _
+                               & "isnull(Round( " & GetSum("O") & ",2),0)  as QtyOut,0.00 as QtyMuOut,0.00 as QtyC,0.00 as QtyR from Items where  ID<> 0" & Inv & ""
             ' All three parameters are added on every run. Those not named in the WHERE text go
             ' unused.
             Comm.Parameters.AddWithValue("@ItemFromNo", CmbItemFromNo.Text)
@@ -158,11 +158,11 @@ Public Class FrmItemRequierdQuantitySales
             DGVINVOICE.DataSource = Tb.Tables("ViewMovementItemsR")
             Con.Close()
             ADDTotal()
-            BtnShow.Enabled = True
             Call MoveRow()
         Catch ex As Exception
 
         End Try
+        BtnShow.Enabled = True
         Clsmain.DBOperation()
         FrmPleaseWait.Close()
     End Sub
