@@ -4,8 +4,9 @@ Imports Xunit
 ''' <summary>
 ''' The stock jobs through their own forms, against the database stand-in (db/start.sh): each test
 ''' opens the form, fills its controls, clicks its buttons and reads the database or the form back.
-''' Documents a test saves, and the warehouse 93 it adds to branch 1, are removed again. Message
-''' boxes are answered Yes (or OK) and their texts kept in Shown.
+''' Documents a test saves, and the warehouse 93 it adds to branch 1, are removed again, and the
+''' stock figures and expiry dates put back. Message boxes are answered Yes (or OK) and their texts
+''' kept in Shown.
 ''' </summary>
 Public Class InventoryTests
     Inherits JobTest
@@ -16,7 +17,7 @@ Public Class InventoryTests
     Private ReadOnly Stock As New DataTable
 
     Public Sub New()
-        Using Ad As New SqlDataAdapter("SELECT ItemID, BranchID, WareHouseID, BatchNo, QuantityAv, QuantityIn FROM Quantity", ConString)
+        Using Ad As New SqlDataAdapter("SELECT ItemID, BranchID, WareHouseID, BatchNo, QuantityAv, QuantityIn, ExpireDate FROM Quantity", ConString)
             Ad.Fill(Stock)
         End Using
         Exec("DELETE FROM BranchsAndWarehouse WHERE BWCode = 93")
@@ -40,7 +41,7 @@ Public Class InventoryTests
         Exec("DELETE FROM BaracnhAndWarehouseReleted WHERE WarehouseID = 93")
         Exec("DELETE FROM BranchsAndWarehouse WHERE BWCode = 93")
         For Each R As DataRow In Stock.Rows
-            Exec("UPDATE Quantity SET QuantityAv = @P0, QuantityIn = @P5 WHERE ItemID = @P1 AND BranchID = @P2 AND WareHouseID = @P3 AND BatchNo = @P4", R(4), R(0), R(1), R(2), R(3), R(5))
+            Exec("UPDATE Quantity SET QuantityAv = @P0, QuantityIn = @P5, ExpireDate = @P6 WHERE ItemID = @P1 AND BranchID = @P2 AND WareHouseID = @P3 AND BatchNo = @P4", R(4), R(0), R(1), R(2), R(3), R(5), R(6))
         Next
         For Each N In Added
             Exec("DELETE FROM SettingAccount WHERE SettType = 0 AND SettNo = @P0", N)
@@ -239,5 +240,27 @@ Public Class InventoryTests
         Click(F, "BtnShow")
         Dim Line = Rows(F).Single(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "3")
         Assert.Equal({10.0, 0.83, 2.0, 0.17, 8.0, 0.16}, {"QtyIn", "QtyMuIn", "QtyOut", "QtyMuOut", "QtyC", "QtyR"}.Select(Function(N) CDbl(Line.Cells(N).Value)))
+    End Sub
+
+    <Fact>
+    Public Sub InventoryPagesSaveAnExpiryDateOfTheYearOnly()
+        Dim Expiry = "SELECT ExpireDate FROM Quantity WHERE ItemID = '1' AND BranchID = 1 AND WareHouseID = 2"
+        Dim Before = Scalar(Expiry)
+        Dim F = Open(New Inventory_Stocks.FrmInventoryPages)
+        C(F, "CmbItemFromNo").Text = "1"
+        Click(F, "BtnShow")
+        Dim Line = Rows(F).Single()
+        CType(C(F, "DGVINVOICE"), DataGridView).CurrentCell = Line.Cells("ExpireDate")
+        Application.DoEvents()
+        Assert.Single(Rows(F))
+
+        Line.Cells("ExpireDate").Value = "2025/06/30"
+        Shown.Clear()
+        Click(F, "BtnSave")
+        Assert.Contains(New Classes.ClsClasses().GetMsg("DateExpirNotInYear"), Shown.Single())
+        Assert.Equal(Before, Scalar(Expiry))
+        Line.Cells("ExpireDate").Value = "2027/06/30"
+        Click(F, "BtnSave")
+        Assert.Equal("2027/06/30", CStr(Scalar(Expiry)))
     End Sub
 End Class

@@ -348,6 +348,11 @@ Public Class FrmInventoryPages
         End Try
     End Sub
 
+    Private Sub DGVINVOICE_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGVINVOICE.CellFormatting
+        ' An item without a picture has a NULL Images field: the picture column shows no image.
+        If e.ColumnIndex = Images.Index AndAlso IsDBNull(e.Value) Then e.Value = Nothing : e.FormattingApplied = True
+    End Sub
+
     Private Sub BtnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnShow.Click
         FillGridSearch()
     End Sub
