@@ -4,9 +4,9 @@ Imports Xunit
 ''' <summary>
 ''' The stock jobs through their own forms, against the database stand-in (db/start.sh): each test
 ''' opens the form, fills its controls, clicks its buttons and reads the database or the form back.
-''' Documents a test saves, and the warehouse 93 it adds to branch 1, are removed again, and the
-''' stock figures and expiry dates put back. Message boxes are answered Yes (or OK) and their texts
-''' kept in Shown.
+''' Documents a test saves, the warehouse 93 it adds to branch 1 and the join of item 3 are removed
+''' again, and the stock figures and expiry dates put back. Message boxes are answered Yes (or OK)
+''' and their texts kept in Shown.
 ''' </summary>
 Public Class InventoryTests
     Inherits JobTest
@@ -40,6 +40,7 @@ Public Class InventoryTests
         Next
         Exec("DELETE FROM BaracnhAndWarehouseReleted WHERE WarehouseID = 93")
         Exec("DELETE FROM BranchsAndWarehouse WHERE BWCode = 93")
+        Exec("DELETE FROM ItemsJoin WHERE JoinItem = '3'")
         For Each R As DataRow In Stock.Rows
             Exec("UPDATE Quantity SET QuantityAv = @P0, QuantityIn = @P5, ExpireDate = @P6 WHERE ItemID = @P1 AND BranchID = @P2 AND WareHouseID = @P3 AND BatchNo = @P4", R(4), R(0), R(1), R(2), R(3), R(5), R(6))
         Next
@@ -262,5 +263,13 @@ Public Class InventoryTests
         Line.Cells("ExpireDate").Value = "2027/06/30"
         Click(F, "BtnSave")
         Assert.Equal("2027/06/30", CStr(Scalar(Expiry)))
+    End Sub
+
+    <Fact>
+    Public Sub ReportJoinItemsNamesTheComponentsInTheSessionsLanguage()
+        Exec("INSERT INTO ItemsJoin (JoinItem, ItemID, UnitID, Quantity) VALUES ('3', '1', 2, 2)")
+        Dim F = Open(New Inventory_Stocks.FrmReportJoinItems)
+        Click(F, "BtnShow")
+        Assert.Equal({"Item Three", "Item One"}, Rows(F).Select(Function(R) CStr(R.Cells("ItemName").Value)))
     End Sub
 End Class

@@ -322,7 +322,7 @@ Public Class FrmReportJoinItems
 
                 Dim NewRow As DataRow = Tb1.Tables("View_ItemsProductionUnit").NewRow
                 NewRow.Item("ItemID") = Dr.Item("ItemID").ToString
-                NewRow.Item("ItemName") = Dr.Item("ItemName").ToString
+                NewRow.Item("ItemName") = Dr.Item(If(currentLanguage = "en-Us", "ItemNameEng", "ItemName")).ToString
                 NewRow.Item("Unit") = Dr.Item("Unit").ToString
                 NewRow.Item("Groups") = Dr.Item("Groups").ToString
                 NewRow.Item("Quantity") = Val(Dr.Item("Quantity").ToString)
