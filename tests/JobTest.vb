@@ -97,6 +97,12 @@ Public MustInherit Class JobTest
         Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
     End Function
 
+    ''' <summary>What the SMS gateway stand-in (db/start.sh) has kept of the texts it took: out/sms.txt.</summary>
+    Protected Shared Function GatewayTexts() As String
+        Dim File = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Classes.ClsClasses).Assembly.Location), "..", "sms.txt")
+        Return If(IO.File.Exists(File), IO.File.ReadAllText(File), "")
+    End Function
+
     ''' <summary>The rows of the form's grid DGVINVOICE, without the new row.</summary>
     Protected Shared Function Rows(F As Form) As List(Of DataGridViewRow)
         Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()

@@ -41,6 +41,14 @@ Public Class PointOfSalesReportsTests
              Code, FrmValue, If(PayType = 0, Total + Tax, 0), If(PayType = 0, 0, Total + Tax))
     End Sub
 
+    ''' <summary>Types a text into an input box (a plain form with a text box) and confirms it.</summary>
+    Protected Overrides Sub AnswerForm(F As Form)
+        If F.GetType() Is GetType(Form) AndAlso F.Modal Then
+            F.Controls.OfType(Of TextBox)().First().Text = "Thank you"
+            F.DialogResult = DialogResult.OK
+        End If
+    End Sub
+
     ''' <summary>Opens the form, sets its period to the whole financial year up to today and shows it.</summary>
     Private Overloads Function Open(Of T As {Form, New})() As T
         Dim F = Open(New T)
@@ -274,6 +282,32 @@ Public Class PointOfSalesReportsTests
         Assert.Equal("99101", Column(M, "ItemID").First())
         Assert.Equal(50.0, Val(Column(M, "QtyIn").First()))
         Exec("DELETE FROM CustomersPoints WHERE PoCustomerCardNo='99101'")
+    End Sub
+
+    ''' <summary>Each gateway gets the text; the send counts the replies "1" (TypeID 0) and "100" (TypeID 2) as sent and counts no other TypeID.</summary>
+    <Theory>
+    <InlineData(0, "mobiley", 1)>
+    <InlineData(1, "resalty", 0)>
+    <InlineData(2, "4jawaly", 1)>
+    Public Sub CustomerPointsSendTextsTheCustomers(TypeID As Integer, Gateway As String, Sent As Integer)
+        Exec("DELETE FROM CustomersPoints WHERE PoCustomerCardNo='99102'")
+        Exec("INSERT INTO CustomersPoints (PoCustomerNo,PoCustomerName,PoCustomerCardNo,PoCustomerMobile,PoOpenBalance,PoMoveBalance,PoBranchNo,PoDateCreate) VALUES (99102,'Test points','99102','0500000002',40,5,1,@P0)", Today)
+        Exec("UPDATE SMSSettings SET TypeID=@P0,UserName='shop',Password='pw',SenderName='MyShop'", TypeID)
+        Dim Before = GatewayTexts().Length
+        Try
+            Dim F = Open(Of PointOfSales.FrmReportOfCustomerPoint)()
+            C(F, "TxtCardNo").Text = "99102"
+            Click(F, "BtnShow")
+            Click(F, "BtnSend")
+            Dim Cls As New Classes.ClsClasses
+            Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("DoneSendSMS") & " = " & Sent & vbCr & Cls.GetMsg("NoDoneSendSMS") & " = 0"))
+            Dim Text = GatewayTexts().Substring(Before)
+            Assert.Contains(Gateway & " from MyShop to 966500000002" & vbLf & "Thank you", Text)
+            Assert.Contains(" إجمال قيمة النقاط : 45 ", Text)
+        Finally
+            Exec("UPDATE SMSSettings SET TypeID=0,UserName='',Password='',SenderName=''")
+            Exec("DELETE FROM CustomersPoints WHERE PoCustomerCardNo='99102'")
+        End Try
     End Sub
 
     <Fact>

@@ -26,6 +26,11 @@ Public Class PointOfSalesTests
             CType(F, PointOfSales.FrmShowOragnalInvoice).BtnSelectAll.PerformClick()
             CType(F, PointOfSales.FrmShowOragnalInvoice).BtnAdd.PerformClick()
         End If
+        If TypeOf F Is PointOfSales.FrmDetailCustomer AndAlso F.Modal Then
+            CType(F, PointOfSales.FrmDetailCustomer).TxtCustomerName.Text = "Walk-in Ali"
+            CType(F, PointOfSales.FrmDetailCustomer).TxtMobileNo.Text = "0501234567"
+            CType(F, PointOfSales.FrmDetailCustomer).BtnSave.PerformClick()
+        End If
     End Sub
 
     ''' <summary>Types an item number and leaves the box, as the cashier does.</summary>
@@ -104,6 +109,31 @@ Public Class PointOfSalesTests
 
         Click(F, "BtnDelete")
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+    End Sub
+
+    <Fact>
+    Public Sub SalesInvoiceTextsItsAmountToTheCustomer()
+        Dim Before = GatewayTexts().Length
+        Exec("UPDATE SMSSettings SET TypeID=0,UserName='shop',Password='pw',SenderName='MyShop'")
+        Exec("INSERT INTO MainDataDefault (MDDCode,AddSMSAuto,TypeSMSAuto) VALUES (18,'True','1')")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
+            Click(F, "BtnNew")
+            F.CmbTypeInvoice.SelectedIndex = 0
+            Click(F, "BtnBrows")
+            EnterItem(F, "1", "3")
+            Click(F, "BtnAddItem")
+            Dim Net = F.TxtNet.Text
+            Click(F, "BtnSave")
+            Saved.Add(LastCode(9))
+            Dim Text = GatewayTexts().Substring(Before)
+            Assert.Contains("mobiley from MyShop to 966501234567", Text)
+            Assert.Contains("Walk-in Ali" & vbCrLf & " مبلغ الفاتورة " & Net, Text)
+        Finally
+            Exec("UPDATE SMSSettings SET TypeID=0,UserName='',Password='',SenderName=''")
+            Exec("DELETE FROM MainDataDefault WHERE MDDCode=18")
+            Exec("DELETE FROM CustomersPoints WHERE PoCustomerMobile='0501234567'")
+        End Try
     End Sub
 
     <Fact>

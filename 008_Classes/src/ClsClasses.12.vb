@@ -371,16 +371,35 @@ Partial Public Class ClsClasses
         Return True
     End Function
 
-    ''' <summary>SMS gateways are outside services; nothing is sent from here and "" is returned.</summary>
+    ''' <summary>
+    ''' Sends Msg to Numbers through the SMS gateway at Address (from the settings file) and returns
+    ''' the gateway's trimmed reply, or "" when the gateway can't be reached or refuses the request.
+    ''' </summary>
+    Private Function SendToGateway(ByVal Address As String, ByVal UserName As String, ByVal Password As String, ByVal Msg As String, ByVal Sender As String, ByVal Numbers As String) As String
+        Try
+            Dim sURL As String
+            sURL = Address + "?user=" + Uri.EscapeDataString(UserName) + "&password=" + Uri.EscapeDataString(Password) + "&sender=" + Uri.EscapeDataString(Sender) + "&numbers=" + Uri.EscapeDataString(Numbers) + "&msg=" + Uri.EscapeDataString(Msg)
+            Using objStream As System.Net.WebResponse = System.Net.WebRequest.Create(sURL).GetResponse, objReader As New System.IO.StreamReader(objStream.GetResponseStream)
+                Return objReader.ReadToEnd.Trim
+            End Using
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+
+    ''' <summary>TypeID 0: Msg comes as hex code units from convertToUnicode; "1" is the reply of a sent text.</summary>
     Public Function SendMessageMobiley(ByVal UserName As String, ByVal Password As String, ByVal Msg As String, ByVal Sender As String, ByVal Numbers As String, ByVal T As String) As String
-        Return ""
+        Return SendToGateway(SmsMobiley, UserName, Password, Msg, Sender, Numbers)
     End Function
 
+    ''' <summary>TypeID 1.</summary>
     Public Function SendMessageResalty(ByVal UserName As String, ByVal Password As String, ByVal Msg As String, ByVal Sender As String, ByVal Numbers As String) As String
-        Return ""
+        Return SendToGateway(SmsResalty, UserName, Password, Msg, Sender, Numbers)
     End Function
 
+    ''' <summary>TypeID 2: "100" is the reply of a sent text; unless T is "C" the reply is also shown through ShowResult4jawaly.</summary>
     Public Function GetBalance4Jawaly(ByVal UserName As String, ByVal Password As String, ByVal Msg As String, ByVal Sender As String, ByVal Numbers As String, ByVal T As String) As String
-        Return ""
+        GetBalance4Jawaly = SendToGateway(Sms4Jawaly, UserName, Password, Msg, Sender, Numbers)
+        If T <> "C" Then ShowResult4jawaly(GetBalance4Jawaly)
     End Function
 End Class

@@ -229,12 +229,15 @@ Partial Public Class ClsClasses
         Dim strConName As String = Space(256)
         Try
             ' The 256-character buffer receives the connection name. The result is only the API's
-            ' connected flag, and an exception leaves the default False.
+            ' connected flag; an exception other than a missing wininet.dll leaves the default False.
             If InternetGetConnectedStateEx(Stat, strConName, strConName.Length, 0) Then
                 ConnectToInternet = True
             Else
                 ConnectToInternet = False
             End If
+        Catch ex As DllNotFoundException
+            ' No wininet.dll off Windows: a network interface that is up counts as connected.
+            ConnectToInternet = System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
         Catch ex As Exception
 
         End Try
