@@ -23,6 +23,32 @@ DELETE FROM AllInvoicesDetails WHERE AllInvoicesDetails.InvoiceCode=InvoiceCode;
 DELETE FROM AllInvoicesDetailsPayment WHERE AllInvoicesDetailsPayment.InvoiceCode=InvoiceCode;
 DELETE FROM AllInvoices WHERE AllInvoices.InvoiceCode=InvoiceCode;
 END$$
+-- Stock follows the documents, as the program recomputes it (EditQtyStock): QuantityAv of an item, warehouse, branch and batch
+-- is QuantityIn plus the year's incoming less outgoing lines of the branch's documents, each side rounded to 3 places; a count (7)
+-- moves by the counted quantity (QuantityBouns) less the booked one. Kept whenever lines or a header come or go, whichever first.
+CREATE PROCEDURE KeepQuantityAv(Branch INT,Fin INT,Item VARCHAR(100),Ware INT,Batch VARCHAR(100))
+UPDATE Quantity q SET q.QuantityAv=IFNULL(ROUND(q.QuantityIn,3),0)+(SELECT
+ IFNULL(ROUND(SUM(CASE WHEN a.FrmValue=7 THEN GREATEST(d.QuantityBouns-d.Quantity,0) WHEN a.FrmValue IN (1,3,6,10,12,24,25,26,28,30)
+  AND (a.FrmValue<>25 OR IFNULL(d.ProductItem,0)='0') AND (a.FrmValue<>30 OR IFNULL(d.OfferItem,0)<>'0') AND (a.FrmValue NOT IN (26,28) OR IFNULL(d.ProductItem,0)<>'0')
+  THEN (d.Quantity+d.QuantityBouns)*d.QuantityFull END),3),0)
+ -IFNULL(ROUND(SUM(CASE WHEN a.FrmValue=7 THEN GREATEST(d.Quantity-d.QuantityBouns,0) WHEN a.FrmValue IN (2,4,5,9,13,23,25,26,28,31)
+  AND (a.FrmValue<>25 OR IFNULL(d.ProductItem,0)<>'0') AND (a.FrmValue<>31 OR IFNULL(d.OfferItem,0)<>'0') AND (a.FrmValue NOT IN (26,28) OR IFNULL(d.ProductItem,0)='0')
+  AND (a.FrmValue<>23 OR IFNULL(d.ProductItem,0)<>'0') THEN (d.Quantity+d.QuantityBouns)*d.QuantityFull END),3),0)
+ FROM AllInvoicesDetails d JOIN AllInvoices a ON a.InvoiceCode=d.InvoiceCode
+ WHERE d.ItemID=Item AND d.WarehouseID=Ware AND d.BatchNo=Batch AND a.BranchID=Branch AND a.FinancialID=Fin)
+WHERE q.ItemID=Item AND q.WareHouseID=Ware AND q.BranchID=Branch AND q.BatchNo=Batch AND q.ItemID IN (SELECT ItemID FROM Items WHERE TypeItems<>1)$$
+CREATE TRIGGER AllInvoicesDetails_Insert AFTER INSERT ON AllInvoicesDetails FOR EACH ROW
+FOR h IN (SELECT BranchID,FinancialID FROM AllInvoices WHERE InvoiceCode=NEW.InvoiceCode) DO CALL KeepQuantityAv(h.BranchID,h.FinancialID,NEW.ItemID,NEW.WarehouseID,NEW.BatchNo); END FOR$$
+CREATE TRIGGER AllInvoicesDetails_Update AFTER UPDATE ON AllInvoicesDetails FOR EACH ROW BEGIN
+FOR h IN (SELECT BranchID,FinancialID FROM AllInvoices WHERE InvoiceCode=OLD.InvoiceCode) DO CALL KeepQuantityAv(h.BranchID,h.FinancialID,OLD.ItemID,OLD.WarehouseID,OLD.BatchNo); END FOR;
+FOR h IN (SELECT BranchID,FinancialID FROM AllInvoices WHERE InvoiceCode=NEW.InvoiceCode) DO CALL KeepQuantityAv(h.BranchID,h.FinancialID,NEW.ItemID,NEW.WarehouseID,NEW.BatchNo); END FOR;
+END$$
+CREATE TRIGGER AllInvoicesDetails_Delete AFTER DELETE ON AllInvoicesDetails FOR EACH ROW
+FOR h IN (SELECT BranchID,FinancialID FROM AllInvoices WHERE InvoiceCode=OLD.InvoiceCode) DO CALL KeepQuantityAv(h.BranchID,h.FinancialID,OLD.ItemID,OLD.WarehouseID,OLD.BatchNo); END FOR$$
+CREATE TRIGGER AllInvoices_Insert AFTER INSERT ON AllInvoices FOR EACH ROW
+FOR l IN (SELECT DISTINCT ItemID,WarehouseID,BatchNo FROM AllInvoicesDetails WHERE InvoiceCode=NEW.InvoiceCode) DO CALL KeepQuantityAv(NEW.BranchID,NEW.FinancialID,l.ItemID,l.WarehouseID,l.BatchNo); END FOR$$
+CREATE TRIGGER AllInvoices_Delete AFTER DELETE ON AllInvoices FOR EACH ROW
+FOR l IN (SELECT DISTINCT ItemID,WarehouseID,BatchNo FROM AllInvoicesDetails WHERE InvoiceCode=OLD.InvoiceCode) DO CALL KeepQuantityAv(OLD.BranchID,OLD.FinancialID,l.ItemID,l.WarehouseID,l.BatchNo); END FOR$$
 CREATE PROCEDURE Delete_CardAcc(AccID VARCHAR(50),FinancialID VARCHAR(50)) BEGIN
 DELETE FROM AccountBalance WHERE AccountBalance.AccID=AccID AND AccountBalance.FinancialID=FinancialID;
 DELETE FROM TreeAccount WHERE TreeAccount.AccID=AccID;
