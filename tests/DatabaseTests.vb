@@ -3,7 +3,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The database through the program's own classes and SqlClient, against the SQL Server stand-in
-''' (stubs/SqlServer, started by db/start.sh). Rows of MainData with MFrmValue 97 belong to these tests.
+''' (stubs/SqlServer, started by db/start.sh). Rows of MainData with MFrmValue 97, and document 97001, belong to these tests.
 ''' </summary>
 Public Class DatabaseTests
     Inherits JobTest
@@ -84,6 +84,25 @@ Public Class DatabaseTests
             Ad.Fill(T)
         End Using
         Assert.Equal(Expected, Convert.ToString(T.Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Stock follows a document whether its lines or its header come first, a changed line, and a header deleted alone.</summary>
+    <Fact>
+    Public Sub StockFollowsADocumentInEitherOrder()
+        Dim Before = QuantityAv("3")
+        Try
+            Exec("INSERT INTO AllInvoicesDetails (InvoiceCode, ItemID, UnitID, WarehouseID, Quantity, QuantityBouns, QuantityFull) VALUES (97001, '3', 2, 2, 2, 1, 2)")
+            Assert.Equal(Before, QuantityAv("3"))
+            Exec("INSERT INTO AllInvoices (InvoiceCode, InvoiceID, FrmValue, BranchID, FinancialID) VALUES (97001, 97001, 12, 1, 1)")
+            Assert.Equal(Before + 6, QuantityAv("3"))
+            Exec("UPDATE AllInvoicesDetails SET Quantity = 4 WHERE InvoiceCode = 97001")
+            Assert.Equal(Before + 10, QuantityAv("3"))
+            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 97001")
+            Assert.Equal(Before, QuantityAv("3"))
+        Finally
+            Exec("DELETE FROM AllInvoicesDetails WHERE InvoiceCode = 97001")
+            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 97001")
+        End Try
     End Sub
 
     <Fact>

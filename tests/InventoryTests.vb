@@ -169,6 +169,12 @@ Public Class InventoryTests
         Click(F, "BtnSave")
         Assert.Equal(7, CInt(Scalar("SELECT FrmValue FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
         Assert.Equal(97.0, CDbl(Scalar("SELECT QuantityBouns FROM AllInvoicesDetails WHERE InvoiceCode = @P0 AND ItemID = '1'", Code)))
+
+        ' The stock is now the counted quantity, and the index of items shows it.
+        Assert.Equal(97.0, QuantityAv("1"))
+        Dim R = Open(New Inventory_Stocks.FrmInderxOfItems)
+        Click(R, "BtnShow")
+        Assert.Equal(97.0, Val(Rows(R).First(Function(X) Convert.ToString(X.Cells("ItemID").Value) = "1").Cells("QuantityAv").Value))
     End Sub
 
     <Fact>

@@ -97,6 +97,11 @@ Public MustInherit Class JobTest
         Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
     End Function
 
+    ''' <summary>The stock of an item in warehouse 2 of branch 1, as Quantity keeps it.</summary>
+    Protected Shared Function QuantityAv(Item As String) As Double
+        Return CDbl(Scalar("SELECT QuantityAv FROM Quantity WHERE ItemID = @P0 AND BranchID = 1 AND WareHouseID = 2 AND BatchNo = ''", Item))
+    End Function
+
     ''' <summary>The rows of the form's grid DGVINVOICE, without the new row.</summary>
     Protected Shared Function Rows(F As Form) As List(Of DataGridViewRow)
         Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()

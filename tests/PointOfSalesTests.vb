@@ -67,7 +67,7 @@ Public Class PointOfSalesTests
         Click(F, "BtnNew")
         Click(F, "BtnSave")
         Assert.Contains(Shown, Function(S) S.Contains(New Classes.ClsClasses().GetMsg("ENTREITEMN")))
-        Dim Before = LastCode(9)
+        Dim Before = LastCode(9), InStock = QuantityAv("1")
 
         F.CmbTypeInvoice.SelectedIndex = 0
         EnterItem(F, "1", "3")
@@ -82,6 +82,7 @@ Public Class PointOfSalesTests
         Assert.Equal(34.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
         Assert.Equal(34.5, CDbl(Scalar("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
         Assert.Equal("1", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(InStock - 3, QuantityAv("1"))
 
         Click(F, "BtnFirst")
         Click(F, "BtnLast")
@@ -104,6 +105,7 @@ Public Class PointOfSalesTests
 
         Click(F, "BtnDelete")
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(InStock, QuantityAv("1"))
     End Sub
 
     <Fact>

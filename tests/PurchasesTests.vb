@@ -46,6 +46,7 @@ Public Class PurchasesTests
 
     <Fact>
     Public Sub PurchaseInvoiceIsSavedFoundAgainAndDeleted()
+        Dim Before = QuantityAv("1")
         Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
         Dim Code = NewInvoice(F)
         Dim No As String = C(F, "TxtInvoiceNo").Text
@@ -57,6 +58,7 @@ Public Class PurchasesTests
         Assert.Equal(20.0, CDbl(Scalar("SELECT TotalInv FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
         Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
         Assert.Equal(4.0, CDbl(Scalar("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode = @P0 AND ItemID = '1'", Code)))
+        Assert.Equal(Before + 4, QuantityAv("1"))
 
         ' Found again as the document search opens it.
         Dim G As New Purchases.FrmPurchaseInvoices
@@ -68,6 +70,7 @@ Public Class PurchasesTests
         Click(G, "BtnDelete")
         Assert.Equal(0, Count("AllInvoices WHERE InvoiceCode = @P0", Code))
         Assert.Equal(0, Count("AllInvoicesDetails WHERE InvoiceCode = @P0", Code))
+        Assert.Equal(Before, QuantityAv("1"))
     End Sub
 
     <Fact>
