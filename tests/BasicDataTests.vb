@@ -497,4 +497,47 @@ Public Class BasicDataTests
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test imported'")
         Scalar("DELETE FROM TreeAccount WHERE AccID='110299'")
     End Sub
+
+    <Fact>
+    Public Sub ItemUnitsSavedAsEnteredAndBarcodeOfAnotherItemRefused()
+        For Each T In {"UnitsItems", "Quantity", "Items"}
+            Scalar("DELETE FROM " & T & " WHERE ItemID IN ('99071','99072')")
+        Next
+        Dim Piece = Scalar("SELECT MDCode FROM MainData WHERE MFrmValue=1")
+        Dim F = Open(Of BasicData.FrmItems)()
+        Dim NewItem = Sub(No As String)
+                          F.BtnNew.PerformClick()
+                          F.TxtItemNo.Text = No
+                          F.TxtItemNameEng.Text = "Test item " & No
+                          F.CmbGruopName.SelectedValue = Scalar("SELECT MDCode FROM MainData WHERE MFrmValue=2")
+                          F.CmbUnitName.SelectedValue = Piece
+                      End Sub
+        Dim AddUnit = Sub(Price As String, Barcode As String)
+                          F.CmbUnitItems.SelectedValue = Piece
+                          F.TxtFillQty.Text = "1"
+                          F.TxtUPrice.Text = Price
+                          F.TxtUCostSales.Text = "18"
+                          F.TxtUBarcode.Text = Barcode
+                          F.BtnAddUnit.PerformClick()
+                      End Sub
+        NewItem("99071")
+        AddUnit("25", "6281000071")
+        AddUnit("30", "6281000079")
+        Assert.Contains(New Classes.ClsClasses().GetMsg("UnitReapet"), Shown.Single())
+        F.BtnSave.PerformClick()
+        NewItem("99072")
+        AddUnit("40", "6281000071")
+        Assert.Contains(New Classes.ClsClasses().GetMsg("UnitBarcodeFound"), Shown.Last())
+        AddUnit("40", "6281000072")
+        F.BtnSave.PerformClick()
+        Assert.Equal(2, Shown.Count)
+        ' One unit row each, as entered, and no zero-price default row beside it.
+        Assert.Equal(1, Count("UnitsItems WHERE ItemID='99071'"))
+        Assert.Equal(1, Count("UnitsItems WHERE ItemID='99071' AND UnitSalesPrice=25 AND UnitPriceCost=18 AND UnitBarcode='6281000071'"))
+        Assert.Equal(1, Count("UnitsItems WHERE ItemID='99072'"))
+        Assert.Equal(1, Count("UnitsItems WHERE ItemID='99072' AND UnitSalesPrice=40 AND UnitBarcode='6281000072'"))
+        For Each T In {"UnitsItems", "Quantity", "Items"}
+            Scalar("DELETE FROM " & T & " WHERE ItemID IN ('99071','99072')")
+        Next
+    End Sub
 End Class

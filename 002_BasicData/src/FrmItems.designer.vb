@@ -759,7 +759,7 @@ Partial Class FrmItems
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewU.DefaultCellStyle = DataGridViewCellStyle2
-        Me.DataGridViewU.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnEnter
+        Me.DataGridViewU.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnKeystrokeOrF2
         Me.DataGridViewU.EnableHeadersVisualStyles = False
         Me.DataGridViewU.GridColor = System.Drawing.Color.Gray
         Me.DataGridViewU.MultiSelect = False
