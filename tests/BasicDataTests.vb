@@ -540,4 +540,35 @@ Public Class BasicDataTests
             Scalar("DELETE FROM " & T & " WHERE ItemID IN ('99071','99072')")
         Next
     End Sub
+
+    <Fact>
+    Public Sub ItemBarcodeDrawnForTheBarcodePrinter()
+        AddTestItems("99081")
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99081'")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99081'")
+        Scalar("INSERT INTO UnitsItems (ItemID,UnitID,Qty,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice,UnitBarcode,UnitPriceCost,UnitPriceAverage,UnitPriceCostOpen,BranchID,UnitDefaut) VALUES ('99081',2,1,25,25,25,'6281000081',18,18,18,@P0,'True')", BasicData.ModBaiscData.BranchID)
+        Scalar("INSERT INTO Quantity (WareHouseID,ItemID,BranchID,QuantityAv,QuantityIn,Note,ExpireDate,RequestQuantity,RequestPoint,ExpireDayNo,BatchNo,ColorID,SizeID) SELECT WarehouseID,'99081',BranchID,3,3,'','',0,0,0,'',0,0 FROM BaracnhAndWarehouseReleted WHERE BranchID=@P0", BasicData.ModBaiscData.BranchID)
+        Dim Reg = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\" & New Classes.ClsClasses().GetApplicationName())
+        Reg.SetValue("TypeBarcode", "False")
+        Reg.DeleteValue("printbarcode", False)
+        ' As Items opens it for the item shown.
+        Dim F As New BasicData.FrmBarCode
+        F.GetAllNo("  And ItemID=N'99081'", "In", "2")
+        Open(F)
+        Assert.Equal(1, F.DGVINVOICE.Rows.Count)
+        Dim Picture = CType(C(F, "barcodeNew"), PictureBox)
+        F.BtnPrintMul.PerformClick()
+        Assert.Single(Shown)
+        Assert.Equal(1, Picture.Image.Width)
+        Reg.SetValue("printbarcode", "Barcode printer")
+        F.BtnPrintMul.PerformClick()
+        Assert.Equal(New Size(200, 50), Picture.Image.Size)
+        Assert.NotEqual("", C(F, "txtEncoded").Text)
+        Reg.DeleteValue("printbarcode", False)
+        Reg.DeleteValue("TypeBarcode", False)
+        Reg.Dispose()
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99081'")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99081'")
+        Scalar("DELETE FROM Items WHERE ItemID='99081'")
+    End Sub
 End Class

@@ -18,7 +18,7 @@ Public Class FrmPrintes
             GetType(BasicData.FrmGroupsAsset), GetType(BasicData.FrmCurrency), GetType(BasicData.FrmCostCenters), GetType(BasicData.FrmBranches), GetType(BasicData.FrmWarehouse),
             GetType(BasicData.FrmReleltedBranch), GetType(BasicData.FrmCustomers), GetType(BasicData.FrmGroupsCustomer), GetType(BasicData.FrmProviders), GetType(BasicData.FrmGroupsProvider),
             GetType(BasicData.FrmCarsData), GetType(BasicData.FrmItemAlternative), GetType(BasicData.FrmItemJoins), GetType(BasicData.FrmCopyItems), GetType(BasicData.FrmCopyTaxAllItems),
-            GetType(BasicData.FrmDeleteMulteItems), GetType(BasicData.FrmBarCode), GetType(BasicData.FrmBarcodeSetting), GetType(BasicData.FrmImportItems), GetType(BasicData.FrmImportCustomer),
+            GetType(BasicData.FrmDeleteMulteItems), GetType(BasicData.FrmBarcodeSetting), GetType(BasicData.FrmImportItems), GetType(BasicData.FrmImportCustomer),
             GetType(BasicData.FrmImportSupplier), GetType(BasicData.FrmImportEmployees)}},
         {"Inventory", {GetType(Inventory_Stocks.FrmInventoryStocks), GetType(Inventory_Stocks.FrmInventoryFirstStocks), GetType(Inventory_Stocks.FrmInventoryStockBarcode),
             GetType(Inventory_Stocks.FrmInventoryPages), GetType(Inventory_Stocks.FrmTransferBranches), GetType(Inventory_Stocks.FrmEditAdjustment), GetType(Inventory_Stocks.FrmAllMovementItems),

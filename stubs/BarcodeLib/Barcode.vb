@@ -1,6 +1,6 @@
 ' Stand-in for the BarcodeLib barcode library: the members the barcode forms use, drawing the bars
-' through ZXing.Net. Types ZXing cannot write (Code 11, PostNet, Standard 2 of 5, Telepen, UPC
-' supplements) throw NotSupportedException.
+' through ZXing.Net, and Standard 2 of 5 (which ZXing cannot write) itself. The other types ZXing cannot
+' write (Code 11, PostNet, Telepen, UPC supplements) throw NotSupportedException.
 Imports System.Drawing
 Imports ZXing
 
@@ -90,15 +90,30 @@ Namespace BarcodeLib
             End Select
         End Function
 
+        ''' <summary>
+        ''' Standard (industrial) 2 of 5, digits only: each digit is five bars, two of them wide (three
+        ''' modules), with a narrow space after each bar; start wide-wide-narrow, stop wide-narrow-wide.
+        ''' </summary>
+        Private Shared Function Standard2of5(Data As String) As Boolean()
+            If Data = "" OrElse Data.Any(Function(c) c < "0"c OrElse c > "9"c) Then Throw New ArgumentException("Standard 2 of 5 encodes digits only.")
+            Dim digits = {"nnwwn", "wnnnw", "nwnnw", "wwnnn", "nnwnw", "wnwnn", "nwwnn", "nnnww", "wnnwn", "nwnwn"}
+            Dim row As New List(Of Boolean)
+            For Each bar In "wwn" & String.Concat(Data.Select(Function(c) digits(AscW(c) - AscW("0"c)))) & "wnw"
+                row.AddRange(Enumerable.Repeat(True, If(bar = "w"c, 3, 1)))
+                row.Add(False)
+            Next
+            row.RemoveAt(row.Count - 1)
+            Return row.ToArray()
+        End Function
+
         Public Function Encode(iType As TYPE, StringToEncode As String, ForeColor As Color, BackColor As Color, Width As Integer, Height As Integer) As Image
             Dim sw = Stopwatch.StartNew()
-            Dim fmt = Format(iType)
-            Dim bars = New MultiFormatWriter().encode(StringToEncode, fmt, 0, 0)
-            Dim sb As New System.Text.StringBuilder
-            For x As Integer = 0 To bars.Width - 1
-                sb.Append(If(bars(x, bars.Height \ 2), "1"c, "0"c))
-            Next
-            _EncodedValue = sb.ToString()
+            Dim bars As Boolean() = If(iType = TYPE.Standard2of5, Standard2of5(StringToEncode), Nothing)
+            If bars Is Nothing Then
+                Dim m = New MultiFormatWriter().encode(StringToEncode, Format(iType), 0, 0)
+                bars = Enumerable.Range(0, m.Width).Select(Function(x) m(x, m.Height \ 2)).ToArray()
+            End If
+            _EncodedValue = String.Concat(bars.Select(Function(bar) If(bar, "1"c, "0"c)))
 
             Dim label As String = If(String.IsNullOrEmpty(Txtbelow), StringToEncode, Txtbelow)
             Dim bmp As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
@@ -108,12 +123,12 @@ Namespace BarcodeLib
                 If IncludeLabel Then labelH = CInt(Math.Ceiling(g.MeasureString(label, LabelFont).Height))
                 Dim top As Boolean = LabelPosition <= LabelPositions.TOPRIGHT
                 Dim barsH = Math.Max(Height - labelH, 1)
-                Dim module1 = Math.Max(Width \ Math.Max(bars.Width, 1), 1)
-                Dim barsW = module1 * bars.Width
+                Dim module1 = Math.Max(Width \ Math.Max(bars.Length, 1), 1)
+                Dim barsW = module1 * bars.Length
                 Dim left = If(Alignment = AlignmentPositions.LEFT, 0, If(Alignment = AlignmentPositions.RIGHT, Width - barsW, (Width - barsW) \ 2))
                 Using br As New SolidBrush(ForeColor)
-                    For x As Integer = 0 To bars.Width - 1
-                        If bars(x, bars.Height \ 2) Then g.FillRectangle(br, left + x * module1, If(top, labelH, 0), module1, barsH)
+                    For x As Integer = 0 To bars.Length - 1
+                        If bars(x) Then g.FillRectangle(br, left + x * module1, If(top, labelH, 0), module1, barsH)
                     Next
                     If IncludeLabel Then
                         Dim sf As New StringFormat With {.Alignment = If(LabelPosition = LabelPositions.TOPLEFT OrElse LabelPosition = LabelPositions.BOTTOMLEFT, StringAlignment.Near,
