@@ -497,6 +497,19 @@ Public Class BasicDataTests
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test imported'")
         Scalar("DELETE FROM TreeAccount WHERE AccID='110299'")
     End Sub
+    ''' <summary>The file the next open-file dialog is given; Nothing cancels it.</summary>
+    Private PickedFile As String
+
+    ''' <summary>Answers the open-file dialog of the import forms as a user does: types the file name and opens it, or cancels.</summary>
+    Protected Overrides Sub AnswerForm(F As Form)
+        If Not F.GetType().FullName.Contains("DialogForm") OrElse Not F.Visible Then Exit Sub
+        If PickedFile Is Nothing Then
+            F.DialogResult = DialogResult.Cancel
+        Else
+            F.Controls.OfType(Of ComboBox)().First(Function(X) X.Text = "OpenFileDialog1").Text = PickedFile
+            F.Controls.OfType(Of Button)().First(Function(X) X.Text = "Open").PerformClick()
+        End If
+    End Sub
 
     <Fact>
     Public Sub ItemUnitsSavedAsEnteredAndBarcodeOfAnotherItemRefused()
@@ -570,5 +583,19 @@ Public Class BasicDataTests
         Scalar("DELETE FROM UnitsItems WHERE ItemID='99081'")
         Scalar("DELETE FROM Quantity WHERE ItemID='99081'")
         Scalar("DELETE FROM Items WHERE ItemID='99081'")
+    End Sub
+
+    <Theory>
+    <InlineData(GetType(BasicData.FrmImportItems))>
+    <InlineData(GetType(BasicData.FrmImportCustomer))>
+    <InlineData(GetType(BasicData.FrmImportSupplier))>
+    <InlineData(GetType(BasicData.FrmImportEmployees))>
+    Public Sub ImportWithNoFileChosenIsRefused(FormType As Type)
+        Dim F = Open(CType(Activator.CreateInstance(FormType), Form))
+        Assert.Equal("", C(F, "TxtPath").Text)
+        PickedFile = Nothing
+        Click(F, "BtnBrowse")
+        Assert.Contains(New Classes.ClsClasses().GetMsg("AddFileN"), Shown.Single())
+        Assert.False(C(F, "BtnOkDevice").Enabled)
     End Sub
 End Class
