@@ -598,4 +598,23 @@ Public Class BasicDataTests
         Assert.Contains(New Classes.ClsClasses().GetMsg("AddFileN"), Shown.Single())
         Assert.False(C(F, "BtnOkDevice").Enabled)
     End Sub
+
+    <Fact>
+    Public Sub SuppliersImportedWithTheNextSupplierCodes()
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test imported supplier%'")
+        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('220991','220992')")
+        Dim Last = CInt(Scalar("SELECT ISNULL(MAX(ProviderCustomerCode),0) FROM ProviderCustomers WHERE FrmValueCust=1 AND BranchID=@P0", BasicData.ModBaiscData.BranchID))
+        PickedFile = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(PickedFile, {"AccID;PCName;PCNameEng;PCPerson;Phone;Fax;Mobile;PCAddress;Email;TaxNo;OpenBalance",
+                                           "220991;Test imported supplier A;Test imported supplier A;Sami;011;012;0551;Riyadh;a@b.c;301;0",
+                                           "220992;Test imported supplier B;Test imported supplier B;Omar;013;014;0552;Jeddah;b@b.c;302;0"})
+        Dim F = Open(Of BasicData.FrmImportSupplier)()
+        Click(F, "BtnBrowse")
+        Assert.Equal(2, F.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
+        F.BtnOkDevice.PerformClick()
+        Assert.Equal(Last + 1, CInt(Scalar("SELECT ProviderCustomerCode FROM ProviderCustomers WHERE FrmValueCust=1 AND PCNameEng='Test imported supplier A'")))
+        Assert.Equal(Last + 2, CInt(Scalar("SELECT ProviderCustomerCode FROM ProviderCustomers WHERE FrmValueCust=1 AND PCNameEng='Test imported supplier B'")))
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test imported supplier%'")
+        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('220991','220992')")
+    End Sub
 End Class

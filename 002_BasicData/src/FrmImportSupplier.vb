@@ -252,7 +252,7 @@ Public Class FrmImportSupplier
                         ' Parameters are set by index, so their order must match the Add calls
                         ' above. Reordering either list sends values to the wrong parameters.
                         GetcmdSql2.Parameters(0).Value = Clsmain.MaxRecord2("ProviderCustomers", "ProviderCustomerID")
-                        GetcmdSql2.Parameters(1).Value = Clsmain.MaxRecord6("ProviderCustomers", "ProviderCustomerCode", "FrmValueCust", 0, "BranchID", BranchID)
+                        GetcmdSql2.Parameters(1).Value = Clsmain.MaxRecord6("ProviderCustomers", "ProviderCustomerCode", "FrmValueCust", 1, "BranchID", BranchID)
                         GetcmdSql2.Parameters(2).Value = BranchID
                         GetcmdSql2.Parameters(3).Value = gridrow.Cells("PCName").Value.ToString
                         GetcmdSql2.Parameters(4).Value = gridrow.Cells("PCPerson").Value.ToString
