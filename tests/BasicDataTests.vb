@@ -617,4 +617,25 @@ Public Class BasicDataTests
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test imported supplier%'")
         Scalar("DELETE FROM TreeAccount WHERE AccID IN ('220991','220992')")
     End Sub
+
+    <Fact>
+    Public Sub EmployeesImportedWithSalaryFractionAndHijriBirthDate()
+        Dim Clean = Sub()
+                        Scalar("DELETE FROM Contracts WHERE EmployeeCode IN ('TE991','TE992')")
+                        Scalar("DELETE FROM EmployeesDetails WHERE EmployeeCode IN ('TE991','TE992')")
+                        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('330991','330992')")
+                        Scalar("DELETE FROM AllTransUser WHERE No IN ('TE991','TE992')")
+                    End Sub
+        Clean()
+        PickedFile = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(PickedFile, {"EmployeeCode;AccID;EmployeeNameA;EmployeeNameE;DOBGR;AddressA;Phone;Mobile;Email;PassportNo;ResidenceNo;Salary",
+                                           "TE991;330991;Test employee A;Test employee A;1990/05/17;Riyadh;011;0561;a@b.c;P1;R1;6200.5",
+                                           "TE992;330992;Test employee B;Test employee B;2024/03/11;Jeddah;012;0562;b@b.c;P2;R2;4800.25"})
+        Dim F = Open(Of BasicData.FrmImportEmployees)()
+        Click(F, "BtnBrowse")
+        F.BtnOkDevice.PerformClick()
+        Assert.Equal({"1410/10/22", "1445/09/02"}, {CStr(Scalar("SELECT DOBHI FROM EmployeesDetails WHERE EmployeeCode='TE991'")), CStr(Scalar("SELECT DOBHI FROM EmployeesDetails WHERE EmployeeCode='TE992'"))})
+        Assert.Equal({6200.5, 4800.25}, {CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE991'")), CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE992'"))})
+        Clean()
+    End Sub
 End Class

@@ -13,10 +13,10 @@ Public Class FrmImportEmployees
     End Sub
     Private Sub FillDatamployees()
         Try
-            ' The EmployeeID=0 filter loads the table's column set for the preview. "0 as Salary"
-            ' adds a Salary column that EmployeesDetails lacks, so the file's salary can be held
-            ' until the contract is written.
-            Ad = New SqlClient.SqlDataAdapter("Select EmployeeCode,AccID,EmployeeNameA,EmployeeNameE,DOBGR,AddressA,Phone,Mobile,Email,PassportNo,ResidenceNo,0 as Salary  from EmployeesDetails Where EmployeeID=0", SqlConstring)
+            ' The EmployeeID=0 filter loads the table's column set for the preview. "0.0 as Salary"
+            ' adds a decimal Salary column that EmployeesDetails lacks, so the file's salary, with
+            ' its fraction, can be held until the contract is written.
+            Ad = New SqlClient.SqlDataAdapter("Select EmployeeCode,AccID,EmployeeNameA,EmployeeNameE,DOBGR,AddressA,Phone,Mobile,Email,PassportNo,ResidenceNo,0.0 as Salary  from EmployeesDetails Where EmployeeID=0", SqlConstring)
             cmd = New SqlClient.SqlCommandBuilder(Ad)
             ' Clears the rows of any earlier import, so browsing again replaces the preview
             ' instead of appending to it.

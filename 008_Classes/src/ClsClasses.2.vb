@@ -256,7 +256,9 @@ Partial Public Class ClsClasses
 
             Select Case Calendar
                 Case "Hijri"
-                    DT_Info.Calendar = New System.Globalization.HijriCalendar()
+                    ' Mono lets a culture's date format take only the calendars it lists, and ar-SA
+                    ' lists Um Al Qura alone, so the Hijri date is read from HijriCalendar itself.
+                    Return ConvertDateCalendarH(dt)
                 Case "Gregorian"
                     DT_Info.Calendar = New System.Globalization.GregorianCalendar()
                 Case Else
