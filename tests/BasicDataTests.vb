@@ -638,4 +638,34 @@ Public Class BasicDataTests
         Assert.Equal({6200.5, 4800.25}, {CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE991'")), CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE992'"))})
         Clean()
     End Sub
+
+    <Fact>
+    Public Sub MainItemRefusedAsItsOwnAlternativeOrComponent()
+        AddTestItems("99091")
+        Scalar("DELETE FROM ItemsAlternative WHERE AlterItem='99091'")
+        Scalar("DELETE FROM ItemsJoin WHERE JoinItem='99091'")
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99091'")
+        Scalar("INSERT INTO UnitsItems (ItemID,UnitID,Qty,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice,UnitBarcode,UnitPriceCost,UnitPriceAverage,UnitPriceCostOpen,BranchID,UnitDefaut) VALUES ('99091',2,1,5,5,5,'',3,3,3,@P0,'True')", BasicData.ModBaiscData.BranchID)
+        Dim A As New BasicData.FrmItemAlternative
+        A.GetItemNo("99091")
+        Open(A)
+        A.BtnEdit.PerformClick()
+        A.CmbItemNo.Text = "99091"
+        A.CmbItemName.Text = "Test item 99091"
+        A.BtnAddItem.PerformClick()
+        Assert.Contains(New Classes.ClsClasses().GetMsg("NoteAddItemAlter"), Shown.Single())
+        Assert.Equal(0, A.DGVINVOICE.Rows.Count)
+        Dim J As New BasicData.FrmItemJoins
+        J.GetItemNo("99091")
+        Open(J)
+        J.BtnEdit.PerformClick()
+        J.CmbItemNo.Text = "99091"
+        GetType(BasicData.FrmItemJoins).GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(J, {J.CmbItemNo, EventArgs.Empty})
+        J.TxtQty.Text = "2"
+        J.BtnAddItem.PerformClick()
+        Assert.Contains(New Classes.ClsClasses().GetMsg("NoteAddItemJoin"), Shown.Last())
+        Assert.Equal(0, J.DGVINVOICE.Rows.Count)
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99091'")
+        Scalar("DELETE FROM Items WHERE ItemID='99091'")
+    End Sub
 End Class

@@ -524,7 +524,7 @@ Public Class FrmItemAlternative
             MessageBox.Show(Clsmain.GetMsg("CmbItemNameN"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemName.Focus()
             Return False
-        ElseIf CmbItemsMainNo.SelectedValue = CmbItemNo.SelectedValue Then
+        ElseIf CmbItemsMainNo.Text = CmbItemNo.Text Then
             MessageBox.Show(Clsmain.GetMsg("NoteAddItemAlter"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemNo.Focus()
             Return False

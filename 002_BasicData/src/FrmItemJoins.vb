@@ -665,7 +665,7 @@ Public Class FrmItemJoins
             ValidationsData = False
             Exit Function
         End If
-        If CmbItemsMainNo.SelectedValue = CmbItemNo.SelectedValue Then
+        If CmbItemsMainNo.Text = CmbItemNo.Text Then
             MessageBox.Show(Clsmain.GetMsg("NoteAddItemJoin"), Clsmain.GetMsg("HeaderRepN"))
             CmbItemNo.Focus()
             ValidationsData = False
