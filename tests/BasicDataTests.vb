@@ -497,4 +497,175 @@ Public Class BasicDataTests
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test imported'")
         Scalar("DELETE FROM TreeAccount WHERE AccID='110299'")
     End Sub
+    ''' <summary>The file the next open-file dialog is given; Nothing cancels it.</summary>
+    Private PickedFile As String
+
+    ''' <summary>Answers the open-file dialog of the import forms as a user does: types the file name and opens it, or cancels.</summary>
+    Protected Overrides Sub AnswerForm(F As Form)
+        If Not F.GetType().FullName.Contains("DialogForm") OrElse Not F.Visible Then Exit Sub
+        If PickedFile Is Nothing Then
+            F.DialogResult = DialogResult.Cancel
+        Else
+            F.Controls.OfType(Of ComboBox)().First(Function(X) X.Text = "OpenFileDialog1").Text = PickedFile
+            F.Controls.OfType(Of Button)().First(Function(X) X.Text = "Open").PerformClick()
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub ItemUnitsSavedAsEnteredAndBarcodeOfAnotherItemRefused()
+        For Each T In {"UnitsItems", "Quantity", "Items"}
+            Scalar("DELETE FROM " & T & " WHERE ItemID IN ('99071','99072')")
+        Next
+        Dim Piece = Scalar("SELECT MDCode FROM MainData WHERE MFrmValue=1")
+        Dim F = Open(Of BasicData.FrmItems)()
+        Dim NewItem = Sub(No As String)
+                          F.BtnNew.PerformClick()
+                          F.TxtItemNo.Text = No
+                          F.TxtItemNameEng.Text = "Test item " & No
+                          F.CmbGruopName.SelectedValue = Scalar("SELECT MDCode FROM MainData WHERE MFrmValue=2")
+                          F.CmbUnitName.SelectedValue = Piece
+                      End Sub
+        Dim AddUnit = Sub(Price As String, Barcode As String)
+                          F.CmbUnitItems.SelectedValue = Piece
+                          F.TxtFillQty.Text = "1"
+                          F.TxtUPrice.Text = Price
+                          F.TxtUCostSales.Text = "18"
+                          F.TxtUBarcode.Text = Barcode
+                          F.BtnAddUnit.PerformClick()
+                      End Sub
+        NewItem("99071")
+        AddUnit("25", "6281000071")
+        AddUnit("30", "6281000079")
+        Assert.Contains(New Classes.ClsClasses().GetMsg("UnitReapet"), Shown.Single())
+        F.BtnSave.PerformClick()
+        NewItem("99072")
+        AddUnit("40", "6281000071")
+        Assert.Contains(New Classes.ClsClasses().GetMsg("UnitBarcodeFound"), Shown.Last())
+        AddUnit("40", "6281000072")
+        F.BtnSave.PerformClick()
+        Assert.Equal(2, Shown.Count)
+        ' One unit row each, as entered, and no zero-price default row beside it.
+        Assert.Equal(1, Count("UnitsItems WHERE ItemID='99071'"))
+        Assert.Equal(1, Count("UnitsItems WHERE ItemID='99071' AND UnitSalesPrice=25 AND UnitPriceCost=18 AND UnitBarcode='6281000071'"))
+        Assert.Equal(1, Count("UnitsItems WHERE ItemID='99072'"))
+        Assert.Equal(1, Count("UnitsItems WHERE ItemID='99072' AND UnitSalesPrice=40 AND UnitBarcode='6281000072'"))
+        For Each T In {"UnitsItems", "Quantity", "Items"}
+            Scalar("DELETE FROM " & T & " WHERE ItemID IN ('99071','99072')")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ItemBarcodeDrawnForTheBarcodePrinter()
+        AddTestItems("99081")
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99081'")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99081'")
+        Scalar("INSERT INTO UnitsItems (ItemID,UnitID,Qty,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice,UnitBarcode,UnitPriceCost,UnitPriceAverage,UnitPriceCostOpen,BranchID,UnitDefaut) VALUES ('99081',2,1,25,25,25,'6281000081',18,18,18,@P0,'True')", BasicData.ModBaiscData.BranchID)
+        Scalar("INSERT INTO Quantity (WareHouseID,ItemID,BranchID,QuantityAv,QuantityIn,Note,ExpireDate,RequestQuantity,RequestPoint,ExpireDayNo,BatchNo,ColorID,SizeID) SELECT WarehouseID,'99081',BranchID,3,3,'','',0,0,0,'',0,0 FROM BaracnhAndWarehouseReleted WHERE BranchID=@P0", BasicData.ModBaiscData.BranchID)
+        Dim Reg = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\" & New Classes.ClsClasses().GetApplicationName())
+        Reg.SetValue("TypeBarcode", "False")
+        Reg.DeleteValue("printbarcode", False)
+        ' As Items opens it for the item shown.
+        Dim F As New BasicData.FrmBarCode
+        F.GetAllNo("  And ItemID=N'99081'", "In", "2")
+        Open(F)
+        Assert.Equal(1, F.DGVINVOICE.Rows.Count)
+        Dim Picture = CType(C(F, "barcodeNew"), PictureBox)
+        F.BtnPrintMul.PerformClick()
+        Assert.Single(Shown)
+        Assert.Equal(1, Picture.Image.Width)
+        Reg.SetValue("printbarcode", "Barcode printer")
+        F.BtnPrintMul.PerformClick()
+        Assert.Equal(New Size(200, 50), Picture.Image.Size)
+        Assert.NotEqual("", C(F, "txtEncoded").Text)
+        Reg.DeleteValue("printbarcode", False)
+        Reg.DeleteValue("TypeBarcode", False)
+        Reg.Dispose()
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99081'")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99081'")
+        Scalar("DELETE FROM Items WHERE ItemID='99081'")
+    End Sub
+
+    <Theory>
+    <InlineData(GetType(BasicData.FrmImportItems))>
+    <InlineData(GetType(BasicData.FrmImportCustomer))>
+    <InlineData(GetType(BasicData.FrmImportSupplier))>
+    <InlineData(GetType(BasicData.FrmImportEmployees))>
+    Public Sub ImportWithNoFileChosenIsRefused(FormType As Type)
+        Dim F = Open(CType(Activator.CreateInstance(FormType), Form))
+        Assert.Equal("", C(F, "TxtPath").Text)
+        PickedFile = Nothing
+        Click(F, "BtnBrowse")
+        Assert.Contains(New Classes.ClsClasses().GetMsg("AddFileN"), Shown.Single())
+        Assert.False(C(F, "BtnOkDevice").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub SuppliersImportedWithTheNextSupplierCodes()
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test imported supplier%'")
+        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('220991','220992')")
+        Dim Last = CInt(Scalar("SELECT ISNULL(MAX(ProviderCustomerCode),0) FROM ProviderCustomers WHERE FrmValueCust=1 AND BranchID=@P0", BasicData.ModBaiscData.BranchID))
+        PickedFile = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(PickedFile, {"AccID;PCName;PCNameEng;PCPerson;Phone;Fax;Mobile;PCAddress;Email;TaxNo;OpenBalance",
+                                           "220991;Test imported supplier A;Test imported supplier A;Sami;011;012;0551;Riyadh;a@b.c;301;0",
+                                           "220992;Test imported supplier B;Test imported supplier B;Omar;013;014;0552;Jeddah;b@b.c;302;0"})
+        Dim F = Open(Of BasicData.FrmImportSupplier)()
+        Click(F, "BtnBrowse")
+        Assert.Equal(2, F.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
+        F.BtnOkDevice.PerformClick()
+        Assert.Equal(Last + 1, CInt(Scalar("SELECT ProviderCustomerCode FROM ProviderCustomers WHERE FrmValueCust=1 AND PCNameEng='Test imported supplier A'")))
+        Assert.Equal(Last + 2, CInt(Scalar("SELECT ProviderCustomerCode FROM ProviderCustomers WHERE FrmValueCust=1 AND PCNameEng='Test imported supplier B'")))
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test imported supplier%'")
+        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('220991','220992')")
+    End Sub
+
+    <Fact>
+    Public Sub EmployeesImportedWithSalaryFractionAndHijriBirthDate()
+        Dim Clean = Sub()
+                        Scalar("DELETE FROM Contracts WHERE EmployeeCode IN ('TE991','TE992')")
+                        Scalar("DELETE FROM EmployeesDetails WHERE EmployeeCode IN ('TE991','TE992')")
+                        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('330991','330992')")
+                        Scalar("DELETE FROM AllTransUser WHERE No IN ('TE991','TE992')")
+                    End Sub
+        Clean()
+        PickedFile = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(PickedFile, {"EmployeeCode;AccID;EmployeeNameA;EmployeeNameE;DOBGR;AddressA;Phone;Mobile;Email;PassportNo;ResidenceNo;Salary",
+                                           "TE991;330991;Test employee A;Test employee A;1990/05/17;Riyadh;011;0561;a@b.c;P1;R1;6200.5",
+                                           "TE992;330992;Test employee B;Test employee B;2024/03/11;Jeddah;012;0562;b@b.c;P2;R2;4800.25"})
+        Dim F = Open(Of BasicData.FrmImportEmployees)()
+        Click(F, "BtnBrowse")
+        F.BtnOkDevice.PerformClick()
+        Assert.Equal({"1410/10/22", "1445/09/02"}, {CStr(Scalar("SELECT DOBHI FROM EmployeesDetails WHERE EmployeeCode='TE991'")), CStr(Scalar("SELECT DOBHI FROM EmployeesDetails WHERE EmployeeCode='TE992'"))})
+        Assert.Equal({6200.5, 4800.25}, {CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE991'")), CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE992'"))})
+        Clean()
+    End Sub
+
+    <Fact>
+    Public Sub MainItemRefusedAsItsOwnAlternativeOrComponent()
+        AddTestItems("99091")
+        Scalar("DELETE FROM ItemsAlternative WHERE AlterItem='99091'")
+        Scalar("DELETE FROM ItemsJoin WHERE JoinItem='99091'")
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99091'")
+        Scalar("INSERT INTO UnitsItems (ItemID,UnitID,Qty,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice,UnitBarcode,UnitPriceCost,UnitPriceAverage,UnitPriceCostOpen,BranchID,UnitDefaut) VALUES ('99091',2,1,5,5,5,'',3,3,3,@P0,'True')", BasicData.ModBaiscData.BranchID)
+        Dim A As New BasicData.FrmItemAlternative
+        A.GetItemNo("99091")
+        Open(A)
+        A.BtnEdit.PerformClick()
+        A.CmbItemNo.Text = "99091"
+        A.CmbItemName.Text = "Test item 99091"
+        A.BtnAddItem.PerformClick()
+        Assert.Contains(New Classes.ClsClasses().GetMsg("NoteAddItemAlter"), Shown.Single())
+        Assert.Equal(0, A.DGVINVOICE.Rows.Count)
+        Dim J As New BasicData.FrmItemJoins
+        J.GetItemNo("99091")
+        Open(J)
+        J.BtnEdit.PerformClick()
+        J.CmbItemNo.Text = "99091"
+        GetType(BasicData.FrmItemJoins).GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(J, {J.CmbItemNo, EventArgs.Empty})
+        J.TxtQty.Text = "2"
+        J.BtnAddItem.PerformClick()
+        Assert.Contains(New Classes.ClsClasses().GetMsg("NoteAddItemJoin"), Shown.Last())
+        Assert.Equal(0, J.DGVINVOICE.Rows.Count)
+        Scalar("DELETE FROM UnitsItems WHERE ItemID='99091'")
+        Scalar("DELETE FROM Items WHERE ItemID='99091'")
+    End Sub
 End Class
