@@ -497,4 +497,31 @@ Public Class BasicDataTests
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test imported'")
         Scalar("DELETE FROM TreeAccount WHERE AccID='110299'")
     End Sub
+
+    <Fact>
+    Public Sub EmployeesImportedTwiceAreEachSavedOnce()
+        Dim Clean = Sub()
+                        Scalar("DELETE FROM EmployeesDetails WHERE EmployeeCode LIKE 'TE9_'")
+                        Scalar("DELETE FROM Contracts WHERE EmployeeCode LIKE 'TE9_'")
+                        Scalar("DELETE FROM AccountBalance WHERE AccID LIKE '2199_'")
+                        Scalar("DELETE FROM TreeAccount WHERE AccID LIKE '2199_'")
+                    End Sub
+        Clean()
+        For Each No In {"1", "2"}
+            Dim Path = IO.Path.GetTempFileName()
+            IO.File.WriteAllLines(Path, {"EmployeeCode;AccID;EmployeeNameA;EmployeeNameE;DOBGR;AddressA;Phone;Mobile;Email;PassportNo;ResidenceNo;Salary",
+                                         "TE9" & No & ";2199" & No & ";Test " & No & ";Test " & No & ";1990/01/01;Riyadh;011;055;a@b.c;P" & No & ";R" & No & ";3000"})
+            Dim F = Open(Of BasicData.FrmImportEmployees)()
+            ' What Browse does once the file is chosen.
+            F.TxtPath.Text = Path
+            GetType(BasicData.FrmImportEmployees).GetMethod("FillDatamployees", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
+            F.ReadFileSql()
+            ' The preview holds the file's employee alone, none imported before.
+            Assert.Equal({"TE9" & No}, F.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).Select(Function(R) CStr(R.Cells("EmployeeCode").Value)).ToArray())
+            F.BtnOkDevice.PerformClick()
+            IO.File.Delete(Path)
+        Next
+        Assert.Equal(2, Count("EmployeesDetails WHERE EmployeeCode LIKE 'TE9_'"))
+        Clean()
+    End Sub
 End Class

@@ -116,7 +116,8 @@ Public Class InventoryTests
         Click(F, "BtnSave")
         Dim R = Open(New Inventory_Stocks.FrmReportOfTransferBranches)
         Click(R, "BtnShow")
-        Assert.Contains(Rows(R), Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
+        Dim Line = Rows(R).Single(Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
+        Assert.Contains(Convert.ToString(Line.Cells("BranchTo").Value), {"Main Branch", "الفرع الرئيسي"})
     End Sub
 
     <Fact>

@@ -24,21 +24,24 @@ Public Class PointOfSalesReportsTests
         For Each T In {"AllInvoices", "AllInvoicesDetails", "AllInvoicesDetailsPayment"}
             Exec("DELETE FROM " & T & " WHERE InvoiceCode BETWEEN 99100 AND 99199")
         Next
+        Exec("DELETE FROM ViewAllVouchers_VouchersDetails WHERE VoucherCode BETWEEN 99100 AND 99199")
     End Sub
 
     ''' <summary>
     ''' A document of today: FrmValue 9 sale, 10 return, 8 quotation, 30 job order (its lines'
-    ''' OtherPrice is the quantity delivered), 31 job order return, 20 delivery.
+    ''' OtherPrice is the quantity delivered), 31 job order return, 20 delivery. As the sales forms
+    ''' save them, lines hold their net with tax and a sale's or return's lines the selling price
+    ''' in OtherPrice; the payment row holds the net as AmountCash, nothing paid or remaining.
     ''' </summary>
     Private Shared Sub AddInvoice(Code As Integer, FrmValue As Integer, Optional PayType As Integer = 0, Optional Item As String = "1", Optional Quantity As Double = 2, Optional Price As Double = 50, Optional Cost As Double = 30, Optional User As Integer = 1)
         Dim Total = Quantity * Price, Tax = Total * 0.15
         Exec("INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,DateGr,TimeIN,DueDate,DateDelivery,PrCuID,SalesManCode,CostCenterID,PayType,TotalInv,TaxAmount,NetInv,UserID,CashierID,Note) VALUES (@P0,@P0,@P1,1,1,@P2,'10:00',@P2,@P2,1,1,4,@P3,@P4,@P5,@P6,@P7,1,'test')",
              Code, FrmValue, Today, PayType, Total, Tax, Total + Tax, User)
 
-        Exec("INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,Quantity,QuantityFull,Price,TotalDetails,NetDetails,TaxDetails,OtherPrice,CostPrice,EmployeeID) VALUES (@P0,@P1,2,2,@P2,1,@P3,@P4,@P4,@P5,@P6,@P6,'0')",
-             Code, Item, Quantity, Price, Total, Tax, Cost)
-        Exec("INSERT INTO AllInvoicesDetailsPayment (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,AccCashID,AmountCash,PaymentInv,RemainInv) VALUES (@P0,@P0,@P1,1,1,1,@P2,@P2,@P3)",
-             Code, FrmValue, If(PayType = 0, Total + Tax, 0), If(PayType = 0, 0, Total + Tax))
+        Exec("INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,Quantity,QuantityFull,Price,TotalDetails,NetDetails,TaxDetails,OtherPrice,CostPrice,EmployeeID) VALUES (@P0,@P1,2,2,@P2,1,@P3,@P4,@P8,@P5,@P7,@P6,'0')",
+             Code, Item, Quantity, Price, Total, Tax, Cost, If(FrmValue = 9 OrElse FrmValue = 10, Price, Cost), Total + Tax)
+        Exec("INSERT INTO AllInvoicesDetailsPayment (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,AccCashID,AmountCash,PaymentInv,RemainInv) VALUES (@P0,@P0,@P1,1,1,1,@P2,0,0)",
+             Code, FrmValue, Total + Tax)
     End Sub
 
     ''' <summary>Opens the form, sets its period to the whole financial year up to today and shows it.</summary>
@@ -149,9 +152,14 @@ Public Class PointOfSalesReportsTests
     <Fact>
     Public Sub DueDateReportListsUnpaidCreditInvoices()
         AddInvoice(99110, 9, PayType:=1)
+        AddInvoice(99126, 9)
+        ' 15 received on the credit invoice later, by a voucher the report takes off.
+        Exec("INSERT INTO ViewAllVouchers_VouchersDetails (VoucherID,VoucherCode,FrmValueVoucher,BranchID,FinancialID,DateGr,VoucherAmount,InvoiceNo,TypeDoc) VALUES (99110,99110,2,1,1,@P0,15,99110,1)", Today)
         Dim F = Open(Of PointOfSales.FrmReportOfDueDateCustomer)()
         Click(F, "BtnShow")
-        Assert.Contains("99110", Column(F, "InvoiceID"))
+        Dim Ids = Column(F, "InvoiceID")
+        Assert.Equal(100.0, Val(Column(F, "NetTotal")(Ids.IndexOf("99110"))))
+        Assert.DoesNotContain("99126", Ids)
         Assert.Contains("99110", ReportColumn(Print(F), "InvoiceID"))
     End Sub
 
@@ -183,18 +191,24 @@ Public Class PointOfSalesReportsTests
         Dim T = Open(Of PointOfSales.FrmReportOfSalesInvoicesTotalPayment)()
         C(T, "DTFrom").Text = Today
         Click(T, "BtnShow")
+        Assert.Equal(New Classes.ClsClasses().GetMsg("TotalSalesCash"), Column(T, "Details").First())
         Assert.NotEmpty(ReportColumn(Print(T, "btnPrintCashier"), "Amount"))
     End Sub
     <Fact>
-    Public Sub SalesmanBalanceAndCommissionListTheSalesmansSale()
+    Public Sub SalesmanBalanceAndCommissionCountProfitAtCostAndReturnsNegative()
+        ' 2 sold at 50 (cost 30): 115 with tax, profit 40 before tax; 1 of them returned: 57.5, profit -20.
         AddInvoice(99113, 9)
+        AddInvoice(99125, 10, Quantity:=1)
         Dim F = Open(Of PointOfSales.FrmAccountSalesmanBalance)()
         Click(F, "BtnShow")
-        Assert.Contains("1", Column(F, "SalesManCode"))
+        Dim Mine = Rows(F).Single(Function(R) Convert.ToString(R.Cells("SalesManCode").Value) = "1")
+        Assert.Equal(20.0, Val(Mine.Cells("ProfitSales").Value))
         Assert.Contains("1", ReportColumn(Print(F), "SalesManCode"))
         Dim M = Open(Of PointOfSales.FrmCommissarySalesmanSales)()
         Click(M, "BtnShow")
         Assert.Contains("99113", Column(M, "InvoiceID"))
+        Dim Cash = CType(CType(C(M, "DGVINVOICE"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(R) Convert.ToString(R("ItemName")) = New Classes.ClsClasses().GetMsg("NetSalesCash"))
+        Assert.Equal({1.0, 57.5, 30.0, 20.0}, {"NetQuantity", "NetTotal", "NetCostPriceTotal", "Profit"}.Select(Function(X) Val(Cash(X))).ToArray())
         Assert.Contains("99113", ReportColumn(Print(M), "InvoiceID"))
     End Sub
 

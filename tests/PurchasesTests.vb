@@ -163,6 +163,8 @@ Public Class PurchasesTests
         Dim Line = Rows(P).Single(Function(R) Convert.ToString(R.Cells("InvoiceID").Value) = No)
         Assert.Equal("1", Convert.ToString(Line.Cells("ItemID").Value))
         Assert.Equal(4.0, Val(Line.Cells("Quantity").Value))
+        ' The price and net before tax, and the net with the 15% tax the form adds: 4 x 5, 23.
+        Assert.Equal({5.0, 20.0, 23.0}, {"Price", "NetDetails", "OtherPrice"}.Select(Function(X) Val(Line.Cells(X).Value)).ToArray())
 
         Dim M = Open(Of Purchases.FrmMovementsPurchaseInvoice)()
         C(M, "DTFrom").Text = "2026/01/01"
@@ -170,6 +172,7 @@ Public Class PurchasesTests
         Click(M, "BtnShow")
         Dim Total = Rows(M).Last()
         Assert.True(Val(Total.Cells("NETTotal").Value) >= 23)
+        Assert.True(Val(Total.Cells("CASIN").Value) >= 23 AndAlso Val(Total.Cells("NCACIN").Value) >= 23)
     End Sub
     <Fact>
     Public Sub RequiredQuantitiesGoToANewPurchaseOrder()
@@ -207,5 +210,14 @@ Public Class PurchasesTests
         Click(Report, "BtnShow")
         Dim Line = Rows(Report).Single(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code)
         Assert.Equal(10.0, Val(Line.Cells("TotalInv").Value))
+
+        ' The details of the expenses by the invoices' payment: the cash invoice is among the cash ones only.
+        Dim Details = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices_Details)()
+        C(Details, "DTTo").Text = Date.Today.ToString("yyyy/MM/dd")
+        For Each Pay In {1, 2}
+            CType(C(Details, "CmbTypeInvoice"), ComboBox).SelectedIndex = Pay
+            Click(Details, "BtnShow")
+            Assert.Equal(Pay = 1, Rows(Details).Any(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code))
+        Next
     End Sub
 End Class
