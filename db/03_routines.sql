@@ -33,15 +33,21 @@ DELETE FROM MoveGaid WHERE MoveGaid.MoveID=MoveID;
 END$$
 CREATE PROCEDURE Delete_MoveGaidDetail(MoveID INT,DocNo VARCHAR(50),GT INT)
 DELETE FROM MoveGaidDetails WHERE MovementID=MoveID AND MoveGaidDetails.DocNo=DocNo AND GaneralType=GT$$
-CREATE PROCEDURE InventoryOfCash(DateFrom VARCHAR(50),BranchID VARCHAR(50),FileYearID VARCHAR(50),UserID VARCHAR(50),SalesManCode VARCHAR(50),Ln INT)
+CREATE PROCEDURE InventoryOfCash(DateFrom VARCHAR(50),BranchID VARCHAR(50),FileYearID VARCHAR(50),UserID VARCHAR(50),SalesManCode VARCHAR(50),Ln INT) BEGIN
+-- Before a count: the rows to count and enter (a card or expense amount marks the day as counted), net cash and total by the day's documents as the form's system total.
+DECLARE Sales,Cards DOUBLE DEFAULT 0;
 IF EXISTS(SELECT 1 FROM ChecksInventory c WHERE c.DateDayin=DateFrom AND c.BranchID=BranchID AND c.FileYearID=FileYearID AND c.UserID=UserID AND c.SalesManCode=SalesManCode) THEN
  SELECT c.Details AS DetailsC,c.GroupName+0 AS GroupAmount,c.Number,c.Amount AS AmountCa FROM ChecksInventory c WHERE c.DateDayin=DateFrom AND c.BranchID=BranchID AND c.FileYearID=FileYearID AND c.UserID=UserID AND c.SalesManCode=SalesManCode;
 ELSE
+ SELECT IFNULL(SUM(CASE a.FrmValue WHEN 9 THEN a.NetInv+IFNULL(y.RoundAmount,0)-IFNULL(y.PointAmount,0) WHEN 10 THEN -a.NetInv ELSE IFNULL(y.AmountCash,0)+IFNULL(y.AmountVBank,0) END),0),
+  IFNULL(SUM(IF(a.FrmValue=10,0,IFNULL(y.AmountVBank,0))),0) INTO Sales,Cards FROM AllInvoices a LEFT JOIN AllInvoicesDetailsPayment y ON y.InvoiceCode=a.InvoiceCode
+  WHERE a.BranchID=BranchID AND a.FinancialID=FileYearID AND a.DateGr=DateFrom AND a.PayType=0 AND (a.FrmValue IN (9,30) OR a.FrmValue=10 AND a.TypeReturn=0)
+  AND (UserID=0 OR a.UserID=UserID) AND (SalesManCode=0 OR a.SalesManCode=SalesManCode);
  SELECT CAST(g AS CHAR(50)) AS DetailsC,g AS GroupAmount,0.0 AS Number,0.0 AS AmountCa FROM (SELECT 500.0 g UNION ALL SELECT 200 UNION ALL SELECT 100 UNION ALL SELECT 50 UNION ALL SELECT 20 UNION ALL SELECT 10 UNION ALL SELECT 5 UNION ALL SELECT 1 UNION ALL SELECT 0.5) d
- UNION ALL SELECT IF(Ln=1,'Opening balance','رصيد أول المدة'),1,0,0 UNION ALL SELECT IF(Ln=1,'Net cash','صافي النقدية'),0,0,0
- UNION ALL SELECT IF(Ln=1,'Card payments','مدفوعات الشبكة'),1,0,0 UNION ALL SELECT IF(Ln=1,'Total expenses','إجمالي المصروفات'),1,0,0 UNION ALL SELECT 'إجمالي صافي المبيعات / البائع',0,0,0;
-
-END IF$$
+ UNION ALL SELECT IF(Ln=1,'Opening balance','رصيد أول المدة'),1,0,0 UNION ALL SELECT IF(Ln=1,'Net cash','صافي النقدية'),0,0,Sales-Cards
+ UNION ALL SELECT IF(Ln=1,'Card payments','مدفوعات الشبكة'),1,0,0 UNION ALL SELECT IF(Ln=1,'Total expenses','إجمالي المصروفات'),1,0,0 UNION ALL SELECT 'إجمالي صافي المبيعات / البائع',0,0,Sales;
+END IF;
+END$$
 CREATE PROCEDURE MovementSalesman(SalesmanID VARCHAR(50),FromDate VARCHAR(50),ToDate VARCHAR(50),FromNo VARCHAR(50),ToNo VARCHAR(50),BranchID VARCHAR(50),FileYear VARCHAR(50),`Order` INT,Amount DOUBLE,TypeDoc INT,Ln INT)
 SELECT ROW_NUMBER() OVER(ORDER BY IF(`Order`=1,a.InvoiceID,0),IF(`Order`=2,a.NetInv,0),a.DateGr,a.InvoiceCode) AS Sr,a.InvoiceCode AS DocNo,a.FrmValue,a.InvoiceID,a.DateGr,DesInvoice(a.FrmValue,Ln) AS TypeNameGaid,
  IF(a.FrmValue=10,-a.NetInv,a.NetInv) AS NetSales,IF(a.PayType=0,IF(a.FrmValue=10,-a.NetInv,a.NetInv),0) AS NetPayment,0.0 AS Net
@@ -49,8 +55,13 @@ FROM AllInvoices a WHERE a.SalesManCode=SalesmanID AND a.BranchID=BranchID AND a
  AND a.DateGr BETWEEN FromDate AND ToDate AND (IFNULL(FromNo,'')='' OR a.InvoiceID>=FromNo) AND (IFNULL(ToNo,'')='' OR a.InvoiceID<=ToNo) AND (IFNULL(Amount,0)=0 OR a.NetInv>=Amount)
 ORDER BY Sr$$
 CREATE PROCEDURE PostDocmentAmount(BranchID VARCHAR(50),FileYear VARCHAR(50),InvoiceCode VARCHAR(50),TypeIn INT,Ln INT)
-SELECT a.InvoiceID AS DocNo,a.FrmValue,a.InvoiceCode,DesInvoice(a.FrmValue,Ln) AS TypeName,a.DateGr,a.NetInv AS Amount FROM AllInvoices a
-WHERE a.BranchID=BranchID AND a.FinancialID=FileYear AND IF(TypeIn=1,ROUND(a.NetInv,2)=ROUND(InvoiceCode,2),a.InvoiceID=InvoiceCode) ORDER BY a.DateGr,a.InvoiceCode$$
+-- Every kind of document the search opens: invoices and stock documents, journal entries (16), payment, receipt and discount vouchers (14, 15, 17), fixed assets (22).
+SELECT * FROM (SELECT a.InvoiceID AS DocNo,a.FrmValue,a.InvoiceCode,DesInvoice(a.FrmValue,Ln) AS TypeName,a.DateGr,a.NetInv AS Amount FROM AllInvoices a WHERE a.BranchID=BranchID AND a.FinancialID=FileYear
+ UNION ALL SELECT m.MoveCode,16,m.MoveID,IF(Ln=1,'Journal Entry','قيد يومية'),m.DateGr,(SELECT SUM(d.DebitLocal) FROM MoveGaidDetails d WHERE d.MovementID=m.MoveID) FROM MoveGaid m WHERE m.BranchID=BranchID AND m.FinancialID=FileYear
+ UNION ALL SELECT v.VoucherCode,ELT(v.FrmValueVoucher+1,14,15,17),MIN(v.VoucherID),ELT(v.FrmValueVoucher+1,IF(Ln=1,'Payment Voucher','سند صرف'),IF(Ln=1,'Receipt Voucher','سند قبض'),IF(Ln=1,'Discount Voucher','سند خصم')),MIN(v.DateGr),SUM(v.VoucherAmount)
+  FROM ViewAllVouchers_VouchersDetails v WHERE v.BranchID=BranchID AND v.FinancialID=FileYear GROUP BY v.VoucherCode,v.FrmValueVoucher
+ UNION ALL SELECT f.AssetCode,22,f.AssetID,IF(Ln=1,'Fixed Asset','أصل ثابت'),'',0 FROM FxiedAssets f WHERE f.BranchID=BranchID) x
+WHERE IF(TypeIn=1,ROUND(x.Amount,2)=ROUND(InvoiceCode,2),x.DocNo=InvoiceCode) ORDER BY x.DateGr,x.InvoiceCode$$
 CREATE FUNCTION QuantityIn0rOut(Frm INT,Q DOUBLE,F INT) RETURNS DOUBLE DETERMINISTIC
 RETURN CASE WHEN Frm IN (7,25,26,28) THEN IF(F=0,GREATEST(Q,0),GREATEST(-Q,0))
  WHEN Frm IN (1,3,6,10,12,24,30) THEN IF(F=0,Q,0) WHEN Frm IN (2,4,5,9,13,23,31) THEN IF(F=1,Q,0) ELSE 0 END$$

@@ -26,7 +26,7 @@ Public Class AccountingTests
         Exec("DELETE FROM MoveGaid WHERE MoveID = 91001")
         Exec("DELETE FROM AccountBalance WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM TreeAccount WHERE AccID LIKE '11029_'")
-        Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 91001 AND FrmValue = 16")
+        Exec("DELETE FROM ViewAllVouchers_VouchersDetails WHERE VoucherCode = 91002")
         Exec("UPDATE AccountBalance SET StartDebit = 0, StartCredit = 0 WHERE AccID IN ('1101', '110201', '2101') AND BranchID = 1 AND FinancialID = 1")
         Exec("UPDATE TreeAccount SET MaxBalance = 0 WHERE AccID = '110201'")
     End Sub
@@ -151,8 +151,8 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
-    Public Sub SearchOfDocumentsFindsANumberAndOpensItsDocument()
-        Exec("INSERT INTO AllInvoices (InvoiceCode, InvoiceID, FrmValue, BranchID, FinancialID, DateGr, NetInv) VALUES (91001, 91001, 16, 1, 1, '2026/02/01', 150)")
+    Public Sub SearchOfDocumentsFindsEntriesAndVouchersAndOpensThem()
+        Exec("INSERT INTO ViewAllVouchers_VouchersDetails (VoucherID, VoucherCode, FrmValueVoucher, BranchID, FinancialID, DateGr, VoucherAmount) VALUES (91002, 91002, 1, 1, 1, '2026/02/02', 40)")
         Dim F = Open(Of Accounting.FrmSearchDocumnets)()
         C(F, "CmbTypeSearch").SelectedIndex = 2
         Dim Box As TextBox = C(F, "TxtSearchBy")
@@ -165,11 +165,25 @@ Public Class AccountingTests
 
         ' A double-click on the row opens its document: here the journal entry.
         Dim Grid As DataGridView = C(F, "DGVINVOICE")
-        Grid.CurrentCell = Found.Cells("DocNo")
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Found.Cells("DocNo").ColumnIndex, Found.Index)})
-        Application.DoEvents()
+        Dim DoubleClick = Sub(Row As DataGridViewRow)
+                              Grid.CurrentCell = Row.Cells("DocNo")
+                              GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Row.Cells("DocNo").ColumnIndex, Row.Index)})
+                              Application.DoEvents()
+                          End Sub
+        DoubleClick(Found)
         Dim Doc = Application.OpenForms.OfType(Of Accounting.FrmMovementsEntry)().Single()
         Assert.Equal(2, Rows(Doc).Count)
+
+        ' By amount: the receipt voucher of 40, opened as well.
+        C(F, "CmbTypeSearch").SelectedIndex = 1
+        Box.Focus()
+        Box.Text = "40"
+        Grid.Focus()
+        Application.DoEvents()
+        Found = Rows(F).Single()
+        Assert.Equal({"91002", "15"}, {"DocNo", "FrmValue"}.Select(Function(X) CStr(Found.Cells(X).Value)).ToArray())
+        DoubleClick(Found)
+        Assert.Single(Rows(Application.OpenForms.OfType(Of Accounting.FrmReceiptVouchers)().Single()))
     End Sub
     <Fact>
     Public Sub BalancesOfFundsCustomersAndSuppliersShowTheirAccounts()

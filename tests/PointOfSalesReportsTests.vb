@@ -295,12 +295,15 @@ Public Class PointOfSalesReportsTests
         Dim Day As String = Today
         Exec("DELETE FROM ChecksInventory WHERE DateDayin=@P0 AND UserID=1", Day)
         AddInvoice(99121, 9)
+        AddInvoice(99127, 10, Quantity:=1)
         Dim F = Open(Of PointOfSales.FrmReportOfInventoryCash)()
         C(F, "DTFrom").Text = Day
         CType(C(F, "CmbUserName"), ComboBox).SelectedValue = 1
         Click(F, "BtnDetails")
         Dim G = CType(C(F, "DataGridView1"), DataGridView)
         Assert.Equal(14, G.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
+        ' Before the count, net cash and the total are the day's by its documents: 115 sold, 57.5 returned.
+        Assert.Equal({57.5, 57.5}, {Val(G.Rows(10).Cells("AmountCa").Value), Val(G.Rows(13).Cells("AmountCa").Value)})
         G.CurrentCell = G.Rows(0).Cells("Number")
         G.Rows(0).Cells("Number").Value = 2
         G.CurrentCell = G.Rows(9).Cells("Number")
