@@ -26,6 +26,7 @@ Public Class AccountingTests
         Exec("DELETE FROM MoveGaid WHERE MoveID = 91001")
         Exec("DELETE FROM AccountBalance WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM TreeAccount WHERE AccID LIKE '11029_'")
+        Exec("DELETE FROM ProviderCustomers WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 91001 AND FrmValue = 16")
         Exec("UPDATE AccountBalance SET StartDebit = 0, StartCredit = 0 WHERE AccID IN ('1101', '110201', '2101') AND BranchID = 1 AND FinancialID = 1")
         Exec("UPDATE TreeAccount SET MaxBalance = 0 WHERE AccID = '110201'")
@@ -199,16 +200,24 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
-    Public Sub DebitLimitOfACustomerIsEditedAndSaved()
+    Public Sub DebitLimitOfACustomerIsTypedInTheGridAndSaved()
+        Exec("INSERT INTO TreeAccount (AccID, AccName, AccNameEng, MainAccountNo, MainOrSub, LevelAccount) VALUES ('110295', 'T95', 'T95', '1102', 1, 4)")
+        Exec("INSERT INTO ProviderCustomers (ProviderCustomerID, ProviderCustomerCode, BranchID, PCNameEng, AccID, FrmValueCust) VALUES (95, 95, 1, 'T95', '110295', 0)")
         Dim F = Open(Of Accounting.FrmDebitLimit)()
         C(F, "CmbBalance").SelectedIndex = 0
         Click(F, "BtnShow")
         Click(F, "BtnEdit")
         Dim Grid As DataGridView = C(F, "DGVINVOICE")
-        Dim Row = Rows(F).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "110201")
-        Grid.CurrentCell = Row.Cells("MaxBalance")
-        Row.Cells("MaxBalance").Value = 500
+        Dim Row = Rows(F).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "110295")
+        ' Typed as a user does: the cell's editor takes the text and the edit ends.
+        For Each Cell In {"MaxBalance", "AccPeriod"}
+            Grid.CurrentCell = Row.Cells(Cell)
+            Grid.BeginEdit(True)
+            Grid.EditingControl.Text = If(Cell = "MaxBalance", "700", "30")
+            Grid.EndEdit()
+        Next
         Click(F, "BtnSave")
-        Assert.Equal(500.0, CDbl(Scalar("SELECT MaxBalance FROM TreeAccount WHERE AccID = '110201'")))
+        Assert.Equal(700.0, CDbl(Scalar("SELECT MaxBalance FROM TreeAccount WHERE AccID = '110295'")))
+        Assert.Equal("30", CStr(Scalar("SELECT AccPeriod FROM TreeAccount WHERE AccID = '110295'")))
     End Sub
 End Class

@@ -337,11 +337,12 @@ ByVal e As System.EventArgs) Handles MyBase.Load
    
     ''' <summary>
     ''' Only while BtnSave is enabled, any cell change flags the current row with E = 1. Only
-    ''' flagged rows are written on save.
+    ''' flagged rows are written on save. A change of E itself flags nothing, so setting the flag
+    ''' does not raise this handler again.
     ''' </summary>
     Private Sub DGVINVOICE_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellValueChanged
         Try
-            If BtnSave.Enabled Then
+            If BtnSave.Enabled AndAlso DGVINVOICE.Columns(e.ColumnIndex).Name <> "E" Then
                 DGVINVOICE.CurrentRow.Cells("E").Value = 1
             End If
         Catch ex As Exception
