@@ -220,4 +220,24 @@ Public Class AccountingTests
         Assert.Equal(700.0, CDbl(Scalar("SELECT MaxBalance FROM TreeAccount WHERE AccID = '110295'")))
         Assert.Equal("30", CStr(Scalar("SELECT AccPeriod FROM TreeAccount WHERE AccID = '110295'")))
     End Sub
+
+    <Fact>
+    Public Sub StatementOfSeveralAccountsPrintsItsOwnRows()
+        Dim S = Open(Of Accounting.FrmReportOfStatmentAccount)()
+        C(S, "CmbAccountName").Text = "1101"
+        C(S, "CmbBranch").Text = "1"
+        Click(S, "BtnShow")
+        Click(S, "BtnPrint")
+
+        ' The window of the several accounts is made before its report: it shows that one, not the one before.
+        Dim M = Open(Of Accounting.FrmReportOfStatmentAccountMult)()
+        C(M, "CmbAccountName").Text = "'1101','31'"
+        C(M, "CmbBranch").Text = "1"
+        C(M, "DTFrom").Text = "2026/01/01"
+        C(M, "DTTo").Text = "2026/12/31"
+        Click(M, "BtnShow")
+        Click(M, "BtnPrint")
+        Dim R = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
+        Assert.Equal(2, R.ReportTable().Rows.Cast(Of DataRow)().Count(Function(X) Convert.ToString(X("MoveCode")) = "91001"))
+    End Sub
 End Class

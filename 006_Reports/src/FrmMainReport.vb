@@ -10,23 +10,30 @@ Public Class FrmMainReport
     Inherits Form
 
     Public CopyNo As Integer
-    Public ReadOnly Report As ReportDocument
-    Public ReadOnly TableName As String
-    Public ReadOnly SelectionText As String
+    Public Report As ReportDocument
+    Public TableName As String
+    Public SelectionText As String
     Friend WithEvents LblTitle As New Label With {.Dock = DockStyle.Top, .Height = 30, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font("Tahoma", 12, FontStyle.Bold)}
     Friend WithEvents LblParameters As New Label With {.Dock = DockStyle.Top, .Height = 40}
     Friend WithEvents DGVReport As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False}
     Friend WithEvents BtnExport As New Button With {.Dock = DockStyle.Bottom, .Height = 30, .Text = "Export / تصدير"}
 
     Public Sub New()
+        Size = New Size(900, 600)
+        Controls.AddRange({DGVReport, BtnExport, LblParameters, LblTitle})
+    End Sub
+
+    ''' <summary>
+    ''' Takes the report last set by ClsReport, once: when the form gives its values or the window
+    ''' is shown, so a form that creates the window before it sets its report shows its own.
+    ''' </summary>
+    Private Sub TakeReport()
+        If Report IsNot Nothing Then Return
         Report = If(ClsReport.PendingReport, New ReportDocument)
         TableName = ClsReport.PendingTable
         SelectionText = ClsReport.PendingText
-        Size = New Size(900, 600)
         Text = IO.Path.GetFileNameWithoutExtension(Report.FileName.Replace("\", "/"))
-        Controls.AddRange({DGVReport, BtnExport, LblParameters, LblTitle})
         DGVReport.DataSource = ReportTable()
-        ShowParameters()
     End Sub
 
     ''' <summary>The table named by the report's table name, else the first table of its data.</summary>
@@ -38,6 +45,7 @@ Public Class FrmMainReport
     End Function
 
     Private Sub SetValues(ByVal TypeR As Object, ByVal ParamArray Values() As Object)
+        TakeReport()
         Report.SetParameterValue("Per", TypeR)
         For i As Integer = 0 To Values.Length - 1
             Report.SetParameterValue("Per" & (i + 1), Values(i))
@@ -58,11 +66,13 @@ Public Class FrmMainReport
     End Sub
 
     Public Sub GetValueHi(ByVal TypeR As Object, ByVal V1 As Object, ByVal CO As Boolean)
+        TakeReport()
         Report.SetParameterValue("CO", CO)
         SetValues(TypeR, V1)
     End Sub
 
     Public Sub GetValueHi5(ByVal TypeR As Object, ByVal V1 As Object, ByVal V2 As Object, ByVal V3 As Object, ByVal CO As Boolean, ByVal PerBal As Object)
+        TakeReport()
         Report.SetParameterValue("CO", CO)
         Report.SetParameterValue("PerBal", PerBal)
         SetValues(TypeR, V1, V2, V3)
@@ -80,6 +90,7 @@ Public Class FrmMainReport
     End Sub
 
     Private Sub FrmMainReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        TakeReport()
         ShowParameters()
     End Sub
 
