@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Starts the program's database on this machine: MariaDB (own data folder under out/), the database ERP
+# Starts the program's database on this machine: MariaDB (own data folder under out/), the database erp_1
 # loaded from db/*.sql in name order when new, and the SQL Server stand-in (out/bin/SqlServer.exe) on port 1433.
 # Safe to call again while both run. Ports: ERP_SQL_PORT (1433), ERP_MARIADB_PORT (3307).
 set -e
@@ -17,11 +17,11 @@ if ! $M -e "select 1" >/dev/null 2>&1; then
   for i in $(seq 120); do $M -e "select 1" >/dev/null 2>&1 && break; sleep 0.5; done
   $M -e "select 1" >/dev/null || { cat $D/error.log; exit 1; }
 fi
-if [ -z "$($M -N -e "show databases like 'erp'")" ]; then
-  $M -e "create database ERP"
+if [ -z "$($M -N -e "show databases like 'erp_1'")" ]; then
+  $M -e "create database erp_1"
   for f in db/*.sql; do
     [ -e "$f" ] || continue
-    $M erp <"$f" || { echo "loading $f failed"; $M -e "drop database ERP"; exit 1; }
+    $M erp_1 <"$f" || { echo "loading $f failed"; $M -e "drop database erp_1"; exit 1; }
   done
 fi
 if ! (exec 3<>/dev/tcp/127.0.0.1/$Q) 2>/dev/null; then

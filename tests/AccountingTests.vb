@@ -240,4 +240,18 @@ Public Class AccountingTests
         Dim R = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
         Assert.Equal(2, R.ReportTable().Rows.Cast(Of DataRow)().Count(Function(X) Convert.ToString(X("MoveCode")) = "91001"))
     End Sub
+
+    <Fact>
+    Public Sub StatementOverYearsListsTheCurrentYearAndItsEntries()
+        Dim F = Open(Of Accounting.FrmReportOfStatmentAccountYears)()
+        Dim Years As CheckedListBox = C(F, "CKBFileName")
+        Assert.Equal({Accounting.ModAccounting.DBName}, Years.CheckedItems.Cast(Of Object)().Select(Function(X) CStr(X)).ToArray())
+        C(F, "CmbAccountName").Text = "1101"
+        C(F, "CmbBranch").Text = "1"
+        C(F, "DTFrom").Text = "2026/01/01"
+        C(F, "DTTo").Text = "2026/12/31"
+        Click(F, "BtnShow")
+        Dim Entry = Rows(F).Single(Function(R) Convert.ToString(R.Cells("MoveCode").Value) = "91001")
+        Assert.Equal(150.0, Val(Entry.Cells("DebitLocal").Value))
+    End Sub
 End Class

@@ -66,13 +66,13 @@ Public Class DatabaseTests
     <InlineData("SELECT '[' + MNameEng + '] ' + MName FROM MainData WHERE MDCode = 9705", "[crate] Crate")>
     <InlineData("SELECT MName FROM MainData WHERE MFrmValue = 97 AND MNameEng LIKE '%' + @P0 + '%'", "Crate")>
     <InlineData("SELECT [MNameEng] FROM [dbo].[MainData] WHERE [MDCode] = 9704", "Box")>
-    <InlineData("SELECT ERP.dbo.MainData.MNameEng FROM ERP.dbo.MainData WHERE MDCode = 9704", "Box")>
+    <InlineData("SELECT erp_1.dbo.MainData.MNameEng FROM erp_1.dbo.MainData WHERE MDCode = 9704", "Box")>
     <InlineData("SELECT TOP 1 MNameEng FROM MainData WHERE MFrmValue = 97 ORDER BY MDCode DESC", "crate")>
     <InlineData("SELECT MNameEng FROM MainData WHERE MDCode = (SELECT TOP (1) MDCode FROM MainData WHERE MFrmValue = 97 ORDER BY MDCode)", "Box")>
     <InlineData("SELECT CAST(MDCode AS nvarchar(10)) + 'x' FROM MainData WHERE MDCode = 9704", "9704x")>
     <InlineData("SELECT MAX(CAST(MDCodeID AS int)) + 1 FROM MainData WHERE MFrmValue = 97", "9706")>
     <InlineData("SELECT CONVERT(bigint, '42') + MDCode FROM MainData WHERE MDCode = 9704", "9746")>
-    <InlineData("SELECT COUNT(*) FROM sys.databases d WHERE d.database_id > 4 AND d.name = 'ERP'", "1")>
+    <InlineData("SELECT COUNT(*) FROM sys.databases d WHERE d.database_id > 4 AND d.name = 'erp_1'", "1")>
     <InlineData("SELECT MNameEng FROM MainData WHERE MName = N'صندوق'", "Box")>
     <InlineData("SELECT DATEPART(dw, '2026/12/15') + LEN(MName) FROM MainData WHERE MDCode = 9705", "8")>
     <InlineData("SELECT DATEDIFF(day, GETDATE(), DATEADD(day, 2, GETDATE()))", "2")>

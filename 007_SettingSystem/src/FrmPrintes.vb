@@ -105,6 +105,9 @@ Public Class FrmPrintes
         Accounting.ModAccounting.SqlConstring = ConString : Accounting.ModAccounting.UserLoginID = UserID : Accounting.ModAccounting.BranchID = Branch
         Accounting.ModAccounting.FinancialID = Financial : Accounting.ModAccounting.FYear = FYear : Accounting.ModAccounting.currentLanguage = Language
         Accounting.ModAccounting.BGINDATE = S("BeginDate") : Accounting.ModAccounting.ENDDATE = S("EndDate")
+        ' The server of the yearly databases, signed in to with the settings' user and password (AppTyp 1).
+        Accounting.ModAccounting.DbPath = S("Server") & "," & S("Port") : Accounting.ModAccounting.DBName = S("Database") : Accounting.ModAccounting.AppTyp = 1
+        Accounting.ModAccounting.UserIdRemote = S("User") : Accounting.ModAccounting.UserPasswordRemote = S("Password")
         BasicData.ModBaiscData.SqlConstring = ConString : BasicData.ModBaiscData.UserLoginID = UserID : BasicData.ModBaiscData.BranchID = Branch
         BasicData.ModBaiscData.FinancialID = Financial : BasicData.ModBaiscData.FYear = FYear : BasicData.ModBaiscData.currentLanguage = Language
         Inventory_Stocks.ModInventory.SqlConstring = ConString : Inventory_Stocks.ModInventory.UserLoginID = UserID : Inventory_Stocks.ModInventory.BranchID = Branch

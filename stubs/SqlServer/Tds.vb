@@ -212,7 +212,7 @@ Class Session
         r.P = 4 : Dim version = r.Bytes(4) : PacketSize = Math.Max(512, Math.Min(32767, r.I32()))
         r.P = 68 : Dim off = r.U16(), len = r.U16()
         r.P = off : Dim dbName = r.Str(len)
-        If dbName = "" Then dbName = "ERP"
+        If dbName = "" Then dbName = "information_schema" ' none named: the server's own catalogue, as SQL Server's master
         Try
             Dim cs As New MySqlConnectionStringBuilder(MariaDb) With {.Database = dbName, .AllowUserVariables = True,
                 .ConvertZeroDateTime = True, .NoBackslashEscapes = True, .GuidFormat = MySqlGuidFormat.None, .CharacterSet = "utf8mb4"}
