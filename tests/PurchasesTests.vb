@@ -71,6 +71,22 @@ Public Class PurchasesTests
     End Sub
 
     <Fact>
+    Public Sub PurchaseInvoiceEditedInItsWindowIsReplaced()
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        Dim Code = NewInvoice(F)
+        Dim No As String = C(F, "TxtInvoiceNo").Text
+        Click(F, "BtnSave")
+        Dim List As ListBox = C(F, "LisNo")
+        List.SelectedIndex = List.FindStringExact(No)
+        Click(F, "BtnEdit")
+        AddLine(F, "2", "3", "10")
+        Click(F, "BtnSave")
+        Saved.Add(C(F, "TxtID").Text)
+        Assert.Equal(1, Count("AllInvoices WHERE FrmValue = 12 AND InvoiceID = @P0 AND BranchID = 1 AND FinancialID = 1", No))
+        Assert.Equal(2, Count("AllInvoicesDetails WHERE InvoiceCode = @P0", Code))
+    End Sub
+
+    <Fact>
     Public Sub PurchaseInvoiceNeedsALineAndALineNeedsAQuantity()
         Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
         Click(F, "BtnNew")

@@ -134,6 +134,7 @@ Partial Public Class FrmPurchaseInvoices
                 End If
             End If
             IsUpdate = True
+            X = True
             BtnEnableFalse()
             ' Only the line-entry fields are cleared. The header and the grid keep the loaded
             ' invoice.
