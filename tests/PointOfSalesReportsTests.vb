@@ -169,6 +169,18 @@ Public Class PointOfSalesReportsTests
     End Sub
 
     <Fact>
+    Public Sub CommissionCountsTheSalesInvoicesOwnProfit()
+        ' A sale (100 less 2 x 30: profit 40) and a job order of the same number (20 less 5: profit 15).
+        AddInvoice(99114, 9)
+        AddInvoice(99115, 30, Quantity:=1, Price:=20, Cost:=5)
+        Exec("UPDATE AllInvoices SET InvoiceID = 99114 WHERE InvoiceCode = 99115")
+        Dim F = Open(Of PointOfSales.FrmReportOfSalesInvoicesComission)()
+        Click(F, "BtnShow")
+        Dim Sale = CType(CType(C(F, "DGVINVOICE"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(R) Convert.ToString(R("InvoiceID")) = "99114")
+        Assert.Equal(40.0, CDbl(Sale("ProfitSales")))
+    End Sub
+
+    <Fact>
     Public Sub CashPaymentReportsListTheCashSale()
         AddInvoice(99112, 9)
         Dim F = Open(Of PointOfSales.FrmReportOfSalesInvoicesDetailsPayment)()

@@ -126,7 +126,7 @@ Public Class FrmReportOfSalesInvoicesComission
             ' Returns (FrmValue=10) of any pay type are taken off NetInv, and tax is excluded on
             ' both sides.
             CC4 = "isnull((Select sum(NetInv-TaxAmount) from AllInvoices where  ReturnInvoiceID=ViewAllInvoice.InvoiceID and FrmValue=10 and BranchID=ViewAllInvoice.BranchID and FinancialID=ViewAllInvoice.FinancialID),0)"
-            CC5 = "isnull((Select sum(ProfitSalesman) from ViewProfitItems where  InvoiceID=ViewAllInvoice.InvoiceID and  BranchID=ViewAllInvoice.BranchID and FinancialID=ViewAllInvoice.FinancialID),0)"
+            CC5 = "isnull((Select sum(ProfitSalesman) from ViewProfitItems where  InvoiceID=ViewAllInvoice.InvoiceID and FrmValue=ViewAllInvoice.FrmValue and  BranchID=ViewAllInvoice.BranchID and FinancialID=ViewAllInvoice.FinancialID),0)"
             Dim CC6 As String
             CC6 = "isnull((Select sum(Amount) from View_ExpenssInvoice where   InvoiceID=ViewAllInvoice.InvoiceID and BranchID=View_ExpenssInvoice.BranchID and FinancialID=ViewAllInvoice.FinancialID and TypeFrm=9),0)"
 
