@@ -27,6 +27,8 @@ Public Class AccountingTests
         Exec("DELETE FROM AccountBalance WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM TreeAccount WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM ViewAllVouchers_VouchersDetails WHERE VoucherCode = 91002")
+        Exec("DELETE FROM ProviderCustomers WHERE AccID LIKE '11029_'")
+        Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 91001 AND FrmValue = 16")
         Exec("UPDATE AccountBalance SET StartDebit = 0, StartCredit = 0 WHERE AccID IN ('1101', '110201', '2101') AND BranchID = 1 AND FinancialID = 1")
         Exec("UPDATE TreeAccount SET MaxBalance = 0 WHERE AccID = '110201'")
     End Sub
@@ -213,16 +215,58 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
-    Public Sub DebitLimitOfACustomerIsEditedAndSaved()
+    Public Sub DebitLimitOfACustomerIsTypedInTheGridAndSaved()
+        Exec("INSERT INTO TreeAccount (AccID, AccName, AccNameEng, MainAccountNo, MainOrSub, LevelAccount) VALUES ('110295', 'T95', 'T95', '1102', 1, 4)")
+        Exec("INSERT INTO ProviderCustomers (ProviderCustomerID, ProviderCustomerCode, BranchID, PCNameEng, AccID, FrmValueCust) VALUES (95, 95, 1, 'T95', '110295', 0)")
         Dim F = Open(Of Accounting.FrmDebitLimit)()
         C(F, "CmbBalance").SelectedIndex = 0
         Click(F, "BtnShow")
         Click(F, "BtnEdit")
         Dim Grid As DataGridView = C(F, "DGVINVOICE")
-        Dim Row = Rows(F).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "110201")
-        Grid.CurrentCell = Row.Cells("MaxBalance")
-        Row.Cells("MaxBalance").Value = 500
+        Dim Row = Rows(F).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "110295")
+        ' Typed as a user does: the cell's editor takes the text and the edit ends.
+        For Each Cell In {"MaxBalance", "AccPeriod"}
+            Grid.CurrentCell = Row.Cells(Cell)
+            Grid.BeginEdit(True)
+            Grid.EditingControl.Text = If(Cell = "MaxBalance", "700", "30")
+            Grid.EndEdit()
+        Next
         Click(F, "BtnSave")
-        Assert.Equal(500.0, CDbl(Scalar("SELECT MaxBalance FROM TreeAccount WHERE AccID = '110201'")))
+        Assert.Equal(700.0, CDbl(Scalar("SELECT MaxBalance FROM TreeAccount WHERE AccID = '110295'")))
+        Assert.Equal("30", CStr(Scalar("SELECT AccPeriod FROM TreeAccount WHERE AccID = '110295'")))
+    End Sub
+
+    <Fact>
+    Public Sub StatementOfSeveralAccountsPrintsItsOwnRows()
+        Dim S = Open(Of Accounting.FrmReportOfStatmentAccount)()
+        C(S, "CmbAccountName").Text = "1101"
+        C(S, "CmbBranch").Text = "1"
+        Click(S, "BtnShow")
+        Click(S, "BtnPrint")
+
+        ' The window of the several accounts is made before its report: it shows that one, not the one before.
+        Dim M = Open(Of Accounting.FrmReportOfStatmentAccountMult)()
+        C(M, "CmbAccountName").Text = "'1101','31'"
+        C(M, "CmbBranch").Text = "1"
+        C(M, "DTFrom").Text = "2026/01/01"
+        C(M, "DTTo").Text = "2026/12/31"
+        Click(M, "BtnShow")
+        Click(M, "BtnPrint")
+        Dim R = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
+        Assert.Equal(2, R.ReportTable().Rows.Cast(Of DataRow)().Count(Function(X) Convert.ToString(X("MoveCode")) = "91001"))
+    End Sub
+
+    <Fact>
+    Public Sub StatementOverYearsListsTheCurrentYearAndItsEntries()
+        Dim F = Open(Of Accounting.FrmReportOfStatmentAccountYears)()
+        Dim Years As CheckedListBox = C(F, "CKBFileName")
+        Assert.Equal({Accounting.ModAccounting.DBName}, Years.CheckedItems.Cast(Of Object)().Select(Function(X) CStr(X)).ToArray())
+        C(F, "CmbAccountName").Text = "1101"
+        C(F, "CmbBranch").Text = "1"
+        C(F, "DTFrom").Text = "2026/01/01"
+        C(F, "DTTo").Text = "2026/12/31"
+        Click(F, "BtnShow")
+        Dim Entry = Rows(F).Single(Function(R) Convert.ToString(R.Cells("MoveCode").Value) = "91001")
+        Assert.Equal(150.0, Val(Entry.Cells("DebitLocal").Value))
     End Sub
 End Class
