@@ -30,4 +30,13 @@ CREATE VIEW View_ExpensesInvoiceProduction AS SELECT a.BranchID,a.FrmValue,a.Inv
 CREATE VIEW TrialBal AS SELECT md.AccID,m.BranchID,md.CreditLocal AS Credit,IF(md.DateGr='',m.DateGr,md.DateGr) AS DateGr,md.DebitLocal AS Debit,m.FinancialID FROM MoveGaidDetails md JOIN MoveGaid m ON m.MoveID=md.MovementID AND m.Done='True';
 CREATE VIEW QuantityStocks AS SELECT q.BranchID,MAX(b.BWBrWaNameEng) AS BranchNameEng,q.ItemID,SUM(q.QuantityAv) AS QtyAv,SUM(q.QuantityIn) AS QtyIn,MAX(b.BWBrWaName) AS BranchName FROM Quantity q LEFT JOIN BranchsAndWarehouse b ON b.BWCode=q.BranchID GROUP BY q.ItemID,q.BranchID;
 CREATE VIEW QuantityStocks1 AS SELECT q.BranchID,q.ItemID,q.WareHouseID,SUM(q.QuantityIn) AS QtyIn,SUM(q.QuantityAv) AS QtyAv FROM Quantity q GROUP BY q.ItemID,q.BranchID,q.WareHouseID;
+CREATE VIEW ViewAllVouchers_VouchersDetails AS SELECT v.VoucherID,v.VoucherCode,v.FrmValueVoucher,v.BranchID,v.FinancialID,v.DateGr,v.DateVoucher,v.CostCenterID,v.FundID,v.SalesManCode,v.UserID,v.Notes,v.Done,d.AccID,d.ToAccID,d.VoucherAmount,d.InvoiceNo,d.TypeDoc,d.BankCardTypeID,d.ComissCard FROM AllVouchers v JOIN VouchersDetails d ON d.VoucherID=v.VoucherID;
+CREATE VIEW View_FexidAsstes AS SELECT AssetCode,BranchID,AccID,AccCashID,AccExID,AccDeID,AccProfitID FROM FxiedAssets;
+CREATE VIEW View_FexidAssetsDepration AS SELECT d.AssetNo AS AssetNos,d.BranchID,a.AccExID,a.AccDeID FROM FxiedAssetsDetails d JOIN FxiedAssets a ON a.AssetID=d.AssetID;
+CREATE VIEW ViewLoans AS SELECT ID,LoanOrderNo,AccIDL,AccFundID FROM Loans;
+CREATE VIEW ViewPayroll AS SELECT PayRollID,BankID,AccIDDe,AccIDL,Loan,AbesnAmount,TotalDeduction,AllowanceLeave FROM Payroll;
+CREATE VIEW ViewSettlement AS SELECT SettID,SettNo,AccIDE,BankID,AccIDL,Loan,AbesnAmount,TotalDeduction,TickAmount,OpenBalance FROM Settlement;
+CREATE VIEW ViewOhda AS SELECT ID,OhdaOrderNo,AccIDO,AccFundID FROM Ohda;
+CREATE VIEW ViewBouns AS SELECT ID,BonusOrderNo,AccIDDe FROM Bouns;
+CREATE VIEW ViewTickets AS SELECT ID,TicOrderNo,AccIDDe FROM Tickets;
 CREATE VIEW ViewMovementsItems AS SELECT 0 AS BranchID,0.0e0 AS CASIN,0.0e0 AS CRRSIN,0.0e0 AS CRSIN,0.0e0 AS CSRSIN,'' AS FromDate,0.0e0 AS NCACIN,0.0e0 AS NCRCIN,0 AS Quantity,'' AS ToDate LIMIT 0;

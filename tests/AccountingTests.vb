@@ -26,7 +26,8 @@ Public Class AccountingTests
         Exec("DELETE FROM MoveGaid WHERE MoveID = 91001")
         Exec("DELETE FROM AccountBalance WHERE AccID LIKE '11029_'")
         Exec("DELETE FROM TreeAccount WHERE AccID LIKE '11029_'")
-        Exec("DELETE FROM ViewAllVouchers_VouchersDetails WHERE VoucherCode = 91002")
+        Exec("DELETE FROM VouchersDetails WHERE VoucherID = 91002")
+        Exec("DELETE FROM AllVouchers WHERE VoucherID = 91002")
         Exec("UPDATE AccountBalance SET StartDebit = 0, StartCredit = 0 WHERE AccID IN ('1101', '110201', '2101') AND BranchID = 1 AND FinancialID = 1")
         Exec("UPDATE TreeAccount SET MaxBalance = 0 WHERE AccID = '110201'")
     End Sub
@@ -152,7 +153,8 @@ Public Class AccountingTests
 
     <Fact>
     Public Sub SearchOfDocumentsFindsEntriesAndVouchersAndOpensThem()
-        Exec("INSERT INTO ViewAllVouchers_VouchersDetails (VoucherID, VoucherCode, FrmValueVoucher, BranchID, FinancialID, DateGr, VoucherAmount) VALUES (91002, 91002, 1, 1, 1, '2026/02/02', 40)")
+        Exec("INSERT INTO AllVouchers (VoucherID, VoucherCode, FrmValueVoucher, BranchID, FinancialID, DateGr) VALUES (91002, 91002, 1, 1, 1, '2026/02/02')")
+        Exec("INSERT INTO VouchersDetails (VoucherID, VoucherAmount) VALUES (91002, 40)")
         Dim F = Open(Of Accounting.FrmSearchDocumnets)()
         C(F, "CmbTypeSearch").SelectedIndex = 2
         Dim Box As TextBox = C(F, "TxtSearchBy")

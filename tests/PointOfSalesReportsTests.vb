@@ -24,7 +24,8 @@ Public Class PointOfSalesReportsTests
         For Each T In {"AllInvoices", "AllInvoicesDetails", "AllInvoicesDetailsPayment"}
             Exec("DELETE FROM " & T & " WHERE InvoiceCode BETWEEN 99100 AND 99199")
         Next
-        Exec("DELETE FROM ViewAllVouchers_VouchersDetails WHERE VoucherCode BETWEEN 99100 AND 99199")
+        Exec("DELETE FROM VouchersDetails WHERE VoucherID BETWEEN 99100 AND 99199")
+        Exec("DELETE FROM AllVouchers WHERE VoucherID BETWEEN 99100 AND 99199")
     End Sub
 
     ''' <summary>
@@ -162,7 +163,8 @@ Public Class PointOfSalesReportsTests
         AddInvoice(99110, 9, PayType:=1)
         AddInvoice(99126, 9)
         ' 15 received on the credit invoice later, by a voucher the report takes off.
-        Exec("INSERT INTO ViewAllVouchers_VouchersDetails (VoucherID,VoucherCode,FrmValueVoucher,BranchID,FinancialID,DateGr,VoucherAmount,InvoiceNo,TypeDoc) VALUES (99110,99110,2,1,1,@P0,15,99110,1)", Today)
+        Exec("INSERT INTO AllVouchers (VoucherID,VoucherCode,FrmValueVoucher,BranchID,FinancialID,DateGr) VALUES (99110,99110,2,1,1,@P0)", Today)
+        Exec("INSERT INTO VouchersDetails (VoucherID,VoucherAmount,InvoiceNo,TypeDoc) VALUES (99110,15,99110,1)")
         Dim F = Open(Of PointOfSales.FrmReportOfDueDateCustomer)()
         Click(F, "BtnShow")
         Dim Ids = Column(F, "InvoiceID")
