@@ -9,6 +9,8 @@ Public MustInherit Class JobTest
     Implements IDisposable
 
     Protected ReadOnly Shown As New List(Of String)
+    ''' <summary>The answers to the next message boxes; Yes (or OK) when empty.</summary>
+    Protected ReadOnly Answers As New Queue(Of DialogResult)
     Protected WithEvents Answer As New Timer With {.Interval = 50}
     Protected ReadOnly Opened As New List(Of Form)
     ''' <summary>The documents a test saves, for its class to remove again.</summary>
@@ -33,14 +35,14 @@ Public MustInherit Class JobTest
         End Get
     End Property
 
-    ''' <summary>Answers every open message box Yes (or OK) and keeps its text; hands any other open form to AnswerForm.</summary>
+    ''' <summary>Answers every open message box with the next of Answers, or Yes (or OK), and keeps its text; hands any other open form to AnswerForm.</summary>
     Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
         For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If F.GetType().Name.Contains("MessageBox") Then
                 Dim Fields = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Shown.Add(String.Join("|", Fields.Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))))
                 Dim Buttons = Fields.Where(Function(X) X.FieldType Is GetType(MessageBoxButtons)).Select(Function(X) CType(X.GetValue(F), MessageBoxButtons)).FirstOrDefault()
-                F.DialogResult = If(Buttons = MessageBoxButtons.OK OrElse Buttons = MessageBoxButtons.OKCancel, DialogResult.OK, DialogResult.Yes)
+                F.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), If(Buttons = MessageBoxButtons.OK OrElse Buttons = MessageBoxButtons.OKCancel, DialogResult.OK, DialogResult.Yes))
             Else
                 AnswerForm(F)
             End If

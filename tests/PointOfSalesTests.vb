@@ -192,32 +192,46 @@ Public Class PointOfSalesTests
         Assert.Equal("3", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
     End Sub
 
-    <Fact>
-    Public Sub JobOrderAndItsReturnSave()
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub JobOrderAndItsReturnSave(ByVal ReturnAll As Boolean)
         Dim Before = LastCode(30)
         Dim F = Open(Of PointOfSales.FrmInvoiceJobOrder)()
         Click(F, "BtnNew")
         F.CmbTypeInvoice.SelectedIndex = 0
-        EnterItem(F, "1", "1")
+        EnterItem(F, "2", "12")
         Click(F, "BtnAddItem")
-        Assert.Equal(1, Rows(F).Count)
+        EnterItem(F, "3", "1")
+        Click(F, "BtnAddItem")
+        Assert.Equal(2, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Code = LastCode(30)
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
-        Assert.Equal("1", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(2, Count("AllInvoicesDetails WHERE InvoiceCode=@P0", Code))
 
         Dim BeforeRet = LastCode(31)
         Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
         Click(R, "BtnNew")
+        ' "Return all items?" Yes takes the order's lines; No leaves them to be typed: 2 x 10, then
+        ' 2 x 1 again as a line of its own, then 3 x 1.
+        If Not ReturnAll Then Answers.Enqueue(DialogResult.No)
         TakeInvoice(R, Code)
-        Assert.Equal(1, Rows(R).Count)
+        If Not ReturnAll Then
+            For Each Line In {({"2", "10"}), ({"2", "1"}), ({"3", "1"})}
+                EnterItem(R, Line(0), Line(1))
+                Click(R, "BtnAddItem")
+            Next
+        End If
+        Assert.Equal(If(ReturnAll, 2, 3), Rows(R).Count)
         R.CmbFund.SelectedIndex = 0
         Click(R, "BtnSave")
         Dim Ret = LastCode(31)
         Assert.NotEqual(BeforeRet, Ret)
         Saved.Add(Ret)
-        Assert.Equal(11.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+        Assert.Equal(If(ReturnAll, 2, 3), Count("AllInvoicesDetails WHERE InvoiceCode=@P0", Ret))
+        Assert.Equal(If(ReturnAll, 12.0, 11.0), CDbl(Scalar("SELECT SUM(Quantity) FROM AllInvoicesDetails WHERE InvoiceCode=@P0 AND ItemID='2'", Ret)))
     End Sub
 
     <Fact>

@@ -76,6 +76,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                                     DRow("TotalDetails") = Math.Round(Val(TxtQty.Text) * Val(TxtPrice.Text), 3)
                                     DRow("DiscountDetails") = 0
                                     DRow("NetDetails") = Math.Round(Val(TxtNetItems.Text), 3)
+                                    DRow("QuantityFull") = Val(TxtQtyFill.Text)
                                     DRow("CostPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
                                     DRow("OtherPrice") = 0
                                     DRow("OfferItem") = Val(TxtOfferNo.Text)
