@@ -268,6 +268,8 @@ Public Class PointOfSalesTests
     Public Sub CashierScreensSave(ByVal Display As Boolean)
         Dim F As Form
         If Display Then F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)() Else F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+        ' The cashier display names the user signed in.
+        If Display Then Assert.Equal("admin", C(F, "CmbUserName").Text)
         Dim Before = LastCode(9)
         EnterItem(F, "2", "1")
         If Display Then

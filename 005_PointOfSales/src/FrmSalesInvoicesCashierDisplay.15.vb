@@ -22,7 +22,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
         Clsmain.filldataset(CmbNameSalesman, DS, "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where  BranchID=" & BranchID & "  and HisWarhouse=0 ", 2)
         Clsmain.filldataset(CmbNameCustomers, DS, "SELECT ProviderCustomerID,PCName,PCNameEng FROM ProviderCustomers where  BranchID=" & BranchID & " and FrmValueCust=0", 4)
         Clsmain.filldataset(CmbUserName, DS, "SELECT UserID,UserName,UserName FROM UsersData ", "1")
-        CmbUserName.SelectedValue = UserLoginID
+        CmbUserName.SelectedValue = CInt(UserLoginID)
         Try
             Using Cn As New SqlConnection(SqlConstring)
                 Cn.Open()
