@@ -99,6 +99,16 @@ Public MustInherit Class JobTest
         Return CInt(Scalar("SELECT COUNT(*) FROM " & Sql, Values))
     End Function
 
+    ''' <summary>Types Text into a cell of the grid as a user does, through the cell's editor (a list picks the item shown as Text), and leaves the cell.</summary>
+    Protected Shared Sub TypeCell(Grid As DataGridView, Row As Integer, Column As String, Text As String)
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
+        Grid.BeginEdit(True)
+        Dim List = TryCast(Grid.EditingControl, ComboBox)
+        If List Is Nothing Then Grid.EditingControl.Text = Text Else List.SelectedIndex = List.FindStringExact(Text)
+        Grid.EndEdit()
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>The rows of the form's grid DGVINVOICE, without the new row.</summary>
     Protected Shared Function Rows(F As Form) As List(Of DataGridViewRow)
         Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()

@@ -336,21 +336,36 @@ Public Class PointOfSalesReportsTests
     End Sub
 
     <Fact>
-    Public Sub InvoiceExpensesAreSavedForTheInvoiceAndRefusedWithoutIt()
+    Public Sub InvoiceExpensesAreSavedForTheInvoiceReadBackAndRefusedWithoutIt()
         AddInvoice(99119, 9)
         Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")
-        Dim N = Open(New PointOfSales.FrmExpeesSales)
-        Click(N, "BtnSave")
-        Assert.Single(Shown)
-        Dim E = Open(New PointOfSales.FrmExpeesSales With {.InExp = "99119"})
-        Dim G = CType(C(E, "DGVINVOICE"), DataGridView)
-        G.CurrentCell = G.Rows(0).Cells("Amount")
-        G.Rows(0).Cells("AccNameTo").Value = "1101"
-        G.Rows(0).Cells("Amount").Value = 20
-        Click(E, "BtnSave")
-        Assert.Equal(20.0, CDbl(Scalar("SELECT Amount FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")))
-        Assert.Equal("1101", Scalar("SELECT AccID FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119"))
-        Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")
+        Exec("INSERT INTO MainAccPurExp (AccPurchasesID) VALUES (52)")
+        Try
+            Dim N = Open(New PointOfSales.FrmExpeesSales)
+            Click(N, "BtnSave")
+            Assert.Single(Shown)
+            Dim E = Open(New PointOfSales.FrmExpeesSales With {.InExp = "99119"})
+            Dim G = CType(C(E, "DGVINVOICE"), DataGridView)
+            Dim Line = Function(Acc As String) G.Rows.Cast(Of DataGridViewRow)().Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = Acc).Index
+            ' Paid from the Cash account picked in its list: 40 at 15% on 51, 12.5 without tax on 52.
+            TypeCell(G, Line("51"), "AccNameTo", "Cash")
+            TypeCell(G, Line("51"), "Amount", "40")
+            TypeCell(G, Line("51"), "PerTaxExp", "15")
+            TypeCell(G, Line("52"), "AccNameTo", "Cash")
+            TypeCell(G, Line("52"), "Amount", "12.5")
+            Click(E, "BtnSave")
+            Dim Kept = Function() Scalar("SELECT COUNT(*) FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119") & " " & String.Join(" ", {"51", "52"}.Select(Function(A) Scalar("SELECT CONCAT(AccID, ':', Amount, ':', TaxAmountExp) FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119 AND AccIDExp=@P0", A)))
+            Assert.Equal("2 1101:40:6 1101:12.5:0", Kept())
+
+            ' Opened again, the form reads both back and saves them unchanged.
+            Dim Again = Open(New PointOfSales.FrmExpeesSales With {.InExp = "99119"})
+            Assert.Equal(58.5, Val(C(Again, "TxtTotals").Text))
+            Click(Again, "BtnSave")
+            Assert.Equal("2 1101:40:6 1101:12.5:0", Kept())
+        Finally
+            Exec("DELETE FROM MainAccPurExp WHERE AccPurchasesID=52")
+            Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")
+        End Try
     End Sub
 
     <Fact>

@@ -187,25 +187,42 @@ Public Class PurchasesTests
         End Try
     End Sub
     <Fact>
-    Public Sub ExpensesOfAPurchaseInvoiceAreSaved()
-        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
-        Dim Code = NewInvoice(F)
-        Click(F, "BtnSave")
-        Dim E As New Purchases.FrmExpPurchases_Sales With {.InExp = C(F, "TxtInvoiceNo").Text}
-        Open(E)
-        Dim Grid As DataGridView = C(E, "DGVINVOICE")
-        Dim Row = Rows(E).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "51")
-        Grid.CurrentCell = Row.Cells("Amount")
-        Row.Cells("AccNameTo").Value = "1101"
-        Row.Cells("Amount").Value = 10
-        Click(E, "BtnSave")
-        Assert.Equal(10.0, CDbl(Scalar("SELECT Amount FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code)))
-        Assert.Equal("1101", CStr(Scalar("SELECT AccID FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code)))
+    Public Sub ExpensesOfAPurchaseInvoiceAreSavedAndReadBack()
+        Exec("INSERT INTO MainAccPurExp (AccPurchasesID) VALUES (52)")
+        Try
+            Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+            Dim Code = NewInvoice(F)
+            Click(F, "BtnSave")
+            Dim E As New Purchases.FrmExpPurchases_Sales With {.InExp = C(F, "TxtInvoiceNo").Text}
+            Open(E)
+            Dim Grid As DataGridView = C(E, "DGVINVOICE")
+            Dim Line = Function(Acc As String) Rows(E).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = Acc).Index
+            ' Paid from the Cash account picked in its list: 20 at 15% on 51, 12.5 without tax on 52.
+            TypeCell(Grid, Line("51"), "AccNameTo", "Cash")
+            TypeCell(Grid, Line("51"), "Amount", "20")
+            TypeCell(Grid, Line("51"), "PerTaxExp", "15")
+            TypeCell(Grid, Line("52"), "AccNameTo", "Cash")
+            TypeCell(Grid, Line("52"), "Amount", "12.5")
+            Click(E, "BtnSave")
+            Dim Kept = Function() Count("ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code) & " " & String.Join(" ", {"51", "52"}.Select(Function(A) Scalar("SELECT CONCAT(AccID, ':', Amount, ':', TaxAmountExp) FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12 AND AccIDExp = @P1", Code, A)))
+            Assert.Equal("2 1101:20:3 1101:12.5:0", Kept())
 
-        ' The report of purchase invoices' expenses lists the invoice with them.
-        Dim Report = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices)()
-        Click(Report, "BtnShow")
-        Dim Line = Rows(Report).Single(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code)
-        Assert.Equal(10.0, Val(Line.Cells("TotalInv").Value))
+            ' Opened again, the form reads both back and saves them unchanged.
+            Dim Again = Open(New Purchases.FrmExpPurchases_Sales With {.InExp = E.InExp})
+            Assert.Equal(35.5, Val(C(Again, "TxtTotals").Text))
+            Click(Again, "BtnSave")
+            Assert.Equal("2 1101:20:3 1101:12.5:0", Kept())
+
+            ' The reports of purchase invoices' expenses list the invoice with them, paid from Cash.
+            Dim Report = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices)()
+            Click(Report, "BtnShow")
+            Assert.Equal(35.5, Val(Rows(Report).Single(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code).Cells("TotalInv").Value))
+            Dim Details = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices_Details)()
+            C(Details, "TxtFromNo").Text = Code
+            Click(Details, "BtnShow")
+            Assert.Equal({"Cash", "Cash"}, Rows(Details).Where(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code).Select(Function(X) Convert.ToString(X.Cells("CustomerName").Value)))
+        Finally
+            Exec("DELETE FROM MainAccPurExp WHERE AccPurchasesID = 52")
+        End Try
     End Sub
 End Class

@@ -242,7 +242,10 @@ Public Class FrmExpPurchases_Sales
                     If Not Row.IsNewRow Then
                         If Not IsDBNull(Row.Cells("AccNameTo").Value) Then
                             If Row.Cells("AccNameTo").Value.ToString <> "" Then
-                                Row.Cells("AccTo").Value = Row.Cells("AccNameTo").Value
+                                ' A pick in the list can leave the name it shows in the cell; AccTo takes the account
+                                ' number that name stands for.
+                                Dim Picked As DataRow = CType(AccNameTo.DataSource, DataTable).Rows.Cast(Of DataRow)().FirstOrDefault(Function(A) A(AccNameTo.DisplayMember).Equals(Row.Cells("AccNameTo").Value))
+                                Row.Cells("AccTo").Value = If(Picked Is Nothing, Row.Cells("AccNameTo").Value, Picked(AccNameTo.ValueMember))
                                 'يتم تلقائيا كتابة مركز التكلفة من طريقة عرض المواقع وذلك اذا كان قد قام بتسجيل الدخول من خلال احد المواقع بواسطة مستخدم ليس له صلاحية مركز التكلفة العام
                                 If CostCenterPosID <> "0" Then
                                     Row.Cells("CostCenterID").Value = CostCenterPosID
@@ -261,7 +264,6 @@ Public Class FrmExpPurchases_Sales
                         If Not IsDBNull(Row.Cells("CmbCostCenter").Value) Then
                             If Row.Cells("CmbCostCenter").Value.ToString <> "" Then
                                 Row.Cells("CostCenterID").Value = Row.Cells("CmbCostCenter").Value
-                                Row.Cells("CmbCostCenter").Value = Row.Cells("CostCenterID").Value
                             End If
                         End If
                     End If

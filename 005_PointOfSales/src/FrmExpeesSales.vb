@@ -259,8 +259,8 @@ Public Class FrmExpeesSales
     End Sub
 
     ''' <summary>
-    ''' Setting cells inside this handler raises it again, and the first two branches walk every
-    ''' row, not only the changed one.
+    ''' Setting cells inside this handler raises it again for those cells, never for the list that
+    ''' changed, and the first two branches walk every row, not only the changed one.
     ''' </summary>
     Private Sub DGVINVOICE_CellValueChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellValueChanged
         Try
@@ -271,7 +271,10 @@ Public Class FrmExpeesSales
                             Continue For
                         End If
                         If Rs.Cells("AccNameTo").Value.ToString <> "" Then
-                            Rs.Cells("AccTo").Value = Rs.Cells("AccNameTo").Value
+                            ' A pick in the list can leave the name it shows in the cell; AccTo takes the account
+                            ' number that name stands for.
+                            Dim Picked As DataRow = CType(AccNameTo.DataSource, DataTable).Rows.Cast(Of DataRow)().FirstOrDefault(Function(A) A(AccNameTo.DisplayMember).Equals(Rs.Cells("AccNameTo").Value))
+                            Rs.Cells("AccTo").Value = If(Picked Is Nothing, Rs.Cells("AccNameTo").Value, Picked(AccNameTo.ValueMember))
                             ' A fixed POS cost center replaces whatever cost center the row had
                             ' whenever an account is chosen.
                             If CostCenterPosID <> "0" Then
@@ -292,8 +295,6 @@ Public Class FrmExpeesSales
                         End If
                         If Rs.Cells("CmbCostCenter").Value.ToString <> "" Then
                             Rs.Cells("CostCenterID").Value = Rs.Cells("CmbCostCenter").Value
-                            ' The combo gets the same value written back from CostCenterID.
-                            Rs.Cells("CmbCostCenter").Value = Rs.Cells("CostCenterID").Value
                         End If
                     End If
                 Next
