@@ -35,7 +35,7 @@ Public Class FrmPrintes
         {"Sales", {GetType(PointOfSales.FrmSalesInvoices), GetType(PointOfSales.FrmSalesInvoicesCashier), GetType(PointOfSales.FrmSalesInvoicesCashierDisplay),
             GetType(PointOfSales.FrmReturnSalesInvoices), GetType(PointOfSales.FrmReturnSalesInvoicesCashier), GetType(PointOfSales.FrmQuotations),
             GetType(PointOfSales.FrmInvoiceJobOrder), GetType(PointOfSales.FrmReturnInvoiceJobOrder), GetType(PointOfSales.FrmReceiptSalesInvoices),
-            GetType(PointOfSales.FrmSpecialOffers), GetType(PointOfSales.FrmEditPaymentSalesInovice), GetType(PointOfSales.FrmExpeesSales)}},
+            GetType(PointOfSales.FrmSpecialOffers), GetType(PointOfSales.FrmEditPaymentSalesInovice)}},
         {"Sales reports", {GetType(PointOfSales.FrmReportOfSalesInvoices), GetType(PointOfSales.FrmReportOfReturnSalesInvoices), GetType(PointOfSales.FrmReportOfSalesInvoicesComission),
             GetType(PointOfSales.FrmReportOfSalesInvoicesDetailsPayment), GetType(PointOfSales.FrmReportOfSalesInvoicesPayment),
             GetType(PointOfSales.FrmReportOfSalesInvoicesProfit), GetType(PointOfSales.FrmReportOfSalesInvoicesTotalPayment),
