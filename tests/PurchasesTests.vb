@@ -12,11 +12,11 @@ Public Class PurchasesTests
     Public Overrides Sub Dispose()
         MyBase.Dispose()
         For Each Code In Saved.Concat({"92001"})
-            Dim Ours = " WHERE InvoiceCode = @P0 AND InvoiceCode IN (SELECT InvoiceCode FROM AllInvoices WHERE FrmValue IN (11, 12, 13))"
+            Dim Ours = " WHERE InvoiceCode = @P0 AND InvoiceCode IN (SELECT InvoiceCode FROM AllInvoices WHERE FrmValue IN (11, 12, 13, 36))"
             Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm = 12 AND InvoiceID = @P0", Code)
             Exec("DELETE FROM AllInvoicesDetails" & Ours, Code)
             Exec("DELETE FROM AllInvoicesDetailsPayment" & Ours, Code)
-            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0 AND FrmValue IN (11, 12, 13)", Code)
+            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0 AND FrmValue IN (11, 12, 13, 36)", Code)
         Next
     End Sub
 
@@ -171,19 +171,37 @@ Public Class PurchasesTests
         Dim Total = Rows(M).Last()
         Assert.True(Val(Total.Cells("NETTotal").Value) >= 23)
     End Sub
-    <Fact>
-    Public Sub RequiredQuantitiesGoToANewPurchaseOrder()
-        Exec("UPDATE Quantity SET RequestQuantity = 10, RequestPoint = 200 WHERE ItemID = '3' AND BranchID = 1")
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub RequiredQuantitiesAreKeptAsAnOrderOfTheirKind(ByVal Shortages As Boolean)
+        Exec("UPDATE Quantity SET RequestQuantity = 10, RequestPoint = 200 WHERE ItemID IN ('2', '3') AND BranchID = 1")
         Try
             Dim F = Open(Of Purchases.FrmItemRequierdQuantity)()
             Click(F, "BtnShow")
-            Assert.Contains("3", Rows(F).Select(Function(R) Convert.ToString(R.Cells("ItemID").Value)))
-            Click(F, "BtnTransfer")
+            Click(F, If(Shortages, "BtnSubBranch", "BtnTransfer"))
             Dim O = Application.OpenForms.OfType(Of Purchases.FrmOrderPurchase)().Single()
-            Dim Line = Rows(O).Single(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "3")
-            Assert.Equal(10.0, Val(Line.Cells("Quantity").Value))
+            Assert.Equal(Shortages, TypeOf O Is Purchases.FrmOrderShortagesBranches)
+            Assert.Equal(10.0, Val(Rows(O).Single(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "3").Cells("Quantity").Value))
+            Assert.False(CType(C(O, "BtnTransfer"), Button).Enabled)
+
+            Click(O, "BtnSave")
+            Dim Code As String = Convert.ToString(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue = @P0", If(Shortages, 36, 11)))
+            Saved.Add(Code)
+            Assert.Equal(O.Text, Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+            Assert.Equal(2, Count("AllInvoicesDetails WHERE InvoiceCode = @P0 AND ItemID IN ('2', '3') AND Quantity = 10", Code))
+            Assert.False(CType(C(O, "BtnSave"), Button).Enabled)
+            Assert.Equal(Not Shortages, CType(C(O, "BtnTransfer"), Button).Enabled)
+            If Shortages Then Exit Sub
+
+            ' The saved purchase order goes on to a new purchase invoice with its lines.
+            Click(O, "BtnTransfer")
+            Dim P = Application.OpenForms.OfType(Of Purchases.FrmPurchaseInvoices)().Single()
+            Saved.Add(C(P, "TxtID").Text)
+            Assert.Equal(O.Text, C(P, "TxtOrderNo").Text)
+            Assert.Equal({"2", "3"}, Rows(P).Select(Function(R) Convert.ToString(R.Cells("ItemID").Value)).OrderBy(Function(I) I))
         Finally
-            Exec("UPDATE Quantity SET RequestQuantity = 0, RequestPoint = 0 WHERE ItemID = '3' AND BranchID = 1")
+            Exec("UPDATE Quantity SET RequestQuantity = 0, RequestPoint = 0 WHERE ItemID IN ('2', '3') AND BranchID = 1")
         End Try
     End Sub
     <Fact>
