@@ -9,6 +9,8 @@ Public MustInherit Class JobTest
     Implements IDisposable
 
     Protected ReadOnly Shown As New List(Of String)
+    ''' <summary>The answers to the next message boxes; Yes (or OK) when empty.</summary>
+    Protected ReadOnly Answers As New Queue(Of DialogResult)
     Protected WithEvents Answer As New Timer With {.Interval = 50}
     Protected ReadOnly Opened As New List(Of Form)
     ''' <summary>The documents a test saves, for its class to remove again.</summary>
@@ -33,14 +35,14 @@ Public MustInherit Class JobTest
         End Get
     End Property
 
-    ''' <summary>Answers every open message box Yes (or OK) and keeps its text; hands any other open form to AnswerForm.</summary>
+    ''' <summary>Answers every open message box with the next of Answers, or Yes (or OK), and keeps its text; hands any other open form to AnswerForm.</summary>
     Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
         For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If F.GetType().Name.Contains("MessageBox") Then
                 Dim Fields = F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Shown.Add(String.Join("|", Fields.Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))))
                 Dim Buttons = Fields.Where(Function(X) X.FieldType Is GetType(MessageBoxButtons)).Select(Function(X) CType(X.GetValue(F), MessageBoxButtons)).FirstOrDefault()
-                F.DialogResult = If(Buttons = MessageBoxButtons.OK OrElse Buttons = MessageBoxButtons.OKCancel, DialogResult.OK, DialogResult.Yes)
+                F.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), If(Buttons = MessageBoxButtons.OK OrElse Buttons = MessageBoxButtons.OKCancel, DialogResult.OK, DialogResult.Yes))
             Else
                 AnswerForm(F)
             End If
@@ -107,6 +109,16 @@ Public MustInherit Class JobTest
     Protected Shared Function QuantityAv(Item As String) As Double
         Return CDbl(Scalar("SELECT QuantityAv FROM Quantity WHERE ItemID = @P0 AND BranchID = 1 AND WareHouseID = 2 AND BatchNo = ''", Item))
     End Function
+
+    ''' <summary>Types Text into a cell of the grid as a user does, through the cell's editor (a list picks the item shown as Text), and leaves the cell.</summary>
+    Protected Shared Sub TypeCell(Grid As DataGridView, Row As Integer, Column As String, Text As String)
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
+        Grid.BeginEdit(True)
+        Dim List = TryCast(Grid.EditingControl, ComboBox)
+        If List Is Nothing Then Grid.EditingControl.Text = Text Else List.SelectedIndex = List.FindStringExact(Text)
+        Grid.EndEdit()
+        Application.DoEvents()
+    End Sub
 
     ''' <summary>The rows of the form's grid DGVINVOICE, without the new row.</summary>
     Protected Shared Function Rows(F As Form) As List(Of DataGridViewRow)

@@ -12,11 +12,11 @@ Public Class PurchasesTests
     Public Overrides Sub Dispose()
         MyBase.Dispose()
         For Each Code In Saved.Concat({"92001"})
-            Dim Ours = " WHERE InvoiceCode = @P0 AND InvoiceCode IN (SELECT InvoiceCode FROM AllInvoices WHERE FrmValue IN (11, 12, 13))"
+            Dim Ours = " WHERE InvoiceCode = @P0 AND InvoiceCode IN (SELECT InvoiceCode FROM AllInvoices WHERE FrmValue IN (11, 12, 13, 36))"
             Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm = 12 AND InvoiceID = @P0", Code)
             Exec("DELETE FROM AllInvoicesDetails" & Ours, Code)
             Exec("DELETE FROM AllInvoicesDetailsPayment" & Ours, Code)
-            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0 AND FrmValue IN (11, 12, 13)", Code)
+            Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0 AND FrmValue IN (11, 12, 13, 36)", Code)
         Next
     End Sub
 
@@ -193,50 +193,83 @@ Public Class PurchasesTests
         Assert.True(Val(Total.Cells("NETTotal").Value) >= 23)
         Assert.True(Val(Total.Cells("CASIN").Value) >= 23 AndAlso Val(Total.Cells("NCACIN").Value) >= 23)
     End Sub
-    <Fact>
-    Public Sub RequiredQuantitiesGoToANewPurchaseOrder()
-        Exec("UPDATE Quantity SET RequestQuantity = 10, RequestPoint = 200 WHERE ItemID = '3' AND BranchID = 1")
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub RequiredQuantitiesAreKeptAsAnOrderOfTheirKind(ByVal Shortages As Boolean)
+        Exec("UPDATE Quantity SET RequestQuantity = 10, RequestPoint = 200 WHERE ItemID IN ('2', '3') AND BranchID = 1")
         Try
             Dim F = Open(Of Purchases.FrmItemRequierdQuantity)()
             Click(F, "BtnShow")
-            Assert.Contains("3", Rows(F).Select(Function(R) Convert.ToString(R.Cells("ItemID").Value)))
-            Click(F, "BtnTransfer")
+            Click(F, If(Shortages, "BtnSubBranch", "BtnTransfer"))
             Dim O = Application.OpenForms.OfType(Of Purchases.FrmOrderPurchase)().Single()
-            Dim Line = Rows(O).Single(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "3")
-            Assert.Equal(10.0, Val(Line.Cells("Quantity").Value))
+            Assert.Equal(Shortages, TypeOf O Is Purchases.FrmOrderShortagesBranches)
+            Assert.Equal(10.0, Val(Rows(O).Single(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "3").Cells("Quantity").Value))
+            Assert.False(CType(C(O, "BtnTransfer"), Button).Enabled)
+
+            Click(O, "BtnSave")
+            Dim Code As String = Convert.ToString(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue = @P0", If(Shortages, 36, 11)))
+            Saved.Add(Code)
+            Assert.Equal(O.Text, Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+            Assert.Equal(2, Count("AllInvoicesDetails WHERE InvoiceCode = @P0 AND ItemID IN ('2', '3') AND Quantity = 10", Code))
+            Assert.False(CType(C(O, "BtnSave"), Button).Enabled)
+            Assert.Equal(Not Shortages, CType(C(O, "BtnTransfer"), Button).Enabled)
+            If Shortages Then Exit Sub
+
+            ' The saved purchase order goes on to a new purchase invoice with its lines.
+            Click(O, "BtnTransfer")
+            Dim P = Application.OpenForms.OfType(Of Purchases.FrmPurchaseInvoices)().Single()
+            Saved.Add(C(P, "TxtID").Text)
+            Assert.Equal(O.Text, C(P, "TxtOrderNo").Text)
+            Assert.Equal({"2", "3"}, Rows(P).Select(Function(R) Convert.ToString(R.Cells("ItemID").Value)).OrderBy(Function(I) I))
         Finally
-            Exec("UPDATE Quantity SET RequestQuantity = 0, RequestPoint = 0 WHERE ItemID = '3' AND BranchID = 1")
+            Exec("UPDATE Quantity SET RequestQuantity = 0, RequestPoint = 0 WHERE ItemID IN ('2', '3') AND BranchID = 1")
         End Try
     End Sub
     <Fact>
-    Public Sub ExpensesOfAPurchaseInvoiceAreSaved()
-        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
-        Dim Code = NewInvoice(F)
-        Click(F, "BtnSave")
-        Dim E As New Purchases.FrmExpPurchases_Sales With {.InExp = C(F, "TxtInvoiceNo").Text}
-        Open(E)
-        Dim Grid As DataGridView = C(E, "DGVINVOICE")
-        Dim Row = Rows(E).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "51")
-        Grid.CurrentCell = Row.Cells("Amount")
-        Row.Cells("AccNameTo").Value = "1101"
-        Row.Cells("Amount").Value = 10
-        Click(E, "BtnSave")
-        Assert.Equal(10.0, CDbl(Scalar("SELECT Amount FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code)))
-        Assert.Equal("1101", CStr(Scalar("SELECT AccID FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code)))
+    Public Sub ExpensesOfAPurchaseInvoiceAreSavedAndReadBack()
+        Exec("INSERT INTO MainAccPurExp (AccPurchasesID) VALUES (52)")
+        Try
+            Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+            Dim Code = NewInvoice(F)
+            Click(F, "BtnSave")
+            Dim E As New Purchases.FrmExpPurchases_Sales With {.InExp = C(F, "TxtInvoiceNo").Text}
+            Open(E)
+            Dim Grid As DataGridView = C(E, "DGVINVOICE")
+            Dim Line = Function(Acc As String) Rows(E).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = Acc).Index
+            ' Paid from the Cash account picked in its list: 20 at 15% on 51, 12.5 without tax on 52.
+            TypeCell(Grid, Line("51"), "AccNameTo", "Cash")
+            TypeCell(Grid, Line("51"), "Amount", "20")
+            TypeCell(Grid, Line("51"), "PerTaxExp", "15")
+            TypeCell(Grid, Line("52"), "AccNameTo", "Cash")
+            TypeCell(Grid, Line("52"), "Amount", "12.5")
+            Click(E, "BtnSave")
+            Dim Kept = Function() Count("ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code) & " " & String.Join(" ", {"51", "52"}.Select(Function(A) Scalar("SELECT CONCAT(AccID, ':', Amount, ':', TaxAmountExp) FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12 AND AccIDExp = @P1", Code, A)))
+            Assert.Equal("2 1101:20:3 1101:12.5:0", Kept())
 
-        ' The report of purchase invoices' expenses lists the invoice with them.
-        Dim Report = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices)()
-        Click(Report, "BtnShow")
-        Dim Line = Rows(Report).Single(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code)
-        Assert.Equal(10.0, Val(Line.Cells("TotalInv").Value))
+            ' Opened again, the form reads both back and saves them unchanged.
+            Dim Again = Open(New Purchases.FrmExpPurchases_Sales With {.InExp = E.InExp})
+            Assert.Equal(35.5, Val(C(Again, "TxtTotals").Text))
+            Click(Again, "BtnSave")
+            Assert.Equal("2 1101:20:3 1101:12.5:0", Kept())
 
-        ' The details of the expenses by the invoices' payment: the cash invoice is among the cash ones only.
-        Dim Details = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices_Details)()
-        C(Details, "DTTo").Text = Date.Today.ToString("yyyy/MM/dd")
-        For Each Pay In {1, 2}
-            CType(C(Details, "CmbTypeInvoice"), ComboBox).SelectedIndex = Pay
+            ' The reports of purchase invoices' expenses list the invoice with them, paid from Cash.
+            Dim Report = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices)()
+            Click(Report, "BtnShow")
+            Assert.Equal(35.5, Val(Rows(Report).Single(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code).Cells("TotalInv").Value))
+            Dim Details = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices_Details)()
+            C(Details, "TxtFromNo").Text = Code
             Click(Details, "BtnShow")
-            Assert.Equal(Pay = 1, Rows(Details).Any(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code))
-        Next
+            Assert.Equal({"Cash", "Cash"}, Rows(Details).Where(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code).Select(Function(X) Convert.ToString(X.Cells("CustomerName").Value)))
+            ' By the invoices' payment: the cash invoice is among the cash ones only.
+            C(Details, "DTTo").Text = Date.Today.ToString("yyyy/MM/dd")
+            For Each Pay In {1, 2}
+                CType(C(Details, "CmbTypeInvoice"), ComboBox).SelectedIndex = Pay
+                Click(Details, "BtnShow")
+                Assert.Equal(Pay = 1, Rows(Details).Any(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code))
+            Next
+        Finally
+            Exec("DELETE FROM MainAccPurExp WHERE AccPurchasesID = 52")
+        End Try
     End Sub
 End Class
