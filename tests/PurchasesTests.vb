@@ -222,6 +222,13 @@ Public Class PurchasesTests
             Saved.Add(C(P, "TxtID").Text)
             Assert.Equal(O.Text, C(P, "TxtOrderNo").Text)
             Assert.Equal({"2", "3"}, Rows(P).Select(Function(R) Convert.ToString(R.Cells("ItemID").Value)).OrderBy(Function(I) I))
+
+            ' The order's lines were priced, tax at their rate, so the invoice saves their net.
+            Dim Priced = CDbl(Scalar("SELECT SUM(Quantity * Price * (100 + TaxPerItem) / 100) FROM AllInvoicesDetails WHERE InvoiceCode = @P0", Code))
+            Assert.True(Priced > 0)
+            CType(C(P, "CmbFund"), ComboBox).SelectedIndex = 0
+            Click(P, "BtnSave")
+            Assert.Equal(Priced, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE FrmValue = 12 AND InvoiceCode = @P0", C(P, "TxtID").Text)), 2)
         Finally
             Exec("UPDATE Quantity SET RequestQuantity = 0, RequestPoint = 0 WHERE ItemID IN ('2', '3') AND BranchID = 1")
         End Try

@@ -526,8 +526,8 @@ Public Class FrmItemRequierdQuantity
 
                 ' This uses the same WHERE clause and filters as the grid query, so it selects the
                 ' same items the user sees. The order quantity is taken from RequestQuantity, and
-                ' the money and tax columns start at zero. Any change to the filters must be made
-                ' in both places.
+                ' the money and tax columns start at zero: the order form prices the lines when it
+                ' saves them. Any change to the filters must be made in both places.
                 SqlOrderQty = "SELECT  ItemID,Case When  BatchNo ='' then " + LVNameW + " else " + LVNameW + " +' # '+ BatchNo end  as CmbItemNameD,MDCodeUnit as UnitID,WareHouseID,RequestQuantity as Quantity," & _
                             "PriceCost as Price,Qty as QuantityFull,0 as QuantityBouns,0 as TotalDetails,0 as DiscountDetails ,0 as TaxDetails ,0 as NetDetails,PriceAverage as CostPrice,0 as OtherPrice," & _
                             "0 as OfferItem,'' as SerialNo,'' as NotesItem,0 as ProductItem, AmountVan as TaxPerItem,StatsTax  from ViewItems   where BranchID=" & BranchID & " and RequestQuantity>0 and QuantityAv<=RequestPoint " + Criteria + " Order by ItemID"
