@@ -209,7 +209,7 @@ Public Class BasicDataTests
 
     <Fact>
     Public Sub SupplierAddEditDelete()
-        Scalar("DELETE FROM TreeAccount WHERE AccNameEng LIKE 'Test supplier%'")
+        DropAccounts("AccNameEng LIKE 'Test supplier%'")
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test supplier%'")
         Dim F = Open(Of BasicData.FrmProviders)()
         F.BtnNew.PerformClick()
@@ -229,12 +229,12 @@ Public Class BasicDataTests
         Assert.Equal("Test supplier B", Scalar("SELECT PCNameEng FROM ProviderCustomers WHERE FrmValueCust=1 AND ProviderCustomerID=@P0", ID))
         F.BtnDelete.PerformClick()
         Assert.Equal(0, Count("ProviderCustomers WHERE FrmValueCust=1 AND ProviderCustomerID=@P0", ID))
-        Scalar("DELETE FROM TreeAccount WHERE AccID=@P0", Acc)
+        DropAccounts("AccID=@P0", Acc)
     End Sub
 
     <Fact>
     Public Sub CustomerAddedSavedAndFound()
-        Scalar("DELETE FROM TreeAccount WHERE AccNameEng='Test customer'")
+        DropAccounts("AccNameEng='Test customer'")
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test customer'")
         Dim F = Open(Of BasicData.FrmCustomers)()
         F.BtnNew.PerformClick()
@@ -249,14 +249,14 @@ Public Class BasicDataTests
         F.TxtSearch.Text = "Test customer"
         Assert.Equal(1, F.LisBSearch.Items.Count)
         Scalar("DELETE FROM ProviderCustomers WHERE FrmValueCust=0 AND ProviderCustomerID=@P0", ID)
-        Scalar("DELETE FROM TreeAccount WHERE AccID=@P0", Acc)
+        DropAccounts("AccID=@P0", Acc)
     End Sub
 
     <Theory>
     <InlineData(GetType(BasicData.FrmBranches), 0)>
     <InlineData(GetType(BasicData.FrmWarehouse), 1)>
     Public Sub BranchOrWarehouseAddEditDelete(FormType As Type, BWType As Integer)
-        Scalar("DELETE FROM TreeAccount WHERE AccNameEng LIKE 'Test place%'")
+        DropAccounts("AccNameEng LIKE 'Test place%'")
         Scalar("DELETE FROM BranchsAndWarehouse WHERE BWBrWaNameEng LIKE 'Test place%'")
         Dim F = Open(CType(Activator.CreateInstance(FormType), Form))
         C(F, "BtnNew").PerformClick()
@@ -275,7 +275,7 @@ Public Class BasicDataTests
         Assert.Equal("Test place B", Scalar("SELECT BWBrWaNameEng FROM BranchsAndWarehouse WHERE BWCode=@P0", Code))
         C(F, "BtnDelete").PerformClick()
         Assert.Equal(0, Count("BranchsAndWarehouse WHERE BWCode=@P0", Code))
-        Scalar("DELETE FROM TreeAccount WHERE AccID=@P0", Acc)
+        DropAccounts("AccID=@P0", Acc)
     End Sub
 
     <Fact>
@@ -480,35 +480,38 @@ Public Class BasicDataTests
     <Fact>
     Public Sub CustomersImportedFromAFile()
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test imported'")
-        Scalar("DELETE FROM TreeAccount WHERE AccID='110299'")
+        DropAccounts("AccID='110299'")
         Dim Path = IO.Path.GetTempFileName()
         IO.File.WriteAllLines(Path, {"AccID;PCName;PCNameEng;PCPerson;Phone;Fax;Mobile;PCAddress;Email;TaxNo;OpenBalance",
                                      "110299;Test imported;Test imported;Ali;011;012;055;Riyadh;a@b.c;300;0"})
         Dim F = Open(Of BasicData.FrmImportCustomer)()
-        ' What Browse does once the file is chosen.
-        F.TxtPath.Text = Path
-        GetType(BasicData.FrmImportCustomer).GetMethod("FillDataCustomer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
-        F.ReadFileSql()
+        Choose(F, "FillDataCustomer", Path)
         Assert.Equal(1, F.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
         F.BtnOkDevice.PerformClick()
         Assert.Single(Shown)
         Assert.Equal(1, Count("ProviderCustomers WHERE FrmValueCust=0 AND PCNameEng='Test imported' AND AccID='110299' AND Mobile='055'"))
         Assert.Equal(1, Count("TreeAccount WHERE AccID='110299'"))
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test imported'")
-        Scalar("DELETE FROM TreeAccount WHERE AccID='110299'")
+        DropAccounts("AccID='110299'")
     End Sub
-    ''' <summary>The file the next open-file dialog is given; Nothing cancels it.</summary>
-    Private PickedFile As String
+    ''' <summary>
+    ''' Removes the test's accounts and the balance rows left without an account: a balance row whose
+    ''' account is gone has no main account, and the walk up the tree of the next account saved never ends.
+    ''' </summary>
+    Private Shared Sub DropAccounts(Where As String, ParamArray Values() As Object)
+        Scalar("DELETE FROM TreeAccount WHERE " & Where, Values)
+        Scalar("DELETE FROM AccountBalance WHERE AccID NOT IN (SELECT AccID FROM TreeAccount)")
+    End Sub
 
-    ''' <summary>Answers the open-file dialog of the import forms as a user does: types the file name and opens it, or cancels.</summary>
-    Protected Overrides Sub AnswerForm(F As Form)
-        If Not F.GetType().FullName.Contains("DialogForm") OrElse Not F.Visible Then Exit Sub
-        If PickedFile Is Nothing Then
-            F.DialogResult = DialogResult.Cancel
-        Else
-            F.Controls.OfType(Of ComboBox)().First(Function(X) X.Text = "OpenFileDialog1").Text = PickedFile
-            F.Controls.OfType(Of Button)().First(Function(X) X.Text = "Open").PerformClick()
-        End If
+    ''' <summary>
+    ''' What an import form's Browse does once the file Path is chosen: the path box, the preview table
+    ''' (the form's Fill method) and the file read into it. Mono's file dialog itself is not opened: its
+    ''' folder thread ends the test run when the dialog closes before the thread is done.
+    ''' </summary>
+    Private Shared Sub Choose(F As Form, Fill As String, Path As String)
+        C(F, "TxtPath").Text = Path
+        F.GetType().GetMethod(Fill, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
+        CObj(F).ReadFileSql()
     End Sub
 
     <Fact>
@@ -593,29 +596,29 @@ Public Class BasicDataTests
     Public Sub ImportWithNoFileChosenIsRefused(FormType As Type)
         Dim F = Open(CType(Activator.CreateInstance(FormType), Form))
         Assert.Equal("", C(F, "TxtPath").Text)
-        PickedFile = Nothing
-        Click(F, "BtnBrowse")
+        ' Browse with the dialog cancelled and no path yet.
+        Assert.False(CObj(F).Validations1())
+        Application.DoEvents()
         Assert.Contains(New Classes.ClsClasses().GetMsg("AddFileN"), Shown.Single())
-        Assert.False(C(F, "BtnOkDevice").Enabled)
     End Sub
 
     <Fact>
     Public Sub SuppliersImportedWithTheNextSupplierCodes()
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test imported supplier%'")
-        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('220991','220992')")
+        DropAccounts("AccID IN ('220991','220992')")
         Dim Last = CInt(Scalar("SELECT ISNULL(MAX(ProviderCustomerCode),0) FROM ProviderCustomers WHERE FrmValueCust=1 AND BranchID=@P0", BasicData.ModBaiscData.BranchID))
-        PickedFile = IO.Path.GetTempFileName()
-        IO.File.WriteAllLines(PickedFile, {"AccID;PCName;PCNameEng;PCPerson;Phone;Fax;Mobile;PCAddress;Email;TaxNo;OpenBalance",
-                                           "220991;Test imported supplier A;Test imported supplier A;Sami;011;012;0551;Riyadh;a@b.c;301;0",
-                                           "220992;Test imported supplier B;Test imported supplier B;Omar;013;014;0552;Jeddah;b@b.c;302;0"})
+        Dim Path = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(Path, {"AccID;PCName;PCNameEng;PCPerson;Phone;Fax;Mobile;PCAddress;Email;TaxNo;OpenBalance",
+                                     "220991;Test imported supplier A;Test imported supplier A;Sami;011;012;0551;Riyadh;a@b.c;301;0",
+                                     "220992;Test imported supplier B;Test imported supplier B;Omar;013;014;0552;Jeddah;b@b.c;302;0"})
         Dim F = Open(Of BasicData.FrmImportSupplier)()
-        Click(F, "BtnBrowse")
+        Choose(F, "FillDataSupplier", Path)
         Assert.Equal(2, F.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow))
         F.BtnOkDevice.PerformClick()
         Assert.Equal(Last + 1, CInt(Scalar("SELECT ProviderCustomerCode FROM ProviderCustomers WHERE FrmValueCust=1 AND PCNameEng='Test imported supplier A'")))
         Assert.Equal(Last + 2, CInt(Scalar("SELECT ProviderCustomerCode FROM ProviderCustomers WHERE FrmValueCust=1 AND PCNameEng='Test imported supplier B'")))
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test imported supplier%'")
-        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('220991','220992')")
+        DropAccounts("AccID IN ('220991','220992')")
     End Sub
 
     <Fact>
@@ -623,16 +626,16 @@ Public Class BasicDataTests
         Dim Clean = Sub()
                         Scalar("DELETE FROM Contracts WHERE EmployeeCode IN ('TE991','TE992')")
                         Scalar("DELETE FROM EmployeesDetails WHERE EmployeeCode IN ('TE991','TE992')")
-                        Scalar("DELETE FROM TreeAccount WHERE AccID IN ('330991','330992')")
+                        DropAccounts("AccID IN ('330991','330992')")
                         Scalar("DELETE FROM AllTransUser WHERE No IN ('TE991','TE992')")
                     End Sub
         Clean()
-        PickedFile = IO.Path.GetTempFileName()
-        IO.File.WriteAllLines(PickedFile, {"EmployeeCode;AccID;EmployeeNameA;EmployeeNameE;DOBGR;AddressA;Phone;Mobile;Email;PassportNo;ResidenceNo;Salary",
-                                           "TE991;330991;Test employee A;Test employee A;1990/05/17;Riyadh;011;0561;a@b.c;P1;R1;6200.5",
-                                           "TE992;330992;Test employee B;Test employee B;2024/03/11;Jeddah;012;0562;b@b.c;P2;R2;4800.25"})
+        Dim Path = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(Path, {"EmployeeCode;AccID;EmployeeNameA;EmployeeNameE;DOBGR;AddressA;Phone;Mobile;Email;PassportNo;ResidenceNo;Salary",
+                                     "TE991;330991;Test employee A;Test employee A;1990/05/17;Riyadh;011;0561;a@b.c;P1;R1;6200.5",
+                                     "TE992;330992;Test employee B;Test employee B;2024/03/11;Jeddah;012;0562;b@b.c;P2;R2;4800.25"})
         Dim F = Open(Of BasicData.FrmImportEmployees)()
-        Click(F, "BtnBrowse")
+        Choose(F, "FillDatamployees", Path)
         F.BtnOkDevice.PerformClick()
         Assert.Equal({"1410/10/22", "1445/09/02"}, {CStr(Scalar("SELECT DOBHI FROM EmployeesDetails WHERE EmployeeCode='TE991'")), CStr(Scalar("SELECT DOBHI FROM EmployeesDetails WHERE EmployeeCode='TE992'"))})
         Assert.Equal({6200.5, 4800.25}, {CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE991'")), CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE992'"))})
@@ -674,8 +677,7 @@ Public Class BasicDataTests
         Dim Clean = Sub()
                         Scalar("DELETE FROM EmployeesDetails WHERE EmployeeCode LIKE 'TE9_'")
                         Scalar("DELETE FROM Contracts WHERE EmployeeCode LIKE 'TE9_'")
-                        Scalar("DELETE FROM AccountBalance WHERE AccID LIKE '2199_'")
-                        Scalar("DELETE FROM TreeAccount WHERE AccID LIKE '2199_'")
+                        DropAccounts("AccID LIKE '2199_'")
                     End Sub
         Clean()
         For Each No In {"1", "2"}
@@ -683,10 +685,7 @@ Public Class BasicDataTests
             IO.File.WriteAllLines(Path, {"EmployeeCode;AccID;EmployeeNameA;EmployeeNameE;DOBGR;AddressA;Phone;Mobile;Email;PassportNo;ResidenceNo;Salary",
                                          "TE9" & No & ";2199" & No & ";Test " & No & ";Test " & No & ";1990/01/01;Riyadh;011;055;a@b.c;P" & No & ";R" & No & ";3000"})
             Dim F = Open(Of BasicData.FrmImportEmployees)()
-            ' What Browse does once the file is chosen.
-            F.TxtPath.Text = Path
-            GetType(BasicData.FrmImportEmployees).GetMethod("FillDatamployees", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
-            F.ReadFileSql()
+            Choose(F, "FillDatamployees", Path)
             ' The preview holds the file's employee alone, none imported before.
             Assert.Equal({"TE9" & No}, F.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).Select(Function(R) CStr(R.Cells("EmployeeCode").Value)).ToArray())
             F.BtnOkDevice.PerformClick()

@@ -29,8 +29,12 @@ Public Class SettingSystemTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' A picture in a folder of its own, where the file dialog opens: Mono's dialog lists the folder on a
+    ''' thread that ends the test run when the dialog closes first, as it may in a large folder.
+    ''' </summary>
     Private Shared Function Picture(Name As String, Size As Integer) As String
-        Dim P = IO.Path.Combine(IO.Path.GetTempPath(), Name)
+        Dim P = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "ErpTestPictures")).FullName, Name)
         Using B As New Bitmap(Size, Size)
             B.Save(P, Imaging.ImageFormat.Jpeg)
         End Using
