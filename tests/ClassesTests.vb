@@ -50,4 +50,23 @@ Public Class ClassesTests
         Assert.Equal({"All", "First", "Second"}, T.Rows.Cast(Of DataRow).Select(Function(R) CStr(R("MNameEng"))).ToArray())
         Assert.Equal(0, CInt(T.Rows(0)("MDCode")))
     End Sub
+
+    ''' <summary>TypeID 3 sends through the gateway of the settings file and shows its reply as a sent text; without a sender nothing goes.</summary>
+    <Fact>
+    Public Sub MshastraTextIsSentAndShownAsSent()
+        Exec("UPDATE SMSSettings SET TypeID=3,UserName='shop',Password='pw',SenderName='MyShop'")
+        Dim Before = GatewayTexts().Length
+        Try
+            Cls.SendMobile("966500000003", "شكرا لكم", "")
+            Assert.Contains("mshastra from MyShop to 966500000003" & vbLf & "شكرا لكم" & vbLf, GatewayTexts().Substring(Before))
+            Assert.Contains(Shown, Function(S) S.Contains("لقد تم إرسال الرسالة بنجاح"))
+            Exec("UPDATE SMSSettings SET SenderName=''")
+            Before = GatewayTexts().Length : Shown.Clear()
+            Cls.SendMobile("966500000003", "شكرا لكم", "")
+            Assert.Equal("", GatewayTexts().Substring(Before))
+            Assert.Empty(Shown)
+        Finally
+            Exec("UPDATE SMSSettings SET TypeID=0,UserName='',Password='',SenderName=''")
+        End Try
+    End Sub
 End Class

@@ -103,6 +103,7 @@ Public Class FrmPrintes
         Dim Clsmain As New Classes.ClsClasses
         Clsmain.Setvalues(ConString, UserID, Branch, Financial, S("FYear"), Language, S("BeginDate"), S("EndDate"))
         Classes.ModClasses.SmsMobiley = S("SmsMobiley") : Classes.ModClasses.SmsResalty = S("SmsResalty") : Classes.ModClasses.Sms4Jawaly = S("Sms4Jawaly")
+        Classes.ModClasses.SmsMshastra = S("SmsMshastra")
         Accounting.ModAccounting.SqlConstring = ConString : Accounting.ModAccounting.UserLoginID = UserID : Accounting.ModAccounting.BranchID = Branch
         Accounting.ModAccounting.FinancialID = Financial : Accounting.ModAccounting.FYear = FYear : Accounting.ModAccounting.currentLanguage = Language
         Accounting.ModAccounting.BGINDATE = S("BeginDate") : Accounting.ModAccounting.ENDDATE = S("EndDate")

@@ -165,7 +165,7 @@ Partial Public Class ClsClasses
     Public Function GetBalanceMshastra(ByVal username As String, ByVal password As String, ByVal msg As String, ByVal sender As String, ByVal numbers As String, ByVal T As String) As String
         Try
             Dim sURL As String
-            sURL = "https://mshastra.com/sendurl.aspx?user=" + username + "&pwd=" + password + "&sender=" + sender + "&mobileno=" + numbers + "&msgtext=" + msg + "&priority=High&CountryCode=ALL&ShowError=c"
+            sURL = SmsMshastra + "?user=" + username + "&pwd=" + password + "&sender=" + sender + "&mobileno=" + numbers + "&msgtext=" + msg + "&priority=High&CountryCode=ALL&ShowError=c"
             Dim wrGETURL As System.Net.WebRequest
             wrGETURL = System.Net.WebRequest.Create(sURL)
             Dim objStream As System.Net.WebResponse

@@ -10,8 +10,9 @@ Public Module ModClasses
     Public currentLanguage As String = ""
     Public BGINDATE As String = ""
     Public ENDDATE As String = ""
-    ''' <summary>The addresses of the SMS gateways of SMSSettings.TypeID 0, 1 and 2.</summary>
+    ''' <summary>The addresses of the SMS gateways of SMSSettings.TypeID 0, 1, 2 and 3.</summary>
     Public SmsMobiley As String = ""
     Public SmsResalty As String = ""
     Public Sms4Jawaly As String = ""
+    Public SmsMshastra As String = ""
 End Module

@@ -1,8 +1,9 @@
 ' Stand-in for the SMS gateways the program sends its texts through (ClsClasses.SendMessageMobiley,
-' SendMessageResalty and GetBalance4Jawaly: SMSSettings.TypeID 0, 1 and 2), outside services that can't be
-' reached here. An HTTP listener on 127.0.0.1 takes a text at /mobiley, /resalty or /4jawaly, its query
-' carrying user, password, sender, numbers and msg; it appends the gateway, sender, numbers and text to a
-' file and replies as the program reads a taken message: "1" (mobiley, resalty) or "100" (4jawaly).
+' SendMessageResalty, GetBalance4Jawaly and GetBalanceMshastra: SMSSettings.TypeID 0, 1, 2 and 3), outside
+' services that can't be reached here. An HTTP listener on 127.0.0.1 takes a text at /mobiley, /resalty or
+' /4jawaly, its query carrying user, password, sender, numbers and msg, or at /mshastra, carrying user, pwd,
+' sender, mobileno and msgtext; it appends the gateway, sender, numbers and text to a file and replies as the
+' program reads a taken message: "1" (mobiley, resalty), "100" (4jawaly) or "000" (mshastra).
 ' Mobiley's text comes as four hex digits per UTF-16 code unit and is kept decoded. A request without
 ' user, sender or numbers is refused (400).
 ' Usage: SmsGateway.exe [port] [file]; defaults come from the appSettings Port and File.
@@ -11,7 +12,7 @@ Imports System.Net
 Imports System.Text
 
 Module Program
-    ReadOnly Taken As New Dictionary(Of String, String) From {{"/mobiley", "1"}, {"/resalty", "1"}, {"/4jawaly", "100"}}
+    ReadOnly Taken As New Dictionary(Of String, String) From {{"/mobiley", "1"}, {"/resalty", "1"}, {"/4jawaly", "100"}, {"/mshastra", "000"}}
 
     Sub Main(args As String())
         Dim cfg = System.Configuration.ConfigurationManager.AppSettings
@@ -49,10 +50,11 @@ Module Program
             Dim kv = pair.Split({"="c}, 2)
             q(Uri.UnescapeDataString(kv(0))) = If(kv.Length > 1, Uri.UnescapeDataString(kv(1).Replace("+", " ")), "")
         Next
-        For Each name In {"user", "sender", "numbers"}
+        Dim numbers = If(gateway = "/mshastra", "mobileno", "numbers"), msg = If(gateway = "/mshastra", "msgtext", "msg")
+        For Each name In {"user", "sender", numbers}
             If Not q.ContainsKey(name) OrElse q(name).Trim() = "" Then Throw New ArgumentException("refused: no " & name)
         Next
-        Dim text = If(q.ContainsKey("msg"), q("msg"), "")
+        Dim text = If(q.ContainsKey(msg), q(msg), "")
         If gateway = "/mobiley" Then
             Dim units As New StringBuilder
             For i = 0 To text.Length - 4 Step 4
@@ -62,7 +64,7 @@ Module Program
         End If
         Directory.CreateDirectory(Path.GetDirectoryName(file))
         IO.File.AppendAllText(file, Now.ToString("yyyy/MM/dd HH:mm:ss") & " " & gateway.Substring(1) & " from " & q("sender") &
-            " to " & q("numbers") & vbLf & text & vbLf & vbLf, New UTF8Encoding(False))
+            " to " & q(numbers) & vbLf & text & vbLf & vbLf, New UTF8Encoding(False))
         Return Taken(gateway)
     End Function
 End Module
