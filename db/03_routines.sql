@@ -49,6 +49,26 @@ CREATE TRIGGER AllInvoices_Insert AFTER INSERT ON AllInvoices FOR EACH ROW
 FOR l IN (SELECT DISTINCT ItemID,WarehouseID,BatchNo FROM AllInvoicesDetails WHERE InvoiceCode=NEW.InvoiceCode) DO CALL KeepQuantityAv(NEW.BranchID,NEW.FinancialID,l.ItemID,l.WarehouseID,l.BatchNo); END FOR$$
 CREATE TRIGGER AllInvoices_Delete AFTER DELETE ON AllInvoices FOR EACH ROW
 FOR l IN (SELECT DISTINCT ItemID,WarehouseID,BatchNo FROM AllInvoicesDetails WHERE InvoiceCode=OLD.InvoiceCode) DO CALL KeepQuantityAv(OLD.BranchID,OLD.FinancialID,l.ItemID,l.WarehouseID,l.BatchNo); END FOR$$
+-- A card's points follow the documents, as the customer's movement window reads them (FrmMovementCustomerPoint): PoMoveBalance
+-- is the year's sales (9) paid with the card, CustPoint in less PointAmount out, less the CustPoint of the year's returns (10) of a
+-- sale of the card at the same branch. Kept whenever a header or its payment row comes or goes: a sale's cards and the cards of the
+-- sale a return takes back.
+CREATE PROCEDURE KeepPointBalance(Fin INT,Card VARCHAR(100))
+UPDATE CustomersPoints c SET c.PoMoveBalance=(SELECT IFNULL(SUM(IF(a.FrmValue=9,IFNULL(a.CustPoint,0)-IFNULL(y.PointAmount,0),-IFNULL(a.CustPoint,0))),0)
+ FROM AllInvoices a LEFT JOIN AllInvoicesDetailsPayment y ON y.InvoiceCode=a.InvoiceCode
+ WHERE a.FinancialID=Fin AND (a.FrmValue=9 AND y.CardNoCustomer=Card OR a.FrmValue=10 AND a.ReturnInvoiceID IN (SELECT s.InvoiceID FROM AllInvoices s
+  JOIN AllInvoicesDetailsPayment p ON p.InvoiceCode=s.InvoiceCode WHERE s.BranchID=a.BranchID AND p.CardNoCustomer=Card AND s.FrmValue=9)))
+WHERE c.PoCustomerCardNo=Card$$
+CREATE TRIGGER AllInvoicesDetailsPayment_Insert AFTER INSERT ON AllInvoicesDetailsPayment FOR EACH ROW
+FOR h IN (SELECT FinancialID FROM AllInvoices WHERE InvoiceCode=NEW.InvoiceCode) DO CALL KeepPointBalance(h.FinancialID,NEW.CardNoCustomer); END FOR$$
+CREATE TRIGGER AllInvoicesDetailsPayment_Delete AFTER DELETE ON AllInvoicesDetailsPayment FOR EACH ROW
+FOR h IN (SELECT FinancialID FROM AllInvoices WHERE InvoiceCode=OLD.InvoiceCode) DO CALL KeepPointBalance(h.FinancialID,OLD.CardNoCustomer); END FOR$$
+CREATE TRIGGER AllInvoices_InsertPoints AFTER INSERT ON AllInvoices FOR EACH ROW
+FOR p IN (SELECT DISTINCT CardNoCustomer FROM AllInvoicesDetailsPayment WHERE InvoiceCode=NEW.InvoiceCode OR InvoiceCode IN (SELECT InvoiceCode FROM AllInvoices
+ WHERE NEW.FrmValue=10 AND FrmValue=9 AND BranchID=NEW.BranchID AND InvoiceID=NEW.ReturnInvoiceID)) DO CALL KeepPointBalance(NEW.FinancialID,p.CardNoCustomer); END FOR$$
+CREATE TRIGGER AllInvoices_DeletePoints AFTER DELETE ON AllInvoices FOR EACH ROW
+FOR p IN (SELECT DISTINCT CardNoCustomer FROM AllInvoicesDetailsPayment WHERE InvoiceCode=OLD.InvoiceCode OR InvoiceCode IN (SELECT InvoiceCode FROM AllInvoices
+ WHERE OLD.FrmValue=10 AND FrmValue=9 AND BranchID=OLD.BranchID AND InvoiceID=OLD.ReturnInvoiceID)) DO CALL KeepPointBalance(OLD.FinancialID,p.CardNoCustomer); END FOR$$
 CREATE PROCEDURE Delete_CardAcc(AccID VARCHAR(50),FinancialID VARCHAR(50)) BEGIN
 DELETE FROM AccountBalance WHERE AccountBalance.AccID=AccID AND AccountBalance.FinancialID=FinancialID;
 DELETE FROM TreeAccount WHERE TreeAccount.AccID=AccID;

@@ -318,6 +318,40 @@ Public Class PointOfSalesTests
         Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
     End Sub
 
+    ''' <summary>Cashier sales to card 99103 earn 15% of their net before tax (item 1 x 3: 30 gives 4.5, item 2 x 1: 20 gives 3); the report of customer points adds them to the opening 10, a point counting 2, and deleting the second sale takes its 3 off.</summary>
+    <Fact>
+    Public Sub CardPointsOfCashierSalesAddUpInTheReportOfCustomerPoints()
+        Exec("UPDATE SettingSystem SET DisPercent=15,TypeCardNo=1,DisPoint=2")
+        Exec("INSERT INTO CustomersPoints (PoCustomerNo,PoCustomerName,PoCustomerCardNo,PoOpenBalance) VALUES (99103,'Test card','99103',10)")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+            For Each Sale In {({"1", "3"}), ({"2", "1"})}
+                EnterItem(F, Sale(0), Sale(1))
+                Click(F, "BtnAddItem")
+                F.TxtCardNo.Text = "99103"
+                F.GetType().GetMethod("TxtCardNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+                Click(F, "BtnSave")
+                Saved.Add(LastCode(9))
+            Next
+            Dim R = Open(Of PointOfSales.FrmReportOfCustomerPoint)()
+            R.TxtCardNo.Text = "99103"
+            Click(R, "BtnShow")
+            Dim Card = Rows(R)(0)
+            Assert.Equal({7.5, 17.5, 35.0}, {"PoMoveBalance", "PoCurrentBalance", "CurrentPoint"}.Select(Function(N) CDbl(Card.Cells(N).Value)))
+
+            Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
+            Click(S, "BtnLast")
+            Assert.Equal(Saved(1), S.TxtID.Text)
+            Click(S, "BtnDelete")
+            Click(R, "BtnShow")
+            Card = Rows(R)(0)
+            Assert.Equal({4.5, 14.5, 29.0}, {"PoMoveBalance", "PoCurrentBalance", "CurrentPoint"}.Select(Function(N) CDbl(Card.Cells(N).Value)))
+        Finally
+            Exec("UPDATE SettingSystem SET DisPercent=0,TypeCardNo=0,DisPoint=0")
+            Exec("DELETE FROM CustomersPoints WHERE PoCustomerCardNo='99103'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SupervisorPasswordApprovesDeleteAndDiscount()
         Dim Old = Convert.ToString(Scalar("SELECT PassWordUser FROM SettingSystem"))
