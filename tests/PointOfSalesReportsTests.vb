@@ -199,6 +199,28 @@ Public Class PointOfSalesReportsTests
     End Sub
 
     <Fact>
+    Public Sub CommissionWithExpensesTakesTheInvoicesExpenses()
+        ' Sale 99121 is invoice number 99122; 25 of expenses entered for it, paid from Cash.
+        AddInvoice(99121, 9)
+        Exec("UPDATE AllInvoices SET InvoiceID = 99122 WHERE InvoiceCode = 99121")
+        Try
+            Dim E = Open(New PointOfSales.FrmExpeesSales With {.InExp = "99122"})
+            Dim G = CType(C(E, "DGVINVOICE"), DataGridView)
+            Dim Line = G.Rows.Cast(Of DataGridViewRow)().Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = "51").Index
+            TypeCell(G, Line, "AccNameTo", "Cash")
+            TypeCell(G, Line, "Amount", "25")
+            Click(E, "BtnSave")
+            Dim F = Open(Of PointOfSales.FrmReportOfSalesInvoicesComission)()
+            CType(C(F, "ChKStartBalance"), CheckBox).Checked = True
+            Click(F, "BtnShow")
+            Dim Sale = CType(CType(C(F, "DGVINVOICE"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(R) Convert.ToString(R("InvoiceID")) = "99122")
+            Assert.Equal(25.0, CDbl(Sale("ExpAmount")))
+        Finally
+            Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99121")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CashPaymentReportsListTheCashSale()
         AddInvoice(99112, 9)
         Dim F = Open(Of PointOfSales.FrmReportOfSalesInvoicesDetailsPayment)()

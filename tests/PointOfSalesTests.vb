@@ -370,6 +370,35 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub PriceOfSalesItemsTakesTheLineDiscountOffOnce()
+        ' A credit invoice of the customer's 10% off at 15% tax: 5 x 10 less 5 and 1 x 20 less 2.
+        Exec("UPDATE ProviderCustomers SET DiscountPriceValue=10 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        Try
+            Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
+            Click(S, "BtnNew")
+            S.CmbTypeInvoice.SelectedIndex = 1
+            S.CmbNameCustomers.Text = "Cash Customer"
+            EnterItem(S, "1", "5")
+            Click(S, "BtnAddItem")
+            EnterItem(S, "2", "1")
+            Click(S, "BtnAddItem")
+            Click(S, "BtnSave")
+            Dim Code = LastCode(9)
+            Saved.Add(Code)
+            Dim No = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0 AND PayType=1", Code))
+
+            Dim P = Open(Of PointOfSales.FrmPriceSalesItems)()
+            Click(P, "BtnShow")
+            Dim Line = Function(Item As String) Rows(P).Single(Function(R) Convert.ToString(R.Cells("InvoiceID").Value) = No AndAlso Convert.ToString(R.Cells("ItemID").Value) = Item)
+            Dim Figures = Function(Item As String) {"Price", "NetDetails", "OtherPrice"}.Select(Function(X) Val(Line(Item).Cells(X).Value)).ToArray()
+            Assert.Equal({9.0, 45.0, 51.75}, Figures("1"))
+            Assert.Equal({18.0, 18.0, 20.7}, Figures("2"))
+        Finally
+            Exec("UPDATE ProviderCustomers SET DiscountPriceValue=0 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub JoinedAndOfferLinesGoWithTheirItem()
         Dim G As New DataGridView
         For Each N In {"ItemID", "BatchNo", "OfferItem", "ProductItem"}

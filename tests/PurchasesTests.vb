@@ -193,6 +193,26 @@ Public Class PurchasesTests
         Assert.True(Val(Total.Cells("NETTotal").Value) >= 23)
         Assert.True(Val(Total.Cells("CASIN").Value) >= 23 AndAlso Val(Total.Cells("NCACIN").Value) >= 23)
     End Sub
+    <Fact>
+    Public Sub PurchaseMovementsKeepTheFractionOfTheQuantity()
+        ' Bought today: 2.5 of item 1 and 1 of item 2, 3.5 in all, by day and by month.
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        Click(F, "BtnNew")
+        Saved.Add(C(F, "TxtID").Text)
+        C(F, "CmbNameProvider").Text = "General Supplier"
+        AddLine(F, "1", "2.5", "5")
+        AddLine(F, "2", "1", "10")
+        Click(F, "BtnSave")
+
+        Dim M = Open(Of Purchases.FrmMovementsPurchaseInvoice)()
+        C(M, "DTFrom").Text = Date.Today.ToString("yyyy/MM/dd")
+        C(M, "DTTo").Text = Date.Today.ToString("yyyy/MM/dd")
+        For Each Period In {0, 1}
+            CType(C(M, "DUPeriod"), ComboBox).SelectedIndex = Period
+            Click(M, "BtnShow")
+            Assert.Equal({3.5, 3.5}, {Rows(M).First(), Rows(M).Last()}.Select(Function(R) CDbl(R.Cells("Quantity").Value)).ToArray())
+        Next
+    End Sub
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
@@ -265,7 +285,7 @@ Public Class PurchasesTests
             Click(Report, "BtnShow")
             Assert.Equal(35.5, Val(Rows(Report).Single(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code).Cells("TotalInv").Value))
             Dim Details = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices_Details)()
-            C(Details, "TxtFromNo").Text = Code
+            C(Details, "TxtFromNo").Text = E.InExp
             Click(Details, "BtnShow")
             Assert.Equal({"Cash", "Cash"}, Rows(Details).Where(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code).Select(Function(X) Convert.ToString(X.Cells("CustomerName").Value)))
             ' By the invoices' payment: the cash invoice is among the cash ones only.
