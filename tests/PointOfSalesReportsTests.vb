@@ -412,21 +412,22 @@ Public Class PointOfSalesReportsTests
             Dim E = Open(New PointOfSales.FrmExpeesSales With {.InExp = "99119"})
             Dim G = CType(C(E, "DGVINVOICE"), DataGridView)
             Dim Line = Function(Acc As String) G.Rows.Cast(Of DataGridViewRow)().Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = Acc).Index
-            ' Paid from the Cash account picked in its list: 40 at 15% on 51, 12.5 without tax on 52.
+            ' Paid from the Cash account picked in its list: 40 at 15% on 51 for the Main Cost Center (4), 12.5 without tax on 52.
             TypeCell(G, Line("51"), "AccNameTo", "Cash")
+            TypeCell(G, Line("51"), "CmbCostCenter", "Main Cost Center")
             TypeCell(G, Line("51"), "Amount", "40")
             TypeCell(G, Line("51"), "PerTaxExp", "15")
             TypeCell(G, Line("52"), "AccNameTo", "Cash")
             TypeCell(G, Line("52"), "Amount", "12.5")
             Click(E, "BtnSave")
-            Dim Kept = Function() Scalar("SELECT COUNT(*) FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119") & " " & String.Join(" ", {"51", "52"}.Select(Function(A) Scalar("SELECT CONCAT(AccID, ':', Amount, ':', TaxAmountExp) FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119 AND AccIDExp=@P0", A)))
-            Assert.Equal("2 1101:40:6 1101:12.5:0", Kept())
+            Dim Kept = Function() Scalar("SELECT COUNT(*) FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119") & " " & String.Join(" ", {"51", "52"}.Select(Function(A) Scalar("SELECT CONCAT(AccID, ':', Amount, ':', TaxAmountExp, ':', CostCenterID) FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119 AND AccIDExp=@P0", A)))
+            Assert.Equal("2 1101:40:6:4 1101:12.5:0:0", Kept())
 
             ' Opened again, the form reads both back and saves them unchanged.
             Dim Again = Open(New PointOfSales.FrmExpeesSales With {.InExp = "99119"})
             Assert.Equal(58.5, Val(C(Again, "TxtTotals").Text))
             Click(Again, "BtnSave")
-            Assert.Equal("2 1101:40:6 1101:12.5:0", Kept())
+            Assert.Equal("2 1101:40:6:4 1101:12.5:0:0", Kept())
         Finally
             Exec("DELETE FROM MainAccPurExp WHERE AccPurchasesID=52")
             Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID=99119")

@@ -244,21 +244,22 @@ Public Class PurchasesTests
             Open(E)
             Dim Grid As DataGridView = C(E, "DGVINVOICE")
             Dim Line = Function(Acc As String) Rows(E).Single(Function(R) Convert.ToString(R.Cells("AccID").Value) = Acc).Index
-            ' Paid from the Cash account picked in its list: 20 at 15% on 51, 12.5 without tax on 52.
+            ' Paid from the Cash account picked in its list: 20 at 15% on 51 for the Main Cost Center (4), 12.5 without tax on 52.
             TypeCell(Grid, Line("51"), "AccNameTo", "Cash")
+            TypeCell(Grid, Line("51"), "CmbCostCenter", "Main Cost Center")
             TypeCell(Grid, Line("51"), "Amount", "20")
             TypeCell(Grid, Line("51"), "PerTaxExp", "15")
             TypeCell(Grid, Line("52"), "AccNameTo", "Cash")
             TypeCell(Grid, Line("52"), "Amount", "12.5")
             Click(E, "BtnSave")
-            Dim Kept = Function() Count("ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code) & " " & String.Join(" ", {"51", "52"}.Select(Function(A) Scalar("SELECT CONCAT(AccID, ':', Amount, ':', TaxAmountExp) FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12 AND AccIDExp = @P1", Code, A)))
-            Assert.Equal("2 1101:20:3 1101:12.5:0", Kept())
+            Dim Kept = Function() Count("ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12", Code) & " " & String.Join(" ", {"51", "52"}.Select(Function(A) Scalar("SELECT CONCAT(AccID, ':', Amount, ':', TaxAmountExp, ':', CostCenterID) FROM ExpensesPurchase_Sales WHERE InvoiceID = @P0 AND TypeFrm = 12 AND AccIDExp = @P1", Code, A)))
+            Assert.Equal("2 1101:20:3:4 1101:12.5:0:0", Kept())
 
             ' Opened again, the form reads both back and saves them unchanged.
             Dim Again = Open(New Purchases.FrmExpPurchases_Sales With {.InExp = E.InExp})
             Assert.Equal(35.5, Val(C(Again, "TxtTotals").Text))
             Click(Again, "BtnSave")
-            Assert.Equal("2 1101:20:3 1101:12.5:0", Kept())
+            Assert.Equal("2 1101:20:3:4 1101:12.5:0:0", Kept())
 
             ' The reports of purchase invoices' expenses list the invoice with them, paid from Cash.
             Dim Report = Open(Of Purchases.FrmReportOfPurchase_SalesInvoices)()

@@ -273,8 +273,14 @@ Public Class FrmExpeesSales
                         If Rs.Cells("AccNameTo").Value.ToString <> "" Then
                             ' A pick in the list can leave the name it shows in the cell; AccTo takes the account
                             ' number that name stands for.
-                            Dim Picked As DataRow = CType(AccNameTo.DataSource, DataTable).Rows.Cast(Of DataRow)().FirstOrDefault(Function(A) A(AccNameTo.DisplayMember).Equals(Rs.Cells("AccNameTo").Value))
-                            Rs.Cells("AccTo").Value = If(Picked Is Nothing, Rs.Cells("AccNameTo").Value, Picked(AccNameTo.ValueMember))
+                            Dim AccNo As Object = Rs.Cells("AccNameTo").Value
+                            For Each A As DataRow In CType(AccNameTo.DataSource, DataTable).Rows
+                                If A(AccNameTo.DisplayMember).ToString = Rs.Cells("AccNameTo").Value.ToString Then
+                                    AccNo = A(AccNameTo.ValueMember)
+                                    Exit For
+                                End If
+                            Next
+                            Rs.Cells("AccTo").Value = AccNo
                             ' A fixed POS cost center replaces whatever cost center the row had
                             ' whenever an account is chosen.
                             If CostCenterPosID <> "0" Then
@@ -294,7 +300,15 @@ Public Class FrmExpeesSales
                             Continue For
                         End If
                         If Rs.Cells("CmbCostCenter").Value.ToString <> "" Then
-                            Rs.Cells("CostCenterID").Value = Rs.Cells("CmbCostCenter").Value
+                            ' A pick in the list can leave the cost center's name in the cell; CostCenterID takes its number.
+                            Dim CostNo As Object = Rs.Cells("CmbCostCenter").Value
+                            For Each A As DataRow In CType(CmbCostCenter.DataSource, DataTable).Rows
+                                If A(CmbCostCenter.DisplayMember).ToString = Rs.Cells("CmbCostCenter").Value.ToString Then
+                                    CostNo = A(CmbCostCenter.ValueMember)
+                                    Exit For
+                                End If
+                            Next
+                            Rs.Cells("CostCenterID").Value = CostNo
                         End If
                     End If
                 Next
