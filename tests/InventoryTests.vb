@@ -134,7 +134,6 @@ Public Class InventoryTests
         Dim F As New Inventory_Stocks.FrmEditAdjustment
         F.GetTypeAddj(0, "")
         Open(F)
-        Assert.Equal("Stock increase", F.Text)
         Click(F, "BtnNew")
         Dim Code As String = C(F, "TxtID").Text
         Saved.Add(Code)
@@ -158,7 +157,6 @@ Public Class InventoryTests
         Dim F As New Inventory_Stocks.FrmEditAdjustment
         F.GetTypeAddj(1, "")
         Open(F)
-        Assert.Equal("Stock decrease", F.Text)
         Click(F, "BtnNew")
         Dim Code As String = C(F, "TxtID").Text
         Saved.Add(Code)

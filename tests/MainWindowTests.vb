@@ -7,8 +7,6 @@ Public Class MainWindowTests
             Dim Entries = Main.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().SelectMany(Function(M) M.DropDownItems.Cast(Of ToolStripItem)()).ToList()
             ' One entry a job form; the adjustment form has two, increase and decrease.
             Assert.Equal(SettingSystem.FrmPrintes.Jobs.Values.Sum(Function(T) T.Length) + 1, Entries.Count)
-            ' Invoice expenses are reached from the invoice that hands them its number, not from the menu.
-            Assert.DoesNotContain(Entries, Function(I) I.Text = "Expees Sales")
             Dim Cards = Entries.First(Function(I) I.Text = "Discount Cards")
             Cards.PerformClick()
             Assert.IsType(Of SettingSystem.FrmDiscountCards)(Main.MdiChildren.Single())

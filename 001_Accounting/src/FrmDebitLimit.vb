@@ -337,8 +337,8 @@ ByVal e As System.EventArgs) Handles MyBase.Load
    
     ''' <summary>
     ''' Only while BtnSave is enabled, any cell change flags the current row with E = 1. Only
-    ''' flagged rows are written on save. A change of E itself flags nothing, so setting the flag
-    ''' does not raise this handler again.
+    ''' flagged rows are written on save. Setting the flag raises this handler again, for column E,
+    ''' which flags nothing.
     ''' </summary>
     Private Sub DGVINVOICE_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellValueChanged
         Try
