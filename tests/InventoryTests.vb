@@ -279,6 +279,6 @@ Public Class InventoryTests
         Exec("INSERT INTO ItemsJoin (JoinItem, ItemID, UnitID, Quantity) VALUES ('3', '1', 2, 2)")
         Dim F = Open(New Inventory_Stocks.FrmReportJoinItems)
         Click(F, "BtnShow")
-        Assert.Equal({"Item Three", "Item One"}, Rows(F).Select(Function(R) CStr(R.Cells("ItemName").Value)))
+        Assert.Equal({"Item Three Piece General", "Item One Piece General"}, Rows(F).Select(Function(R) R.Cells("ItemName").Value & " " & R.Cells("Unit").Value & " " & R.Cells("Groups").Value))
     End Sub
 End Class

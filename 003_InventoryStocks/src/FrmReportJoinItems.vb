@@ -323,8 +323,8 @@ Public Class FrmReportJoinItems
                 Dim NewRow As DataRow = Tb1.Tables("View_ItemsProductionUnit").NewRow
                 NewRow.Item("ItemID") = Dr.Item("ItemID").ToString
                 NewRow.Item("ItemName") = Dr.Item(If(currentLanguage = "en-Us", "ItemNameEng", "ItemName")).ToString
-                NewRow.Item("Unit") = Dr.Item("Unit").ToString
-                NewRow.Item("Groups") = Dr.Item("Groups").ToString
+                NewRow.Item("Unit") = Dr.Item(If(currentLanguage = "en-Us", "UnitEng", "Unit")).ToString
+                NewRow.Item("Groups") = Dr.Item(If(currentLanguage = "en-Us", "GroupsEng", "Groups")).ToString
                 NewRow.Item("Quantity") = Val(Dr.Item("Quantity").ToString)
                 NewRow.Item("ProductItem") = "1"
                 Tb1.Tables("View_ItemsProductionUnit").Rows.Add(NewRow)
