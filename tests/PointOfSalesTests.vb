@@ -53,11 +53,12 @@ Public Class PointOfSalesTests
         Return Convert.ToString(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=@P0 AND BranchID=1", FrmValue))
     End Function
 
-    ''' <summary>A cash sales invoice of 3 x item 1 (34.5 with tax), saved through the form; returns its code.</summary>
+    ''' <summary>A cash sales invoice of the Salesman, 3 x item 1 (34.5 with tax), saved through the form; returns its code.</summary>
     Private Function NewSalesInvoice() As String
         Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
         Click(S, "BtnNew")
         S.CmbTypeInvoice.SelectedIndex = 0
+        S.CmbNameSalesman.SelectedValue = 1
         EnterItem(S, "1", "3")
         Click(S, "BtnAddItem")
         Click(S, "BtnSave")
@@ -65,6 +66,31 @@ Public Class PointOfSalesTests
         Saved.Add(Code)
         Return Code
     End Function
+
+    ''' <summary>The sales (before tax) of the Salesman up to today as Account Salesman Balance shows them.</summary>
+    Private Function SalesmanSales() As Double
+        Dim F = Open(Of PointOfSales.FrmAccountSalesmanBalance)()
+        F.DTTo.Text = Date.Today.ToString("yyyy/MM/dd")
+        Click(F, "BtnShow")
+        Return Val(Rows(F).Single(Function(R) Convert.ToString(R.Cells("SalesManCode").Value) = "1").Cells("TotalSales").Value)
+    End Function
+
+    <Fact>
+    Public Sub SalesInvoiceFoundAgainShowsItsSalesman()
+        Dim Code = NewSalesInvoice()
+        Dim No = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        Click(Opened.Last(), "BtnFind")
+        Dim R = Application.OpenForms.OfType(Of PointOfSales.FrmReportOfSalesInvoices)().Single()
+        C(R, "TxtFromNo").Text = No
+        Click(R, "BtnShow")
+        Dim Found = Rows(R).Single(Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
+        R.DGVINVOICE.CurrentCell = Found.Cells("InvoiceID")
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(R.DGVINVOICE, {New DataGridViewCellEventArgs(Found.Cells("InvoiceID").ColumnIndex, Found.Index)})
+        Application.DoEvents()
+        Dim S = Application.OpenForms.OfType(Of PointOfSales.FrmSalesInvoices)().Single(Function(X) X.Visible)
+        Assert.Equal(No, C(S, "TxtInvoiceNo").Text)
+        Assert.Equal("Salesman", C(S, "CmbNameSalesman").Text)
+    End Sub
 
     <Fact>
     Public Sub SalesInvoiceSavesFindsAndDeletes()
@@ -158,6 +184,7 @@ Public Class PointOfSalesTests
 
     <Fact>
     Public Sub ReturnOfASalesInvoiceSaves()
+        Dim Sales = SalesmanSales()
         Dim Code = NewSalesInvoice()
         Dim Before = LastCode(10)
 
@@ -173,10 +200,13 @@ Public Class PointOfSalesTests
         Assert.NotEqual(Before, Ret)
         Saved.Add(Ret)
         Assert.Equal(34.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+        ' The return is the Salesman's too: his sales are as they were.
+        Assert.Equal(Sales, SalesmanSales())
     End Sub
 
     <Fact>
     Public Sub CashierReturnTakesTheLinesOfTheOriginalInvoice()
+        Dim Sales = SalesmanSales()
         Dim Code = NewSalesInvoice()
         Dim Before = LastCode(10)
 
@@ -188,6 +218,7 @@ Public Class PointOfSalesTests
         Assert.NotEqual(Before, Ret)
         Saved.Add(Ret)
         Assert.Equal(34.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+        Assert.Equal(Sales, SalesmanSales())
     End Sub
 
     <Fact>

@@ -251,9 +251,9 @@ Partial Public Class FrmPurchaseInvoices
                     ' SelectionChangeCommitted fires only on user changes, so it is called by hand
                     ' after setting the unit in code.
                     CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                     CmbUnitName_SelectionChangeCommitted(sender, e)
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                     ' Batches are loaded for the chosen warehouse before the row's batch can be
                     ' selected from them.
                     Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)

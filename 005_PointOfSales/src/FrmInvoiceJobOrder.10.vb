@@ -221,7 +221,7 @@ Partial Public Class FrmInvoiceJobOrder
                 Dim MyReader As SqlClient.SqlDataReader
                 MyReader = Mycomm.ExecuteReader
                 If MyReader.Read Then
-                    CmbNameSalesman.SelectedValue = MyReader.Item("SalemanID").ToString
+                    CmbNameSalesman.SelectedValue = CInt(Val(MyReader.Item("SalemanID").ToString))
                     TxtMobile.Text = MyReader.Item("Mobile").ToString
                     TxtAddress.Text = MyReader.Item("PCAddress").ToString
                     ' The bit column reads back as "True" or "False". A NULL gives "", which CBool

@@ -318,7 +318,7 @@ Partial Public Class FrmInvoiceJobOrder
                     LblCustomerBalance.Text = 0
                 End If
                 CmbFund.SelectedValue = dr("CashierID").ToString
-                CmbNameSalesman.SelectedValue = dr("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(dr("SalesManCode").ToString))
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(dr("TotalInv").ToString), 2))
                 TxtTaxTotal.Text = Math.Round(Val(dr("TaxAmount").ToString), 2)
                 TxtPayment.Text = Math.Round(Val(dr("DiscountInv").ToString), 2)

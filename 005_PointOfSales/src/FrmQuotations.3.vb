@@ -281,7 +281,7 @@ Partial Public Class FrmQuotations
                     CmbNameCustomers.Text = Datareader("CustomerName").ToString
                 End If
                 CmbFund.SelectedValue = Datareader("CashierID").ToString
-                CmbNameSalesman.SelectedValue = Datareader("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(Datareader("SalesManCode").ToString))
                 DTEndDate.Text = Datareader("DateEnd").ToString
                 ' Header amounts are rounded to 2 places, while line amounts use 3.
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(Datareader("TotalInv").ToString), 2))

@@ -200,7 +200,7 @@ Partial Public Class FrmQuotations
                     ' DiscountPriceType is used directly as the CmbPrice index, so it must fall
                     ' within CmbPrice's item count.
                     CmbPrice.SelectedIndex = reader.Item("DiscountPriceType").ToString
-                    CmbNameSalesman.SelectedValue = reader.Item("SalemanID").ToString
+                    CmbNameSalesman.SelectedValue = CInt(Val(reader.Item("SalemanID").ToString))
                     ' Taxable sets ProTax, the 0/1 multiplier applied to item tax rates.
                     If reader.Item("Taxable").ToString = True Then
                         ProTax = "1"

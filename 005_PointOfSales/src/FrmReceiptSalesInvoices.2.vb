@@ -316,7 +316,7 @@ Partial Public Class FrmReceiptSalesInvoices
                     CmbNameCustomers.SelectedValue = 0
                     CmbNameCustomers.Text = read("CustomerName").ToString()
                 End If
-                CmbNameSalesman.SelectedValue = read("SalesManCode").ToString()
+                CmbNameSalesman.SelectedValue = CInt(Val(read("SalesManCode").ToString()))
                 ' Header totals are rounded to 2 places, while grid amounts use the PriceDeci
                 ' precision.
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(read("TotalInv").ToString()), 2))

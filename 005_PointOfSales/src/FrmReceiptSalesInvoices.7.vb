@@ -233,7 +233,7 @@ Partial Public Class FrmReceiptSalesInvoices
                 cm.Parameters.AddWithValue("@ProviderCustomerID", CmbNameCustomers.SelectedValue)
                 Dim dr As SqlDataReader = cm.ExecuteReader
                 If dr.Read Then
-                    CmbNameSalesman.SelectedValue = dr("SalemanID").ToString
+                    CmbNameSalesman.SelectedValue = CInt(Val(dr("SalemanID").ToString))
                     If CBool(dr("Taxable").ToString) = True Then
                         ProTax = "1"
                     Else
@@ -325,7 +325,7 @@ Partial Public Class FrmReceiptSalesInvoices
                     CmbNameCustomers.SelectedValue = 0
                     CmbNameCustomers.Text = dr("CustomerName").ToString
                 End If
-                CmbNameSalesman.SelectedValue = dr("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(dr("SalesManCode").ToString))
                 CmbCarName.SelectedValue = dr("CarID").ToString
 
                 FillGridAdjuReturn(dr("InvoiceCode").ToString)

@@ -333,7 +333,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     LblCustomerBalance.Text = 0
                 End If
                 CmbFund.SelectedValue = dr("CashierID").ToString
-                CmbNameSalesman.SelectedValue = dr("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(dr("SalesManCode").ToString))
 
                 ' Amounts are rounded to 2 places for display, independent of the price decimals
                 ' set in GetSetting.

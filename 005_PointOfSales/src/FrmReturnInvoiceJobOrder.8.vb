@@ -330,7 +330,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 cmd.Parameters.AddWithValue("@ProviderCustomerID", CmbNameCustomers.SelectedValue)
                 dr = cmd.ExecuteReader
                 If dr.Read Then
-                    CmbNameSalesman.SelectedValue = dr.Item("SalemanID").ToString
+                    CmbNameSalesman.SelectedValue = CInt(Val(dr.Item("SalemanID").ToString))
                     ' The Taxable text is converted to Boolean, so "True" gives ProTax "1" and
                     ' "False" gives "0".
                     If dr.Item("Taxable").ToString Then

@@ -41,7 +41,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     CmbNameCustomers.SelectedValue = 0
                     CmbNameCustomers.Text = DrR("CustomerName").ToString()
                 End If
-                CmbNameSalesman.SelectedValue = DrR("SalesManCode").ToString()
+                CmbNameSalesman.SelectedValue = CInt(Val(DrR("SalesManCode").ToString()))
                 TxtTaxTotal.Text = Math.Round(Val(DrR("TaxAmount").ToString()), 2)
                 TxtLoan.Text = Clsmain.GetDis(Math.Round(Val(DrR("BonusPercent").ToString()), 2))
                 TxtPayment.Text = Math.Round(Val(DrR("DiscountInv").ToString()), 2)

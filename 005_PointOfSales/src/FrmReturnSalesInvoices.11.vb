@@ -287,7 +287,7 @@ Partial Public Class FrmReturnSalesInvoices
                 Sql.Parameters.AddWithValue("@ProviderCustomerID", CmbNameCustomers.SelectedValue)
                 Dim Tables As SqlDataReader = Sql.ExecuteReader
                 If Tables.Read Then
-                    CmbNameSalesman.SelectedValue = Tables("SalemanID").ToString
+                    CmbNameSalesman.SelectedValue = CInt(Val(Tables("SalemanID").ToString))
                     ' Setting the price level raises CmbPrice_SelectedIndexChanged, so level 3
                     ' also switches the invoice type.
                     CmbPrice.SelectedIndex = Tables("DiscountPriceType").ToString
@@ -486,7 +486,7 @@ Partial Public Class FrmReturnSalesInvoices
                     FillCustomerBranch(Tables("PrCuID").ToString)
                     CmbBranchCustomer.SelectedValue = Tables("QutationID").ToString
                     CmbCarName.SelectedValue = Tables("CarID").ToString
-                    CmbNameSalesman.SelectedValue = Tables("SalesManCode").ToString
+                    CmbNameSalesman.SelectedValue = CInt(Val(Tables("SalesManCode").ToString))
                     DTSalesman.Text = Tables("ProvInvDate").ToString()
                     TxtTaxNo.Text = Tables("PCTaxNo").ToString
                     TxtSalesmanNo.Text = Tables("ProvInvNo").ToString

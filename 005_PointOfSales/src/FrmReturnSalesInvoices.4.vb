@@ -275,7 +275,7 @@ Partial Public Class FrmReturnSalesInvoices
                 FillCustomerBranch(ObjDrD("PrCuID").ToString)
                 CmbBranchCustomer.SelectedValue = ObjDrD("QutationID").ToString
                 CmbFund.SelectedValue = ObjDrD("CashierID").ToString
-                CmbNameSalesman.SelectedValue = ObjDrD("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(ObjDrD("SalesManCode").ToString))
                 TxtSalesmanNo.Text = ObjDrD("ProvInvNo").ToString
                 DTSalesman.Text = ObjDrD("ProvInvDate").ToString
                 CmbCostCenter.SelectedValue = ObjDrD("CostCenterID").ToString

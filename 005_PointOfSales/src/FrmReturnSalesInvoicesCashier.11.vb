@@ -106,7 +106,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     End If
                     TxtCustomerName.Text = reader("CustomerName").ToString
                     TxtCardNo.Text = reader("CardNoCustomer").ToString
-                    CmbNameSalesman.SelectedValue = reader("SalesManCode").ToString
+                    CmbNameSalesman.SelectedValue = CInt(Val(reader("SalesManCode").ToString))
                     CmbTypeInvoice.SelectedIndex = CInt(reader("PayType").ToString)
                     If reader("PrCuID").ToString <> 0 Then
                         If currentLanguage = "ar-Sa" Then

@@ -59,7 +59,7 @@ Partial Public Class FrmSalesInvoices
                     ' DiscountPriceType is used directly as the CmbPrice index, so stored values
                     ' must follow the order of the CmbPrice items.
                     CmbPrice.SelectedIndex = CInt(dr("DiscountPriceType").ToString)
-                    CmbNameSalesman.SelectedValue = dr("SalemanID").ToString
+                    CmbNameSalesman.SelectedValue = CInt(Val(dr("SalemanID").ToString))
 
                     ' ProTax holds "1" for taxable and "0" for not taxable.
                     If CBool(dr("Taxable").ToString) Then

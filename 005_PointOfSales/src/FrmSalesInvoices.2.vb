@@ -326,7 +326,7 @@ Partial Public Class FrmSalesInvoices
                     CmbNameCustomers.Text = dr("CustomerName").ToString()
                 End If
                 FillCustomerBranch(dr("PrCuID").ToString())
-                CmbNameSalesman.SelectedValue = dr("SalesManCode").ToString()
+                CmbNameSalesman.SelectedValue = CInt(Val(dr("SalesManCode").ToString()))
                 CmbCostCenter.SelectedValue = dr("CostCenterID").ToString()
                 CmbCarName.SelectedValue = dr("CarID").ToString()
             Else

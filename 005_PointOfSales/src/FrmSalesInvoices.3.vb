@@ -196,7 +196,7 @@ Partial Public Class FrmSalesInvoices
                 End If
                 FillCustomerBranch(DT("PrCuID").ToString)
                 CmbFund.SelectedValue = DT("CashierID").ToString
-                CmbNameSalesman.SelectedValue = DT("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(DT("SalesManCode").ToString))
                 CmbCarName.SelectedValue = DT("CarID").ToString
                 ' Header totals are shown to 2 places, while line amounts use 3.
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(DT("TotalInv").ToString), 2))

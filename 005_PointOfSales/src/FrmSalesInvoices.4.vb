@@ -62,7 +62,7 @@ Partial Public Class FrmSalesInvoices
                 CmbBranchCustomer.SelectedValue = SQlRead.Item("QutationID").ToString
                 CmbPayments.SelectedIndex = SQlRead.Item("UpdatePrice").ToString
                 CmbFund.SelectedValue = SQlRead.Item("CashierID").ToString
-                CmbNameSalesman.SelectedValue = SQlRead.Item("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(SQlRead.Item("SalesManCode").ToString))
                 TxtSalesmanNo.Text = SQlRead.Item("ProvInvNo").ToString
                 DTSalesman.Text = SQlRead.Item("ProvInvDate").ToString
                 CmbCostCenter.SelectedValue = SQlRead.Item("CostCenterID").ToString
@@ -206,7 +206,7 @@ Partial Public Class FrmSalesInvoices
                 End If
                 FillCustomerBranch(SQlRead.Item("PrCuID").ToString)
                 CmbFund.SelectedValue = SQlRead.Item("CashierID").ToString
-                CmbNameSalesman.SelectedValue = SQlRead.Item("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(SQlRead.Item("SalesManCode").ToString))
                 CmbCarName.SelectedValue = SQlRead.Item("CarID").ToString
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(SQlRead.Item("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(SQlRead.Item("DiscountInv").ToString), 2)
@@ -255,7 +255,7 @@ Partial Public Class FrmSalesInvoices
                 End If
                 FillCustomerBranch(SQlRead.Item("PrCuID").ToString)
                 CmbFund.SelectedValue = SQlRead.Item("CashierID").ToString
-                CmbNameSalesman.SelectedValue = SQlRead.Item("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(SQlRead.Item("SalesManCode").ToString))
                 CmbCarName.SelectedValue = SQlRead.Item("CarID").ToString
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(SQlRead.Item("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(SQlRead.Item("DiscountInv").ToString), 2)

@@ -189,7 +189,7 @@ Partial Public Class FrmSalesInvoicesCashier
                     CmbNameCustomers.Text = SqlDR("CustomerName").ToString
                 End If
                 CmbFund.SelectedValue = SqlDR("CashierID").ToString
-                CmbNameSalesman.SelectedValue = SqlDR("SalesManCode").ToString
+                CmbNameSalesman.SelectedValue = CInt(Val(SqlDR("SalesManCode").ToString))
                 ' Header totals are rounded to 2 places, while line values use 3.
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(SqlDR("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(SqlDR("DiscountInv").ToString), 2)
