@@ -6,7 +6,7 @@ INSERT INTO Cities(CityID,CityNameArb,CityNameEng,CountryID) VALUES(1,'الري�
 INSERT INTO BranchsAndWarehouse(BWCode,BwCodeID,BWAccID,BWBrWaName,BWBrWaNameEng,BWType,BWPhone,BWFax,BWVatNo) VALUES(1,'1','110401','الفرع الرئيسي','Main Branch',0,'0110000000','0110000001',''),(2,'1','110301','المستودع الرئيسي','Main Warehouse',1,'','','');
 INSERT INTO BaracnhAndWarehouseReleted(BranchID,WarehouseID) VALUES(1,2);
 INSERT INTO FinancialYear(FinancialID,FYName,BeginingFYGr,EndingFYGr,DateEditSales) VALUES(1,'2026','2026/01/01','2026/12/31','9999/12/31');
-INSERT INTO UsersData(UserID,UserName,TypeUser,Password) VALUES(1,'admin','0','admin');
+INSERT INTO UsersData(UserID,UserName,TypeUser,Password,DiscountCash,DiscountCredit) VALUES(1,'admin','0','admin',100,100);
 INSERT INTO UserDataPermission(UserID,BranchID,PermssisonString,PermssisonStringAcc,UserGroupID,CashierID,SalesmanID,CostCenterID,WareHouseID,BranchFromID,WarehouseFromID) VALUES(1,1,REPEAT('1',1000),'',1,0,1,4,2,1,2);
 INSERT INTO SettingSystem(PriceDeci,QtyDeci,TypeCalendarNo,PerSalesTax,DayNoEditInvoice) VALUES('0.00','0.00',0,15,30);
 INSERT INTO SettingSystemHR(OpenPeriodOne) VALUES(0);
@@ -29,8 +29,8 @@ INSERT INTO MainData(MDCode,MDCodeID,MBranchID,MName,MNameEng,MFrmValue,MAccID) 
 INSERT INTO SalesManInfo(SalesManCode,SalName,SalNameEng,BranchID,AccID,SalType,HisWarhouse) VALUES(1,'مندوب','Salesman',1,'',0,0);
 INSERT INTO ProviderCustomers(ProviderCustomerID,ProviderCustomerCode,BranchID,PCName,PCNameEng,AccID,FrmValueCust,CityID,CountryID,GroupNo,SalemanID,Taxable,BarcodeNo) VALUES
 (1,1,1,'عميل نقدي','Cash Customer','110201',0,1,1,7,1,'True',1),(2,1,1,'مورد عام','General Supplier','2101',1,1,1,8,0,'True',2);
-INSERT INTO Items(ItemID,ItemName,ItemNameEng,MDCodeGroup,MDCodeGroup1,MDCodeGroup2,MDCodeUnit,AmountVan,TypeItems,StatsItems) VALUES
-('1','صنف أول','Item One',3,5,6,2,15,0,0),('2','صنف ثاني','Item Two',3,5,6,2,15,0,0),('3','صنف ثالث','Item Three',3,5,6,2,15,0,0);
+INSERT INTO Items(ItemID,ItemName,ItemNameEng,MDCodeGroup,MDCodeGroup1,MDCodeGroup2,MDCodeUnit,AmountVan,StatsTax,TypeItems,StatsItems) VALUES
+('1','صنف أول','Item One',3,5,6,2,15,1,0,0),('2','صنف ثاني','Item Two',3,5,6,2,15,1,0,0),('3','صنف ثالث','Item Three',3,5,6,2,15,1,0,0);
 INSERT INTO UnitsItems(BranchID,ItemID,UnitID,Qty,UnitBarcode,UnitDefaut,UnitPriceCostOpen,UnitPriceCost,UnitPriceAverage,UnitSalesPrice,UnitMinSalesPrice,UnitWholePrice)
 SELECT 1,ItemID,2,1,CONCAT('100',ItemID),'True',ItemID*5,ItemID*5,ItemID*5,ItemID*10,ItemID*8,ItemID*9 FROM Items;
 INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) SELECT ItemID,1,2,'',100,100 FROM Items;

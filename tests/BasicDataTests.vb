@@ -165,6 +165,21 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub ItemOpenedAndSavedKeepsItsTax()
+        ' Item 1 of the start data, taxable at 15%, opened, edited and saved as it stands.
+        Dim F As New BasicData.FrmItems
+        F.GetItemNo("1")
+        Open(F)
+        F.BtnEdit.PerformClick()
+        F.BtnSave.PerformClick()
+        Try
+            Assert.Equal({1.0, 15.0}, {"StatsTax", "AmountVan"}.Select(Function(X) CDbl(Scalar("SELECT " & X & " FROM Items WHERE ItemID='1'"))).ToArray())
+        Finally
+            Exec("UPDATE Items SET StatsTax=1,AmountVan=15,Barcode='',BarcodeValue=0,NotIm=0,ShowItemNameBar=0,ShowItemNoBar=0 WHERE ItemID='1'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CurrencyAddEditDelete()
         Scalar("DELETE FROM Currency WHERE CurrencyNameEng LIKE 'Test currency%'")
         Dim F = Open(Of BasicData.FrmCurrency)()

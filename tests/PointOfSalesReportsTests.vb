@@ -188,14 +188,15 @@ Public Class PointOfSalesReportsTests
 
     <Fact>
     Public Sub CommissionCountsTheSalesInvoicesOwnProfit()
-        ' A sale (100 less 2 x 30: profit 40) and a job order of the same number (20 less 5: profit 15).
+        ' A sale at the salesman price 40 (100 less 2 x 40: profit 20) and a job order of the same number (20 less 5: profit 15).
         AddInvoice(99114, 9)
+        Exec("UPDATE AllInvoicesDetails SET OtherPrice=40 WHERE InvoiceCode=99114")
         AddInvoice(99115, 30, Quantity:=1, Price:=20, Cost:=5)
         Exec("UPDATE AllInvoices SET InvoiceID = 99114 WHERE InvoiceCode = 99115")
         Dim F = Open(Of PointOfSales.FrmReportOfSalesInvoicesComission)()
         Click(F, "BtnShow")
         Dim Sale = CType(CType(C(F, "DGVINVOICE"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(R) Convert.ToString(R("InvoiceID")) = "99114")
-        Assert.Equal(40.0, CDbl(Sale("ProfitSales")))
+        Assert.Equal(20.0, CDbl(Sale("ProfitSales")))
     End Sub
 
     <Fact>
@@ -217,20 +218,22 @@ Public Class PointOfSalesReportsTests
         Assert.NotEmpty(ReportColumn(Print(T, "btnPrintCashier"), "Amount"))
     End Sub
     <Fact>
-    Public Sub SalesmanBalanceAndCommissionCountProfitAtCostAndReturnsNegative()
-        ' 2 sold at 50 (cost 30): 115 with tax, profit 40 before tax; 1 of them returned: 57.5, profit -20.
+    Public Sub SalesmanBalanceAndCommissionCountProfitAtTheSalesmanPriceAndReturnsNegative()
+        ' 2 sold at 50, salesman price 40 (cost 30): 115 with tax, 80 at the salesman price, profit 20
+        ' before tax; 1 of them returned: 57.5, 40, profit -10.
         AddInvoice(99113, 9)
         AddInvoice(99125, 10, Quantity:=1)
+        Exec("UPDATE AllInvoicesDetails SET OtherPrice=40 WHERE InvoiceCode IN (99113,99125)")
         Dim F = Open(Of PointOfSales.FrmAccountSalesmanBalance)()
         Click(F, "BtnShow")
         Dim Mine = Rows(F).Single(Function(R) Convert.ToString(R.Cells("SalesManCode").Value) = "1")
-        Assert.Equal(20.0, Val(Mine.Cells("ProfitSales").Value))
+        Assert.Equal(10.0, Val(Mine.Cells("ProfitSales").Value))
         Assert.Contains("1", ReportColumn(Print(F), "SalesManCode"))
         Dim M = Open(Of PointOfSales.FrmCommissarySalesmanSales)()
         Click(M, "BtnShow")
         Assert.Contains("99113", Column(M, "InvoiceID"))
         Dim Cash = CType(CType(C(M, "DGVINVOICE"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(R) Convert.ToString(R("ItemName")) = New Classes.ClsClasses().GetMsg("NetSalesCash"))
-        Assert.Equal({1.0, 57.5, 30.0, 20.0}, {"NetQuantity", "NetTotal", "NetCostPriceTotal", "Profit"}.Select(Function(X) Val(Cash(X))).ToArray())
+        Assert.Equal({1.0, 57.5, 40.0, 10.0}, {"NetQuantity", "NetTotal", "NetCostPriceTotal", "Profit"}.Select(Function(X) Val(Cash(X))).ToArray())
         Assert.Contains("99113", ReportColumn(Print(M), "InvoiceID"))
     End Sub
 

@@ -319,9 +319,29 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub SalesInvoiceWithoutCustomerTakesADiscount()
+        ' 3 x item 1 at 10 is 30; 10% off leaves 27, tax 15% of it 4.05, net 31.05.
+        Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
+        Click(F, "BtnNew")
+        F.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(F, "1", "3")
+        Click(F, "BtnAddItem")
+        C(F, "TxtDiscountPer").Text = "10"
+        F.GetType().GetMethod("TxtDiscountPer_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Dim Before = LastCode(9)
+        Click(F, "BtnSave")
+        Dim Code = LastCode(9)
+        Assert.NotEqual(Before, Code)
+        Saved.Add(Code)
+        Assert.Equal({3.0, 4.05, 31.05}, {"DiscountInv", "TaxAmount", "NetInv"}.Select(Function(X) CDbl(Scalar("SELECT " & X & " FROM AllInvoices WHERE InvoiceCode=@P0", Code))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub SupervisorPasswordApprovesDeleteAndDiscount()
         Dim Old = Convert.ToString(Scalar("SELECT PassWordUser FROM SettingSystem"))
+        Dim Limit = Scalar("SELECT DiscountCash FROM UsersData WHERE UserID=1")
         Exec("UPDATE SettingSystem SET PassWordUser=@P0", "4321")
+        Exec("UPDATE UsersData SET DiscountCash=10 WHERE UserID=1")
         Try
             Dim D = Open(Of PointOfSales.FrmDeleteItemCashier)()
             D.TxtPassword.Text = "1"
@@ -341,6 +361,7 @@ Public Class PointOfSalesTests
             Assert.Equal("100", S.DisPer)
         Finally
             Exec("UPDATE SettingSystem SET PassWordUser=@P0", Old)
+            Exec("UPDATE UsersData SET DiscountCash=@P0 WHERE UserID=1", Limit)
         End Try
     End Sub
 

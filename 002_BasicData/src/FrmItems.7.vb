@@ -247,10 +247,10 @@ Partial Public Class FrmItems
                 'insert unit default 
                 Try
                     comm.Parameters.Clear()
-                    ' Added after the grid rows for every branch when the grid lacks the main unit,
-                    ' with Qty 1, zero prices and an empty barcode. A failure here is ignored and
-                    ' the loop goes on to the next branch.
-                    If IsValisUnit(CmbUnitName.SelectedValue) Then Exit Try
+                    ' Added after the grid rows for every branch, with Qty 1, zero prices and an
+                    ' empty barcode. Where the grid already saved the main unit, the key of
+                    ' UnitsItems refuses it; a failure here is ignored and the loop goes on to the
+                    ' next branch.
                     comm.CommandText = "Insert into [UnitsItems]  ([ItemID] ,[UnitID],[Qty],[UnitSalesPrice],[UnitMinSalesPrice],[UnitWholePrice],[UnitBarcode],[UnitPriceCost],[UnitPriceAverage],[UnitPriceCostOpen],[BranchID],[UnitDefaut]) VALUES (@ItemID," & CmbUnitName.SelectedValue & ",1,0,0,0,'',0,0,0," & TbBR.Rows(co)("BWCode").ToString & ",'True') "
                     comm.Parameters.AddWithValue("@ItemID", TxtItemNo.Text)
                     CoNo1 = comm.ExecuteNonQuery
