@@ -244,14 +244,7 @@ Public Class FrmExpPurchases_Sales
                             If Row.Cells("AccNameTo").Value.ToString <> "" Then
                                 ' A pick in the list can leave the name it shows in the cell; AccTo takes the account
                                 ' number that name stands for.
-                                Dim AccNo As Object = Row.Cells("AccNameTo").Value
-                                For Each A As DataRow In CType(AccNameTo.DataSource, DataTable).Rows
-                                    If A(AccNameTo.DisplayMember).ToString = Row.Cells("AccNameTo").Value.ToString Then
-                                        AccNo = A(AccNameTo.ValueMember)
-                                        Exit For
-                                    End If
-                                Next
-                                Row.Cells("AccTo").Value = AccNo
+                                Row.Cells("AccTo").Value = Clsmain.ValueOfName(AccNameTo, Row.Cells("AccNameTo").Value)
                                 'يتم تلقائيا كتابة مركز التكلفة من طريقة عرض المواقع وذلك اذا كان قد قام بتسجيل الدخول من خلال احد المواقع بواسطة مستخدم ليس له صلاحية مركز التكلفة العام
                                 If CostCenterPosID <> "0" Then
                                     Row.Cells("CostCenterID").Value = CostCenterPosID
@@ -270,14 +263,7 @@ Public Class FrmExpPurchases_Sales
                         If Not IsDBNull(Row.Cells("CmbCostCenter").Value) Then
                             If Row.Cells("CmbCostCenter").Value.ToString <> "" Then
                                 ' A pick in the list can leave the cost center's name in the cell; CostCenterID takes its number.
-                                Dim CostNo As Object = Row.Cells("CmbCostCenter").Value
-                                For Each A As DataRow In CType(CmbCostCenter.DataSource, DataTable).Rows
-                                    If A(CmbCostCenter.DisplayMember).ToString = Row.Cells("CmbCostCenter").Value.ToString Then
-                                        CostNo = A(CmbCostCenter.ValueMember)
-                                        Exit For
-                                    End If
-                                Next
-                                Row.Cells("CostCenterID").Value = CostNo
+                                Row.Cells("CostCenterID").Value = Clsmain.ValueOfName(CmbCostCenter, Row.Cells("CmbCostCenter").Value)
                             End If
                         End If
                     End If

@@ -273,14 +273,7 @@ Public Class FrmExpeesSales
                         If Rs.Cells("AccNameTo").Value.ToString <> "" Then
                             ' A pick in the list can leave the name it shows in the cell; AccTo takes the account
                             ' number that name stands for.
-                            Dim AccNo As Object = Rs.Cells("AccNameTo").Value
-                            For Each A As DataRow In CType(AccNameTo.DataSource, DataTable).Rows
-                                If A(AccNameTo.DisplayMember).ToString = Rs.Cells("AccNameTo").Value.ToString Then
-                                    AccNo = A(AccNameTo.ValueMember)
-                                    Exit For
-                                End If
-                            Next
-                            Rs.Cells("AccTo").Value = AccNo
+                            Rs.Cells("AccTo").Value = Clsmain.ValueOfName(AccNameTo, Rs.Cells("AccNameTo").Value)
                             ' A fixed POS cost center replaces whatever cost center the row had
                             ' whenever an account is chosen.
                             If CostCenterPosID <> "0" Then
@@ -301,14 +294,7 @@ Public Class FrmExpeesSales
                         End If
                         If Rs.Cells("CmbCostCenter").Value.ToString <> "" Then
                             ' A pick in the list can leave the cost center's name in the cell; CostCenterID takes its number.
-                            Dim CostNo As Object = Rs.Cells("CmbCostCenter").Value
-                            For Each A As DataRow In CType(CmbCostCenter.DataSource, DataTable).Rows
-                                If A(CmbCostCenter.DisplayMember).ToString = Rs.Cells("CmbCostCenter").Value.ToString Then
-                                    CostNo = A(CmbCostCenter.ValueMember)
-                                    Exit For
-                                End If
-                            Next
-                            Rs.Cells("CostCenterID").Value = CostNo
+                            Rs.Cells("CostCenterID").Value = Clsmain.ValueOfName(CmbCostCenter, Rs.Cells("CmbCostCenter").Value)
                         End If
                     End If
                 Next

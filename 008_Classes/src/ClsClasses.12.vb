@@ -166,6 +166,14 @@ Partial Public Class ClsClasses
         Return Tb
     End Function
 
+    ''' <summary>The value behind the name a grid's list column shows (Name itself where no row of the list shows it).</summary>
+    Public Function ValueOfName(ByVal Column As DataGridViewComboBoxColumn, ByVal Name As Object) As Object
+        For Each A As DataRow In CType(Column.DataSource, DataTable).Rows
+            If A(Column.DisplayMember).ToString = Name.ToString Then Return A(Column.ValueMember)
+        Next
+        Return Name
+    End Function
+
     ''' <summary>True when Text is the supervisor password kept in SettingSystem.PassWordUser (never when none is kept).</summary>
     Public Function SupervisorPassword(ByVal Text As String) As Boolean
         Dim Pass As String = Cell("Select PassWordUser from SettingSystem")
