@@ -17,7 +17,47 @@ Public Class PointOfSalesTests
                 Exec("DELETE FROM " & T & " WHERE InvoiceCode=@P0", Code)
             Next
         Next
+        If SecondChoices Then
+            Exec("DELETE FROM MainData WHERE MDCode IN (9,10,11)")
+            Exec("DELETE FROM CarsData WHERE NoID IN (1,2)")
+            Exec("DELETE FROM CustomersBranch WHERE ID IN (1,2)")
+            Exec("DELETE FROM UnitsItems WHERE UnitID=11")
+            Exec("DELETE FROM BranchsAndWarehouse WHERE BWCode=3")
+            Exec("DELETE FROM Quantity WHERE WareHouseID=3")
+        End If
     End Sub
+
+    Private SecondChoices As Boolean
+
+    ''' <summary>Gives branch 1 a second fund (9), cost centre (10), cars 1 and 2, branches 1 and 2 of the Cash Customer, a carton (unit 11) of items 1 and 2 and a second warehouse (3) holding them; Dispose takes them away again.</summary>
+    Private Sub AddSecondChoices()
+        SecondChoices = True
+        Exec("INSERT INTO MainData(MDCode,MDCodeID,MBranchID,MName,MNameEng,MFrmValue,MAccID) VALUES(9,2,1,'صندوق ثان','Second Fund',0,1101),(10,2,1,'مركز ثان','Second Cost Center',5,0),(11,2,1,'كرتون','Carton',1,0)")
+        Exec("INSERT INTO CarsData(NoID,TypeCar,PlantNo) VALUES(1,'Van','A 1'),(2,'Truck','B 2')")
+        Exec("INSERT INTO CustomersBranch(ID,BranchID,CustomerID,PCName) VALUES(1,1,1,'North'),(2,1,1,'South')")
+        Exec("INSERT INTO UnitsItems(BranchID,ItemID,UnitID,Qty,UnitBarcode,UnitDefaut,UnitSalesPrice) SELECT 1,ItemID,11,12,CONCAT('200',ItemID),'False',ItemID*120 FROM Items WHERE ItemID IN ('1','2')")
+        Exec("INSERT INTO BranchsAndWarehouse(BWCode,BwCodeID,BWAccID,BWBrWaName,BWBrWaNameEng,BWType) VALUES(3,'3','110301','مستودع ثان','Second Warehouse',1)")
+        Exec("INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) SELECT ItemID,1,3,'',100,100 FROM Items WHERE ItemID IN ('1','2')")
+    End Sub
+
+    ''' <summary>Clicks the first line of the form's grid as a user does.</summary>
+    Private Shared Sub ClickLine(F As Form)
+        Dim Grid As DataGridView = C(F, "DGVINVOICE")
+        Grid.Focus()
+        Grid.CurrentCell = Rows(F).First().Cells("ItemID")
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The texts the named lists of the form show.</summary>
+    Private Shared Function Texts(F As Form, ParamArray Names() As String) As String()
+        Return Names.Select(Function(N) CStr(C(F, N).Text)).ToArray()
+    End Function
+
+    ''' <summary>Fund, cost centre, car and customer branch of a document as AllInvoices keeps them.</summary>
+    Private Shared Function HeaderChoices(Code As String) As String
+        Return Convert.ToString(Scalar("SELECT CONCAT(CashierID,' ',CostCenterID,' ',CarID,' ',QutationID) FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+    End Function
 
     ''' <summary>Confirms the payment dialog as it stands and takes every line the original invoice offers for return.</summary>
     Protected Overrides Sub AnswerForm(F As Form)
@@ -184,9 +224,16 @@ Public Class PointOfSalesTests
 
     <Fact>
     Public Sub ReturnOfASalesInvoiceSaves()
+        AddSecondChoices()
         Dim Sales = SalesmanSales()
         Dim Code = NewSalesInvoice()
         Dim Before = LastCode(10)
+        ' The sale went to the Cash Customer's second branch, from the second fund and cost centre, by
+        ' the second car, in cartons from the second warehouse.
+        Exec("UPDATE AllInvoices SET PrCuID=1,CashierID=9,CostCenterID=10,CarID=2,QutationID=2 WHERE InvoiceCode=@P0", Code)
+        Exec("UPDATE AllInvoicesDetails SET UnitID=11,WarehouseID=3 WHERE InvoiceCode=@P0", Code)
+        Dim Lists = {"CmbFund", "CmbCostCenter", "CmbCarName", "CmbBranchCustomer"}
+        Dim Chosen = {"Second Fund", "Second Cost Center", "Truck | B 2", "South"}
 
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
         Click(F, "BtnNew")
@@ -194,25 +241,55 @@ Public Class PointOfSalesTests
         TakeInvoice(F, Code)
         Assert.Equal(1, Rows(F).Count)
         Assert.Equal(34.5, Val(F.TxtNet.Text))
-        F.CmbFund.SelectedIndex = 0
+        Assert.Equal(Chosen, Texts(F, Lists))
         Click(F, "BtnSave")
         Dim Ret = LastCode(10)
         Assert.NotEqual(Before, Ret)
         Saved.Add(Ret)
         Assert.Equal(34.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
+        Assert.Equal("9 10 2 2", HeaderChoices(Ret))
         ' The return is the Salesman's too: his sales are as they were.
         Assert.Equal(Sales, SalesmanSales())
+
+        ' Found again, the return shows them, its clicked line its unit and warehouse, and edited it saves.
+        Dim No = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Ret))
+        Click(F, "BtnFind")
+        Dim R = Application.OpenForms.OfType(Of PointOfSales.FrmReportOfReturnSalesInvoices)().Single()
+        C(R, "TxtFromNo").Text = No
+        Click(R, "BtnShow")
+        Dim Found = Rows(R).Single(Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
+        R.DGVINVOICE.CurrentCell = Found.Cells("InvoiceID")
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(R.DGVINVOICE, {New DataGridViewCellEventArgs(Found.Cells("InvoiceID").ColumnIndex, Found.Index)})
+        Application.DoEvents()
+        Dim E = Application.OpenForms.OfType(Of PointOfSales.FrmReturnSalesInvoices)().Single(Function(X) X.Visible)
+        Assert.Equal(No, C(E, "TxtInvoiceNo").Text)
+        Assert.Equal(Chosen, Texts(E, Lists))
+        Click(E, "BtnEdit")
+        ClickLine(E)
+        Assert.Equal({"Carton", "Second Warehouse"}, Texts(E, "CmbUnitName", "CmbWarehoseName"))
+        Shown.Clear()
+        Click(E, "BtnSave")
+        Assert.Empty(Shown)
+        Dim Edited = Convert.ToString(Scalar("SELECT InvoiceCode FROM AllInvoices WHERE FrmValue=10 AND BranchID=1 AND InvoiceID=@P0", No))
+        Saved.Add(Edited)
+        Assert.Equal("9 10 2 2", HeaderChoices(Edited))
+        Assert.Equal("11 3", Convert.ToString(Scalar("SELECT CONCAT(UnitID,' ',WarehouseID) FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Edited)))
     End Sub
 
     <Fact>
     Public Sub CashierReturnTakesTheLinesOfTheOriginalInvoice()
+        AddSecondChoices()
         Dim Sales = SalesmanSales()
         Dim Code = NewSalesInvoice()
         Dim Before = LastCode(10)
+        Exec("UPDATE AllInvoicesDetails SET UnitID=11,WarehouseID=3 WHERE InvoiceCode=@P0", Code)
 
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
         TakeInvoice(F, Code)
         Assert.Equal(1, Rows(F).Count)
+        ' A line clicked comes back with its unit and warehouse.
+        ClickLine(F)
+        Assert.Equal({"Carton", "Second Warehouse"}, Texts(F, "CmbUnitName", "CmbWarehoseName"))
         Click(F, "BtnSave")
         Dim Ret = LastCode(10)
         Assert.NotEqual(Before, Ret)
@@ -259,6 +336,7 @@ Public Class PointOfSalesTests
     <InlineData(True)>
     <InlineData(False)>
     Public Sub JobOrderAndItsReturnSave(ByVal ReturnAll As Boolean)
+        AddSecondChoices()
         Dim Before = LastCode(30)
         Dim F = Open(Of PointOfSales.FrmInvoiceJobOrder)()
         Click(F, "BtnNew")
@@ -273,6 +351,7 @@ Public Class PointOfSalesTests
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
         Assert.Equal(2, Count("AllInvoicesDetails WHERE InvoiceCode=@P0", Code))
+        Exec("UPDATE AllInvoices SET CashierID=9 WHERE InvoiceCode=@P0", Code)
 
         Dim BeforeRet = LastCode(31)
         Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
@@ -288,11 +367,13 @@ Public Class PointOfSalesTests
             Next
         End If
         Assert.Equal(If(ReturnAll, 2, 3), Rows(R).Count)
-        R.CmbFund.SelectedIndex = 0
+        ' The order's fund comes with it.
+        Assert.Equal("Second Fund", R.CmbFund.Text)
         Click(R, "BtnSave")
         Dim Ret = LastCode(31)
         Assert.NotEqual(BeforeRet, Ret)
         Saved.Add(Ret)
+        Assert.Equal(9, CInt(Scalar("SELECT CashierID FROM AllInvoices WHERE InvoiceCode=@P0", Ret)))
         Assert.Equal(If(ReturnAll, 2, 3), Count("AllInvoicesDetails WHERE InvoiceCode=@P0", Ret))
         Assert.Equal(If(ReturnAll, 12.0, 11.0), CDbl(Scalar("SELECT SUM(Quantity) FROM AllInvoicesDetails WHERE InvoiceCode=@P0 AND ItemID='2'", Ret)))
     End Sub
@@ -329,24 +410,42 @@ Public Class PointOfSalesTests
     <InlineData(False)>
     <InlineData(True)>
     Public Sub CashierScreensSave(ByVal Display As Boolean)
+        AddSecondChoices()
         Dim F As Form
         If Display Then F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)() Else F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
         ' The cashier display names the user signed in.
         If Display Then Assert.Equal("admin", C(F, "CmbUserName").Text)
         Dim Before = LastCode(9)
         EnterItem(F, "2", "1")
-        If Display Then
-            F.GetType().GetMethod("BtnAddItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
-        Else
-            Click(F, "BtnAddItem")
-        End If
-        Application.DoEvents()
+        ' A carton from the second warehouse (at the piece's price): clicked, the line comes back with them.
+        C(F, "CmbUnitName").SelectedValue = 11
+        C(F, "CmbWarehoseName").SelectedValue = 3
+        Dim AddLine = Sub()
+                          If Display Then
+                              F.GetType().GetMethod("BtnAddItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(F, Nothing)
+                          Else
+                              Click(F, "BtnAddItem")
+                          End If
+                          Application.DoEvents()
+                      End Sub
+        AddLine()
+        ClickLine(F)
+        Assert.Equal({"Carton", "Second Warehouse"}, Texts(F, "CmbUnitName", "CmbWarehoseName"))
+        AddLine()
         Assert.Equal(1, Rows(F).Count)
         Click(F, "BtnSave")
         Dim Code = LastCode(9)
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
         Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        If Not Display Then
+            ' Looked up again, a sale from the second fund shows it.
+            Exec("UPDATE AllInvoices SET CashierID=9 WHERE InvoiceCode=@P0", Code)
+            C(F, "TxtSeachInNo").Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+            F.GetType().GetMethod("TxtSeachInNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+            Application.DoEvents()
+            Assert.Equal("Second Fund", C(F, "CmbFund").Text)
+        End If
     End Sub
 
     ''' <summary>Cashier sales to card 99103 earn 15% of their net before tax (item 1 x 3: 30 gives 4.5, item 2 x 1: 20 gives 3); the report of customer points adds them to the opening 10, a point counting 2, and deleting the second sale takes its 3 off.</summary>

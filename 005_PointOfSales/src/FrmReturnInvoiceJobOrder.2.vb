@@ -332,7 +332,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     CmbNameCustomers.Text = dr("CustomerName").ToString
                     LblCustomerBalance.Text = 0
                 End If
-                CmbFund.SelectedValue = dr("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(dr("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(dr("SalesManCode").ToString))
 
                 ' Amounts are rounded to 2 places for display, independent of the price decimals

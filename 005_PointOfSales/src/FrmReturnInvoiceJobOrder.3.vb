@@ -89,11 +89,11 @@ Partial Public Class FrmReturnInvoiceJobOrder
                         TxtIDDe.Text = DGVINVOICE.CurrentRow.Cells.Item("ID").Value.ToString
                         CmbItemNo.Text = DGVINVOICE.CurrentRow.Cells.Item("ItemID").Value.ToString
                         CmbItemNo_Leave(sender, e)
-                        CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells.Item("UnitID").Value.ToString
+                        CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells.Item("UnitID").Value.ToString))
                         ' The handler fills a default unit price; the grid price is set afterwards
                         ' so it wins.
                         CmbUnitName_SelectionChangeCommitted(sender, e)
-                        CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells.Item("WarehouseID").Value.ToString
+                        CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells.Item("WarehouseID").Value.ToString))
                         ' The batch list for the chosen warehouse must be loaded before the batch
                         ' value can be selected.
                         Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)

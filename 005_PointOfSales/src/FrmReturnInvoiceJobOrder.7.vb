@@ -335,7 +335,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 End If
                 TxtTaxPerItem.Text = Val(Reader("AmountVan").ToString) * Val(ProTax)
-                CmbUnitName.SelectedValue = Reader("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(Reader("UnitID").ToString))
 
                 ' With no salesman, or one who holds no goods of his own, the item's branch
                 ' warehouses are offered. A fixed point-of-sale warehouse then locks the choice.

@@ -22,8 +22,8 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 ' PayType is used as a list position, so the stored value must follow the order of
                 ' CmbTypeInvoice's items.
                 CmbTypeInvoice.SelectedIndex = DrR("PayType").ToString()
-                CmbNameCustomers.SelectedValue = DrR("PrCuID").ToString()
-                CmbFund.SelectedValue = DrR("CashierID").ToString()
+                CmbNameCustomers.SelectedValue = CInt(Val(DrR("PrCuID").ToString()))
+                CmbFund.SelectedValue = CInt(Val(DrR("CashierID").ToString()))
                 If DrR("PrCuID").ToString() <> 0 Then
                     If currentLanguage = "ar-Sa" Then
                         CmbNameCustomers.Text = Clsmain.GetEnter4("ProviderCustomers", "PCName", "ProviderCustomerID", DrR("PrCuID").ToString)

@@ -205,7 +205,7 @@ Partial Public Class FrmReturnSalesInvoices
                 TxtTaxPerItem.Text = Val(Rs("AmountVan").ToString) * Val(ProTax)
                 ' The unit is chosen after the unit list is filled, so the value can match an
                 ' entry.
-                CmbUnitName.SelectedValue = Rs("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(Rs("UnitID").ToString))
                 ' With no salesman, or with one who holds no goods of his own, a warehouse is
                 ' picked from the item's warehouses. A POS warehouse setting other than "0" locks
                 ' that choice.

@@ -456,14 +456,14 @@ Partial Public Class FrmReturnSalesInvoices
                     ' fund are taken from the invoice so that it cannot overwrite them.
                     CmbTypeInvoice.SelectedIndex = Tables("PayType").ToString
                     CmbPrice.SelectedIndex = Tables("PriceID").ToString
-                    CmbNameCustomers.SelectedValue = Tables("PrCuID").ToString
+                    CmbNameCustomers.SelectedValue = CInt(Val(Tables("PrCuID").ToString))
                     ' A fixed POS cashier wins over the invoice's cashier. The same applies to the
                     ' cost center below.
                     If CashierPosID = "0" Then
-                        CmbFund.SelectedValue = Tables("CashierID").ToString
+                        CmbFund.SelectedValue = CInt(Val(Tables("CashierID").ToString))
                     End If
                     If CostCenterPosID = "0" Then
-                        CmbCostCenter.SelectedValue = Tables("CostCenterID").ToString
+                        CmbCostCenter.SelectedValue = CInt(Val(Tables("CostCenterID").ToString))
                     End If
                     ' PrCuID 0 marks a customer who is not in the list. The name then comes from
                     ' the invoice's CustomerName text, and tax is always applied.
@@ -484,8 +484,8 @@ Partial Public Class FrmReturnSalesInvoices
                     ' The customer's branches are filled before the saved branch (stored in
                     ' QutationID) is selected, so that the value exists in the list.
                     FillCustomerBranch(Tables("PrCuID").ToString)
-                    CmbBranchCustomer.SelectedValue = Tables("QutationID").ToString
-                    CmbCarName.SelectedValue = Tables("CarID").ToString
+                    CmbBranchCustomer.SelectedValue = CInt(Val(Tables("QutationID").ToString))
+                    CmbCarName.SelectedValue = CInt(Val(Tables("CarID").ToString))
                     CmbNameSalesman.SelectedValue = CInt(Val(Tables("SalesManCode").ToString))
                     DTSalesman.Text = Tables("ProvInvDate").ToString()
                     TxtTaxNo.Text = Tables("PCTaxNo").ToString

@@ -273,13 +273,13 @@ Partial Public Class FrmReturnSalesInvoices
                 ' The customer's branches must be loaded before CmbBranchCustomer.SelectedValue is
                 ' set, or there is nothing to select.
                 FillCustomerBranch(ObjDrD("PrCuID").ToString)
-                CmbBranchCustomer.SelectedValue = ObjDrD("QutationID").ToString
-                CmbFund.SelectedValue = ObjDrD("CashierID").ToString
+                CmbBranchCustomer.SelectedValue = CInt(Val(ObjDrD("QutationID").ToString))
+                CmbFund.SelectedValue = CInt(Val(ObjDrD("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(ObjDrD("SalesManCode").ToString))
                 TxtSalesmanNo.Text = ObjDrD("ProvInvNo").ToString
                 DTSalesman.Text = ObjDrD("ProvInvDate").ToString
-                CmbCostCenter.SelectedValue = ObjDrD("CostCenterID").ToString
-                CmbCarName.SelectedValue = ObjDrD("CarID").ToString
+                CmbCostCenter.SelectedValue = CInt(Val(ObjDrD("CostCenterID").ToString))
+                CmbCarName.SelectedValue = CInt(Val(ObjDrD("CarID").ToString))
                 ' Math.Round uses banker's rounding, so 10.125 becomes 10.12.
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(ObjDrD("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(ObjDrD("DiscountInv").ToString), 2)

@@ -54,9 +54,9 @@ Partial Public Class FrmReturnSalesInvoices
                         ' The item's leave handler runs first, so the unit, warehouse and batch
                         ' values set below are the ones left in place.
                         CmbItemNo_Leave(sender, e)
-                        CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString() ''بعدد ادال كود الصنف اوتوماتيك باخد اخر ocake واخر وحده
+                        CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString())) ''بعدد ادال كود الصنف اوتوماتيك باخد اخر ocake واخر وحده
                         CmbUnitName_SelectionChangeCommitted(sender, e)
-                        CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString()
+                        CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString()))
 
                         ' The batch list depends on the warehouse, so it is refilled after the
                         ' warehouse is set and before the batch is selected. Otherwise the batch

@@ -42,7 +42,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                 ' AmountVan is scaled by ProTax, and an empty ProTax gives a tax of 0.
                 TxtTaxPerItem.Text = Val(dr("AmountVan").ToString) * Val(ProTax)
                 ' The unit list has to be filled before a unit can be selected.
-                CmbUnitName.SelectedValue = dr("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(dr("UnitID").ToString))
 
                 ' With salesman "0", or a salesman holding no goods, the cashier picks from the
                 ' branch warehouses, preset to WarehousePosID when it is set. Otherwise the box

@@ -170,8 +170,8 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                             ' loaded. The price, discount and tax fields it fills are overwritten
                             ' by the row values below.
                             CmbUnitName_SelectionChangeCommitted(sender, e)
-                            CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
-                            CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                            CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
+                            CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                             Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                             CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                             TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString

@@ -45,7 +45,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 ' (percent).
                 TxtTaxPerItem.Text = Val(RD("AmountVan").ToString) * Val(ProTax)
                 ' The unit list has to be filled first, or the row's UnitID has nothing to select.
-                CmbUnitName.SelectedValue = RD("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(RD("UnitID").ToString))
 
                 ' With no salesman, or a salesman whose GetSalesmanHisGoods is 0, the branch
                 ' warehouses are offered. Otherwise the box turns into a plain text message with

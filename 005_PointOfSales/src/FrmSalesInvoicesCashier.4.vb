@@ -65,8 +65,8 @@ Partial Public Class FrmSalesInvoicesCashier
                             End If
                             ' The unit and warehouse combos must be filled before their
                             ' SelectedValue is set, or the stored IDs match nothing.
-                            CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
-                            CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                            CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
+                            CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                             ' Batches are listed for the warehouse just selected, so this must
                             ' follow the warehouse assignment.
                             Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
@@ -188,7 +188,7 @@ Partial Public Class FrmSalesInvoicesCashier
                     CmbNameCustomers.SelectedValue = 0
                     CmbNameCustomers.Text = SqlDR("CustomerName").ToString
                 End If
-                CmbFund.SelectedValue = SqlDR("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(SqlDR("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(SqlDR("SalesManCode").ToString))
                 ' Header totals are rounded to 2 places, while line values use 3.
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(SqlDR("TotalInv").ToString), 2))

@@ -114,7 +114,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 ' Tax per item is the item's AmountVan times ProTax.
                 TxtTaxPerItem.Text = Val(SQLReader("AmountVan").ToString) * Val(ProTax)
                 ' The unit can only be selected after FILLCOMBOBOXUNIT8 has filled the list.
-                CmbUnitName.SelectedValue = SQLReader("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(SQLReader("UnitID").ToString))
                 ' And binds tighter than Or, and both sides are always evaluated. The warehouse
                 ' list is used when no salesman is chosen, or when GetSalesmanHisGoods returns 0
                 ' for the chosen one. Otherwise the box becomes plain text showing a message, with

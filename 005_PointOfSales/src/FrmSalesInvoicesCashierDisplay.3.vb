@@ -299,10 +299,10 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                         ' the quantity and price it loads come from that unit. The row's own price
                         ' replaces TxtPrice a few lines below.
                         CmbUnitName_SelectionChangeCommitted(sender, e)
-                        Me.CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                        Me.CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                         ' The warehouse must be selected before GetBatchNo, which fills the batch
                         ' list for that warehouse.
-                        Me.CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                        Me.CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                         Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, Me.CmbWarehoseName.SelectedValue, CmbBatchNo)
                         Me.CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                         Me.TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString
