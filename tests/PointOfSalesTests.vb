@@ -17,6 +17,16 @@ Public Class PointOfSalesTests
                 Exec("DELETE FROM " & T & " WHERE InvoiceCode=@P0", Code)
             Next
         Next
+        Exec("DELETE FROM MainData WHERE MDCode IN (9901,9902)")
+        Exec("DELETE FROM CarsData WHERE NoID=9901")
+        Exec("DELETE FROM CustomersBranch WHERE ID=9901")
+    End Sub
+
+    ''' <summary>A second fund (9901), cost centre (9902), car (9901) and branch of the cash customer (9901) for the forms opened after; Dispose removes them.</summary>
+    Private Shared Sub AddSecondLists()
+        Exec("INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue,MBranchID,MAccID) VALUES (9901,'Second Fund','Second Fund',0,1,1101),(9902,'Second Cost Center','Second Cost Center',5,1,0)")
+        Exec("INSERT INTO CarsData (NoID,TypeCar,PlantNo) VALUES (9901,'Truck','B 2')")
+        Exec("INSERT INTO CustomersBranch (ID,BranchID,CustomerID,PCName) VALUES (9901,1,1,'South')")
     End Sub
 
     ''' <summary>Confirms the payment dialog as it stands and takes every line the original invoice offers for return.</summary>
@@ -53,12 +63,13 @@ Public Class PointOfSalesTests
         Return Convert.ToString(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=@P0 AND BranchID=1", FrmValue))
     End Function
 
-    ''' <summary>A cash sales invoice of the Salesman, 3 x item 1 (34.5 with tax), saved through the form; returns its code.</summary>
-    Private Function NewSalesInvoice() As String
+    ''' <summary>A cash sales invoice of the Salesman, 3 x item 1 (34.5 with tax), saved through the form (Pick sets its other lists); returns its code.</summary>
+    Private Function NewSalesInvoice(Optional Pick As Action(Of PointOfSales.FrmSalesInvoices) = Nothing) As String
         Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
         Click(S, "BtnNew")
         S.CmbTypeInvoice.SelectedIndex = 0
         S.CmbNameSalesman.SelectedValue = 1
+        If Pick IsNot Nothing Then Pick(S)
         EnterItem(S, "1", "3")
         Click(S, "BtnAddItem")
         Click(S, "BtnSave")
@@ -76,8 +87,21 @@ Public Class PointOfSalesTests
     End Function
 
     <Fact>
-    Public Sub SalesInvoiceFoundAgainShowsItsSalesman()
-        Dim Code = NewSalesInvoice()
+    Public Sub SalesInvoiceEditedOrFoundAgainKeepsItsLists()
+        AddSecondLists()
+        Dim Code = NewSalesInvoice(Sub(F)
+                                       F.CmbNameCustomers.SelectedIndex = -1
+                                       F.CmbNameCustomers.SelectedValue = 1
+                                       F.CmbFund.SelectedValue = 9901
+                                       F.CmbCostCenter.SelectedValue = 9902
+                                       C(F, "CmbCarName").SelectedValue = 9901
+                                       F.CmbBranchCustomer.SelectedValue = 9901
+                                   End Sub)
+        Dim Lists = Function() Convert.ToString(Scalar("SELECT CONCAT(CashierID,' ',CostCenterID,' ',CarID,' ',QutationID) FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        Assert.Equal("9901 9902 9901 9901", Lists())
+        Click(Opened.Last(), "BtnEdit")
+        Click(Opened.Last(), "BtnSave")
+        Assert.Equal("9901 9902 9901 9901", Lists())
         Dim No = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
         Click(Opened.Last(), "BtnFind")
         Dim R = Application.OpenForms.OfType(Of PointOfSales.FrmReportOfSalesInvoices)().Single()
@@ -90,6 +114,21 @@ Public Class PointOfSalesTests
         Dim S = Application.OpenForms.OfType(Of PointOfSales.FrmSalesInvoices)().Single(Function(X) X.Visible)
         Assert.Equal(No, C(S, "TxtInvoiceNo").Text)
         Assert.Equal("Salesman", C(S, "CmbNameSalesman").Text)
+        Assert.Equal("Second Fund", S.CmbFund.Text)
+        Assert.Equal("South", S.CmbBranchCustomer.Text)
+
+        ' In Edit, the clicked line comes back with its unit and warehouse and is added again.
+        Click(S, "BtnEdit")
+        S.DGVINVOICE.Focus()
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S.DGVINVOICE, {New DataGridViewCellEventArgs(S.DGVINVOICE.Columns("ItemID").Index, 0)})
+        Application.DoEvents()
+        Assert.Equal(2, S.CmbUnitName.SelectedValue)
+        Assert.Equal(2, S.CmbWarehoseName.SelectedValue)
+        Click(S, "BtnAddItem")
+        Click(S, "BtnSave")
+        Assert.DoesNotContain(Shown, Function(M) M.Contains(New Classes.ClsClasses().GetMsg("CmbUnitN")) OrElse M.Contains(New Classes.ClsClasses().GetMsg("CashFundN")))
+        Assert.Equal("9901 9902 9901 9901", Lists())
+        Assert.Equal(1, Count("AllInvoicesDetails WHERE InvoiceCode=@P0 AND UnitID=2 AND WarehouseID=2", Code))
     End Sub
 
     <Fact>
@@ -259,10 +298,12 @@ Public Class PointOfSalesTests
     <InlineData(True)>
     <InlineData(False)>
     Public Sub JobOrderAndItsReturnSave(ByVal ReturnAll As Boolean)
+        AddSecondLists()
         Dim Before = LastCode(30)
         Dim F = Open(Of PointOfSales.FrmInvoiceJobOrder)()
         Click(F, "BtnNew")
         F.CmbTypeInvoice.SelectedIndex = 0
+        F.CmbFund.SelectedValue = 9901
         EnterItem(F, "2", "12")
         Click(F, "BtnAddItem")
         EnterItem(F, "3", "1")
@@ -273,6 +314,10 @@ Public Class PointOfSalesTests
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
         Assert.Equal(2, Count("AllInvoicesDetails WHERE InvoiceCode=@P0", Code))
+        Assert.Equal(9901, CInt(Scalar("SELECT CashierID FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Click(F, "BtnFirst")
+        Click(F, "BtnLast")
+        Assert.Equal("Second Fund", F.CmbFund.Text)
 
         Dim BeforeRet = LastCode(31)
         Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
@@ -313,9 +358,11 @@ Public Class PointOfSalesTests
 
     <Fact>
     Public Sub QuotationSaves()
+        AddSecondLists()
         Dim F = Open(Of PointOfSales.FrmQuotations)()
         Click(F, "BtnNew")
         F.CmbTypeInvoice.SelectedIndex = 0
+        F.CmbFund.SelectedValue = 9901
         EnterItem(F, "1", "2")
         Click(F, "BtnAddItem")
         Click(F, "BtnSave")
@@ -323,6 +370,10 @@ Public Class PointOfSalesTests
         Assert.NotEqual("", Code)
         Saved.Add(Code)
         Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(9901, CInt(Scalar("SELECT CashierID FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Click(F, "BtnFirst")
+        Click(F, "BtnLast")
+        Assert.Equal("Second Fund", F.CmbFund.Text)
     End Sub
 
     <Theory>

@@ -453,13 +453,13 @@ Partial Public Class FrmInvoiceJobOrder
                         ' this item first. Without that, the unit, warehouse and batch values
                         ' from the row could not be selected.
                         CmbItemNoMr_Leave(sender, e)
-                        CmbUnitNameMr.SelectedValue = DGVINVOICER.CurrentRow.Cells("UnitIDR").Value.ToString
+                        CmbUnitNameMr.SelectedValue = CInt(Val(DGVINVOICER.CurrentRow.Cells("UnitIDR").Value.ToString))
 
                         CmbUnitNameMr_SelectionChangeCommitted(sender, e)
 
                         ' The batch list depends on item, branch and warehouse, so it is
                         ' refilled only after the warehouse is set.
-                        CmbWarehoseNameMr.SelectedValue = DGVINVOICER.CurrentRow.Cells("WarehouseIDR").Value.ToString
+                        CmbWarehoseNameMr.SelectedValue = CInt(Val(DGVINVOICER.CurrentRow.Cells("WarehouseIDR").Value.ToString))
 
                         Clsmain.GetBatchNo(CmbItemNoMr.Text, BranchID, CmbWarehoseNameMr.SelectedValue, CmbBatchNoR)
 

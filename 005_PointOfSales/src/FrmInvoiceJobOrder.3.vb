@@ -317,7 +317,7 @@ Partial Public Class FrmInvoiceJobOrder
                     CmbNameCustomers.Text = dr("CustomerName").ToString
                     LblCustomerBalance.Text = 0
                 End If
-                CmbFund.SelectedValue = dr("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(dr("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(dr("SalesManCode").ToString))
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(dr("TotalInv").ToString), 2))
                 TxtTaxTotal.Text = Math.Round(Val(dr("TaxAmount").ToString), 2)

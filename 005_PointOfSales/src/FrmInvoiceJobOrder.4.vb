@@ -143,11 +143,11 @@ Partial Public Class FrmInvoiceJobOrder
                         TxtIDDe.Text = DGVINVOICE.CurrentRow.Cells("ID").Value.ToString
                         CmbItemNo.Text = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                         CmbItemNo_Leave(sender, e)
-                        CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                        CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                         ' This resets TxtPrice to the list price, so the row's own price must be
                         ' written after it, as it is below.
                         CmbUnitName_SelectionChangeCommitted(sender, e)
-                        CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                        CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                         ' CmbBatchNo is reloaded for this item and warehouse before the row's
                         ' batch is selected in it.
                         Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)

@@ -23,8 +23,8 @@ Public Class FrmPaymentInvoice
                         TxtCommAmount.Text = Math.Round(Val(Rd("ComissCard").ToString), 2)
                         TxtCashNotes.Text = Rd("AmountCashNote").ToString
                         TxtVisaNote.Text = Rd("AmountVBankNote").ToString
-                        ListTypeCard.SelectedValue = Rd("BankCardTypeID").ToString
-                        ListFund.SelectedValue = Rd("AccCheckID").ToString
+                        ListTypeCard.SelectedValue = CInt(Val(Rd("BankCardTypeID").ToString))
+                        ListFund.SelectedValue = CInt(Val(Rd("AccCheckID").ToString))
                         PaymnetAmount()
                     End If
                 End Using

@@ -64,8 +64,8 @@ Public Class FrmPaymentInvoiceBooking
                 TxtCommAmount.Text = Math.Round(Val(ReadCommand("ComissCard").ToString), 2)
                 TxtCashNotes.Text = (ReadCommand("AmountCashNote").ToString)
                 TxtVisaNote.Text = ReadCommand("AmountVBankNote").ToString
-                ListTypeCard.SelectedValue = ReadCommand("BankCardTypeID").ToString
-                ListFund.SelectedValue = ReadCommand("AccCheckID").ToString
+                ListTypeCard.SelectedValue = CInt(Val(ReadCommand("BankCardTypeID").ToString))
+                ListFund.SelectedValue = CInt(Val(ReadCommand("AccCheckID").ToString))
                 ' Runs after the amounts are filled, so the remainder reflects the loaded figures.
                 PaymnetAmount()
             Else

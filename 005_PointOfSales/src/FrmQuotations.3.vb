@@ -280,7 +280,7 @@ Partial Public Class FrmQuotations
                     CmbNameCustomers.SelectedValue = 0
                     CmbNameCustomers.Text = Datareader("CustomerName").ToString
                 End If
-                CmbFund.SelectedValue = Datareader("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(Datareader("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(Datareader("SalesManCode").ToString))
                 DTEndDate.Text = Datareader("DateEnd").ToString
                 ' Header amounts are rounded to 2 places, while line amounts use 3.
@@ -466,12 +466,12 @@ Partial Public Class FrmQuotations
                     ' takes the warehouse just chosen, so it must run after that and before the
                     ' batch is selected.
                     CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
 
                     ' This sets the price from the price list, but the stored row price overwrites
                     ' it a few lines down. That keeps the edited line at its saved price.
                     CmbUnitName_SelectionChangeCommitted(sender, e)
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
 
                     Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                     CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString

@@ -298,7 +298,7 @@ Partial Public Class FrmReceiptSalesInvoices
                 TxtTime.Text = read("TimeIN").ToString()
                 CmbPrice.SelectedIndex = read("PriceID").ToString()
                 CmbTypeInvoice.SelectedIndex = read("PayType").ToString()
-                CmbCarName.SelectedValue = read("CarID").ToString()
+                CmbCarName.SelectedValue = CInt(Val(read("CarID").ToString()))
                 ' The comparison with 0 converts PrCuID from string to number.
                 If read("PrCuID").ToString() <> 0 Then
                     If currentLanguage = "ar-Sa" Then

@@ -30,10 +30,10 @@ Partial Public Class FrmReceiptSalesInvoices
                     CmbItemNo.Text = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                     CmbItemNo_Leave(sender, e)
 
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                     CmbUnitName_SelectionChangeCommitted(sender, e)
 
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                     ' The batch list is reloaded for this item and warehouse before the row's
                     ' batch is selected. SelectedValue can only match an entry in the list that is
                     ' currently loaded.

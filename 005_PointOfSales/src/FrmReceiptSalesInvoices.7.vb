@@ -310,7 +310,7 @@ Partial Public Class FrmReceiptSalesInvoices
                 ' so the combo items must keep that order.
                 CmbTypeInvoice.SelectedIndex = CInt(dr("PayType").ToString)
                 CmbPrice.SelectedIndex = CInt(dr("PriceID").ToString)
-                CmbNameCustomers.SelectedValue = dr("PrCuID").ToString
+                CmbNameCustomers.SelectedValue = CInt(Val(dr("PrCuID").ToString))
                 ' A PrCuID of 0 has no customer record. The name comes from the invoice's
                 ' CustomerName, and tax applies with ProTax 1.
                 If dr("PrCuID").ToString <> 0 Then
@@ -326,7 +326,7 @@ Partial Public Class FrmReceiptSalesInvoices
                     CmbNameCustomers.Text = dr("CustomerName").ToString
                 End If
                 CmbNameSalesman.SelectedValue = CInt(Val(dr("SalesManCode").ToString))
-                CmbCarName.SelectedValue = dr("CarID").ToString
+                CmbCarName.SelectedValue = CInt(Val(dr("CarID").ToString))
 
                 FillGridAdjuReturn(dr("InvoiceCode").ToString)
             Else

@@ -327,8 +327,8 @@ Partial Public Class FrmSalesInvoices
                 End If
                 FillCustomerBranch(dr("PrCuID").ToString())
                 CmbNameSalesman.SelectedValue = CInt(Val(dr("SalesManCode").ToString()))
-                CmbCostCenter.SelectedValue = dr("CostCenterID").ToString()
-                CmbCarName.SelectedValue = dr("CarID").ToString()
+                CmbCostCenter.SelectedValue = CInt(Val(dr("CostCenterID").ToString()))
+                CmbCarName.SelectedValue = CInt(Val(dr("CarID").ToString()))
             Else
                 ' When no production receipt matches, the fields are cleared, but the detail,
                 ' totals and data steps below still run.

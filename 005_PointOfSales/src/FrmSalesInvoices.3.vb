@@ -195,9 +195,9 @@ Partial Public Class FrmSalesInvoices
                     CmbNameCustomers.Text = DT("CustomerName").ToString
                 End If
                 FillCustomerBranch(DT("PrCuID").ToString)
-                CmbFund.SelectedValue = DT("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(DT("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(DT("SalesManCode").ToString))
-                CmbCarName.SelectedValue = DT("CarID").ToString
+                CmbCarName.SelectedValue = CInt(Val(DT("CarID").ToString))
                 ' Header totals are shown to 2 places, while line amounts use 3.
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(DT("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = 0

@@ -59,14 +59,14 @@ Partial Public Class FrmSalesInvoices
                 ' The customer-branch combo takes its value from the QutationID column. This has
                 ' to run after FillCustomerBranch, because the list must hold that customer's
                 ' branches before the value can match one.
-                CmbBranchCustomer.SelectedValue = SQlRead.Item("QutationID").ToString
+                CmbBranchCustomer.SelectedValue = CInt(Val(SQlRead.Item("QutationID").ToString))
                 CmbPayments.SelectedIndex = SQlRead.Item("UpdatePrice").ToString
-                CmbFund.SelectedValue = SQlRead.Item("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(SQlRead.Item("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(SQlRead.Item("SalesManCode").ToString))
                 TxtSalesmanNo.Text = SQlRead.Item("ProvInvNo").ToString
                 DTSalesman.Text = SQlRead.Item("ProvInvDate").ToString
-                CmbCostCenter.SelectedValue = SQlRead.Item("CostCenterID").ToString
-                CmbCarName.SelectedValue = SQlRead.Item("CarID").ToString
+                CmbCostCenter.SelectedValue = CInt(Val(SQlRead.Item("CostCenterID").ToString))
+                CmbCarName.SelectedValue = CInt(Val(SQlRead.Item("CarID").ToString))
                 ' Amounts are rounded to 2 places before display, so 10.126 shows as 10.13. Only
                 ' totals, net, expenses and balance go through GetDis. Discount and tax are shown
                 ' rounded but unformatted.
@@ -87,7 +87,7 @@ Partial Public Class FrmSalesInvoices
                 TxtTypeClose.Text = Val(SQlRead.Item("TypeReturn").ToString)
                 LblCopyNo.Text = Val(SQlRead.Item("CopyNo").ToString)
                 TxtPreparaNo.Text = Val(SQlRead.Item("PreparationID").ToString)
-                CmbCarName.SelectedValue = SQlRead.Item("CarID").ToString
+                CmbCarName.SelectedValue = CInt(Val(SQlRead.Item("CarID").ToString))
                 TxtPoint.Text = Val(SQlRead.Item("CustPoint").ToString)
                 ' DeriveNo is filled from the CarID column, the same value given to CmbCarName.
                 DeriveNo = SQlRead.Item("CarID").ToString
@@ -205,9 +205,9 @@ Partial Public Class FrmSalesInvoices
                     CmbNameCustomers.Text = SQlRead.Item("CustomerName").ToString
                 End If
                 FillCustomerBranch(SQlRead.Item("PrCuID").ToString)
-                CmbFund.SelectedValue = SQlRead.Item("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(SQlRead.Item("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(SQlRead.Item("SalesManCode").ToString))
-                CmbCarName.SelectedValue = SQlRead.Item("CarID").ToString
+                CmbCarName.SelectedValue = CInt(Val(SQlRead.Item("CarID").ToString))
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(SQlRead.Item("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(SQlRead.Item("DiscountInv").ToString), 2)
                 TxtTaxTotal.Text = Math.Round(Val(SQlRead.Item("TaxAmount").ToString), 2)
@@ -254,9 +254,9 @@ Partial Public Class FrmSalesInvoices
                     CmbNameCustomers.Text = SQlRead.Item("CustomerName").ToString
                 End If
                 FillCustomerBranch(SQlRead.Item("PrCuID").ToString)
-                CmbFund.SelectedValue = SQlRead.Item("CashierID").ToString
+                CmbFund.SelectedValue = CInt(Val(SQlRead.Item("CashierID").ToString))
                 CmbNameSalesman.SelectedValue = CInt(Val(SQlRead.Item("SalesManCode").ToString))
-                CmbCarName.SelectedValue = SQlRead.Item("CarID").ToString
+                CmbCarName.SelectedValue = CInt(Val(SQlRead.Item("CarID").ToString))
                 TxtTotals.Text = Clsmain.GetDis(Math.Round(Val(SQlRead.Item("TotalInv").ToString), 2))
                 TxtDiscountAmount.Text = Math.Round(Val(SQlRead.Item("DiscountInv").ToString), 2)
                 TxtTaxTotal.Text = Math.Round(Val(SQlRead.Item("TaxAmount").ToString), 2)

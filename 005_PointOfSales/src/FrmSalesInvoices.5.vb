@@ -279,11 +279,11 @@ Partial Public Class FrmSalesInvoices
                         ' Each step fills the lists the next one selects from, so this order must
                         ' be kept.
                         CmbItemNo_Leave(sender, e)
-                        CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                        CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                         ' This also reloads the prices from the price lists. The stored line price
                         ' below then overwrites TxtPrice.
                         CmbUnitName_SelectionChangeCommitted(sender, e)
-                        CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                        CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                         Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                         CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
 

@@ -305,14 +305,14 @@ Partial Public Class FrmSpecialOffers
                 Else
                     TxtIDDe.Text = DGVINVOICE.CurrentRow.Cells("ID").Value.ToString
                     CmbItemNo.Text = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString : CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                     ' The warehouse must be set before GetBatchNo, which reads it to list batches
                     ' for the bonus item.
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                     TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString : TxtQtyBouns.Text = DGVINVOICE.CurrentRow.Cells("QuantityBouns").Value.ToString
                     TxtPrice.Text = Math.Round(Val(DGVINVOICE.CurrentRow.Cells("Price").Value.ToString), 3) : TxtDiscountItems.Text = Math.Round(Val(DGVINVOICE.CurrentRow.Cells("DiscountDetails").Value.ToString), 3)
                     CmbItemSpNo.Text = DGVINVOICE.CurrentRow.Cells("ItemspID").Value.ToString : CmbItemSpNo_Leave(sender, e)
-                    CmbUnitSpName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitspID").Value.ToString
+                    CmbUnitSpName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitspID").Value.ToString))
                     Clsmain.GetBatchNo(CmbItemSpNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNoSp)
                     CmbBatchNoSp.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                     TxtQty.Focus()
