@@ -93,12 +93,13 @@ Public Class PointOfSalesTests
         Return Convert.ToString(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=@P0 AND BranchID=1", FrmValue))
     End Function
 
-    ''' <summary>A cash sales invoice of the Salesman, 3 x item 1 (34.5 with tax), saved through the form; returns its code.</summary>
-    Private Function NewSalesInvoice() As String
+    ''' <summary>A cash sales invoice of the Salesman, 3 x item 1 (34.5 with tax), saved through the form (Pick sets its other lists); returns its code.</summary>
+    Private Function NewSalesInvoice(Optional Pick As Action(Of PointOfSales.FrmSalesInvoices) = Nothing) As String
         Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
         Click(S, "BtnNew")
         S.CmbTypeInvoice.SelectedIndex = 0
         S.CmbNameSalesman.SelectedValue = 1
+        If Pick IsNot Nothing Then Pick(S)
         EnterItem(S, "1", "3")
         Click(S, "BtnAddItem")
         Click(S, "BtnSave")
@@ -116,8 +117,20 @@ Public Class PointOfSalesTests
     End Function
 
     <Fact>
-    Public Sub SalesInvoiceFoundAgainShowsItsSalesman()
-        Dim Code = NewSalesInvoice()
+    Public Sub SalesInvoiceEditedOrFoundAgainKeepsItsLists()
+        AddSecondChoices()
+        Dim Code = NewSalesInvoice(Sub(F)
+                                       F.CmbNameCustomers.SelectedIndex = -1
+                                       F.CmbNameCustomers.SelectedValue = 1
+                                       F.CmbFund.SelectedValue = 9
+                                       F.CmbCostCenter.SelectedValue = 10
+                                       C(F, "CmbCarName").SelectedValue = 2
+                                       F.CmbBranchCustomer.SelectedValue = 2
+                                   End Sub)
+        Assert.Equal("9 10 2 2", HeaderChoices(Code))
+        Click(Opened.Last(), "BtnEdit")
+        Click(Opened.Last(), "BtnSave")
+        Assert.Equal("9 10 2 2", HeaderChoices(Code))
         Dim No = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
         Click(Opened.Last(), "BtnFind")
         Dim R = Application.OpenForms.OfType(Of PointOfSales.FrmReportOfSalesInvoices)().Single()
@@ -130,6 +143,19 @@ Public Class PointOfSalesTests
         Dim S = Application.OpenForms.OfType(Of PointOfSales.FrmSalesInvoices)().Single(Function(X) X.Visible)
         Assert.Equal(No, C(S, "TxtInvoiceNo").Text)
         Assert.Equal("Salesman", C(S, "CmbNameSalesman").Text)
+        Assert.Equal("Second Fund", S.CmbFund.Text)
+        Assert.Equal("South", S.CmbBranchCustomer.Text)
+
+        ' In Edit, the clicked line comes back with its unit and warehouse and is added again.
+        Click(S, "BtnEdit")
+        ClickLine(S)
+        Assert.Equal(2, S.CmbUnitName.SelectedValue)
+        Assert.Equal(2, S.CmbWarehoseName.SelectedValue)
+        Click(S, "BtnAddItem")
+        Click(S, "BtnSave")
+        Assert.DoesNotContain(Shown, Function(M) M.Contains(New Classes.ClsClasses().GetMsg("CmbUnitN")) OrElse M.Contains(New Classes.ClsClasses().GetMsg("CashFundN")))
+        Assert.Equal("9 10 2 2", HeaderChoices(Code))
+        Assert.Equal(1, Count("AllInvoicesDetails WHERE InvoiceCode=@P0 AND UnitID=2 AND WarehouseID=2", Code))
     End Sub
 
     <Fact>
@@ -341,6 +367,7 @@ Public Class PointOfSalesTests
         Dim F = Open(Of PointOfSales.FrmInvoiceJobOrder)()
         Click(F, "BtnNew")
         F.CmbTypeInvoice.SelectedIndex = 0
+        F.CmbFund.SelectedValue = 9
         EnterItem(F, "2", "12")
         Click(F, "BtnAddItem")
         EnterItem(F, "3", "1")
@@ -351,7 +378,10 @@ Public Class PointOfSalesTests
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
         Assert.Equal(2, Count("AllInvoicesDetails WHERE InvoiceCode=@P0", Code))
-        Exec("UPDATE AllInvoices SET CashierID=9 WHERE InvoiceCode=@P0", Code)
+        Assert.Equal(9, CInt(Scalar("SELECT CashierID FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Click(F, "BtnFirst")
+        Click(F, "BtnLast")
+        Assert.Equal("Second Fund", F.CmbFund.Text)
 
         Dim BeforeRet = LastCode(31)
         Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
@@ -394,9 +424,11 @@ Public Class PointOfSalesTests
 
     <Fact>
     Public Sub QuotationSaves()
+        AddSecondChoices()
         Dim F = Open(Of PointOfSales.FrmQuotations)()
         Click(F, "BtnNew")
         F.CmbTypeInvoice.SelectedIndex = 0
+        F.CmbFund.SelectedValue = 9
         EnterItem(F, "1", "2")
         Click(F, "BtnAddItem")
         Click(F, "BtnSave")
@@ -404,6 +436,10 @@ Public Class PointOfSalesTests
         Assert.NotEqual("", Code)
         Saved.Add(Code)
         Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(9, CInt(Scalar("SELECT CashierID FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Click(F, "BtnFirst")
+        Click(F, "BtnLast")
+        Assert.Equal("Second Fund", F.CmbFund.Text)
     End Sub
 
     <Theory>

@@ -455,7 +455,7 @@ Partial Public Class FrmInvoiceJobOrder
                 TxtTaxPerItem.Text = Val(Reader("AmountVan").ToString) * Val(ProTax)
 
                 ' The unit is selected only after the unit list for this item has been filled.
-                CmbUnitName.SelectedValue = Reader("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(Reader("UnitID").ToString))
 
                 ' Without a salesman, or with one who holds no goods, the user picks a warehouse.
                 ' A configured POS warehouse fixes that choice.

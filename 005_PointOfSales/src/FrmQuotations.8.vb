@@ -228,7 +228,7 @@ Partial Public Class FrmQuotations
                 Me.TxtTaxPerItem.Text = Val(readerNew("AmountVan").ToString()) * Val(ProTax)
                 ' The unit is selected only after its combo is filled, since SelectedValue needs
                 ' the list to hold that value.
-                CmbUnitName.SelectedValue = readerNew("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(readerNew("UnitID").ToString))
                 ' Or and And evaluate both sides, so GetSalesmanHisGoods is called even when no
                 ' salesman is selected. The warehouse stays selectable only for salesman "0" or
                 ' when that call returns 0.

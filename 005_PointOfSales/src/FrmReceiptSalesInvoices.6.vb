@@ -114,7 +114,7 @@ Partial Public Class FrmReceiptSalesInvoices
                     Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 End If
                 TxtTaxPerItem.Text = Val(dr.Item("AmountVan").ToString) * Val(ProTax)
-                CmbUnitName.SelectedValue = dr.Item("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(dr.Item("UnitID").ToString))
                 If CmbNameSalesman.SelectedValue = "0" Or (CmbNameSalesman.SelectedValue <> "0" And Clsmain.GetSalesmanHisGoods(CmbNameSalesman.SelectedValue, BranchID) = 0) Then
                     If currentLanguage = "ar-Sa" Then
                         Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)

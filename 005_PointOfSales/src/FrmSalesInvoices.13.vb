@@ -57,7 +57,7 @@ Partial Public Class FrmSalesInvoices
                 ' Example: AmountVan "10" and ProTax "2" give 20. A missing AmountVan gives 0.
                 TxtTaxPerItem.Text = Val(dr!AmountVan.ToString) * Val(ProTax)
                 ' Set after the unit list is filled, so the barcode's unit is there to select.
-                CmbUnitName.SelectedValue = dr!UnitID.ToString
+                CmbUnitName.SelectedValue = CInt(Val(dr!UnitID.ToString))
 
                 ' VB Or/And do not short-circuit, so GetSalesmanHisGoods runs even when no
                 ' salesman ("0") is chosen. The warehouse is user-selectable only with no

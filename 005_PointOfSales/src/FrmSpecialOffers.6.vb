@@ -106,7 +106,7 @@ Partial Public Class FrmSpecialOffers
                 End If
                 ' The unit can only be selected after the unit list has been filled; before that
                 ' no entry matches.
-                CmbUnitName.SelectedValue = DR.Item("UnitID").ToString()
+                CmbUnitName.SelectedValue = CInt(Val(DR.Item("UnitID").ToString()))
 
                 FoundItem = True
             End If
@@ -151,7 +151,7 @@ Partial Public Class FrmSpecialOffers
 
                 End If
 
-                CmbUnitSpName.SelectedValue = DR.Item("UnitID").ToString()
+                CmbUnitSpName.SelectedValue = CInt(Val(DR.Item("UnitID").ToString()))
                 ' The batch list depends on the warehouse currently selected, and this method does
                 ' not refill the warehouse list. That is why the batch value is set only after the
                 ' list is loaded.
