@@ -86,6 +86,7 @@ Public Class InventoryTests
     Public Sub TransferIsSavedFoundAgainAndDeleted()
         Dim F = Open(New Inventory_Stocks.FrmTransferBranches)
         Dim Code = NewTransfer(F, 93)
+        CType(C(F, "CmbCostCenter"), ComboBox).SelectedValue = 4
         Dim No As String = C(F, "TxtInvoiceNo").Text
         Assert.Single(Rows(F))
         Click(F, "BtnSave")
@@ -100,6 +101,16 @@ Public Class InventoryTests
         Open(G)
         Assert.Equal(No, C(G, "TxtInvoiceNo").Text)
         Assert.Equal("1", CStr(Rows(G).Single().Cells("ItemID").Value))
+        ' Its branch, warehouse and cost centre are shown again and kept by Edit and Save.
+        Assert.Equal(1, CInt(CType(C(G, "CmbBranchTo"), ComboBox).SelectedValue))
+        Assert.Equal(93, CInt(CType(C(G, "CmbWarehouseTo"), ComboBox).SelectedValue))
+        Assert.Equal(4, CInt(CType(C(G, "CmbCostCenter"), ComboBox).SelectedValue))
+        Click(G, "BtnEdit")
+        Shown.Clear()
+        Click(G, "BtnSave")
+        Assert.Equal(93, CInt(Scalar("SELECT PayType FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(1, CInt(Scalar("SELECT QutationID FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
+        Assert.Equal(4, CInt(Scalar("SELECT CostCenterID FROM AllInvoices WHERE InvoiceCode = @P0", Code)))
 
         Click(G, "BtnDelete")
         Assert.Equal(0, Count("AllInvoices WHERE InvoiceCode = @P0", Code))

@@ -889,7 +889,7 @@ Public Class FrmChartAccount
                     Me.CmbType.SelectedIndex = 1
                 End If
                 TxtTaxNo.Text = DR("TaxNo").ToString
-                CmbTypeCash.SelectedValue = Val(DR("TypeCash").ToString)
+                CmbTypeCash.SelectedValue = CInt(Val(DR("TypeCash").ToString))
             End If
             DR.Close()
             cmd.Dispose()
@@ -998,7 +998,7 @@ Public Class FrmChartAccount
                 ' A child sits one level below its parent, e.g. parent level 2 gives 3. An unknown
                 ' parent gives level 1 with default combo values.
                 Me.TxtLevel.Text = Val(DR("LevelAccount").ToString) + 1
-                Me.CmbTypeCash.SelectedValue = Val(DR("TypeCash").ToString)
+                Me.CmbTypeCash.SelectedValue = CInt(Val(DR("TypeCash").ToString))
                 If DR("JoinCostCenter").ToString = "True" Then
                     Me.CmbType.SelectedIndex = 0
                 Else

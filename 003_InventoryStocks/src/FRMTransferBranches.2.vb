@@ -330,7 +330,7 @@ Partial Public Class FrmTransferBranches
                 ' The stored net total is rounded to 2 decimals before GetDis is applied.
                 TxtTotal.Text = Clsmain.GetDis(Math.Round(Val(dr("NetInv").ToString), 2))
                 TxtTime.Text = dr("TimeIN").ToString
-                CmbCostCenter.SelectedValue = dr("CostCenterID").ToString
+                CmbCostCenter.SelectedValue = CInt(Val(dr("CostCenterID").ToString))
                 ' The saved PriceID is used as an index into CmbPrice. CmbPrice is disabled at the
                 ' end of loading, so a shown transfer keeps its price type.
                 CmbPrice.SelectedIndex = dr("PriceID").ToString
@@ -347,10 +347,10 @@ Partial Public Class FrmTransferBranches
                 End If
                 ' The target branch is stored in QutationID and the target warehouse in PayType.
                 ' The warehouse is assigned only after ShowWarehouse has run for that branch.
-                CmbBranchTo.SelectedValue = dr("QutationID").ToString
+                CmbBranchTo.SelectedValue = CInt(Val(dr("QutationID").ToString))
 
                 ShowWarehouse()
-                CmbWarehouseTo.SelectedValue = dr("PayType").ToString
+                CmbWarehouseTo.SelectedValue = CInt(Val(dr("PayType").ToString))
 
                 LblCopyNo.Text = Val(dr("CopyNo").ToString)
 

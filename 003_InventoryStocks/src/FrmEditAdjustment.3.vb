@@ -44,7 +44,7 @@ Partial Public Class FrmEditAdjustment
                 TxtTime.Text = Dr("TimeIN").ToString
                 DTInvoice.Text = Dr("DateGr").ToString
                 LblCopyNo.Text = Val(Dr("CopyNo").ToString)
-                CmbCostCenter.SelectedValue = Dr("CostCenterID").ToString
+                CmbCostCenter.SelectedValue = CInt(Val(Dr("CostCenterID").ToString))
                 UserOldNo = Dr("UserID").ToString
                 PostGaid(Dr("UserID").ToString)
             Else
@@ -172,9 +172,9 @@ Partial Public Class FrmEditAdjustment
                     ' sets a default price. The warehouse must be set before GetBatchNo because
                     ' the batch list depends on it.
                     CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                     CmbUnitName_SelectionChangeCommitted(sender, e)
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                     Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                     CmbBatchNo.SelectedValue = DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
                     TxtQty.Text = DGVINVOICE.CurrentRow.Cells("Quantity").Value.ToString

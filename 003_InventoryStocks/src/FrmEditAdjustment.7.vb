@@ -233,7 +233,7 @@ Partial Public Class FrmEditAdjustment
                 End If
                 ' Unit, warehouse and batch are selected only after their lists are filled, so the
                 ' values can match an entry.
-                CmbUnitName.SelectedValue = readere("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(readere("UnitID").ToString))
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
                     CmbWarehoseName.SelectedValue = WarehousePosID

@@ -124,7 +124,7 @@ Public Class FrmInventoryStockBarcode
                 End If
                 ' The unit list was just refilled for this item, so the stored UnitID can be
                 ' selected. Otherwise the selection would not take.
-                Me.CmbUnitName.SelectedValue = Me.DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                Me.CmbUnitName.SelectedValue = CInt(Val(Me.DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                 CmbUnitName_SelectionChangeCommitted(sender, e)
                 Clsmain.GetBatchNo(Me.CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, Me.CmbBatchNo)
                 Me.CmbBatchNo.SelectedValue = Me.DGVINVOICE.CurrentRow.Cells("BatchNo").Value.ToString
@@ -636,7 +636,7 @@ Public Class FrmInventoryStockBarcode
                     Me.CmbItemName.Text = Reader("ItemNameEng").ToString()
                     Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
                 End If
-                Me.CmbUnitName.SelectedValue = Reader("UnitID").ToString()
+                Me.CmbUnitName.SelectedValue = CInt(Val(Reader("UnitID").ToString()))
                 ' The batch list is reloaded for this item and warehouse before the batch is
                 ' selected. SelectedValue cannot pick a value the list does not yet contain.
                 Clsmain.GetBatchNo(Me.CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, Me.CmbBatchNo)

@@ -361,7 +361,7 @@ Partial Public Class FrmTransferBranches
                     Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 End If
 
-                CmbUnitName.SelectedValue = MyReader.Item("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(MyReader.Item("UnitID").ToString))
                 ' The warehouse is chosen before GetBatchNo, because the batch list is built for
                 ' the selected warehouse. The batch is then selected from that list.
                 If WarehousePosID <> "0" Then

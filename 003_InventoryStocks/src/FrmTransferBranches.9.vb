@@ -232,7 +232,7 @@ Partial Public Class FrmTransferBranches
 
                 ' A cost center missing from the list leaves SelectedValue Nothing, so it falls
                 ' back to 0.
-                CmbCostCenter.SelectedValue = DRellReader("CostCenterID").ToString
+                CmbCostCenter.SelectedValue = CInt(Val(DRellReader("CostCenterID").ToString))
                 If CmbCostCenter.SelectedValue Is Nothing Then
                     CmbCostCenter.SelectedValue = 0
                 End If

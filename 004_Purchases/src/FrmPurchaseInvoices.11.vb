@@ -186,7 +186,7 @@ Partial Public Class FrmPurchaseInvoices
                 ' Tax per item is AmountVan times ProTax. For example, AmountVan 15 and ProTax 2
                 ' give 30; an empty value gives 0.
                 Me.TxtTaxPerItem.Text = Val(DRead("AmountVan").ToString) * Val(ProTax)
-                Me.CmbUnitName.SelectedValue = DRead("UnitID").ToString
+                Me.CmbUnitName.SelectedValue = CInt(Val(DRead("UnitID").ToString))
                 ' When WarehousePosID is not "0", the warehouse is fixed to it and the combo is
                 ' locked.
                 If Not WarehousePosID = "0" Then

@@ -34,9 +34,9 @@ Partial Public Class FrmReturnPurchasesInvoices
                     ' Order matters here. The item handler runs before the unit is set, and the
                     ' unit before the warehouse.
                     CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString))
                     CmbUnitName_SelectionChangeCommitted(sender, e)
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = CInt(Val(DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString))
                     ' This fills CmbBatchNo for the chosen item and warehouse, so it must run
                     ' before the batch value is selected.
                     Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)

@@ -208,7 +208,7 @@ Partial Public Class FrmReturnPurchasesInvoices
 
                 ' Tax per item is the item's AmountVan times ProTax.
                 TxtTaxPerItem.Text = Val(Dr.Item("AmountVan").ToString) * Val(ProTax)
-                CmbUnitName.SelectedValue = Dr.Item("UnitID").ToString
+                CmbUnitName.SelectedValue = CInt(Val(Dr.Item("UnitID").ToString))
                 ' A point-of-sale warehouse, when set, overrides the warehouse list and locks it.
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
