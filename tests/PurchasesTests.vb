@@ -305,6 +305,16 @@ Public Class PurchasesTests
                 Click(Details, "BtnShow")
                 Assert.Equal(Pay = 1, Rows(Details).Any(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code))
             Next
+            ' By the expense account, its line only; by the fund that paid, both lines, with their tax.
+            CType(C(Details, "CmbTypeInvoice"), ComboBox).SelectedIndex = 0
+            Dim Amounts = Function() Rows(Details).Where(Function(X) Convert.ToString(X.Cells("InvoiceCode").Value) = Code).Select(Function(X) Val(X.Cells("TotalInv").Value)).OrderBy(Function(A) A)
+            CType(C(Details, "CmbExp"), ComboBox).SelectedValue = "52"
+            Click(Details, "BtnShow")
+            Assert.Equal({12.5}, Amounts())
+            CType(C(Details, "CmbExp"), ComboBox).SelectedValue = "0"
+            CType(C(Details, "CmbFund"), ComboBox).SelectedValue = 1101
+            Click(Details, "BtnShow")
+            Assert.Equal({12.5, 23.0}, Amounts())
         Finally
             Exec("DELETE FROM MainAccPurExp WHERE AccPurchasesID = 52")
         End Try
