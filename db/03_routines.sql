@@ -58,7 +58,7 @@ UPDATE CustomersPoints c SET c.PoMoveBalance=(SELECT IFNULL(SUM(IF(a.FrmValue=9,
  FROM AllInvoices a LEFT JOIN AllInvoicesDetailsPayment y ON y.InvoiceCode=a.InvoiceCode
  WHERE a.FinancialID=Fin AND (a.FrmValue=9 AND y.CardNoCustomer=Card OR a.FrmValue=10 AND a.ReturnInvoiceID IN (SELECT s.InvoiceID FROM AllInvoices s
   JOIN AllInvoicesDetailsPayment p ON p.InvoiceCode=s.InvoiceCode WHERE s.BranchID=a.BranchID AND p.CardNoCustomer=Card AND s.FrmValue=9)))
-WHERE c.PoCustomerCardNo=Card$$
+WHERE c.PoCustomerCardNo=Card AND Card<>''$$
 CREATE TRIGGER AllInvoicesDetailsPayment_Insert AFTER INSERT ON AllInvoicesDetailsPayment FOR EACH ROW
 FOR h IN (SELECT FinancialID FROM AllInvoices WHERE InvoiceCode=NEW.InvoiceCode) DO CALL KeepPointBalance(h.FinancialID,NEW.CardNoCustomer); END FOR$$
 CREATE TRIGGER AllInvoicesDetailsPayment_Delete AFTER DELETE ON AllInvoicesDetailsPayment FOR EACH ROW

@@ -349,7 +349,7 @@ Public Class PointOfSalesTests
         Assert.Equal(23.0, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
     End Sub
 
-    ''' <summary>Cashier sales to card 99103 earn 15% of their net before tax (item 1 x 3: 30 gives 4.5, item 2 x 1: 20 gives 3); the report of customer points adds them to the opening 10, a point counting 2, and deleting the second sale takes its 3 off.</summary>
+    ''' <summary>Cashier sales to card 99103 earn 15% of their net before tax (item 1 x 3: 30 gives 4.5, item 2 x 1: 20 gives 3); the report of customer points adds them to the opening 10, a point counting 2, and deleting the second sale takes its 3 off; a sale without a card credits no customer without one.</summary>
     <Fact>
     Public Sub CardPointsOfCashierSalesAddUpInTheReportOfCustomerPoints()
         Exec("UPDATE SettingSystem SET DisPercent=15,TypeCardNo=1,DisPoint=2")
@@ -377,9 +377,18 @@ Public Class PointOfSalesTests
             Click(R, "BtnShow")
             Card = Rows(R)(0)
             Assert.Equal({4.5, 14.5, 29.0}, {"PoMoveBalance", "PoCurrentBalance", "CurrentPoint"}.Select(Function(N) CDbl(Card.Cells(N).Value)))
+
+            ' A sale without a card credits no customer saved without one.
+            Exec("INSERT INTO CustomersPoints (PoCustomerNo,PoCustomerName,PoCustomerCardNo,PoOpenBalance) VALUES (99104,'No card','',5)")
+            EnterItem(F, "1", "3")
+            Click(F, "BtnAddItem")
+            F.TxtCardNo.Text = ""
+            Click(F, "BtnSave")
+            Saved.Add(LastCode(9))
+            Assert.Equal(0.0, CDbl(Scalar("SELECT PoMoveBalance FROM CustomersPoints WHERE PoCustomerNo=99104")))
         Finally
             Exec("UPDATE SettingSystem SET DisPercent=0,TypeCardNo=0,DisPoint=0")
-            Exec("DELETE FROM CustomersPoints WHERE PoCustomerCardNo='99103'")
+            Exec("DELETE FROM CustomersPoints WHERE PoCustomerCardNo='99103' OR PoCustomerNo=99104")
         End Try
     End Sub
 
