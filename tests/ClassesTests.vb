@@ -51,14 +51,16 @@ Public Class ClassesTests
         Assert.Equal(0, CInt(T.Rows(0)("MDCode")))
     End Sub
 
-    ''' <summary>TypeID 3 sends through the gateway of the settings file and shows its reply as a sent text; without a sender nothing goes.</summary>
+    ''' <summary>TypeID 3 sends through the gateway of the settings file and shows its reply as a sent text, each of three texts in turn; without a sender nothing goes.</summary>
     <Fact>
     Public Sub MshastraTextIsSentAndShownAsSent()
         Exec("UPDATE SMSSettings SET TypeID=3,UserName='shop',Password='pw',SenderName='MyShop'")
         Dim Before = GatewayTexts().Length
         Try
-            Cls.SendMobile("966500000003", "شكرا لكم", "")
-            Assert.Contains("mshastra from MyShop to 966500000003" & vbLf & "شكرا لكم" & vbLf, GatewayTexts().Substring(Before))
+            For Each No In {"966500000003", "966500000004", "966500000005"}
+                Cls.SendMobile(No, "شكرا لكم", "")
+                Assert.Contains("mshastra from MyShop to " & No & vbLf & "شكرا لكم" & vbLf, GatewayTexts().Substring(Before))
+            Next
             Assert.Contains(Shown, Function(S) S.Contains("لقد تم إرسال الرسالة بنجاح"))
             Exec("UPDATE SMSSettings SET SenderName=''")
             Before = GatewayTexts().Length : Shown.Clear()

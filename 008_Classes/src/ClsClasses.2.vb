@@ -168,13 +168,11 @@ Partial Public Class ClsClasses
             sURL = SmsMshastra + "?user=" + username + "&pwd=" + password + "&sender=" + sender + "&mobileno=" + numbers + "&msgtext=" + msg + "&priority=High&CountryCode=ALL&ShowError=c"
             Dim wrGETURL As System.Net.WebRequest
             wrGETURL = System.Net.WebRequest.Create(sURL)
-            Dim objStream As System.Net.WebResponse
-            objStream = wrGETURL.GetResponse
-            Dim objReader As New System.IO.StreamReader(objStream.GetResponseStream)
             Dim sLine As String
             sLine = ""
-
-            sLine = objReader.ReadToEnd
+            Using objStream As System.Net.WebResponse = wrGETURL.GetResponse, objReader As New System.IO.StreamReader(objStream.GetResponseStream)
+                sLine = objReader.ReadToEnd
+            End Using
             ' With T = "C" the trimmed gateway reply is returned to the caller. Otherwise it is
             ' shown through ShowResultMshastra and the function returns Nothing.
             If T = "C" Then
