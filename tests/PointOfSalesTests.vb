@@ -49,6 +49,20 @@ Public Class PointOfSalesTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Finds document No through the form's Find report and opens it by a double click, as a user does; returns the form that shows it.</summary>
+    Private Shared Function FindAgain(Of TReport As Form, TForm As Form)(F As Form, No As String) As TForm
+        Click(F, "BtnFind")
+        Dim R = Application.OpenForms.OfType(Of TReport)().Single()
+        C(R, "TxtFromNo").Text = No
+        Click(R, "BtnShow")
+        Dim Grid As DataGridView = C(R, "DGVINVOICE")
+        Dim Found = Rows(R).Single(Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
+        Grid.CurrentCell = Found.Cells("InvoiceID")
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Found.Cells("InvoiceID").ColumnIndex, Found.Index)})
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of TForm)().Single(Function(X) X.Visible)
+    End Function
+
     ''' <summary>The texts the named lists of the form show.</summary>
     Private Shared Function Texts(F As Form, ParamArray Names() As String) As String()
         Return Names.Select(Function(N) CStr(C(F, N).Text)).ToArray()
@@ -132,15 +146,7 @@ Public Class PointOfSalesTests
         Click(Opened.Last(), "BtnSave")
         Assert.Equal("9 10 2 2", HeaderChoices(Code))
         Dim No = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
-        Click(Opened.Last(), "BtnFind")
-        Dim R = Application.OpenForms.OfType(Of PointOfSales.FrmReportOfSalesInvoices)().Single()
-        C(R, "TxtFromNo").Text = No
-        Click(R, "BtnShow")
-        Dim Found = Rows(R).Single(Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
-        R.DGVINVOICE.CurrentCell = Found.Cells("InvoiceID")
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(R.DGVINVOICE, {New DataGridViewCellEventArgs(Found.Cells("InvoiceID").ColumnIndex, Found.Index)})
-        Application.DoEvents()
-        Dim S = Application.OpenForms.OfType(Of PointOfSales.FrmSalesInvoices)().Single(Function(X) X.Visible)
+        Dim S = FindAgain(Of PointOfSales.FrmReportOfSalesInvoices, PointOfSales.FrmSalesInvoices)(Opened.Last(), No)
         Assert.Equal(No, C(S, "TxtInvoiceNo").Text)
         Assert.Equal("Salesman", C(S, "CmbNameSalesman").Text)
         Assert.Equal("Second Fund", S.CmbFund.Text)
@@ -279,15 +285,7 @@ Public Class PointOfSalesTests
 
         ' Found again, the return shows them, its clicked line its unit and warehouse, and edited it saves.
         Dim No = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Ret))
-        Click(F, "BtnFind")
-        Dim R = Application.OpenForms.OfType(Of PointOfSales.FrmReportOfReturnSalesInvoices)().Single()
-        C(R, "TxtFromNo").Text = No
-        Click(R, "BtnShow")
-        Dim Found = Rows(R).Single(Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
-        R.DGVINVOICE.CurrentCell = Found.Cells("InvoiceID")
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(R.DGVINVOICE, {New DataGridViewCellEventArgs(Found.Cells("InvoiceID").ColumnIndex, Found.Index)})
-        Application.DoEvents()
-        Dim E = Application.OpenForms.OfType(Of PointOfSales.FrmReturnSalesInvoices)().Single(Function(X) X.Visible)
+        Dim E = FindAgain(Of PointOfSales.FrmReportOfReturnSalesInvoices, PointOfSales.FrmReturnSalesInvoices)(F, No)
         Assert.Equal(No, C(E, "TxtInvoiceNo").Text)
         Assert.Equal(Chosen, Texts(E, Lists))
         Click(E, "BtnEdit")
