@@ -168,13 +168,7 @@ Public Class AccountingTests
         Assert.Equal("91001", CStr(Found.Cells("DocNo").Value))
 
         ' A double-click on the row opens its document: here the journal entry.
-        Dim Grid As DataGridView = C(F, "DGVINVOICE")
-        Dim DoubleClick = Sub(Row As DataGridViewRow)
-                              Grid.CurrentCell = Row.Cells("DocNo")
-                              GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Row.Cells("DocNo").ColumnIndex, Row.Index)})
-                              Application.DoEvents()
-                          End Sub
-        DoubleClick(Found)
+        DoubleClick(Found.Cells("DocNo"))
         Dim Doc = Application.OpenForms.OfType(Of Accounting.FrmMovementsEntry)().Single()
         Assert.Equal(2, Rows(Doc).Count)
 
@@ -182,11 +176,11 @@ Public Class AccountingTests
         C(F, "CmbTypeSearch").SelectedIndex = 1
         Box.Focus()
         Box.Text = "40"
-        Grid.Focus()
+        CType(C(F, "DGVINVOICE"), DataGridView).Focus()
         Application.DoEvents()
         Found = Rows(F).Single()
         Assert.Equal({"91002", "15"}, {"DocNo", "FrmValue"}.Select(Function(X) CStr(Found.Cells(X).Value)).ToArray())
-        DoubleClick(Found)
+        DoubleClick(Found.Cells("DocNo"))
         Assert.Single(Rows(Application.OpenForms.OfType(Of Accounting.FrmReceiptVouchers)().Single()))
     End Sub
     <Fact>

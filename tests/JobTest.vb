@@ -120,6 +120,22 @@ Public MustInherit Class JobTest
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Clicks the first line of the form's grid DGVINVOICE as a user does, the grid having the focus.</summary>
+    Protected Shared Sub ClickLine(F As Form)
+        Dim Grid As DataGridView = C(F, "DGVINVOICE")
+        Grid.Focus()
+        Grid.CurrentCell = Rows(F).First().Cells("ItemID")
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Double-clicks a cell of a grid as a user does.</summary>
+    Protected Shared Sub DoubleClick(Cell As DataGridViewCell)
+        Cell.DataGridView.CurrentCell = Cell
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Cell.DataGridView, {New DataGridViewCellEventArgs(Cell.ColumnIndex, Cell.RowIndex)})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>The rows of the form's grid DGVINVOICE, without the new row.</summary>
     Protected Shared Function Rows(F As Form) As List(Of DataGridViewRow)
         Return CType(C(F, "DGVINVOICE"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).ToList()

@@ -40,26 +40,13 @@ Public Class PointOfSalesTests
         Exec("INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) SELECT ItemID,1,3,'',100,100 FROM Items WHERE ItemID IN ('1','2')")
     End Sub
 
-    ''' <summary>Clicks the first line of the form's grid as a user does.</summary>
-    Private Shared Sub ClickLine(F As Form)
-        Dim Grid As DataGridView = C(F, "DGVINVOICE")
-        Grid.Focus()
-        Grid.CurrentCell = Rows(F).First().Cells("ItemID")
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0)})
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>Finds document No through the form's Find report and opens it by a double click, as a user does; returns the form that shows it.</summary>
     Private Shared Function FindAgain(Of TReport As Form, TForm As Form)(F As Form, No As String) As TForm
         Click(F, "BtnFind")
         Dim R = Application.OpenForms.OfType(Of TReport)().Single()
         C(R, "TxtFromNo").Text = No
         Click(R, "BtnShow")
-        Dim Grid As DataGridView = C(R, "DGVINVOICE")
-        Dim Found = Rows(R).Single(Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No)
-        Grid.CurrentCell = Found.Cells("InvoiceID")
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Found.Cells("InvoiceID").ColumnIndex, Found.Index)})
-        Application.DoEvents()
+        DoubleClick(Rows(R).Single(Function(X) Convert.ToString(X.Cells("InvoiceID").Value) = No).Cells("InvoiceID"))
         Return Application.OpenForms.OfType(Of TForm)().Single(Function(X) X.Visible)
     End Function
 

@@ -83,10 +83,7 @@ Public Class PurchasesTests
         List.SelectedIndex = List.FindStringExact(No)
         Click(F, "BtnEdit")
         ' A line clicked (the grid has the focus) comes back with its unit and warehouse, and goes back as it was.
-        Dim Grid As DataGridView = C(F, "DGVINVOICE")
-        Grid.Focus()
-        Grid.CurrentCell = Rows(F).Single().Cells("ItemID")
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0)})
+        ClickLine(F)
         Assert.Equal({"Piece", "Main Warehouse"}, {C(F, "CmbUnitName").Text, C(F, "CmbWarehoseName").Text})
         Click(F, "BtnAddItem")
         Assert.Empty(Shown)
@@ -124,10 +121,7 @@ Public Class PurchasesTests
         Assert.Equal("General Supplier", Found.Cells("PCNameEng").Value.ToString())
 
         ' A double-click opens the invoice.
-        Dim Grid As DataGridView = C(R, "DGVINVOICE")
-        Grid.CurrentCell = Found.Cells("InvoiceID")
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Found.Cells("InvoiceID").ColumnIndex, Found.Index)})
-        Application.DoEvents()
+        DoubleClick(Found.Cells("InvoiceID"))
         Dim G = Application.OpenForms.OfType(Of Purchases.FrmPurchaseInvoices)().Single(Function(X) X.Visible)
         Assert.Equal(No, C(G, "TxtInvoiceNo").Text)
     End Sub
