@@ -24,12 +24,13 @@ Public Class PointOfSalesTests
             Exec("DELETE FROM UnitsItems WHERE UnitID=11")
             Exec("DELETE FROM BranchsAndWarehouse WHERE BWCode=3")
             Exec("DELETE FROM Quantity WHERE WareHouseID=3")
+            Exec("DELETE FROM SalesManInfo WHERE SalesManCode=2")
         End If
     End Sub
 
     Private SecondChoices As Boolean
 
-    ''' <summary>Gives branch 1 a second fund (9), cost centre (10), cars 1 and 2, branches 1 and 2 of the Cash Customer, a carton (unit 11) of items 1 and 2 and a second warehouse (3) holding them; Dispose takes them away again.</summary>
+    ''' <summary>Gives branch 1 a second fund (9), cost centre (10), cars 1 and 2, branches 1 and 2 of the Cash Customer, a carton (unit 11) of items 1 and 2 and a second warehouse (3) holding them and a van salesman (2) selling his own goods; Dispose takes them away again.</summary>
     Private Sub AddSecondChoices()
         SecondChoices = True
         Exec("INSERT INTO MainData(MDCode,MDCodeID,MBranchID,MName,MNameEng,MFrmValue,MAccID) VALUES(9,2,1,'صندوق ثان','Second Fund',0,1101),(10,2,1,'مركز ثان','Second Cost Center',5,0),(11,2,1,'كرتون','Carton',1,0)")
@@ -38,6 +39,7 @@ Public Class PointOfSalesTests
         Exec("INSERT INTO UnitsItems(BranchID,ItemID,UnitID,Qty,UnitBarcode,UnitDefaut,UnitSalesPrice) SELECT 1,ItemID,11,12,CONCAT('200',ItemID),'False',ItemID*120 FROM Items WHERE ItemID IN ('1','2')")
         Exec("INSERT INTO BranchsAndWarehouse(BWCode,BwCodeID,BWAccID,BWBrWaName,BWBrWaNameEng,BWType) VALUES(3,'3','110301','مستودع ثان','Second Warehouse',1)")
         Exec("INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) SELECT ItemID,1,3,'',100,100 FROM Items WHERE ItemID IN ('1','2')")
+        Exec("INSERT INTO SalesManInfo(SalesManCode,SalName,SalNameEng,BranchID,AccID,SalType,HisWarhouse) VALUES(2,'مندوب متجول','Van Salesman',1,'',0,1)")
     End Sub
 
     ''' <summary>Finds document No through the form's Find report and opens it by a double click, as a user does; returns the form that shows it.</summary>
@@ -60,13 +62,14 @@ Public Class PointOfSalesTests
         Return Convert.ToString(Scalar("SELECT CONCAT(CashierID,' ',CostCenterID,' ',CarID,' ',QutationID) FROM AllInvoices WHERE InvoiceCode=@P0", Code))
     End Function
 
-    ''' <summary>Confirms the payment dialog as it stands and takes every line the original invoice offers for return.</summary>
+    ''' <summary>Confirms the payment dialog as it stands, takes every line the original invoice offers for return and picks item 1 in warehouse 3 in the item search.</summary>
     Protected Overrides Sub AnswerForm(F As Form)
         If TypeOf F Is PointOfSales.FrmPaymentInvoiceBooking AndAlso F.Modal Then CType(F, PointOfSales.FrmPaymentInvoiceBooking).BtnOk.PerformClick()
         If TypeOf F Is PointOfSales.FrmShowOragnalInvoice AndAlso F.Modal Then
             CType(F, PointOfSales.FrmShowOragnalInvoice).BtnSelectAll.PerformClick()
             CType(F, PointOfSales.FrmShowOragnalInvoice).BtnAdd.PerformClick()
         End If
+        If TypeOf F Is BasicData.FrmSearchItemsAll AndAlso F.Modal Then DoubleClick(Rows(F).First(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "1" AndAlso Convert.ToString(R.Cells("WareHouseID").Value) = "3").Cells("ItemID"))
         If TypeOf F Is PointOfSales.FrmDetailCustomer AndAlso F.Modal Then
             CType(F, PointOfSales.FrmDetailCustomer).TxtCustomerName.Text = "Walk-in Ali"
             CType(F, PointOfSales.FrmDetailCustomer).TxtMobileNo.Text = "0501234567"
@@ -145,10 +148,22 @@ Public Class PointOfSalesTests
         Assert.Equal(2, S.CmbUnitName.SelectedValue)
         Assert.Equal(2, S.CmbWarehoseName.SelectedValue)
         Click(S, "BtnAddItem")
+        ' A van salesman is refused while the lines come from a warehouse: the Salesman comes back.
+        S.CmbNameSalesman.Focus()
+        S.CmbNameSalesman.SelectedValue = 2
+        Assert.Equal(1, S.CmbNameSalesman.SelectedValue)
+        ' Item Prices: item 1 picked in the second warehouse keeps it and is added from there.
+        S.CmbItemNo.Focus()
+        S.MPriceItems.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(3, S.CmbWarehoseName.SelectedValue)
+        C(S, "TxtQty").Text = "2"
+        Click(S, "BtnAddItem")
         Click(S, "BtnSave")
         Assert.DoesNotContain(Shown, Function(M) M.Contains(New Classes.ClsClasses().GetMsg("CmbUnitN")) OrElse M.Contains(New Classes.ClsClasses().GetMsg("CashFundN")))
         Assert.Equal("9 10 2 2", HeaderChoices(Code))
         Assert.Equal(1, Count("AllInvoicesDetails WHERE InvoiceCode=@P0 AND UnitID=2 AND WarehouseID=2", Code))
+        Assert.Equal(1, Count("AllInvoicesDetails WHERE InvoiceCode=@P0 AND WarehouseID=3", Code))
     End Sub
 
     <Fact>

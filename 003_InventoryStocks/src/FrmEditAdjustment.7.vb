@@ -175,7 +175,7 @@ Partial Public Class FrmEditAdjustment
                         ' A warehouse picked in the search dialog is used once and then cleared,
                         ' so a later lookup does not reuse it.
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If
@@ -305,7 +305,7 @@ Partial Public Class FrmEditAdjustment
                         CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If

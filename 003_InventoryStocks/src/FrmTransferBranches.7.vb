@@ -437,7 +437,7 @@ Partial Public Class FrmTransferBranches
                         CmbWarehoseName.Enabled = False
                         CmbWarehoseName.SelectedValue = WarehousePosID
                     ElseIf WareID <> "" Then
-                        CmbWarehoseName.SelectedValue = WareID
+                        CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                         WareID = ""
                     End If
 
@@ -497,7 +497,7 @@ Partial Public Class FrmTransferBranches
                         CmbWarehoseName.Enabled = False
                         CmbWarehoseName.SelectedValue = WarehousePosID
                     ElseIf WareID <> "" Then
-                        CmbWarehoseName.SelectedValue = WareID
+                        CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                         WareID = ""
                     End If
 

@@ -70,7 +70,7 @@ Partial Public Class FrmInvoiceJobOrder
                             CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
                             If Not WareID = "" Then
-                                CmbWarehoseName.SelectedValue = WareID
+                                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                 ' WareID is cleared so a later lookup does not reuse the warehouse
                                 ' from an earlier search.
                                 WareID = ""
@@ -154,7 +154,7 @@ Partial Public Class FrmInvoiceJobOrder
                             CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
                             If Not WareID = "" Then
-                                CmbWarehoseName.SelectedValue = WareID
+                                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                 WareID = ""
                             End If
                         End If

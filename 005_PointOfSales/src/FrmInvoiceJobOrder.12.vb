@@ -76,7 +76,7 @@ Partial Public Class FrmInvoiceJobOrder
                         CmbWarehoseNameMr.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseNameMr.SelectedValue = WareID
+                            CmbWarehoseNameMr.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If
@@ -170,7 +170,7 @@ Partial Public Class FrmInvoiceJobOrder
                         CmbWarehoseNameMr.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseNameMr.SelectedValue = WareID
+                            CmbWarehoseNameMr.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If

@@ -52,12 +52,12 @@ Partial Public Class FrmInvoiceJobOrder
                 If flag1 = True Then
                     ' Setting SelectedValue here raises this event again. That second pass assigns
                     ' the value already selected, so it does not raise it a third time.
-                    CmbNameSalesman.SelectedValue = SaID
+                    CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                 Else
                     flag1 = Clsmain.MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & CmbNameSalesman.SelectedValue & "") = 0
                     If flag1 = True Then
                     Else
-                        CmbNameSalesman.SelectedValue = SaID
+                        CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                     End If
                 End If
             End If

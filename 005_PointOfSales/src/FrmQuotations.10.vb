@@ -418,7 +418,7 @@ Partial Public Class FrmQuotations
                 ' A salesman change is refused while any line has WarehouseID 0.
                 Dim Flage As Boolean = GetWareHouseT()
                 If Flage = True Then
-                    CmbNameSalesman.SelectedValue = SaID
+                    CmbNameSalesman.SelectedValue = CInt(Val(SaID))
 
                 Else
 
@@ -427,7 +427,7 @@ Partial Public Class FrmQuotations
                     If Clsmain.MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & Val(CmbNameSalesman.SelectedValue) & "") = 0 Then
 
                     Else
-                        CmbNameSalesman.SelectedValue = SaID
+                        CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                     End If
                 End If
             End If

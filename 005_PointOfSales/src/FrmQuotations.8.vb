@@ -358,7 +358,7 @@ Partial Public Class FrmQuotations
                             ' cleared, so a later item does not inherit it. A pinned POS warehouse
                             ' takes precedence and leaves WareID in place.
                             If WareID <> "" Then
-                                CmbWarehoseName.SelectedValue = WareID
+                                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                 WareID = ""
                             End If
                         End If

@@ -64,7 +64,7 @@ Partial Public Class FrmQuotations
                             CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
                             If WareID <> "" Then
-                                CmbWarehoseName.SelectedValue = WareID
+                                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                 ' WareID is cleared so a warehouse from one dialog search isn't
                                 ' applied to the next item typed by name.
                                 WareID = ""

@@ -66,7 +66,7 @@ Partial Public Class FrmReceiptSalesInvoices
                         End If
                         ' WareID preselects a warehouse for one fill only and is then cleared.
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                         CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
@@ -132,7 +132,7 @@ Partial Public Class FrmReceiptSalesInvoices
                             Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName) 'Warehouse
                         End If
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                         CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList

@@ -177,12 +177,12 @@ Partial Public Class FrmReturnInvoiceJobOrder
         If BtnSave.Enabled = True Then
             If DGVINVOICE.Rows.Count > 0 Then
                 If GetWareHouseT() = True Then
-                    CmbNameSalesman.SelectedValue = SaID
+                    CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                 Else
                     If Clsmain.MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & CmbNameSalesman.SelectedValue & "") = 0 Then
                     Else
 
-                        CmbNameSalesman.SelectedValue = SaID
+                        CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                     End If
                 End If
             End If

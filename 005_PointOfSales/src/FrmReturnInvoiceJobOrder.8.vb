@@ -77,7 +77,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                             CmbWarehoseName.Enabled = False
                             CmbWarehoseName.SelectedValue = WarehousePosID
                         ElseIf Not WareID = "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             ' WareID is used once and then cleared, so a warehouse from one search
                             ' is not applied to the next item.
                             WareID = ""
@@ -165,7 +165,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                             CmbWarehoseName.Enabled = False
                             CmbWarehoseName.SelectedValue = WarehousePosID
                         ElseIf Not WareID = "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     Else

@@ -75,7 +75,7 @@ Partial Public Class FrmReturnSalesInvoices
                             CmbWarehoseName.Enabled = False
                             CmbWarehoseName.SelectedValue = WarehousePosID
                         ElseIf WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     Else
@@ -151,7 +151,7 @@ Partial Public Class FrmReturnSalesInvoices
                             CmbWarehoseName.Enabled = False
                             CmbWarehoseName.SelectedValue = WarehousePosID
                         ElseIf WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     Else

@@ -452,13 +452,13 @@ Partial Public Class FrmReturnSalesInvoices
                 ' It is also undone if the new salesman's HisWarhouse is not 0.
                 Dim GetWt As Boolean = GetWareHouseT()
                 If GetWt = True Then
-                    CmbNameSalesman.SelectedValue = SaID
+                    CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                     Exit Sub
                 Else
                     If Clsmain.MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & CmbNameSalesman.SelectedValue & "") = 0 Then
                         Exit Sub
                     Else
-                        CmbNameSalesman.SelectedValue = SaID
+                        CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                     End If
                 End If
 

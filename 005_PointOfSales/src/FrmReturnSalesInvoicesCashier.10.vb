@@ -282,7 +282,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                         ' A warehouse picked in the search dialog is applied once and then
                         ' cleared, so it does not carry over to the next item.
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If
@@ -352,7 +352,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                         CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If

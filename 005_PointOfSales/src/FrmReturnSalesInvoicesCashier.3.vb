@@ -356,7 +356,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                                         CmbWarehoseName.Enabled = False
                                         CmbWarehoseName.SelectedValue = WarehousePosID
                                     ElseIf Not (WareID = "") Then
-                                        CmbWarehoseName.SelectedValue = WareID
+                                        CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                         WareID = ""
                                     End If
 

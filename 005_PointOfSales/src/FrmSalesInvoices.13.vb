@@ -214,7 +214,7 @@ Partial Public Class FrmSalesInvoices
                                     Else
 
                                         If WareID <> "" Then
-                                            CmbWarehoseName.SelectedValue = WareID
+                                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                             WareID = ""
                                         End If
                                     End If
@@ -274,7 +274,7 @@ Partial Public Class FrmSalesInvoices
                             ' WareID is set only by a search-dialog pick, and here it yields to a
                             ' fixed POS warehouse.
                             If WareID <> "" Then
-                                CmbWarehoseName.SelectedValue = WareID
+                                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                 WareID = ""
                             End If
                         End If
@@ -365,7 +365,7 @@ Partial Public Class FrmSalesInvoices
                         Else
 
                             If WareID <> "" Then
-                                CmbWarehoseName.SelectedValue = WareID
+                                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                 WareID = ""
                             End If
                         End If

@@ -173,11 +173,11 @@ Partial Public Class FrmSalesInvoices
                 If GetWareHouseT() = True Then
                     ' Setting SelectedValue raises SelectedIndexChanged again when the index
                     ' changes, so the restored value passes through this handler too.
-                    CmbNameSalesman.SelectedValue = SaID
+                    CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                 Else
                     If Clsmain.MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & CmbNameSalesman.SelectedValue & "") = 0 Then
                     Else
-                        CmbNameSalesman.SelectedValue = SaID
+                        CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                     End If
                 End If
             End If

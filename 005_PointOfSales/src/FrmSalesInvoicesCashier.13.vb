@@ -409,7 +409,7 @@ Partial Public Class FrmSalesInvoicesCashier
                     Else
                         ' WareID applies to one lookup only and is cleared after use.
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If

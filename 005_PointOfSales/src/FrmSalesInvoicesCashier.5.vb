@@ -104,7 +104,7 @@ Partial Public Class FrmSalesInvoicesCashier
                                         CmbWarehoseName.SelectedValue = WarehousePosID
                                     Else
                                         If Not WareID = "" Then
-                                            CmbWarehoseName.SelectedValue = WareID
+                                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                             WareID = ""
                                         End If
                                     End If

@@ -49,7 +49,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                         CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If
@@ -193,7 +193,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                         CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If

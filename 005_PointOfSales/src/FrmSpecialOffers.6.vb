@@ -247,7 +247,7 @@ Partial Public Class FrmSpecialOffers
 
                     Else
                         If Not WareID = "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If
@@ -317,7 +317,7 @@ Partial Public Class FrmSpecialOffers
 
                     Else
                         If Not WareID = "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
                         End If
                     End If
