@@ -26,6 +26,7 @@ Public Class FormLayoutTests
             If C.Dock = DockStyle.None AndAlso Not TypeOf C Is TabPage AndAlso Not TypeOf C Is SplitterPanel Then
                 If C.Width <= 0 OrElse C.Height <= 0 Then Faults.Add(Name & "." & C.Name & " has no size")
                 If C.Left < 0 OrElse C.Top < 0 OrElse C.Right > Parent.ClientSize.Width + 1 OrElse C.Bottom > Parent.ClientSize.Height + 1 Then Faults.Add(Name & "." & C.Name & " lies outside " & Parent.Name)
+                If TypeOf Parent Is GroupBox AndAlso Parent.Text <> "" AndAlso C.Top < Parent.Font.Height Then Faults.Add(Name & "." & C.Name & " covers the caption of " & Parent.Name)
             End If
             CheckInside(C, Name, Faults)
         Next
