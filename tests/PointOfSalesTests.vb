@@ -434,8 +434,9 @@ Public Class PointOfSalesTests
         AddSecondChoices()
         Dim F As Form
         If Display Then F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)() Else F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
-        ' The cashier display names the user signed in.
+        ' The cashier display names the user signed in, and its balance box starts at 0 as the other sales screens' do.
         If Display Then Assert.Equal("admin", C(F, "CmbUserName").Text)
+        If Display Then Assert.Equal("0", CType(F, PointOfSales.FrmSalesInvoicesCashierDisplay).TxtCustomerBalance.Text)
         Dim Before = LastCode(9)
         EnterItem(F, "2", "1")
         ' A carton from the second warehouse (at the piece's price): clicked, the line comes back with them.
