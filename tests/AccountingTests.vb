@@ -64,6 +64,11 @@ Public Class AccountingTests
         Click(F, "BtnDelete")
         Assert.Equal(0, Count("TreeAccount WHERE AccID = '110291'"))
         Assert.Equal(0, Count("AccountBalance WHERE AccID = '110291'"))
+
+        ' The fund's cash type is listed and shown by its name.
+        C(F, "LisNo").Text = "1101"
+        F.GetAccShow()
+        Assert.Equal("Fund", C(F, "CmbTypeCash").Text)
     End Sub
 
     <Fact>

@@ -603,6 +603,18 @@ Public Class BasicDataTests
         Scalar("DELETE FROM Items WHERE ItemID='99081'")
     End Sub
 
+    <Fact>
+    Public Sub SeededBarcodeLabelShowsItsFieldsApart()
+        Dim F = Open(Of BasicData.FrmBarcodeSetting)()
+        Dim Label As Control = C(F, "PMain")
+        Dim Fields = Label.Controls.Cast(Of Control)().Where(Function(M) M.Visible).ToList()
+        Assert.Equal(5, Fields.Count)
+        For Each M In Fields
+            Assert.True(Label.ClientRectangle.Contains(M.Location), M.Name)
+            Assert.Empty(Fields.Where(Function(N) N IsNot M AndAlso N.Bounds.IntersectsWith(M.Bounds)).Select(Function(N) M.Name & "/" & N.Name))
+        Next
+    End Sub
+
     <Theory>
     <InlineData(GetType(BasicData.FrmImportItems))>
     <InlineData(GetType(BasicData.FrmImportCustomer))>

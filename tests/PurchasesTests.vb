@@ -18,6 +18,7 @@ Public Class PurchasesTests
             Exec("DELETE FROM AllInvoicesDetailsPayment" & Ours, Code)
             Exec("DELETE FROM AllInvoices WHERE InvoiceCode = @P0 AND FrmValue IN (11, 12, 13, 36)", Code)
         Next
+        Exec("UPDATE TreeAccount SET MaxBalance = 0, AccPeriod = '' WHERE AccID = '2101'")
     End Sub
 
     ''' <summary>Enters one line as a user does: the item number, leaving it, then quantity and price.</summary>
@@ -97,10 +98,16 @@ Public Class PurchasesTests
 
     <Fact>
     Public Sub PurchaseInvoiceNeedsALineAndALineNeedsAQuantity()
+        Exec("UPDATE TreeAccount SET MaxBalance = 5000, AccPeriod = '30' WHERE AccID = '2101'")
         Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
         Click(F, "BtnNew")
         Dim Code As String = C(F, "TxtID").Text
         Saved.Add(Code)
+        ' On credit, the supplier's credit limit and period show in the status strip.
+        C(F, "CmbNameProvider").Text = "General Supplier"
+        C(F, "CmbTypeInvoice").SelectedIndex = 1
+        Dim Strip As StatusStrip = C(F, "StatusStrip1")
+        Assert.Equal({"5,000.00", "30"}, {Strip.Items("TsMaxCreditProvider").Text, Strip.Items("TsPeriodProvider").Text})
         AddLine(F, "1", "", "5")
         Assert.Empty(Rows(F))
         Assert.Single(Shown)

@@ -1879,6 +1879,7 @@ Partial Class FrmPurchaseInvoices
         '
         resources.ApplyResources(Me.StatusStrip1, "StatusStrip1")
         Me.StatusStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.[Visible]
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel2, Me.ToolStripStatusLabel12, Me.TsMaxCreditProvider, Me.ToolStripStatusLabel10, Me.TsPeriodProvider, Me.ToolStripStatusLabel19, Me.TxtPerCu})
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.StatusStrip1.SizingGrip = False
         '
