@@ -151,6 +151,37 @@ Public Class PointOfSalesTests
         Assert.Equal(1, Count("AllInvoicesDetails WHERE InvoiceCode=@P0 AND UnitID=2 AND WarehouseID=2", Code))
     End Sub
 
+    ''' <summary>With the settings file fixing this station's warehouse (3) and fund (9), a sales invoice opens with both selected and locked and saves them.</summary>
+    <Fact>
+    Public Sub StationsFixedWarehouseAndFundAreSelectedLockedAndSaved()
+        AddSecondChoices()
+        Dim Config = System.Configuration.ConfigurationManager.OpenExeConfiguration(GetType(SettingSystem.FrmPrintes).Assembly.Location)
+        Dim Fix = Sub(Warehouse As String, Fund As String)
+                      Config.AppSettings.Settings("WarehousePosID").Value = Warehouse
+                      Config.AppSettings.Settings("CashierPosID").Value = Fund
+                      Config.Save()
+                      SettingSystem.FrmPrintes.StartSession()
+                  End Sub
+        Try
+            Fix("3", "9")
+            Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
+            Click(F, "BtnNew")
+            F.CmbTypeInvoice.SelectedIndex = 0
+            Assert.Equal(9, F.CmbFund.SelectedValue)
+            Assert.False(F.CmbFund.Enabled)
+            EnterItem(F, "1", "3")
+            Assert.Equal(3, F.CmbWarehoseName.SelectedValue)
+            Assert.False(F.CmbWarehoseName.Enabled)
+            Click(F, "BtnAddItem")
+            Click(F, "BtnSave")
+            Dim Code = LastCode(9)
+            Saved.Add(Code)
+            Assert.Equal("9 3", Convert.ToString(Scalar("SELECT CONCAT(CashierID,' ',WarehouseID) FROM AllInvoices JOIN AllInvoicesDetails ON AllInvoicesDetails.InvoiceCode=AllInvoices.InvoiceCode WHERE AllInvoices.InvoiceCode=@P0", Code)))
+        Finally
+            Fix("0", "0")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SalesInvoiceSavesFindsAndDeletes()
         Dim F = Open(Of PointOfSales.FrmSalesInvoices)()

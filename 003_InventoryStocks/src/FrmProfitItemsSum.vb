@@ -235,7 +235,7 @@ Public Class FrmProfitItemsSum
         ' reset to 0, or the reset would overwrite it.
         If Not SalesmanPosID = "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = SalesmanPosID
+            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
         End If
 
         str = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
@@ -245,7 +245,7 @@ Public Class FrmProfitItemsSum
         ' disabled and set to it.
         If Not CostCenterPosID = "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CostCenterPosID
+            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
         End If
 
     End Sub

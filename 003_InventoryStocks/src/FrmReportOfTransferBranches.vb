@@ -43,7 +43,7 @@ Public Class FrmReportOfTransferBranches
 
 
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CostCenterPosID
+            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
         End If
 
     End Sub

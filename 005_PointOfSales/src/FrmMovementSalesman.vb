@@ -346,7 +346,7 @@ BranchID & " and FinancialID=" & FinancialID & " and " & _
         If CostCenterPosID <> "0" Then
 
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CostCenterPosID
+            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
         End If
 
         SqlOrder = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
@@ -356,7 +356,7 @@ BranchID & " and FinancialID=" & FinancialID & " and " & _
         If SalesmanPosID <> "0" Then
 
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = SalesmanPosID
+            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
         End If
     End Sub
     Private Sub SetThisFormPermissions()

@@ -197,7 +197,7 @@ Public Class FrmPriceSalesItems
         ' filter cannot be changed.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CostCenterPosID
+            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
         End If
 
         'COMPANY
@@ -213,7 +213,7 @@ Public Class FrmPriceSalesItems
         ' The POS salesman is applied after the default of 0 and locks the combo in the same way.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = SalesmanPosID
+            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
         End If
 
         'Employes

@@ -101,7 +101,7 @@ Partial Public Class FrmSalesInvoicesCashier
                                     End If
                                     If Not WarehousePosID = "0" Then
                                         CmbWarehoseName.Enabled = False
-                                        CmbWarehoseName.SelectedValue = WarehousePosID
+                                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
                                     Else
                                         If Not WareID = "" Then
                                             CmbWarehoseName.SelectedValue = WareID
@@ -240,11 +240,11 @@ Partial Public Class FrmSalesInvoicesCashier
             TxtNetItems.ReadOnly = True
         End If
         If Not SalesmanPosID = "0" Then
-            CmbNameSalesman.SelectedValue = SalesmanPosID
+            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
             CmbNameSalesman.Enabled = False
         End If
         If Not CashierPosID = "0" Then
-            CmbFund.SelectedValue = CashierPosID
+            CmbFund.SelectedValue = CInt(Val(CashierPosID))
             CmbFund.Enabled = False
         End If
         ClearText()
