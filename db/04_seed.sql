@@ -40,4 +40,4 @@ INSERT INTO SettingAccount(SettType,SettNo,AccID) VALUES(0,0,'41'),(0,1,'41'),(0
 -- The barcode label layout the barcode forms start from (sizes in label units of 50 pixels).
 INSERT INTO SettingBarcode(Alignment,RotItems,SizeW,SizeH,SizeW1,SizeH1,BarPosX,BarPosY,ItemIDPosX,ItemIDPosY,HPosX,HPosY,FPosX,FPosY,PricePosX,PricePosY,OtherPosX,OtherPosY,ExpirPosX,ExpirPosY,WeiPosX,WeiPosY,
 ShowItemsNo,ShowItemName,ShowText,ShowPrice,ShowOtherData,ShowExpireDate,ShowWeight,ShowCurrency,LabLocation)
-VALUES('1','RotateNoneFlipNone','4','1','5','2','25','48','5','0','5','24','135','24','135','0','5','100','60','100','100','100','True','True','True','True','False','False','False','False',0);
+VALUES('1','RotateNoneFlipNone','4','1','5','2','25','48','5','0','5','24','135','0','135','24','5','100','60','100','100','100','True','True','True','True','False','False','False','False',0);
