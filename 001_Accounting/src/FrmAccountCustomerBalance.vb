@@ -520,7 +520,7 @@ Public Class FrmAccountCustomerBalance
             'When a POS salesman is logged in, the salesman is fixed
             If SalesmanPosID <> "0" Then
                 CmbNameSalesman.Enabled = False
-                CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                CmbNameSalesman.SelectedValue = SalesmanPosID
             End If
         Catch ex As Exception
 

@@ -567,7 +567,7 @@ Public Class FrmAccountCustomerDebit
             ' A non-zero SalesmanPosID locks the salesman filter to that salesman.
             If SalesmanPosID <> "0" Then
                 CmbNameSalesman.Enabled = False
-                CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                CmbNameSalesman.SelectedValue = SalesmanPosID
             End If
         Catch ex As Exception
         End Try

@@ -514,7 +514,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             ' A non-"0" SalesmanPosID locks the salesman filter to that salesman.
             If SalesmanPosID <> "0" Then
                 CmbNameSalesman.Enabled = False
-                CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                CmbNameSalesman.SelectedValue = SalesmanPosID
             End If
         Catch ex As Exception
         End Try

@@ -48,7 +48,7 @@ Public Class FrmReportOfStatmentAccount
         If CostCenterPosID = "0" Then
         Else
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
     End Sub
 

@@ -19,7 +19,7 @@ Public Class FrmReportOfStatmentAccountMult
         CmbCostCenter.SelectedValue = 0
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
     End Sub
     Function GetBalance(ByVal F As String)

@@ -37,7 +37,7 @@ Public Class FrmReportOfStatmentAccountYears
         ' A non-zero CostCenterPosID locks the list to that cost center.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
     End Sub
     ''' <summary>

@@ -16,10 +16,10 @@ Module ModAccounting
     Public PermissionString As String = ""
     Public PermissionStringAcc As String = ""
     ''' <summary>
-    ''' "0" leaves the salesman and cost centre filters free.
+    ''' 0 leaves the salesman and cost centre filters free.
     ''' </summary>
-    Public SalesmanPosID As String = "0"
-    Public CostCenterPosID As String = "0"
+    Public SalesmanPosID As Integer = 0
+    Public CostCenterPosID As Integer = 0
     Public CurrName As String = ""
     Public PartCurr As String = ""
     ''' <summary>

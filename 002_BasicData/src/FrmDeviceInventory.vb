@@ -43,7 +43,7 @@ Public Class FrmDeviceInventory
 
         ' A warehouse other than "0" is fixed for this screen and cannot be changed.
         If WarehousePosID <> "0" Then
-            CmbWarehouse.SelectedValue = CInt(Val(WarehousePosID))
+            CmbWarehouse.SelectedValue = WarehousePosID
             CmbWarehouse.Enabled = False
         End If
     End Sub

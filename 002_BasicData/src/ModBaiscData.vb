@@ -11,7 +11,7 @@ Module ModBaiscData
     Public currentLanguage As String = ""
     Public PermissionString As String = ""
     Public PermissionStringAcc As String = ""
-    Public WarehousePosID As String = "0"
+    Public WarehousePosID As Integer = 0
     Public AccNoR As String = "0"
     Public CustomerID As String = ""
     Public ItemNo As String = ""

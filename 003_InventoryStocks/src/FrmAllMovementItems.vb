@@ -613,7 +613,7 @@ Public Class FrmAllMovementItems
         ' handled the same way.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
         '===============================================================================
         SqlStr = "SELECT WarehouseID,BWBrWaName,BWBrWaNameEng FROM ViewWarwHouseRelted where BranchID=" & BranchID & ""
@@ -625,7 +625,7 @@ Public Class FrmAllMovementItems
         CmbNameSalesman.SelectedValue = 0
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
         '================================================================================
     End Sub

@@ -508,7 +508,7 @@ Public Class FrmAllMovementItemsBranches
         ' A session bound to a cost center is locked to it.
         If Not CostCenterPosID = "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
         Str = "SELECT BWCode,BWBrWaName,BWBrWaNameEng FROM BranchsAndWarehouse where BWType=1"
@@ -521,7 +521,7 @@ Public Class FrmAllMovementItemsBranches
         ' A session bound to a salesman is locked to that salesman.
         If Not SalesmanPosID = "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
 

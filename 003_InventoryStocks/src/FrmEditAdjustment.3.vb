@@ -353,7 +353,7 @@ Partial Public Class FrmEditAdjustment
         ' overwritten only while X is False, and NEWRECORD sets X to False before calling this.
         If CostCenterPosID <> "0" Then
             If X = False Then
-                CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+                CmbCostCenter.SelectedValue = CostCenterPosID
             End If
             CmbCostCenter.Enabled = False
             BtnBrowse.Enabled = False

@@ -170,7 +170,7 @@ Partial Public Class FrmEditAdjustment
                     ' A non-zero WarehousePosID locks the warehouse combo to that value.
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         ' A warehouse picked in the search dialog is used once and then cleared,
                         ' so a later lookup does not reuse it.
@@ -236,7 +236,7 @@ Partial Public Class FrmEditAdjustment
                 CmbUnitName.SelectedValue = CInt(Val(readere("UnitID").ToString))
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                    CmbWarehoseName.SelectedValue = WarehousePosID
                 End If
                 ' Batches are loaded after the warehouse is set because the batch list depends on
                 ' the warehouse.
@@ -302,7 +302,7 @@ Partial Public Class FrmEditAdjustment
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))

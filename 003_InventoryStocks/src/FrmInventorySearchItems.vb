@@ -97,7 +97,7 @@ Public Class FrmInventorySearchItems
         ' With a fixed warehouse the combo is locked, so every search is limited to that
         ' warehouse.
         If Not WarehousePosID = "0" Then
-            CmbWarehouse.SelectedValue = CInt(Val(WarehousePosID))
+            CmbWarehouse.SelectedValue = WarehousePosID
             CmbWarehouse.Enabled = False
         End If
 

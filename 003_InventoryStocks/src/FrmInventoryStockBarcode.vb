@@ -29,7 +29,7 @@ Public Class FrmInventoryStockBarcode
         ' that warehouse.
         If WarehousePosID <> "0" Then
 
-            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+            CmbWarehoseName.SelectedValue = WarehousePosID
             CmbWarehoseName.Enabled = False
         End If
 

@@ -727,7 +727,7 @@ Public Class FrmMovementItems
         ' that salesman.
         If Not SalesmanPosID = "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
         Str = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
@@ -736,7 +736,7 @@ Public Class FrmMovementItems
         ' A non-zero CostCenterPosID locks the cost center the same way.
         If Not CostCenterPosID = "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
         Str = "SELECT WarehouseID,BWBrWaName,BWBrWaNameEng FROM ViewWarwHouseRelted where BranchID=" & BranchID & ""
         Clsmain.filldataset(CmbWarehouse, DsMain, Str, "1")

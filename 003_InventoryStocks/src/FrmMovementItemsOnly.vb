@@ -725,7 +725,7 @@ Public Class FrmMovementItemsOnly
         CmbCostCenter.SelectedValue = 0
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
         If CmbBranchName.SelectedValue = "0" Then
             Str = "SELECT WarehouseID,BWBrWaName,BWBrWaNameEng FROM ViewWarwHouseRelted"

@@ -235,7 +235,7 @@ Public Class FrmProfitItemsSum
         ' reset to 0, or the reset would overwrite it.
         If Not SalesmanPosID = "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
         str = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
@@ -245,7 +245,7 @@ Public Class FrmProfitItemsSum
         ' disabled and set to it.
         If Not CostCenterPosID = "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
     End Sub

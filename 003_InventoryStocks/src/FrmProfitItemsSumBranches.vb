@@ -167,7 +167,7 @@ Public Class FrmProfitItemsSumBranches
         ' limited to it. The cost center list below works the same way with CostCenterPosID.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
         'Cost Center
         sql = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5"
@@ -175,7 +175,7 @@ Public Class FrmProfitItemsSumBranches
         CmbCostCenter.SelectedValue = 0
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
     End Sub
 

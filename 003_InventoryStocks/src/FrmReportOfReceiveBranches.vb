@@ -80,7 +80,7 @@ Public Class FrmReportOfReceiveBranches
             ' When CostCenterPosID is set, the cost center is fixed to it and cannot be changed.
             If (CostCenterPosID <> "0") Then
                 CmbCostCenter.Enabled = False
-                CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+                CmbCostCenter.SelectedValue = CostCenterPosID
             End If
 
 

@@ -43,7 +43,7 @@ Public Class FrmReportOfTransferBranches
 
 
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
     End Sub

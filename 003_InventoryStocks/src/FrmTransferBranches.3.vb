@@ -331,7 +331,7 @@ Partial Public Class FrmTransferBranches
         BranchWarehouseEnbled()
         'CostCenterPos
         If CostCenterPosID <> "0" Then
-            If X = False Then CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            If X = False Then CmbCostCenter.SelectedValue = CostCenterPosID
             CmbCostCenter.Enabled = False
             BtnBrowse.Enabled = False
         Else

@@ -366,7 +366,7 @@ Partial Public Class FrmTransferBranches
                 ' the selected warehouse. The batch is then selected from that list.
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                    CmbWarehoseName.SelectedValue = WarehousePosID
                 End If
 
                 Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
@@ -435,7 +435,7 @@ Partial Public Class FrmTransferBranches
                     ' cannot leak into the next item.
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     ElseIf WareID <> "" Then
                         CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                         WareID = ""
@@ -495,7 +495,7 @@ Partial Public Class FrmTransferBranches
                     ' The same warehouse rule as for an item entered by code.
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     ElseIf WareID <> "" Then
                         CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                         WareID = ""

@@ -63,7 +63,7 @@ Partial Public Class FrmTransferBranches
             ' A fixed POS branch overrides the enabling above and always locks the branch combo.
             If BranchFromPosID <> "0" Then
                 If X = False Then
-                    CmbBranchTo.SelectedValue = CInt(Val(BranchFromPosID))
+                    CmbBranchTo.SelectedValue = BranchFromPosID
                 End If
                 CmbBranchTo.Enabled = False
             End If
@@ -73,7 +73,7 @@ Partial Public Class FrmTransferBranches
                     ' The warehouse list must be refilled for the fixed branch first, or the fixed
                     ' warehouse id may not be in the list.
                     ShowWarehouse()
-                    CmbWarehouseTo.SelectedValue = CInt(Val(WarehouseFromPosID))
+                    CmbWarehouseTo.SelectedValue = WarehouseFromPosID
                 End If
                 CmbWarehouseTo.Enabled = False
             End If

@@ -28,11 +28,11 @@ Module ModInventory
     Public NotesItemR As String = ""
     Public CurrName As String = ""
     Public PartCurr As String = ""
-    Public SalesmanPosID As String = "0"
-    Public CostCenterPosID As String = "0"
-    Public WarehousePosID As String = "0"
-    Public BranchFromPosID As String = "0"
-    Public WarehouseFromPosID As String = "0"
+    Public SalesmanPosID As Integer = 0
+    Public CostCenterPosID As Integer = 0
+    Public WarehousePosID As Integer = 0
+    Public BranchFromPosID As Integer = 0
+    Public WarehouseFromPosID As Integer = 0
     Public Price3 As String = "0.00"
     Public Price3D As Integer = "2"
     Public DateBefer As String = ""

@@ -149,7 +149,7 @@ Public Class FrmMovementsPurchaseInvoice
         ' A fixed cost center locks the combo, so every query is limited to that center's tree.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
     End Sub
     Private Sub SetThisFormPermissions()

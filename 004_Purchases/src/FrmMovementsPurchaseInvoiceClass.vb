@@ -174,7 +174,7 @@ Public Class FrmMovementsPurchaseInvoiceClass
         ' user cannot clear it.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
     End Sub

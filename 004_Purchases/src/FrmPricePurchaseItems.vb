@@ -210,7 +210,7 @@ Public Class FrmPricePurchaseItems
         'If   Cost For Employee 
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
         'End If   Cost For Employee 
 

@@ -191,7 +191,7 @@ Partial Public Class FrmPurchaseInvoices
                 ' locked.
                 If Not WarehousePosID = "0" Then
                     Me.CmbWarehoseName.Enabled = False
-                    Me.CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                    Me.CmbWarehoseName.SelectedValue = WarehousePosID
                 End If
                 ' The batch list depends on the selected warehouse, so it is filled after the
                 ' warehouse is chosen.
@@ -283,7 +283,7 @@ Partial Public Class FrmPurchaseInvoices
                                         ' handler so that the handler sees the fixed warehouse.
                                         If Not WarehousePosID = "0" Then
                                             Me.CmbWarehoseName.Enabled = False
-                                            Me.CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                                            Me.CmbWarehoseName.SelectedValue = WarehousePosID
                                         End If
                                         CmbWarehoseName_SelectionChangeCommitted(sender, e)
                                     Else
@@ -311,7 +311,7 @@ Partial Public Class FrmPurchaseInvoices
                     End If
                     If Not WarehousePosID = "0" Then
                         Me.CmbWarehoseName.Enabled = False
-                        Me.CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        Me.CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                     ' The unit handler runs before the warehouse handler, matching the order used
                     ' in the other lookup paths.
@@ -375,7 +375,7 @@ Partial Public Class FrmPurchaseInvoices
                     ' Same warehouse lock as the code path, applied before the handlers run.
                     If Not WarehousePosID = "0" Then
                         Me.CmbWarehoseName.Enabled = False
-                        Me.CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        Me.CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                     CmbUnitName_SelectionChangeCommitted(sender, e)
                     CmbWarehoseName_SelectionChangeCommitted(sender, e)

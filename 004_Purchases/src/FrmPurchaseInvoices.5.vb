@@ -453,7 +453,7 @@ Partial Public Class FrmPurchaseInvoices
             ' X False means a new record, which takes the point-of-sale cost center and fund
             ' defaults. Otherwise the loaded values are kept.
             If X = False Then
-                CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+                CmbCostCenter.SelectedValue = CostCenterPosID
             End If
             ' A nonzero point-of-sale cost center is fixed and cannot be changed.
             CmbCostCenter.Enabled = False
@@ -464,7 +464,7 @@ Partial Public Class FrmPurchaseInvoices
         End If
         If CashierPosID <> "0" Then
             If X = False Then
-                CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                CmbFund.SelectedValue = CashierPosID
             End If
             CmbFund.Enabled = False
         Else
@@ -504,7 +504,7 @@ Partial Public Class FrmPurchaseInvoices
                 If CmbTypeInvoice.SelectedIndex = 0 Then
                     If CashierPosID <> "0" Then
                         If X = False Or CmbFund.Text = "" Then
-                            CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                            CmbFund.SelectedValue = CashierPosID
                         End If
                         CmbFund.Enabled = False
                     Else

@@ -45,7 +45,7 @@ Public Class FrmReportOfPurchase_SalesInvoices
         ' to that cost center's tree.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
 
         End If
     End Sub

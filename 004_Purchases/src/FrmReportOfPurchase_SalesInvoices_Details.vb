@@ -54,7 +54,7 @@ Public Class FrmReportOfPurchase_SalesInvoices_Details
 
             CmbCostCenter.Enabled = False
             ' The combo is locked first, so the user can only report on this cost center.
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
 
 
         End If

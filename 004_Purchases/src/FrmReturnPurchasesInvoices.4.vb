@@ -216,7 +216,7 @@ Partial Public Class FrmReturnPurchasesInvoices
         ' is applied only while X is False, which NEWRECORD sets.
         If Not CostCenterPosID = "0" Then
             If Not X Then
-                CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+                CmbCostCenter.SelectedValue = CostCenterPosID
             End If
 
             CmbCostCenter.Enabled = False
@@ -228,7 +228,7 @@ Partial Public Class FrmReturnPurchasesInvoices
         ' Same rule for the fund, driven by CashierPosID.
         If Not CashierPosID = "0" Then
             If Not X Then
-                CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                CmbFund.SelectedValue = CashierPosID
             End If
 
             CmbFund.Enabled = False

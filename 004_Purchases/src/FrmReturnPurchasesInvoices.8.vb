@@ -212,7 +212,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 ' A point-of-sale warehouse, when set, overrides the warehouse list and locks it.
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                    CmbWarehoseName.SelectedValue = WarehousePosID
                 End If
                 ' The batch list depends on the selected warehouse, so it is loaded after the
                 ' warehouse is set and before the batch is selected.
@@ -291,7 +291,7 @@ Partial Public Class FrmReturnPurchasesInvoices
 
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                     ' Re-runs the unit and warehouse handlers so fields that depend on them
                     ' refresh after the lists are refilled.
@@ -356,7 +356,7 @@ Partial Public Class FrmReturnPurchasesInvoices
 
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                     CmbUnitName_SelectionChangeCommitted(sender, e)
                     CmbWarehoseName_SelectionChangeCommitted(sender, e)
@@ -393,7 +393,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 If CmbTypeInvoice.SelectedIndex = 0 Then
                     If CashierPosID <> "0" Then
                         If X = False Or CmbFund.Text = "" Then
-                            CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                            CmbFund.SelectedValue = CashierPosID
                         End If
                         CmbFund.Enabled = False
                     Else

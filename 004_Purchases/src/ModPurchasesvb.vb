@@ -17,11 +17,11 @@ Module ModPurchasesvb
     Public PermissionStringAcc As String = ""
     Public UserNameEnter As String = ""
     ''' <summary>
-    ''' "0" leaves the cost centre, warehouse and cashier free.
+    ''' 0 leaves the cost centre, warehouse and cashier free.
     ''' </summary>
-    Public CostCenterPosID As String = "0"
-    Public WarehousePosID As String = "0"
-    Public CashierPosID As String = "0"
+    Public CostCenterPosID As Integer = 0
+    Public WarehousePosID As Integer = 0
+    Public CashierPosID As Integer = 0
     Public CalnderID As Integer = 0
     Public PostDayNo As String = ""
     Public ChangeUserNo As String = ""

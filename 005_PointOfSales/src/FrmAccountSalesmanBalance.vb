@@ -45,7 +45,7 @@ Public Class FrmAccountSalesmanBalance
         ' A non-"0" SalesmanPosID locks the report to that one salesman.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
         '----Load Cmb Cost Center 
         Str = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
@@ -54,7 +54,7 @@ Public Class FrmAccountSalesmanBalance
         ' A non-"0" CostCenterPosID locks the report to that cost center.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
     End Sub
     Private Sub FillGridSearch()

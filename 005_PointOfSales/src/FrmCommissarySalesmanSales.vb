@@ -137,7 +137,7 @@ Public Class FrmCommissarySalesmanSales
         ' A POS cost centre other than "0" disables the filter and fixes it to that cost centre.
         If CostCenterPosID <> "0" Then
             Me.CmbCostCenter.Enabled = False
-            Me.CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            Me.CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
         SqlString = "SELECT EmployeeCode,EmployeeNameA,EmployeeNameE FROM ViewEmployessStatus "
@@ -146,7 +146,7 @@ Public Class FrmCommissarySalesmanSales
         ' Likewise, a POS salesman other than "0" fixes the salesman filter.
         If SalesmanPosID <> "0" Then
             Me.CmbNameSalesman.Enabled = False
-            Me.CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            Me.CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
     End Sub

@@ -36,7 +36,7 @@ Public Class FrmEditPaymentSalesInovice
         ' A nonzero SalesmanPosID locks the salesman filter to that salesman.
         If Not SalesmanPosID = "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
     End Sub

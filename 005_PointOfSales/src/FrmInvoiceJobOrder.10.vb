@@ -67,7 +67,7 @@ Partial Public Class FrmInvoiceJobOrder
                         ' one, the warehouse picked in the search dialog is applied.
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
                             If Not WareID = "" Then
                                 CmbWarehoseName.SelectedValue = CInt(Val(WareID))
@@ -151,7 +151,7 @@ Partial Public Class FrmInvoiceJobOrder
                         End If
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
                             If Not WareID = "" Then
                                 CmbWarehoseName.SelectedValue = CInt(Val(WareID))
@@ -235,7 +235,7 @@ Partial Public Class FrmInvoiceJobOrder
                 ' A customer without a salesman gets the POS default salesman, when one is set.
                 If CmbNameSalesman.SelectedValue = 0 Then
                     If SalesmanPosID <> "0" Then
-                        CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                        CmbNameSalesman.SelectedValue = SalesmanPosID
                     End If
                 End If
                 MyReader.Close()
@@ -260,7 +260,7 @@ Partial Public Class FrmInvoiceJobOrder
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     If Not WarehousePosID = "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     CmbWarehoseName.Enabled = False

@@ -128,7 +128,7 @@ Partial Public Class FrmInvoiceJobOrder
                     CmbFund.Enabled = True
                 Else
                     If X = False Or CmbFund.Text = "" Then
-                        CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                        CmbFund.SelectedValue = CashierPosID
                     End If
                     CmbFund.Enabled = False
                 End If

@@ -73,7 +73,7 @@ Partial Public Class FrmInvoiceJobOrder
                     ' and then cleared.
                     If WarehousePosID <> "0" Then
                         CmbWarehoseNameMr.Enabled = False
-                        CmbWarehoseNameMr.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseNameMr.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
                             CmbWarehoseNameMr.SelectedValue = CInt(Val(WareID))
@@ -167,7 +167,7 @@ Partial Public Class FrmInvoiceJobOrder
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseNameMr.Enabled = False
-                        CmbWarehoseNameMr.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseNameMr.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
                             CmbWarehoseNameMr.SelectedValue = CInt(Val(WareID))

@@ -323,13 +323,13 @@ Partial Public Class FrmInvoiceJobOrder
         If SalesmanPosID <> "0" Then
             ' X is False after NEWRECORD, so the default salesman and fund are applied only to a
             ' new invoice. The combo is locked in either case when a fixed value is set.
-            If X = False Then CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            If X = False Then CmbNameSalesman.SelectedValue = SalesmanPosID
             CmbNameSalesman.Enabled = False
         Else
             If X = False Then CmbNameSalesman.SelectedValue = 0
         End If
         If CashierPosID <> "0" Then
-            If X = False Then CmbFund.SelectedValue = CInt(Val(CashierPosID))
+            If X = False Then CmbFund.SelectedValue = CashierPosID
             CmbFund.Enabled = False
         Else
             If X = False Then CmbFund.SelectedIndex = 0

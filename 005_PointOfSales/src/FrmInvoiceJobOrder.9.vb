@@ -476,7 +476,7 @@ Partial Public Class FrmInvoiceJobOrder
                     If WarehousePosID <> "0" Then
 
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
 
                 Else

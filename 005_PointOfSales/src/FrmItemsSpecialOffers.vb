@@ -87,7 +87,7 @@ Public Class FrmItemsSpecialOffers
         ' bound. A POS tied to a warehouse is locked to it, so the warehouse filter below is
         ' always applied.
         If Not WarehousePosID = "0" Then
-            CmbWarehouse.SelectedValue = CInt(Val(WarehousePosID))
+            CmbWarehouse.SelectedValue = WarehousePosID
             CmbWarehouse.Enabled = False
         End If
     End Sub

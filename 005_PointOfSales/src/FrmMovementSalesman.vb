@@ -346,7 +346,7 @@ BranchID & " and FinancialID=" & FinancialID & " and " & _
         If CostCenterPosID <> "0" Then
 
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
         SqlOrder = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
@@ -356,7 +356,7 @@ BranchID & " and FinancialID=" & FinancialID & " and " & _
         If SalesmanPosID <> "0" Then
 
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
     Private Sub SetThisFormPermissions()

@@ -155,10 +155,10 @@ Public Class FrmMovementsSalesInvoice
         Clsmain.filldataset(CmbCostCenter, dt, str, "2") : CmbCostCenter.SelectedValue = 0
         ' When a cost center or salesman is bound to this point of sale, the combo is locked to
         ' it, so every query filters on that value.
-        If CostCenterPosID <> "0" Then CmbCostCenter.Enabled = False : CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+        If CostCenterPosID <> "0" Then CmbCostCenter.Enabled = False : CmbCostCenter.SelectedValue = CostCenterPosID
         str = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
         Clsmain.filldataset(CmbNameSalesman, dt, str, "1") : CmbNameSalesman.SelectedValue = 0
-        If SalesmanPosID <> "0" Then CmbNameSalesman.Enabled = False : CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+        If SalesmanPosID <> "0" Then CmbNameSalesman.Enabled = False : CmbNameSalesman.SelectedValue = SalesmanPosID
 
     End Sub
 

@@ -187,7 +187,7 @@ Public Class FrmMovementsSalesInvoiceClasses
         CmbCostCenter.SelectedValue = 0
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
         SelectComm = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
@@ -195,7 +195,7 @@ Public Class FrmMovementsSalesInvoiceClasses
         CmbNameSalesman.SelectedValue = 0
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
     End Sub

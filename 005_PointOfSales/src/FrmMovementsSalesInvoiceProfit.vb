@@ -168,7 +168,7 @@ Public Class FrmMovementsSalesInvoiceProfit
         ' A salesman tied to this point of sale locks the filter to that salesman.
         If SalesmanPosID <> "0" Then
             Me.CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
         SQL = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
         Clsmain.filldataset(CmbCostCenter, dss, SQL, "2")
@@ -176,7 +176,7 @@ Public Class FrmMovementsSalesInvoiceProfit
         ' A cost centre tied to this point of sale is likewise forced and locked.
         If CostCenterPosID <> "0" Then
             Me.CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
     End Sub

@@ -197,7 +197,7 @@ Public Class FrmPriceSalesItems
         ' filter cannot be changed.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
         'COMPANY
@@ -213,7 +213,7 @@ Public Class FrmPriceSalesItems
         ' The POS salesman is applied after the default of 0 and locks the combo in the same way.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
         'Employes

@@ -210,7 +210,7 @@ Partial Public Class FrmQuotations
         ' A salesman or cashier ID of "0" means none is fixed. Otherwise the combo is forced to
         ' that ID and locked.
         If SalesmanPosID <> "0" Then
-            If X = False Then CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            If X = False Then CmbNameSalesman.SelectedValue = SalesmanPosID
             CmbNameSalesman.Enabled = False
         Else
             If X = False Then CmbNameSalesman.SelectedValue = 0
@@ -218,7 +218,7 @@ Partial Public Class FrmQuotations
         End If
         If CashierPosID <> "0" Then
             ' The fund is also refilled when empty, so an edited record never keeps a blank fund.
-            If X = False Or CmbFund.Text = "" Then CmbFund.SelectedValue = CInt(Val(CashierPosID))
+            If X = False Or CmbFund.Text = "" Then CmbFund.SelectedValue = CashierPosID
             CmbFund.Enabled = False
         Else
             ' SelectedIndex 0 throws on an empty combo. The catch leaves the fund unset instead.

@@ -242,7 +242,7 @@ Partial Public Class FrmQuotations
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     ' In the salesman case the combo shows the SalesmanWareN message as plain
@@ -352,7 +352,7 @@ Partial Public Class FrmQuotations
                         CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
                             ' A warehouse picked in the search dialog is applied once and then
                             ' cleared, so a later item does not inherit it. A pinned POS warehouse

@@ -61,7 +61,7 @@ Partial Public Class FrmQuotations
                         ' locks the box.
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
                             If WareID <> "" Then
                                 CmbWarehoseName.SelectedValue = CInt(Val(WareID))
@@ -130,7 +130,7 @@ Partial Public Class FrmQuotations
 
                     If CashierPosID <> "0" Then
                         If X = False Then
-                            CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                            CmbFund.SelectedValue = CashierPosID
                         End If
 
                         CmbFund.Enabled = False
@@ -212,7 +212,7 @@ Partial Public Class FrmQuotations
                 ' A customer with no salesman falls back to the POS salesman, if one is set.
                 If CmbNameSalesman.SelectedValue = 0 Then
                     If SalesmanPosID <> "0" Then
-                        CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                        CmbNameSalesman.SelectedValue = SalesmanPosID
                     End If
                 End If
                 reader.Close()
@@ -351,7 +351,7 @@ Partial Public Class FrmQuotations
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     ' The box shows a message instead of a warehouse, and its SelectedValue is set

@@ -126,7 +126,7 @@ Partial Public Class FrmReceiptSalesInvoices
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     CmbWarehoseName.Enabled = False

@@ -245,7 +245,7 @@ Partial Public Class FrmReceiptSalesInvoices
                 ' is set.
                 If CmbNameSalesman.SelectedValue = 0 Then
                     If SalesmanPosID <> "0" Then
-                        CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                        CmbNameSalesman.SelectedValue = SalesmanPosID
                     End If
                 End If
                 dr.Close()

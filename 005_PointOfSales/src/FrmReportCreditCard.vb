@@ -53,7 +53,7 @@ Public Class FrmReportCreditCard
         ' A user tied to a salesman can only report on that salesman.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
     Private Sub FillGridSearch()

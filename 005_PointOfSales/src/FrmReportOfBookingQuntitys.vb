@@ -122,7 +122,7 @@ Public Class FrmReportOfBookingQuntitys
         CmbCostCenter.SelectedValue = 0
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
         sql = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=6"
         Clsmain.filldataset(CmbCompany, TbTempComBox, sql, "1")
@@ -132,7 +132,7 @@ Public Class FrmReportOfBookingQuntitys
         CmbNameSalesman.SelectedValue = 0
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
     End Sub

@@ -95,7 +95,7 @@ Public Class FrmReportOfDeliveryQuntirys
         ' A user tied to a POS salesman can only report on that salesman.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
         Clsmain.SetAutoComplete(CmbItemNo, CmbItemName, "")

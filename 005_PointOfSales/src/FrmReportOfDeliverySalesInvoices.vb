@@ -55,7 +55,7 @@ Public Class FrmReportOfDeliverySalesInvoices
         ' A user bound to a salesman is locked to that salesman.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
     End Sub

@@ -48,7 +48,7 @@ Public Class FrmReportOfInventoryCash
         ' A SalesmanPosID other than "0" pins the salesman and disables the choice.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
 

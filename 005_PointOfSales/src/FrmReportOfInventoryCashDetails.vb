@@ -33,7 +33,7 @@ Public Class FrmReportOfInventoryCashDetails
         ' When a POS salesman is set, the salesman filter is locked to that value.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
 
         End If
 

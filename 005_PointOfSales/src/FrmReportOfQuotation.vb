@@ -22,7 +22,7 @@ Public Class FrmReportOfQuotation
         ' A user tied to a salesman can see only that salesman's quotations.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
     Private Sub SetThisFormPermissions()

@@ -93,7 +93,7 @@ Public Class FrmReportOfReturnSalesInvoices
         ' always applied. The salesman combo below follows the same rule.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
 
         End If
         sql = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
@@ -101,7 +101,7 @@ Public Class FrmReportOfReturnSalesInvoices
         CmbNameSalesman.SelectedValue = 0
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
     Private Sub SetThisFormPermissions()

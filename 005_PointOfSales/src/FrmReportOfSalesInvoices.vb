@@ -89,7 +89,7 @@ Public Class FrmReportOfSalesInvoices
         ' A salesman bound to this POS locks the salesman filter to that salesman.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
         Sql = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
@@ -98,7 +98,7 @@ Public Class FrmReportOfSalesInvoices
         ' A cost center bound to this POS locks the cost center filter to it.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
     End Sub
     Private Sub SetThisFormPermissions()

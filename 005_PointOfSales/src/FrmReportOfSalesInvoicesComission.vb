@@ -54,7 +54,7 @@ Public Class FrmReportOfSalesInvoicesComission
         ' A fixed cost center for this point of sale locks the combo to that value.
         If Not CostCenterPosID = "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
         Sql = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
@@ -63,7 +63,7 @@ Public Class FrmReportOfSalesInvoicesComission
         ' A fixed salesman for this point of sale locks the combo to that value.
         If Not SalesmanPosID = "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
 
     End Sub

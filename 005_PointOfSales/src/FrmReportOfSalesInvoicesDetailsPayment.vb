@@ -47,7 +47,7 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
         ' A login tied to a salesman is locked to that salesman.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
 

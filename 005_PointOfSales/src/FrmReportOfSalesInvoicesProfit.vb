@@ -110,7 +110,7 @@ Public Class FrmReportOfSalesInvoicesProfit
         ' A non-"0" SalesmanPosID fixes the salesman filter to that salesman.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
         stQr = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
         Clsmain.filldataset(CmbCostCenter, Tb_A, stQr, "1")
@@ -118,7 +118,7 @@ Public Class FrmReportOfSalesInvoicesProfit
         ' A non-"0" CostCenterPosID fixes the cost center filter in the same way.
         If CostCenterPosID <> "0" Then
             CmbCostCenter.Enabled = False
-            CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            CmbCostCenter.SelectedValue = CostCenterPosID
         End If
 
     End Sub

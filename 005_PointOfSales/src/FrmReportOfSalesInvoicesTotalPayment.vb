@@ -64,7 +64,7 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
         ' A POS tied to a salesperson locks the salesperson filter to it.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
 

@@ -36,7 +36,7 @@ Public Class FrmReportOfSalesmanDetails
         End If
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
         ' Cleared so that the next opening of this form does not reuse the preset.
         SalesmanID = ""

@@ -282,13 +282,13 @@ Partial Public Class FrmReturnInvoiceJobOrder
         ' X being True keeps the salesman and fund already on the document; otherwise they reset
         ' to the point-of-sale defaults, which also lock the combo.
         If SalesmanPosID <> "0" Then
-            If X <> True Then CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            If X <> True Then CmbNameSalesman.SelectedValue = SalesmanPosID
             CmbNameSalesman.Enabled = False
         Else
             If X <> True Then CmbNameSalesman.SelectedValue = 0
         End If
         If CashierPosID <> "0" Then
-            If X <> True Then CmbFund.SelectedValue = CInt(Val(CashierPosID))
+            If X <> True Then CmbFund.SelectedValue = CashierPosID
             CmbFund.Enabled = False
         Else
             If X <> True Then CmbFund.SelectedIndex = 0

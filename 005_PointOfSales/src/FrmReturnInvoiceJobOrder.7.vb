@@ -350,7 +350,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
 
 

@@ -75,7 +75,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                         ' the search dialog.
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         ElseIf Not WareID = "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             ' WareID is used once and then cleared, so a warehouse from one search
@@ -163,7 +163,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                         End If
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         ElseIf Not WareID = "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
@@ -192,7 +192,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     If Not CashierPosID = "0" Then
                         ' The fund is reset to the cashier's fund only when X is False or no fund
                         ' is shown. Otherwise the fund already on the form is kept.
-                        If X = False Or CmbFund.Text = "" Then CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                        If X = False Or CmbFund.Text = "" Then CmbFund.SelectedValue = CashierPosID
                         CmbFund.Enabled = False
                     Else
                         CmbFund.Enabled = True
@@ -218,7 +218,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     CmbWarehoseName.Enabled = False
@@ -343,7 +343,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 ' is set.
                 If CmbNameSalesman.SelectedValue = 0 Then
                     If Not SalesmanPosID = "0" Then
-                        CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                        CmbNameSalesman.SelectedValue = SalesmanPosID
                     End If
                 End If
                 dr.Close()

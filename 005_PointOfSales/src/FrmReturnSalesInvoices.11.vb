@@ -73,7 +73,7 @@ Partial Public Class FrmReturnSalesInvoices
                         ' carry over to the next item.
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         ElseIf WareID <> "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
@@ -149,7 +149,7 @@ Partial Public Class FrmReturnSalesInvoices
                         End If
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         ElseIf WareID <> "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                             WareID = ""
@@ -194,7 +194,7 @@ Partial Public Class FrmReturnSalesInvoices
                     ' The fund is reset to the POS cashier only when X is False or no fund is
                     ' shown, so a fund already loaded is kept.
                     If X = False Or CmbFund.Text = "" Then
-                        CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                        CmbFund.SelectedValue = CashierPosID
                     End If
 
                     CmbFund.Enabled = False
@@ -224,7 +224,7 @@ Partial Public Class FrmReturnSalesInvoices
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     CmbWarehoseName.Enabled = False
@@ -301,7 +301,7 @@ Partial Public Class FrmReturnSalesInvoices
                 ' one is set.
                 If CmbNameSalesman.SelectedValue = 0 Then
                     If SalesmanPosID <> "0" Then
-                        CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                        CmbNameSalesman.SelectedValue = SalesmanPosID
                     End If
                 End If
                 Sql.Dispose()

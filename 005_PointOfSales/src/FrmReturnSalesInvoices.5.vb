@@ -278,7 +278,7 @@ Partial Public Class FrmReturnSalesInvoices
         ' False, as NEWRECORD leaves it, but the lock applies either way.
         If SalesmanPosID <> "0" Then
             If X = False Then
-                CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                CmbNameSalesman.SelectedValue = SalesmanPosID
             End If
             CmbNameSalesman.Enabled = False
         Else
@@ -288,7 +288,7 @@ Partial Public Class FrmReturnSalesInvoices
         End If
         If CostCenterPosID <> "0" Then
             If X = False Then
-                CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+                CmbCostCenter.SelectedValue = CostCenterPosID
             End If
             CmbCostCenter.Enabled = False
         Else
@@ -299,7 +299,7 @@ Partial Public Class FrmReturnSalesInvoices
         End If
         If CashierPosID <> "0" Then
             If X = False Then
-                CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                CmbFund.SelectedValue = CashierPosID
             End If
             CmbFund.Enabled = False
         Else

@@ -55,7 +55,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     End If
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     If WarehousePosID <> "0" Then
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     ' Simple style lets the box show free message text, which DropDownList would
@@ -157,7 +157,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                 TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                    CmbWarehoseName.SelectedValue = WarehousePosID
                 End If
 
                 Dim PostString As String = ""
@@ -277,7 +277,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         ' A warehouse picked in the search dialog is applied once and then
                         ' cleared, so it does not carry over to the next item.
@@ -349,7 +349,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))

@@ -328,7 +328,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             ' own fund.
             If BtnSave.Enabled Then
                 If CashierPosID <> "0" Then
-                    CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                    CmbFund.SelectedValue = CashierPosID
                 Else
                     CmbFund.SelectedIndex = 0
                 End If

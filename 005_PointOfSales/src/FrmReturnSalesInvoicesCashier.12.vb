@@ -165,7 +165,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             End If
             ' When CashierPosID is "0", the first cashier in the list is selected instead.
             If CashierPosID <> "0" Then
-                CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                CmbFund.SelectedValue = CashierPosID
             Else
                 CmbFund.SelectedIndex = 0
             End If

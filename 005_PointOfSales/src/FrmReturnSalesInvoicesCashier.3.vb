@@ -354,7 +354,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                                     ' forced and locked. WareID is used once and then cleared.
                                     If WarehousePosID <> "0" Then
                                         CmbWarehoseName.Enabled = False
-                                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                                        CmbWarehoseName.SelectedValue = WarehousePosID
                                     ElseIf Not (WareID = "") Then
                                         CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                                         WareID = ""
@@ -425,11 +425,11 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 593)
         ' "0" means no fixed salesman for this POS; any other value is forced and locked.
         If SalesmanPosID <> "0" Then
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
             CmbNameSalesman.Enabled = False
         End If
         If CashierPosID <> "0" Then
-            CmbFund.SelectedValue = CInt(Val(CashierPosID))
+            CmbFund.SelectedValue = CashierPosID
             CmbFund.Enabled = False
         End If
         ClearText()

@@ -75,7 +75,7 @@ Partial Public Class FrmSalesInvoices
                     ' it.
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
 
@@ -210,7 +210,7 @@ Partial Public Class FrmSalesInvoices
 
                                     If WarehousePosID <> "0" Then
                                         CmbWarehoseName.Enabled = False
-                                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                                        CmbWarehoseName.SelectedValue = WarehousePosID
                                     Else
 
                                         If WareID <> "" Then
@@ -268,7 +268,7 @@ Partial Public Class FrmSalesInvoices
 
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
 
                             ' WareID is set only by a search-dialog pick, and here it yields to a
@@ -361,7 +361,7 @@ Partial Public Class FrmSalesInvoices
 
                         If WarehousePosID <> "0" Then
                             CmbWarehoseName.Enabled = False
-                            CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                            CmbWarehoseName.SelectedValue = WarehousePosID
                         Else
 
                             If WareID <> "" Then

@@ -73,7 +73,7 @@ Partial Public Class FrmSalesInvoices
                 ' if one is set.
                 If CmbNameSalesman.SelectedValue = 0 Then
                     If SalesmanPosID <> "0" Then
-                        CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+                        CmbNameSalesman.SelectedValue = SalesmanPosID
                     End If
                 End If
                 sqlcmd.Dispose()
@@ -131,7 +131,7 @@ Partial Public Class FrmSalesInvoices
                     ' though the salesman has no goods of his own.
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     CmbWarehoseName.Enabled = False

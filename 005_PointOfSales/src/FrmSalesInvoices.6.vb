@@ -67,19 +67,19 @@ Partial Public Class FrmSalesInvoices
         ' "0" means no fixed value. A fixed salesman, cost center or fund locks its combo. The
         ' preset is applied only while X is False.
         If SalesmanPosID <> "0" Then
-            If Not X Then CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            If Not X Then CmbNameSalesman.SelectedValue = SalesmanPosID
             CmbNameSalesman.Enabled = False
         Else
             If Not X Then CmbNameSalesman.SelectedValue = 0
         End If
         If CostCenterPosID <> "0" Then
-            If Not X Then CmbCostCenter.SelectedValue = CInt(Val(CostCenterPosID))
+            If Not X Then CmbCostCenter.SelectedValue = CostCenterPosID
             CmbCostCenter.Enabled = False
         Else
             If Not X Then CmbCostCenter.SelectedValue = 0
         End If
         If CashierPosID <> "0" Then
-            If Not X Then CmbFund.SelectedValue = CInt(Val(CashierPosID))
+            If Not X Then CmbFund.SelectedValue = CashierPosID
             CmbFund.Enabled = False
         Else
             ' With no fixed fund, the first entry is picked instead of value 0.
@@ -132,7 +132,7 @@ Partial Public Class FrmSalesInvoices
                 If CmbTypeInvoice.SelectedIndex = 0 Then
                     If CashierPosID <> "0" Then
                         ' An existing fund selection is kept when X is True, unless it is empty.
-                        If Not X Or CmbFund.Text = "" Then CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                        If Not X Or CmbFund.Text = "" Then CmbFund.SelectedValue = CashierPosID
                         CmbFund.Enabled = False
                     Else
                         CmbFund.Enabled = True

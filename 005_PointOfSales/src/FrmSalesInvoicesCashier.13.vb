@@ -271,7 +271,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 ' When a POS warehouse is configured, it is forced and the choice is locked.
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                    CmbWarehoseName.SelectedValue = WarehousePosID
                 End If
                 ' This is the number of base units in the selected unit, which GetQuantity uses to
                 ' convert stock.
@@ -405,7 +405,7 @@ Partial Public Class FrmSalesInvoicesCashier
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         ' WareID applies to one lookup only and is cleared after use.
                         If WareID <> "" Then

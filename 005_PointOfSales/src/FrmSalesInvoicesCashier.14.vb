@@ -59,7 +59,7 @@ Partial Public Class FrmSalesInvoicesCashier
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
                     ' A non-"0" WarehousePosID preselects that warehouse for this point of sale.
                     If Not WarehousePosID = "0" Then
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.Simple
@@ -135,7 +135,7 @@ Partial Public Class FrmSalesInvoicesCashier
                     ' box.
                     If Not WarehousePosID = "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If Not WareID = "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))

@@ -97,7 +97,7 @@ Partial Public Class FrmSalesInvoicesCashier
         ' change it.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
         End If
     End Sub
     ''' <summary>

@@ -101,7 +101,7 @@ Partial Public Class FrmSalesInvoicesCashier
                                     End If
                                     If Not WarehousePosID = "0" Then
                                         CmbWarehoseName.Enabled = False
-                                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                                        CmbWarehoseName.SelectedValue = WarehousePosID
                                     Else
                                         If Not WareID = "" Then
                                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))
@@ -240,11 +240,11 @@ Partial Public Class FrmSalesInvoicesCashier
             TxtNetItems.ReadOnly = True
         End If
         If Not SalesmanPosID = "0" Then
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
             CmbNameSalesman.Enabled = False
         End If
         If Not CashierPosID = "0" Then
-            CmbFund.SelectedValue = CInt(Val(CashierPosID))
+            CmbFund.SelectedValue = CashierPosID
             CmbFund.Enabled = False
         End If
         ClearText()

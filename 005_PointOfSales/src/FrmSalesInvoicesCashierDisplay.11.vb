@@ -303,7 +303,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             ' it and locks the box.
             If WarehousePosID <> "0" Then
                 Me.CmbWarehoseName.Enabled = False
-                Me.CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                Me.CmbWarehoseName.SelectedValue = WarehousePosID
             End If
 
 

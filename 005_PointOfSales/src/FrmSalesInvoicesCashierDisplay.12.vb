@@ -46,7 +46,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                     ' does not carry over to the next item.
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))
@@ -129,7 +129,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.DropDownList
 
                     If WarehousePosID <> "0" Then
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     End If
                 Else
                     CmbWarehoseName.DropDownStyle = ComboBoxStyle.Simple
@@ -190,7 +190,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
                     Else
                         If WareID <> "" Then
                             CmbWarehoseName.SelectedValue = CInt(Val(WareID))

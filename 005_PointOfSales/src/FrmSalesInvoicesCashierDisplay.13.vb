@@ -556,7 +556,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             ' A cashier with a fixed CashierPosID gets that fund selected. Only when it is "0"
             ' can the fund be chosen.
             If CashierPosID <> "0" Then
-                CmbFund.SelectedValue = CInt(Val(CashierPosID))
+                CmbFund.SelectedValue = CashierPosID
             Else
                 CmbFund.Enabled = True
             End If

@@ -180,13 +180,13 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
             CmbUserName.Enabled = False
-            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
+            CmbNameSalesman.SelectedValue = SalesmanPosID
             CmbUserName.SelectedValue = UserLoginID
         End If
 
         ' A cashier of "0" leaves the fund free; any other value fixes the fund to that cashier.
         If CashierPosID <> "0" Then
-            CmbFund.SelectedValue = CInt(Val(CashierPosID))
+            CmbFund.SelectedValue = CashierPosID
             CmbFund.Enabled = False
         End If
         LblBatchNo.Visible = False

@@ -243,7 +243,7 @@ Partial Public Class FrmSpecialOffers
                     ' any warehouse from the search dialog is ignored.
                     If Not WarehousePosID = "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
 
                     Else
                         If Not WareID = "" Then
@@ -313,7 +313,7 @@ Partial Public Class FrmSpecialOffers
 
                     If Not WarehousePosID = "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = CInt(Val(WarehousePosID))
+                        CmbWarehoseName.SelectedValue = WarehousePosID
 
                     Else
                         If Not WareID = "" Then

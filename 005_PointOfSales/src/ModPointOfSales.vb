@@ -58,10 +58,10 @@ Module ModPointOfSales
     Public PartCurr As String = ""
     Public AccNoR As String
     Public BounsTax As String = "False"
-    Public SalesmanPosID As String = "0"
-    Public CostCenterPosID As String = "0"
-    Public WarehousePosID As String = "0"
-    Public CashierPosID As String = "0"
+    Public SalesmanPosID As Integer = 0
+    Public CostCenterPosID As Integer = 0
+    Public WarehousePosID As Integer = 0
+    Public CashierPosID As Integer = 0
     Public TaxNoCu As String = ""
     Public QtyNo As String = "0"
     Public Price3 As String = "0.00"

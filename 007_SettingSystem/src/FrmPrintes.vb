@@ -96,6 +96,7 @@ Public Class FrmPrintes
     Friend Shared Sub StartSession()
         Dim Settings As KeyValueConfigurationCollection = ConfigurationManager.OpenExeConfiguration(GetType(FrmPrintes).Assembly.Location).AppSettings.Settings
         Dim S As Func(Of String, String) = Function(Key) Settings(Key).Value
+        Dim Pos As Func(Of String, Integer) = Function(Key) CInt(Val(S(Key)))
         Dim ConString As String = "Data Source=" & S("Server") & "," & S("Port") & ";Initial Catalog=" & S("Database") &
             ";User ID=" & S("User") & ";Password=" & S("Password") & ";"
         Dim UserID As String = S("UserID"), Branch As String = S("BranchID"), Financial As String = S("FinancialID")
@@ -110,22 +111,22 @@ Public Class FrmPrintes
         ' The server of the yearly databases, signed in to with the settings' user and password (AppTyp 1).
         Accounting.ModAccounting.DbPath = S("Server") & "," & S("Port") : Accounting.ModAccounting.DBName = S("Database") : Accounting.ModAccounting.AppTyp = 1
         Accounting.ModAccounting.UserIdRemote = S("User") : Accounting.ModAccounting.UserPasswordRemote = S("Password")
-        Accounting.ModAccounting.SalesmanPosID = S("SalesmanPosID") : Accounting.ModAccounting.CostCenterPosID = S("CostCenterPosID")
+        Accounting.ModAccounting.SalesmanPosID = Pos("SalesmanPosID") : Accounting.ModAccounting.CostCenterPosID = Pos("CostCenterPosID")
         BasicData.ModBaiscData.SqlConstring = ConString : BasicData.ModBaiscData.UserLoginID = UserID : BasicData.ModBaiscData.BranchID = Branch
         BasicData.ModBaiscData.FinancialID = Financial : BasicData.ModBaiscData.FYear = FYear : BasicData.ModBaiscData.currentLanguage = Language
-        BasicData.ModBaiscData.WarehousePosID = S("WarehousePosID")
+        BasicData.ModBaiscData.WarehousePosID = Pos("WarehousePosID")
         Inventory_Stocks.ModInventory.SqlConstring = ConString : Inventory_Stocks.ModInventory.UserLoginID = UserID : Inventory_Stocks.ModInventory.BranchID = Branch
         Inventory_Stocks.ModInventory.FinancialID = Financial : Inventory_Stocks.ModInventory.FYear = FYear : Inventory_Stocks.ModInventory.currentLanguage = Language
-        Inventory_Stocks.ModInventory.SalesmanPosID = S("SalesmanPosID") : Inventory_Stocks.ModInventory.CostCenterPosID = S("CostCenterPosID") : Inventory_Stocks.ModInventory.WarehousePosID = S("WarehousePosID")
-        Inventory_Stocks.ModInventory.BranchFromPosID = S("BranchFromPosID") : Inventory_Stocks.ModInventory.WarehouseFromPosID = S("WarehouseFromPosID")
+        Inventory_Stocks.ModInventory.SalesmanPosID = Pos("SalesmanPosID") : Inventory_Stocks.ModInventory.CostCenterPosID = Pos("CostCenterPosID") : Inventory_Stocks.ModInventory.WarehousePosID = Pos("WarehousePosID")
+        Inventory_Stocks.ModInventory.BranchFromPosID = Pos("BranchFromPosID") : Inventory_Stocks.ModInventory.WarehouseFromPosID = Pos("WarehouseFromPosID")
         Purchases.ModPurchasesvb.SqlConstring = ConString : Purchases.ModPurchasesvb.UserLoginID = UserID : Purchases.ModPurchasesvb.BranchID = Branch
         Purchases.ModPurchasesvb.FinancialID = Financial : Purchases.ModPurchasesvb.FYear = FYear : Purchases.ModPurchasesvb.currentLanguage = Language
         Purchases.ModPurchasesvb.BGINDATE = S("BeginDate") : Purchases.ModPurchasesvb.ENDDATE = S("EndDate")
-        Purchases.ModPurchasesvb.CostCenterPosID = S("CostCenterPosID") : Purchases.ModPurchasesvb.WarehousePosID = S("WarehousePosID") : Purchases.ModPurchasesvb.CashierPosID = S("CashierPosID")
+        Purchases.ModPurchasesvb.CostCenterPosID = Pos("CostCenterPosID") : Purchases.ModPurchasesvb.WarehousePosID = Pos("WarehousePosID") : Purchases.ModPurchasesvb.CashierPosID = Pos("CashierPosID")
         PointOfSales.ModPointOfSales.SqlConstring = ConString : PointOfSales.ModPointOfSales.UserLoginID = UserID : PointOfSales.ModPointOfSales.BranchID = Branch
         PointOfSales.ModPointOfSales.FinancialID = Financial : PointOfSales.ModPointOfSales.FYear = FYear : PointOfSales.ModPointOfSales.currentLanguage = Language
-        PointOfSales.ModPointOfSales.SalesmanPosID = S("SalesmanPosID") : PointOfSales.ModPointOfSales.CostCenterPosID = S("CostCenterPosID")
-        PointOfSales.ModPointOfSales.WarehousePosID = S("WarehousePosID") : PointOfSales.ModPointOfSales.CashierPosID = S("CashierPosID")
+        PointOfSales.ModPointOfSales.SalesmanPosID = Pos("SalesmanPosID") : PointOfSales.ModPointOfSales.CostCenterPosID = Pos("CostCenterPosID")
+        PointOfSales.ModPointOfSales.WarehousePosID = Pos("WarehousePosID") : PointOfSales.ModPointOfSales.CashierPosID = Pos("CashierPosID")
         ModSetting.SqlConstring = ConString : ModSetting.UserLoginID = UserID : ModSetting.BranchID = Branch
         ModSetting.FinancialID = Financial : ModSetting.currentLanguage = Language
         Reports.ModReports.SqlConstring = ConString
