@@ -12,7 +12,7 @@ INSERT INTO SettingSystem(PriceDeci,QtyDeci,TypeCalendarNo,PerSalesTax,DayNoEdit
 INSERT INTO SettingSystemHR(OpenPeriodOne) VALUES(0);
 INSERT INTO SettingColor(ID,NameColor) VALUES(1,'WhiteSmoke'),(2,'WhiteSmoke'),(3,'WhiteSmoke'),(4,'WhiteSmoke'),(5,'WhiteSmoke'),(6,'WhiteSmoke'),(7,'WhiteSmoke');
 INSERT INTO SMSSettings(TypeID,UserName,Password,SenderName) VALUES(0,'','','');
-INSERT INTO MainDataDefault(MDDCode,MDDFrmValue,MDDValueNo,MDDName,MDDNameEng) VALUES(1,2,1,'الميزانية العمومية','Balance Sheet'),(2,2,2,'قائمة الدخل','Income Statement'),(3,10,1,'مدى','Mada'),(4,10,2,'فيزا','Visa'),(5,13,0,'بدون','None'),(6,13,1,'صندوق','Fund');
+INSERT INTO MainDataDefault(MDDCode,MDDFrmValue,MDDValueNo,MDDName,MDDNameEng) VALUES(1,2,1,'الميزانية العمومية','Balance Sheet'),(2,2,2,'قائمة الدخل','Income Statement'),(3,10,1,'مدى','Mada'),(4,10,2,'فيزا','Visa'),(6,13,1,'صندوق','Fund');
 INSERT INTO Currency(CurrencyID,CurrencyCode,CurrencyCodeEng,CurrencyName,CurrencyNameEng,CurrencyPart,CurrencyPartEng,LocalOrForiegn,TransferRateGeneral) VALUES(1,'ر.س','SAR','ريال','Riyal','هللة','Halala',0,1);
 INSERT INTO TreeAccount(AccID,AccName,AccNameEng,MainAccountNo,MainOrSub,LevelAccount,MainFinalAccount,JoinCostCenter,TypeCash) VALUES
 ('1','الأصول','Assets','0',0,1,1,'True',0),('11','الأصول المتداولة','Current Assets','1',0,2,1,'True',0),('1101','الصندوق','Cash','11',1,3,1,'True',1),

@@ -65,10 +65,11 @@ Public Class AccountingTests
         Assert.Equal(0, Count("TreeAccount WHERE AccID = '110291'"))
         Assert.Equal(0, Count("AccountBalance WHERE AccID = '110291'"))
 
-        ' The fund's cash type is listed and shown by its name.
+        ' The fund's cash type is listed and shown by its name, after the list's own blank row of 0 alone.
         C(F, "LisNo").Text = "1101"
         F.GetAccShow()
         Assert.Equal("Fund", C(F, "CmbTypeCash").Text)
+        Assert.Equal(2, DirectCast(C(F, "CmbTypeCash"), ComboBox).Items.Count)
     End Sub
 
     <Fact>
