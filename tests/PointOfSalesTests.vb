@@ -25,12 +25,13 @@ Public Class PointOfSalesTests
             Exec("DELETE FROM BranchsAndWarehouse WHERE BWCode=3")
             Exec("DELETE FROM Quantity WHERE WareHouseID=3")
             Exec("DELETE FROM SalesManInfo WHERE SalesManCode=2")
+            Exec("DELETE FROM ItemsAlternative WHERE AlterItem='1'")
         End If
     End Sub
 
     Private SecondChoices As Boolean
 
-    ''' <summary>Gives branch 1 a second fund (9), cost centre (10), cars 1 and 2, branches 1 and 2 of the Cash Customer, a carton (unit 11) of items 1 and 2 and a second warehouse (3) holding them and a van salesman (2) selling his own goods; Dispose takes them away again.</summary>
+    ''' <summary>Gives branch 1 a second fund (9), cost centre (10), cars 1 and 2, branches 1 and 2 of the Cash Customer, a carton (unit 11) of items 1 and 2 and a second warehouse (3) holding them, item 2 as an alternative of item 1 and a van salesman (2) selling his own goods; Dispose takes them away again.</summary>
     Private Sub AddSecondChoices()
         SecondChoices = True
         Exec("INSERT INTO MainData(MDCode,MDCodeID,MBranchID,MName,MNameEng,MFrmValue,MAccID) VALUES(9,2,1,'صندوق ثان','Second Fund',0,1101),(10,2,1,'مركز ثان','Second Cost Center',5,0),(11,2,1,'كرتون','Carton',1,0)")
@@ -40,6 +41,7 @@ Public Class PointOfSalesTests
         Exec("INSERT INTO BranchsAndWarehouse(BWCode,BwCodeID,BWAccID,BWBrWaName,BWBrWaNameEng,BWType) VALUES(3,'3','110301','مستودع ثان','Second Warehouse',1)")
         Exec("INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) SELECT ItemID,1,3,'',100,100 FROM Items WHERE ItemID IN ('1','2')")
         Exec("INSERT INTO SalesManInfo(SalesManCode,SalName,SalNameEng,BranchID,AccID,SalType,HisWarhouse) VALUES(2,'مندوب متجول','Van Salesman',1,'',0,1)")
+        Exec("INSERT INTO ItemsAlternative(AlterItem,AlterNotes,ItemID) VALUES('1','','2')")
     End Sub
 
     ''' <summary>Finds document No through the form's Find report and opens it by a double click, as a user does; returns the form that shows it.</summary>
@@ -62,7 +64,7 @@ Public Class PointOfSalesTests
         Return Convert.ToString(Scalar("SELECT CONCAT(CashierID,' ',CostCenterID,' ',CarID,' ',QutationID) FROM AllInvoices WHERE InvoiceCode=@P0", Code))
     End Function
 
-    ''' <summary>Confirms the payment dialog as it stands, takes every line the original invoice offers for return and picks item 1 in warehouse 3 in the item search.</summary>
+    ''' <summary>Confirms the payment dialog as it stands, takes every line the original invoice offers for return, picks item 1 in warehouse 3 in the item search and item 2 in warehouse 3 in Alternative Items.</summary>
     Protected Overrides Sub AnswerForm(F As Form)
         If TypeOf F Is PointOfSales.FrmPaymentInvoiceBooking AndAlso F.Modal Then CType(F, PointOfSales.FrmPaymentInvoiceBooking).BtnOk.PerformClick()
         If TypeOf F Is PointOfSales.FrmShowOragnalInvoice AndAlso F.Modal Then
@@ -70,6 +72,7 @@ Public Class PointOfSalesTests
             CType(F, PointOfSales.FrmShowOragnalInvoice).BtnAdd.PerformClick()
         End If
         If TypeOf F Is BasicData.FrmSearchItemsAll AndAlso F.Modal Then DoubleClick(Rows(F).First(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "1" AndAlso Convert.ToString(R.Cells("WareHouseID").Value) = "3").Cells("ItemID"))
+        If TypeOf F Is BasicData.FrmSearchItemsAlternative AndAlso F.Modal Then DoubleClick(Rows(F).First(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "2" AndAlso Convert.ToString(R.Cells("WareHouseID").Value) = "3").Cells("ItemID"))
         If TypeOf F Is PointOfSales.FrmDetailCustomer AndAlso F.Modal Then
             CType(F, PointOfSales.FrmDetailCustomer).TxtCustomerName.Text = "Walk-in Ali"
             CType(F, PointOfSales.FrmDetailCustomer).TxtMobileNo.Text = "0501234567"
@@ -159,11 +162,19 @@ Public Class PointOfSalesTests
         Assert.Equal(3, S.CmbWarehoseName.SelectedValue)
         C(S, "TxtQty").Text = "2"
         Click(S, "BtnAddItem")
+        ' Alternative Items: item 2 picked in the second warehouse for item 1 likewise.
+        S.CmbItemNo.Text = "1"
+        S.CmbItemNo.Focus()
+        S.MAlterItems.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(3, S.CmbWarehoseName.SelectedValue)
+        C(S, "TxtQty").Text = "2"
+        Click(S, "BtnAddItem")
         Click(S, "BtnSave")
         Assert.DoesNotContain(Shown, Function(M) M.Contains(New Classes.ClsClasses().GetMsg("CmbUnitN")) OrElse M.Contains(New Classes.ClsClasses().GetMsg("CashFundN")))
         Assert.Equal("9 10 2 2", HeaderChoices(Code))
         Assert.Equal(1, Count("AllInvoicesDetails WHERE InvoiceCode=@P0 AND UnitID=2 AND WarehouseID=2", Code))
-        Assert.Equal(1, Count("AllInvoicesDetails WHERE InvoiceCode=@P0 AND WarehouseID=3", Code))
+        Assert.Equal(2, Count("AllInvoicesDetails WHERE InvoiceCode=@P0 AND WarehouseID=3", Code))
     End Sub
 
     ''' <summary>With the settings file fixing this station's warehouse (3) and fund (9), a sales invoice opens with both selected and locked and saves them.</summary>

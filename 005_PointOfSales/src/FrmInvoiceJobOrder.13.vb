@@ -191,7 +191,8 @@ Partial Public Class FrmInvoiceJobOrder
                         Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                     End If
                 End If
-                CmbWarehoseName.SelectedValue = Frm.WareSearchNo
+                WareID = Frm.WareSearchNo
+                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                 ' SelectionChangeCommitted fires only on user picks, not on setting SelectedValue
                 ' in code. So batches must be loaded here, after the warehouse is set and before
                 ' the batch is selected.

@@ -472,7 +472,8 @@ Partial Public Class FrmQuotations
                         Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                     End If
                 End If
-                CmbWarehoseName.SelectedValue = FrmSearchItemsAlternative.WareSearchNo
+                WareID = FrmSearchItemsAlternative.WareSearchNo
+                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                 ' The batch list depends on the warehouse, so it is reloaded before the batch is
                 ' selected.
                 Clsmain.GetBatchNo(Me.CmbItemNo.Text, BranchID, Me.CmbWarehoseName.SelectedValue, CmbBatchNo)

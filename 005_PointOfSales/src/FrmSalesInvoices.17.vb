@@ -204,7 +204,8 @@ Start:
                 ' The warehouse is chosen before the batch list is loaded, because GetBatchNo
                 ' takes the selected warehouse. The batch can only be selected once that list
                 ' exists.
-                CmbWarehoseName.SelectedValue = FrmH.WareSearchNo
+                WareID = FrmH.WareSearchNo
+                CmbWarehoseName.SelectedValue = CInt(Val(WareID))
                 Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
                 CmbBatchNo.SelectedValue = FrmH.BacthSearchNo
                 ' The item's tax is multiplied by ProTax. The same rule is used in
