@@ -217,18 +217,22 @@ Public Class PointOfSalesTests
         Dim Before = LastCode(9), InStock = QuantityAv("1")
 
         F.CmbTypeInvoice.SelectedIndex = 0
-        EnterItem(F, "1", "3")
+        EnterItem(F, "1", "2")
         Assert.Equal("Item One", F.CmbItemName.Text)
+        ' Ctrl+F in the quantity box shows the bonus box: 2 sold and 1 given.
+        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TxtQty, {New KeyEventArgs(Keys.Control Or Keys.F)})
+        Assert.True(F.TxtBounsQty.Visible)
+        F.TxtBounsQty.Text = "1"
         Click(F, "BtnAddItem")
         Assert.Equal(1, Rows(F).Count)
-        Assert.Equal(34.5, Val(F.TxtNet.Text))
+        Assert.Equal(23, Val(F.TxtNet.Text))
         Click(F, "BtnSave")
         Dim Code = LastCode(9)
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
-        Assert.Equal(34.5, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
-        Assert.Equal(34.5, CDbl(Scalar("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
-        Assert.Equal("1", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(23, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Assert.Equal(23, CDbl(Scalar("SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=@P0 AND FrmValue=1", Code)))
+        Assert.Equal("1 2 1", Convert.ToString(Scalar("SELECT CONCAT(ItemID,' ',Quantity,' ',QuantityBouns) FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
         Assert.Equal(InStock - 3, QuantityAv("1"))
 
         Click(F, "BtnFirst")
@@ -244,7 +248,7 @@ Public Class PointOfSalesTests
         Opened.Add(Pay)
         Pay.Show()
         Application.DoEvents()
-        Assert.Equal(34.5, Val(Pay.TxtAmountCash.Text))
+        Assert.Equal(23, Val(Pay.TxtAmountCash.Text))
 
         Click(F, "BtnPrint")
         Dim Printed = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()

@@ -295,7 +295,7 @@ Partial Public Class FrmSalesInvoices
     End Sub
     Private Sub CmbWarehoseName_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles CmbWarehoseName.KeyUp
         On Error Resume Next
-        Select Case e.KeyCode
+        Select Case e.KeyData
             Case Keys.Enter
                 ' A batch list with a single item is hidden and skipped on Enter. Otherwise the
                 ' user must pass through it.
@@ -399,7 +399,7 @@ Partial Public Class FrmSalesInvoices
     End Sub
     Private Sub TxtTaxItem_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtTaxItem.KeyUp
         On Error Resume Next
-        Select Case e.KeyCode
+        Select Case e.KeyData
             Case Keys.Enter
                 ' Enter skips the tax percent when it is hidden or disabled, and skips the net
                 ' when it is read-only.
@@ -428,7 +428,7 @@ Partial Public Class FrmSalesInvoices
 
     Private Sub TxtPrice_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtPrice.KeyUp
         On Error Resume Next
-        Select Case e.KeyCode
+        Select Case e.KeyData
             Case Keys.Enter
                 ' The salesman price box is visited only while it is shown.
                 If TxtPriceSalsman.Visible = True Then
@@ -489,7 +489,7 @@ Partial Public Class FrmSalesInvoices
     End Sub
     Private Sub TxtQty_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtQty.KeyUp
         On Error Resume Next
-        Select Case e.KeyCode
+        Select Case e.KeyData
             Case Keys.Enter
                 ' Enter stays on quantity until a positive value is entered. Text that Val cannot
                 ' read counts as 0.
