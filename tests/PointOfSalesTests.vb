@@ -499,9 +499,7 @@ Public Class PointOfSalesTests
         If Display Then Assert.Equal("admin", C(F, "CmbUserName").Text)
         If Display Then Assert.Equal("0", CType(F, PointOfSales.FrmSalesInvoicesCashierDisplay).TxtCustomerBalance.Text)
         Dim Before = LastCode(9)
-        ' An unknown item number plays POS1.wav from the folder the program starts from (here the runner's: the shipped one goes there), says so and the sale goes on.
-        Dim Program = IO.Path.GetDirectoryName(GetType(PointOfSales.FrmSalesInvoicesCashier).Assembly.Location)
-        If IO.Path.GetFullPath(Program) <> IO.Path.GetFullPath(Application.StartupPath) Then IO.File.Copy(IO.Path.Combine(Program, "POS1.wav"), IO.Path.Combine(Application.StartupPath, "POS1.wav"), True)
+        ' An unknown item number plays POS1.wav from the program's folder, says so and the sale goes on.
         EnterItem(F, "999", "1")
         Assert.Contains(Shown, Function(S) S.Contains(New Classes.ClsClasses().GetMsg("CmbItemNameNotN")))
         EnterItem(F, "2", "1")
