@@ -310,9 +310,9 @@ Public Class FrmAccountCustomerBalance
             Call ADDTotal()
             Call MoveRow()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
-        ' This runs after the empty Catch, so the wait form also closes when the load fails.
+        ' This runs after the Catch, so the wait form also closes when the load fails.
         Clsmain.DBOperation()
         Fm.Close()
     End Sub
@@ -511,7 +511,7 @@ Public Class FrmAccountCustomerBalance
             If CmbBranchName.SelectedValue = "0" Then
                 sql = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo"
             Else
-                sql = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
+                sql = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & CmbBranchName.SelectedValue & ""
             End If
 
             Call Clsmain.filldataset(CmbNameSalesman, Ds, sql, "1")
