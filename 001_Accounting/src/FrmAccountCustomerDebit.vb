@@ -123,8 +123,8 @@ Public Class FrmAccountCustomerDebit
     End Sub
 
     ''' <summary>
-    ''' The wait form is shown and DoEvents lets it paint before the long query. All errors inside
-    ''' are swallowed, and DBOperation and fr.Close run either way because they are outside the Try.
+    ''' The wait form is shown and DoEvents lets it paint before the long query. An error inside is
+    ''' shown, and DBOperation and fr.Close run either way because they are outside the Try.
     ''' </summary>
     Private Sub FillGridSearch()
         Dim fr As New Classes.FrmPleaseWait
@@ -323,6 +323,7 @@ Public Class FrmAccountCustomerDebit
             ADDTotal()
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         fr.Close()
@@ -548,7 +549,10 @@ Public Class FrmAccountCustomerDebit
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         SetThisFormPermissions()
-        FillGridSearch()
+        ' DTTo starts empty, and the search fails without a date, so the first fill waits for one.
+        If IsDate(DTTo.Text) Then
+            FillGridSearch()
+        End If
     End Sub
 
     Private Sub CmbBranchName_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbBranchName.SelectionChangeCommitted
@@ -559,7 +563,7 @@ Public Class FrmAccountCustomerDebit
             If CmbBranchName.SelectedValue = "0" Then
                 Str = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo"
             Else
-                Str = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
+                Str = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & CmbBranchName.SelectedValue & ""
             End If
 
             Clsmain.filldataset(CmbNameSalesman, Ds, Str, "1")
