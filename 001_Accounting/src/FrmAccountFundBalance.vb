@@ -159,7 +159,7 @@ Public Class FrmAccountFundBalance
             ' Selects the last row, which is the totals row.
             MoveRow()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
         Clsmain.DBOperation()
@@ -331,7 +331,7 @@ Public Class FrmAccountFundBalance
             Frm.Show()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Function
