@@ -457,7 +457,9 @@ Public Class FrmAccountProviderBalance
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         SetThisFormPermissions()
-        FillGridSearch()
+        If BtnShow.Enabled Then
+            FillGridSearch()
+        End If
     End Sub
 
     ''' <summary>
@@ -525,7 +527,10 @@ Public Class FrmAccountProviderBalance
             If DGVINVOICE.CurrentRow.Cells("AccID").Value.ToString = "" Then Exit Function
             Dim Sql As String = ""
             Dim DS As New Reports.DSReport
-            Sql = "Select * from ViewPrintCustomerProvider where BranchID=" & BranchID & " and FrmValueCust=1 and AccID='" & Replace(DGVINVOICE.CurrentRow.Cells("AccID").Value.ToString, "'", "''") & "'"
+            Sql = "Select * from ViewPrintCustomerProvider where FrmValueCust=1 and AccID='" & Replace(DGVINVOICE.CurrentRow.Cells("AccID").Value.ToString, "'", "''") & "'"
+            If CmbBranchName.SelectedValue <> "0" Then
+                Sql = Sql & " and BranchID='" & Replace(CStr(CmbBranchName.SelectedValue), "'", "''") & "'"
+            End If
             Dim ReportName As String = ""
 
             ReportName = Application.StartupPath & "\StatmentBalanceConfirmation.rpt"
