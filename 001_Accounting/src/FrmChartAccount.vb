@@ -81,7 +81,7 @@ Public Class FrmChartAccount
         Dim cmd As New SqlCommand
         Dim nodeOfTree As TreeNode
         Dim IDP, IDC As String
-        Dim gvResult As SqlDataReader
+        Dim gvResult As SqlDataReader = Nothing
         Try
             cn.ConnectionString = SqlConstring
             cn.Open()
@@ -137,6 +137,7 @@ Public Class FrmChartAccount
                                     ElseIf currentLanguage = "en-Us" Then
                                         nodeOfTree.Nodes.Add(IDC, " " & gvResult("AccID") & " || " & gvResult("AccNameEng"), 0, 3).Tag = gvResult("AccID")
                                     End If
+                                    nodeOfTree = nodeOfTree.Nodes(IDC)
                                     If gvResult("MainFinalAccount") = 0 Then
                                         nodeOfTree.ForeColor = Color.Maroon
                                     ElseIf gvResult("MainFinalAccount") = 1 Then
@@ -156,6 +157,8 @@ Public Class FrmChartAccount
             cmd.Dispose()
             cn.Close()
         Catch ex As Exception
+            If gvResult IsNot Nothing Then gvResult.Close()
+            cn.Close()
         End Try
 
     End Sub
@@ -247,6 +250,8 @@ Public Class FrmChartAccount
         End If
         If MessageBox.Show(Clsmain.GetMsg("AddTreeN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
             FillGridAdju()
+            Clsmain.FILLCOMBOBOXACC4("TreeAccount", LisNo)
+            ShowTree()
         End If
     End Sub
 
@@ -458,19 +463,12 @@ Public Class FrmChartAccount
             End If
         Else
             ' Only a changed number is checked and renamed. ITE holds the number from when editing
-            ' began. UpdateAccNo writes the rename here, before the name checks below and before
+            ' began. UpdateAccNo writes the rename after the name checks below and before
             ' UPDATERECORD runs, so Update_TreeAccount receives the new number.
             If Not ITE = Me.TxtAccountNo.Text Then
                 ' GetCountNot5 leaves out the row's own ID, so keeping the current number never
                 ' counts as a duplicate.
                 If Clsmain.GetCountNot5("TreeAccount", "AccID", Me.TxtAccountNo.Text, "ID", Me.TxtID.Text) = "0" Then
-                    Dim UP As String = UpdateAccNo()
-                    If UP = False Then
-                        MessageBox.Show(Clsmain.GetMsg("NoEditAccNo"), Clsmain.GetMsg("HeaderRepN"))
-                        Me.TxtAccountNo.Focus()
-                        Validations = False
-                        Exit Function
-                    End If
                 Else
                     MessageBox.Show(Clsmain.GetMsg("ReAccNoN"), Clsmain.GetMsg("HeaderRepN"))
                     Me.TxtAccountNo.Focus()
@@ -482,18 +480,27 @@ Public Class FrmChartAccount
 
         ' Names must be unique among other accounts. The row with the same AccID is left out, so
         ' saving unchanged names passes.
-        If Clsmain.GetCountNot5("TreeAccount", "AccName", Me.TxtAccountNameArb.Text, "AccID", TxtAccountNo.Text) = "0" Then
+        If Clsmain.GetCountNot5("TreeAccount", "AccName", Me.TxtAccountNameArb.Text, "AccID", If(X, ITE, TxtAccountNo.Text)) = "0" Then
         Else
             MessageBox.Show(Clsmain.GetMsg("NameFoundN"), Clsmain.GetMsg("HeaderRepN"))
             Me.TxtAccountNameArb.Focus()
             Validations = False
             Exit Function
         End If
-        If Clsmain.GetCountNot5("TreeAccount", "AccNameEng", Me.TxtAccountNameEng.Text, "AccID", TxtAccountNo.Text) = "0" Then
+        If Clsmain.GetCountNot5("TreeAccount", "AccNameEng", Me.TxtAccountNameEng.Text, "AccID", If(X, ITE, TxtAccountNo.Text)) = "0" Then
         Else
             MessageBox.Show(Clsmain.GetMsg("NameFoundN"), Clsmain.GetMsg("HeaderRepN"))
             Me.TxtAccountNameEng.Focus()
             Validations = False
+        End If
+        If Validations = True And X = True And Not ITE = Me.TxtAccountNo.Text Then
+            Dim UP As String = UpdateAccNo()
+            If UP = False Then
+                MessageBox.Show(Clsmain.GetMsg("NoEditAccNo"), Clsmain.GetMsg("HeaderRepN"))
+                Me.TxtAccountNo.Focus()
+                Validations = False
+                Exit Function
+            End If
         End If
 
     End Function
@@ -535,6 +542,7 @@ Public Class FrmChartAccount
             cmd.Dispose()
             cn.Close()
         Catch ex As Exception
+            UpdateAccNo = False
         End Try
     End Function
 
@@ -631,6 +639,7 @@ Public Class FrmChartAccount
                 ShowTree()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         cn.Close()
@@ -822,6 +831,7 @@ Public Class FrmChartAccount
 
                     Dim cn As New SqlConnection
                     cn.ConnectionString = SqlConstring
+                    Try
                     cn.Open()
                     Dim cmd As New SqlCommand
                     cmd.Connection = cn
@@ -846,6 +856,9 @@ Public Class FrmChartAccount
                     End If
                     cmd.Dispose()
                     cn.Close()
+                    Finally
+                        cn.Dispose()
+                    End Try
                 Else
                     MessageBox.Show(Clsmain.GetMsg("NotDeleteLevel"), Clsmain.GetMsg("HeaderRepN"))
                 End If
@@ -1262,12 +1275,12 @@ Public Class FrmChartAccount
     End Sub
 
     Function UpdateAccountDebitOrCredit()
+        Dim cn As New SqlConnection
         Try
             ' Applies the cost-center flag to the account and all its descendants. The
             ' LoadTreeDate result is placed inside IN (...) as text, so it must already be a
             ' comma-separated list that is valid there.
             Dim AllChildAccont As String = Clsmain.LoadTreeDate(Clsmain.GetMsg("AllN"), Me.TxtAccountNo.Text, "")
-            Dim cn As New SqlConnection
             cn.ConnectionString = SqlConstring
             cn.Open()
             Dim cmd As New SqlCommand
@@ -1282,7 +1295,8 @@ Public Class FrmChartAccount
             cmd.ExecuteNonQuery()
             cn.Close()
         Catch ex As Exception
-
+            cn.Close()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
