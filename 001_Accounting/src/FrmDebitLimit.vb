@@ -131,10 +131,10 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             Dim PsangE2 As String = ""
             Dim PsangE3 As String = ""
             ' Net balance is StartDebit + BalanceDebit - StartCredit - BalanceCredit, rounded to 2
-            ' places. For example, 100 + 50 - 30 - 20 = 100. This expression uses the session
-            ' BranchID, while CurBal in the main select uses the branch chosen in CmbBranchName
+            ' places. For example, 100 + 50 - 30 - 20 = 100. Like CurBal in the main select, this
+            ' expression uses the branch chosen in CmbBranchName
             ' and FinancialID.
-            Dim BalanceMore As String = "Round((Select Sum(StartDebit+BalanceDebit-StartCredit-BalanceCredit) as B from  AccountBalance where AccountBalance.AccID=TreeAccount.AccID and AccountBalance.BranchID=" & BranchID & "),2)"
+            Dim BalanceMore As String = "Round((Select Sum(StartDebit+BalanceDebit-StartCredit-BalanceCredit) as B from  AccountBalance where AccountBalance.AccID=TreeAccount.AccID and AccountBalance.BranchID=" & Me.CmbBranchName.SelectedValue & " and AccountBalance.FinancialID=" & FinancialID & "),2)"
             Dim OrderbyBalance As String = ""
             If currentLanguage = "ar-Sa" Then
                 OrderbyBalance = " AccName"
@@ -406,16 +406,23 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         Call UPDATARECORDBALANCECARDACCOUNT()
     End Sub
     Private Sub UPDATARECORDBALANCECARDACCOUNT()
+        Dim Failed As Boolean = False
         For Each Row As DataGridViewRow In DGVINVOICE.Rows
             If Row.IsNewRow = False Then
                 ' Each flagged row is written on its own and then logged through SaveAllTransfer
                 ' with its AccID.
                 If Row.Cells("E").Value.ToString = "1" Then
-                    Call UpdateBalance(Val(Row.Cells("MaxBalance").Value.ToString), Val(Row.Cells("AccPeriod").Value.ToString), Row.Cells("AccID").Value.ToString)
-                    Call Clsmain.SaveAllTransfer("تعديل رصيد حد المديونية للحسابات", 9, 1, Row.Cells("AccID").Value.ToString, 0)
+                    If UpdateBalance(Val(Row.Cells("MaxBalance").Value.ToString), Val(Row.Cells("AccPeriod").Value.ToString), Row.Cells("AccID").Value.ToString) Then
+                        Call Clsmain.SaveAllTransfer("تعديل رصيد حد المديونية للحسابات", 9, 1, Row.Cells("AccID").Value.ToString, 0)
+                    Else
+                        Failed = True
+                    End If
                 End If
             End If
         Next
+        If Failed Then
+            Exit Sub
+        End If
         ' BtnSave is disabled first so the reload below runs in view mode and appends the total
         ' rows.
         Call BTNENABLEDTRUE()
@@ -425,7 +432,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
     ''' <summary>
     ''' Val turns non-numeric text into 0 for both values, so a blank limit or period is stored as
-    ''' 0. A failed UPDATE is swallowed, and a failure to open the connection is not caught here.
+    ''' 0. A failed UPDATE is shown and returns False, and a failure to open the connection is not caught here.
     ''' </summary>
     Public Function UpdateBalance(ByVal MaxBalance As String, ByVal AccPeriod As String, _
                               ByVal AccID As String)
@@ -447,7 +454,10 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             mysqlcommand.Parameters.AddWithValue("@AccID", AccID & "")
 
             mysqlcommand.ExecuteNonQuery()
+            UpdateBalance = True
         Catch ex As Exception
+            MsgBox(ex.Message)
+            UpdateBalance = False
         End Try
         mysqlcommand.Dispose()
         mysqlconn.Close()
@@ -585,11 +595,14 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
     ''' <summary>
     ''' The salesman filter applies only to type index 0. Other types reset it to 0, meaning no
-    ''' salesman filter.
+    ''' salesman filter. Back at index 0 a non-"0" SalesmanPosID locks it to that salesman again.
     ''' </summary>
     Private Sub CmbType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbType.SelectedIndexChanged
         If CmbType.SelectedIndex = 0 Then
-            CmbNameSalesman.Enabled = True
+            CmbNameSalesman.Enabled = (SalesmanPosID = "0")
+            If SalesmanPosID <> "0" Then
+                CmbNameSalesman.SelectedValue = SalesmanPosID
+            End If
         Else
             CmbNameSalesman.Enabled = False
             CmbNameSalesman.SelectedValue = 0
