@@ -162,6 +162,7 @@ Public Class FrmReportAccountEmployment
             ADDTotal()
             MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         Clsmain.DBOperation()
         FEmp.Close()
@@ -388,6 +389,7 @@ Public Class FrmReportAccountEmployment
                 If (FrmSearch.NOR <> "0") Then
                     CmbNameEmp.SelectedValue = FrmSearch.NOR
                 End If
+                FrmSearch.Dispose()
                 CmbNameEmp.Focus()
         End Select
     End Sub
