@@ -32,6 +32,7 @@ Public Class FrmReportOfStatmentAccount
         Else
             CmbAccountName.Text = AccNID
             CmbBranch.Text = BrID
+            FillCostCenter()
             CmbCostCenter.SelectedValue = CoID
             g.GetValType("NS")
         End If
@@ -85,10 +86,10 @@ Public Class FrmReportOfStatmentAccount
     ''' query fails, the result is "0".
     ''' </summary>
     Function GetBalance(ByVal F As String)
+        Dim Con As New SqlConnection
         Try
             Dim CostCenterID As String = ""
             GetBalance = "0"
-            Dim Con As New SqlConnection
             Con.ConnectionString = SqlConstring
             Dim SqlCmd As New SqlCommand
             SqlCmd.Connection = Con
@@ -138,6 +139,7 @@ Public Class FrmReportOfStatmentAccount
             Dr.Close()
             Con.Close()
         Catch ex As Exception
+            Con.Close()
 
         End Try
     End Function
@@ -258,6 +260,7 @@ Public Class FrmReportOfStatmentAccount
 
     Private Sub FillGridSearch()
         Dim FrmWait As New FrmPleaseWait
+        Dim Con As New SqlConnection
         FrmWait.Show()
         Application.DoEvents()
         Try
@@ -301,7 +304,6 @@ Public Class FrmReportOfStatmentAccount
             ElseIf CmbOrder.SelectedIndex = 2 Then
                 strSearch = strSearch & " Order by GaneralType,MoveCode"
             End If
-            Dim Con As New SqlConnection
             Con.ConnectionString = SqlConstring
             Dim SqlCmd As New SqlCommand
             SqlCmd.Connection = Con
@@ -358,7 +360,7 @@ Public Class FrmReportOfStatmentAccount
             MoveRow()
             TxtNote.Text = Clsmain.GetEnter6("AccountBalance", "NoteAccStat", "AccID", CmbAccountName.Text, "BranchID", CmbBranch.Text)
         Catch ex As Exception
-
+            Con.Close()
         End Try
         ' This runs on every path that reaches the end, including after an error swallowed above.
         Clsmain.DBOperation()
@@ -703,6 +705,7 @@ Public Class FrmReportOfStatmentAccount
     ''' note therefore never clears a stored note.
     ''' </summary>
     Sub SaveNotesAcc()
+        Dim Con As New SqlConnection
         Try
             Dim CountBranch() As String
             CountBranch = CmbBranch.Text.Split(",")
@@ -713,7 +716,6 @@ Public Class FrmReportOfStatmentAccount
                 Exit Sub
             End If
 
-            Dim Con As New SqlConnection
             Con.ConnectionString = SqlConstring
             Con.Open()
             Dim SqlCmd As New SqlCommand
@@ -728,19 +730,20 @@ Public Class FrmReportOfStatmentAccount
             SqlCmd.Dispose()
             Con.Close()
         Catch ex As Exception
+            Con.Close()
 
         End Try
 
 
     End Sub
     ''' <summary>
-    ''' Saves the note first, then re-runs the search if the account was changed after the last
-    ''' display. This keeps the printed rows in line with the account being printed. The report file
+    ''' Saves the note first if the account is still the one last displayed. Otherwise it re-runs the
+    ''' search. This keeps the printed rows in line with the account being printed. The report file
     ''' is chosen by language and by whether branch names are shown.
     ''' </summary>
     Function BTNPRINTED()
         Try
-            SaveNotesAcc()
+            If AccNoPrint = CmbAccountName.Text Then SaveNotesAcc()
 
             If Not AccNoPrint = CmbAccountName.Text Then
                 FillGridSearch()
