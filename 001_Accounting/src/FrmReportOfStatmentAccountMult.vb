@@ -23,10 +23,10 @@ Public Class FrmReportOfStatmentAccountMult
         End If
     End Sub
     Function GetBalance(ByVal F As String)
+        Dim consql As New SqlConnection
         Try
             Dim Str = ""
             GetBalance = "0"
-            Dim consql As New SqlConnection
             consql.ConnectionString = SqlConstring()
             Dim CMDsql As New SqlCommand
             CMDsql.Connection = consql
@@ -39,28 +39,32 @@ Public Class FrmReportOfStatmentAccountMult
                 Str = " And CostCenterID  in (" & outPut & ") "
             End If
 
+            Dim AccIn As String = ParamList(CMDsql, "a", CmbAccountName.Text)
+            Dim BrIn As String = ParamList(CMDsql, "b", CmbBranch.Text)
+            CMDsql.Parameters.AddWithValue("@From", DTFrom.Text)
+            CMDsql.Parameters.AddWithValue("@To", DTTo.Text)
             If F = "DCo" Then
-                CMDsql.CommandText = "(Select COUNT(*) As D from MoveGaidDetails where AccID  in (" & CmbAccountName.Text & ") and DateGr >= '" & DTFrom.Text & "' and DateGr <='" & DTTo.Text & "' and  DebitLocal<>0  and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & ") And Done='True')" & Str & ")"
+                CMDsql.CommandText = "(Select COUNT(*) As D from MoveGaidDetails where AccID  in (" & AccIn & ") and DateGr >= @From and DateGr <= @To and  DebitLocal<>0  and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & BrIn & ") And Done='True')" & Str & ")"
             ElseIf F = "CCo" Then
-                CMDsql.CommandText = "(Select COUNT(*) As D from MoveGaidDetails where AccID  in (" & CmbAccountName.Text & ") and DateGr >= '" & DTFrom.Text & "' and DateGr <='" & DTTo.Text & "' and  CreditLocal<>0 and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & ") And Done='True')" & Str & ")"
+                CMDsql.CommandText = "(Select COUNT(*) As D from MoveGaidDetails where AccID  in (" & AccIn & ") and DateGr >= @From and DateGr <= @To and  CreditLocal<>0 and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & BrIn & ") And Done='True')" & Str & ")"
             ElseIf F = "TransDebit" Then
-                CMDsql.CommandText = "(Select isnull(Sum(isnull(DebitLocal,0)),0) As D from MoveGaidDetails where AccID  in (" & CmbAccountName.Text & ") and DateGr >= '" & DTFrom.Text & "' and DateGr <='" & DTTo.Text & "' and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & ") And Done='True')" & Str & ")"
+                CMDsql.CommandText = "(Select isnull(Sum(isnull(DebitLocal,0)),0) As D from MoveGaidDetails where AccID  in (" & AccIn & ") and DateGr >= @From and DateGr <= @To and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & BrIn & ") And Done='True')" & Str & ")"
             ElseIf F = "TransCredit" Then
-                CMDsql.CommandText = "(Select isnull(Sum(isnull(CreditLocal,0)),0) As D from MoveGaidDetails where AccID  in (" & CmbAccountName.Text & ") and DateGr >= '" & DTFrom.Text & "' and DateGr <='" & DTTo.Text & "' and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & ") And Done='True')" & Str & ")"
+                CMDsql.CommandText = "(Select isnull(Sum(isnull(CreditLocal,0)),0) As D from MoveGaidDetails where AccID  in (" & AccIn & ") and DateGr >= @From and DateGr <= @To and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & BrIn & ") And Done='True')" & Str & ")"
             ElseIf F = "TransDC" Then
-                CMDsql.CommandText = "(Select isnull(Sum(isnull(DebitLocal,0)),0)-isnull(Sum(isnull(CreditLocal,0)),0) As D from MoveGaidDetails where AccID  in (" & CmbAccountName.Text & ") and DateGr >= '" & DTFrom.Text & "' and DateGr <='" & DTTo.Text & "' and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & ") And Done='True')" & Str & ")"
+                CMDsql.CommandText = "(Select isnull(Sum(isnull(DebitLocal,0)),0)-isnull(Sum(isnull(CreditLocal,0)),0) As D from MoveGaidDetails where AccID  in (" & AccIn & ") and DateGr >= @From and DateGr <= @To and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & BrIn & ") And Done='True')" & Str & ")"
             ElseIf F = "PreDebit" Then
-                CMDsql.CommandText = "(Select isnull(Sum(isnull(DebitLocal,0)),0) As D  from MoveGaidDetails where AccID  in (" & CmbAccountName.Text & ")  and DateGr <'" & DTFrom.Text & "' and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & ") And Done='True')" & Str & ")"
+                CMDsql.CommandText = "(Select isnull(Sum(isnull(DebitLocal,0)),0) As D  from MoveGaidDetails where AccID  in (" & AccIn & ")  and DateGr < @From and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & BrIn & ") And Done='True')" & Str & ")"
             ElseIf F = "PreCredit" Then
-                CMDsql.CommandText = "(Select isnull(Sum(isnull(CreditLocal,0)),0) As D  from MoveGaidDetails where AccID  in (" & CmbAccountName.Text & ")  and DateGr <'" & DTFrom.Text & "' and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & ") And Done='True')" & Str & ")"
+                CMDsql.CommandText = "(Select isnull(Sum(isnull(CreditLocal,0)),0) As D  from MoveGaidDetails where AccID  in (" & AccIn & ")  and DateGr < @From and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & BrIn & ") And Done='True')" & Str & ")"
             ElseIf F = "PreDC" Then
-                CMDsql.CommandText = "(Select isnull(Sum(isnull(DebitLocal,0)),0)-isnull(Sum(isnull(CreditLocal,0)),0) As D from MoveGaidDetails where AccID  in (" & CmbAccountName.Text & ")  and DateGr <'" & DTFrom.Text & "' and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & ") And Done='True')" & Str & ")"
+                CMDsql.CommandText = "(Select isnull(Sum(isnull(DebitLocal,0)),0)-isnull(Sum(isnull(CreditLocal,0)),0) As D from MoveGaidDetails where AccID  in (" & AccIn & ")  and DateGr < @From and MovementID in (Select MoveID from MoveGaid where  FinancialID=" & FinancialID & " and BranchID in (" & BrIn & ") And Done='True')" & Str & ")"
             ElseIf F = "OPDebit" Then
-                CMDsql.CommandText = "(select isnull(Sum(isnull(StartDebit,0)),0) As D from AccountBalance where AccID  in (" & CmbAccountName.Text & ")  and FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & "))"
+                CMDsql.CommandText = "(select isnull(Sum(isnull(StartDebit,0)),0) As D from AccountBalance where AccID  in (" & AccIn & ")  and FinancialID=" & FinancialID & " and BranchID in (" & BrIn & "))"
             ElseIf F = "OPCredit" Then
-                CMDsql.CommandText = "(select isnull(Sum(isnull(StartCredit,0)),0) As D from AccountBalance where AccID  in (" & CmbAccountName.Text & ")  and FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & "))"
+                CMDsql.CommandText = "(select isnull(Sum(isnull(StartCredit,0)),0) As D from AccountBalance where AccID  in (" & AccIn & ")  and FinancialID=" & FinancialID & " and BranchID in (" & BrIn & "))"
             ElseIf F = "OPDC" Then
-                CMDsql.CommandText = "(select isnull(Sum(isnull(StartDebit,0)),0)-isnull(Sum(isnull(StartCredit,0)),0) As D from AccountBalance where AccID  in (" & CmbAccountName.Text & ")  and FinancialID=" & FinancialID & " and BranchID in (" & CmbBranch.Text & "))"
+                CMDsql.CommandText = "(select isnull(Sum(isnull(StartDebit,0)),0)-isnull(Sum(isnull(StartCredit,0)),0) As D from AccountBalance where AccID  in (" & AccIn & ")  and FinancialID=" & FinancialID & " and BranchID in (" & BrIn & "))"
             End If
             ReadStsql = CMDsql.ExecuteReader
             If ReadStsql.Read Then
@@ -70,7 +74,18 @@ Public Class FrmReportOfStatmentAccountMult
             consql.Close()
 
         Catch ex As Exception
+            Throw
+        Finally
+            consql.Close()
         End Try
+    End Function
+    Private Function ParamList(ByVal C As SqlCommand, ByVal P As String, ByVal L As String) As String
+        Dim parts() As String = L.Split(","c)
+        For i As Integer = 0 To parts.Length - 1
+            C.Parameters.AddWithValue("@" & P & i, parts(i).Trim().Trim("'"c))
+            parts(i) = "@" & P & i
+        Next
+        Return String.Join(",", parts)
     End Function
     Private Sub ADDTotalPer()
         Try
@@ -92,6 +107,7 @@ Public Class FrmReportOfStatmentAccountMult
             r.Item("Bal") = Val(TotalNet) + Val(TotalNet2)
             Tb.Tables("ViewStatmentsBalance").Rows.Add(r)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Private Sub ADDTotal()
@@ -158,6 +174,7 @@ Public Class FrmReportOfStatmentAccountMult
             rC.Item("BalN") = 0
             Tb.Tables("ViewStatmentsBalance").Rows.Add(rC)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Private Sub DGVINVOICE_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGVINVOICE.CellFormatting
@@ -181,6 +198,8 @@ Public Class FrmReportOfStatmentAccountMult
         Dim frmP As New FrmPleaseWait
         frmP.Show()
         Application.DoEvents()
+        Dim consql As New SqlConnection
+        Dim CMDsql As New SqlCommand
         Try
             Dim Str4 = ""
             Dim StrLA = ""
@@ -212,7 +231,7 @@ Public Class FrmReportOfStatmentAccountMult
             If CmbAccountName.Text = "" Then
                 Str2 = Str2 & " and AccID in ('" & CmbAccountName.Text & "')"
             Else
-                Str2 = Str2 & " and AccID in (" & CmbAccountName.Text & ")"
+                Str2 = Str2 & " and AccID in (" & ParamList(CMDsql, "a", CmbAccountName.Text) & ")"
             End If
             If CmbCostCenter.SelectedValue = "0" Then
             Else
@@ -237,12 +256,12 @@ Public Class FrmReportOfStatmentAccountMult
                     Str2 = Str2 & " Order by AccID,GaneralType,MoveCode"
                 End If
             End If
-            Dim consql As New SqlConnection
             consql.ConnectionString = SqlConstring()
-            Dim CMDsql As New SqlCommand
             CMDsql.Connection = consql
             consql.Open()
-            CMDsql.CommandText = "Select EntNo as MoveCode,DateGr,DocNo,DateGrD,GaneralType,DebitLocal,CreditLocal," & StrLA & " as TypeNameGaid, DebitLocal-CreditLocal as Bal ,dbo.GetSplit(Details,'0') as AccTo,Details,BranchID As BraID,AccID,AccName,AccNameEng,EntDocNo   from ViewMovementsEntry where  DateGrD >= '" & DTFrom.Text & "' and DateGrD <=  '" & DTTo.Text & "' And Done='True' and BranchID in (" & CmbBranch.Text & ") and FinancialID=" & FinancialID & Str2 & "  "
+            CMDsql.Parameters.AddWithValue("@From", DTFrom.Text)
+            CMDsql.Parameters.AddWithValue("@To", DTTo.Text)
+            CMDsql.CommandText = "Select EntNo as MoveCode,DateGr,DocNo,DateGrD,GaneralType,DebitLocal,CreditLocal," & StrLA & " as TypeNameGaid, DebitLocal-CreditLocal as Bal ,dbo.GetSplit(Details,'0') as AccTo,Details,BranchID As BraID,AccID,AccName,AccNameEng,EntDocNo   from ViewMovementsEntry where  DateGrD >= @From and DateGrD <= @To And Done='True' and BranchID in (" & ParamList(CMDsql, "b", CmbBranch.Text) & ") and FinancialID=" & FinancialID & Str2 & "  "
             Dim ReadSt As SqlDataReader
             ReadSt = CMDsql.ExecuteReader()
             While ReadSt.Read = True
@@ -282,7 +301,9 @@ Public Class FrmReportOfStatmentAccountMult
             AccNoPrint = CmbAccountName.Text
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
+        consql.Close()
         Clsmain.DBOperation()
         frmP.Close()
     End Sub
@@ -604,6 +625,7 @@ Public Class FrmReportOfStatmentAccountMult
         End Try
     End Function
     Function GetAllNameAccount()
+        Dim cn As New SqlConnection
         Try
             Dim fldAcc As String = ""
             If currentLanguage = "ar-Sa" Then
@@ -612,13 +634,12 @@ Public Class FrmReportOfStatmentAccountMult
                 fldAcc = "AccNameEng"
             End If
             GetAllNameAccount = ""
-            Dim cn As New SqlConnection
             cn.ConnectionString = SqlConstring()
             Dim cmad As New SqlCommand
 
             cmad.Connection = cn
             cn.Open()
-            cmad.CommandText = "SELECT " & fldAcc & " as AccName FROM   TreeAccount WHERE  AccID in (" & CmbAccountName.Text & ") "
+            cmad.CommandText = "SELECT " & fldAcc & " as AccName FROM   TreeAccount WHERE  AccID in (" & ParamList(cmad, "a", CmbAccountName.Text) & ") "
             Dim read As SqlDataReader
             read = cmad.ExecuteReader()
             While read.Read
@@ -634,6 +655,9 @@ Public Class FrmReportOfStatmentAccountMult
             read.Close()
             cn.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            cn.Close()
         End Try
     End Function
     Private Sub FrmReportOfStatmentAccountMult_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
