@@ -163,9 +163,9 @@ Public Class FrmReportOfStatmentAccountYears
     ''' leaves "0".
     ''' </summary>
     Function GetBalance(ByVal F As String)
+        Dim Con As SqlConnection = Nothing
         Try
             Dim SqlCom As SqlCommand
-            Dim Con As SqlConnection
             Dim Str As String = ""
             GetBalance = "0"
             Con = New SqlConnection
@@ -202,6 +202,7 @@ Public Class FrmReportOfStatmentAccountYears
             sqlr.Close()
             Con.Close()
         Catch ex As Exception
+            If Con IsNot Nothing Then Con.Close()
         End Try
     End Function
     ''' <summary>
@@ -374,6 +375,7 @@ Public Class FrmReportOfStatmentAccountYears
     ''' CKBFileName order.
     ''' </summary>
     Private Sub FillGridSearch(ByVal NDB As String)
+        Dim Con As SqlConnection = Nothing
         Try
             Dim StrO As String = ""
             Dim StrTN As String = ""
@@ -403,7 +405,6 @@ Public Class FrmReportOfStatmentAccountYears
                 StrO = StrO & " Order by GaneralType,MoveCode"
             End If
             Dim SqlCom As SqlCommand
-            Dim Con As SqlConnection
             Con = New SqlConnection
             Con.ConnectionString = SqlCon
             SqlCom = New SqlCommand()
@@ -448,6 +449,8 @@ Public Class FrmReportOfStatmentAccountYears
             Con.Close()
             AccNoPrint = CmbAccountName.Text
         Catch ex As Exception
+            If Con IsNot Nothing Then Con.Close()
+            MessageBox.Show(NDB & ": " & ex.Message)
         End Try
     End Sub
     ''' <summary>
