@@ -44,10 +44,10 @@ Public Class FrmSearchDocumnets
         Application.DoEvents()
         '---------------------
 
+        Dim Conn As SqlConnection = Nothing
         Try
             Dim i As Integer = 0
             Dim j As Integer = 0
-            Dim Conn As SqlConnection
             Dim cmd As SqlCommand
             Dim da As SqlDataAdapter
 
@@ -72,7 +72,7 @@ Public Class FrmSearchDocumnets
 
             ' @Ln is sent only for the exact strings "ar-Sa" and "en-Us". For any other language
             ' it is not sent, and the call relies on the procedure having its own default for it;
-            ' otherwise the call fails and the error is swallowed below.
+            ' otherwise the call fails and the error is reported below.
             If currentLanguage = "ar-Sa" Then
                 cmd.Parameters.AddWithValue("@Ln", 0)
             ElseIf currentLanguage = "en-Us" Then
@@ -97,7 +97,9 @@ Public Class FrmSearchDocumnets
             Conn.Close()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            If Conn IsNot Nothing Then Conn.Dispose()
         End Try
 
         ' Runs whether the query succeeded or not, because every exception above is caught.
@@ -122,8 +124,8 @@ Public Class FrmSearchDocumnets
 
             ' The FrmValue cell text is compared with a number, so VB converts the text to a
             ' number first. "14" and "14.0" both match. Empty or non-numeric text, a null cell or
-            ' no current row raises an exception, and the Catch below swallows it, so nothing
-            ' opens and no message is shown. Each ElseIf reads the cell again.
+            ' no current row raises an exception, and the Catch below shows its message, so
+            ' nothing opens. Each ElseIf reads the cell again.
             If DGVINVOICE.CurrentRow.Cells("FrmValue").Value.ToString = 14 Then
                 ' Each document type has its own permission number. Without it, the double-click
                 ' silently does nothing.
@@ -486,20 +488,21 @@ Public Class FrmSearchDocumnets
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
 
     End Sub
     ''' <summary>
     ''' Command keys reach the form before the focused control, so Escape closes the form from the
-    ''' grid, the combo or the text box. The function returns its default False.
+    ''' grid, the combo or the text box. Other keys go to the base implementation.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = Keys.Escape Then
             Me.Close()
+            Return True
         End If
-
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     ''' <summary>
