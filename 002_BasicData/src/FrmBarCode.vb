@@ -88,7 +88,7 @@ Public Class FrmBarCode
 
     Public Function GetBarcodeData()
         Try
-            Dim Sqlconn As New SqlConnection
+            Using Sqlconn As New SqlConnection
             Dim SqlCom As New SqlCommand
             Sqlconn.ConnectionString = SqlConstring
             SqlCom.Connection = Sqlconn
@@ -134,9 +134,10 @@ Public Class FrmBarCode
 
 
             Sqlconn.Close()
+            End Using
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -145,6 +146,8 @@ Public Class FrmBarCode
     Private Function GetFormImage() As Bitmap
         Dim g As Graphics = CreateGraphics()
         Dim bmp As New Bitmap(ClientSize.Width, ClientSize.Height, g)
+        bmp.Dispose()
+        g.Dispose()
         bmp = barcodeNew.Image
         Return bmp
     End Function
@@ -153,7 +156,7 @@ Public Class FrmBarCode
     Private m_PrintBitmap As Bitmap
 
     Public Sub CurrencyLocal()
-        Dim Sqlconn As New SqlConnection
+        Using Sqlconn As New SqlConnection
         Dim SqlCom As New SqlCommand
         Sqlconn.ConnectionString = SqlConstring
         SqlCom.Connection = Sqlconn
@@ -166,6 +169,7 @@ Public Class FrmBarCode
         SqlCom.Dispose()
         Rs.Close()
         Sqlconn.Close()
+        End Using
     End Sub
 
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, _
@@ -212,6 +216,7 @@ Public Class FrmBarCode
             g.DrawString("", f1, Brushes.Black, New PointF(LblExpired.Location.X, LblExpired.Location.Y - LblExpired.Height))
 
         End If
+        f1.Dispose()
         e.HasMorePages = False
 
     End Sub
@@ -247,6 +252,7 @@ Public Class FrmBarCode
 
                         c.Location = New Point(Val(oCtl.Width - (c.Left + c.Width)), c.Top)
                     Next
+                    Exit For
                 End If
 
                 y = Nothing
@@ -279,7 +285,7 @@ Public Class FrmBarCode
             Dim QtyD As String = ""
 
             Dim CoName As String = ""
-            Dim BCon As New SqlConnection
+            Using BCon As New SqlConnection
             BCon.ConnectionString = SqlConstring
             BCon.Open()
 
@@ -349,8 +355,9 @@ Public Class FrmBarCode
 
             SqlDtp.Dispose()
             BCon.Close()
+            End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -421,8 +428,9 @@ Public Class FrmBarCode
                                 ItemPrice = Math.Round(Val(r.Cells("PriceSales").Value.ToString), 2)
                             End If
 
-                            BtnRun()
-                            PrintBarcode(Val(r.Cells("Qty").Value.ToString))
+                            If BtnRun() Then
+                                PrintBarcode(Val(r.Cells("Qty").Value.ToString))
+                            End If
                         End If
                     End If
                 Next
@@ -538,7 +546,10 @@ Public Class FrmBarCode
                 barcodeNew.Height = barcodeNew.Image.Height
                 barcodeNew.Location = New Point(CInt((GroupBox2.Location.X + (GroupBox2.Width / 2)) - (barcodeNew.Width / 2)), CInt((GroupBox2.Location.Y + (GroupBox2.Height / 2)) - (barcodeNew.Height / 2)))
             Catch generatedExceptionName As Exception
+                MessageBox.Show(generatedExceptionName.Message)
+                Return False
             End Try
+            Return True
         Catch generatedExceptionName As Exception
         End Try
     End Function
@@ -557,6 +568,7 @@ Public Class FrmBarCode
             m_PrintDocument.DefaultPageSettings.PaperSize = pageSize
             m_PrintDocument.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -601,7 +613,7 @@ Public Class FrmBarCode
 
             If DGVINVOICE.Rows.Count > 0 Then
 
-                If CBool(clsmain.GetRegValue(clsmain.GetApplicationName, "ChprintBarcode")) Then
+                If clsmain.GetRegValue(clsmain.GetApplicationName, "ChprintBarcode") <> "" AndAlso CBool(clsmain.GetRegValue(clsmain.GetApplicationName, "ChprintBarcode")) Then
                     BTNPRINTEDBARCODEREPORT()
                 ElseIf clsmain.GetRegValue(clsmain.GetApplicationName, "printbarcode") = "" Then
                     MessageBox.Show("الرجاء تحديد طابعة الباركود في خيارات النظام - please select print barcode", "")
