@@ -118,6 +118,8 @@ Public Class FrmBarcodeSetting
     Private Function GetFormImage() As System.Drawing.Bitmap
         Dim g As Graphics = Me.CreateGraphics()
         Dim formImage As Bitmap = New Bitmap(Me.ClientSize.Width, Me.ClientSize.Height, g)
+        formImage.Dispose()
+        g.Dispose()
         formImage = barcodeNew.Image
 
         Return formImage
@@ -224,6 +226,7 @@ Public Class FrmBarcodeSetting
 
 
 
+        gg.Dispose()
         e.HasMorePages = False
 
     End Sub
@@ -376,9 +379,9 @@ Public Class FrmBarcodeSetting
     ''' </summary>
     Public Function GetBarcodeData()
 
+        Dim conn As New SqlClient.SqlConnection
         Try
 
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = SqlConstring
 
             Dim cmd As New SqlClient.SqlCommand
@@ -434,11 +437,14 @@ Public Class FrmBarcodeSetting
 
                 TxtOtherData.Text = reader("OtherData").ToString
 
+                ChCurr.Checked = reader("ShowCurrency").ToString
+
             End If
             reader.Close()
             conn.Close()
 
         Catch ex As Exception
+            conn.Close()
 
         End Try
     End Function
@@ -469,9 +475,9 @@ Public Class FrmBarcodeSetting
     ''' insert reported a row.
     ''' </summary>
     Sub SaveBarcode()
+        Dim conn As New SqlClient.SqlConnection
         Try
 
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = SqlConstring
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
@@ -508,6 +514,8 @@ Public Class FrmBarcodeSetting
             conn.Close()
 
         Catch ex As Exception
+            conn.Close()
+            MsgBox(ex.Message)
 
         End Try
     End Sub
