@@ -189,6 +189,8 @@ Public Class FrmBranches
         BtnClearStamp.Enabled = False
         BtnAddLogo.Enabled = False
         BtnAddStamp.Enabled = False
+        SetThisFormPermissions()
+        ArchiveFiles()
     End Sub
 
     Private Sub BtnEnableFalse()
@@ -371,6 +373,7 @@ Public Class FrmBranches
                     Dim BArr() As Byte
                     ReDim BArr(0 To F.Length - 1)
                     BR.Read(BArr, 0, F.Length)
+                    BR.Close()
                     CMD.Parameters(1).Value = BArr
                 Else
                     CMD.Parameters(1).Value = DBNull.Value
@@ -435,6 +438,7 @@ Public Class FrmBranches
                     Dim BArr() As Byte
                     ReDim BArr(0 To F.Length - 1)
                     BR.Read(BArr, 0, F.Length)
+                    BR.Close()
                     CMD.Parameters(11).Value = BArr
                 Else
                     CMD.Parameters(11).Value = DBNull.Value
@@ -465,7 +469,7 @@ Public Class FrmBranches
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         CMD.Dispose()
@@ -569,6 +573,7 @@ Public Class FrmBranches
                     Dim BArr() As Byte
                     ReDim BArr(0 To F.Length - 1)
                     BR.Read(BArr, 0, F.Length)
+                    BR.Close()
                     CMD.Parameters(11).Value = BArr
                 Else
                     CMD.Parameters(11).Value = DBNull.Value
@@ -594,7 +599,7 @@ Public Class FrmBranches
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         CMD.Dispose()
         C.Close()
@@ -624,6 +629,8 @@ Public Class FrmBranches
             End If
 
             X = True
+            OpenFileDialog1.FileName = ""
+            OpenFileDialog2.FileName = ""
             BtnEnableFalse()
 
         End If
@@ -821,7 +828,9 @@ Public Class FrmBranches
             ' A NULL column comes back as DBNull and cannot be cast to Byte(). A missing row gives
             ' Nothing, and the Length call then throws. Both cases end in the Catch, which clears
             ' the picture.
-            store = command.ExecuteScalar()
+            Dim value As Object = command.ExecuteScalar()
+            c.Close()
+            store = value
             If store.Length > 0 Then
                 Dim ms As New IO.MemoryStream(store, True)
                 ms.Write(store, 0, store.Length)
@@ -850,7 +859,9 @@ Public Class FrmBranches
             command.Parameters.AddWithValue("@BWCode", TxtBranchID.Text)
             ' A NULL stamp or a missing row raises an exception here, and the Catch clears the
             ' picture.
-            store = command.ExecuteScalar()
+            Dim value As Object = command.ExecuteScalar()
+            c.Close()
+            store = value
             If store.Length > 0 Then
                 Dim ms As New IO.MemoryStream(store, True)
                 ms.Write(store, 0, store.Length)
@@ -1071,6 +1082,7 @@ Public Class FrmBranches
                 ' shows the size message.
                 If New IO.FileInfo(.FileName).Length > 153600 Then
                     PCBLogo.Image = Nothing
+                    .FileName = ""
                     MessageBox.Show(Clsmain.GetMsg("SelectImageSize"), Clsmain.GetMsg("HeaderRep"))
                 End If
                 Src = Imag & Src
@@ -1114,6 +1126,7 @@ Public Class FrmBranches
                 ' Same 150 KB (153600-byte) limit as for the logo.
                 If New IO.FileInfo(.FileName).Length > 153600 Then
                     PCBStamp.Image = Nothing
+                    .FileName = ""
                     MessageBox.Show(Clsmain.GetMsg("SelectImageSize"), Clsmain.GetMsg("HeaderRep"))
                 End If
                 Src = Imag & Src
