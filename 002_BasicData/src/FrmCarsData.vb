@@ -83,7 +83,7 @@ Public Class FrmCarsData
 
     End Sub
     ''' <summary>
-    ''' Browse mode. New, Edit, Delete and Print are enabled here without checking permissions; on
+    ''' Browse mode. New, Edit, Delete and Print follow the user's permissions; on
     ''' load, ArchiveFiles runs afterwards so its locks take effect.
     ''' </summary>
     Private Sub BTNENABLEDTRUE()
@@ -97,6 +97,7 @@ Public Class FrmCarsData
         LisBSearch.Enabled = True
         EnableFalseTextBox(Me)
         DtOrder.Enabled = False
+        SetThisFormPermissions()
     End Sub
     Private Sub BtnEnableFalse()
         BtnSave.Enabled = True
@@ -140,7 +141,7 @@ Public Class FrmCarsData
         Dim SqlConnection1 As New SqlConnection
         SqlConnection1.ConnectionString = SqlConstring
         ' Open runs outside the Try, so a connection failure reaches the caller. Errors inside the
-        ' Try are discarded without a message.
+        ' Try are shown in a message.
         SqlConnection1.Open()
         Dim cmd As New SqlCommand
         cmd.Connection = SqlConnection1
@@ -201,7 +202,7 @@ Public Class FrmCarsData
             cmd.Parameters(19).Value = Val(TxtCarWeight.Text)
             Res = cmd.ExecuteNonQuery()
             ' The log entry is written whenever ExecuteNonQuery returns, even with 0 rows; an
-            ' exception skips it and is swallowed.
+            ' exception skips it and is shown in a message.
             Clsmain.SaveAllTransfer("إضافة سائق", 95, 0, TxtID.Text, 0)
             ' Only an insert that affected a row returns to browse mode; otherwise the form stays
             ' editable.
@@ -211,7 +212,7 @@ Public Class FrmCarsData
                 FillCom()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         cmd.Dispose()
@@ -292,7 +293,7 @@ Public Class FrmCarsData
                 LisBSearch.SelectedIndex = LSsC
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         cmd.Dispose()
@@ -530,10 +531,10 @@ Public Class FrmCarsData
     End Sub
     ''' <summary>
     ''' This is a second KeyPress handler on TxtModuleCar. Both handlers run and neither resets
-    ''' Handled, so only the digits 0-9 get through, and Backspace is blocked as well.
+    ''' Handled, so only the digits 0-9 and Backspace get through.
     ''' </summary>
     Private Sub TxtContNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtModuleCar.KeyPress
-        If Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Then
+        If (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57) Or Asc(e.KeyChar) = 8 Then
             Exit Sub
         Else
             e.Handled = True
