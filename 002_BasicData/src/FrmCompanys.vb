@@ -163,6 +163,8 @@ Public Class FrmCompanys
         LisBSearch.Enabled = True
         Me.BtnBrowse.Enabled = False
         EnableFalseTextBox(Me)
+        SetThisFormPermissions()
+        ArchiveFiles()
     End Sub
     Private Sub BtnEnableFalse()
         BtnSave.Enabled = True
@@ -292,13 +294,14 @@ Public Class FrmCompanys
             ' The log entry is written after the command runs, whatever the row count; 0 marks an
             ' add, 1 an edit, 2 a delete.
             Clsmain.SaveAllTransfer("إضافة شركه صنع", 4, 0, TxtUnitNo.Text, 0)
-            ' An exception skips this block with no message, leaving the form in edit mode.
+            ' An exception skips this block and shows its message, leaving the form in edit mode.
             If Check > 0 Then
                 TxtUnitNo.ReadOnly = True
                 BTNENABLEDTRUE()
                 FillCom()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         SqlComm.Dispose()
         SqlConn.Close()
@@ -347,6 +350,7 @@ Public Class FrmCompanys
                 LisBSearch.SelectedIndex = Ind
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         SqlComm.Dispose()
         SqlConn.Close()
@@ -501,8 +505,8 @@ Public Class FrmCompanys
     ''' Loads one company by MDCode; if no row matches, the fields keep their previous values.
     ''' </summary>
     Function ShowBranches(ByVal ValueID As String)
+        Dim sqlConn As New SqlClient.SqlConnection
         Try
-            Dim sqlConn As New SqlClient.SqlConnection
             sqlConn.ConnectionString = SqlConstring
             Dim sqlComm As New SqlClient.SqlCommand
             sqlComm.Connection = sqlConn
@@ -523,6 +527,8 @@ Public Class FrmCompanys
             reader.Close()
             sqlConn.Close()
         Catch ex As Exception
+        Finally
+            sqlConn.Close()
         End Try
     End Function
     Private Sub TxtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtSearch.TextChanged
@@ -581,6 +587,7 @@ Public Class FrmCompanys
             Dim Frm As New Reports.FrmMainReport
             Frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
     Private Sub GroupBox3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox3.Enter
