@@ -100,6 +100,7 @@ Public Class FrmCopyItems
             ' Reloads the unit grid with the same filters so both grids cover the same items.
             FillGridUnit()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
@@ -226,6 +227,7 @@ Public Class FrmCopyItems
             cmd.Dispose()
         Catch ex As Exception
         End Try
+        Conn.Close()
     End Sub
     ''' <summary>
     ''' Inserts each unit grid row as a UnitsItems row for the target branch. Every row failure is
@@ -304,6 +306,7 @@ Public Class FrmCopyItems
             Next
             MessageBox.Show(Clsmain.GetMsg("FininshCopyN"), Clsmain.GetMsg("HeaderRepN"))
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         dc.Dispose()
         Conn.Close()
