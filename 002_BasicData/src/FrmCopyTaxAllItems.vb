@@ -11,6 +11,8 @@ Public Class FrmCopyTaxAllItems
     Dim Ad As SqlDataAdapter
     Dim cmd As SqlCommandBuilder
     Private St As Short = 0
+    Private TaxAmount As Double = 0
+    Private LastUpdateError As String = ""
     Private Sub FrmCopyTaxAllItems_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Clsmain.FILLCOMBOBOX4("Items", "AmountVan", "AmountVan", CmbVAT)
         CmbType.SelectedIndex = 0
@@ -117,10 +119,11 @@ Public Class FrmCopyTaxAllItems
             ' The grid does not allow user-added rows, so this count is only fetched items.
             LBLCOUNT.Text = CStr(DGVINVOICE.Rows.Count)
         Catch ex As Exception
-
+            LBLCOUNT.Text = CStr(DGVINVOICE.Rows.Count)
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Clsmain.DBOperation()
-        ' This runs even after a failed search, because the Catch swallows the error.
+        ' This runs even after a failed search, because the Catch handles the error.
         PleaseWait.Close()
     End Sub
     Private Sub MoveRow()
@@ -213,8 +216,11 @@ Public Class FrmCopyTaxAllItems
     End Sub
     Sub DeleteMulteItems()
         Try
-            ' The tax status is copied here on the UI thread so the worker can read it from St.
+            ' The tax status and amount are copied here on the UI thread so the worker can read them
+            ' from St and TaxAmount.
             St = CmbTax.SelectedIndex
+            TaxAmount = Val(Me.TxtTaxAmount.Text)
+            LastUpdateError = ""
             If CHECKANYCOULMES() Then
                 Dim RR As String
                 RR = MessageBox.Show(Clsmain.GetMsg("CopyTex"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
@@ -227,6 +233,7 @@ Public Class FrmCopyTaxAllItems
                         progressBar1.Maximum = CInt(Val(CountRecord))
                         backgroundWorker1.RunWorkerAsync(_obj)
                         BtnDelete.Enabled = False
+                        BtnShow.Enabled = False
                     End If
                 Else
                     Exit Sub
@@ -270,8 +277,8 @@ Public Class FrmCopyTaxAllItems
     ''' Errors are caught per item, so one failed update does not stop the loop over the other rows.
     ''' </summary>
     Sub UpdateAllItems(ItemsNoR As String)
+        Dim conn As New SqlConnection()
         Try
-            Dim conn As New SqlConnection()
             conn.ConnectionString = SqlConstring
             conn.Open()
             Dim cmd As New SqlCommand()
@@ -279,7 +286,7 @@ Public Class FrmCopyTaxAllItems
             cmd.CommandType = CommandType.Text
             ' Val turns bad text into 0; St is the CmbTax index, so index 0 saves StatsTax 0 and
             ' the amount box shows 0 then.
-            cmd.CommandText = "Update Items set AmountVan=" & Val(Me.TxtTaxAmount.Text) & ",StatsTax=" & Val(St) & " where  ItemID =@ItemID"
+            cmd.CommandText = "Update Items set AmountVan=" & TaxAmount & ",StatsTax=" & Val(St) & " where  ItemID =@ItemID"
             cmd.Parameters.AddWithValue("@ItemID", ItemsNoR)
             cmd.ExecuteNonQuery()
             ' One log entry is written for each updated item, after its update.
@@ -287,7 +294,9 @@ Public Class FrmCopyTaxAllItems
             cmd.Dispose()
             conn.Close()
         Catch ex As Exception
-
+            LastUpdateError = ex.Message
+        Finally
+            conn.Dispose()
         End Try
     End Sub
     Private Sub BtnSelectAll_Click(sender As Object, e As EventArgs) Handles BtnSelectAll.Click
@@ -353,7 +362,9 @@ Public Class FrmCopyTaxAllItems
     End Sub
     Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles backgroundWorker1.RunWorkerCompleted
         BtnDelete.Enabled = True
+        BtnShow.Enabled = True
         progressBar1.Visible = False
+        If LastUpdateError <> "" Then MessageBox.Show(LastUpdateError, Clsmain.GetMsg("HeaderRepN"))
         ' Reloading with the same filters clears the ticks and shows the new tax values; items
         ' that no longer match the tax filter drop out of the list.
         FillGridSearch()
