@@ -14,8 +14,8 @@ Public Class FrmCostCenters
         CmbSearch.SelectedIndex = 0
         Me.FillCom()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
-        ' The order matters. BTNENABLEDTRUE turns every button on, the permission check then turns
-        ' some off, and the archive check turns off the editing buttons last. Any other order
+        ' The order matters. BTNENABLEDTRUE turns the buttons on as the permissions allow, the
+        ' permission check then sets them again, and the archive check turns off the editing buttons last. Any other order
         ' would switch buttons back on. PermissionString has to be loaded before
         ' SetThisFormPermissions reads it.
         BTNENABLEDTRUE()
@@ -125,11 +125,11 @@ Public Class FrmCostCenters
     Private Sub BTNENABLEDTRUE()
         Me.BtnUndo.Enabled = False
         Me.BtnSave.Enabled = False
-        BtnNew.Enabled = True
-        BtnEdit.Enabled = True
+        BtnNew.Enabled = ClsPer.HasPermission(PermissionString, 296)
+        BtnEdit.Enabled = ClsPer.HasPermission(PermissionString, 297)
         BtnExit.Enabled = True
-        BtnDelete.Enabled = True
-        BtnPrint.Enabled = True
+        BtnDelete.Enabled = ClsPer.HasPermission(PermissionString, 298)
+        BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 299)
 
         LisBSearch.Enabled = True
         TxtSearch.Enabled = True
@@ -279,6 +279,7 @@ Public Class FrmCostCenters
                 Me.FillCom()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         SqlComm.Dispose()
@@ -327,6 +328,7 @@ Public Class FrmCostCenters
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         SqlComm.Dispose()
@@ -478,8 +480,8 @@ Public Class FrmCostCenters
     ''' fields keep their previous values.
     ''' </summary>
     Function ShowBranches(ByVal ValueID As String)
+        Dim SqlConn As New SqlClient.SqlConnection
         Try
-            Dim SqlConn As New SqlClient.SqlConnection
             SqlConn.ConnectionString = SqlConstring
 
             Dim sqlcomm As New SqlClient.SqlCommand
@@ -504,6 +506,8 @@ Public Class FrmCostCenters
             SqlConn.Close()
         Catch ex As Exception
 
+        Finally
+            SqlConn.Close()
         End Try
     End Function
     Private Sub TxtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtSearch.TextChanged
@@ -513,9 +517,9 @@ Public Class FrmCostCenters
             Clsmain.SearchTabNo10("MainData", "MName", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 5, LisBSearch, "MBranchID", BranchID)
         ElseIf CmbSearch.SelectedIndex = 1 Then
             If currentLanguage = "ar-Sa" Then
-                Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MName", TxtSearch.Text, "MFrmValue", 5, LisBSearch)
+                Clsmain.SearchTabNo10("MainData", "MName", "MDCode", "MName", TxtSearch.Text, "MFrmValue", 5, LisBSearch, "MBranchID", BranchID)
             ElseIf currentLanguage = "en-Us" Then
-                Clsmain.SearchTabNo8("MainData", "MNameEng", "MDCode", "MNameEng", TxtSearch.Text, "MFrmValue", 5, LisBSearch)
+                Clsmain.SearchTabNo10("MainData", "MNameEng", "MDCode", "MNameEng", TxtSearch.Text, "MFrmValue", 5, LisBSearch, "MBranchID", BranchID)
             End If
         End If
     End Sub
