@@ -143,6 +143,8 @@ Public Class FrmCurrency
         ' Set after the recursive pass because EnableFalseTextBox already covers combos. Keeping
         ' the line last guarantees the type combo ends disabled.
         CmbCurrType.Enabled = False
+        SetThisFormPermissions()
+        ArchiveFiles()
 
     End Sub
     Private Sub BtnEnableFalse()
@@ -302,6 +304,7 @@ Public Class FrmCurrency
                 FillCom()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, (Clsmain.GetMsg("HeaderRepN")))
         End Try
         Mycmd.Dispose()
         Myconn.Close()
@@ -352,6 +355,7 @@ Public Class FrmCurrency
                 LisBSearch.SelectedIndex = seleIndex
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, (Clsmain.GetMsg("HeaderRepN")))
         End Try
         Mycmd.Dispose()
         Myconn.Close()
@@ -531,7 +535,7 @@ Public Class FrmCurrency
                 If DR.Item("LocalOrForiegn").ToString = 0 Then
                     BtnDelete.Enabled = False
                 Else
-                    BtnDelete.Enabled = True
+                    BtnDelete.Enabled = ClsPer.HasPermission(PermissionString, 352) AndAlso FYear <> True
                 End If
             End If
             DR.Close()
