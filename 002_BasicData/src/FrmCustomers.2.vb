@@ -48,6 +48,7 @@ Partial Public Class FrmCustomers
             DGVINVOICE.DataSource = Tb.Tables("CusB")
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
