@@ -31,10 +31,9 @@ Partial Public Class FrmCustomers
                 sqlcomDel.CommandText = "Delete from dbo.ProviderCustomers   where  ProviderCustomerID =@ProviderCustomerID And FrmValueCust=0"
                 sqlcomDel.Parameters.AddWithValue("@ProviderCustomerID", TxtCustomerID.Text)
                 DelInt = sqlcomDel.ExecuteNonQuery()
-                ' The log entry is written before DelInt is checked. It is written whenever
-                ' ExecuteNonQuery did not throw, including when zero rows were removed.
-                Clsmain.SaveAllTransfer("حذف عميل", 12, 2, TxtCustomerNo.Text, BranchID)
+                ' The log entry is written only when at least one row was removed.
                 If DelInt > 0 Then
+                    Clsmain.SaveAllTransfer("حذف عميل", 12, 2, TxtCustomerNo.Text, BranchID)
                     CLEARDATA()
                     FillCom()
                 End If
@@ -63,9 +62,9 @@ Partial Public Class FrmCustomers
     ''' This loads the full customer row by ProviderCustomerID, then its balance and branch list.
     ''' </summary>
     Function ShowBranches(ByVal ValueID As String)
+        Dim sqlconShowdate As New SqlClient.SqlConnection
         Try
             Dim sqlcomShowdate As SqlClient.SqlCommand
-            Dim sqlconShowdate As New SqlClient.SqlConnection
             sqlconShowdate.ConnectionString = SqlConstring
             sqlcomShowdate = New SqlClient.SqlCommand
             sqlcomShowdate.Connection = sqlconShowdate
@@ -103,14 +102,14 @@ Partial Public Class FrmCustomers
                 ' Val turns an empty or null column into 0.
                 CmbNameSalesman.SelectedValue = objdr2.Item("SalemanID")
                 CmbCustomerGroup.SelectedValue = objdr2.Item("GroupNo")
-                ' SelectedIndex is assigned from text by implicit conversion. Any exception here
+                ' Val turns an empty price type into 0. Any exception here
                 ' or below goes to the outer Catch, which silently skips the remaining fields,
                 ' ShowDataBalance and FillBranchCustomer.
-                CmbPrice.SelectedIndex = objdr2.Item("DiscountPriceType").ToString
+                CmbPrice.SelectedIndex = Val(objdr2.Item("DiscountPriceType").ToString)
                 TxtTaxNo.Text = objdr2.Item("TaxNo").ToString
-                ' Checked is converted from the text "True" or "False". An empty value cannot
-                ' convert, so the outer Catch drops the remaining fields.
-                ChAddTax.Checked = objdr2.Item("Taxable").ToString
+                ' Checked is converted from the text "True" or "False". An empty value leaves
+                ' it unchecked.
+                ChAddTax.Checked = objdr2.Item("Taxable").ToString <> "" AndAlso CBool(objdr2.Item("Taxable").ToString)
                 ' Val turns an empty PCType into 0, which selects the first type.
                 CmbType.SelectedIndex = Val(objdr2.Item("PCType").ToString)
                 TxtIdnitityNo.Text = objdr2.Item("IdnitityNo").ToString
@@ -124,11 +123,13 @@ Partial Public Class FrmCustomers
             FillBranchCustomer()
         Catch ex As Exception
 
+        Finally
+            sqlconShowdate.Close()
         End Try
     End Function
     Function ShowDataBalance()
+        Dim sqlconShowdate As New SqlClient.SqlConnection
         Try
-            Dim sqlconShowdate As New SqlClient.SqlConnection
             sqlconShowdate.ConnectionString = SqlConstring
             Dim sqlcomShowdate As New SqlClient.SqlCommand
             sqlcomShowdate.Connection = sqlconShowdate
@@ -147,10 +148,10 @@ Partial Public Class FrmCustomers
             If objdr2.Read Then
                 ' Values are rounded to 2 decimals with Math.Round, which by default rounds halves
                 ' to even.
-                TxtOpenBal.Text = Math.Round(Val(objdr2.Item("StartBalance")), 2)
-                TxtDebitBal.Text = Math.Round(Val(objdr2.Item("BalanceDebit")), 2)
-                TxtCreditBal.Text = Math.Round(Val(objdr2.Item("BalanceCredit")), 2)
-                TxtCurBal.Text = Math.Round(Val(objdr2.Item("CurrentBalance")), 2)
+                TxtOpenBal.Text = Math.Round(Val(objdr2.Item("StartBalance").ToString), 2)
+                TxtDebitBal.Text = Math.Round(Val(objdr2.Item("BalanceDebit").ToString), 2)
+                TxtCreditBal.Text = Math.Round(Val(objdr2.Item("BalanceCredit").ToString), 2)
+                TxtCurBal.Text = Math.Round(Val(objdr2.Item("CurrentBalance").ToString), 2)
             Else
                 ' No balance row, for example no postings in this branch and period, shows all
                 ' balances as zero.
@@ -164,6 +165,8 @@ Partial Public Class FrmCustomers
 
         Catch ex As Exception
 
+        Finally
+            sqlconShowdate.Close()
         End Try
     End Function
     ''' <summary>
@@ -308,6 +311,8 @@ Partial Public Class FrmCustomers
                 ElseIf currentLanguage = "en-Us" Then
                     strgetsearch = "Select * from ViewPrintCustomerProvider where BranchID=" & BranchID & " and FrmValueCust=0 and " & "PCNameEng" & "  like N'" & TxtSearch.Text.Replace("'", "''") & "%'"
                 End If
+            ElseIf CmbSearch.SelectedIndex = 2 Then
+                strgetsearch = "Select * from ViewPrintCustomerProvider where BranchID=" & BranchID & " and FrmValueCust=0 and TaxNo like N'" & TxtSearch.Text.Replace("'", "''") & "%'"
             End If
             Dim ReportName As String = ""
             ' The report file follows the UI language. Customers.rpt is used for ar-Sa and
@@ -332,7 +337,7 @@ Partial Public Class FrmCustomers
             ' The customer code is concatenated into the query unquoted, as a number, so it must
             ' be non-empty and pass IsNumeric first. Otherwise nothing is printed.
             If TxtCustomerNo.Text <> "" AndAlso IsNumeric(TxtCustomerNo.Text) Then
-                strgetsearch = "Select ProviderCustomerCode,PCName,AccID,BarcodeNo,N'" & Clsmain.GetEnter2("CompanyInformation", "CINameArb") & "' as Notes2 from ViewPrintCustomerProvider where BranchID=" & BranchID & " and FrmValueCust=0 and ProviderCustomerCode=" & TxtCustomerNo.Text & ""
+                strgetsearch = "Select ProviderCustomerCode,PCName,AccID,BarcodeNo,N'" & Replace(Clsmain.GetEnter2("CompanyInformation", "CINameArb"), "'", "''") & "' as Notes2 from ViewPrintCustomerProvider where BranchID=" & BranchID & " and FrmValueCust=0 and ProviderCustomerCode=" & TxtCustomerNo.Text & ""
             Else : Exit Sub
             End If
             Dim ReportName As String = ""
