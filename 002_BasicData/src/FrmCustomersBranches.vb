@@ -319,7 +319,7 @@ Public Class FrmCustomersBranches
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' The connection is closed outside the Try, so it is closed after a failed command too. An
         ' error from Open itself is not caught.
@@ -402,7 +402,7 @@ Public Class FrmCustomersBranches
                 LisBSearch.SelectedIndex = j
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         cmd.Dispose()
@@ -567,12 +567,11 @@ Public Class FrmCustomersBranches
     End Sub
     ''' <summary>
     ''' The row must match both the ID and the selected customer. If the ID belongs to another
-    ''' customer, or is Nothing (sent as ""), the form is cleared. Errors are ignored.
+    ''' customer, or is Nothing (sent as ""), the form is cleared. Errors are shown to the user.
     ''' </summary>
     Function ShowBranches(ByVal ValueID As String)
-
+        Dim Cn As New SqlConnection
         Try
-            Dim Cn As New SqlConnection
             Dim cmd As SqlCommand
             Dim r As SqlDataReader
             Cn.ConnectionString = SqlConstring
@@ -611,7 +610,9 @@ Public Class FrmCustomersBranches
             r.Close()
             Cn.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            Cn.Close()
         End Try
     End Function
     Private Sub TxtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtSearch.TextChanged
