@@ -82,14 +82,14 @@ Public Class FrmDeleteMulteItems
                 ' TypeItems=2, so the CmbType item order must follow the stored codes.
                 Optionals = Optionals & "  And TypeItems=" & CmbType.SelectedIndex - 1 & ""
             End If
-            ' Items with no Quantity rows get a NULL sum, so none of these three filters match
-            ' them, although the QuantityAv column shows them as 0.
+            ' Items with no Quantity rows get a NULL sum, so the > 0 and < 0 filters do not match
+            ' them; the = 0 filter counts them as 0, as the QuantityAv column shows.
             If CmbQtyActuelBalance.SelectedIndex = 1 Then
                 Optionals = Optionals & "  And (Select Sum(QuantityAv) from Quantity Where ItemID=Items.ItemID) > 0"
             ElseIf CmbQtyActuelBalance.SelectedIndex = 2 Then
                 Optionals = Optionals & "  And (Select Sum(QuantityAv) from Quantity Where ItemID=Items.ItemID) < 0"
             ElseIf CmbQtyActuelBalance.SelectedIndex = 3 Then
-                Optionals = Optionals & "  And (Select Sum(QuantityAv) from Quantity Where ItemID=Items.ItemID) = 0"
+                Optionals = Optionals & "  And isnull((Select Sum(QuantityAv) from Quantity Where ItemID=Items.ItemID),0) = 0"
             End If
 
             ' Same three-way choice as above, but on the summed QuantityIn.
@@ -134,6 +134,7 @@ Public Class FrmDeleteMulteItems
             ' AllowUserToAddRows is False, so this counts only data rows.
             LBLCOUNT.Text = DGVINVOICE.Rows.Count
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' Runs whether or not the search succeeded, before the wait form closes.
         Clsmain.DBOperation()
@@ -286,6 +287,7 @@ Public Class FrmDeleteMulteItems
                         ' Stays disabled until RunWorkerCompleted, and F8 checks Enabled, so a
                         ' second run cannot start meanwhile.
                         BtnDelete.Enabled = False
+                        BtnShow.Enabled = False
                     End If
                 Else
                     Return
@@ -319,6 +321,7 @@ Public Class FrmDeleteMulteItems
             End If
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub
@@ -327,8 +330,8 @@ Public Class FrmDeleteMulteItems
     ''' transfer log entry. A failure part way leaves the earlier steps done and skips the rest.
     ''' </summary>
     Public Sub DeleteAllItems(ByVal ItemsNoR As String)
+        Dim Con As New SqlConnection
         Try
-            Dim Con As New SqlConnection
             Con.ConnectionString = SqlConstring
             Con.Open()
             Dim cmd As SqlCommand
@@ -348,6 +351,8 @@ Public Class FrmDeleteMulteItems
 
         Catch ex As Exception
 
+        Finally
+            Con.Dispose()
         End Try
     End Sub
     Private Sub BtnSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSelectAll.Click
@@ -396,7 +401,7 @@ Public Class FrmDeleteMulteItems
             Dim myWorkerClass As FrmCopyTaxAllItems.MyWorkerClass = CType(e.Argument, FrmCopyTaxAllItems.MyWorkerClass)
             Call BtnPostDocument(myWorkerClass)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -415,7 +420,11 @@ Public Class FrmDeleteMulteItems
     End Sub
     Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles backgroundWorker1.RunWorkerCompleted
         BtnDelete.Enabled = True
+        BtnShow.Enabled = True
         progressBar1.Visible = False
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message, Clsmain.GetMsg("HeaderRepN"))
+        End If
         ' Reloading drops the deleted items and clears all ticks.
         FillGridSearch()
     End Sub
