@@ -108,13 +108,14 @@ Public Class FrmDeviceInventory
         End Try
     End Sub
     Public Function ReadFileSql()
+        Dim Temp_File As StreamReader = Nothing
         Try
             FillGridSearchFound()
             FillGridSearchNotFound()
             Dim Current_Field As String
             Dim BarcodeU As String
             Dim BarcodeI As String = ""
-            Dim Temp_File As StreamReader = File.OpenText(TxtPath.Text)
+            Temp_File = File.OpenText(TxtPath.Text)
             Dim RecordNumber As Integer = 1
             Do
                 Current_Field = Temp_File.ReadLine
@@ -152,6 +153,8 @@ Public Class FrmDeviceInventory
             FileClose(1)
             Exit Function
         Catch ex As Exception
+        Finally
+            If Temp_File IsNot Nothing Then Temp_File.Close()
         End Try
     End Function
     ''' <summary>
@@ -159,8 +162,9 @@ Public Class FrmDeviceInventory
     ''' function returns False, so the code falls through to the barcode lookups.
     ''' </summary>
     Function ChechItemNo(ByVal ItemID As String) As Boolean
+        Dim cn As New SqlClient.SqlConnection
+        Dim Dtr As SqlClient.SqlDataReader = Nothing
         Try
-            Dim cn As New SqlClient.SqlConnection
             cn.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand
             cmd.Connection = cn
@@ -169,7 +173,7 @@ Public Class FrmDeviceInventory
             cmd.Parameters.AddWithValue("@ItemID", ItemID)
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             cmd.Parameters.AddWithValue("@WareHouseID", CmbWarehouse.SelectedValue)
-            Dim Dtr As SqlClient.SqlDataReader = cmd.ExecuteReader
+            Dtr = cmd.ExecuteReader
             If Dtr.Read Then
                 ChechItemNo = True
             Else
@@ -178,6 +182,9 @@ Public Class FrmDeviceInventory
             Dtr.Close()
             cn.Close()
         Catch ex As Exception
+        Finally
+            If Dtr IsNot Nothing Then Dtr.Close()
+            cn.Close()
         End Try
     End Function
     Private Sub BtnOkDevice_Click(sender As Object, e As EventArgs) Handles BtnOkDevice.Click
