@@ -146,6 +146,8 @@ Public Class FrmGroups
         LisBSearch.Enabled = True
         BtnBrowse.Enabled = False
         Call EnableFalseTextBox(Me)
+        Call SetThisFormPermissions()
+        Call ArchiveFiles()
     End Sub
     Private Sub BtnEnableFalse()
         BtnSave.Enabled = True
@@ -290,6 +292,7 @@ Public Class FrmGroups
                 Call FillCom()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Cmd.Dispose()
         Conn.Close()
@@ -339,6 +342,7 @@ Public Class FrmGroups
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Cmd.Dispose()
         Conn.Close()
@@ -516,8 +520,8 @@ Public Class FrmGroups
     ''' values; errors are ignored.
     ''' </summary>
     Public Function ShowBranches(ByVal ValueID As String)
+        Dim Conn As New SqlConnection
         Try
-            Dim Conn As New SqlConnection
             Conn.ConnectionString = SqlConstring
             Dim Cmd As New SqlCommand
             Cmd.Connection = Conn
@@ -539,6 +543,8 @@ Public Class FrmGroups
             Conn.Close()
         Catch ex As Exception
             Exit Function
+        Finally
+            Conn.Close()
         End Try
     End Function
     
@@ -546,7 +552,7 @@ Public Class FrmGroups
         ' Index 0 searches the group number, index 1 the name in the current language; the form
         ' starts on 1.
         If CmbSearch.SelectedIndex = 0 Then
-            Call Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", "2", LisBSearch)
+            Call Clsmain.SearchTabNo8("MainData", If(currentLanguage = "en-Us", "MNameEng", "MName"), "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", "2", LisBSearch)
         ElseIf CmbSearch.SelectedIndex = 1 Then
             If currentLanguage = "ar-Sa" Then
                 Call Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MName", TxtSearch.Text, "MFrmValue", "2", LisBSearch)
@@ -601,6 +607,7 @@ Public Class FrmGroups
             Dim f As New FrmMainReport
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
