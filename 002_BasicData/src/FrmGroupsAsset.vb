@@ -182,6 +182,8 @@ Public Class FrmGroupsAsset
         BtnPrint.Enabled = True
         LisBSearch.Enabled = True
         Call EnableFalseTextBox(Me)
+        Call SetThisFormPermissions()
+        Call ArchiveFiles()
     End Sub
     ''' <summary>
     ''' Edit mode: the list is disabled so a selection change cannot reload the fields over unsaved
@@ -341,7 +343,7 @@ Public Class FrmGroupsAsset
             End If
 
         Catch ex As System.Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         con.Close()
@@ -390,7 +392,7 @@ Public Class FrmGroupsAsset
             End If
 
         Catch ex As System.Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         con.Close()
@@ -582,7 +584,11 @@ Public Class FrmGroupsAsset
         ' Must stay in step with the filters in BTNPRINTED so the report prints what the list
         ' shows.
         If CmbSearch.SelectedIndex = 0 Then
-            Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 11, LisBSearch)
+            If currentLanguage = "en-Us" Then
+                Clsmain.SearchTabNo8("MainData", "MNameEng", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 11, LisBSearch)
+            Else
+                Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 11, LisBSearch)
+            End If
         ElseIf CmbSearch.SelectedIndex = 1 Then
 
             If currentLanguage = "ar-Sa" Then
