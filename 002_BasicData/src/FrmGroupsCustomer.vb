@@ -150,6 +150,8 @@ Public Class FrmGroupsCustomer
         ' Browse mode locks every TextBox, ComboBox and Panel below the form, except the search
         ' controls.
         EnableFalseTextBox(Me)
+        SetThisFormPermissions()
+        ArchiveFiles()
 
     End Sub
     Private Sub BtnEnableFalse()
@@ -288,6 +290,7 @@ Public Class FrmGroupsCustomer
                 FillCom()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         SQLCom.Dispose()
         SQLCon.Close()
@@ -330,6 +333,7 @@ Public Class FrmGroupsCustomer
                 LisBSearch.SelectedIndex = Top
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         SQLCom.Dispose()
         SQLCon.Close()
@@ -521,7 +525,7 @@ Public Class FrmGroupsCustomer
     ''' </summary>
     Function ShowBranches(ValueID As String)
         Try
-            Dim SqlConn As New SqlConnection
+            Using SqlConn As New SqlConnection
             SqlConn.ConnectionString = SqlConstring
             Dim SqlComm As New SqlCommand
             SqlComm.Connection = SqlConn
@@ -529,7 +533,7 @@ Public Class FrmGroupsCustomer
             SqlConn.Open()
             SqlComm.CommandText = "select * from MainData where MDCode =@MDCode And MFrmValue=7"
             SqlComm.Parameters.AddWithValue("@MDCode", ValueID)
-            Dim DR As SqlDataReader = SqlComm.ExecuteReader()
+            Using DR As SqlDataReader = SqlComm.ExecuteReader()
             If DR.Read Then
                 TxtUnitID.Text = DR.Item("MDCode").ToString
                 TxtUnitNo.Text = DR.Item("MDCodeID").ToString
@@ -539,7 +543,9 @@ Public Class FrmGroupsCustomer
                 TxtUnitNotes.Text = DR.Item("MNotes").ToString
             End If
             DR.Close()
+            End Using
             SqlConn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -547,7 +553,7 @@ Public Class FrmGroupsCustomer
         ' Index 0 searches by group number, index 1 by name in the current language. Load selects
         ' 1.
         If CmbSearch.SelectedIndex = 0 Then
-            Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 7, LisBSearch)
+            Clsmain.SearchTabNo8("MainData", If(currentLanguage = "en-Us", "MNameEng", "MName"), "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 7, LisBSearch)
         ElseIf CmbSearch.SelectedIndex = 1 Then
             If currentLanguage = "ar-Sa" Then
                 Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MName", TxtSearch.Text, "MFrmValue", 7, LisBSearch)
@@ -603,6 +609,7 @@ Public Class FrmGroupsCustomer
             Dim REPORT As New Reports.FrmMainReport
             REPORT.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
 
         End Try
     End Function
