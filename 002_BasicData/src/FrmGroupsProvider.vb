@@ -143,6 +143,8 @@ Public Class FrmGroupsProvider
         BtnPrint.Enabled = True
         LisBSearch.Enabled = True
         EnableFalseTextBox(Me)
+        SetThisFormPermissions()
+        ArchiveFiles()
     End Sub
     Private Sub BtnEnableFalse()
         BtnSave.Enabled = True
@@ -246,7 +248,7 @@ Public Class FrmGroupsProvider
         Dim cmd As New SqlClient.SqlCommand
         cmd.Connection = SqlConnectionclass
         cmd.CommandType = CommandType.StoredProcedure
-        ' An error from the insert or the log is caught with no message, and the form stays in
+        ' An error from the insert or the log is caught and shown in a message, and the form stays in
         ' edit mode with Save and Undo still on. Open sits outside the Try, so a connection
         ' failure reaches the caller.
         Try
@@ -282,7 +284,7 @@ Public Class FrmGroupsProvider
                 FillCom()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         SqlConnectionclass.Close()
@@ -328,7 +330,7 @@ Public Class FrmGroupsProvider
                 LisBSearch.SelectedIndex = PoIndex
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         SqlConnectionclass.Close()
@@ -477,8 +479,8 @@ Public Class FrmGroupsProvider
     ''' Errors are ignored.
     ''' </summary>
     Public Function ShowBranches(ByVal ValueID As String)
+        Dim con As New Data.SqlClient.SqlConnection
         Try
-            Dim con As New Data.SqlClient.SqlConnection
             con.ConnectionString = SqlConstring
             Dim cmd As New Data.SqlClient.SqlCommand
 
@@ -503,13 +505,15 @@ Public Class FrmGroupsProvider
             con.Close()
         Catch ex As Exception
 
+        Finally
+            con.Close()
         End Try
     End Function
     Private Sub TxtSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtSearch.TextChanged
         ' Index 0 searches on the number, index 1 on the name in the current language; Load
         ' selects index 1.
         If CmbSearch.SelectedIndex = 0 Then
-            Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", CStr(20), LisBSearch)
+            Clsmain.SearchTabNo8("MainData", If(currentLanguage = "en-Us", "MNameEng", "MName"), "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", CStr(20), LisBSearch)
         ElseIf CmbSearch.SelectedIndex = 1 Then
             If currentLanguage = "ar-Sa" Then
                 Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MName", TxtSearch.Text, "MFrmValue", CStr(20), LisBSearch)
@@ -570,7 +574,7 @@ Public Class FrmGroupsProvider
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
