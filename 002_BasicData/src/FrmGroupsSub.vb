@@ -110,6 +110,8 @@ Public Class FrmGroupsSub
         BtnPrint.Enabled = True
         LisBSearch.Enabled = True
         EnableFalseTextBox(Me)
+        SetThisFormPermissions()
+        ArchiveFiles()
     End Sub
     ' BTNENABLED  FAlSE
     Private Sub BtnEnableFalse()
@@ -244,7 +246,7 @@ Public Class FrmGroupsSub
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         CMD.Dispose()
         CONN.Close()
@@ -293,6 +295,7 @@ Public Class FrmGroupsSub
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         CMD.Dispose()
         CONN.Close()
@@ -434,9 +437,9 @@ Public Class FrmGroupsSub
 
     End Sub
     Public Function ShowBranches(ByVal ValueID As String)
+        Dim conn As New SqlConnection
         Try
             Dim cmd As SqlCommand
-            Dim conn As New SqlConnection
             conn.ConnectionString = SqlConstring
             cmd = New SqlCommand
             cmd.Connection = conn
@@ -458,6 +461,8 @@ Public Class FrmGroupsSub
             conn.Close()
         Catch ex As Exception
 
+        Finally
+            conn.Close()
         End Try
 
     End Function
@@ -519,6 +524,7 @@ Public Class FrmGroupsSub
             Dim f As New FrmMainReport
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
