@@ -11,13 +11,14 @@ Public Class FrmImageItems
             Case Keys.Escape
                 Close()
         End Select
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub SHOWPHOTOITEMS()
         Try
             ' With no item number set, no query runs and the picture box stays blank.
             If ItemNo <> "" Then
 
-                Dim CN As New SqlConnection
+                Using CN As New SqlConnection
                 CN.ConnectionString = SqlConstring
 
                 Dim SQL As String = "SELECT Images FROM Items WHERE ItemID = @ItemID"
@@ -33,10 +34,13 @@ Public Class FrmImageItems
                 If LB.Length > 0 Then
                     Dim MS As New IO.MemoryStream(LB, True)
                     MS.Write(LB, 0, LB.Length)
-                    PCItems.Image = New Bitmap(MS)
+                    Using img As New Bitmap(MS)
+                        PCItems.Image = New Bitmap(img)
+                    End Using
                     MS.Close()
                 End If
                 CN.Close()
+                End Using
             End If
         Catch ex As Exception
         End Try
