@@ -111,7 +111,7 @@ Public Class FrmImportCustomer
             DataGridView1.DataSource = Tb.Tables("ProviderCustomers")
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         WaitFrm.Close()
@@ -205,7 +205,7 @@ Public Class FrmImportCustomer
                         If CDbl(Row.Cells("OpenBalance").Value.ToString) >= 0 Then
                             ' The ledger account is saved before the customer insert. If anything
                             ' later in this Try throws, that account stays and the row is skipped
-                            ' without any message.
+                            ' with a message naming the row.
                             Clsmain.SaveAcc(Row.Cells("AccID").Value.ToString, Row.Cells("PCName").Value.ToString, MainAcc, "True", Row.Cells("TaxNo").Value.ToString, Row.Cells("PCNameEng").Value.ToString, Row.Cells("OpenBalance").Value.ToString, 0)
                         Else
                             Clsmain.SaveAcc(Row.Cells("AccID").Value.ToString, Row.Cells("PCName").Value.ToString, MainAcc, "True", Row.Cells("TaxNo").Value.ToString, Row.Cells("PCNameEng").Value.ToString, 0, Row.Cells("OpenBalance").Value.ToString)
@@ -242,7 +242,7 @@ Public Class FrmImportCustomer
                         cmd.Parameters(27).Value = ""
                         iResult = cmd.ExecuteNonQuery
                     Catch ex As Exception
-
+                        MessageBox.Show((Row.Index + 1).ToString & ": " & ex.Message)
                     End Try
                 End If
             Next
