@@ -192,7 +192,7 @@ Partial Class FrmImportEmployees
         '
         Me.Mobile.DataPropertyName = "Mobile"
         DataGridViewCellStyle10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-        DataGridViewCellStyle10.Format = "N2"
+        DataGridViewCellStyle10.Format = ""
         DataGridViewCellStyle10.NullValue = Nothing
         Me.Mobile.DefaultCellStyle = DataGridViewCellStyle10
         resources.ApplyResources(Me.Mobile, "Mobile")
