@@ -172,6 +172,7 @@ Public Class FrmImportItems
             DataGridView1.DataSource = Tb.Tables("Items")
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Clsmain.DBOperation()
         FrmPleseWait.Close()
@@ -290,8 +291,8 @@ Public Class FrmImportItems
         For Each row As DataGridViewRow In DataGridView1.Rows
             If Not row.IsNewRow Then
                 Try
-                    ' A failing row is skipped without notice, and the remaining rows are still
-                    ' inserted.
+                    ' A failing row is skipped with a message naming the item, and the remaining
+                    ' rows are still inserted.
                     comm.Parameters(0).Value = row.Cells("ItemID").Value.ToString
                     comm.Parameters(1).Value = CmbGruopName.SelectedValue
                     comm.Parameters(2).Value = CmbUnitName.SelectedValue
@@ -330,6 +331,7 @@ Public Class FrmImportItems
                         Clsmain.SaveAllTransfer("إضافة صنف", 5, 0, row.Cells("ItemID").Value.ToString, ModBaiscData.BranchID)
                     End If
                 Catch ex As Exception
+                    MessageBox.Show(Convert.ToString(row.Cells("ItemID").Value) & " : " & ex.Message, Clsmain.GetMsg("HeaderRepN"))
                 End Try
             End If
         Next
@@ -356,12 +358,12 @@ Public Class FrmImportItems
                     comm.Parameters.Clear()
                     comm.Parameters.AddWithValue("@ItemID", row.Cells("ItemID").Value.ToString)
                     comm.Parameters.AddWithValue("@UnitID", CmbUnitName.SelectedValue)
-                    comm.Parameters.AddWithValue("@UnitSalesPrice", Val(row.Cells("PriceSales").Value.ToString))
-                    comm.Parameters.AddWithValue("@UnitMinSalesPrice", Val(row.Cells("MinPrice").Value.ToString))
-                    comm.Parameters.AddWithValue("@UnitWholePrice", Val(row.Cells("WholePrice").Value.ToString))
+                    comm.Parameters.AddWithValue("@UnitSalesPrice", Val(Convert.ToString(row.Cells("PriceSales").Value, System.Globalization.CultureInfo.InvariantCulture)))
+                    comm.Parameters.AddWithValue("@UnitMinSalesPrice", Val(Convert.ToString(row.Cells("MinPrice").Value, System.Globalization.CultureInfo.InvariantCulture)))
+                    comm.Parameters.AddWithValue("@UnitWholePrice", Val(Convert.ToString(row.Cells("WholePrice").Value, System.Globalization.CultureInfo.InvariantCulture)))
                     comm.Parameters.AddWithValue("@UnitBarcode", row.Cells("UnitBarcode").Value.ToString)
-                    comm.Parameters.AddWithValue("@UnitPriceCost", Val(row.Cells("PriceCost").Value.ToString))
-                    comm.Parameters.AddWithValue("@UnitPriceAverage", Val(row.Cells("PriceCost").Value.ToString))
+                    comm.Parameters.AddWithValue("@UnitPriceCost", Val(Convert.ToString(row.Cells("PriceCost").Value, System.Globalization.CultureInfo.InvariantCulture)))
+                    comm.Parameters.AddWithValue("@UnitPriceAverage", Val(Convert.ToString(row.Cells("PriceCost").Value, System.Globalization.CultureInfo.InvariantCulture)))
                     comm.Parameters.AddWithValue("@BranchID", BranchID)
                     r = comm.ExecuteNonQuery
                 Catch ex As Exception
