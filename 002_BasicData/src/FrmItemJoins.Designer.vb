@@ -54,7 +54,8 @@ Partial Class FrmItemJoins
         Me.Label12 = New System.Windows.Forms.Label
         Me.Label10 = New System.Windows.Forms.Label
         Me.BtnAddItem = New System.Windows.Forms.Button
-        Me.ToolTip1 = New System.Windows.Forms.ToolTip
+        Me.components = New System.ComponentModel.Container
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.CmbItemsMainNo = New System.Windows.Forms.ComboBox
         Me.CmbItemMainName = New System.Windows.Forms.ComboBox
         Me.Panel1 = New System.Windows.Forms.Panel
