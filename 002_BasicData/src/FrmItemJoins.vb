@@ -411,7 +411,7 @@ Public Class FrmItemJoins
     ''' </summary>
     Private Sub DELETERECORDmESSGE()
         Dim Answer As String
-        If CmbItemNo.SelectedValue <> "0" Then
+        If CmbItemsMainNo.SelectedValue IsNot Nothing AndAlso CmbItemsMainNo.SelectedValue <> "0" Then
             Answer = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
             If Answer = vbYes Then
                 If Not ClsPer.HasPermission(PermissionString, _
@@ -465,7 +465,7 @@ Public Class FrmItemJoins
             FillGridAdju()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         UpdateCommand.Dispose()
         Con.Close()
@@ -534,8 +534,8 @@ Public Class FrmItemJoins
             End If
 
         Catch ex As Exception
-            trans.Rollback()
-
+            If trans.Connection IsNot Nothing Then trans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         UpdateCommand.Dispose()
         Con.Close()
