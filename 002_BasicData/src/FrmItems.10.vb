@@ -20,7 +20,7 @@ Partial Public Class FrmItems
             If RequstQty = "True" Then
                 ' When RequstQty is "True", the reorder point and the request quantity cannot both
                 ' be zero. Either one being non-zero passes.
-                If (Val(Txtpoint.Text) = 0.0) And (Txtrequset.Text = 0.0) Then
+                If (Val(Txtpoint.Text) = 0.0) And (Val(Txtrequset.Text) = 0.0) Then
                     MessageBox.Show(Clsmain.GetMsg("SelectPointQty"), Clsmain.GetMsg("HeaderRepN"))
                     Txtpoint.Focus()
                     ValidationsDataWare = False
@@ -146,6 +146,7 @@ Partial Public Class FrmItems
                 TxtNotesNo.Enabled = True
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
 
 
         End Try
@@ -163,9 +164,9 @@ Partial Public Class FrmItems
     ''' The default changes for the whole user session, not only for this document.
     ''' </summary>
     Sub SeletPrinterBar()
+        Dim cnTest As New SqlClient.SqlConnection
         Try
             Dim PD1 As New Drawing.Printing.PrintDocument
-            Dim cnTest As New SqlClient.SqlConnection
             cnTest.ConnectionString = SqlConstring
             cnTest.Open()
             Dim Qry As New SqlClient.SqlCommand
@@ -183,6 +184,8 @@ Partial Public Class FrmItems
             dr.Close()
             cnTest.Close()
         Catch ex As Exception
+        Finally
+            cnTest.Close()
         End Try
     End Sub
     Private Sub BtnPrintBar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintBar.Click
@@ -321,6 +324,7 @@ Partial Public Class FrmItems
             Report.PrintToPrinter(1, True, 0, 0)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
