@@ -84,7 +84,7 @@ Partial Public Class FrmItems
             ' An empty FileNameImage means no photo was taken, and nothing changes.
             If Not FileNameImage = "" Then
                 OpenFileDialog1.FileName = FileNameImage
-                PBImageItem.Image = Image.FromFile(OpenFileDialog1.FileName)
+                SetItemImage(OpenFileDialog1.FileName)
                 TxtImageLog.Text = OpenFileDialog1.FileName
                 If Directory.Exists(Application.StartupPath & "\Images") Then
                 Else
@@ -108,7 +108,7 @@ Partial Public Class FrmItems
                 STrPath = "\Images\" & STRFileName
                 ' The picture box is reloaded from the copy in the Images folder, not from the
                 ' camera's file.
-                If File.Exists(Application.StartupPath & "\Images\" & TxtImageLog.Text) Then PBImageItem.Image = Image.FromFile(strDirectory & TxtImageLog.Text)
+                If File.Exists(Application.StartupPath & "\Images\" & TxtImageLog.Text) Then SetItemImage(strDirectory & TxtImageLog.Text)
                 STRFileName = strDirectory & STRFileName
                 ' The stored image path is relative to the startup folder, for example
                 ' \Images\p1.jpg.
@@ -116,6 +116,16 @@ Partial Public Class FrmItems
             End If
 
         End If
+    End Sub
+
+    Private Sub SetItemImage(ByVal path As String)
+        Dim OldImage As Image = PBImageItem.Image
+        Using Fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            Using Img As Image = Image.FromStream(Fs)
+                PBImageItem.Image = New Bitmap(Img)
+            End Using
+        End Using
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
 
     Private Sub TxtNotesNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtNotesNo.GotFocus
