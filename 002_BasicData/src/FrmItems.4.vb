@@ -2,14 +2,15 @@ Partial Public Class FrmItems
     Inherits System.Windows.Forms.Form
 
     Sub GetSetting()
+        Dim conSetting As New SqlClient.SqlConnection
+        Dim ReadSet As SqlClient.SqlDataReader = Nothing
         Try
-            Dim conSetting As New SqlClient.SqlConnection
             conSetting.ConnectionString = SqlConstring
             Dim cmdset As New SqlClient.SqlCommand
             cmdset.Connection = conSetting
             conSetting.Open()
             cmdset.CommandText = "SELECT * FROM  SettingSystem"
-            Dim ReadSet As SqlClient.SqlDataReader = cmdset.ExecuteReader
+            ReadSet = cmdset.ExecuteReader
             ' Only the first settings row is read. If there are none, the fields keep their
             ' earlier values.
             If ReadSet.Read Then
@@ -33,7 +34,7 @@ Partial Public Class FrmItems
             ReadSet.Close()
             conSetting.Close()
 
-            ' Any failure above skips these formats, and the Catch does not report it.
+            ' Any failure above skips these formats, and the Catch reports it.
             DataGridViewU.Columns("UnitPriceCostOpen").DefaultCellStyle.Format = "N" & Price3D
             DataGridViewU.Columns("UnitPriceCost").DefaultCellStyle.Format = "N" & Price3D
             DataGridViewU.Columns("UnitWholePrice").DefaultCellStyle.Format = "N" & Price3D
@@ -41,6 +42,10 @@ Partial Public Class FrmItems
             DataGridViewU.Columns("UnitPriceAverage").DefaultCellStyle.Format = "N" & Price3D
             DataGridViewU.Columns("UnitSalesPrice").DefaultCellStyle.Format = "N" & Price3D
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If ReadSet IsNot Nothing Then ReadSet.Close()
+            conSetting.Close()
         End Try
     End Sub
     ''' <summary>
@@ -333,8 +338,9 @@ Partial Public Class FrmItems
     End Sub
 
     Private Sub ShowItem()
+        Dim conn As New SqlClient.SqlConnection
+        Dim Read As SqlClient.SqlDataReader = Nothing
         Try
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = SqlConstring
 
             Dim cmd As New SqlClient.SqlCommand
@@ -344,7 +350,7 @@ Partial Public Class FrmItems
             End If
             cmd.CommandText = "Select * from Items where  ID=@ID"
             cmd.Parameters.AddWithValue("@ID", TxtID.Text)
-            Dim Read As SqlClient.SqlDataReader = cmd.ExecuteReader
+            Read = cmd.ExecuteReader
             If Read.Read() Then
                 TxtItemNo.Text = Read("ItemID").ToString
                 CmbUnitName.SelectedValue = Read("MDCodeUnit")
@@ -396,7 +402,10 @@ Partial Public Class FrmItems
             FillData()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            If Read IsNot Nothing Then Read.Close()
+            conn.Close()
         End Try
 
     End Sub
