@@ -136,7 +136,7 @@ Partial Public Class FrmItems
                 barcode.Location = New System.Drawing.Point((groupBox2.Location.X + (groupBox2.Width / 2)) - (barcode.Width / 2), (groupBox2.Location.Y + (groupBox2.Height / 2)) - (barcode.Height / 2))
 
             Catch ex As Exception
-
+                barcode.Image = Nothing
             End Try
 
         Catch ex As Exception
@@ -259,6 +259,9 @@ Partial Public Class FrmItems
 
         Catch ex As Exception
             tr.Rollback()
+            cmd.Dispose()
+            cn.Close()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub
@@ -277,8 +280,7 @@ Partial Public Class FrmItems
 
 
     ''' <summary>
-    ''' Returns True unless a check fails. An exception leaves whatever value was last assigned,
-    ''' which is True once past the first assignment.
+    ''' Returns True unless a check fails. An exception returns False.
     ''' </summary>
     Public Function Validations() As Boolean
 
@@ -337,15 +339,15 @@ Partial Public Class FrmItems
             End If
 
         Catch ex As Exception
-
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            Validations = False
         End Try
     End Function
 
     ''' <summary>
     ''' Renames the item code by updating Items by its ID, then rewriting every reference from the
-    ''' old code to the new one. There is no transaction, so an exception keeps the earlier updates
-    ''' and skips the rest.
+    ''' old code to the new one. All updates share one transaction, so an exception rolls them all
+    ''' back and is passed to the caller.
     ''' </summary>
     Private Sub UpdateItemNo()
         Try
@@ -355,6 +357,8 @@ Partial Public Class FrmItems
             Dim cmd As New SqlCommand
             cmd.Connection = cn
             cmd.CommandType = CommandType.Text
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            cmd.Transaction = tr
 
             Try
                 cmd.Parameters.Clear()
@@ -379,14 +383,18 @@ Partial Public Class FrmItems
 
                 cmd.CommandText = "Update AllInvoicesDetails set OfferItem=@NewItemID where OfferItem=@OldItemID"
                 cmd.ExecuteNonQuery()
+                tr.Commit()
 
             Catch ex As Exception
-
+                tr.Rollback()
+                cmd.Dispose()
+                cn.Close()
+                Throw
             End Try
             cmd.Dispose()
             cn.Close()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
