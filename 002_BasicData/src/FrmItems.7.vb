@@ -62,6 +62,8 @@ Partial Public Class FrmItems
                         ' 0 to 999.
                         Dim Imagedata(InputImage.Length - 1) As Byte
                         Imagereader.Read(Imagedata, 0, InputImage.Length)
+                        Imagereader.Close()
+                        InputImage.Close()
                         command.Parameters(7).Value = Imagedata
                     Else
                         command.Parameters(7).Value = DBNull.Value
@@ -131,6 +133,7 @@ Partial Public Class FrmItems
                     BTNLASTRECORD()
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
             command.Dispose()
             Cono.Close()
