@@ -252,6 +252,8 @@ Partial Public Class FrmItems
         Dim image_height As Integer = Me.ClientSize.Width
         Dim image_width As Integer = Me.ClientSize.Height
         Dim bm As New Bitmap(Me.ClientSize.Width, Me.ClientSize.Height, g)
+        bm.Dispose()
+        g.Dispose()
         bm = barcode.Image
         Return bm
     End Function
