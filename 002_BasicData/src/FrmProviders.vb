@@ -205,7 +205,7 @@ Public Class FrmProviders
 
     ''' <summary>
     ''' Browse mode: Save and Undo are off, and input fields are locked. This sets the buttons on
-    ''' without checking permissions; only Load follows it with SetThisFormPermissions.
+    ''' without checking permissions; callers follow it with SetThisFormPermissions.
     ''' </summary>
     Private Sub BTNENABLEDTRUE()
         BtnUndo.Enabled = False
@@ -381,7 +381,7 @@ Public Class FrmProviders
         sqlcom.Connection = sqlconn
         sqlcom.CommandType = CommandType.StoredProcedure
         ' The connection is opened before Try, so a failure to open propagates to the caller.
-        ' Errors inside Try are swallowed, and the form then stays in edit mode.
+        ' Errors inside Try are reported, and the form then stays in edit mode.
         Try
             sqlcom.CommandText = "Insert_Customers"
 
@@ -461,12 +461,14 @@ Public Class FrmProviders
             If RowCount > 0 Then
                 TxtCustomerNo.ReadOnly = True
                 BTNENABLEDTRUE()
+                SetThisFormPermissions()
+                ArchiveFiles()
                 FillCom()
 
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         sqlcom.Dispose()
         sqlconn.Close()
@@ -556,6 +558,8 @@ Public Class FrmProviders
             If RowCount > 0 Then
                 TxtCustomerNo.ReadOnly = True
                 BTNENABLEDTRUE()
+                SetThisFormPermissions()
+                ArchiveFiles()
                 ' The list position is kept across the reload so the edited supplier stays
                 ' selected. Setting SelectedIndex fires SelectedIndexChanged, which reloads the
                 ' record from the database.
@@ -566,7 +570,7 @@ Public Class FrmProviders
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         sqlcom.Dispose()
         sqlconn.Close()
@@ -608,6 +612,8 @@ Public Class FrmProviders
     ''' </summary>
     Sub BTNUNDORECORD()
         BTNENABLEDTRUE()
+        SetThisFormPermissions()
+        ArchiveFiles()
         TxtCustomerNo.ReadOnly = True
         ShowBranches(LisBSearch.SelectedValue)
     End Sub
@@ -749,7 +755,7 @@ Public Class FrmProviders
     Public Function ShowBranches(ByVal ValueID As String)
         Try
 
-            Dim connection As New SqlClient.SqlConnection
+            Using connection As New SqlClient.SqlConnection
             connection.ConnectionString = SqlConstring
             Dim command As New SqlClient.SqlCommand
             command.Connection = connection
@@ -790,6 +796,7 @@ Public Class FrmProviders
             End If
             DR.Close()
             connection.Close()
+            End Using
             ShowDataBalance()
         Catch ex As Exception
 
@@ -1003,7 +1010,8 @@ Public Class FrmProviders
                 ElseIf currentLanguage = "en-Us" Then
                     TheSQL = "Select * from ViewPrintCustomerProvider where BranchID=" & BranchID & " and FrmValueCust=1 and PCNameEng  like N'" & TxtSearch.Text.Replace("'", "''") & "%'"
                 End If
-
+            ElseIf CmbSearch.SelectedIndex = 2 Then
+                TheSQL = "Select * from ViewPrintCustomerProvider where BranchID=" & BranchID & " and FrmValueCust=1 and TaxNo  like N'" & TxtSearch.Text.Replace("'", "''") & "%'"
             End If
 
 
