@@ -72,7 +72,7 @@ Public Class FrmReleltedBranch
             Next
             If CKBWareHouse.Items.Count > 0 Then
 
-                Dim objConnection = New SqlClient.SqlConnection()
+                Using objConnection As New SqlClient.SqlConnection()
                 objConnection.ConnectionString = SqlConstring
                 Dim objTrans As Data.SqlClient.SqlCommand = New SqlClient.SqlCommand
                 objTrans.Connection = objConnection
@@ -89,14 +89,16 @@ Public Class FrmReleltedBranch
 
                 DRow.Close()
                 objConnection.Close()
+                End Using
             End If
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
     Private Sub CKBWareHouse_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles CKBWareHouse.ItemCheck
         Try
-            Dim objConnection = New SqlClient.SqlConnection()
+            Using objConnection As New SqlClient.SqlConnection()
             objConnection.ConnectionString = SqlConstring
             Dim objTrans As Data.SqlClient.SqlCommand = New SqlClient.SqlCommand
             objTrans.Connection = objConnection
@@ -133,8 +135,12 @@ Public Class FrmReleltedBranch
                 End Select
             End If
             objConnection.Close()
+            End Using
         Catch ex As Exception
-
+            If t = "1" Then
+                e.NewValue = e.CurrentValue
+                MsgBox(ex.ToString)
+            End If
         End Try
     End Sub
 
