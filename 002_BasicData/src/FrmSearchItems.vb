@@ -198,6 +198,10 @@ Public Class FrmSearchItems
             ' Runs after the detail grids are filled and makes the last row current.
             MoveRow()
         Catch ex As Exception
+            Tb.Clear()
+            Tb1.Clear()
+            Tb2.Clear()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub MoveRow()
