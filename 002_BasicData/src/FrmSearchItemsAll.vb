@@ -52,6 +52,7 @@ Public Class FrmSearchItemsAll
             DataGridViewUnit.Columns.Item("UnitSalesPrice").DefaultCellStyle.Format = "N" & Price3D
             DataGridViewUnit.Columns.Item("UnitSalesPriceTax").DefaultCellStyle.Format = "N" & Price3D
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     ''' <summary>
