@@ -157,7 +157,7 @@ Public Class FrmSearchItemsAlternative
             End If
             ' ItemName appends " # " and the batch when there is one. ItemName1 keeps the plain
             ' name that is returned to the caller.
-            Ad = New SqlDataAdapter("SELECT  ROW_NUMBER() OVER(ORDER BY ItemID) as Sr,ItemID,Case When  BatchNo ='' then " & ItemWharehouName & "  else " & ItemWharehouName & "  +' # '+ BatchNo end  as ItemName,(Select AlterNotes from ItemsAlternative where ItemID=ViewItems.ItemID) as AlterNotes," & WarehouseTrail & " as WarehouseName,WareHouseID,Units,BatchNo,QuantityAv,AmountVan," & ItemWharehouName & " as ItemName1,Location FROM    ViewItems   where  BranchID=@BranchID and  StatsItems=0 and  (ItemID in (Select ItemID from ItemsAlternative where  AlterItem=@ItemSearchNo))  " & str & " ORDER BY ItemID ", SqlConstring)
+            Ad = New SqlDataAdapter("SELECT  ROW_NUMBER() OVER(ORDER BY ItemID) as Sr,ItemID,Case When  BatchNo ='' then " & ItemWharehouName & "  else " & ItemWharehouName & "  +' # '+ BatchNo end  as ItemName,(Select TOP 1 AlterNotes from ItemsAlternative where ItemID=ViewItems.ItemID) as AlterNotes," & WarehouseTrail & " as WarehouseName,WareHouseID,Units,BatchNo,QuantityAv,AmountVan," & ItemWharehouName & " as ItemName1,Location FROM    ViewItems   where  BranchID=@BranchID and  StatsItems=0 and  (ItemID in (Select ItemID from ItemsAlternative where  AlterItem=@ItemSearchNo))  " & str & " ORDER BY ItemID ", SqlConstring)
             Ad.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
             Ad.SelectCommand.Parameters.AddWithValue("@ItemSearchNo", ItemSearchNo)
             If WarehousePosID <> "0" Then
@@ -172,7 +172,7 @@ Public Class FrmSearchItemsAlternative
             ' the other items that share one of those same alternatives, with the searched item
             ' itself left out.
             If Tb.Tables("T").Rows.Count = 0 Then
-                Ad = New SqlDataAdapter("SELECT  ROW_NUMBER() OVER(ORDER BY ItemID) as Sr,ItemID,Case When  BatchNo ='' then " & ItemWharehouName & "  else " & ItemWharehouName & "  +' # '+ BatchNo end  as ItemName,(Select AlterNotes from ItemsAlternative where ItemID=ViewItems.ItemID) as AlterNotes," & WarehouseTrail & " as WarehouseName,WareHouseID,Units,BatchNo,QuantityAv,AmountVan," & ItemWharehouName & " as ItemName1,Location FROM    ViewItems   where  BranchID=@BranchID and  StatsItems=0 and  ((ItemID in (Select AlterItem from ItemsAlternative where  ItemID=@ItemSearchNo)) OR (ItemID in ((Select ItemID from ItemsAlternative where ItemID<>@ItemSearchNo and  AlterItem in (Select AlterItem from ItemsAlternative where  ItemID=@ItemSearchNo))))) " & str & " ORDER BY ItemID ", SqlConstring)
+                Ad = New SqlDataAdapter("SELECT  ROW_NUMBER() OVER(ORDER BY ItemID) as Sr,ItemID,Case When  BatchNo ='' then " & ItemWharehouName & "  else " & ItemWharehouName & "  +' # '+ BatchNo end  as ItemName,(Select TOP 1 AlterNotes from ItemsAlternative where ItemID=ViewItems.ItemID) as AlterNotes," & WarehouseTrail & " as WarehouseName,WareHouseID,Units,BatchNo,QuantityAv,AmountVan," & ItemWharehouName & " as ItemName1,Location FROM    ViewItems   where  BranchID=@BranchID and  StatsItems=0 and  ((ItemID in (Select AlterItem from ItemsAlternative where  ItemID=@ItemSearchNo)) OR (ItemID in ((Select ItemID from ItemsAlternative where ItemID<>@ItemSearchNo and  AlterItem in (Select AlterItem from ItemsAlternative where  ItemID=@ItemSearchNo))))) " & str & " ORDER BY ItemID ", SqlConstring)
                 Ad.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
                 Ad.SelectCommand.Parameters.AddWithValue("@ItemSearchNo", ItemSearchNo)
                 If WarehousePosID <> "0" Then
@@ -258,7 +258,9 @@ Public Class FrmSearchItemsAlternative
     Private Sub DGVINVOICE_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGVINVOICE.RowPostPaint
         ' This runs on every row repaint and reloads the unit grid. It always uses the selected
         ' row's QuantityAv, not the row being painted.
-        FillGridSearchUnit(DGVINVOICE.SelectedRows(0).Cells("QuantityAv").Value.ToString)
+        If DGVINVOICE.SelectedRows.Count > 0 Then
+            FillGridSearchUnit(DGVINVOICE.SelectedRows(0).Cells("QuantityAv").Value.ToString)
+        End If
     End Sub
 
     Private Sub BtnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
