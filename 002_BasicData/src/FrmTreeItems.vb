@@ -37,7 +37,7 @@ Public Class FrmTreeItems
     End Sub
     Private Sub FillItems()
         Try
-            Dim conn As New SqlClient.SqlConnection(SqlConstring)
+            Using conn As New SqlClient.SqlConnection(SqlConstring)
             If conn.State <> ConnectionState.Open Then
                 conn.Open()
             End If
@@ -49,7 +49,9 @@ Public Class FrmTreeItems
             End With
             Dim da As New SqlClient.SqlDataAdapter(cmd)
             da.Fill(DStItems, "Item")
+            End Using
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -85,6 +87,7 @@ Public Class FrmTreeItems
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub LoadChildsItems(ByVal parentNode As TreeNodeCollection, ByVal parentID As Integer, ByVal id As Integer)
@@ -124,11 +127,12 @@ Public Class FrmTreeItems
     End Sub
     Public Sub ShowAccount()
         Try
-            GRTREE = ItemNoTree
             ' The CAST makes the comparison numeric, so after "9" and "10" the next number is 11.
             ITTREE = Clsmain.MaxAccount("Select max(CAST(ItemID AS  Int)) as D from Items where MDCodeGroup=" & ItemNoTree & "") + 1
+            GRTREE = ItemNoTree
             Me.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
