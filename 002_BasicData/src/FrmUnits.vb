@@ -276,6 +276,7 @@ Public Class FrmUnits
             If effects > 0 Then
                 TxtUnitNo.ReadOnly = True
                 BTNENABLEDTRUE()
+                SetThisFormPermissions()
                 FillCom()
             End If
         Catch ex As Exception
@@ -317,6 +318,7 @@ Public Class FrmUnits
             If effects > 0 Then
                 TxtUnitNo.ReadOnly = True
                 BTNENABLEDTRUE()
+                SetThisFormPermissions()
                 ' The list is rebuilt by FillCom, so the selected index is kept here and restored
                 ' afterwards to stay on the edited unit.
                 Dim X As Integer
@@ -325,6 +327,7 @@ Public Class FrmUnits
                 LisBSearch.SelectedIndex = X
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Strsql.Dispose()
         CSQL.Close()
@@ -358,6 +361,7 @@ Public Class FrmUnits
 
     Public Sub BTNUNDORECORD()
         BTNENABLEDTRUE()
+        SetThisFormPermissions()
         TxtUnitNo.ReadOnly = True
         ' Re-reading the selected record from the database throws away any unsaved edits.
         ShowBranches(LisBSearch.SelectedValue)
@@ -483,8 +487,8 @@ Public Class FrmUnits
     ''' their earlier contents.
     ''' </summary>
     Public Function ShowBranches(ByVal ValueID As String)
+        Dim db As New SqlClient.SqlConnection
         Try
-            Dim db As New SqlClient.SqlConnection
             db.ConnectionString = SqlConstring
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = db
@@ -502,6 +506,8 @@ Public Class FrmUnits
             rd.Close()
             db.Close()
         Catch ex As Exception
+        Finally
+            db.Close()
         End Try
     End Function
 
@@ -570,6 +576,7 @@ Public Class FrmUnits
             Dim FRM As FrmMainReport = New FrmMainReport
             FRM.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Function
