@@ -349,7 +349,7 @@ Public Class FrmWarehouse
                     FillCom()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         _sqlCommand.Dispose()
         _SqlConnection.Close()
@@ -405,7 +405,7 @@ Public Class FrmWarehouse
                     LisBSearch.SelectedIndex = index
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         _sqlCommand.Dispose()
         _SqlConnection.Close()
@@ -437,6 +437,8 @@ Public Class FrmWarehouse
     End Sub
     Sub BTNUNDORECORD()
         BTNENABLEDTRUE()
+        SetThisFormPermissions()
+        ArchiveFiles()
         TxtBranchNo.ReadOnly = True
         ' Undo reloads the selected record from the database and discards any typed changes.
         ShowBranches(CStr(LisBSearch.SelectedValue))
@@ -575,8 +577,8 @@ Public Class FrmWarehouse
         AccNoR = 0
     End Sub
     Function ShowDataReady(ByVal AccIDR As String)
+        Dim _SqlConnection As New SqlConnection
         Try
-            Dim _SqlConnection As New SqlConnection
             _SqlConnection.ConnectionString = SqlConstring
             Dim _sqlCommand As New SqlCommand
             _sqlCommand.Connection = _SqlConnection
@@ -592,7 +594,7 @@ Public Class FrmWarehouse
 
             _SqlConnection.Close()
         Catch ex As Exception
-
+            _SqlConnection.Close()
         End Try
     End Function
 
@@ -613,8 +615,8 @@ Public Class FrmWarehouse
     ''' The record is keyed by BWCode. If no row matches, the fields keep their previous values.
     ''' </summary>
     Function ShowBranches(ByVal ValueID As String)
+        Dim _SqlConnection As New SqlConnection
         Try
-            Dim _SqlConnection As New SqlConnection
             _SqlConnection.ConnectionString = SqlConstring
             Dim _sqlCommand As New SqlCommand
             _sqlCommand.Connection = _SqlConnection
@@ -639,7 +641,7 @@ Public Class FrmWarehouse
 
             _SqlConnection.Close()
         Catch ex As Exception
-
+            _SqlConnection.Close()
         End Try
     End Function
 
