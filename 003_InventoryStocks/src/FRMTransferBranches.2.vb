@@ -168,7 +168,7 @@ Partial Public Class FrmTransferBranches
     Private Sub FrmReturnSalesInvoices_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim ask2 As String
         If BtnSave.Enabled Then
-            ask2 = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            ask2 = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
             If ask2 = vbYes Then
 
@@ -310,10 +310,11 @@ Partial Public Class FrmTransferBranches
     End Sub
     Private Sub LoadDispayInvoices()
 
+        Dim SQLCn As New SqlConnection
+        Dim dr As SqlDataReader = Nothing
         Try
 
 
-            Dim SQLCn As New SqlConnection
             Dim SQLCm As SqlCommand
             SQLCn.ConnectionString = SqlConstring
             SQLCm = New SqlCommand
@@ -321,7 +322,6 @@ Partial Public Class FrmTransferBranches
             SQLCn.Open()
             SQLCm.CommandText = "Select * from AllInvoices where InvoiceCode=@InvoiceCode"
             SQLCm.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
-            Dim dr As SqlDataReader
             dr = SQLCm.ExecuteReader
             If dr.Read Then
                 TxtInvoiceNo.Text = dr("InvoiceID").ToString
@@ -372,7 +372,12 @@ Partial Public Class FrmTransferBranches
             PostDone()
             CmbPrice.Enabled = False
         Catch ex As Exception
-
+            If TxtInvoiceNo.Text <> "" Then MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            SetThisFormPermissions()
+            CmbPrice.Enabled = False
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            SQLCn.Close()
         End Try
 
     End Sub
