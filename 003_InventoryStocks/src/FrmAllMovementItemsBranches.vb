@@ -42,8 +42,12 @@ Public Class FrmAllMovementItemsBranches
             End If
 
             Dim FromDTi, ToDTi As String
-            FromDTi = Format("yyyy/MM/dd HH:mm", DTFrom.Text + " " + FromTime.Text)
-            ToDTi = Format("yyyy/MM/dd HH:mm", DTTo.Text + " " + ToTime.Text)
+            FromDTi = ""
+            ToDTi = ""
+            If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
+                FromDTi = DTFrom.Text + " " + FromTime.Text
+                ToDTi = DTTo.Text + " " + ToTime.Text
+            End If
 
             ' One row per branch with BWType=0. Every quantity column is a correlated subquery
             ' from GetSum, tied to BranchsAndWarehouse.BWCode. ItemID and ItemName only echo the
@@ -70,10 +74,9 @@ Public Class FrmAllMovementItemsBranches
             Call ADDTotal()
             MoveRow()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
-        ' Runs after a failed fill too, because the Catch above swallows every error without a
-        ' message.
+        ' Runs after a failed fill too, because the Catch above handles every error.
         Clsmain.DBOperation()
         frm_W.Close()
     End Sub
@@ -578,8 +581,10 @@ Public Class FrmAllMovementItemsBranches
             FromDTi = ""
             ToDTi = ""
 
-            FromDTi = Format("yyyy/MM/dd HH:mm", DTFrom.Text + " " + FromTime.Text)
-            ToDTi = Format("yyyy/MM/dd HH:mm", DTTo.Text + " " + ToTime.Text)
+            If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
+                FromDTi = DTFrom.Text + " " + FromTime.Text
+                ToDTi = DTTo.Text + " " + ToTime.Text
+            End If
 
 
             Dim RPath As String = ""
@@ -604,7 +609,7 @@ Public Class FrmAllMovementItemsBranches
             frm.GetValueHi(2, Header, CostHide)
             frm.Show()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Function
 
