@@ -187,7 +187,7 @@ Partial Public Class FrmEditAdjustment
     End Sub
     Public Sub GetSetting()
         Try
-            Dim conne As New SqlConnection
+            Using conne As New SqlConnection
             conne.ConnectionString = SqlConstring
             Dim dr5 As SqlDataReader
             Dim comm4 As New SqlCommand
@@ -211,6 +211,7 @@ Partial Public Class FrmEditAdjustment
             comm4.Dispose()
             dr5.Close()
             conne.Close()
+            End Using
 
             ' If SettingSystem has no row, Price3D keeps whatever value it held before.
             DGVINVOICE.Columns("Price").DefaultCellStyle.Format = "N" & Price3D
