@@ -24,7 +24,7 @@ Partial Public Class FrmEditAdjustment
 
     Private Sub LoadDispayInvoices()
         Try
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cm As New SqlCommand
             Cm.Connection = Cn
@@ -54,6 +54,7 @@ Partial Public Class FrmEditAdjustment
             End If
             Dr.Close()
             Cn.Close()
+            End Using
             ' The grid must be filled before SUMTotal reads its rows. PostDone runs last so
             ' nothing after it re-enables BtnEdit or BtnDelete.
             FillGridAdju()
@@ -63,7 +64,9 @@ Partial Public Class FrmEditAdjustment
             PerPrice()
             PostDone()
         Catch ex As Exception
-
+            BtnEdit.Enabled = False
+            BtnDelete.Enabled = False
+            If TxtInvoiceNo.Text <> "" Then MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
@@ -217,7 +220,8 @@ Partial Public Class FrmEditAdjustment
                 DeleteROW = ""
             End If
         Catch ex As Exception
-
+            ClearText()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub
@@ -461,7 +465,7 @@ Partial Public Class FrmEditAdjustment
             PostGaid(UserLoginID)
             PerPrice()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
