@@ -41,7 +41,9 @@ Partial Public Class FrmEditAdjustment
         sqlcon.Open()
         Dim sqlcmd As New SqlCommand
         sqlcmd.Connection = sqlcon
+        Try
         Dim b1 As Integer
+        Dim committed As Boolean = False
         ' The document and its journal deletions share this transaction, so they succeed or roll
         ' back together.
         Dim sqltrans As SqlTransaction = sqlcon.BeginTransaction
@@ -108,6 +110,7 @@ Partial Public Class FrmEditAdjustment
             ' Everything after this runs outside the transaction. A failure before this line
             ' leaves no log entry and no list refresh.
             sqltrans.Commit()
+            committed = True
             ' Gets an empty MoveID when no entry was found or adjuR is neither "0" nor "1".
             Clsmain.UPDATERECORDGAIDDEBITORCREDIT(MoveID)
             If adjuR = "0" Then
@@ -124,11 +127,16 @@ Partial Public Class FrmEditAdjustment
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
-            ' The failure is not reported to the user. The form keeps showing the document.
-            sqltrans.Rollback()
+            ' The failure is reported to the user. The form keeps showing the document.
+            If Not committed Then
+                sqltrans.Rollback()
+            End If
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
+        Finally
         sqlcmd.Dispose()
         sqlcon.Close()
+        End Try
 
     End Sub
 
