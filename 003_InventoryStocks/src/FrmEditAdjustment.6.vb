@@ -130,7 +130,7 @@ Partial Public Class FrmEditAdjustment
                 ' A line is the same line only if item, unit, warehouse and batch all match. The
                 ' first match's row index is returned as a string, and "" means no match, which
                 ' makes the caller add a new row.
-                If row.Cells("ItemID").Value = i And row.Cells("UnitID").Value = i1 And row.Cells("WareHouseID").Value = i2 And row.Cells("BatchNo").Value = i3 Then
+                If CellValue(row.Cells("ItemID").Value) = i And CellValue(row.Cells("UnitID").Value) = i1 And CellValue(row.Cells("WareHouseID").Value) = i2 And CellValue(row.Cells("BatchNo").Value) = i3 Then
                     r = row.Cells("ItemID").RowIndex
                     IsValis = r.ToString
                     Exit For
@@ -139,6 +139,10 @@ Partial Public Class FrmEditAdjustment
         Catch ex As Exception
 
         End Try
+    End Function
+    Private Function CellValue(ByVal v As Object) As Object
+        If IsDBNull(v) Then Return ""
+        Return v
     End Function
     Function ValidationsData() As Boolean
 
@@ -214,7 +218,7 @@ Partial Public Class FrmEditAdjustment
                 ' The row being edited is skipped, so its old quantity does not count twice
                 ' against the new one.
                 If DeleteROW <> row.Cells("ItemID").RowIndex.ToString Then
-                    If row.Cells("ItemID").Value = i And row.Cells("WareHouseID").Value = i1 And row.Cells("BatchNo").Value = i2 Then
+                    If CellValue(row.Cells("ItemID").Value) = i And CellValue(row.Cells("WareHouseID").Value) = i1 And CellValue(row.Cells("BatchNo").Value) = i2 Then
 
                         ' The sum is kept in base units: each row's quantity is multiplied by its
                         ' QuantityFull factor. Example: 2 rows of 12 plus 5 rows of 1 gives 29.
