@@ -45,8 +45,10 @@ Partial Public Class FrmEditAdjustment
             Else
                 Clsmain.UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "2")
             End If
-            BtnPrint.Enabled = True
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            BtnPrint.Enabled = True
         End Try
 
     End Function
