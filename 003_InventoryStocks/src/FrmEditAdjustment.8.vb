@@ -16,7 +16,7 @@ Partial Public Class FrmEditAdjustment
             End If
          Next
       Catch ex As Exception
-
+         Throw
       End Try
    End Function
 
@@ -56,7 +56,7 @@ Partial Public Class FrmEditAdjustment
          Next I
          LblQtyUnit.Text = Unit
       Catch ex As Exception
-
+         MsgBox(ex.Message)
       End Try
    End Sub
 
