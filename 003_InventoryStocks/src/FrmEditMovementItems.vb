@@ -29,7 +29,8 @@ Public Class FrmEditMovementItems
          SumQty()
 
       Catch ex As Exception
-
+         MessageBox.Show(ex.Message)
+         Throw
       End Try
    End Sub
    ''' <summary>
@@ -129,6 +130,7 @@ Public Class FrmEditMovementItems
          Localcmd.Parameters.AddWithValue("@BatchNo", BatchNo)
          noAfr = Localcmd.ExecuteNonQuery
       Catch ex As Exception
+         MessageBox.Show(ItemsNo & " - " & ex.Message)
       End Try
 
       Localcmd.Dispose()
