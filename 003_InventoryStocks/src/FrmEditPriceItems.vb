@@ -236,7 +236,7 @@ Public Class FrmEditPriceItems
     ''' </summary>
     Private Sub BTNENABLEDTRUE()
         BtnSave.Enabled = False
-        BtnEdit.Enabled = True
+        BtnEdit.Enabled = ClsPer.HasPermission(PermissionString, 292) And Not FYear
         BtnPrint.Enabled = True
         DGVINVOICE.Columns("Sr").ReadOnly = True
         DGVINVOICE.Columns("ItemID").ReadOnly = True
@@ -388,7 +388,7 @@ Public Class FrmEditPriceItems
             MoveRow()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         ' Runs after both success and failure, before the wait form closes.
         Clsmain.DBOperation()
@@ -590,7 +590,7 @@ Public Class FrmEditPriceItems
             ' Back to view mode, but only when every row was saved without an exception.
             BTNENABLEDTRUE()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         ' Runs whether or not the save failed, so the connection is always closed.
         Cmd.Dispose()
