@@ -443,11 +443,11 @@ Public Class FrmInderxOfItems
 
             End If
             If CmbOrder.SelectedIndex = 0 Then
-                OrderString = " Order by ItemID,WareHouseID,Qty DESC"
+                OrderString = " Order by ItemID,WareHouseID,BatchNo,Qty DESC"
             ElseIf CmbOrder.SelectedIndex = 1 Then
                 OrderString = " Order by " & NamesField & ",WareHouseID,Qty DESC"
             ElseIf CmbOrder.SelectedIndex = 2 Then
-                OrderString = " Order by Groups,WareHouseID,Qty DESC"
+                OrderString = " Order by Groups,ItemID,WareHouseID,BatchNo,Qty DESC"
 
             End If
             If ChMainUnit.Checked = True Then
@@ -485,7 +485,7 @@ Public Class FrmInderxOfItems
                                                    " as ItemName," & UnitsField & _
                                                    " as Units," & GroupsField & _
                                                    " as Groups,CompName," & WarehousesField & " as WareHouse,QuantityIn, QuantityAv," & _
-                                                     SelectedC & " as PriceAverage,0.00 as  Total,Qty as QtyFill,BranchID as  BranchIDR,WareHouseID,isnull((select Count(*) from UnitsItems where ItemID=ViewIndexOfItems.ItemID and BranchID=BranchID " & QuW & "),0) as NoU,BatchNo from dbo.ViewIndexOfItems where  BranchID <>'' " & Filterstring & OrderString & " ", SqlConstring)
+                                                     SelectedC & " as PriceAverage,0.00 as  Total,Qty as QtyFill,BranchID as  BranchIDR,WareHouseID,isnull((select Count(*) from UnitsItems where ItemID=ViewIndexOfItems.ItemID and BranchID=ViewIndexOfItems.BranchID " & QuW & "),0) as NoU,BatchNo from dbo.ViewIndexOfItems where  BranchID <>'' " & Filterstring & OrderString & " ", SqlConstring)
 
             End If
             ' All three parameters are added every time; only those that Filterstring references
@@ -513,6 +513,7 @@ Public Class FrmInderxOfItems
             MoveRow()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
         ' Runs after the Try whether or not the search failed, and then closes the wait form.
@@ -533,7 +534,7 @@ Public Class FrmInderxOfItems
     ''' <summary>
     ''' Splits each item's balance across its units when ChMainUnit is off. Rows of one item,
     ''' warehouse and batch must be adjacent, with the largest QtyFill first, since every
-    ''' OrderString ends in WareHouseID,Qty DESC. The first row's QuantityAv is taken as the whole
+    ''' OrderString keeps them together and ends in Qty DESC. The first row's QuantityAv is taken as the whole
     ''' balance. Each unit but the last gets a whole count by integer division and passes the
     ''' remainder on. The last unit, where the row count reaches NoU, takes the rest by true
     ''' division. Example: balance 30, box QtyFill 12, piece QtyFill 1, NoU 2. The box gets 30 \ 12
@@ -575,6 +576,7 @@ Public Class FrmInderxOfItems
                     bacthOld = Tb.Tables("ViewIndexOfItems").Rows(i)("BatchNo").ToString()
                     QTF = Tb.Tables("ViewIndexOfItems").Rows(i)("QtyFill")
                     TQty = Val(Tb.Tables("ViewIndexOfItems").Rows(i)("QuantityAv"))
+                    NOUD = 1
                     ' A group whose first row is also its last (NoU = 1) keeps the whole balance,
                     ' divided by its QtyFill.
                     If Val(Tb.Tables("ViewIndexOfItems").Rows(i)("NoU")) = NOUD Then
