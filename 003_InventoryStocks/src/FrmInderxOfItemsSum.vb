@@ -455,7 +455,7 @@ Public Class FrmInderxOfItemsSum
             ElseIf CmbOrder.SelectedIndex = 1 Then
                 Order = " Order by " & ItemNameCol & ",BranchID,Qty DESC"
             ElseIf CmbOrder.SelectedIndex = 2 Then
-                Order = " Order by Groups,BranchID,Qty DESC"
+                Order = " Order by " & Group & ",ItemID,BranchID,Qty DESC"
             End If
             If ChMainUnit.Checked = True Then
                 If currentLanguage = "ar-Sa" Then
@@ -477,7 +477,7 @@ Public Class FrmInderxOfItemsSum
                 ' the number of UnitsItems rows for the item, narrowed to the chosen unit when one
                 ' is set. It must match the number of rows per item and branch, or the last-unit
                 ' test in GetQuantityUnit never fires.
-                Ad = New SqlDataAdapter("Select ROW_NUMBER() OVER(" & Order & ") as Sr,ItemID," & ItemNameCol & " as ItemName," & Unit & " as Units," & Group & " as Groups,CompName," & WareHouse & " as WareHouse,sum(QuantityIn) as QuantityIn,Sum(QuantityAv) as QuantityAv,Max(" & PriceCol & ") as PriceAverage,0.00 as  Total,Qty as QtyFill,BranchID as BranchIDR,isnull((select Count(*) from UnitsItems where ItemID=ViewIndexOfItems.ItemID and BranchID=BranchID " & NoU & "),0) as NoU from dbo.ViewIndexOfItems where " & " BranchID <>'' " & Where & " Group By ItemID," & ItemNameCol & "," & Unit & "," & Group & ",CompName,BranchID ,Qty " & Having & Order, SqlConstring)
+                Ad = New SqlDataAdapter("Select ROW_NUMBER() OVER(" & Order & ") as Sr,ItemID," & ItemNameCol & " as ItemName," & Unit & " as Units," & Group & " as Groups,CompName," & WareHouse & " as WareHouse,sum(QuantityIn) as QuantityIn,Sum(QuantityAv) as QuantityAv,Max(" & PriceCol & ") as PriceAverage,0.00 as  Total,Qty as QtyFill,BranchID as BranchIDR,isnull((select Count(*) from UnitsItems where ItemID=ViewIndexOfItems.ItemID and BranchID=ViewIndexOfItems.BranchID " & NoU & "),0) as NoU from dbo.ViewIndexOfItems where " & " BranchID <>'' " & Where & " Group By ItemID," & ItemNameCol & "," & Unit & "," & Group & ",CompName,BranchID ,Qty " & Having & Order, SqlConstring)
             End If
             ' All three parameters are added every time, even when the WHERE text does not use
             ' them.
@@ -502,7 +502,7 @@ Public Class FrmInderxOfItemsSum
             MoveRow()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         ' This runs after the Try block, so the wait form closes even when the search fails. The
         ' grid then keeps its previous content.
