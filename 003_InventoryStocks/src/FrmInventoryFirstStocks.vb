@@ -28,7 +28,7 @@ Public Class FrmInventoryFirstStocks
                 For Each c1 As Control In c.Controls
                     Dim d1 As Control = c1
                     d1.Location = New Point(Val(c.Width - (c1.Left + c1.Width)), c1.Top)
-                    d1.RightToLeft = Windows.Forms.RightToLeft.Yes
+                    d1.RightToLeft = Windows.Forms.RightToLeft.No
                     d1 = Nothing
                 Next
             End If
@@ -46,7 +46,7 @@ Public Class FrmInventoryFirstStocks
     End Sub
     Function ChechItemNo(ByVal ItemID As String, ByVal WarID As String) As Boolean
         Try
-            Dim SqlConQ As New SqlClient.SqlConnection
+            Using SqlConQ As New SqlClient.SqlConnection
             SqlConQ.ConnectionString = SqlConstring
             Dim cmdCod As New SqlClient.SqlCommand
             cmdCod.Connection = SqlConQ
@@ -63,8 +63,9 @@ Public Class FrmInventoryFirstStocks
             End If
             sqlReaderC.Close()
             SqlConQ.Close()
+            End Using
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
     Private Function GetItemUnitName(ByVal UnitColumn As String, ByVal ItemID As String) As String
@@ -95,7 +96,7 @@ Public Class FrmInventoryFirstStocks
                 WareHouse = Clsmain.GetEnter4("BranchsAndWarehouse", "BWBrWaNameEng", "BWCode", WareID)
             End If
             Tb.Clear()
-            Dim io As IO.StreamReader = System.IO.File.OpenText(PathDoc)
+            Using io As IO.StreamReader = System.IO.File.OpenText(PathDoc)
             Dim strLine As String
             Dim sLen As Integer = 1
             Do
@@ -148,7 +149,7 @@ Public Class FrmInventoryFirstStocks
                                     ROW("Units") = GetItemUnitName("MNameEng", ROW("ItemID").ToString)
                                 End If
                                 ROW("WareHouse") = WareHouse
-                                ROW("QuantityIn") = Val(Part(1))
+                                ROW("QuantityIn") = Val(Part(1)) * Val(QtyFu)
                                 ROW("BatchNo") = ""
                                 ROW("E") = 1
                                 Tb.Rows.Add(ROW)
@@ -187,9 +188,10 @@ Public Class FrmInventoryFirstStocks
                 End If
             Loop Until strLine Is Nothing
             io.Close()
+            End Using
             FileClose(1)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Clsmain.DBOperation()
         SF.Close()
@@ -280,7 +282,7 @@ Public Class FrmInventoryFirstStocks
                 Me.DeleteROW = E1.ToString
                 If ev.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
 
-                    [GET] = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    [GET] = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                     If [GET] = vbYes Then
                         DGVINVOICE.Rows.RemoveAt(DeleteROW)
                         DeleteROW = ""
@@ -327,6 +329,7 @@ Public Class FrmInventoryFirstStocks
 
             End If
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     Private Sub BTNENABLEDTRUE()
@@ -382,6 +385,7 @@ Public Class FrmInventoryFirstStocks
     Private Sub UpdatePriceQtyBalance()
         Dim SqlConQ As New SqlClient.SqlConnection
         SqlConQ.ConnectionString = SqlConstring
+        Try
         If SqlConQ.State = ConnectionState.Closed Then SqlConQ.Open()
         Dim SqlComanR As New SqlClient.SqlCommand
         SqlComanR.Connection = SqlConQ
@@ -398,7 +402,9 @@ Public Class FrmInventoryFirstStocks
             End If
         Next
         SqlComanR.Dispose()
+        Finally
         SqlConQ.Close()
+        End Try
     End Sub
     Function EditQtyStock()
         Try
@@ -414,7 +420,7 @@ Public Class FrmInventoryFirstStocks
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
     Function GetSum(ByVal NoR As String)
@@ -436,6 +442,7 @@ Public Class FrmInventoryFirstStocks
         Dim SqlComanR As New SqlClient.SqlCommand
         SqlComanR.Connection = SqlConQ
         SqlComanR.CommandType = CommandType.Text
+        Dim SaveError As String = ""
 
         For Each row As DataGridViewRow In DGVINVOICE.Rows
             If row.IsNewRow = False Then
@@ -451,10 +458,11 @@ Public Class FrmInventoryFirstStocks
                     SqlComanR.ExecuteNonQuery()
                     Clsmain.SaveAllTransfer("تعديل الكمية الافتتاحية للأصناف", 53, 1, row.Cells("ItemID").Value.ToString, BranchID)
                 Catch ex As Exception
-
+                    SaveError = ex.Message
                 End Try
             End If
         Next
+        If SaveError <> "" Then MessageBox.Show(SaveError, Clsmain.GetMsg("HeaderRepN"))
         Me.BtnSave.Enabled = False
         SqlComanR.Dispose()
         SqlConQ.Close()
