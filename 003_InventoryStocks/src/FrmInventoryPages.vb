@@ -284,8 +284,9 @@ Public Class FrmInventoryPages
             DGVINVOICE.DataSource = (Tb.Tables("ViewIndexOfItems"))
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
-        ' This runs even after a failed query, because the Catch above swallows every error. The
+        ' This runs even after a failed query, because the Catch above handles every error. The
         ' wait form is always closed.
         Clsmain.DBOperation()
         Fm.Close()
@@ -384,7 +385,7 @@ Public Class FrmInventoryPages
             Dim Frm As New Reports.FrmMainReport()
             Frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Function
     Private Sub FrmInventoryPages_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
@@ -512,10 +513,10 @@ Public Class FrmInventoryPages
                 End If
             Next
             ' This is reached only when every row passed. On an error the message is skipped and
-            ' the error is swallowed.
+            ' the error is shown instead.
             MessageBox.Show(Clsmain.GetMsg("ExpiresDataUpdate"), Clsmain.GetMsg("HeaderRepN"))
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         srCommand.Dispose()
         srConnection.Close()
