@@ -27,6 +27,7 @@ Public Class FrmInventorySearchPages
             Ad.Fill(Tb, "ViewAllInvoice")
             DGVINVOICE.DataSource = Tb.Tables("ViewAllInvoice")
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
