@@ -100,7 +100,7 @@ Public Class FrmInventoryStockBarcode
             DeleteROW = e.RowIndex.ToString
             ' DeleteROW is captured above the branch. DeleteRecord needs it to remove the grid
             ' row, and on a non-delete click it marks edit mode for the next add.
-            If e.ColumnIndex = Me.DGVINVOICE.Columns.Item("Delete").Index Then
+            If e.ColumnIndex = Me.DGVINVOICE.Columns.Item("Delete").Index AndAlso e.RowIndex >= 0 Then
                 Dim MyString As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                 If MyString = vbYes Then
 
@@ -246,6 +246,8 @@ Public Class FrmInventoryStockBarcode
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            FillGridAdju()
         End Try
         cmd.Dispose()
         sqlconn.Close()
@@ -288,6 +290,8 @@ Public Class FrmInventoryStockBarcode
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            FillGridAdju()
         End Try
         cmd.Dispose()
         sqlconn.Close()
@@ -318,7 +322,7 @@ Public Class FrmInventoryStockBarcode
         Try
             IsValis = ""
             For Each row As DataGridViewRow In Me.DGVINVOICE.Rows
-                If row.Cells("ItemID").Value = i And row.Cells("UnitID").Value = i1 And row.Cells("WareHouseID").Value = i2 And row.Cells("BatchNo").Value = i3 Then
+                If row.Cells("ItemID").Value = i And row.Cells("UnitID").Value = i1 And row.Cells("WareHouseID").Value = i2 And Convert.ToString(row.Cells("BatchNo").Value) = i3 Then
                     IsValis = row.Cells("ItemID").RowIndex.ToString
                     Exit For
                 End If
@@ -426,7 +430,7 @@ Public Class FrmInventoryStockBarcode
                         Rowx("CostPrice") = Math.Round(Val(Me.TxtPriceCost.Text), 3)
                         Rowx("QuantityFull") = Math.Round(Val(Me.TxtQtyFill.Text), 2)
                         Rowx("BatchNo") = Me.CmbBatchNo.SelectedValue
-                        TbD.Rows.Add(Rowx)
+                        If IsNumeric(Me.TxtInvoiceNo.Text) Then TbD.Rows.Add(Rowx)
                         DGVINVOICE.DataSource = TbD
                         MoveRow(1)
 
