@@ -30,9 +30,9 @@ Partial Public Class FrmInventoryStocks
         GetSetting()
     End Sub
     Sub GetSetting()
-        Dim cmd As SqlCommand, reader As SqlDataReader
+        Dim cmd As SqlCommand, reader As SqlDataReader = Nothing
+        Dim SqlConn As SqlConnection = Nothing
         Try
-            Dim SqlConn As SqlConnection
             SqlConn = New SqlConnection
             SqlConn.ConnectionString = SqlConstring
             cmd = New SqlCommand
@@ -62,6 +62,10 @@ Partial Public Class FrmInventoryStocks
             DGVINVOICE.Columns("NetDetails").DefaultCellStyle.Format = "N" & (Price3D)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If SqlConn IsNot Nothing Then SqlConn.Dispose()
         End Try
     End Sub
     Public Sub flipflop()
