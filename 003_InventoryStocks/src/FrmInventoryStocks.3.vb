@@ -52,6 +52,7 @@ Partial Public Class FrmInventoryStocks
             RecordCount()
             ArchiveFiles()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -154,7 +155,7 @@ Partial Public Class FrmInventoryStocks
     End Function
     Public Function ChechItemNo(ByVal ItemID As String, ByVal WareID As String) As Boolean
         Try
-            Dim CON As New SqlConnection
+            Using CON As New SqlConnection
             CON.ConnectionString = SqlConstring
             Dim COMItem As New SqlCommand
             COMItem.Connection = CON
@@ -177,6 +178,7 @@ Partial Public Class FrmInventoryStocks
 
             DRItem.Close()
             CON.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -278,7 +280,7 @@ Partial Public Class FrmInventoryStocks
     Function GetSum(ByVal NoR As String)
         ' The cutoff is compared as text against DateGr + ' ' + TimeIN. Only matching fixed-width
         ' layouts on both sides order correctly.
-        Dim DataV As String = Format("yyyy/MM/dd HH:mm", DTInvoice.Text & " " & TxtTime.Text)
+        Dim DataV As String = DTInvoice.Text & " " & TxtTime.Text
         If NoR = "I" Then
             ' For "I", document rows up to the cutoff that count as stock received, in base units:
             ' (Quantity + QuantityBouns) * QuantityFull, e.g. (2 + 1) * 12 = 36. FrmValue 25
@@ -286,14 +288,14 @@ Partial Public Class FrmInventoryStocks
             ' only offer rows. FrmValue 7 rows add QuantityBouns - Quantity when that is zero or
             ' more, e.g. 12 - 10 = 2.
             GetSum = "(Select isnull(SUM((Quantity+QuantityBouns)*QuantityFull),0) from  AllInvoicesDetails where AllInvoicesDetails.ItemID=Quantity.ItemID and  AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and AllInvoicesDetails.BatchNo=Quantity.BatchNo and  AllInvoicesDetails.InvoiceCode in (Select  InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and DateGr +' '+ TimeIN <='" & DataV & "' and  FrmValue in (1,3,6,10,12,24,25,26,28,30) and (FrmValue<>25 OR isnull(AllInvoicesDetails.ProductItem,0)='0')  and (FrmValue<>30 OR isnull(AllInvoicesDetails.OfferItem,0)<>'0') and (FrmValue<>26 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0') and (FrmValue<>28 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0')))" & _
-                "+(Select isnull(SUM(QuantityBouns-Quantity),0) from  AllInvoicesDetails where (QuantityBouns-Quantity)>=0 and AllInvoicesDetails.ItemID=Quantity.ItemID and  AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and  AllInvoicesDetails.InvoiceCode in (Select  InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and  FrmValue =7 and DateGr +' '+ TimeIN <='" & DataV & "'))"
+                "+(Select isnull(SUM(QuantityBouns-Quantity),0) from  AllInvoicesDetails where (QuantityBouns-Quantity)>=0 and AllInvoicesDetails.ItemID=Quantity.ItemID and  AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and AllInvoicesDetails.BatchNo=Quantity.BatchNo and  AllInvoicesDetails.InvoiceCode in (Select  InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and  FrmValue =7 and DateGr +' '+ TimeIN <='" & DataV & "'))"
         ElseIf NoR = "O" Then
             ' For "O", the mirror set. FrmValue 25 now counts only rows with ProductItem set, and
             ' 26 and 28 only rows without it, so each of those rows lands on exactly one side. 23
             ' counts only ProductItem rows and 31 only offer rows. FrmValue 7 rows whose
             ' QuantityBouns is below Quantity add the shortfall, e.g. 10 - 7 = 3.
             GetSum = "(Select isnull(SUM((Quantity+QuantityBouns)*QuantityFull),0) from  AllInvoicesDetails where AllInvoicesDetails.ItemID=Quantity.ItemID and  AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and AllInvoicesDetails.BatchNo=Quantity.BatchNo and  AllInvoicesDetails.InvoiceCode in (Select  InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and DateGr +' '+ TimeIN <='" & DataV & "' and  FrmValue in (2,4,5,9,13,23,25,26,28,31) and (FrmValue<>25 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0')  and (FrmValue<>31 OR isnull(AllInvoicesDetails.OfferItem,0)<>'0') and (FrmValue<>26 OR isnull(AllInvoicesDetails.ProductItem,0)='0')  and (FrmValue<>28 OR isnull(AllInvoicesDetails.ProductItem,0)='0') and (FrmValue<>23 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0')))" & _
-                "+(Select isnull(SUM(Quantity-QuantityBouns),0) from  AllInvoicesDetails where (QuantityBouns-Quantity)<0 and AllInvoicesDetails.ItemID=Quantity.ItemID and  AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and  AllInvoicesDetails.InvoiceCode in (Select  InvoiceCode from AllInvoices where BranchID=" & BranchID & "  and FinancialID=" & FinancialID & " and  FrmValue =7 and DateGr +' '+ TimeIN <='" & DataV & "'))"
+                "+(Select isnull(SUM(Quantity-QuantityBouns),0) from  AllInvoicesDetails where (QuantityBouns-Quantity)<0 and AllInvoicesDetails.ItemID=Quantity.ItemID and  AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and AllInvoicesDetails.BatchNo=Quantity.BatchNo and  AllInvoicesDetails.InvoiceCode in (Select  InvoiceCode from AllInvoices where BranchID=" & BranchID & "  and FinancialID=" & FinancialID & " and  FrmValue =7 and DateGr +' '+ TimeIN <='" & DataV & "'))"
         End If
     End Function
 End Class
