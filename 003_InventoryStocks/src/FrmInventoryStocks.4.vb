@@ -11,11 +11,11 @@ Partial Public Class FrmInventoryStocks
         PleaseWait.Show()
         ' DoEvents lets the wait form paint before the blocking file read.
         System.Windows.Forms.Application.DoEvents()
+        Dim reader As System.IO.StreamReader = Nothing
         Try
             Call FillGridStock(WareID)
             ' Importing replaces the grid contents rather than adding to an earlier import.
             Tb.Clear()
-            Dim reader As System.IO.StreamReader
             reader = System.IO.File.OpenText(PathDoc)
             Dim TextLine As String
             Dim Splti() As String
@@ -131,7 +131,8 @@ Partial Public Class FrmInventoryStocks
             reader.Close()
             FileClose(1)
         Catch ex As Exception
-
+            If reader IsNot Nothing Then reader.Close()
+            MsgBox(ex.Message)
         End Try
         ' DBOperation and closing the wait form run whether or not the import failed.
         Clsmain.DBOperation()
@@ -243,7 +244,7 @@ Partial Public Class FrmInventoryStocks
     ''' Any other NoR, or S when T is not P, returns Nothing.
     ''' </summary>
     Function GetSum(ByVal NoR As String, ByVal T As String)
-        Dim Fda As String = Format("yyyy/MM/dd HH:mm", DTInvoice.Text + " " + TxtTime.Text)
+        Dim Fda As String = DTInvoice.Text + " " + TxtTime.Text
         ' Apostrophes are doubled because Fda is spliced into a quoted SQL literal. BranchID and
         ' FinancialID go in unquoted.
         Fda = Fda.Replace("'", "''")
