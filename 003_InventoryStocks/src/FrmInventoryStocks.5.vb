@@ -118,9 +118,9 @@ Partial Public Class FrmInventoryStocks
             End If
             DGVINVOICE.DataSource = Tb
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
-        ' Runs whether or not the fill failed, because the Catch swallows errors, and the wait
+        ' Runs whether or not the fill failed, because the Catch handles errors, and the wait
         ' form is closed in every case.
         Clsmain.DBOperation()
         F.Close()
@@ -400,6 +400,7 @@ Partial Public Class FrmInventoryStocks
         SqlCmd.CommandType = CommandType.Text
         Dim MovID As String
         Dim N As Integer
+        Dim Committed As Boolean = False
         Try
 
             SqlCmd.Parameters.Clear()
@@ -447,6 +448,7 @@ Partial Public Class FrmInventoryStocks
             ' The steps after Commit run outside the transaction, so a failure in them does not
             ' undo the deletion. A rollback skips them entirely.
             SqlTrans.Commit()
+            Committed = True
             Clsmain.UPDATERECORDGAIDDEBITORCREDIT(MovID)
             ' Logs the deletion with the document total and row count.
             Clsmain.SaveAllTransferDoc("حذف جرد مخزني", 15, 2, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(TxtTotalInventory.Text), 0, DGVINVOICE.Rows.Count, 0, Me.DTInvoice.Text, "")
@@ -455,7 +457,8 @@ Partial Public Class FrmInventoryStocks
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
-            SqlTrans.Rollback()
+            If Not Committed Then SqlTrans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         SqlCmd.Dispose()
         SqlCon.Close()
