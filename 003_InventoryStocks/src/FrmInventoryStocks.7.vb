@@ -84,7 +84,9 @@ Partial Public Class FrmInventoryStocks
 
 
         Catch ex As Exception
-
+            LblCopyNo.Text = Val(LblCopyNo.Text) - 1
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message)
         End Try
     End Function
     Private Sub TxtAdjuNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtInvoiceNo.KeyPress
@@ -136,8 +138,8 @@ Partial Public Class FrmInventoryStocks
                 LbLItemQty.Text = Val(r.Cells("Quantity").Value) + Val(LbLItemQty.Text)
                 LblQtyInNo.Text = Val(r.Cells("QuantityBouns").Value) + Val(LblQtyInNo.Text)
                 TxtTotalDiff.Text = Val(r.Cells("NetDetails").Value) + Val(TxtTotalDiff.Text)
-                TxtTotalInventory.Text = (Val(r.Cells("Price").Value) * r.Cells("QuantityBouns").Value) + Val(TxtTotalInventory.Text)
-                TxtTotalLast.Text = (Val(r.Cells("Price").Value) * r.Cells("Quantity").Value) + Val(TxtTotalLast.Text)
+                TxtTotalInventory.Text = (Val(r.Cells("Price").Value) * Val(r.Cells("QuantityBouns").Value)) + Val(TxtTotalInventory.Text)
+                TxtTotalLast.Text = (Val(r.Cells("Price").Value) * Val(r.Cells("Quantity").Value)) + Val(TxtTotalLast.Text)
 
             End If
         Next r
@@ -274,7 +276,7 @@ Partial Public Class FrmInventoryStocks
             SUMTotal()
             Call FillData()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         Call Clsmain.DBOperation()
         FrmP.Close()
