@@ -340,6 +340,7 @@ Public Class FrmItemExpiredDate
             ' succeeded.
             MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         Clsmain.DBOperation()
         ' Sits outside the Try, so the wait form closes even when loading fails.
@@ -416,6 +417,10 @@ Public Class FrmItemExpiredDate
 
     Private Sub DGVINVOICE_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         ' Opens the item form for the current row's ItemID in the same MDI parent.
+        Dim CellItemID As Object = DGVINVOICE.CurrentRow.Cells("ItemID").Value
+        If CellItemID Is Nothing OrElse IsDBNull(CellItemID) OrElse CellItemID.ToString = "========" Then
+            Exit Sub
+        End If
         ItemNo = DGVINVOICE.CurrentRow.Cells("ItemID").Value
 
         Dim FItems As New BasicData.FrmItems
