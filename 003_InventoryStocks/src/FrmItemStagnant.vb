@@ -365,6 +365,7 @@ Public Class FrmItemStagnant
 
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         ' This runs whether or not the load failed, because every error above is caught.
         Call Clsmain.DBOperation()
@@ -435,7 +436,7 @@ Public Class FrmItemStagnant
             mySubReportObject6.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Function
     ''' <summary>
