@@ -145,6 +145,7 @@ Public Class FrmManCostPriceItems
             ADDTotal()
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         F.Close()
@@ -545,7 +546,7 @@ Public Class FrmManCostPriceItems
                     End If
                     CMD.Parameters.AddWithValue("@ItemID", row.Cells("ItemID").Value.ToString)
                     ' Each item is written on its own. If one fails, earlier items stay updated
-                    ' and the refresh below is skipped.
+                    ' and the grid is reloaded after the error is shown.
                     CMD.ExecuteNonQuery()
                     Clsmain.SaveAllTransfer("تحديث أسعار الاصناف", 14, 1, row.Cells("ItemID").Value.ToString, CmbBranchName.SelectedValue)
                 End If
@@ -553,7 +554,8 @@ Public Class FrmManCostPriceItems
             ' The reload makes CostPriceOld show the values just written.
             FillGridAccount()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            FillGridAccount()
         End Try
         CMD.Dispose()
         CS.Close()
