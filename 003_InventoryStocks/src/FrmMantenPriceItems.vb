@@ -23,7 +23,7 @@ Public Class FrmMantenPriceItems
     Sub GetSetting()
         Try
             Dim sSQL As String
-            Dim ConOF As New SqlConnection
+            Using ConOF As New SqlConnection
             ConOF.ConnectionString = SqlConstring
             Dim cmdOF As New SqlCommand
             cmdOF.Connection = ConOF
@@ -42,6 +42,7 @@ Public Class FrmMantenPriceItems
             cmdOF.Dispose()
             rowOF.Close()
             ConOF.Close()
+            End Using
             ' If reading the settings throws, these lines are skipped and the designer's "N2"
             ' format stays.
             DGVINVOICE.Columns("PriceCost").DefaultCellStyle.Format() = "N" & Price3D
@@ -63,6 +64,7 @@ Public Class FrmMantenPriceItems
                 Search.Frm = "4"
                 Search.ShowDialog()
                 CmbItemFromNo.Text = Search.NOR
+                Search.Dispose()
         End Select
     End Sub
     Private Sub CmbItemToNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbItemToNo.KeyUp
@@ -281,6 +283,7 @@ Public Class FrmMantenPriceItems
             MoveRow()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' This runs whether or not the search succeeded, and the wait form is closed after it.
         Clsmain.DBOperation()
@@ -346,15 +349,19 @@ Public Class FrmMantenPriceItems
     Sub EditCostPrice()
         Dim Msg1 As String = MessageBox.Show(Clsmain.GetMsg("MantenPriceCost"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If Msg1 = System.Windows.Forms.DialogResult.Yes Then
-            InsertTrans()
-            MessageBox.Show(Clsmain.GetMsg("MantenDoneCost"), Clsmain.GetMsg("HeaderRepN"))
+            Try
+                InsertTrans()
+                MessageBox.Show(Clsmain.GetMsg("MantenDoneCost"), Clsmain.GetMsg("HeaderRepN"))
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            End Try
         End If
     End Sub
     Private Sub InsertTrans()
         For Each Row As DataGridViewRow In DGVINVOICE.Rows
             ' PriceAverage and PriceSales are the only editable price columns, so edits in those
             ' cells become CostPrice and OtherPrice. Val turns a blank or non-numeric cell into 0.
-            UpdateCostPrice(Row.Cells("ItemID").Value, Row.Cells("UnitID").Value, Val(Row.Cells("PriceAverage").Value), Val(Row.Cells("PriceSales").Value))
+            UpdateCostPrice(Row.Cells("ItemID").Value, Row.Cells("UnitID").Value, Val(Row.Cells("PriceAverage").Value).ToString(CultureInfo.InvariantCulture), Val(Row.Cells("PriceSales").Value).ToString(CultureInfo.InvariantCulture))
         Next
     End Sub
     ''' <summary>
@@ -390,7 +397,7 @@ Public Class FrmMantenPriceItems
                 Str &= "  And FrmValue in (5) "
             End If
 
-            Dim ConOF As New SqlConnection
+            Using ConOF As New SqlConnection
             ConOF.ConnectionString = SqlConstring
             Dim cmdOF As New SqlCommand
             cmdOF.Connection = ConOF
@@ -399,13 +406,13 @@ Public Class FrmMantenPriceItems
             ' to 3 decimals whatever the display format.
             If CmbTypePrice.SelectedIndex = 0 Then
                 cmdOF.CommandText = "Update  AllInvoicesDetails set " & _
-               " CostPrice=" & Math.Round(Val(CostPrice), 3) & ",OtherPrice=" & Math.Round(Val(CostPriceSa), 3) & " where ItemID=@ItemID and UnitID=" & UnitID & " and InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " " & Str & ")"
+               " CostPrice=" & Math.Round(Val(CostPrice), 3).ToString(CultureInfo.InvariantCulture) & ",OtherPrice=" & Math.Round(Val(CostPriceSa), 3).ToString(CultureInfo.InvariantCulture) & " where ItemID=@ItemID and UnitID=" & UnitID & " and InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " " & Str & ")"
             ElseIf CmbTypePrice.SelectedIndex = 1 Then
                 cmdOF.CommandText = "Update  AllInvoicesDetails set " & _
-               " CostPrice=" & Math.Round(Val(CostPrice), 3) & " where ItemID=@ItemID and UnitID=" & UnitID & " and InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " " & Str & ")"
+               " CostPrice=" & Math.Round(Val(CostPrice), 3).ToString(CultureInfo.InvariantCulture) & " where ItemID=@ItemID and UnitID=" & UnitID & " and InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " " & Str & ")"
             ElseIf CmbTypePrice.SelectedIndex = 2 Then
                 cmdOF.CommandText = "Update  AllInvoicesDetails set " & _
-              " OtherPrice=" & Math.Round(Val(CostPriceSa), 3) & " where ItemID=@ItemID and UnitID=" & UnitID & " and InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " " & Str & ")"
+              " OtherPrice=" & Math.Round(Val(CostPriceSa), 3).ToString(CultureInfo.InvariantCulture) & " where ItemID=@ItemID and UnitID=" & UnitID & " and InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " " & Str & ")"
             End If
             cmdOF.Parameters.AddWithValue("@ItemID", If(ItemID, ""))
             cmdOF.Parameters.AddWithValue("@InvoiceFrom", TxtFromNo.Text)
@@ -416,7 +423,9 @@ Public Class FrmMantenPriceItems
             cmdOF.ExecuteNonQuery()
             cmdOF.Dispose()
             ConOF.Close()
+            End Using
         Catch ex As Exception
+            Throw
         End Try
     End Function
 
