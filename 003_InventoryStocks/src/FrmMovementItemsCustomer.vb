@@ -20,7 +20,7 @@ Public Class FrmMovementItemsCustomer
 
     ''' <summary>
     ''' Builds and runs the report query. A selected value of "0" in any filter combo means that
-    ''' filter is left out. Errors are swallowed, but DBOperation and closing the wait form run
+    ''' filter is left out. Errors are shown to the user, and DBOperation and closing the wait form run
     ''' either way because they sit after the Try.
     ''' </summary>
     Private Sub FillGridAccount()
@@ -141,6 +141,7 @@ Public Class FrmMovementItemsCustomer
             MoveRow()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         Frm.Close()
@@ -285,7 +286,7 @@ Public Class FrmMovementItemsCustomer
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         Try
             ' The totals row has no ItemID, so its ToString is empty and it opens nothing.
-            If DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "" Then
+            If DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "" AndAlso DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "=====" Then
                 ' Set before the detail form is created, so that form can read the chosen item
                 ' through ItemNo.
                 ItemNo = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
@@ -515,7 +516,9 @@ Public Class FrmMovementItemsCustomer
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
         ' The first load runs once the form is visible, so the wait form appears over it.
-        FillGridAccount()
+        If BtnShow.Enabled = True Then
+            FillGridAccount()
+        End If
     End Sub
 
     Private Sub BtnPrint_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
@@ -552,6 +555,7 @@ Public Class FrmMovementItemsCustomer
             Frm.GetValue(2, SearchStr)
             Frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
