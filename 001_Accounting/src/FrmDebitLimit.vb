@@ -511,13 +511,13 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             CmbAccountName.SelectedValue = "0"
 
             Dim DtBranch2 As New DataSet
-            ' Branch "0" lists all salesmen. Otherwise the list uses the session BranchID.
+            ' Branch "0" lists all salesmen. Otherwise the list uses the chosen branch.
             If CmbBranchName.SelectedValue = "0" Then
                 PsangE = "SELECT SalesManCode,SalName,SalNameEng " & _
                  "FROM SalesManInfo"
             Else
                 PsangE = "SELECT SalesManCode,SalName,SalNameEng" & _
-                " FROM SalesManInfo where BranchID=" & BranchID & ""
+                " FROM SalesManInfo where BranchID=" & CmbBranchName.SelectedValue & ""
             End If
             Clsmain.filldataset(CmbNameSalesman, DtBranch2, PsangE, "1")
             CmbNameSalesman.SelectedValue = 0
