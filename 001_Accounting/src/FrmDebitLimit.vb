@@ -165,9 +165,9 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             ' is listed. Accounts with MaxBalance 0 are never listed here.
             If ChAddStock.Checked Then
                 If CmbType.SelectedIndex = 0 Then
-                    PsangE = PsangE & " and (Select Sum(StartDebit+BalanceDebit-StartCredit-BalanceCredit) as B from  AccountBalance where AccountBalance.AccID=TreeAccount.AccID and AccountBalance.BranchID=" & BranchID & ")>MaxBalance and MaxBalance<>0 "
+                    PsangE = PsangE & " and (Select Sum(StartDebit+BalanceDebit-StartCredit-BalanceCredit) as B from  AccountBalance where AccountBalance.AccID=TreeAccount.AccID and AccountBalance.BranchID=" & Me.CmbBranchName.SelectedValue & " and AccountBalance.FinancialID=" & FinancialID & ")>MaxBalance and MaxBalance<>0 "
                 ElseIf CmbType.SelectedIndex = 1 Then
-                    PsangE = PsangE & " and (Select Sum(StartCredit+BalanceCredit-StartDebit-BalanceDebit) as B from  AccountBalance where AccountBalance.AccID=TreeAccount.AccID and AccountBalance.BranchID=" & BranchID & ")>MaxBalance and MaxBalance<>0 "
+                    PsangE = PsangE & " and (Select Sum(StartCredit+BalanceCredit-StartDebit-BalanceDebit) as B from  AccountBalance where AccountBalance.AccID=TreeAccount.AccID and AccountBalance.BranchID=" & Me.CmbBranchName.SelectedValue & " and AccountBalance.FinancialID=" & FinancialID & ")>MaxBalance and MaxBalance<>0 "
                 End If
             End If
 
