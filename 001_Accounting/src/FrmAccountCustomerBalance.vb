@@ -499,7 +499,9 @@ Public Class FrmAccountCustomerBalance
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         SetThisFormPermissions()
-        FillGridSearch()
+        If BtnShow.Enabled Then
+            FillGridSearch()
+        End If
     End Sub
 
     Private Sub CmbBranchName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbBranchName.SelectionChangeCommitted
