@@ -341,7 +341,9 @@ Public Class FrmAccountFundBalance
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         SetThisFormPermissions()
-        FillGridSearch()
+        If BtnShow.Enabled Then
+            FillGridSearch()
+        End If
     End Sub
 
     Private Sub DGVINVOICE_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellContentClick
