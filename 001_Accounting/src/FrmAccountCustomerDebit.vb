@@ -550,7 +550,7 @@ Public Class FrmAccountCustomerDebit
         PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         SetThisFormPermissions()
         ' DTTo starts empty, and the search fails without a date, so the first fill waits for one.
-        If IsDate(DTTo.Text) Then
+        If BtnShow.Enabled And IsDate(DTTo.Text) Then
             FillGridSearch()
         End If
     End Sub
