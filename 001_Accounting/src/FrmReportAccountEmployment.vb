@@ -368,14 +368,16 @@ Public Class FrmReportAccountEmployment
     End Sub
     ''' <summary>
     ''' Both permission strings must be loaded before SetThisFormPermissions and before
-    ''' FillGridSearch, which reads PermissionStringAcc. This first fill runs even when BtnShow is
-    ''' disabled.
+    ''' FillGridSearch, which reads PermissionStringAcc. This first fill runs only when BtnShow is
+    ''' enabled.
     ''' </summary>
     Private Sub FrmReportAccountEmployment_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
-        FillGridSearch()
+        If BtnShow.Enabled Then
+            FillGridSearch()
+        End If
     End Sub
     Private Sub CmbNameCustomers_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbNameEmp.KeyUp
         On Error Resume Next
