@@ -450,7 +450,10 @@ Public Class FrmAccountCustomerBalance
             Dim Sql As String = ""
             Dim DSRep As DSReport
             DSRep = New DSReport
-            Sql = "Select * from ViewPrintCustomerProvider where BranchID=" & BranchID & " and FrmValueCust=0 and AccID='" & DGVINVOICE.CurrentRow.Cells("AccID").Value.ToString() & "'"
+            Sql = "Select * from ViewPrintCustomerProvider where FrmValueCust=0 and AccID='" & DGVINVOICE.CurrentRow.Cells("AccID").Value.ToString() & "'"
+            If CmbBranchName.SelectedValue <> "0" Then
+                Sql = Sql & " and BranchID=" & CmbBranchName.SelectedValue & ""
+            End If
             Dim Rpath As String = ""
             Rpath = Application.StartupPath & "\StatmentBalanceConfirmation.rpt"
 
