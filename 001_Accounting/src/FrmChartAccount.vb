@@ -699,6 +699,7 @@ Public Class FrmChartAccount
                 ShowTree()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         cn.Close()
