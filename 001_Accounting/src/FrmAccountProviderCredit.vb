@@ -262,6 +262,7 @@ Public Class FrmAccountProviderCredit
             Call ADDTotal()
             Call MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Call Clsmain.DBOperation()
         frmPW.Close()
@@ -448,7 +449,8 @@ Public Class FrmAccountProviderCredit
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         SetThisFormPermissions()
-        If BtnShow.Enabled Then
+        ' DTTo starts empty, and the search fails without a date, so the first fill waits for one.
+        If BtnShow.Enabled And IsDate(DTTo.Text) Then
             Call FillGridSearch()
         End If
     End Sub
