@@ -93,6 +93,20 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
+    Public Sub ChartOfAccountsKeepsTheNumberWhenARenamedAccountHasATakenName()
+        Exec("INSERT INTO TreeAccount (AccID, AccName, AccNameEng, MainAccountNo, MainOrSub, LevelAccount, MainFinalAccount) VALUES ('110296', 'T96', 'T96', '1102', 1, 4, 1)")
+        Dim F = Open(Of Accounting.FrmChartAccount)()
+        C(F, "LisNo").Text = "110296"
+        F.GetAccShow()
+        Click(F, "BtnEdit")
+        C(F, "TxtAccountNo").Text = "110297"
+        C(F, "TxtAccountNameEng").Text = CStr(Scalar("SELECT AccNameEng FROM TreeAccount WHERE AccID = '1101'"))
+        Click(F, "BtnSave")
+        Assert.Equal(1, Count("TreeAccount WHERE AccID = '110296'"))
+        Assert.Equal(0, Count("TreeAccount WHERE AccID = '110297'"))
+    End Sub
+
+    <Fact>
     Public Sub AccountTreeDialogsPickOneOrSeveralAccounts()
         Dim F = Open(Of Accounting.FrmTreeAccount)()
         F.TreeViewAccount.SelectedNode = Node(F.TreeViewAccount, "1101")
