@@ -253,6 +253,18 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
+    Public Sub DebitLimitFiltersBalancesOfTheShownYearOnly()
+        Exec("INSERT INTO TreeAccount (AccID, AccName, AccNameEng, MainAccountNo, MainOrSub, LevelAccount) VALUES ('110295', 'T95', 'T95', '1102', 1, 4)")
+        Exec("INSERT INTO ProviderCustomers (ProviderCustomerID, ProviderCustomerCode, BranchID, PCNameEng, AccID, FrmValueCust) VALUES (95, 95, 1, 'T95', '110295', 0)")
+        Exec("INSERT INTO AccountBalance (AccID, FinancialID, BranchID, MainAccountNo) VALUES ('110295', 1, 1, '1102')")
+        Exec("INSERT INTO AccountBalance (AccID, FinancialID, BranchID, MainAccountNo, StartDebit) VALUES ('110295', 2, 1, '1102', 100)")
+        ' The default filter hides a zero balance: this year's is 0, whatever another year holds.
+        Dim F = Open(Of Accounting.FrmDebitLimit)()
+        Click(F, "BtnShow")
+        Assert.Empty(Rows(F).Where(Function(R) Convert.ToString(R.Cells("AccID").Value) = "110295"))
+    End Sub
+
+    <Fact>
     Public Sub StatementOfSeveralAccountsPrintsItsOwnRows()
         Dim S = Open(Of Accounting.FrmReportOfStatmentAccount)()
         C(S, "CmbAccountName").Text = "1101"
