@@ -32,6 +32,7 @@ Public Class AccountingTests
         Exec("DELETE FROM AllInvoices WHERE InvoiceCode = 91001 AND FrmValue = 16")
         Exec("UPDATE AccountBalance SET StartDebit = 0, StartCredit = 0 WHERE AccID IN ('1101', '110201', '2101') AND BranchID = 1 AND FinancialID = 1")
         Exec("UPDATE TreeAccount SET MaxBalance = 0 WHERE AccID = '110201'")
+        Exec("UPDATE AccountBalance SET NoteAccStat = '' WHERE AccID IN ('1101', '31')")
     End Sub
 
     Private Shared Function Node(T As TreeView, Key As String) As TreeNode
@@ -282,6 +283,18 @@ Public Class AccountingTests
         Click(M, "BtnPrint")
         Dim R = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
         Assert.Equal(2, R.ReportTable().Rows.Cast(Of DataRow)().Count(Function(X) Convert.ToString(X("MoveCode")) = "91001"))
+    End Sub
+
+    <Fact>
+    Public Sub StatementPrintedForAnotherAccountKeepsThatAccountsNote()
+        Exec("UPDATE AccountBalance SET NoteAccStat = 'Note 1101' WHERE AccID = '1101' AND BranchID = 1")
+        Dim S = Open(Of Accounting.FrmReportOfStatmentAccount)()
+        C(S, "CmbAccountName").Text = "1101"
+        C(S, "CmbBranch").Text = "1"
+        Click(S, "BtnShow")
+        C(S, "CmbAccountName").Text = "31"
+        Click(S, "BtnPrint")
+        Assert.Equal("", CStr(Scalar("SELECT NoteAccStat FROM AccountBalance WHERE AccID = '31' AND BranchID = 1")))
     End Sub
 
     <Fact>
