@@ -737,7 +737,7 @@ Public Class FrmMovementItemsOnly
         If CmbBranchName.SelectedValue = "0" Then
             Str = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where SalesManCode<>0"
         Else
-            Str = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & BranchID & ""
+            Str = "SELECT SalesManCode,SalName,SalNameEng FROM SalesManInfo where BranchID=" & CmbBranchName.SelectedValue & ""
         End If
         Clsmain.filldataset(CmbNameSalesman, DT, Str, "1")
         CmbNameSalesman.SelectedValue = 0
