@@ -294,6 +294,26 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub BranchEditedAfterAnAddKeepsItsStamp()
+        DropAccounts("AccNameEng LIKE 'Test place%'")
+        Scalar("DELETE FROM BranchsAndWarehouse WHERE BWBrWaNameEng LIKE 'Test place%'")
+        Dim F = Open(Of BasicData.FrmBranches)()
+        F.BtnNew.PerformClick()
+        Dim Acc As String = F.TxtAccountNo.Text
+        F.TxtBranchNameEng.Text = "Test place"
+        F.BtnSave.PerformClick()
+        Dim Code = Scalar("SELECT BWCode FROM BranchsAndWarehouse WHERE BWType=0 AND BWBrWaNameEng='Test place'")
+        Scalar("UPDATE BranchsAndWarehouse SET BWImageStamp=@P1 WHERE BWCode=@P0", Code, New Byte() {1, 2, 3})
+        F.LisBSearch.SelectedValue = Code
+        F.BtnEdit.PerformClick()
+        F.TxtBranchNameEng.Text = "Test place B"
+        F.BtnSave.PerformClick()
+        Assert.Equal(1, Count("BranchsAndWarehouse WHERE BWCode=@P0 AND BWBrWaNameEng='Test place B' AND BWImageStamp IS NOT NULL", Code))
+        Scalar("DELETE FROM BranchsAndWarehouse WHERE BWCode=@P0", Code)
+        DropAccounts("AccID=@P0", Acc)
+    End Sub
+
+    <Fact>
     Public Sub WarehouseLinkedToBranchAndUnlinked()
         Scalar("DELETE FROM BranchsAndWarehouse WHERE BWBrWaNameEng='Test store'")
         Dim Store = CInt(Scalar("SELECT MAX(BWCode) FROM BranchsAndWarehouse")) + 1
