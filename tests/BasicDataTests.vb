@@ -633,6 +633,7 @@ Public Class BasicDataTests
             Assert.True(Label.ClientRectangle.Contains(M.Location), M.Name)
             Assert.Empty(Fields.Where(Function(N) N IsNot M AndAlso N.Bounds.IntersectsWith(M.Bounds)).Select(Function(N) M.Name & "/" & N.Name))
         Next
+        Assert.False(CType(C(F, "ChCurr"), CheckBox).Checked)
     End Sub
 
     <Theory>
