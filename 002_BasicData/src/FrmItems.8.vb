@@ -558,6 +558,7 @@ Partial Public Class FrmItems
                 ' message.
                 If New System.IO.FileInfo(OpenFileDialog1.FileName).Length > 153600 Then 'Here the image size is set to 150Kb
                     PBImageItem.Image = Nothing
+                    .FileName = ""
                     MessageBox.Show(Clsmain.GetMsg("SelectImageSize"), Clsmain.GetMsg("HeaderRep"))
                 End If
                 FILEIMAGE = DESPATH & FILEIMAGE
