@@ -203,9 +203,9 @@ Partial Public Class FrmCustomers
                 CmbCountry.SelectedValue = objdr2.Item("CountryID")
                 FillCity()
                 CmbCity.SelectedValue = objdr2.Item("CityID")
-                CmbPrice.SelectedIndex = objdr2.Item("DiscountPriceType").ToString
+                CmbPrice.SelectedIndex = Val(objdr2.Item("DiscountPriceType").ToString)
                 TxtTaxNo.Text = objdr2.Item("TaxNo").ToString
-                ChAddTax.Checked = objdr2.Item("Taxable").ToString
+                ChAddTax.Checked = objdr2.Item("Taxable").ToString <> "" AndAlso CBool(objdr2.Item("Taxable").ToString)
                 CmbType.SelectedIndex = Val(objdr2.Item("PCType").ToString)
                 CmbCustomerGroup.SelectedValue = objdr2.Item("GroupNo")
                 TxtIdnitityNo.Text = objdr2.Item("IdnitityNo").ToString
