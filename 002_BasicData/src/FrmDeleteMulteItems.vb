@@ -98,7 +98,7 @@ Public Class FrmDeleteMulteItems
             ElseIf CmbQtyOpenBalance.SelectedIndex = 2 Then
                 Optionals = Optionals & "  And (Select Sum(QuantityIn) from Quantity Where ItemID=Items.ItemID) < 0"
             ElseIf CmbQtyOpenBalance.SelectedIndex = 3 Then
-                Optionals = Optionals & "  And (Select Sum(QuantityIn) from Quantity Where ItemID=Items.ItemID) = 0"
+                Optionals = Optionals & "  And isnull((Select Sum(QuantityIn) from Quantity Where ItemID=Items.ItemID),0) = 0"
             End If
             Dim Str As String = ""
             Dim StrGroup As String = ""
