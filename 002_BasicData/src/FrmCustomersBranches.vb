@@ -191,6 +191,8 @@ Public Class FrmCustomersBranches
         ' EnableFalseTextBox also disabled the customer combo, so it has to be re-enabled after
         ' that call.
         CmbNameCustomers.Enabled = True
+        Call SetThisFormPermissions()
+        Call ArchiveFiles()
 
     End Sub
     Private Sub BtnEnableFalse()
