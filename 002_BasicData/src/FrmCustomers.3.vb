@@ -51,6 +51,8 @@ Partial Public Class FrmCustomers
         LisBSearch.Enabled = True
         EnableFalseTextBox(Me)
         BtnBrowse.Enabled = False
+        SetThisFormPermissions()
+        ArchiveFiles()
     End Sub
     ''' <summary>
     ''' This puts the form in edit mode, the reverse of BTNENABLEDTRUE. Exit and the search list are
