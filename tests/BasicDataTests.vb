@@ -134,6 +134,18 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub CostCentreNameSearchKeepsToTheBranch()
+        Scalar("DELETE FROM MainData WHERE MFrmValue=5 AND MNameEng LIKE 'Test centre%'")
+        Scalar("INSERT INTO MainData (MDCode,MDCodeID,MName,MNameEng,MFrmValue,MBranchID) VALUES (98501,98501,'Test centre here','Test centre here',5,@P0),(98502,98502,'Test centre there','Test centre there',5,@P1)", CInt(BasicData.ModBaiscData.BranchID), CInt(BasicData.ModBaiscData.BranchID) + 1)
+        Dim F = Open(Of BasicData.FrmCostCenters)()
+        F.CmbSearch.SelectedIndex = 1
+        F.TxtSearch.Text = "Test centre"
+        Assert.Equal(1, F.LisBSearch.Items.Count)
+        Assert.Equal(98501, CInt(F.LisBSearch.SelectedValue))
+        Scalar("DELETE FROM MainData WHERE MFrmValue=5 AND MNameEng LIKE 'Test centre%'")
+    End Sub
+
+    <Fact>
     Public Sub ItemAddFindEditDelete()
         For Each T In {"UnitsItems", "Quantity", "Items"}
             Scalar("DELETE FROM " & T & " WHERE ItemID='99001'")
