@@ -436,6 +436,19 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub ItemsWithoutStockListedUnderZeroBalances()
+        AddTestItems("99034")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99034'")
+        Dim F = Open(Of BasicData.FrmDeleteMulteItems)()
+        F.CmbItemFromNo.Text = "99034"
+        F.CmbQtyActuelBalance.SelectedIndex = 3
+        F.CmbQtyOpenBalance.SelectedIndex = 3
+        F.BtnShow.PerformClick()
+        Assert.Equal(1, F.DGVINVOICE.Rows.Count)
+        Scalar("DELETE FROM Items WHERE ItemID='99034'")
+    End Sub
+
+    <Fact>
     Public Sub ItemSearchFindsAndHandsBackTheItem()
         AddTestItems("99041")
         Scalar("DELETE FROM Quantity WHERE ItemID='99041'")
