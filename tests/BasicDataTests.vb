@@ -279,6 +279,20 @@ Public Class BasicDataTests
         DropAccounts("AccID=@P0", Acc)
     End Sub
 
+    <Fact>
+    Public Sub CustomersPrintedByTaxNumber()
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test taxed customer'")
+        Scalar("INSERT INTO ProviderCustomers (ProviderCustomerID,ProviderCustomerCode,BranchID,PCName,PCNameEng,AccID,FrmValueCust,TaxNo) VALUES (99071,99071,@P0,'Test taxed customer','Test taxed customer','',0,'399071')", CInt(BasicData.ModBaiscData.BranchID))
+        Dim F = Open(Of BasicData.FrmCustomers)()
+        F.CmbSearch.SelectedIndex = 2
+        F.TxtSearch.Text = "399071"
+        F.BtnPrint.PerformClick()
+        Dim R = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
+        Opened.Add(R)
+        Assert.Equal({"Test taxed customer"}, R.ReportTable().Rows.Cast(Of DataRow)().Select(Function(X) X("PCNameEng").ToString))
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test taxed customer'")
+    End Sub
+
     <Theory>
     <InlineData(GetType(BasicData.FrmBranches), 0)>
     <InlineData(GetType(BasicData.FrmWarehouse), 1)>
