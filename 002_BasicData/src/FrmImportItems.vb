@@ -392,8 +392,8 @@ Public Class FrmImportItems
                     comm.Parameters.AddWithValue("@BranchID", BranchID)
                     ' The same file quantity is stored as both available and received quantity.
                     ' For example, 10 in the file gives QuantityAv 10 and QuantityIn 10.
-                    comm.Parameters.AddWithValue("@QuantityAv", Val(row.Cells("QuantityAv").Value.ToString))
-                    comm.Parameters.AddWithValue("@QuantityIn", Val(row.Cells("QuantityAv").Value.ToString))
+                    comm.Parameters.AddWithValue("@QuantityAv", Val(Convert.ToString(row.Cells("QuantityAv").Value, System.Globalization.CultureInfo.InvariantCulture)))
+                    comm.Parameters.AddWithValue("@QuantityIn", Val(Convert.ToString(row.Cells("QuantityAv").Value, System.Globalization.CultureInfo.InvariantCulture)))
                     r = comm.ExecuteNonQuery
                 Catch ex As Exception
                 End Try
