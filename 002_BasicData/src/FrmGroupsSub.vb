@@ -469,7 +469,7 @@ Public Class FrmGroupsSub
 
     Private Sub TxtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtSearch.TextChanged
         If Me.CmbSearch.SelectedIndex = 0 Then
-            Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MDCodeID", Me.TxtSearch.Text, "MFrmValue", 17, Me.LisBSearch)
+            Clsmain.SearchTabNo8("MainData", If(currentLanguage = "en-Us", "MNameEng", "MName"), "MDCode", "MDCodeID", Me.TxtSearch.Text, "MFrmValue", 17, Me.LisBSearch)
         ElseIf Me.CmbSearch.SelectedIndex = 1 Then
             If currentLanguage = "ar-Sa" Then
                 Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MName", Me.TxtSearch.Text, "MFrmValue", 17, Me.LisBSearch)
