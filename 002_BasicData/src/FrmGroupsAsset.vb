@@ -552,8 +552,8 @@ Public Class FrmGroupsAsset
     ''' previous contents.
     ''' </summary>
     Function ShowBranches(ByVal ValueID As String)
+        Dim con As New SqlConnection
         Try
-            Dim con As New SqlConnection
             con.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand
             cmd.Connection = con
@@ -576,6 +576,8 @@ Public Class FrmGroupsAsset
             dr.Close()
             con.Close()
         Catch ex As Exception
+        Finally
+            con.Close()
         End Try
 
 
