@@ -647,6 +647,7 @@ Public Class FrmGroupsAsset
             Dim frm As New Reports.FrmMainReport
             frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
