@@ -284,10 +284,9 @@ Public Class FrmImportEmployees
                         SqlCommandclass.Parameters(40).Value = ("")
                         Dim RowsAffected As Integer = SqlCommandclass.ExecuteNonQuery()
                         Clsmain.SaveAllTransfer("إضافة موظف", 7, 0, RowDGV.Cells("EmployeeCode").Value.ToString(), 0)
-                        ' Salary reaches SAVERECORDCON as the cell's ToString text and is parsed
-                        ' again there with Val. A culture that formats decimals with "," would cut
-                        ' off the fraction at that point.
-                        SAVERECORDCON(RowDGV.Cells("EmployeeCode").Value.ToString(), RowDGV.Cells("Salary").Value.ToString())
+                        ' Salary reaches SAVERECORDCON as invariant text and is parsed again there
+                        ' with Val.
+                        SAVERECORDCON(RowDGV.Cells("EmployeeCode").Value.ToString(), Convert.ToString(RowDGV.Cells("Salary").Value, System.Globalization.CultureInfo.InvariantCulture))
                     Catch ex As Exception
                     End Try
                 End If
