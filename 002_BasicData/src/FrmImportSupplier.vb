@@ -132,6 +132,7 @@ Public Class FrmImportSupplier
             DataGridView1.DataSource = Tb.Tables("ProviderCustomers")
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
 
@@ -280,12 +281,12 @@ Public Class FrmImportSupplier
                         GetcmdSql2.Parameters(26).Value = gridrow.Cells("PCNameEng").Value.ToString
                         GetcmdSql2.Parameters(27).Value = ""
 
-                        ' A failing row is skipped and the loop goes on. Its ledger account,
-                        ' already saved, stays in place.
+                        ' A failing row is skipped with a message naming the row and the loop goes
+                        ' on. Its ledger account, already saved, stays in place.
                         Saving2 = GetcmdSql2.ExecuteNonQuery()
 
                     Catch ex As Exception
-
+                        MessageBox.Show((gridrow.Index + 1).ToString & ": " & ex.Message)
                     End Try
 
 
