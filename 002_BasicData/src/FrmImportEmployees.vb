@@ -115,6 +115,7 @@ Public Class FrmImportEmployees
             FileClose(1)
             DataGridView1.DataSource = Tb.Tables("EmployeesDetails")
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Call Clsmain.DBOperation()
         FrmPleaseWait.Close()
@@ -152,8 +153,8 @@ Public Class FrmImportEmployees
     Private Sub BtnOkDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOkDevice.Click
         If DataGridView1.Rows.Count > 0 Then
             SAVERECORD()
-            ' Shown once the loop finishes, however many rows were saved, because SAVERECORD
-            ' swallows errors from individual rows.
+            ' Shown once the loop finishes, however many rows were saved; SAVERECORD shows the
+            ' error of each row that failed.
             MessageBox.Show(("تم نقل البيانات الى الملف الحالي"), ("نقل البيانات"))
             ' Disabled so the same preview cannot be saved a second time, which would create its
             ' accounts and contracts again.
@@ -288,6 +289,7 @@ Public Class FrmImportEmployees
                         ' with Val.
                         SAVERECORDCON(RowDGV.Cells("EmployeeCode").Value.ToString(), Convert.ToString(RowDGV.Cells("Salary").Value, System.Globalization.CultureInfo.InvariantCulture))
                     Catch ex As Exception
+                        MessageBox.Show((RowDGV.Index + 1).ToString & ": " & ex.Message)
                     End Try
                 End If
             Next
