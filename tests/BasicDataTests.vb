@@ -133,6 +133,30 @@ Public Class BasicDataTests
         Assert.Equal(0, Count("MainData WHERE MDCode=@P0", Code))
     End Sub
 
+    ''' <summary>A user without the delete right of a MainData list form: Delete stays off after New and Undo.</summary>
+    <Theory>
+    <InlineData(GetType(BasicData.FrmGroups), 123)>
+    <InlineData(GetType(BasicData.FrmGroupsSub), 822)>
+    <InlineData(GetType(BasicData.FrmGroupsAsset), 817)>
+    <InlineData(GetType(BasicData.FrmGroupsCustomer), 364)>
+    <InlineData(GetType(BasicData.FrmGroupsProvider), 664)>
+    Public Sub MainDataListKeepsDeleteOffWithoutTheRight(FormType As Type, DeleteRight As Integer)
+        Exec("DELETE FROM UserDataPermission WHERE UserID=99102")
+        Exec("INSERT INTO UserDataPermission (UserID,BranchID,PermssisonString) VALUES (99102,@P0,@P1)", BasicData.ModBaiscData.BranchID, New String("1"c, DeleteRight - 1) & "0" & New String("1"c, 1000 - DeleteRight))
+        BasicData.ModBaiscData.UserLoginID = "99102"
+        Try
+            Dim F = Open(CType(Activator.CreateInstance(FormType), Form))
+            Assert.False(C(F, "BtnDelete").Enabled)
+            C(F, "BtnNew").PerformClick()
+            C(F, "BtnUndo").PerformClick()
+            Assert.False(C(F, "BtnDelete").Enabled)
+        Finally
+            BasicData.ModBaiscData.UserLoginID = "1"
+            BasicData.ModBaiscData.PermissionString = CStr(Scalar("SELECT PermssisonString FROM UserDataPermission WHERE UserID=1 AND BranchID=@P0", BasicData.ModBaiscData.BranchID))
+            Exec("DELETE FROM UserDataPermission WHERE UserID=99102")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CostCentreNameSearchKeepsToTheBranch()
         Scalar("DELETE FROM MainData WHERE MFrmValue=5 AND MNameEng LIKE 'Test centre%'")
@@ -687,6 +711,33 @@ Public Class BasicDataTests
         Assert.False(CObj(F).Validations1())
         Application.DoEvents()
         Assert.Contains(New Classes.ClsClasses().GetMsg("AddFileN"), Shown.Single())
+    End Sub
+
+    <Fact>
+    Public Sub ItemsImportedWithPriceAndQuantityFractionsUnderACommaCulture()
+        For Each T In {"Quantity", "UnitsItems", "Items"}
+            Scalar("DELETE FROM " & T & " WHERE ItemID='99111'")
+        Next
+        Dim Path = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(Path, {"ItemID;ItemName;ItemNameEng;PriceSales;PriceCost;MinPrice;WholePrice;QuantityAv;UnitBarcode",
+                                     "99111;Test imported item;Test imported item;2.75;1.5;2.5;2.25;3.5;"})
+        Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim F = Open(Of BasicData.FrmImportItems)()
+            Choose(F, "FillDataIems", Path)
+            F.CmbWarehouse.SelectedValue = 2
+            F.CmbUnitName.SelectedValue = 2
+            F.CmbGruopName.SelectedValue = 3
+            F.BtnOkDevice.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+        Assert.Equal(2.75, CDbl(Scalar("SELECT UnitSalesPrice FROM UnitsItems WHERE ItemID='99111'")))
+        Assert.Equal(3.5, CDbl(Scalar("SELECT QuantityAv FROM Quantity WHERE ItemID='99111'")))
+        For Each T In {"Quantity", "UnitsItems", "Items"}
+            Scalar("DELETE FROM " & T & " WHERE ItemID='99111'")
+        Next
     End Sub
 
     <Fact>
