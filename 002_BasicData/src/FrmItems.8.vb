@@ -84,6 +84,8 @@ Partial Public Class FrmItems
                     Dim br As New BinaryReader(fs)
                     Dim bytearray(0 To fs.Length - 1) As Byte
                     br.Read(bytearray, 0, fs.Length)
+                    br.Close()
+                    fs.Close()
                     cmd.Parameters(7).Value = bytearray
                 Else
                     cmd.Parameters(7).Value = DBNull.Value
