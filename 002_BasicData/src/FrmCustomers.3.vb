@@ -288,6 +288,7 @@ Partial Public Class FrmCustomers
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         mycmd.Dispose()
         mycon.Close()
@@ -396,6 +397,7 @@ Partial Public Class FrmCustomers
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         mycmd.Dispose()
         mycon.Close()
