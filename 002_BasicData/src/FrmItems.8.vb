@@ -161,9 +161,9 @@ Partial Public Class FrmItems
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
-        ' Reached after success or after a swallowed exception, so the update gives no error
-        ' message.
+        ' Reached after success or after a reported exception.
         cmd.Dispose()
         SqlConnection1.Close()
 
