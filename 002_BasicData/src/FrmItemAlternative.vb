@@ -330,7 +330,7 @@ Public Class FrmItemAlternative
     ''' </summary>
     Private Sub DELETERECORDmESSGE()
         Dim DR As String
-        If CmbItemNo.SelectedValue <> "0" Then
+        If CmbItemsMainNo.SelectedValue IsNot Nothing AndAlso CmbItemsMainNo.SelectedValue <> "0" Then
             DR = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
             If DR = vbYes Then
                 If Not ClsPer.HasPermission(PermissionString, 581) Then
@@ -354,7 +354,7 @@ Public Class FrmItemAlternative
     End Sub
     ''' <summary>
     ''' Removes every substitute of the current main item, writes the log entry and reloads the
-    ''' grid. Exceptions are swallowed. The command and connection are still closed afterwards.
+    ''' grid. Exceptions are reported. The command and connection are still closed afterwards.
     ''' </summary>
     Private Sub DeleteRecord()
         Dim sqlConn As New SqlConnection
@@ -372,6 +372,7 @@ Public Class FrmItemAlternative
             Beep()
             Call FillGridAdju()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         sqlCmd.Dispose()
         sqlConn.Close()
@@ -431,7 +432,8 @@ Public Class FrmItemAlternative
                 Call FillGridAdju()
             End If
         Catch ex As Exception
-            sqltransB.Rollback()
+            If sqltransB.Connection IsNot Nothing Then sqltransB.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         sqlCmd.Dispose()
         sqlConn.Close()
