@@ -270,7 +270,9 @@ Public Class FrmSearchItemsAll
         ' This runs on every row repaint, so the unit grid is reloaded from the selected row's
         ' QuantityAv each time the item grid is redrawn. The value is put into the unit query as
         ' text.
-        FillGridSearchUnit(DGVINVOICE.SelectedRows(0).Cells("QuantityAv").Value.ToString)
+        If DGVINVOICE.SelectedRows.Count > 0 Then
+            FillGridSearchUnit(DGVINVOICE.SelectedRows(0).Cells("QuantityAv").Value.ToString)
+        End If
     End Sub
 
     Private Sub DataGridViewUnit_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewUnit.CellContentClick
