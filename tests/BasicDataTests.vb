@@ -504,6 +504,24 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub AlternativeSearchListsAnItemStandingInForTwo()
+        AddTestItems("99101", "99102", "99103")
+        Scalar("DELETE FROM ItemsAlternative WHERE ItemID='99101'")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99101'")
+        Scalar("INSERT INTO Quantity (WareHouseID,ItemID,BranchID,QuantityAv,QuantityIn,Note,ExpireDate,RequestQuantity,RequestPoint,ExpireDayNo,BatchNo,ColorID,SizeID) SELECT WarehouseID,'99101',BranchID,4,4,'','',0,0,0,'',0,0 FROM BaracnhAndWarehouseReleted WHERE BranchID=@P0", BasicData.ModBaiscData.BranchID)
+        ' Item 99101 is an alternative of both 99102 and 99103.
+        Scalar("INSERT INTO ItemsAlternative (AlterItem,AlterNotes,ItemID) VALUES ('99102','','99101'),('99103','','99101')")
+        Dim F As New BasicData.FrmSearchItemsAlternative
+        F.GETITEMSNO("99102")
+        Open(F)
+        Assert.Equal(Count("BaracnhAndWarehouseReleted WHERE BranchID=@P0", BasicData.ModBaiscData.BranchID), F.DGVINVOICE.Rows.Count)
+        Assert.Equal("99101", F.DGVINVOICE.Rows(0).Cells("ItemID").Value.ToString)
+        Scalar("DELETE FROM ItemsAlternative WHERE ItemID='99101'")
+        Scalar("DELETE FROM Quantity WHERE ItemID='99101'")
+        Scalar("DELETE FROM Items WHERE ItemID IN ('99101','99102','99103')")
+    End Sub
+
+    <Fact>
     Public Sub DocumentLogAndArchiveOfARecord()
         Dim Cls As New Classes.ClsClasses
         Dim No As String = "T" & Now.Ticks Mod 100000
