@@ -284,6 +284,20 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub SuppliersPrintedByTaxNumber()
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test taxed supplier'")
+        Scalar("INSERT INTO ProviderCustomers (ProviderCustomerID,ProviderCustomerCode,PCName,PCNameEng,FrmValueCust,BranchID,TaxNo) VALUES (99111,99111,'Test taxed supplier','Test taxed supplier',1,@P0,'399111')", BasicData.ModBaiscData.BranchID)
+        Dim F = Open(Of BasicData.FrmProviders)()
+        F.CmbSearch.SelectedIndex = 2
+        F.TxtSearch.Text = "399111"
+        F.BtnPrint.PerformClick()
+        Dim R = Application.OpenForms.OfType(Of Reports.FrmMainReport)().Last()
+        Opened.Add(R)
+        Assert.Equal({"Test taxed supplier"}, R.ReportTable().Rows.Cast(Of DataRow)().Select(Function(X) X("PCNameEng").ToString).ToArray())
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test taxed supplier'")
+    End Sub
+
+    <Fact>
     Public Sub CustomerAddedSavedAndFound()
         DropAccounts("AccNameEng='Test customer'")
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test customer'")
