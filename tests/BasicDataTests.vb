@@ -298,6 +298,24 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub SupplierSavedByAUserWhoMayNotDelete()
+        DropAccounts("AccNameEng='Test limited supplier'")
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test limited supplier'")
+        Dim F = Open(Of BasicData.FrmProviders)()
+        ' The user may add (113) and edit (114) suppliers, not delete (115) or print (116) them.
+        BasicData.ModBaiscData.PermissionString = New String("1"c, 114)
+        F.BtnNew.PerformClick()
+        Dim Acc As String = F.TxtAccountNo.Text
+        F.TxtCustomerNameEng.Text = "Test limited supplier"
+        F.BtnSave.PerformClick()
+        Assert.Equal(1, Count("ProviderCustomers WHERE FrmValueCust=1 AND PCNameEng='Test limited supplier'"))
+        Assert.False(F.BtnDelete.Enabled)
+        Assert.False(F.BtnPrint.Enabled)
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test limited supplier'")
+        DropAccounts("AccID=@P0", Acc)
+    End Sub
+
+    <Fact>
     Public Sub CustomerAddedSavedAndFound()
         DropAccounts("AccNameEng='Test customer'")
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test customer'")
