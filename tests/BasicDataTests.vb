@@ -216,6 +216,27 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub ItemWarehouseRowAddedWithTheRequestQuantityCleared()
+        ' With request quantities on, a reorder point alone is enough.
+        Dim Setting = Scalar("SELECT ChRequsetQty FROM SettingSystem")
+        Exec("UPDATE SettingSystem SET ChRequsetQty='True'")
+        Try
+            Dim F = Open(Of BasicData.FrmItems)()
+            F.BtnNew.PerformClick()
+            F.TabControl1.SelectedTab = F.TabPage6
+            Dim Rows = F.DataGridView1.Rows.Count
+            F.CmbWarehouseNAme.SelectedIndex = 0
+            F.Txtpoint.Text = "3"
+            F.Txtrequset.Text = ""
+            F.BtnAddWare.PerformClick()
+            Assert.Empty(Shown)
+            Assert.Equal(Rows + 1, F.DataGridView1.Rows.Count)
+        Finally
+            Exec("UPDATE SettingSystem SET ChRequsetQty=@P0", Setting)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CurrencyAddEditDelete()
         Scalar("DELETE FROM Currency WHERE CurrencyNameEng LIKE 'Test currency%'")
         Dim F = Open(Of BasicData.FrmCurrency)()
