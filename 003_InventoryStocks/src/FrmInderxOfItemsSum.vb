@@ -564,6 +564,7 @@ Public Class FrmInderxOfItemsSum
                     BranchID = Tb.Tables("ViewIndexOfItems").Rows(i)("BranchIDR").ToString
                     QtyFill = Tb.Tables("ViewIndexOfItems").Rows(i)("QtyFill")
                     QtyAvailable = Val(Tb.Tables("ViewIndexOfItems").Rows(i)("QuantityAv"))
+                    NoU = 1
                     ' A first row that is already the last unit (NoU = 1) is divided in full with
                     ' no integer step. For example, 30 pieces with QtyFill 6 gives 5.
                     If Val(Tb.Tables("ViewIndexOfItems").Rows(i)("NoU")) = NoU Then
