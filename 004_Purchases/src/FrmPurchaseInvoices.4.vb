@@ -78,7 +78,7 @@ Partial Public Class FrmPurchaseInvoices
         ' An enabled Save button means there are pending changes. Answering No keeps the form
         ' open.
         If btnSave.Enabled = True Then
-            result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If result = vbYes Then
             Else
                 e.Cancel = True
