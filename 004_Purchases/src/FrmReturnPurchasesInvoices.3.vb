@@ -79,7 +79,7 @@ Partial Public Class FrmReturnPurchasesInvoices
     End Sub
     Private Sub FrmReturnSalesInvoices_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If BtnSave.Enabled = True Then
-            Dim MsgResult As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Dim MsgResult As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If MsgResult = vbYes Then
             Else
                 e.Cancel = True
