@@ -20,7 +20,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     ' through FrmDeleteItemCashier.
                     Dim SavePer As Boolean = ClsPer.HasPermission(PermissionString, 633)
                     If SavePer = True Then
-                        Dim result As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        Dim result As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If result = vbYes Then
                             Exit Sub
                         Else
