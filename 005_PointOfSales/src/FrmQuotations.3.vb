@@ -9,7 +9,7 @@ Partial Public Class FrmQuotations
         ' The close prompt appears only in edit mode, and answering No cancels the close.
         If BtnSave.Enabled = True Then
             Dim result As String
-            result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If result = Windows.Forms.DialogResult.Yes Then
                 Exit Sub
             Else
