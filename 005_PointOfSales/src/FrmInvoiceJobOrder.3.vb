@@ -189,7 +189,7 @@ Partial Public Class FrmInvoiceJobOrder
         ' cancels the close.
         If BtnSave.Enabled = True Then
             Dim A As String
-            A = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            A = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If A = vbYes Then
             Else
                 e.Cancel = True
