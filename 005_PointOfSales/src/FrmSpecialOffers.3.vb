@@ -46,7 +46,7 @@ Partial Public Class FrmSpecialOffers
             Dim result As String
             ' Closing is questioned only in edit mode, when Save is on. Any answer other than Yes
             ' cancels the close.
-            result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If result = DialogResult.Yes Then
             Else
                 e.Cancel = True 'Do not close, continue with Form
