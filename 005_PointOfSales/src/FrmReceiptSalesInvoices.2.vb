@@ -8,7 +8,7 @@ Partial Public Class FrmReceiptSalesInvoices
         ' enabled. Answering No keeps the form open.
         If BtnSave.Enabled = True Then
             Dim Msg As String
-            Msg = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Msg = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If Msg = vbYes Then
             Else
                 e.Cancel = True
