@@ -140,7 +140,7 @@ Partial Public Class FrmSalesInvoicesCashier
                     ' empty.
                     If ClsPer.HasPermission(PermissionString, 633) Then
                         Dim AA As String
-                        AA = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        AA = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If AA = vbYes Then
 
                         Else
