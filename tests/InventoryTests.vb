@@ -199,6 +199,27 @@ Public Class InventoryTests
     End Sub
 
     <Fact>
+    Public Sub IndexesOfItemsSplitEachBalanceOverItsOwnUnitsInGroupOrder()
+        ' Items 1 and 2, of one group, come in boxes of 12 too, and item 1 has a unit in another branch.
+        Exec("INSERT INTO UnitsItems (BranchID, ItemID, UnitID, Qty) VALUES (1, '1', 3, 12), (1, '2', 3, 12), (9, '1', 2, 1)")
+        Exec("UPDATE Quantity SET QuantityAv = 100.5 WHERE ItemID IN ('1', '2') AND BranchID = 1 AND WareHouseID = 2")
+        Try
+            For Each F As Form In {Open(New Inventory_Stocks.FrmInderxOfItems), Open(New Inventory_Stocks.FrmInderxOfItemsSum)}
+                CType(C(F, "ChMainUnit"), CheckBox).Checked = False
+                CType(C(F, "CmbOrder"), ComboBox).SelectedIndex = 2
+                CType(C(F, "CmbWarehouse"), ComboBox).SelectedValue = 2
+                Click(F, "BtnShow")
+                ' 100.5 pieces are 8 boxes and 4.5 pieces.
+                For Each Item In {"1", "2"}
+                    Assert.Equal({8.0, 4.5}, Rows(F).Where(Function(X) Convert.ToString(X.Cells("ItemID").Value) = Item).OrderByDescending(Function(X) Val(X.Cells("QtyFill").Value)).Select(Function(X) Val(X.Cells("QuantityAv").Value)))
+                Next
+            Next
+        Finally
+            Exec("DELETE FROM UnitsItems WHERE UnitID = 3 OR BranchID = 9")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FirstPeriodStockIsSaved()
         Dim F = Open(New Inventory_Stocks.FrmInventoryFirstStocks)
         Click(F, "BtnInventorySearchItems")
