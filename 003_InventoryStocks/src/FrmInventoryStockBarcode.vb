@@ -48,7 +48,7 @@ Public Class FrmInventoryStockBarcode
                     ' The new left is the panel width minus the control's right edge. For example,
                     ' a 500-wide panel with a control at left 20 and width 100 moves it to 380.
                     Ctrl4.Location = New System.Drawing.Point(Val(Ctrl.Width - (Ctrl3.Left + Ctrl3.Width)), Ctrl3.Top)
-                    Ctrl4.RightToLeft = Windows.Forms.RightToLeft.Yes
+                    Ctrl4.RightToLeft = Windows.Forms.RightToLeft.No
                     Ctrl4 = Nothing
                 Next
             End If
