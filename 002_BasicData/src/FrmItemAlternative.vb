@@ -47,7 +47,7 @@ Public Class FrmItemAlternative
                     Dim dt As Control
                     dt = otl
                     dt.Location = New Point(Val(ctl.Width - (otl.Left + otl.Width)), otl.Top)
-                    dt.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+                    dt.RightToLeft = System.Windows.Forms.RightToLeft.No
                     dt = Nothing
                 Next
             End If
