@@ -163,7 +163,7 @@ Partial Public Class FrmInventoryStocks
             CON.Open()
 
             ' True when at least one Quantity row exists for the item in this branch and
-            ' warehouse. On any exception the result stays False.
+            ' warehouse. An exception goes on to the caller.
             COMItem.CommandText = "select ItemID FROM dbo.Quantity where  ItemID=@ItemID and BranchID=@BranchID and WarehouseID=@WareID"
             COMItem.Parameters.AddWithValue("@ItemID", If(ItemID, ""))
             COMItem.Parameters.AddWithValue("@BranchID", BranchID)
@@ -180,6 +180,7 @@ Partial Public Class FrmInventoryStocks
             CON.Close()
             End Using
         Catch ex As Exception
+            Throw
         End Try
     End Function
     ''' <summary>
