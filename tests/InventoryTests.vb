@@ -231,6 +231,22 @@ Public Class InventoryTests
     End Sub
 
     <Fact>
+    Public Sub FirstPeriodStockFromTheDeviceCountsAUnitBarcodeInItsUnits()
+        Exec("INSERT INTO UnitsItems (BranchID, ItemID, UnitID, Qty, UnitBarcode) VALUES (1, '1', 93, 12, 'BOX93')")
+        Dim File = IO.Path.GetTempFileName()
+        Try
+            IO.File.WriteAllText(File, "BOX93,3" & vbCrLf)
+            Dim F = Open(New Inventory_Stocks.FrmInventoryFirstStocks)
+            Click(F, "BtnInventorySearchItems")
+            F.ReadFileSql(File, "2", ",")
+            Assert.Equal(36.0, CDbl(Rows(F).Single().Cells("QuantityIn").Value))
+        Finally
+            IO.File.Delete(File)
+            Exec("DELETE FROM UnitsItems WHERE UnitBarcode = 'BOX93'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub StockDocumentsOpenedFromOtherFormsShowTheirLines()
         Exec("INSERT INTO AllInvoices (InvoiceCode, InvoiceID, FrmValue, BranchID, FinancialID, DateGr, NetInv, Note) VALUES (93001, 93001, 6, 1, 1, '2026/03/01', 15, 'received')")
         Exec("INSERT INTO AllInvoicesDetails (InvoiceCode, ItemID, UnitID, WarehouseID, Quantity, QuantityFull, Price, NetDetails) VALUES (93001, '3', 2, 2, 1, 1, 15, 15)")
