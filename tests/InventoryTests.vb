@@ -220,6 +220,25 @@ Public Class InventoryTests
     End Sub
 
     <Fact>
+    Public Sub StockCountFromTheDeviceTakesCountDifferencesOfEachBatchOnce()
+        Exec("INSERT INTO Quantity (ItemID, BranchID, WareHouseID, BatchNo, QuantityIn, QuantityAv) VALUES ('1', 1, 2, 'B93', 10, 10)")
+        Dim File = IO.Path.GetTempFileName()
+        Try
+            IO.File.WriteAllText(File, "1,50" & vbCrLf)
+            Dim F = Open(New Inventory_Stocks.FrmInventoryStocks)
+            Click(F, "BtnNew")
+            F.ReadFileSql(File, "2", ",")
+            Dim Before = CDbl(Rows(F).Single().Cells("Quantity").Value)
+            AddDocument(93104, 7, "1", 4, Date.Today.AddDays(-1).ToString("yyyy/MM/dd"))
+            F.ReadFileSql(File, "2", ",")
+            Assert.Equal(Before - 4, CDbl(Rows(F).Single().Cells("Quantity").Value))
+        Finally
+            IO.File.Delete(File)
+            Exec("DELETE FROM Quantity WHERE ItemID = '1' AND BatchNo = 'B93'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FirstPeriodStockIsSaved()
         Dim F = Open(New Inventory_Stocks.FrmInventoryFirstStocks)
         Click(F, "BtnInventorySearchItems")
