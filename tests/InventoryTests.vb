@@ -346,4 +346,14 @@ Public Class InventoryTests
         Click(F, "BtnShow")
         Assert.Equal({"Item Three Piece General", "Item One Piece General"}, Rows(F).Select(Function(R) R.Cells("ItemName").Value & " " & R.Cells("Unit").Value & " " & R.Cells("Groups").Value))
     End Sub
+
+    <Fact>
+    Public Sub StockBarcodeListsNoLineThatASheetWithoutNumberCannotSave()
+        Dim F = Open(New Inventory_Stocks.FrmInventoryStockBarcode)
+        CType(C(F, "CmbWarehoseName"), ComboBox).SelectedValue = 2
+        C(F, "TxtInvoiceNo").Text = ""
+        Dim Lines = Rows(F).Count
+        AddLine(F, "1", "5")
+        Assert.Equal(Lines, Rows(F).Count)
+    End Sub
 End Class
