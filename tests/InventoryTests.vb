@@ -356,4 +356,15 @@ Public Class InventoryTests
         AddLine(F, "1", "5")
         Assert.Equal(Lines, Rows(F).Count)
     End Sub
+
+    <Fact>
+    Public Sub ItemExpiredDateDoubleClickOnSeparatorOrTotalsOpensNoItem()
+        Dim F = Open(New Inventory_Stocks.FrmItemExpiredDate)
+        Dim Grid = CType(C(F, "DGVINVOICE"), DataGridView)
+        For Each Line In Rows(F).Skip(Rows(F).Count - 2)
+            Grid.CurrentCell = Line.Cells("ItemID")
+            GetType(Inventory_Stocks.FrmItemExpiredDate).GetMethod("DGVINVOICE_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {Grid, New DataGridViewCellEventArgs(Line.Cells("ItemID").ColumnIndex, Line.Index)})
+        Next
+        Assert.Empty(Application.OpenForms.OfType(Of BasicData.FrmItems)())
+    End Sub
 End Class
