@@ -367,4 +367,23 @@ Public Class InventoryTests
         Next
         Assert.Empty(Application.OpenForms.OfType(Of BasicData.FrmItems)())
     End Sub
+
+    <Fact>
+    Public Sub MantenPriceItemsWritesDecimalCostUnderACommaCulture()
+        AddDocument(93104, 9, "3", 2, "2026/03/01")
+        Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim F = Open(New Inventory_Stocks.FrmMantenPriceItems)
+            C(F, "DTFrom").Text = "2026/01/01" : C(F, "DTTo").Text = "2026/12/31"
+            C(F, "FromTime").Text = "00:00" : C(F, "ToTime").Text = "23:59"
+            C(F, "CmbItemFromNo").Text = "3"
+            Click(F, "BtnShow")
+            Rows(F).Single().Cells("PriceAverage").Value = 12.5
+            Click(F, "BtnManten")
+            Assert.Equal(12.5, CDbl(Scalar("SELECT CostPrice FROM AllInvoicesDetails WHERE InvoiceCode = @P0", 93104)))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
 End Class
