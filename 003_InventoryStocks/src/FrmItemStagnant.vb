@@ -461,6 +461,7 @@ Public Class FrmItemStagnant
     End Sub
 
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
+        If IsDBNull(Me.DGVINVOICE.CurrentRow.Cells("ItemID").Value) OrElse Me.DGVINVOICE.CurrentRow.Cells("ItemID").Value = "========" Then Exit Sub
         ItemNo = Me.DGVINVOICE.CurrentRow.Cells("ItemID").Value
         Dim Item As New BasicData.FrmItems
         Item.MdiParent = Me.MdiParent
