@@ -296,7 +296,7 @@ Public Class FrmManCostPriceItems
 
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         Try
-            If DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString = "" Then
+            If DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString = "" OrElse DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString = "=====" Then
                 Exit Sub
             End If
 
