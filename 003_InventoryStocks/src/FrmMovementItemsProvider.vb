@@ -283,7 +283,7 @@ Public Class FrmMovementItemsProvider
         Try
             ' The totals row leaves ItemID unset, so its empty text keeps it from opening the
             ' movements form.
-            If DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "" Then
+            If DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "" AndAlso DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "=====" Then
                 ' The selected item is handed over only through ItemNo, so it is set before the
                 ' form is created.
                 ItemNo = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
@@ -495,7 +495,9 @@ Public Class FrmMovementItemsProvider
         ' appears.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
-        FillGridAccount()
+        If BtnShow.Enabled = True Then
+            FillGridAccount()
+        End If
     End Sub
 
     Private Sub BtnPrint_Click_1(sender As Object, e As EventArgs) Handles BtnPrint.Click
