@@ -253,7 +253,7 @@ Public Class FrmMovementItemsCustomerOrProvider
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         Try
             ' ItemNo is passed through shared state before FrmMovementItems is created.
-            If DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "" Then
+            If DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "" AndAlso DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString <> "=====" Then
                 ItemNo = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                 Dim Frm As New FrmMovementItems
                 Frm.MdiParent = Me.MdiParent
@@ -472,7 +472,9 @@ Public Class FrmMovementItemsCustomerOrProvider
         ' Permissions are read on Shown, before the first automatic load.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
-        FillGridAccount()
+        If BtnShow.Enabled = True Then
+            FillGridAccount()
+        End If
     End Sub
 
     Private Sub BtnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
