@@ -538,11 +538,11 @@ Public Class FrmManCostPriceItems
                         ' The grid price is per QuantityFull basis and is multiplied by each
                         ' UnitsItems row's Qty before rounding to 3. Example: 5.9 with Qty 12
                         ' stores 70.8. All units of the item in the branch are updated.
-                        CMD.CommandText = "Update  UnitsItems set [UnitPriceCost]=Round(" & Val(row.Cells("LastPrice").Value.ToString) & "*Qty,3) ,[UnitPriceAverage]=Round(" & Val(row.Cells("CostPriceNew").Value.ToString) & "*Qty,3)  where ItemID= @ItemID and BranchID=" & CmbBranchName.SelectedValue & ""
+                        CMD.CommandText = "Update  UnitsItems set [UnitPriceCost]=Round(" & Val(row.Cells("LastPrice").Value).ToString(Globalization.CultureInfo.InvariantCulture) & "*Qty,3) ,[UnitPriceAverage]=Round(" & Val(row.Cells("CostPriceNew").Value).ToString(Globalization.CultureInfo.InvariantCulture) & "*Qty,3)  where ItemID= @ItemID and BranchID=" & CmbBranchName.SelectedValue & ""
                     ElseIf CmbTypeMan.SelectedIndex = 1 Then
-                        CMD.CommandText = "Update  UnitsItems set [UnitPriceAverage]=Round(" & Val(row.Cells("CostPriceNew").Value.ToString) & "*Qty,3)  where ItemID= @ItemID and BranchID=" & CmbBranchName.SelectedValue & ""
+                        CMD.CommandText = "Update  UnitsItems set [UnitPriceAverage]=Round(" & Val(row.Cells("CostPriceNew").Value).ToString(Globalization.CultureInfo.InvariantCulture) & "*Qty,3)  where ItemID= @ItemID and BranchID=" & CmbBranchName.SelectedValue & ""
                     ElseIf CmbTypeMan.SelectedIndex = 2 Then
-                        CMD.CommandText = "Update  UnitsItems set [UnitPriceCost]=Round(" & Val(row.Cells("LastPrice").Value.ToString) & "*Qty,3)  where ItemID= @ItemID and BranchID=" & CmbBranchName.SelectedValue & ""
+                        CMD.CommandText = "Update  UnitsItems set [UnitPriceCost]=Round(" & Val(row.Cells("LastPrice").Value).ToString(Globalization.CultureInfo.InvariantCulture) & "*Qty,3)  where ItemID= @ItemID and BranchID=" & CmbBranchName.SelectedValue & ""
                     End If
                     CMD.Parameters.AddWithValue("@ItemID", row.Cells("ItemID").Value.ToString)
                     ' Each item is written on its own. If one fails, earlier items stay updated
