@@ -386,4 +386,20 @@ Public Class InventoryTests
             Threading.Thread.CurrentThread.CurrentCulture = Culture
         End Try
     End Sub
+
+    <Fact>
+    Public Sub MovementItemsCustomerLoadsNothingWithoutTheShowRight()
+        Exec("DELETE FROM UserDataPermission WHERE UserID=99102")
+        Exec("INSERT INTO UserDataPermission (UserID,BranchID,PermssisonString) VALUES (99102,1,@P0)", New String("1"c, 480) & "0" & New String("1"c, 519))
+        Dim User = Inventory_Stocks.ModInventory.UserLoginID
+        Inventory_Stocks.ModInventory.UserLoginID = "99102"
+        Try
+            Dim F = Open(New Inventory_Stocks.FrmMovementItemsCustomer)
+            Assert.False(CType(C(F, "BtnShow"), Button).Enabled)
+            Assert.Empty(Rows(F))
+        Finally
+            Inventory_Stocks.ModInventory.UserLoginID = User
+            Exec("DELETE FROM UserDataPermission WHERE UserID=99102")
+        End Try
+    End Sub
 End Class
