@@ -176,7 +176,7 @@ Public Class FrmChartAccount
         ' An enabled Save button means an add or edit is in progress. Closing then asks for
         ' confirmation, and No cancels the close.
         If BtnSave.Enabled = True Then
-            Result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Result = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If Result = vbYes Then
             Else
                 e.Cancel = True
@@ -816,7 +816,7 @@ Public Class FrmChartAccount
                 Exit Sub
             End If
             Dim Result As String
-            Result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If Result = vbYes Then
                 ' Only an account with no children can be deleted. A parent account shows
                 ' NotDeleteLevel instead.

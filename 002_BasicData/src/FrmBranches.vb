@@ -716,7 +716,7 @@ Public Class FrmBranches
             If Clsmain.GetCount3("BranchsAndWarehouse", "BWType", 0) = 1 Then
                 MessageBox.Show(Clsmain.GetMsg("NotDeleteN"), Clsmain.GetMsg("HeaderRepN"))
             Else
-                Dim Ans As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                Dim Ans As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                 If Ans = DialogResult.Yes Then
 
                     ' The PIN check comes after the Yes answer, so the PIN is asked for only when

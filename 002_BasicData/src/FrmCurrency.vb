@@ -453,7 +453,7 @@ Public Class FrmCurrency
         End If
         Dim STR As String
 
-        STR = MessageBox.Show(Clsmain.GetMsg("DeleteN"), (Clsmain.GetMsg("HeaderRepN")), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        STR = MessageBox.Show(Clsmain.GetMsg("DeleteN"), (Clsmain.GetMsg("HeaderRepN")), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
         If STR = vbYes Then
             ' Permission 581 is checked after the user confirms. Without it, the PIN dialog must

@@ -9,7 +9,7 @@ Partial Public Class FrmCustomers
             Exit Sub
         End If
         Dim x As String
-        x = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        x = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If x = vbYes Then
             ' Users without permission 581 must pass the PIN dialog. A P value of 0 abandons the
             ' delete before any connection is opened.

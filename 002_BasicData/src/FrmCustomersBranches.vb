@@ -518,7 +518,7 @@ Public Class FrmCustomersBranches
 
         Else
             Dim Q As String
-            Q = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Q = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If Q = DialogResult.Yes Then
                 'Check Permission
                 If ClsPer.HasPermission(PermissionString, 581) = False Then

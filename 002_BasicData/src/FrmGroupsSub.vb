@@ -391,7 +391,7 @@ Public Class FrmGroupsSub
             Exit Sub
         End If
         Dim MSG As String
-        MSG = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        MSG = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If MSG = vbYes Then
             If ClsPer.HasPermission(PermissionString, Per.BdataPass) = False Then
 

@@ -141,7 +141,7 @@ Public Class FrmItemAlternative
                 DeleteROW = ""
                 DeleteROW = e.RowIndex.ToString
                 If e.ColumnIndex = DGVINVOICE.Columns.Item("Delete").Index Then
-                    Dim DR As String = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
+                    Dim DR As String = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))
                     If DR = vbYes Then
                         DGVINVOICE.Rows.RemoveAt(DeleteROW)
                         DeleteROW = ""

@@ -186,7 +186,7 @@ Public Class FrmItemJoins
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
 
 
-                    Answer = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
+                    Answer = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))
                     If Answer = vbYes Then
                         DGVINVOICE.Rows.RemoveAt(DeleteROW)
                         FillData()

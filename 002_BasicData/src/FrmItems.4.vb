@@ -179,7 +179,7 @@ Partial Public Class FrmItems
         If BtnSave.Enabled = True Then
             Dim resultj As String
             ' RightAlign suits right-to-left message text. Only Yes lets the form close.
-            resultj = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            resultj = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If resultj = vbYes Then
             Else
                 e.Cancel = True

@@ -387,7 +387,7 @@ Partial Public Class FrmItems
     End Function
     Public Sub DELETEDRECORD()
         ' Confirmation is asked before the permission or PIN check.
-        Dim ssss As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim ssss As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If ssss = vbYes Then
             If ClsPer.HasPermission(PermissionString, 581) = False Then
                 Dim FormPassword As New Classes.FrmConfimPasswordPIN

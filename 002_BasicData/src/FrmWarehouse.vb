@@ -516,7 +516,7 @@ Public Class FrmWarehouse
     Sub DELETEDRECORD()
         If TxtBranchNo.Text = "" Then
             MessageBox.Show(Clsmain.GetMsg("SelectDeleteN"), Clsmain.GetMsg("HeaderRepN"))
-        ElseIf CStr(MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)) = vbYes Then
+        ElseIf CStr(MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)) = vbYes Then
 
             ' The PIN is requested only after the user confirms the delete.
             If ClsPer.HasPermission(PermissionString, 581) = False Then

@@ -101,7 +101,7 @@ Public Class FrmInventoryStockBarcode
             ' DeleteROW is captured above the branch. DeleteRecord needs it to remove the grid
             ' row, and on a non-delete click it marks edit mode for the next add.
             If e.ColumnIndex = Me.DGVINVOICE.Columns.Item("Delete").Index AndAlso e.RowIndex >= 0 Then
-                Dim MyString As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                Dim MyString As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                 If MyString = vbYes Then
 
                     DeleteRecord(Me.DGVINVOICE.CurrentRow.Cells("InvoiceCode").Value.ToString)

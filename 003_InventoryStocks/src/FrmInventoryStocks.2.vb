@@ -91,7 +91,7 @@ Partial Public Class FrmInventoryStocks
         ' An enabled Save button means a save is pending, so the user is asked before the form
         ' closes.
         If BtnSave.Enabled = True Then
-            Dim result As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Dim result As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             ' Only Yes lets the form close. Any other answer cancels the close.
             If result = vbYes Then
             Else

@@ -17,7 +17,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 ' BtnSave is enabled.
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
                     Dim Result As String
-                    Result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    Result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                     If Result = DialogResult.Yes Then
                         ' Totals and dependent data are recalculated right after the removal, so
                         ' they never count the deleted row.

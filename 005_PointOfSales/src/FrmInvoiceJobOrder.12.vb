@@ -434,7 +434,7 @@ Partial Public Class FrmInvoiceJobOrder
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = DGVINVOICER.Columns("DeleteMr").Index Then
 
-                        Dim _Delete As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        Dim _Delete As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If _Delete = vbYes Then
                             ' After a deletion FillData runs and DeleteROW is cleared, so the
                             ' next add makes a new line instead of rewriting a shifted index.

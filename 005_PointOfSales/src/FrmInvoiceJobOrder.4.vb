@@ -123,7 +123,7 @@ Partial Public Class FrmInvoiceJobOrder
                     DeleteROW = ""
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = DGVINVOICE.Columns.Item("Delete").Index Then
-                        YesNo = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        YesNo = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If YesNo = vbYes Then
                             ' Item and batch are read before RemoveAt, because CurrentRow moves to
                             ' another line after the removal.

@@ -442,7 +442,7 @@ Partial Public Class FrmQuotations
                 DeleteROW = e.RowIndex.ToString
 
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                    result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                     If result = Windows.Forms.DialogResult.Yes Then
                         ' Item and batch are read before RemoveAt, because CurrentRow points at
                         ' another row once this one is gone.

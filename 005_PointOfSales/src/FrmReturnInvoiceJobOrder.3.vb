@@ -69,7 +69,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     DeleteROW = ""
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                        Dim MSG As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        Dim MSG As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If MSG = vbYes Then
                             ' Item and batch are read before RemoveAt, because CurrentRow moves
                             ' once the row is gone.

@@ -26,7 +26,7 @@ Partial Public Class FrmReturnSalesInvoices
         If BtnSave.Enabled = True Then
             Dim v As String
             v = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
-               MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+               MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
             ' Yes lets the form close; any other answer cancels the close and keeps the form open.
             If v = vbYes Then

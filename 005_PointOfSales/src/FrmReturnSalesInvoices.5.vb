@@ -26,7 +26,7 @@ Partial Public Class FrmReturnSalesInvoices
                     DeleteROW = ""
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                        RM = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        RM = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
 
                         If RM = vbYes Then

@@ -228,7 +228,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                         If DeleteDone = "" Then Exit Sub
                         DeleteDone = ""
                     End If
-                    Dim result As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    Dim result As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                     If result = vbYes Then
                         ' The item ID is read before the row is removed, because CurrentRow
                         ' changes once the row is gone.

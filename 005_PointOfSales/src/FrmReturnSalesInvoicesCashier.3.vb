@@ -132,7 +132,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     DeleteROW = ""
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                        result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If result = vbYes Then
                             DeleteROW = e.RowIndex.ToString
                             itemno = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString

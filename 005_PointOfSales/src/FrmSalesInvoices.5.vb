@@ -250,7 +250,7 @@ Partial Public Class FrmSalesInvoices
                     DeleteROW = e.RowIndex.ToString
 
                     If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                        Result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        Result = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If Result = vbYes Then
 
 

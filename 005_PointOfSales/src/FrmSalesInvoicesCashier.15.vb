@@ -545,7 +545,7 @@ Partial Public Class FrmSalesInvoicesCashier
                         If DeleteDone = "" Then Exit Sub
                         DeleteDone = ""
                     End If
-                    DialogResult = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    DialogResult = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                     If DialogResult = vbYes Then
                         ' Item and batch are read before the row is removed, because CurrentRow
                         ' changes after RemoveAt.

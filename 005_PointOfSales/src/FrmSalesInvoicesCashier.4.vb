@@ -26,7 +26,7 @@ Partial Public Class FrmSalesInvoicesCashier
                         DeleteDone = ""
                     End If
                     If e.ColumnIndex = Me.DGVINVOICE.Columns("Delete").Index Then
-                        Dim result As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                        Dim result As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If result = vbYes Then
                             ' Item and batch are read before RemoveAt because CurrentRow points at
                             ' a different row once this one is gone.
