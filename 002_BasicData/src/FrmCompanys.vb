@@ -533,7 +533,7 @@ Public Class FrmCompanys
     End Function
     Private Sub TxtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtSearch.TextChanged
         If CmbSearch.SelectedIndex = 0 Then
-            Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 6, LisBSearch)
+            Clsmain.SearchTabNo8("MainData", If(currentLanguage = "en-Us", "MNameEng", "MName"), "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 6, LisBSearch)
         ElseIf CmbSearch.SelectedIndex = 1 Then
             If currentLanguage = "ar-Sa" Then
                 Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MName", TxtSearch.Text, "MFrmValue", 6, LisBSearch)
