@@ -42,12 +42,12 @@ Public Class FrmItemJoins
             If TypeOf ctrl Is Panel Then
                 For Each bj In ctrl.Controls
                     bj.Location = New Point(Val(ctrl.Width - (bj.Left + bj.Width)), bj.Top)
-                    bj.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+                    bj.RightToLeft = System.Windows.Forms.RightToLeft.No
                     bj = Nothing
                 Next
             End If
         Next
-        ' The grid sits in Panel2 and was switched by the loop, so it is set back here.
+        ' The grid sits in Panel2 and is set left to right here as well.
         Me.DGVINVOICE.RightToLeft = System.Windows.Forms.RightToLeft.No
     End Sub
 
