@@ -14,12 +14,11 @@ Public Class FrmCostCenters
         CmbSearch.SelectedIndex = 0
         Me.FillCom()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
-        ' The order matters. BTNENABLEDTRUE turns the buttons on as the permissions allow, the
-        ' permission check then sets them again, and the archive check turns off the editing buttons last. Any other order
+        ' The order matters. BTNENABLEDTRUE turns every button on and then applies the permission
+        ' check, and the archive check turns off the editing buttons last. Any other order
         ' would switch buttons back on. PermissionString has to be loaded before
         ' SetThisFormPermissions reads it.
         BTNENABLEDTRUE()
-        SetThisFormPermissions()
         ArchiveFiles()
         ' Shows the record selected in the list after it is filled, so the fields are not empty on
         ' open.
@@ -125,16 +124,17 @@ Public Class FrmCostCenters
     Private Sub BTNENABLEDTRUE()
         Me.BtnUndo.Enabled = False
         Me.BtnSave.Enabled = False
-        BtnNew.Enabled = ClsPer.HasPermission(PermissionString, 296)
-        BtnEdit.Enabled = ClsPer.HasPermission(PermissionString, 297)
+        BtnNew.Enabled = True
+        BtnEdit.Enabled = True
         BtnExit.Enabled = True
-        BtnDelete.Enabled = ClsPer.HasPermission(PermissionString, 298)
-        BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 299)
+        BtnDelete.Enabled = True
+        BtnPrint.Enabled = True
 
         LisBSearch.Enabled = True
         TxtSearch.Enabled = True
         EnableFalseTextBox(Me)
         BtnBrowse.Enabled = False
+        SetThisFormPermissions()
     End Sub
     ''' <summary>
     ''' Edit mode. Exit and the record list are disabled, so the form cannot close and no other

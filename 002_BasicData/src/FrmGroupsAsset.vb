@@ -586,11 +586,7 @@ Public Class FrmGroupsAsset
         ' Must stay in step with the filters in BTNPRINTED so the report prints what the list
         ' shows.
         If CmbSearch.SelectedIndex = 0 Then
-            If currentLanguage = "en-Us" Then
-                Clsmain.SearchTabNo8("MainData", "MNameEng", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 11, LisBSearch)
-            Else
-                Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 11, LisBSearch)
-            End If
+            Clsmain.SearchTabNo8("MainData", If(currentLanguage = "en-Us", "MNameEng", "MName"), "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", 11, LisBSearch)
         ElseIf CmbSearch.SelectedIndex = 1 Then
 
             If currentLanguage = "ar-Sa" Then

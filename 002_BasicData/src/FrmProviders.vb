@@ -23,8 +23,6 @@ Public Class FrmProviders
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", BranchID)
         BTNENABLEDTRUE()
-        SetThisFormPermissions()
-        ArchiveFiles()
         ' This shows the record selected after FillCom when the form opens.
         LisBSearch_SelectedIndexChanged(sender, e)
     End Sub
@@ -204,8 +202,8 @@ Public Class FrmProviders
     End Sub
 
     ''' <summary>
-    ''' Browse mode: Save and Undo are off, and input fields are locked. This sets the buttons on
-    ''' without checking permissions; callers follow it with SetThisFormPermissions.
+    ''' Browse mode: Save and Undo are off, and input fields are locked. The buttons are set on and
+    ''' then limited by the permissions and the archive lock.
     ''' </summary>
     Private Sub BTNENABLEDTRUE()
         BtnUndo.Enabled = False
@@ -219,6 +217,8 @@ Public Class FrmProviders
         LisBSearch.Enabled = True
         EnableFalseTextBox(Me)
         BtnBrowse.Enabled = False
+        SetThisFormPermissions()
+        ArchiveFiles()
     End Sub
 
     ''' <summary>
@@ -461,8 +461,6 @@ Public Class FrmProviders
             If RowCount > 0 Then
                 TxtCustomerNo.ReadOnly = True
                 BTNENABLEDTRUE()
-                SetThisFormPermissions()
-                ArchiveFiles()
                 FillCom()
 
             End If
@@ -558,8 +556,6 @@ Public Class FrmProviders
             If RowCount > 0 Then
                 TxtCustomerNo.ReadOnly = True
                 BTNENABLEDTRUE()
-                SetThisFormPermissions()
-                ArchiveFiles()
                 ' The list position is kept across the reload so the edited supplier stays
                 ' selected. Setting SelectedIndex fires SelectedIndexChanged, which reloads the
                 ' record from the database.
@@ -612,8 +608,6 @@ Public Class FrmProviders
     ''' </summary>
     Sub BTNUNDORECORD()
         BTNENABLEDTRUE()
-        SetThisFormPermissions()
-        ArchiveFiles()
         TxtCustomerNo.ReadOnly = True
         ShowBranches(LisBSearch.SelectedValue)
     End Sub

@@ -18,10 +18,9 @@ Public Class FrmUnits
         FillCom()
         ' Permissions are loaded for this user and branch before any button state is set.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
-        ' This enables every button, so SetThisFormPermissions must run after it to narrow them,
-        ' and ArchiveFiles last so that it can still lock editing.
+        ' This enables the buttons the permissions allow, and ArchiveFiles runs last so that it
+        ' can still lock editing.
         BTNENABLEDTRUE()
-        SetThisFormPermissions()
         ArchiveFiles()
         ' Fills the fields from whatever the list selected when it was filled.
         LisBSearch_SelectedIndexChanged(sender, e)
@@ -144,6 +143,7 @@ Public Class FrmUnits
         BtnPrint.Enabled = True
         LisBSearch.Enabled = True
         EnableFalseTextBox(Me)
+        SetThisFormPermissions()
     End Sub
 
     Private Sub BtnEnableFalse()
@@ -276,7 +276,6 @@ Public Class FrmUnits
             If effects > 0 Then
                 TxtUnitNo.ReadOnly = True
                 BTNENABLEDTRUE()
-                SetThisFormPermissions()
                 FillCom()
             End If
         Catch ex As Exception
@@ -318,7 +317,6 @@ Public Class FrmUnits
             If effects > 0 Then
                 TxtUnitNo.ReadOnly = True
                 BTNENABLEDTRUE()
-                SetThisFormPermissions()
                 ' The list is rebuilt by FillCom, so the selected index is kept here and restored
                 ' afterwards to stay on the edited unit.
                 Dim X As Integer
@@ -361,7 +359,6 @@ Public Class FrmUnits
 
     Public Sub BTNUNDORECORD()
         BTNENABLEDTRUE()
-        SetThisFormPermissions()
         TxtUnitNo.ReadOnly = True
         ' Re-reading the selected record from the database throws away any unsaved edits.
         ShowBranches(LisBSearch.SelectedValue)
