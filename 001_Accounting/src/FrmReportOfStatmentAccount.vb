@@ -743,9 +743,9 @@ Public Class FrmReportOfStatmentAccount
     ''' </summary>
     Function BTNPRINTED()
         Try
-            If AccNoPrint = CmbAccountName.Text Then SaveNotesAcc()
-
-            If Not AccNoPrint = CmbAccountName.Text Then
+            If AccNoPrint = CmbAccountName.Text Then
+                SaveNotesAcc()
+            Else
                 FillGridSearch()
             End If
             Dim SName As String = ""

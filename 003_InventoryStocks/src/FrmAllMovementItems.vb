@@ -99,8 +99,8 @@ Public Class FrmAllMovementItems
             Ad.SelectCommand.Parameters.AddWithValue("@ItemName", CmbItemName.Text)
             ' Date parameters are always added, even when GetSum leaves the date clause out;
             ' unused parameters are ignored.
-            Ad.SelectCommand.Parameters.AddWithValue("@FromDate2", FormatRangeDate(DTFrom.Text & " " & FromTime.Text))
-            Ad.SelectCommand.Parameters.AddWithValue("@ToDate2", FormatRangeDate(DTTo.Text & " " & ToTime.Text))
+            Ad.SelectCommand.Parameters.AddWithValue("@FromDate2", DTFrom.Text & " " & FromTime.Text)
+            Ad.SelectCommand.Parameters.AddWithValue("@ToDate2", DTTo.Text & " " & ToTime.Text)
             ' Each conditional parameter must follow the same test that put its placeholder in the
             ' SQL, here or in GetSum. A placeholder without a value makes Fill throw, the catch
             ' shows the error, and the grid keeps its old rows.
@@ -676,13 +676,6 @@ Public Class FrmAllMovementItems
         ItemNo = ItemR
     End Function
 
-    Private Function FormatRangeDate(ByVal d As String) As String
-        If IsDate(d) Then
-            Return Format(CDate(d), "yyyy/MM/dd HH:mm")
-        End If
-        Return d
-    End Function
-
     Private Sub BtnPrint_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
         Call BTNPRINTED()
     End Sub
@@ -692,8 +685,8 @@ Public Class FrmAllMovementItems
             Dim SqlStr As String = ""
             Dim FromDate As String = ""
             Dim ToDate As String = ""
-            FromDate = FormatRangeDate(DTFrom.Text & " " & FromTime.Text)
-            ToDate = FormatRangeDate(DTTo.Text & " " & ToTime.Text)
+            FromDate = DTFrom.Text & " " & FromTime.Text
+            ToDate = DTTo.Text & " " & ToTime.Text
             Dim path As String = ""
             Dim Header As String = ""
             If currentLanguage = "ar-Sa" Then

@@ -42,12 +42,8 @@ Public Class FrmAllMovementItemsBranches
             End If
 
             Dim FromDTi, ToDTi As String
-            FromDTi = ""
-            ToDTi = ""
-            If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
-                FromDTi = DTFrom.Text + " " + FromTime.Text
-                ToDTi = DTTo.Text + " " + ToTime.Text
-            End If
+            FromDTi = DTFrom.Text + " " + FromTime.Text
+            ToDTi = DTTo.Text + " " + ToTime.Text
 
             ' One row per branch with BWType=0. Every quantity column is a correlated subquery
             ' from GetSum, tied to BranchsAndWarehouse.BWCode. ItemID and ItemName only echo the

@@ -252,8 +252,7 @@ Partial Public Class FrmInventoryStocks
             If NoR = "I" Then
                 ' This returns a SQL fragment correlated to View_PageNo, meant to be embedded in
                 ' an outer query. FrmValue 7 rows contribute only their non-negative
-                ' QuantityBouns-Quantity. Under P they are matched on item and warehouse only, not
-                ' on batch.
+                ' QuantityBouns-Quantity, matched on item, warehouse and batch.
                 GetSum = "(Select isnull(SUM((Quantity+QuantityBouns)*QuantityFull),0) from  AllInvoicesDetails where AllInvoicesDetails.ItemID=View_PageNo.ItemID and  AllInvoicesDetails.WarehouseID=View_PageNo.WarehouseID and AllInvoicesDetails.BatchNo=View_PageNo.BatchNo and  AllInvoicesDetails.InvoiceCode in (Select  InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " And DateGr +' '+ TimeIN <='" & Fda & "' and  FrmValue in (1,3,6,10,12,24,25,26,28,30) and (FrmValue<>25 OR isnull(AllInvoicesDetails.ProductItem,0)='0') and (FrmValue<>30 OR isnull(AllInvoicesDetails.OfferItem,0)<>'0') and (FrmValue<>26 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0') and (FrmValue<>28 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0')))+(Select isnull(SUM(QuantityBouns-Quantity),0) from  AllInvoicesDetails where (QuantityBouns-Quantity)>=0 and AllInvoicesDetails.ItemID=View_PageNo.ItemID and  AllInvoicesDetails.WarehouseID=View_PageNo.WarehouseID and AllInvoicesDetails.BatchNo=View_PageNo.BatchNo and  AllInvoicesDetails.InvoiceCode in (Select  InvoiceCode from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " And DateGr +' '+ TimeIN <='" & Fda & "' and  FrmValue =7))"
             End If
             If NoR = "O" Then
