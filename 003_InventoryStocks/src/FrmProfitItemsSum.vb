@@ -334,12 +334,14 @@ Public Class FrmProfitItemsSum
             Dim str2 As String = ""
             Dim str3 As String = ""
             Dim str4 As String = ""
-            str3 = Format(("yyyy/MM/dd HH:mm"), DTFrom.Text & " " & FromTime.Text)
-            str4 = Format(("yyyy/MM/dd HH:mm"), DTTo.Text & " " & ToTime.Text)
 
             ' The date filter is applied only when both date pickers show a date rather than the
             ' empty mask.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
+                str3 = DTFrom.Text & " " & FromTime.Text
+                str4 = DTTo.Text & " " & ToTime.Text
+                If IsDate(str3) Then str3 = Format(CDate(str3), "yyyy/MM/dd HH:mm")
+                If IsDate(str4) Then str4 = Format(CDate(str4), "yyyy/MM/dd HH:mm")
                 ' The range compares DateGr and TimeIN joined as text, and BETWEEN includes both
                 ' ends. Results are correct only if the stored text and the bounds sort the same
                 ' way.
@@ -541,10 +543,10 @@ Public Class FrmProfitItemsSum
 
             Call MoveRow()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         ' This runs and the wait form closes whether or not the query succeeded, because errors
-        ' above are swallowed.
+        ' above are reported and not rethrown.
         Clsmain.DBOperation()
         FrmWait.Close()
     End Sub
@@ -597,8 +599,8 @@ Public Class FrmProfitItemsSum
         Try
             Dim txtFrom As String = ""
             Dim txtTo As String = ""
-            txtFrom = Format(("yyyy/MM/dd HH:mm"), DTFrom.Text & " " & FromTime.Text)
-            txtTo = Format(("yyyy/MM/dd HH:mm"), DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then txtFrom = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then txtTo = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             Dim strsearch As String = ""
             Dim strFileName As String = ""
             Dim txt As String = ""
