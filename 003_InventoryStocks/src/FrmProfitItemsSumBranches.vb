@@ -503,6 +503,7 @@ Public Class FrmProfitItemsSumBranches
 
         Catch ex As Exception
 
+            MessageBox.Show(ex.Message)
         End Try
         ' Runs whether or not the fill succeeded, just before the wait form closes.
         Clsmain.DBOperation()
