@@ -66,7 +66,7 @@ Public Class FrmReportItemsExport
         Try
             Wh = "" : WN = "" : WN2 = "" : Code = ""
             ' For any other language value the column names stay empty and the query text is
-            ' malformed. Fill then throws after Tb was cleared, and the exception is swallowed.
+            ' malformed. Fill then throws after Tb was cleared, and the error is shown.
             If currentLanguage = "ar-Sa" Then
                 WN = "ItemName" : WN2 = "Units" : Code = "Groups"
             ElseIf currentLanguage = "en-Us" Then
@@ -117,7 +117,8 @@ Public Class FrmReportItemsExport
 
             MoveRow()
         Catch ex As Exception
-
+            If Comm IsNot Nothing Then Comm.Close()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.OK)
         End Try
     End Sub
     Private Sub MoveRow()
@@ -143,6 +144,7 @@ Public Class FrmReportItemsExport
         If keyData = Keys.Escape Then
             Me.Close()
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub DGVINVOICE_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DGVINVOICE.DataError
         Try
@@ -157,6 +159,8 @@ Public Class FrmReportItemsExport
 
         Dim StrFile As String = ""
         Dim dlg As New FolderBrowserDialog
+        Dim Exlapp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim oExlBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Try
             If dlg.ShowDialog() = DialogResult.OK Then
                 ' The thread culture switches to en-US before any Excel call and is not restored
@@ -165,8 +169,8 @@ Public Class FrmReportItemsExport
                 Dim dr As DataRow
                 Dim str, Loc, st As String
                 Dim x As Object
-                Dim Exlapp As Microsoft.Office.Interop.Excel.Application = CType(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
-                Dim oExlBook As Microsoft.Office.Interop.Excel.Workbook = Exlapp.Workbooks.Add
+                Exlapp = CType(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+                oExlBook = Exlapp.Workbooks.Add
                 Dim SheetOne As Microsoft.Office.Interop.Excel.Worksheet = CType(oExlBook.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet)
                 Dim row As Integer
                 x = Reflection.Missing.Value
@@ -224,9 +228,18 @@ Public Class FrmReportItemsExport
                 MessageBox.Show("Export Done Successfully!" & vbCrLf & "تمت عملية تصدير الاصناف بنجاح", Clsmain.GetMsg("HeaderRepN"))
             End If
         Catch ex As Exception
-            ' Every failure in the export lands here, whatever step threw, and shows this one
-            ' fixed message.
-            MessageBox.Show("ضروري ان أيكون رقم الصنف مكون من 7 أرقام ومبتدئاً بالرقم 99", Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.OK)
+            ' Every failure in the export lands here, whatever step threw. An item number that
+            ' is too short shows this fixed message; other failures show their own text.
+            If Exlapp IsNot Nothing Then
+                If oExlBook IsNot Nothing Then oExlBook.Close(False)
+                Exlapp.Quit()
+                ReleaseObject(Exlapp)
+            End If
+            If TypeOf ex Is ArgumentOutOfRangeException Then
+                MessageBox.Show("ضروري ان أيكون رقم الصنف مكون من 7 أرقام ومبتدئاً بالرقم 99", Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.OK)
+            Else
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.OK)
+            End If
         End Try
     End Sub
     Private Sub ReleaseObject(ByVal o As Object)
@@ -247,6 +260,7 @@ Public Class FrmReportItemsExport
         End If
     End Sub
     Private Sub DGVINVOICE_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
+        If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
         ItemNo = DGVINVOICE.CurrentRow.Cells("ItemID").Value
         Dim Fr As New FrmItems
         Fr.MdiParent = Me.MdiParent
