@@ -243,7 +243,7 @@ Public Class FrmReportJoinItems
 
             End If
 
-            Dim ConS As New SqlConnection
+            Using ConS As New SqlConnection
             Dim Command As SqlCommand = New SqlCommand
             ConS.ConnectionString = SqlConstring
             ConS.Open()
@@ -292,6 +292,7 @@ Public Class FrmReportJoinItems
 
             DGVINVOICE.DataSource = Tb1.Tables("View_ItemsProductionUnit")
             ConS.Close()
+            End Using
 
             MoveRow()
 
@@ -309,7 +310,7 @@ Public Class FrmReportJoinItems
     Public Function GetAllGids(ByVal ItemNo As String)
         Try
             Dim StrSql As String = ""
-            Dim con As New SqlConnection
+            Using con As New SqlConnection
             con.ConnectionString = SqlConstring
             Dim Command As SqlCommand = New SqlCommand
             Command.Connection = con
@@ -332,6 +333,7 @@ Public Class FrmReportJoinItems
             Command.Dispose()
             Dr.Close()
             con.Close()
+            End Using
 
         Catch ex As Exception
         End Try
