@@ -160,7 +160,7 @@ Public Class FrmReportOfReceiveBranches
             ' "/  /" is the text of an unset date, so the date filter applies only when both dates
             ' are set.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
-                Sqlst &= "And DateGr  BETWEEN @DateFrom AND @DateTo"
+                Sqlst &= " And DateGr  BETWEEN @DateFrom AND @DateTo"
                 Params.Add(New SqlParameter("@DateFrom", DTFrom.Text))
                 Params.Add(New SqlParameter("@DateTo", DTTo.Text))
 
@@ -227,6 +227,7 @@ Public Class FrmReportOfReceiveBranches
             Call ADDTotal()
             Call MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         ' This runs outside the Try, so the wait form closes even when the query fails.
@@ -335,6 +336,7 @@ Public Class FrmReportOfReceiveBranches
             Call Rep.GetValue(2, StrNumPage)
             Rep.Show()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Function
 
@@ -379,9 +381,11 @@ Public Class FrmReportOfReceiveBranches
     End Sub
 
     Private Sub FrmReportOfReceiveBranches_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        Call FillGridSearch()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then
+            Call FillGridSearch()
+        End If
     End Sub
 
     Private Sub TxtFromNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFromNo.TextChanged
