@@ -204,7 +204,7 @@ Public Class FrmReportOfTransferBranches
             MoveRow()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
         ' This runs whether or not the query above failed.
@@ -327,7 +327,7 @@ Public Class FrmReportOfTransferBranches
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Function
 
@@ -374,7 +374,7 @@ Public Class FrmReportOfTransferBranches
                 If Not row.IsNewRow Then
                     ' The marker must stay the same as the text set in ADDTotal. Every add event
                     ' renumbers all rows from 1.
-                    If (row.Cells("BranchTo").Value = "========") Then
+                    If (Convert.ToString(row.Cells("BranchTo").Value) = "========") Then
                         Exit For
                     End If
                     row.Cells("S").Value = count
@@ -388,13 +388,15 @@ Public Class FrmReportOfTransferBranches
     End Sub
 
     ''' <summary>
-    ''' The grid is filled before permissions are loaded. The permissions then gate the buttons and
-    ''' the F7 and F4 keys.
+    ''' Permissions are loaded first, and the grid is filled only when showing is allowed. The
+    ''' permissions also gate the buttons and the F7 and F4 keys.
     ''' </summary>
     Private Sub FrmReportOfTransferBranches_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        FillGridSearch()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled Then
+            FillGridSearch()
+        End If
 
     End Sub
 
