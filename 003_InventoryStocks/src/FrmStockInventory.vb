@@ -19,6 +19,7 @@ Public Class FrmStockInventory
         Frm.Show()
         ' This lets the wait form paint before the blocking query starts.
         Application.DoEvents()
+        Dim Con As New SqlClient.SqlConnection
         Try
             ' A combo value of "0" means all, and the filter is skipped.
             If CmbGroups.SelectedValue = "0" Then
@@ -146,7 +147,6 @@ Public Class FrmStockInventory
                 ColNameUnit = "MNameEng"
             End If
 
-            Dim Con As New SqlClient.SqlConnection
             Dim Cmd As New SqlClient.SqlCommand
             Con.ConnectionString = SqlConstring
             Con.Open()
@@ -224,7 +224,7 @@ Public Class FrmStockInventory
             ADDTotal()
             MoveRow()
         Catch ex As Exception
-
+            Con.Close()
         End Try
         ' These calls are outside the Try, so the wait form closes even when the query fails.
         Clsmain.DBOperation()
@@ -320,8 +320,8 @@ Public Class FrmStockInventory
             ND = "30"
             Nstore = "-1"
         ElseIf CmbOrderDoc.SelectedIndex = 18 Then
-            ND = "31"
-            Nstore = "-1"
+            ND = "-1"
+            Nstore = "31"
         End If
 
         ' @WarehouseID is only added as a parameter when a warehouse is chosen, so this test must
@@ -445,8 +445,8 @@ Public Class FrmStockInventory
             ND = "30"
             Nstore = "-1"
         ElseIf CmbOrderDoc.SelectedIndex = 18 Then
-            ND = "31"
-            Nstore = "-1"
+            ND = "-1"
+            Nstore = "31"
         End If
         If CmbWarehouse.SelectedValue = "0" Then
         Else
@@ -780,6 +780,9 @@ Public Class FrmStockInventory
         ' Permissions are per branch, so they are reloaded each time the user picks a branch.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", CmbBranchName.SelectedValue)
         SetThisFormPermissions()
+        Dim ds1 As New DataSet
+        Clsmain.filldataset(CmbWarehouse, ds1, "SELECT WarehouseID,BWBrWaName,BWBrWaNameEng FROM ViewWarwHouseRelted where BranchID=" & CmbBranchName.SelectedValue & " ", "1")
+        CmbWarehouse.SelectedValue = 0
 
     End Sub
 
