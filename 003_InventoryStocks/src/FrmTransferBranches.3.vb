@@ -208,6 +208,9 @@ Partial Public Class FrmTransferBranches
                 DeleteROW = ""
             End If
         Catch ex As Exception
+            ClearText()
+            DeleteROW = ""
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     ''' <summary>
@@ -395,6 +398,7 @@ Partial Public Class FrmTransferBranches
                 CmbPrice.SelectedIndex = TypePr
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Sub PostGaid(UserIDR As String)
@@ -469,7 +473,7 @@ Partial Public Class FrmTransferBranches
             Dim ErrorD As String
             ' An empty TxtID means no document is loaded.
             If Not TxtID.Text = "" Then
-                ErrorD = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                ErrorD = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                 If ErrorD = vbYes Then
                     ' Without permission 581, deletion requires a PIN confirmation. A P value of 0
                     ' cancels.
