@@ -74,7 +74,8 @@ Partial Public Class FrmTransferBranches
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans.Connection IsNot Nothing Then Trans.Rollback()
+            MessageBox.Show(ex.Message)
         End Try
         Command.Dispose()
         Connection.Close()
@@ -328,6 +329,9 @@ IdMax:
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo IdMax
                     End If
+                    Trans.Rollback()
+                    Command.Dispose()
+                    Connection.Close()
                     Exit Sub
                 End If
             End If
@@ -451,7 +455,8 @@ IdMax:
 
             End If
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans.Connection IsNot Nothing Then Trans.Rollback()
+            MessageBox.Show(ex.Message)
         End Try
 
         Command.Dispose()
