@@ -233,8 +233,8 @@ Partial Public Class FrmTransferBranches
         If Len(CmbItemName.Text) = 0 Then : MessageBox.Show(Clsmain.GetMsg("CmbItemNameN"), Clsmain.GetMsg("HeaderRepN")) : CmbItemName.Focus() : Return False : Exit Function
         ElseIf Len(CmbUnitName.Text) = 0 Then : MessageBox.Show(Clsmain.GetMsg("CmbUnitN"), Clsmain.GetMsg("HeaderRepN")) : CmbUnitName.Focus() : Return False : Exit Function
         ElseIf Len(CmbWarehoseName.Text) = 0 Then : MessageBox.Show(Clsmain.GetMsg("CmbWareN"), Clsmain.GetMsg("HeaderRepN")) : CmbWarehoseName.Focus() : Return False : Exit Function
-        ElseIf Val(TxtQty.Text) <= 0 Then : MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN")) : CmbWarehoseName.Focus() : Return False : Exit Function
-        ElseIf Val(TxtPrice.Text) < 0 Then : MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN")) : TxtQty.Focus() : Return False : Exit Function
+        ElseIf Val(TxtQty.Text) <= 0 Then : MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN")) : TxtQty.Focus() : Return False : Exit Function
+        ElseIf Val(TxtPrice.Text) < 0 Then : MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN")) : TxtPrice.Focus() : Return False : Exit Function
         End If
         ' An empty DeleteROW means a new line is being added. Only then must its source warehouse
         ' match the lines already in the grid.
@@ -281,8 +281,8 @@ Partial Public Class FrmTransferBranches
                 MessageBox.Show(Clsmain.GetMsg("OrdrNotTransfer"), Clsmain.GetMsg("HeaderRepN")) : CmbType.Focus() : Return False : Exit Function
             End If
         End If
-        ' Remaining-quantity check runs only when TxtTypeOrderNo is 3.
-        If Val(TxtTypeOrderNo.Text) = 3 Then
+        ' Remaining-quantity check runs when the line is linked to a sales invoice (type 3).
+        If CmbType.SelectedIndex = 3 And Val(TxtTypeOrderNo.Text) <> 0 Then
             If CheckQty() = True Then
                 TxtQty.Focus() : Return False : Exit Function
             End If
