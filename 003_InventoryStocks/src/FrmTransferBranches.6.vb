@@ -26,6 +26,7 @@ Partial Public Class FrmTransferBranches
         MyCommand = New SqlCommand()
         MyCommand.Connection = MyConnection
         MyConnection.Open()
+        Try
         ' Only lines of the order raised for the destination branch (FrmValue=9) are read. The
         ' order number is matched both as that order's InvoiceID and as the delivery's
         ' OrderPurchase.
@@ -47,7 +48,9 @@ Partial Public Class FrmTransferBranches
             Total = Val(MyReader(0))
         End If
         MyReader.Close()
-        MyConnection.Close()
+        Finally
+            MyConnection.Close()
+        End Try
         Return Total
     End Function
 
