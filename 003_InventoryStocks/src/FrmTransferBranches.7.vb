@@ -7,6 +7,7 @@ Partial Public Class FrmTransferBranches
     Inherits Form
 
     Public Function BTNPRINTED()
+        Dim prevCopyNo As String = LblCopyNo.Text
         Try
             Dim sql As String = ""
             Dim DsRep As New DSReport
@@ -15,8 +16,8 @@ Partial Public Class FrmTransferBranches
             ' report already includes this print. For example, a label of "0" makes this the first
             ' copy.
             LblCopyNo.Text = Val(LblCopyNo.Text) + 1
-            ' The button is re-enabled only after both print paths and the copy update finish. An
-            ' exception anywhere below goes to the empty Catch and leaves it disabled.
+            ' The button is re-enabled after both print paths and the copy update finish. An
+            ' exception anywhere below restores the copy label, re-enables it and shows the error.
             BtnPrint.Enabled = False
             ' The settings are compared as the strings "True" and "False". The report is shown on
             ' screen when transfer preview is on or invoice printing is off. Otherwise it goes
@@ -144,6 +145,9 @@ Partial Public Class FrmTransferBranches
                 End If
             End If
         Catch ex As Exception
+            LblCopyNo.Text = prevCopyNo
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 
