@@ -220,7 +220,7 @@ Partial Public Class FrmTransferBranches
         Dim TestCost As String = "(Select Round(UnitPriceAverage,3) from UnitsItems where ItemID=AllInvoicesDetails.ItemID and UnitID=AllInvoicesDetails.UnitID and BranchID=" & BranchID & ")"
 
         If WarehousePosID = "0" Then
-            QtyA = "(Select sum(QuantityAv) from Quantity where ItemID=AllInvoicesDetails.ItemID and WarehouseID=AllInvoicesDetails.WarehouseID and  BatchNo=AllInvoicesDetails.BatchNo and BranchID=" & BranchID & ")"
+            QtyA = "(Select sum(QuantityAv) from Quantity where ItemID=AllInvoicesDetails.ItemID and WarehouseID=(Select Min(WarehouseID) from Quantity where ItemID=AllInvoicesDetails.ItemID and BatchNo=AllInvoicesDetails.BatchNo and BranchID=" & BranchID & ") and  BatchNo=AllInvoicesDetails.BatchNo and BranchID=" & BranchID & ")"
             ' With no fixed POS warehouse, each line takes the lowest WarehouseID that holds its
             ' item and batch in this branch.
             Ad = New SqlDataAdapter("Select  ID,InvoiceCode,ItemID,Case When  BatchNo ='' then (Select " & ItemN & " from Items where Items.ItemID=AllInvoicesDetails.ItemID) else (select " & ItemN & " from Items where Items.ItemID=AllInvoicesDetails.ItemID) +' # '+ BatchNo end  as CmbItemNameD,UnitID,isnull((Select Min(WarehouseID) from Quantity where ItemID=AllInvoicesDetails.ItemID and BatchNo=AllInvoicesDetails.BatchNo and BranchID=" & BranchID & "),0) as WarehouseID,BatchNo,(Quantity)-" & QtyRe & " as Quantity,0 as QuantityBouns,QuantityFull," & TestUnit & " as Price,0 as TotalDetails,0 as DiscountDetails,0 as TaxDetails,0 as NetDetails," & TestCost & " as CostPrice,0 as OtherPrice,OfferItem,ProductItem,SerialNo,NotesItem," & QtyA & " as QtyAv from AllInvoicesDetails where InvoiceCode=@ID", SqlConstring)
@@ -376,9 +376,9 @@ Partial Public Class FrmTransferBranches
         End If
         Dim ItemT As New DataSet
         ' Price is recovered from the stored net. For example, net 30 over quantity 4 gives 7.5. A
-        ' line with Quantity 0 makes the query fail on division by zero. Only lines with
+        ' line with Quantity 0 gets price 0. Only lines with
         ' ProductItem '0' are loaded, and they go into Tb, not TbD.
-        Ad = New SqlDataAdapter("Select  ID, InvoiceCode, ItemID," & CostPrice & " as CmbItemNameD, UnitID, WarehouseID,BatchNo,  Quantity, QuantityBouns, QuantityFull, Round((NetDetails/Quantity),3) as Price,  Round(NetDetails,3) as TotalDetails, 0 as DiscountDetails,0 as TaxDetails, Round(NetDetails,3) as NetDetails," & TestCost & " as  CostPrice, 0.00 as OtherPrice,0 as OfferItem,0 as ProductItem,SerialNo,'' as NotesItem from ViewAllInvoice_InvoiceDetails where InvoiceCode =@ID and ProductItem='0' Order By ID", SqlConstring)
+        Ad = New SqlDataAdapter("Select  ID, InvoiceCode, ItemID," & CostPrice & " as CmbItemNameD, UnitID, WarehouseID,BatchNo,  Quantity, QuantityBouns, QuantityFull, isnull(Round((NetDetails/NullIf(Quantity,0)),3),0) as Price,  Round(NetDetails,3) as TotalDetails, 0 as DiscountDetails,0 as TaxDetails, Round(NetDetails,3) as NetDetails," & TestCost & " as  CostPrice, 0.00 as OtherPrice,0 as OfferItem,0 as ProductItem,SerialNo,'' as NotesItem from ViewAllInvoice_InvoiceDetails where InvoiceCode =@ID and ProductItem='0' Order By ID", SqlConstring)
         Ad.SelectCommand.Parameters.AddWithValue("@ID", ID)
         cmd = New SqlCommandBuilder(Ad)
         Tb.Clear()
