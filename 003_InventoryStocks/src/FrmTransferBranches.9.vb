@@ -75,10 +75,9 @@ Partial Public Class FrmTransferBranches
     ''' is none or on any error.
     ''' </summary>
     Public Function GetInvoiceType(ByVal Ty As Integer)
-
+        Dim ConSQL As New SqlConnection
         Try
             GetInvoiceType = 0
-            Dim ConSQL As New SqlConnection
 
             ConSQL.ConnectionString = SqlConstring
             Dim cmdSQL As New SqlCommand
@@ -109,6 +108,8 @@ Partial Public Class FrmTransferBranches
             ConSQL.Close()
         Catch ex As Exception
 
+        Finally
+            ConSQL.Close()
         End Try
     End Function
     ''' <summary>
@@ -199,8 +200,8 @@ Partial Public Class FrmTransferBranches
     ''' branch. Index 0 leaves CommandText empty, and the resulting error is swallowed.
     ''' </summary>
     Private Sub LoadDispayInvoicesReturn()
+        Dim ConSQL As New SqlConnection
         Try
-            Dim ConSQL As New SqlConnection
             ConSQL.ConnectionString = SqlConstring
             Dim cmdSQL As New SqlCommand
             cmdSQL.Connection = ConSQL
@@ -255,6 +256,8 @@ Partial Public Class FrmTransferBranches
             ConSQL.Close()
         Catch ex As Exception
 
+        Finally
+            ConSQL.Close()
         End Try
     End Sub
     Private Sub TxtTypeOrderNo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtTypeOrderNo.Leave
@@ -306,7 +309,7 @@ Partial Public Class FrmTransferBranches
         frmInventoryDevice.ShowDialog()
         If frmInventoryDevice.objRe(0) <> "" Then
 
-            Dim tr As System.IO.StreamReader = System.IO.File.OpenText(frmInventoryDevice.objRe(0))
+            Using tr As System.IO.StreamReader = System.IO.File.OpenText(frmInventoryDevice.objRe(0))
 
             Dim str As String
 
@@ -316,12 +319,13 @@ Partial Public Class FrmTransferBranches
                 str = tr.ReadLine()
 
                 ' Each line must be item code, separator, quantity. A line without the separator,
-                ' including a blank line, makes words(1) throw.
+                ' including a blank line, is skipped.
                 If Not IsNothing(str) Then
                     Dim dynamicString As String = str
                     Dim separatorChars As Char()
                     separatorChars = New Char() {"" & frmInventoryDevice.objRe(2) & ""}
                     Dim words As String() = dynamicString.Split(separatorChars)
+                    If words.Length < 2 Then Continue Do
 
                     CmbItemNo.Text = words(0)
 
@@ -335,6 +339,7 @@ Partial Public Class FrmTransferBranches
                     BtnAddItem_Click(sender, e)
                 End If
             Loop Until str Is Nothing
+            End Using
         End If
 
     End Sub
