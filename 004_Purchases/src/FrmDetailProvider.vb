@@ -33,7 +33,7 @@ Public Class FrmDetailProvider
     Private Sub LoadDisplayExp()
         Try
 
-            Dim Sqlconx As New SqlClient.SqlConnection
+            Using Sqlconx As New SqlClient.SqlConnection
             Dim Sqlcond As New SqlClient.SqlCommand
             Sqlconx.ConnectionString = SqlConstring
             Sqlcond.Connection = Sqlconx
@@ -43,7 +43,7 @@ Public Class FrmDetailProvider
                 & " and BranchID=@BranchID and FrmValue=12"
             Sqlcond.Parameters.AddWithValue("@InvoiceCode", If(InvoiceNo, ""))
             Sqlcond.Parameters.AddWithValue("@BranchID", If(BranchID, ""))
-            Dim readerx As SqlClient.SqlDataReader = Sqlcond.ExecuteReader
+            Using readerx As SqlClient.SqlDataReader = Sqlcond.ExecuteReader
             ' With no saved invoice, the fields fall back to the shared working values. The
             ' customer name comes from this form's own CustProv field.
             If readerx.Read = True Then
@@ -60,9 +60,12 @@ Public Class FrmDetailProvider
                 TxtTaxNo.Text = TaxNoPr
             End If
             readerx.Close()
+            End Using
             Sqlconx.Close()
+            End Using
         Catch ex As Exception
-
+            BtnSave.Enabled = False
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -96,9 +99,9 @@ Public Class FrmDetailProvider
     End Sub
 
     Private Sub TxtMobileNo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtMobileNo.Leave
-        ' An empty or 9-character entry keeps focus here. Only 10 or more characters let the user
-        ' leave.
-        If Len(TxtMobileNo.Text) <= 9 Then
+        ' A short entry of up to 9 characters keeps focus here; an empty box may be left.
+        ' Otherwise only 10 or more characters let the user leave.
+        If Len(TxtMobileNo.Text) <= 9 AndAlso TxtMobileNo.Text.Trim <> "" Then
             TxtMobileNo.Focus()
         End If
     End Sub
