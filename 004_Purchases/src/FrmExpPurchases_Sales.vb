@@ -76,8 +76,8 @@ Public Class FrmExpPurchases_Sales
         RecordBefer = DGVINVOICE.Rows.Count
     End Sub
     Public Sub GetSetting()
+        Dim cn As New SqlClient.SqlConnection
         Try
-            Dim cn As New SqlClient.SqlConnection
             cn.ConnectionString = SqlConstring
             Dim CmdC As New SqlClient.SqlCommand
             CmdC.Connection = cn
@@ -97,6 +97,9 @@ Public Class FrmExpPurchases_Sales
             b.Close()
             cn.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            cn.Close()
         End Try
     End Sub
     Private Sub FillData()
@@ -135,6 +138,7 @@ Public Class FrmExpPurchases_Sales
     End Sub
 
     Private Sub LoadDisplayMainAccountExpress()
+        Dim cn As New SqlClient.SqlConnection
         Try
             Dim CmdText As String = ""
             ' Only one of two fixed column names is spliced into the SQL text. Everything taken
@@ -145,7 +149,6 @@ Public Class FrmExpPurchases_Sales
                 CmdText = " AccNameEng"
             End If
             Dim Ds As New DataSet
-            Dim cn As New SqlClient.SqlConnection
             Dim Ad As SqlClient.SqlDataAdapter
             cn.ConnectionString = SqlConstring
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -165,6 +168,10 @@ Public Class FrmExpPurchases_Sales
             Ad.Dispose()
             cn.Close()
         Catch ex As Exception
+            Me.DGVINVOICE.DataSource = Nothing
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            cn.Close()
         End Try
     End Sub
     Private Sub BTNSAVEANDUPDATERECORD()
@@ -177,6 +184,9 @@ Public Class FrmExpPurchases_Sales
     End Sub
     Public Function Validations() As Boolean
         Validations = True
+        If Me.DGVINVOICE.DataSource Is Nothing Then
+            Return False
+        End If
         ' TxtInvoiceNo is read-only and comes from InExp, so an empty or non-numeric InExp blocks
         ' every save.
         If Not IsNumeric(TxtInvoiceNo.Text) Then
@@ -277,7 +287,7 @@ Public Class FrmExpPurchases_Sales
                 ' Tax is amount × rate × 0.01, rounded to 2 places. For example, 250 at 15 gives
                 ' 37.50.
                 Me.DGVINVOICE.CurrentRow.Cells("TaxAmountExp").Value = Math.Round((Val(DGVINVOICE.CurrentRow.Cells("Amount").Value) * Val(DGVINVOICE.CurrentRow.Cells("PerTaxExp").Value)) * 0.01, 2)
-                If Val(Me.DGVINVOICE.Columns("Amount").Index.ToString) > 0 Then
+                If Val(DGVINVOICE.CurrentRow.Cells("Amount").Value) > 0 Then
                     Me.DGVINVOICE.CurrentRow.Cells("TaxNo").Value = Clsmain.GetEnter4("TreeAccount", "TaxNo", "AccID", DGVINVOICE.CurrentRow.Cells("AccID").Value)
                 End If
             End If
@@ -400,7 +410,8 @@ Public Class FrmExpPurchases_Sales
                 Me.Close()
             End If
         Catch ex As Exception
-            Tra.Rollback()
+            If Tra.Connection IsNot Nothing Then Tra.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         cn.Close()
@@ -484,7 +495,8 @@ Public Class FrmExpPurchases_Sales
             ' Reloading shows every expense account again, with zero amounts.
             LoadDisplayMainAccountExpress()
         Catch ex As Exception
-            Tra.Rollback()
+            If Tra.Connection IsNot Nothing Then Tra.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         cn.Close()
@@ -492,7 +504,7 @@ Public Class FrmExpPurchases_Sales
     Private Sub DELETERECORDmESSGE()
         If Me.TxtID.Text <> "" Then
             Dim msg As String
-            msg = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            msg = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If msg = vbYes Then
                 '============================================== Permissions ==============================================
                 If ClsPer.HasPermission(PermissionString, 581) = False Then
@@ -514,8 +526,9 @@ Public Class FrmExpPurchases_Sales
     Private Sub FrmExpPurchases_Sales_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         ' Shown runs after Load, so these two settings replace any Enabled state that PostGaid
-        ' set.
+        ' set, and PostGaid then runs again on top of them.
         SetThisFormPermissions()
+        PostGaid(UserLoginID)
         TxtInvoiceNo.Focus()
         FillData()
         'عدم رؤية  ولاتسمح بتعديل مركز التكلفة من طريقة عرض المواقع وذلك اذا كان قد قام بتسجيل الدخول من خلال احد المواقع بواسطة مستخدم ليس له صلاحية مركز التكلفة العام
