@@ -344,7 +344,7 @@ Public Class FrmItemRequierdQuantity
             Call ADDTotal()
             Call MoveRow()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         ' This sits outside the Try, so the wait form closes even when the query fails.
