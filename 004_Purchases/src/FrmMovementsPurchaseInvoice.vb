@@ -436,7 +436,7 @@ Public Class FrmMovementsPurchaseInvoice
                 Dim MyStrH As String = " And CostCenterID  in (" & MyGroups & ") "
                 Str &= MyStrH
             End If
-            Dim sqlConn As New SqlConnection
+            Using sqlConn As New SqlConnection
             sqlConn.ConnectionString = SqlConstring
             Dim cmd As New SqlClient.SqlCommand
             Dim DatRe As SqlDataReader
@@ -456,6 +456,7 @@ Public Class FrmMovementsPurchaseInvoice
             If DatRe.Read Then SumQuantity = Val(DatRe("Net").ToString)
             DatRe.Close()
             sqlConn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -504,7 +505,7 @@ Public Class FrmMovementsPurchaseInvoice
                 Dim MyStrH As String = " And CostCenterID  in (" & MyGroups & ") "
                 Str &= MyStrH
             End If
-            Dim sqlConn As New SqlConnection
+            Using sqlConn As New SqlConnection
             sqlConn.ConnectionString = SqlConstring
             Dim cmd As New SqlClient.SqlCommand
             Dim DatRe As SqlDataReader
@@ -527,6 +528,7 @@ Public Class FrmMovementsPurchaseInvoice
             If DatRe.Read Then Tb.Tables("ViewMovementsItems").Rows(I).Item("" & Net & "") = Val(DatRe("Net").ToString)
             DatRe.Close()
             sqlConn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
