@@ -71,12 +71,12 @@ Public Class FrmNewItems
     End Sub
 
     ''' <summary>
-    ''' Only the first SettingSystem row is read. If this fails, the error is swallowed,
+    ''' Only the first SettingSystem row is read. If this fails, the error is shown,
     ''' ItemGroupAuto stays "" and the tax rate stays empty.
     ''' </summary>
     Public Sub GetSetting()
+        Dim MyConnection As New SqlConnection
         Try
-            Dim MyConnection As New SqlConnection
             MyConnection.ConnectionString = SqlConstring
             Dim CMD As New SqlCommand
             CMD.Connection = MyConnection
@@ -85,15 +85,16 @@ Public Class FrmNewItems
             Dim reader As SqlDataReader
             reader = CMD.ExecuteReader()
             If reader.Read Then
-                ItemGroupAuto = reader("ItemSerialGroup")
-                TxtTaxAmount.Text = Val(reader("PerSalesTax"))
+                ItemGroupAuto = reader("ItemSerialGroup").ToString
+                TxtTaxAmount.Text = Val(reader("PerSalesTax").ToString)
 
             End If
             CMD.Dispose()
             reader.Close()
             MyConnection.Close()
         Catch ex As Exception
-
+            MyConnection.Close()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
@@ -223,13 +224,15 @@ Public Class FrmNewItems
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            Return False
         End Try
     End Function
 
 
     ''' <summary>
     ''' The item row comes first. The unit and stock rows are added only if the insert reports
-    ''' affected rows, and then the form closes. On any error the form stays open with no message.
+    ''' affected rows, and then the form closes. On any error the message is shown and the form stays open.
     ''' </summary>
     Private Sub SAVERECORD()
         Try
@@ -348,10 +351,12 @@ Public Class FrmNewItems
                     Me.Close()
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
             End Try
             cmd.Dispose()
             MyConnection.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
@@ -534,7 +539,7 @@ Public Class FrmNewItems
     Public Sub SerialGroupItems()
 
         ' Numbering is automatic only when the ItemSerialGroup setting is on.
-        If ItemGroupAuto = True Then
+        If ItemGroupAuto <> "" AndAlso ItemGroupAuto = True Then
             If BtnSave.Enabled = True Then
 
 
