@@ -4,7 +4,13 @@ Partial Public Class FrmPurchaseInvoices
     Inherits System.Windows.Forms.Form
 
     Function EditInvoice(ByVal ROW As Integer)
+        Dim OldValues As Object() = Nothing
         Try
+            Dim Snapshot(DGVINVOICE.Columns.Count - 1) As Object
+            For c As Integer = 0 To Snapshot.Length - 1
+                Snapshot(c) = DGVINVOICE.Rows(ROW).Cells(c).Value
+            Next
+            OldValues = Snapshot
             ' When DeleteROW is set, the user picked this row to edit, so typed values replace the
             ' line. Otherwise the row is an existing line matched by IsValis, and the entry is
             ' merged into it.
@@ -84,12 +90,17 @@ Partial Public Class FrmPurchaseInvoices
 
             End If
 
-            ' Because the Catch is empty, an exception in the assignments above leaves the row
-            ' partly updated and skips ClearText.
+            ' An exception in the assignments above restores the row's previous values, skips
+            ' ClearText and is passed on to the caller.
             ClearText()
 
         Catch ex As Exception
-
+            If OldValues IsNot Nothing Then
+                For c As Integer = 0 To OldValues.Length - 1
+                    DGVINVOICE.Rows(ROW).Cells(c).Value = OldValues(c)
+                Next
+            End If
+            Throw
         End Try
     End Function
     Private Sub TxtDiscountItems_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtDiscountItems.KeyPress, _
@@ -114,8 +125,9 @@ Partial Public Class FrmPurchaseInvoices
             ' Items flagged in StatusSerialNo open the serial-number dialog modally, so validation
             ' waits until it closes.
             If Clsmain.GetEnter4("Items", "StatusSerialNo", "ItemID", CmbItemNo.Text) = "True" Then
-                Dim FrmInvoiceSerialNonV As New FrmInvoiceSerialNo
-                FrmInvoiceSerialNonV.ShowDialog()
+                Using FrmInvoiceSerialNonV As New FrmInvoiceSerialNo
+                    FrmInvoiceSerialNonV.ShowDialog()
+                End Using
             End If
             If ValidationsData() = True Then
                 ' DeleteROW is cleared only after both branches, so an edit never also reaches the
@@ -222,7 +234,7 @@ Partial Public Class FrmPurchaseInvoices
                 TxtBounsQty.Visible = False : LblBatchNo.Visible = False : CmbBatchNo.Visible = False
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub MoveRow(ByVal i As Integer)
