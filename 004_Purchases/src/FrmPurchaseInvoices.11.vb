@@ -10,7 +10,7 @@ Partial Public Class FrmPurchaseInvoices
     ''' <summary>
     ''' Prints the current invoice. When ChprintPurchases is "True" or Chprintinvoice is "False", it
     ''' opens the on-screen report. Any other pair of registry values, including empty ones, sends
-    ''' the invoice straight to the printer. Any exception ends the method with no message.
+    ''' the invoice straight to the printer. Any exception ends the method with a message.
     ''' </summary>
     Public Function BTNPRINTED()
         Try
@@ -27,7 +27,7 @@ Partial Public Class FrmPurchaseInvoices
             ' The registry values are compared as the exact strings "True" and "False".
             If Clsmain.GetRegValue(Clsmain.GetApplicationName, "ChprintPurchases") = "True" Or Clsmain.GetRegValue(Clsmain.GetApplicationName, "Chprintinvoice") = "False" Then
                 ' Long.Parse throws on an empty or non-numeric TxtID. The outer Catch then ends
-                ' the method before anything is shown.
+                ' the method before the report is shown.
                 sqlcomstr = "Select InvNo as InvoiceID ,* from ViewAllInvoice_InvoiceDetails where InvoiceCode=" & Long.Parse(TxtID.Text).ToString() & " Order By ID"
                 Dim RpPath As String = ""
                 Dim Clrpt As New ClsReport
@@ -137,6 +137,9 @@ Partial Public Class FrmPurchaseInvoices
                 End If
             End If
         Catch ex As Exception
+            LblCopyNo.Text = Val(LblCopyNo.Text) - 1
+            Me.BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 #End Region
@@ -154,9 +157,10 @@ Partial Public Class FrmPurchaseInvoices
     ''' False.
     ''' </summary>
     Public Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
+        Dim con1 As New SqlConnection
+        Dim DRead As SqlDataReader = Nothing
         Try
             GetBarcodeUnitItems = False
-            Dim con1 As New SqlConnection
             con1.ConnectionString = SqlConstring
             Dim cmd3 As New SqlCommand
             cmd3.Connection = con1
@@ -167,7 +171,7 @@ Partial Public Class FrmPurchaseInvoices
                 cmd3.CommandText = "SELECT ItemID,ItemName,ItemNameEng,UnitID,BatchNo,AmountVan FROM ViewIndexOfItems WHERE  BatchNo=@ItemCode and BranchID=" & BranchID & ""
             End If
             cmd3.Parameters.AddWithValue("@ItemCode", Me.CmbItemNo.Text)
-            Dim DRead As SqlDataReader = cmd3.ExecuteReader
+            DRead = cmd3.ExecuteReader
             If DRead.Read = True Then
                 ' The typed barcode or batch is replaced by the ItemID, because the fills below
                 ' look items up by ItemID.
@@ -202,6 +206,9 @@ Partial Public Class FrmPurchaseInvoices
             DRead.Close()
             con1.Close()
         Catch ex As Exception
+        Finally
+            If DRead IsNot Nothing Then DRead.Close()
+            con1.Close()
         End Try
     End Function
     Private Sub CmbItemNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemNo.GotFocus
