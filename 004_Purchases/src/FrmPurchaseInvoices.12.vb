@@ -82,12 +82,12 @@ Partial Public Class FrmPurchaseInvoices
             If ChkBons.Checked = "False" Then
                 ' Writing TxtTaxItem.Text raises this same handler again when the value changes,
                 ' because TxtTaxItem.TextChanged is wired to it.
-                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01), 3)
+                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01), 3)
             Else
                 ' When bonus is checked, the bonus quantity is priced and taxed too, and the
                 ' result is rounded to 2 places instead of 3. Price 10, qty 5, bonus 1, discount
                 ' 0, tax 15% gives 60 × 0.15 = 9.
-                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text)) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01), 2)
+                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01), 2)
 
             End If
 
@@ -509,7 +509,8 @@ Partial Public Class FrmPurchaseInvoices
                 End If
             End If
         Catch ex As Exception
-
+            LblProviderBalance.Text = 0
+            TxtPerCu.Text = 0
         End Try
 
     End Sub
@@ -519,16 +520,16 @@ Partial Public Class FrmPurchaseInvoices
 
             If CmbNameProvider.SelectedValue <> 0 Then
 
-                Dim ConnectionString As New SqlConnection
+                Using ConnectionString As New SqlConnection
                 ConnectionString.ConnectionString = SqlConstring
-                Dim com As New SqlCommand
+                Using com As New SqlCommand
                 com.Connection = ConnectionString
                 ConnectionString.Open()
                 com.CommandText = "SELECT AccPeriod,MaxBalance FROM TreeAccount WHERE  AccID= @AccID "
                 ' Val then CStr turns the account ID into plain digits, for example "0012" becomes
                 ' "12", before it is passed as a parameter.
                 com.Parameters.AddWithValue("@AccID", CStr(Val(Clsmain.GetEnter4("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameProvider.SelectedValue))))
-                Dim reader As SqlDataReader = com.ExecuteReader
+                Using reader As SqlDataReader = com.ExecuteReader
                 If reader.Read Then
                     TsPeriodProvider.Text = Val(reader("AccPeriod").ToString)
                     TsMaxCreditProvider.Text = Clsmain.GetDis(Round(Val(reader("MaxBalance").ToString), 2))
@@ -538,7 +539,10 @@ Partial Public Class FrmPurchaseInvoices
                     TsMaxCreditProvider.Text = "0"
                 End If
                 reader.Close()
+                End Using
                 ConnectionString.Close()
+                End Using
+                End Using
 
             End If
 

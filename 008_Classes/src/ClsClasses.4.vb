@@ -162,6 +162,19 @@ Partial Public Class ClsClasses
     End Function
 
     ''' <summary>
+    ''' The amount a line discount takes off Amount: "10%" (or "%10") is that percent of Amount, any
+    ''' other text a plain amount.
+    ''' </summary>
+    Function ItemDiscountValue(ByVal Discount As String, ByVal Amount As Double) As Double
+        Dim strValue As String() = Discount.Split("%")
+        If strValue.Length - 1 > 0 Then
+            If strValue(0) >= "0" Then Return Amount * Val(strValue(0)) * 0.01
+            Return Amount * Val(strValue(1)) * 0.01
+        End If
+        Return Val(Discount)
+    End Function
+
+    ''' <summary>
     ''' Returns Nothing for an empty string.
     ''' </summary>
     Function GetDisNo(ByVal Amount As String) As Object
