@@ -566,7 +566,7 @@ Partial Public Class FrmPurchaseInvoices
     End Sub
 
     Private Sub CmbFund_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbFund.SelectionChangeCommitted
-        If CmbNameProvider.SelectedValue Is Nothing Then
+        If CmbFund.SelectedValue Is Nothing Then
             LblProviderBalance.Text = 0
         Else
             ' The balance shown is for the account linked to the selected fund, limited to the
