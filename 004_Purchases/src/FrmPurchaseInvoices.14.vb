@@ -66,7 +66,7 @@ Partial Public Class FrmPurchaseInvoices
 
     ''' <summary>
     ''' Sums Quantity plus QuantityBouns over the rows whose UnitID equals ID. For example, rows (5,
-    ''' 1) and (2, 0) give 8. Val counts a blank or non-numeric cell as 0. An exception ends the
+    ''' 1) and (2, 0) give 8. A blank, null or non-numeric cell counts as 0. An exception ends the
     ''' loop, and the total so far is returned.
     ''' </summary>
     Function SumUnit(ByVal ID As String)
@@ -74,12 +74,21 @@ Partial Public Class FrmPurchaseInvoices
             SumUnit = 0
             Dim DGVR As DataGridViewRow
             For Each DGVR In DGVINVOICE.Rows
-                If DGVR.Cells("UnitID").Value = ID Then
-                    SumUnit = Val(DGVR.Cells("Quantity").Value) + Val(DGVR.Cells("QuantityBouns").Value) + Val(SumUnit)
+                If Not IsDBNull(DGVR.Cells("UnitID").Value) AndAlso DGVR.Cells("UnitID").Value = ID Then
+                    SumUnit = CellQty(DGVR.Cells("Quantity").Value) + CellQty(DGVR.Cells("QuantityBouns").Value) + Val(SumUnit)
                 End If
             Next
         Catch ex As Exception
 
+        End Try
+    End Function
+
+    Private Function CellQty(ByVal V As Object) As Double
+        If V Is Nothing OrElse IsDBNull(V) Then Return 0
+        Try
+            Return Val(V)
+        Catch ex As Exception
+            Return Val(V.ToString)
         End Try
     End Function
     ''' <summary>
