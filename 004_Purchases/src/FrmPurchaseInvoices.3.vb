@@ -51,7 +51,7 @@ Partial Public Class FrmPurchaseInvoices
     ''' </summary>
     Sub GetCyrrency()
         Dim cmd As SqlCommand
-        Dim reader As SqlDataReader
+        Dim reader As SqlDataReader = Nothing
         Dim str As String
         Dim conn As New SqlConnection
         conn.ConnectionString = SqlConstring
@@ -59,6 +59,7 @@ Partial Public Class FrmPurchaseInvoices
         cmd.Connection = conn
 
         conn.Open()
+        Try
         ' There is no ORDER BY, so if more than one currency is marked local, which row is read
         ' first is not defined.
         str = "SELECT * FROM  Currency where LocalOrForiegn=0"
@@ -80,9 +81,11 @@ Partial Public Class FrmPurchaseInvoices
 
             End If
         End If
-        cmd.Dispose()
-        reader.Close()
-        conn.Close()
+        Finally
+            cmd.Dispose()
+            If reader IsNot Nothing Then reader.Close()
+            conn.Close()
+        End Try
     End Sub
 
 
