@@ -190,6 +190,8 @@ Partial Public Class FrmPurchaseInvoices
             btnEdit.Enabled = False
             btnDelete.Enabled = False
             ToolStripMenuItem7.Enabled = False
+            LblSecurityInNo.Text = Clsmain.GetMsg("HiSe")
+            LblSecurityInNo.BackColor = Color.GreenYellow
         End If
     End Sub
 
@@ -253,7 +255,8 @@ Partial Public Class FrmPurchaseInvoices
 
     Private Sub LoadDispayInvoices()
         ' Any error here, such as a stored PayType or UpdatePrice index outside the combo range,
-        ' skips all remaining fields and the permission steps with no message.
+        ' skips all remaining fields and the permission steps with no message; edit and delete
+        ' are then locked.
         Try
             Dim AccNo As String = ""
             Dim SearchConnection As New SqlClient.SqlConnection()
@@ -326,6 +329,7 @@ Partial Public Class FrmPurchaseInvoices
             End If
 
             Reader.Close()
+            SearchConnection.Close()
 
             GetDataInvoice()
             MaxBalanceProvider()
@@ -339,6 +343,10 @@ Partial Public Class FrmPurchaseInvoices
             PostDone()
 
         Catch ex As Exception
+            btnEdit.Enabled = False
+            btnDelete.Enabled = False
+            LblSecurityInNo.Text = Clsmain.GetMsg("HiSe")
+            LblSecurityInNo.BackColor = Color.GreenYellow
         End Try
     End Sub
 
