@@ -129,7 +129,7 @@ Partial Public Class FrmPurchaseInvoices
             ' caller tests for.
             GetMinDateProvider = "0"
             If CmbTypeInvoice.SelectedIndex = 1 Then
-                Dim myCon As New SqlConnection
+                Using myCon As New SqlConnection
                 myCon.ConnectionString = SqlConstring
                 Dim cmd As New SqlCommand
                 cmd.Connection = myCon
@@ -149,6 +149,7 @@ Partial Public Class FrmPurchaseInvoices
                 End If
                 dr.Close()
                 myCon.Close()
+                End Using
             End If
 
         Catch ex As Exception
@@ -218,7 +219,7 @@ Partial Public Class FrmPurchaseInvoices
                 MessageBox.Show(Clsmain.GetMsg("SelectDeleteDocN"), Clsmain.GetMsg("HeaderRepN"))
             Else
 
-                Dim Msg As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3 _
+                Dim Msg As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2 _
                     , MessageBoxOptions.RightAlign)
 
                 If Msg = vbYes Then
@@ -309,7 +310,8 @@ Partial Public Class FrmPurchaseInvoices
 
             Beep()
         Catch ex As Exception
-            Myrans.Rollback()
+            If Myrans.Connection IsNot Nothing Then Myrans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         cmd.Dispose()
@@ -392,8 +394,10 @@ Partial Public Class FrmPurchaseInvoices
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
+        cmds.Dispose()
+        myCon.Close()
     End Sub
 
 
