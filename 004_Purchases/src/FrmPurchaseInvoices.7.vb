@@ -29,7 +29,7 @@ Partial Public Class FrmPurchaseInvoices
                     newResult = Val(CostPrice + (CostPrice * (AmPrice)))
                     ' Rows where PricsItems returns 0 are skipped, so none of their units get a
                     ' new sales price.
-                    If Not UniteCost = 0 Then
+                    If Not UniteCost = 0 AndAlso Val(R.Cells("Quantity").Value) <> 0 AndAlso Val(R.Cells("QuantityFull").Value) <> 0 Then
                         FillGridUnit(R.Cells("ItemID").Value.ToString)
                         Dim y As Integer
                         For y = 0 To TbU.Rows.Count - 1
@@ -58,12 +58,14 @@ Partial Public Class FrmPurchaseInvoices
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            Cn.Close()
         End Try
     End Sub
     ''' <summary>
-    ''' Same calculation as UpdateAllPrice, but with no percent step and no zero check, so every
-    ''' unit of every row gets a new UnitPriceCost.
+    ''' Same calculation as UpdateAllPrice, but with no percent step and no UniteCost check, so every
+    ''' unit of every row with a non-zero Quantity and QuantityFull gets a new UnitPriceCost.
     ''' </summary>
     Sub UpdatePriceCostOnly(ByVal AmPrice As Double)
         Dim Rslt As Integer
@@ -78,7 +80,7 @@ Partial Public Class FrmPurchaseInvoices
             Dim CostPrice As Double
             CostPrice = 0
             For Each R As DataGridViewRow In DGVINVOICE.Rows
-                If R.IsNewRow = False Then
+                If R.IsNewRow = False AndAlso Val(R.Cells("Quantity").Value) <> 0 AndAlso Val(R.Cells("QuantityFull").Value) <> 0 Then
                     CostPrice = (Val(R.Cells("NetDetails").Value.ToString) - Val(R.Cells("TaxDetails").Value.ToString)) / Val(R.Cells("Quantity").Value)
 
                     FillGridUnit(R.Cells("ItemID").Value.ToString)
@@ -102,12 +104,14 @@ Partial Public Class FrmPurchaseInvoices
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            Cn.Close()
         End Try
     End Sub
     Sub UpdatePriceInvoice()
         Try
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             If Cn.State = ConnectionState.Closed Then Cn.Open()
             Dim Cmd As New SqlCommand
@@ -118,6 +122,7 @@ Partial Public Class FrmPurchaseInvoices
             Cmd.CommandText = "Update AllInvoices set UpdatePrice=1 where InvoiceCode=@InvoiceCode and FrmValue=12"
             Cmd.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
             Dim q As Integer = Cmd.ExecuteNonQuery()
+            End Using
         Catch ex As Exception
 
         End Try
