@@ -199,6 +199,7 @@ Public Class FrmReportOfPurchase_SalesInvoices_Details
             ' Must run after ADDTotal so the last row is the total row.
             Call MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         ' Outside the Try, so the wait window closes even when the search fails.
@@ -273,7 +274,7 @@ Public Class FrmReportOfPurchase_SalesInvoices_Details
             newRow("PCName") = "======================="
             newRow("DateGr") = "=========="
             newRow("TotalInv") = 0
-            newRow("InvoiceID") = 0
+            newRow("InvoiceID") = DBNull.Value
             Me.Tb.Tables("ViewAllInvoice").Rows.Add(newRow)
 
             newRow = Tb.Tables("ViewAllInvoice").NewRow()
