@@ -233,7 +233,7 @@ Partial Public Class FrmReturnPurchasesInvoices
     End Sub
 
     Private Sub CmbFund_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbFund.SelectionChangeCommitted
-        If CmbNameProvider.SelectedValue Is Nothing Then
+        If CmbFund.SelectedValue Is Nothing Then
             LblProviderBalance.Text = 0
         Else
             ' The balance is read for the selected fund's account, within the current branch and
@@ -266,7 +266,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 End If
             End If
         Catch ex As Exception
-
+            LblProviderBalance.Text = 0
         End Try
     End Sub
 
@@ -292,11 +292,20 @@ Partial Public Class FrmReturnPurchasesInvoices
         Try
             SumUnit = 0
             For Each ro As DataGridViewRow In DGVINVOICE.Rows
-                If ro.Cells("UnitID").Value = ID Then
-                    SumUnit = Val(ro.Cells("Quantity").Value) + Val(ro.Cells("QuantityBouns").Value) + Val(SumUnit)
+                If Not IsDBNull(ro.Cells("UnitID").Value) AndAlso ro.Cells("UnitID").Value = ID Then
+                    SumUnit = CellQty(ro.Cells("Quantity").Value) + CellQty(ro.Cells("QuantityBouns").Value) + Val(SumUnit)
                 End If
             Next
         Catch ex As Exception
+        End Try
+    End Function
+
+    Private Function CellQty(ByVal V As Object) As Double
+        If V Is Nothing OrElse IsDBNull(V) Then Return 0
+        Try
+            Return Val(V)
+        Catch ex As Exception
+            Return Val(V.ToString)
         End Try
     End Function
 
