@@ -32,8 +32,10 @@ Partial Public Class FrmReturnPurchasesInvoices
         Dim Cmd As New SqlCommand
         Cmd.Connection = Con
         Con.Open()
+        Dim Rd As SqlDataReader = Nothing
+        Try
         Cmd.CommandText = "SELECT * FROM  Currency where LocalOrForiegn=0"
-        Dim Rd As SqlDataReader = Cmd.ExecuteReader
+        Rd = Cmd.ExecuteReader
         If Rd.Read Then
             If currentLanguage = "ar-Sa" Then
                 CurrName = Rd("CurrencyName")
@@ -45,9 +47,11 @@ Partial Public Class FrmReturnPurchasesInvoices
                 CurrCode = Rd("CurrencyCodeEng")
             End If
         End If
-        Cmd.Dispose()
-        Rd.Close()
-        Con.Close()
+        Finally
+            Cmd.Dispose()
+            If Rd IsNot Nothing Then Rd.Close()
+            Con.Close()
+        End Try
     End Sub
     Sub BGCOLOR()
         Try
@@ -118,6 +122,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             RecordCount()
             ArchiveFiles()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Public Sub ArchiveFiles()
@@ -127,6 +132,8 @@ Partial Public Class FrmReturnPurchasesInvoices
             BtnNew.Enabled = False
             BtnEdit.Enabled = False
             BtnDelete.Enabled = False
+            LblSecurityInNo.Text = Clsmain.GetMsg("HiSe")
+            LblSecurityInNo.BackColor = Color.GreenYellow
         End If
     End Sub
     Public Sub PerPrice()
@@ -159,9 +166,9 @@ Partial Public Class FrmReturnPurchasesInvoices
         DocNoR = DocNo
     End Function
     Private Sub LoadDispayInvoices()
+        Dim Con As New SqlConnection, ID As Short = 0
         Try
             Dim ItemName = "", Ad As SqlDataAdapter, cmd As SqlCommandBuilder, TbD As DataTable
-            Dim Con As New SqlConnection, ID As Short = 0
             Con.ConnectionString = SqlConstring
             Con.Open()
             Dim ComTest As New SqlCommand
@@ -217,6 +224,9 @@ Partial Public Class FrmReturnPurchasesInvoices
             SetThisFormPermissions()
             PostDone()
         Catch ex As Exception
+            If TxtID.Text <> "" Then MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            Con.Close()
         End Try
     End Sub
     Sub PostGaid(ByVal UserIDR As String)
@@ -235,6 +245,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                 LblUserNo.Text = UserIDR
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub FillGridAdju()
