@@ -70,6 +70,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                     frm.DGVINVOICE.AllowUserToAddRows = False
                 End If
                 frm.ShowDialog()
+                frm.Dispose()
                 ' SerialNoR and NotesItemR were loaded from this row above. If the dialog leaves
                 ' them unchanged, the row keeps its old values.
                 DGVINVOICE.CurrentRow.Cells("SerialNo").Value = SerialNoR
@@ -293,7 +294,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             TxtInvoiceNo.SelectAll()
             PostGaid(UserLoginID)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     ''' <summary>
@@ -394,7 +395,7 @@ Partial Public Class FrmReturnPurchasesInvoices
         'DELETERECORDmESSGE
         If Not TxtID.Text = "" Then
             Dim Result As String
-            Result = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Result = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If Result = DialogResult.Yes Then
                 ' Users without permission 581 must pass the PIN dialog. A P of 0 cancels the
                 ' delete.
@@ -486,10 +487,12 @@ Partial Public Class FrmReturnPurchasesInvoices
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
-            Tranf.Rollback()
+            If Tranf.Connection IsNot Nothing Then Tranf.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            Com.Dispose()
+            Con.Close()
         End Try
-        Com.Dispose()
-        Con.Close()
     End Sub
 #End Region
 End Class
