@@ -9,7 +9,7 @@ Partial Public Class FrmReturnPurchasesInvoices
     Public Function EditInvoice(ByVal ROW As Integer)
         Try
             ' A failure part-way through leaves the cells already written in place and skips
-            ' ClearText, because the Catch below ignores the error.
+            ' ClearText; the Catch below reports the error.
             If DeleteROW <> "" Then
 
                 DGVINVOICE.Rows(ROW).Cells("ItemID").Value = CmbItemNo.Text
@@ -73,7 +73,7 @@ Partial Public Class FrmReturnPurchasesInvoices
 
             Exit Function
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
             Exit Function
         End Try
     End Function
@@ -93,8 +93,9 @@ Partial Public Class FrmReturnPurchasesInvoices
             ' The serial-number dialog opens before ValidationsData runs, so it appears even when
             ' the validation then rejects the entry.
             If Clsmain.GetEnter4("Items", "StatusSerialNo", "ItemID", CmbItemNo.Text) = "True" Then
-                Dim FrmASN As New FrmInvoiceSerialNo
-                FrmASN.ShowDialog()
+                Using FrmASN As New FrmInvoiceSerialNo
+                    FrmASN.ShowDialog()
+                End Using
             End If
             If ValidationsData() = True Then
                 Dim NRow As DataRow
@@ -199,6 +200,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             End If
             Exit Sub
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         End Try
 
