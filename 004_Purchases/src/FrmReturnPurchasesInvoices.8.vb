@@ -42,7 +42,7 @@ Partial Public Class FrmReturnPurchasesInvoices
                     End If
 
                     ' When the entry is over the limit it is replaced by the limit. The function
-                    ' returns True only in that case, and False otherwise or on any error.
+                    ' returns True in that case, or when the lookup above fails.
                     If Val(TxtQty.Text) > Val(FillQty) Then
 
                         MessageBox.Show(Clsmain.GetMsg("QrtChekPurch") & vbNewLine & Clsmain.GetMsg("AtualQtyN") & FillQty, Clsmain.GetMsg("HeaderRepN"))
@@ -57,7 +57,8 @@ Partial Public Class FrmReturnPurchasesInvoices
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            CheckQty = True
         End Try
 
     End Function
@@ -99,7 +100,8 @@ Partial Public Class FrmReturnPurchasesInvoices
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            CheckQtyBouns = Val(TxtBounsQty.Text) > 0
         End Try
     End Function
     Function BTNPRINTED()
@@ -154,7 +156,9 @@ Partial Public Class FrmReturnPurchasesInvoices
                 End If
             End If
         Catch ex As Exception
-
+            LblCopyNo.Text = Val(LblCopyNo.Text) - 1
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
@@ -177,9 +181,9 @@ Partial Public Class FrmReturnPurchasesInvoices
     ''' </summary>
     Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
 
+        Dim Cn As New SqlConnection
         Try
             GetBarcodeUnitItems = False
-            Dim Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As New SqlCommand
             Cmd.Connection = Cn
@@ -225,7 +229,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             Cn.Close()
 
         Catch ex As Exception
-
+            Cn.Close()
         End Try
 
     End Function
