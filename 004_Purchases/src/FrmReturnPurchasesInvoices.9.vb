@@ -3,8 +3,8 @@ Partial Public Class FrmReturnPurchasesInvoices
     Inherits Form
 
     Private Sub LoadDispayInvoicesReturn()
+        Dim Com6 As SqlCommand, Con As SqlConnection = Nothing, DR6 As SqlDataReader = Nothing
         Try
-            Dim Com6 As SqlCommand, Con As SqlConnection, DR6 As SqlDataReader
             Con = New SqlConnection
             Con.ConnectionString = SqlConstring
             Com6 = New SqlCommand
@@ -62,6 +62,10 @@ Partial Public Class FrmReturnPurchasesInvoices
             Con.Close()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            If DR6 IsNot Nothing Then DR6.Close()
+            If Con IsNot Nothing Then Con.Close()
         End Try
     End Sub
     Private Sub FillGridAdjuReturn(ByVal ID As String)
@@ -97,7 +101,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             ' percentage. NULLIF turns a zero total into NULL and ISNULL then makes that 0. The
             ' money columns come back as 0 and are worked out again in the loop below.
             Ad = New SqlClient.SqlDataAdapter("Select 0 as ID,InvoiceCode,ItemID,Case When  BatchNo ='' then " & ItemNAMEG & " else " & ItemNAMEG & " +' # '+ BatchNo end  as CmbItemNameD,UnitID,WarehouseID,BatchNo,Sum(Quantity)-" & Retunqty & " as Quantity," & _
-                                              " sum(QuantityBouns)-" & ReturnBounsQty & " as QuantityBouns, min(QuantityFull) as QuantityFull,Round(ISNULL(Sum(TotalDetails)/Sum(Quantity),0),3) as Price," & _
+                                              " sum(QuantityBouns)-" & ReturnBounsQty & " as QuantityBouns, min(QuantityFull) as QuantityFull,Round(ISNULL(Sum(TotalDetails)/NULLIF(Sum(Quantity),0),0),3) as Price," & _
                                               "0 as TotalDetails,Round(ISNULL((Sum(DiscountDetails)*100)/NULLIF(Sum(TotalDetails),0),0),5) as PerDis,0 as DiscountDetails,0 as TaxDetails, 0 as NetDetails, min(CostPrice) as CostPrice,min(OtherPrice) as OtherPrice,0 as OfferItem,0 as ProductItem,''" & _
                                               " as SerialNo,''" & _
                                               " as NotesItem,Min(TaxPerItem) as TaxPerItem,Min(StatsTax) as StatsTax" & _
@@ -171,6 +175,14 @@ Partial Public Class FrmReturnPurchasesInvoices
             ProTax = "1"
         End If
     End Sub
+    Private Function DiscountItemAmount(ByVal Total As Double) As Double
+        Dim words As String() = TxtDiscountItems.Text.Split(New Char() {"%"c})
+        If words.Length - 1 > 0 Then
+            If words(0) >= "0" Then Return Val(words(0)) * Total * 0.01
+            Return Val(words(1)) * Total * 0.01
+        End If
+        Return Val(TxtDiscountItems.Text)
+    End Function
     Private Sub TxtQty_TextChanged(sender As System.Object, e As System.EventArgs) Handles TxtQty.TextChanged, TxtPrice.TextChanged, TxtDiscountItems.TextChanged, TxtTaxItem.TextChanged, TxtTaxPerItem.TextChanged, TxtBounsQty.TextChanged
         Try
             ' A tax rate over 100% is reset to 0. Setting Text fires this handler again with the
@@ -183,10 +195,10 @@ Partial Public Class FrmReturnPurchasesInvoices
             ' Otherwise bonus units are taxed too and rounded to 2 places. For example, price 10,
             ' qty 5, bonus 1 and 15% gives 7.5 against 9.
             If BounsTax = "False" Then
-                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01, 3)
+                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - DiscountItemAmount(Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
 
             Else
-                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text))) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01, 2)
+                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text))) - DiscountItemAmount(Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 2)
             End If
 
             ' A discount ending or starting with '%' is a percentage, and a plain number is an
