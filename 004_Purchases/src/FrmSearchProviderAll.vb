@@ -65,9 +65,9 @@ Public Class FrmSearchProviderAll
                 AdB.SelectCommand.Parameters.AddWithValue("@AccID", Convert.ToString(DGVINVOICE.CurrentRow.Cells("AccID").Value))
             End If
             cmdB = New SqlCommandBuilder(AdB)
-            ' Fill appends to an existing table, so the old rows must be cleared first or results
-            ' would pile up.
-            TbB.Clear()
+            ' Fill appends to an existing table, so the old table must be reset first or results
+            ' would pile up and keep the previous column types.
+            TbB.Reset()
             Me.AdB.Fill(TbB, "Balance")
             Me.DataGridView1.DataSource = TbB.Tables("Balance")
         Catch ex As Exception
@@ -127,6 +127,7 @@ Public Class FrmSearchProviderAll
             Me.Ad.Fill(Tb, "T")
             Me.DGVINVOICE.DataSource = Tb.Tables("T")
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
