@@ -60,7 +60,7 @@ Public Class FrmAccountSalesmanBalance
     Private Sub FillGridSearch()
         Dim FrmWait As New FrmPleaseWait
         ' DoEvents lets the wait form paint before the query blocks the UI thread. Errors are
-        ' swallowed, so the wait form is closed after the Try in every case.
+        ' caught and shown, so the wait form is closed after the Try in every case.
         FrmWait.Show()
         System.Windows.Forms.Application.DoEvents()
         Try
@@ -123,6 +123,7 @@ Public Class FrmAccountSalesmanBalance
             Call ADDTotal()
             MoveRow()
         Catch Ex As Exception
+            MessageBox.Show(Ex.Message)
         End Try
         Clsmain.DBOperation()
         FrmWait.Close()
@@ -280,10 +281,11 @@ Public Class FrmAccountSalesmanBalance
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         ' The separator and total rows have a null SalesManCode, which gives "", so
         ' double-clicking them opens nothing.
-        If DGVINVOICE.CurrentRow.Cells("SalesManCode").Value.ToString <> "" Then
+        If e.RowIndex < 0 Then Exit Sub
+        If Convert.ToString(DGVINVOICE.Rows(e.RowIndex).Cells("SalesManCode").Value) <> "" Then
             ' The details form reads these shared values, so they must be set before it is
             ' created.
-            SalesmanID = DGVINVOICE.CurrentRow.Cells("SalesManCode").Value.ToString
+            SalesmanID = Convert.ToString(DGVINVOICE.Rows(e.RowIndex).Cells("SalesManCode").Value)
             FromDateSalesman = DTFrom.Text
             TODateSalesman = DTTo.Text
             Dim RecordEdit As New FrmReportOfSalesmanDetails()
@@ -325,6 +327,7 @@ Public Class FrmAccountSalesmanBalance
             frm.Show()
         Catch Ex As Exception
             Dim ErrMsg As String = Ex.ToString
+            MessageBox.Show(Ex.Message)
         End Try
     End Function
 
@@ -340,7 +343,7 @@ Public Class FrmAccountSalesmanBalance
         Dim indexcount As Integer = 1
         For Each row As DataGridViewRow In DGVINVOICE.Rows
             If row.IsNewRow Then Continue For
-            If row.Cells("SalName").Value = "----------" Then Exit For
+            If Convert.ToString(row.Cells("SalName").Value) = "----------" Then Exit For
             row.Cells("Sr").Value = indexcount
             indexcount = indexcount + 1
         Next
