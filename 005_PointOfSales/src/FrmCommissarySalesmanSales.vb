@@ -315,9 +315,9 @@ Public Class FrmCommissarySalesmanSales
             Dim StrrCommiss As String = ""
             Dim DateF As String = ""
             Dim Datet As String = ""
-            DateF = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateF = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
 
-            Datet = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then Datet = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
                 StrrCommiss += " And DateGr +' '+ TimeIN  BETWEEN @DateFrom AND @DateTo"
             End If
@@ -387,9 +387,9 @@ Public Class FrmCommissarySalesmanSales
             Dim StrrCommiss As String = ""
             Dim DateF As String = ""
             Dim Datet As String = ""
-            DateF = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateF = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
 
-            Datet = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then Datet = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
                 StrrCommiss += " And DateGr +' '+ TimeIN  BETWEEN @DateFrom AND @DateTo"
@@ -705,6 +705,7 @@ Public Class FrmCommissarySalesmanSales
         If keyData = Keys.Escape Then
             Me.Close()
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         Try
@@ -760,8 +761,8 @@ Public Class FrmCommissarySalesmanSales
             Dim StrOrder As String = ""
             Dim DateFrom As String = ""
             Dim DateTo As String = ""
-            DateFrom = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            DateTo = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateFrom = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then DateTo = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             ' The date-and-time filter is applied only when both date pickers show a date other
             ' than "/  /". Otherwise all dates under the current FinancialID are listed.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
@@ -887,6 +888,7 @@ Public Class FrmCommissarySalesmanSales
             ' Puts the current cell on the last row, which is the final summary line.
             MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         Clsmain.DBOperation()
         FrmPleaseWait.Close()
