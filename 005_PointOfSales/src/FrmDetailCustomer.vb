@@ -257,8 +257,8 @@ Public Class FrmDetailCustomer
 
 
     Private Sub TxtMobileNo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtMobileNo.Leave
-        ' The untrimmed text must be longer than 9 characters, so empty or short input keeps the
-        ' focus here.
+        ' The untrimmed text must be longer than 9 characters, so short input keeps the focus
+        ' here; an empty box may be left.
         If Len(TxtMobileNo.Text) > 9 Then
             ' The lookup runs before the SMS length check, so an 11-character mobile still fills
             ' the fields.
@@ -272,7 +272,7 @@ Public Class FrmDetailCustomer
                     Exit Sub
                 End If
             End If
-        Else
+        ElseIf TxtMobileNo.Text.Trim <> "" Then
             TxtMobileNo.Focus()
             Exit Sub
         End If
@@ -368,7 +368,7 @@ Public Class FrmDetailCustomer
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         sqlcomm.Dispose()
         sqlconn.Close()
