@@ -48,8 +48,8 @@ Public Class FrmEditPaymentSalesInovice
             Dim whStr As String = ""
             Dim FromDate As String = ""
             Dim ToDate As String = ""
-            FromDate = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            ToDate = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then FromDate = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then ToDate = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             ' Both numbers filter a range, and only From filters one exact invoice. Only To
             ' applies no number filter.
             If Not TxtFromNo.Text = "" And Not TxtToNo.Text = "" Then
@@ -100,7 +100,8 @@ Public Class FrmEditPaymentSalesInovice
             DGVINVOICE.DataSource = Tb.Tables("ViewAllInvoice")
             ' Runs after Fill, so the separator and totals rows always come last.
             ADDTotal()
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' These lines are outside the Try, so the wait form closes even when the query failed.
         Clsmain.DBOperation()
@@ -124,7 +125,7 @@ Public Class FrmEditPaymentSalesInovice
             TotalRow("RemainInv") = 0
             TotalRow("PointAmount") = 0
             TotalRow("ComissCard") = 0
-            TotalRow("InvoiceID") = 0
+            TotalRow("InvoiceID") = DBNull.Value
             TotalRow("FrmValue") = 0
             TotalRow("RoundAmount") = 0
 
@@ -243,6 +244,7 @@ Public Class FrmEditPaymentSalesInovice
             cmdInsert.Connection = Mycon
             Dim Tran As SqlTransaction
             Tran = Mycon.BeginTransaction
+            Dim Committed As Boolean = False
             cmdInsert.Transaction = Tran
             cmdInsert.CommandType = CommandType.Text
             Try
@@ -351,6 +353,7 @@ Public Class FrmEditPaymentSalesInovice
                 ' Posting and the transfer log run after the commit, so a failure in them does not
                 ' undo the saved payment.
                 Tran.Commit()
+                Committed = True
 
                 ' Result holds only the insert's row count, so posting runs only when the new
                 ' payment row was written.
@@ -370,11 +373,13 @@ Public Class FrmEditPaymentSalesInovice
 
                 End If
             Catch ex As Exception
-                Tran.Rollback()
+                If Not Committed Then Tran.Rollback()
+                MsgBox(ex.Message)
             End Try
             cmdInsert.Dispose()
             Mycon.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
