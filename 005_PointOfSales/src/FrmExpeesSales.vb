@@ -147,6 +147,7 @@ Public Class FrmExpeesSales
             Dim Ds As New DataSet
             Dim CN As New SqlConnection
             CN.ConnectionString = SqlConstring
+            Dim InvoiceCode As Integer = CInt(txtID.Text)
             If CN.State = ConnectionState.Closed Then CN.Open()
             ' Amount, PerTaxExp and TaxAmountExp fall back to 0. AccTo, DateGr, Notes, TaxNo and
             ' CostCenterID come back as DBNull for accounts with no stored line.
@@ -154,7 +155,7 @@ Public Class FrmExpeesSales
             Dim DA As New SqlDataAdapter(ST, CN)
             DA.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
             DA.SelectCommand.Parameters.AddWithValue("@FinancialID", FinancialID)
-            DA.SelectCommand.Parameters.Add("@InvoiceID", SqlDbType.Int).Value = CInt(txtID.Text)
+            DA.SelectCommand.Parameters.Add("@InvoiceID", SqlDbType.Int).Value = InvoiceCode
             Ds.Clear()
             DA.Fill(Ds, "MainAccPurExp")
             DGVINVOICE.DataSource = (Ds.Tables("MainAccPurExp"))
@@ -307,9 +308,9 @@ Public Class FrmExpeesSales
                 ' The tax is Amount × rate × 0.01, rounded to 2 places. For example, 250 at 15
                 ' gives 37.50.
                 DGVINVOICE.CurrentRow.Cells("TaxAmountExp").Value = Math.Round((Val(DGVINVOICE.CurrentRow.Cells("Amount").Value) * Val(DGVINVOICE.CurrentRow.Cells("PerTaxExp").Value) * 0.01), 2)
-                If Val(DGVINVOICE.Columns("Amount").Index.ToString) > 0 Then
-                    ' TaxNo is reloaded from the expense account on every amount or rate edit, so
-                    ' any value typed in earlier is replaced.
+                If Val(DGVINVOICE.CurrentRow.Cells("Amount").Value) > 0 Then
+                    ' TaxNo is reloaded from the expense account on every amount or rate edit of a
+                    ' row with an amount, so any value typed in earlier is replaced.
                     DGVINVOICE.CurrentRow.Cells("TaxNo").Value = Clsmain.GetEnter4("TreeAccount", "TaxNo", "AccID", DGVINVOICE.CurrentRow.Cells("AccID").Value)
                 End If
             End If
@@ -431,7 +432,8 @@ Public Class FrmExpeesSales
                 Me.Close()
             End If
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans.Connection IsNot Nothing Then Trans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Cmd.Dispose()
         Cn.Close()
@@ -463,7 +465,7 @@ Public Class FrmExpeesSales
     End Sub
     Private Sub DELETERECORDmESSGE()
         If Not TxtID.Text = "" Then
-            Dim msg As String = CType(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign), String)
+            Dim msg As String = CType(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign), String)
             If msg = vbYes Then
                 ' Users without permission 581 must confirm with a PIN. A result of 0 cancels the
                 ' delete.
@@ -543,17 +545,19 @@ Public Class FrmExpeesSales
             ' Reloading leaves the grid showing every account with empty values.
             LoadDisplayMainAccountExpress()
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans.Connection IsNot Nothing Then Trans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Cmd.Dispose()
         Cn.Close()
     End Sub
 
     Private Sub FrmExpeesSales_Shown(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
-        ' PermissionString is read here, after Load has run PostGaid. Button states set by
-        ' SetThisFormPermissions replace those set during Load.
+        ' PermissionString is read here, after Load has run PostGaid. PostGaid runs again after
+        ' SetThisFormPermissions so the posted-invoice lock uses these permissions.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        PostGaid(UserLoginID)
         TxtInvoiceNo.Focus()
         FillData()
         ' With a fixed POS cost center, the column cannot be edited and its picker is hidden. The
