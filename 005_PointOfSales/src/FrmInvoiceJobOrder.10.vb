@@ -203,11 +203,11 @@ Partial Public Class FrmInvoiceJobOrder
     ''' invoice can still be saved. If no row matches, these fields keep their previous values.
     ''' </summary>
     Private Sub GetDisCustomer()
+        Dim SqlConn As New SqlClient.SqlConnection
         Try
             If BtnSave.Enabled = True Then
                 Dim DiscountPer As String, LineNum As Short
                 DiscountPer = ""
-                Dim SqlConn As New SqlClient.SqlConnection
                 SqlConn.ConnectionString = SqlConstring
                 SqlConn.Open()
                 Dim Mycomm As New SqlClient.SqlCommand
@@ -224,9 +224,9 @@ Partial Public Class FrmInvoiceJobOrder
                     CmbNameSalesman.SelectedValue = CInt(Val(MyReader.Item("SalemanID").ToString))
                     TxtMobile.Text = MyReader.Item("Mobile").ToString
                     TxtAddress.Text = MyReader.Item("PCAddress").ToString
-                    ' The bit column reads back as "True" or "False". A NULL gives "", which CBool
-                    ' cannot convert, so the catch runs and ProTax stays as it was.
-                    If CBool(MyReader.Item("Taxable").ToString) = True Then
+                    ' The bit column reads back as "True" or "False". A NULL gives "", which is
+                    ' not taxable, as the customer screen and the sales invoice read it.
+                    If MyReader.Item("Taxable").ToString <> "" AndAlso CBool(MyReader.Item("Taxable").ToString) = True Then
                         ProTax = "1"
                     Else
                         ProTax = "0"
@@ -242,7 +242,9 @@ Partial Public Class FrmInvoiceJobOrder
                 SqlConn.Close()
             End If
         Catch ex As Exception
-
+            ProTax = "1"
+        Finally
+            SqlConn.Close()
         End Try
     End Sub
 
