@@ -114,6 +114,7 @@ Partial Public Class FrmInvoiceJobOrder
                 Book.Show()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
     Private Sub CmbTypeInvoice_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbTypeInvoice.SelectedIndexChanged
@@ -266,6 +267,7 @@ Partial Public Class FrmInvoiceJobOrder
                 Report.PrintToPrinter(1, True, 0, 0)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub TxtNetItems_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtNetItems.KeyUp
@@ -301,7 +303,7 @@ Partial Public Class FrmInvoiceJobOrder
     ''' </summary>
     Public Function GetDataSendSMS() As String
         Dim TR As String = ""
-        Dim Conn As New SqlConnection
+        Using Conn As New SqlConnection
         Conn.ConnectionString = SqlConstring
         Conn.Open()
         Dim sqlCmd As New SqlCommand
@@ -319,6 +321,7 @@ Partial Public Class FrmInvoiceJobOrder
             End If
         End While
         data.Close()
+        End Using
         Return TR
     End Function
     Private Sub BtnSendSMS_Click(sender As Object, e As EventArgs) Handles BtnSendSMS.Click
@@ -358,7 +361,7 @@ Partial Public Class FrmInvoiceJobOrder
         End If
     End Sub
     Private Sub CmbFund_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles CmbFund.SelectionChangeCommitted
-        If CmbNameCustomers.SelectedValue Is Nothing Then
+        If CmbFund.SelectedValue Is Nothing Then
             LblCustomerBalance.Text = 0
         Else
             ' Shows the balance of the fund's account (MAccID) in the same label the customer
