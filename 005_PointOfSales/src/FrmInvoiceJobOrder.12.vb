@@ -56,7 +56,7 @@ Partial Public Class FrmInvoiceJobOrder
 
 
                         CmbUnitNameMr.Focus()
-                        CmbItemNoMr.SelectedValue = FrmSearchItem1.BacthSearchNo
+                        CmbBatchNoR.SelectedValue = FrmSearchItem1.BacthSearchNo
 
                     End If
                 Else
@@ -88,7 +88,7 @@ Partial Public Class FrmInvoiceJobOrder
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
 
@@ -118,7 +118,7 @@ Partial Public Class FrmInvoiceJobOrder
 
 
                         CmbUnitNameMr.Focus()
-                        CmbItemNoMr.SelectedValue = FrmSearchItem1.BacthSearchNo
+                        CmbBatchNoR.SelectedValue = FrmSearchItem1.BacthSearchNo
                     End If
 
                 End If
@@ -272,7 +272,7 @@ Partial Public Class FrmInvoiceJobOrder
             flag = False
         ElseIf Val(TxtQtyFillMr.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN"))
-            TxtQtyFill.Focus()
+            TxtQtyFillMr.Focus()
             flag = False
 
         End If
@@ -367,7 +367,7 @@ Partial Public Class FrmInvoiceJobOrder
 
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
             End Try
         End If
     End Sub
@@ -382,6 +382,7 @@ Partial Public Class FrmInvoiceJobOrder
                 DGVINVOICER.Rows(ROW).Cells("ItemName").Value = CmbItemNameMr.Text & " # " & CmbBatchNoR.SelectedValue
             End If
             DGVINVOICER.Rows(ROW).Cells("UnitIDR").Value = CmbUnitNameMr.SelectedValue
+            DGVINVOICER.Rows(ROW).Cells("Unit").Value = CmbUnitNameMr.Text
             DGVINVOICER.Rows(ROW).Cells("WarehouseIDR").Value = CmbWarehoseNameMr.SelectedValue
             DGVINVOICER.Rows(ROW).Cells("Warehouse").Value = CmbWarehoseNameMr.Text
             DGVINVOICER.Rows(ROW).Cells("BatchNoR").Value = CmbBatchNoR.SelectedValue
@@ -396,7 +397,7 @@ Partial Public Class FrmInvoiceJobOrder
             Call ClearText()
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
     Private Sub CmbUnitNameMr_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbUnitNameMr.SelectionChangeCommitted
@@ -514,13 +515,14 @@ Partial Public Class FrmInvoiceJobOrder
 
                 End If
                 FrmI.ShowDialog()
+                FrmI.Dispose()
 
                 DGVINVOICER.CurrentRow.Cells("SerialNoRe").Value = SerialNoR
                 DGVINVOICER.CurrentRow.Cells("NotesItemRe").Value = NotesItemR
 
                 Call ClearText()
 
-                CmbItemNo.Focus()
+                CmbItemNoMr.Focus()
                 DeleteROW = ""
             End If
         Catch ex As Exception
