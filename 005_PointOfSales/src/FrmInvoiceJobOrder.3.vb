@@ -274,9 +274,9 @@ Partial Public Class FrmInvoiceJobOrder
         DocNoR = DocNo
     End Function
     Private Sub LoadDispayInvoices()
+        Dim cn As New SqlConnection()
         Try
             Dim Query As String = ""
-            Dim cn As New SqlConnection()
             cn.ConnectionString = SqlConstring
             cn.Open()
             Dim cmd As New SqlCommand()
@@ -345,6 +345,8 @@ Partial Public Class FrmInvoiceJobOrder
             SetThisFormPermissions()
             GetReturnNo()
         Catch ex As Exception
+        Finally
+            cn.Dispose()
         End Try
     End Sub
     Private Sub FillGridMat()
