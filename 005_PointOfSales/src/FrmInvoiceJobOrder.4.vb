@@ -184,8 +184,9 @@ Partial Public Class FrmInvoiceJobOrder
                     frm.CmbEmpName.Enabled = False
                     frm.DGVINVOICE.AllowUserToAddRows = False
                 End If
-                frm.IID = CmbItemNo.SelectedValue
+                frm.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 frm.ShowDialog()
+                frm.Dispose()
                 DGVINVOICE.CurrentRow.Cells("SerialNo").Value = SerialNoR
                 DGVINVOICE.CurrentRow.Cells("NotesItem").Value = NotesItemR
                 DGVINVOICE.CurrentRow.Cells("EmployeeID").Value = EmpID
@@ -194,6 +195,7 @@ Partial Public Class FrmInvoiceJobOrder
                 DeleteROW = ""
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
 
         End Try
     End Sub
@@ -426,6 +428,7 @@ Partial Public Class FrmInvoiceJobOrder
             TxtInvoiceNo.SelectAll()
             PostGaid(UserLoginID)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
 
         End Try
     End Sub
@@ -495,7 +498,7 @@ Partial Public Class FrmInvoiceJobOrder
         If BtnDelete.Enabled = True Then
             If TxtID.Text <> "" Then
                 Dim msgW As String
-                msgW = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                msgW = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                 If msgW = vbYes Then
                     ' Without permission 581, deleting requires the PIN confirmation. A result of
                     ' P = 0 cancels the delete.
