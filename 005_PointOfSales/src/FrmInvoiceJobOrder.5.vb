@@ -92,12 +92,17 @@ Partial Public Class FrmInvoiceJobOrder
                 BtnDelete.Enabled = False
             End If
         Catch ex As Exception
+            BtnTransfer.Enabled = False
+            BtnDelete.Enabled = False
+            BtnEdit.Enabled = False
+            BtnSendSMS.Enabled = False
         End Try
     End Function
     Private Sub DeleteRecord()
         Dim Connl As New SqlClient.SqlConnection
         Dim Con1 As SqlClient.SqlCommand
         Dim Inst As Integer
+        Dim vCommitted As Boolean = False
         Connl.ConnectionString = SqlConstring
         Connl.Open()
         Con1 = New SqlClient.SqlCommand
@@ -138,6 +143,7 @@ Partial Public Class FrmInvoiceJobOrder
             ' The invoice and journal deletions commit together. Any failure before this point,
             ' including CInt on a non-numeric ID, rolls back both.
             Tr.Commit()
+            vCommitted = True
             ' This runs after commit, so the debit/credit update is not covered by the rollback.
             Clsmain.UPDATERECORDGAIDDEBITORCREDIT(vMoveID)
 
@@ -149,10 +155,12 @@ Partial Public Class FrmInvoiceJobOrder
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
-            Tr.Rollback()
+            If Not vCommitted Then Tr.Rollback()
+            MsgBox(ex.Message)
+        Finally
+            Con1.Dispose()
+            Connl.Close()
         End Try
-        Con1.Dispose()
-        Connl.Close()
     End Sub
     Sub PostDone()
         Dim vPostDateT, vPostDateS As String
