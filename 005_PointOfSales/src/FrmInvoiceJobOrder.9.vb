@@ -17,6 +17,8 @@ Partial Public Class FrmInvoiceJobOrder
     ''' so far stay applied.
     ''' </summary>
     Public Sub loadDispalyItemJoin(ByVal ItemID As String, ByVal Qty As String, ByVal WarID As String, ByVal NewR As String, ByVal BatchNo As String)
+        Dim Sqlconn As New SqlConnection()
+        Dim Reader As SqlDataReader = Nothing
         Try
             Dim MName As String = ""
 
@@ -44,8 +46,6 @@ Partial Public Class FrmInvoiceJobOrder
             Dim ItemName As String = ""
 
 
-            Dim Sqlconn As New SqlConnection()
-
             Sqlconn.ConnectionString = SqlConstring
             Sqlconn.Open()
 
@@ -68,7 +68,6 @@ Partial Public Class FrmInvoiceJobOrder
             Cmd.Parameters.AddWithValue("@Price", Price)
             Cmd.Parameters.AddWithValue("@BranchID", BranchID)
             Cmd.Parameters.AddWithValue("@ItemID", ItemID)
-            Dim Reader As SqlDataReader
             Reader = Cmd.ExecuteReader()
 
             While Reader.Read
@@ -141,6 +140,9 @@ Partial Public Class FrmInvoiceJobOrder
         Catch ex As Exception
 
 
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            Sqlconn.Close()
         End Try
 
     End Sub
@@ -264,6 +266,8 @@ Partial Public Class FrmInvoiceJobOrder
         BTNPRINTEDRECIVED()
     End Sub
     Public Function BTNPRINTED()
+        Dim OldCopyNo As String = LblCopyNo.Text
+        Dim OldPrintEnabled As Boolean = BtnPrint.Enabled
         Try
             Dim PrintSelect As String = ""
 
@@ -323,7 +327,9 @@ Partial Public Class FrmInvoiceJobOrder
             End If
 
         Catch ex As Exception
-
+            LblCopyNo.Text = OldCopyNo
+            BtnPrint.Enabled = OldPrintEnabled
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
@@ -416,10 +422,11 @@ Partial Public Class FrmInvoiceJobOrder
     ''' </summary>
     Public Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
         Dim result As Boolean
+        Dim Sqlconn As New SqlConnection
+        Dim Reader As SqlDataReader = Nothing
         Try
             result = False
 
-            Dim Sqlconn As New SqlConnection
             Sqlconn.ConnectionString = SqlConstring
             Dim Cmd As New SqlCommand
             Cmd.Connection = Sqlconn
@@ -433,7 +440,6 @@ Partial Public Class FrmInvoiceJobOrder
             Cmd.Parameters.AddWithValue("@Code", CmbItemNo.Text)
             Cmd.Parameters.AddWithValue("@BranchID", BranchID)
 
-            Dim Reader As SqlDataReader
             Reader = Cmd.ExecuteReader
             If Reader.Read Then
                 CmbItemNo.Text = Reader("ItemID").ToString
@@ -504,6 +510,9 @@ Partial Public Class FrmInvoiceJobOrder
 
         Catch ex As Exception
 
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            Sqlconn.Close()
         End Try
         Return result
 
