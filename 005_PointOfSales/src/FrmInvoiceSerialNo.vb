@@ -39,6 +39,7 @@ Public Class FrmInvoiceSerialNo
             If BtnSave.Enabled = True Then
                 NotesItemR = TxtNote.Text
                 SerialNoR = SUMTXT("")
+                EmpID = CmbEmpName.SelectedValue
                 If AddTotal = "False" Then
                     TotalQty = 0
                 End If
@@ -67,8 +68,8 @@ Public Class FrmInvoiceSerialNo
     End Sub
 
     Private Sub LoadDisplayMainAccount()
+        Dim Cn As New SqlConnection
         Try
-            Dim Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             If Cn.State = ConnectionState.Closed Then Cn.Open()
 
@@ -118,7 +119,11 @@ Public Class FrmInvoiceSerialNo
             Adapter.Dispose()
             Cn.Close()
         Catch ex As Exception
-
+            BtnSave.Enabled = False
+            MsgBox(ex.Message)
+        Finally
+            Cn.Close()
+            Cn.Dispose()
         End Try
     End Sub
 
@@ -126,7 +131,7 @@ Public Class FrmInvoiceSerialNo
         ' Modes 1-4 use rows 0-2 and mode 5 uses rows 0-3. Edits at column index 2 are cancelled
         ' on the row filled from a stored weight, when one was found, and on the result row.
         If Val(TypeSum) <= 4 And Val(TypeSum) >= 1 Then
-            If (Val(WeithNo) > 0) Then
+            If (Val(WeithNo) > 0) And Val(TypeOper) < 3 Then
                 If (e.RowIndex = 1) And (e.ColumnIndex = 2) Then
                     e.Cancel = True
                 End If
@@ -178,7 +183,7 @@ Public Class FrmInvoiceSerialNo
                         Call RunOpertion()
                     End If
                 ElseIf Val(TypeSum) <= 4 And Val(TypeSum) >= 1 Then
-                    If (e.RowIndex = 0) Or (e.RowIndex = 1 And Val(TypeOper) = 0) Or (e.RowIndex = 1 And Val(WeithNo) = 0) Then
+                    If (e.RowIndex = 0) Or (e.RowIndex = 1 And Val(TypeOper) = 0) Or (e.RowIndex = 1 And Val(WeithNo) = 0) Or (e.RowIndex = 1 And Val(TypeOper) >= 3) Then
                         Call RunOpertion()
                     End If
 
