@@ -108,6 +108,7 @@ Public Class FrmItemsMap
 
     Private Sub ClickItems(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim C As Color
+        Dim cnNew3 As New SqlClient.SqlConnection
         Try
 
             Panel2.Controls.Clear()
@@ -130,7 +131,6 @@ Public Class FrmItemsMap
             Catch ex As Exception
             End Try
 
-            Dim cnNew3 As New SqlClient.SqlConnection
             cnNew3.ConnectionString = SqlConstring
 
             Dim SqlComm As New SqlClient.SqlCommand("Select ItemName,ItemID,Images from Items where  MDCodeGroup=@MDCodeGroup" & _
@@ -197,6 +197,8 @@ Public Class FrmItemsMap
         Catch ex As Exception
             ' Any database error leaves Panel2 empty or partly filled, with no message.
             Exit Sub
+        Finally
+            cnNew3.Close()
         End Try
     End Sub
 
