@@ -239,7 +239,7 @@ Public Class FrmItemsSpecialOffers
 
                     cmd = New SqlCommandBuilder(Ad)
                     ' TbAddItems is cleared first so it holds only this search's rows, and the
-                    ' form closes right after the fill. Any exception skips the close and shows no
+                    ' form closes right after the fill. Any exception skips the close and shows its
                     ' message, leaving the form open.
                     TbAddItems.Clear()
                     Ad.Fill(TbAddItems)
@@ -250,7 +250,7 @@ Public Class FrmItemsSpecialOffers
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub FillGridSpiecial()
@@ -270,7 +270,7 @@ Public Class FrmItemsSpecialOffers
             Ad.Fill(Tb)
             DataGridView1.DataSource = Tb
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
@@ -343,6 +343,7 @@ Public Class FrmItemsSpecialOffers
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' InID takes the InvoiceCode column, not InvoiceID, and BrID takes the branch shown in the
         ' combo.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         InID = DataGridView1.CurrentRow.Cells("InvoiceCode").Value.ToString
         BrID = CmbBranchName.SelectedValue
     End Sub
