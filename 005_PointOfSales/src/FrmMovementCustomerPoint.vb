@@ -67,6 +67,7 @@ Public Class FrmMovementCustomerPoint
             SumTN()
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         Clsmain.DBOperation()
@@ -155,6 +156,7 @@ Public Class FrmMovementCustomerPoint
             SqlCmd = New SqlClient.SqlCommand
             SqlCmd.Connection = Cn
             Cn.Open()
+            Try
             Dim GnNameS As String = ""
             If currentLanguage = "ar-Sa" Then
                 GnNameS = "BWBrWaName"
@@ -190,13 +192,15 @@ Public Class FrmMovementCustomerPoint
                 dRow("FrmValue") = Rs("FrmValue").ToString()
                 Tb.Tables("ItemMovementOnly").Rows.Add(dRow)
             Loop
+            Finally
             SqlCmd.Dispose()
-            Rs.Close()
+            If Rs IsNot Nothing Then Rs.Close()
             Cn.Close()
+            End Try
 
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -231,6 +235,7 @@ Public Class FrmMovementCustomerPoint
             SqlCmd = New SqlClient.SqlCommand
             SqlCmd.Connection = Cn
             Cn.Open()
+            Try
             Dim GnNameS As String = ""
             If currentLanguage = "ar-Sa" Then
                 GnNameS = "BWBrWaName"
@@ -265,9 +270,11 @@ Public Class FrmMovementCustomerPoint
                 dRow("FrmValue") = Rs("FrmValue").ToString()
                 Tb.Tables("ItemMovementOnly").Rows.Add(dRow)
             Loop
+            Finally
             SqlCmd.Dispose()
-            Rs.Close()
+            If Rs IsNot Nothing Then Rs.Close()
             Cn.Close()
+            End Try
             ' The grid is bound only after both loads. ADDTotal reads the totals from the grid
             ' rows, so this binding must come first.
             Me.DGVINVOICE.DataSource = Tb.Tables("ItemMovementOnly")
