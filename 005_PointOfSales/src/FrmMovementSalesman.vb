@@ -5,6 +5,7 @@ Public Class FrmMovementSalesman
     Dim Tb As New DataSet
     Dim Ad As SqlClient.SqlDataAdapter
     Dim cmd As SqlClient.SqlCommandBuilder
+    Dim GridLoadOk As Boolean
     Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Me.Close()
     End Sub
@@ -13,6 +14,7 @@ Public Class FrmMovementSalesman
         Dim P As New FrmPleaseWait
         P.Show()
         Application.DoEvents()
+        GridLoadOk = False
         Try
             Dim WhereClauses, WhereClausesG As String
             Dim GroupsItemsText, CompanyText, GroupMixText, NewWhereGroup As String
@@ -104,10 +106,11 @@ Public Class FrmMovementSalesman
             DGVINVOICE.DataSource = Tb.Tables("ViewItemsMoveSalesman")
             ADDTotal()
             MoveRow()
+            GridLoadOk = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
-        ' This runs and the wait form closes even when the query fails, because the catch swallows
+        ' This runs and the wait form closes even when the query fails, because the catch handles
         ' the error.
         Clsmain.DBOperation()
         P.Close()
@@ -146,6 +149,9 @@ Public Class FrmMovementSalesman
             Filter = Filter & "  And SalesManCode<>0"
         Else
             Filter = Filter & "  And SalesManCode=" & CmbNameSalesman.SelectedValue & ""
+        End If
+        If Not CmbTypeSalesman.SelectedIndex = "0" Then
+            Filter = Filter & " And SalesManCode in (select SalesManCode from SalesManInfo where " & " SalType " & " = " & CmbTypeSalesman.SelectedIndex - 1 & " and BranchID=" & BranchID & ")"
         End If
         Dim NewWhereGroupC, GroupMixTextC As String
         If CmbCostCenter.SelectedValue = "0" Then
@@ -445,21 +451,22 @@ DTTo.Text & ""
             ' The grid is reloaded first, so the stored quantities match the current filters, not
             ' an older result.
             FillGridAccount()
+            If Not GridLoadOk Then Exit Sub
             Dim row As DataGridViewRow
             IDNO = 0
             For Each row In DGVINVOICE.Rows
                 If Not row.IsNewRow Then
                     ' Rows after the separator hold totals, not items.
                     If row.Cells("ItemID").Value.ToString = "=====" Then Exit For
-                    UpdateBalance(Val(row.Cells("OtyRemain").Value.ToString), row.Cells("ItemID").Value.ToString)
+                    If Not CBool(UpdateBalance(Val(row.Cells("OtyRemain").Value.ToString), row.Cells("ItemID").Value.ToString)) Then Exit Sub
                 End If
             Next
             MessageBox.Show(Clsmain.GetMsg("FinEditN"), Clsmain.GetMsg("HeaderRepN"))
         End If
     End Sub
     Function UpdateBalance(ByVal CurrQty As String, ByVal ItemNo As String)
-        ' Each item opens and closes its own connection. Errors inside the try are swallowed, and
-        ' the loop carries on with the next item.
+        ' Each item opens and closes its own connection. Errors inside the try are shown and
+        ' reported to the caller, which stops the loop.
         Dim ConnSales As New SqlClient.SqlConnection
         ConnSales.ConnectionString = SqlConstring
         If ConnSales.State = ConnectionState.Closed Then ConnSales.Open()
@@ -487,8 +494,10 @@ DTTo.Text & ""
                                                         "  and BranchID=" & BranchID & "" &
                                           " and Quantity=0"
             cmdSalesInvoices.ExecuteNonQuery()
+            UpdateBalance = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            UpdateBalance = False
         End Try
         cmdSalesInvoices.Dispose()
         ConnSales.Close()
