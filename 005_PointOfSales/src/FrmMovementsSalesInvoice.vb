@@ -174,7 +174,7 @@ Public Class FrmMovementsSalesInvoice
 
         ' No value is returned, so the result is False and the key still reaches the focused
         ' control. Printing by F4 respects the print permission through BtnPrint.Enabled.
-        If keyData = Keys.F7 Then LoadDispaySearchAddItem() '------------------------> F7 
+        If keyData = Keys.F7 Then If BtnShow.Enabled = True Then LoadDispaySearchAddItem() '------------------------> F7 
         If keyData = Keys.F1 Then BTNPRINTCHART() '------------------------> F1 
         If keyData = Keys.F4 Then If BtnPrint.Enabled = True Then BTNPRINTED() '------------------------> F4 
         If keyData = Keys.Escape Then Me.Close() '------------------------>  ESC 
@@ -193,6 +193,7 @@ Public Class FrmMovementsSalesInvoice
             ForEachItems()
             ADDTotal() : MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' These run after the Try, so they happen even when a step throws and the grid is left
         ' partly built.
@@ -287,10 +288,10 @@ Public Class FrmMovementsSalesInvoice
                 ' added.
                 While DTTo.Text >= DL
                     ' DE here is the start of the next period, not yet reduced by a day. While
-                    ' DTTo lies beyond it, a full period row is written. Otherwise the final row
+                    ' DTTo lies on or beyond it, a full period row is written. Otherwise the final row
                     ' is cut at DTTo and the loop ends. Example, weekly from day 1 to day 20: rows
                     ' 1–7, 8–14, 15–20.
-                    If DTTo.Text > DE Then
+                    If DTTo.Text >= DE Then
                         DL = Format(DateAdd("" & Add & "", Val(D), DtFrom.Text), "yyyy/MM/dd")
                         DE = Format(DateAdd("" & Add & "", D + day, DtFrom.Text), "yyyy/MM/dd")
                         DE = Format(DateAdd("D", -1, DE), "yyyy/MM/dd")
@@ -303,7 +304,7 @@ Public Class FrmMovementsSalesInvoice
                         DL = Format(DateAdd("" & Add & "", D + day, DtFrom.Text), "yyyy/MM/dd") : D = D + day
                         DE = Format(DateAdd("" & Add & "", D + day, DtFrom.Text), "yyyy/MM/dd")
 
-                    ElseIf DTTo.Text <= DE Then
+                    ElseIf DTTo.Text < DE Then
                         Dim dr As DataRow = Tb.Tables("ViewMovementsItems").NewRow()
                         dr("FromDate") = Format(DateAdd("" & Add & "", Val(D), DtFrom.Text), "yyyy/MM/dd") : dr("ToDate") = DTTo.Text : dr("CASIN") = 0 : dr("CRSIN") = 0
                         dr("CSRSIN") = 0 : dr("CRRSIN") = 0 : dr("NCACIN") = 0 : dr("NCRCIN") = 0 : dr("NETTotal") = 0
@@ -342,12 +343,13 @@ Public Class FrmMovementsSalesInvoice
 
     ''' <summary>
     ''' Writes its result straight into row I, column Net, of Tb and returns nothing. If the query
-    ''' fails, the cell keeps the 0 that InsertDate put there. Frm selects the FrmValue of the
+    ''' fails, the error is passed on to the caller. Frm selects the FrmValue of the
     ''' invoices and Type their PayType.
     ''' </summary>
     Function SumNet(ByVal Frm As String, ByVal I As Integer, ByVal Net As String, ByVal FromDate As String, ByVal ToDate As String, ByVal Type As String)
+        Dim Con As SqlConnection = Nothing : Dim Dr As SqlDataReader = Nothing
         Try
-            Dim cmd As SqlCommand : Dim Con As SqlConnection : Dim Dr As SqlDataReader
+            Dim cmd As SqlCommand
             Dim GText As String = "", Str As String = ""
 
             Dim LG1 As String, CC As String, LG2 As String = "" : Dim T As String
@@ -401,12 +403,17 @@ Public Class FrmMovementsSalesInvoice
             If Dr.Read Then Tb.Tables("ViewMovementsItems").Rows(I).Item("" & Net & "") = Val(Dr.Item("Net").ToString)
             Dr.Close() : con.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            If Dr IsNot Nothing Then Dr.Close()
+            If Con IsNot Nothing Then Con.Close()
         End Try
     End Function
 
     Function SumQuantity(ByVal Frm As String, ByVal FromDate As String, ByVal ToDate As String)
+        Dim Con As SqlConnection = Nothing : Dim Dr As SqlDataReader = Nothing
         Try
-            Dim cmd As SqlCommand : Dim Con As SqlConnection : Dim Dr As SqlDataReader
+            Dim cmd As SqlCommand
             Dim GText As String = "", Str As String = ""
 
             Dim LG1 As String, CC As String, LG2 As String = "" : Dim T As String
@@ -450,6 +457,10 @@ Public Class FrmMovementsSalesInvoice
             If Dr.Read Then SumQuantity = Val(Dr.Item("Net").ToString)
             Dr.Close() : con.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            If Dr IsNot Nothing Then Dr.Close()
+            If Con IsNot Nothing Then Con.Close()
         End Try
     End Function
 
@@ -500,30 +511,30 @@ Public Class FrmMovementsSalesInvoice
             Dim Header As String = ""
 
             If currentLanguage = "ar-Sa" Then
-                ' Only indices 0 to 4 set a title. For 5 to 7 the header holds just the date
+                ' Only indices 0, 3, 4, 5 and 7 set a title. For the others the header holds just the date
                 ' range.
                 If DUPeriod.SelectedIndex = 0 Then
                     Header = " تقرير حركة المبيعات اليوميه"
-                ElseIf DUPeriod.SelectedIndex = 1 Then
-                    Header = " تقرير حركة المبيعات الشهريه"
-                ElseIf DUPeriod.SelectedIndex = 2 Then
-                    Header = " تقرير حركة المبيعات الربع"
                 ElseIf DUPeriod.SelectedIndex = 3 Then
-                    Header = " تقرير حركة المبيعات النصف سنويه"
+                    Header = " تقرير حركة المبيعات الشهريه"
                 ElseIf DUPeriod.SelectedIndex = 4 Then
+                    Header = " تقرير حركة المبيعات الربع"
+                ElseIf DUPeriod.SelectedIndex = 5 Then
+                    Header = " تقرير حركة المبيعات النصف سنويه"
+                ElseIf DUPeriod.SelectedIndex = 7 Then
                     Header = " تقرير حركة المبيعات السنويه"
                 End If
                 Header = Header & " من : " & DtFrom.Text & " إلى : " & DTTo.Text & ""
             ElseIf currentLanguage = "en-Us" Then
                 If DUPeriod.SelectedIndex = 0 Then
                     Header = " Report Of Sales Movement Daliy"
-                ElseIf DUPeriod.SelectedIndex = 1 Then
-                    Header = " Report Of Sales Movement Monthly"
-                ElseIf DUPeriod.SelectedIndex = 2 Then
-                    Header = " Report Of Sales Movement Quarterly"
                 ElseIf DUPeriod.SelectedIndex = 3 Then
-                    Header = " Report Of Sales Movement Half Year"
+                    Header = " Report Of Sales Movement Monthly"
                 ElseIf DUPeriod.SelectedIndex = 4 Then
+                    Header = " Report Of Sales Movement Quarterly"
+                ElseIf DUPeriod.SelectedIndex = 5 Then
+                    Header = " Report Of Sales Movement Half Year"
+                ElseIf DUPeriod.SelectedIndex = 7 Then
                     Header = " Report Of Sales Movement Yearly"
                 End If
                 Header = Header & " From : " & DtFrom.Text & " To : " & DTTo.Text & ""
@@ -557,11 +568,11 @@ Public Class FrmMovementsSalesInvoice
     End Sub
 
     Private Sub FrmMovementsSalesInvoice_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        ' The first report is built before SetThisFormPermissions runs. CuID is cleared
+        ' The first report is built after SetThisFormPermissions runs, only with the show permission. CuID is cleared
         ' afterwards, so a customer passed through Account preselects only this one opening.
-        LoadDispaySearchAddItem()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then LoadDispaySearchAddItem()
         CuID = ""
     End Sub
 
