@@ -210,7 +210,7 @@ Public Class FrmMovementsSalesInvoiceClasses
     End Sub
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
-        If (keyData = Keys.F7) Then
+        If (keyData = Keys.F7) And BtnShow.Enabled = True Then
             Call LoadDispaySearchAddItem()
         End If
 
@@ -244,8 +244,8 @@ Public Class FrmMovementsSalesInvoiceClasses
 
             StrDate1 = "" : StrCASIN = ""
 
-            StrDate1 = Format("yyyy/MM/dd HH:mm", (DtFrom.Text & " " & FromTime.Text))
-            StrCASIN = Format("yyyy/MM/dd HH:mm", (DTTo.Text & " " & ToTime.Text))
+            If IsDate(DtFrom.Text & " " & FromTime.Text) Then StrDate1 = Format(CDate(DtFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then StrCASIN = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
 
             If CmbGroups.SelectedValue = "0" Then
@@ -387,6 +387,7 @@ Public Class FrmMovementsSalesInvoiceClasses
             Call MoveRow()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -502,7 +503,7 @@ Public Class FrmMovementsSalesInvoiceClasses
             ShowReport.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -551,10 +552,11 @@ Public Class FrmMovementsSalesInvoiceClasses
 
 
     Private Sub FrmMovementsSalesInvoiceClasses_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Call LoadDispaySearchAddItem()
-
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then
+            Call LoadDispaySearchAddItem()
+        End If
         CuID = ""
     End Sub
 
