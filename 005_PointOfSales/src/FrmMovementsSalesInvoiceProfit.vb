@@ -190,11 +190,11 @@ Public Class FrmMovementsSalesInvoiceProfit
 
     End Sub
     ''' <summary>
-    ''' F7 reruns the report. F4 prints only when the print button is enabled, so permissions still
-    ''' apply. Returning False lets the focused control still receive the key.
+    ''' F7 reruns the report and F4 prints, each only when its button is enabled, so permissions
+    ''' still apply. Returning False lets the focused control still receive the key.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
-        If keyData = Keys.F7 Then
+        If keyData = Keys.F7 And BtnShow.Enabled = True Then
             LoadDispaySearchAddItem()
         End If
 
@@ -243,8 +243,9 @@ Public Class FrmMovementsSalesInvoiceProfit
             ForEachItems()
             ADDTotal()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
-        ' Reached even when an error in the steps above was swallowed, so the wait form is always
+        ' Reached even when an error in the steps above was caught, so the wait form is always
         ' closed.
         Clsmain.DBOperation()
         F.Close()
@@ -420,6 +421,7 @@ Public Class FrmMovementsSalesInvoiceProfit
                 cmd.Parameters.AddWithValue("@BranchID", BranchID)
                 cmd.Parameters.AddWithValue("@FinancialID", FinancialID)
                 cmd.Parameters.AddWithValue("@AccID", FromAcc)
+                Try
                 If cn.State = ConnectionState.Closed Then
                     cn.Open()
                 End If
@@ -449,10 +451,13 @@ Public Class FrmMovementsSalesInvoiceProfit
                     Tb.Tables("ViewMovementsItemsProfit").Rows(I)("" & Net & "") = Val(dra.Item("Net").ToString)
                 End If
                 dra.Close()
+                Finally
                 cmd.Dispose()
                 cn.Close()
+                End Try
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -530,6 +535,7 @@ Public Class FrmMovementsSalesInvoiceProfit
             cmd.Parameters.AddWithValue("@ToDate", ToDate & " 23:59")
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             cmd.Parameters.AddWithValue("@FinancialID", FinancialID)
+            Try
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
             End If
@@ -546,9 +552,12 @@ Public Class FrmMovementsSalesInvoiceProfit
 
             End If
             dra.Close()
+            Finally
             cmd.Dispose()
             cn.Close()
+            End Try
         Catch ex As Exception
+            Throw
         End Try
     End Function
 
@@ -602,14 +611,14 @@ Public Class FrmMovementsSalesInvoiceProfit
     End Function
 
     ''' <summary>
-    ''' Permissions are loaded before the first automatic report, so the buttons reflect the user's
-    ''' rights once results appear.
+    ''' Permissions are loaded before the first automatic report, which runs only when the user may
+    ''' show it.
     ''' </summary>
     Private Sub FrmMovementsSalesInvoiceProfit_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
         CuID = ""
-        LoadDispaySearchAddItem()
+        If BtnShow.Enabled = True Then LoadDispaySearchAddItem()
     End Sub
 
 
