@@ -5,6 +5,7 @@ Public Class FrmPaymentInvoiceBooking
     Dim Clsmain As New ClsClasses
     Dim ClsPer As New ClsPermissions
     Dim ObP(2) As Object
+    Dim CommLookupFailed As Boolean = False
     Public NetInvP As String = "" : Public AccFIDP As String = "" : Public InvoiceNoP As String = ""
 
     Private Sub FrmPaymentInvoiceBooking_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -44,7 +45,7 @@ Public Class FrmPaymentInvoiceBooking
     End Sub
     Public Sub ShowInvoicePayment()
         Try
-            Dim ConnectionString As SqlConnection = New SqlConnection
+            Using ConnectionString As SqlConnection = New SqlConnection
             ConnectionString.ConnectionString = SqlConstring
             Dim ComandString As SqlCommand = New SqlCommand
             ComandString.Connection = ConnectionString
@@ -78,8 +79,9 @@ Public Class FrmPaymentInvoiceBooking
             ComandString.Dispose()
             ReadCommand.Close()
             ConnectionString.Close()
+            End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub
@@ -92,6 +94,7 @@ Public Class FrmPaymentInvoiceBooking
             ElseIf Asc(e.KeyChar) = 46 Or Asc(e.KeyChar) = 8 Then
                 'ok
             ElseIf Asc(e.KeyChar) = 37 Then
+                e.Handled = True
             Else
                 e.Handled = True
             End If
@@ -149,6 +152,7 @@ Public Class FrmPaymentInvoiceBooking
     End Sub
     Public Sub ShowComm()
         Try
+            CommLookupFailed = False
             ' A zero or negative card amount never carries a commission, so the lookup is skipped.
             If Val(TxtAmoutBank.Text) <= 0 Then
                 TxtCommAmount.Text = 0
@@ -186,7 +190,8 @@ Public Class FrmPaymentInvoiceBooking
             End If
 
         Catch ex As Exception
-
+            CommLookupFailed = True
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub
@@ -232,7 +237,7 @@ Public Class FrmPaymentInvoiceBooking
         ' The commission is recalculated before validating, so ObIn(10) matches the card type and
         ' fund selected at the moment of confirming.
         ShowComm()
-        If (Validations()) Then
+        If (Not CommLookupFailed AndAlso Validations()) Then
 
             ObIn(0) = Val(TxtAmountCash.Text)  ' Cash Value 
             ObIn(1) = Val(TxtAmoutBank.Text) ' VIsa valu
@@ -323,7 +328,7 @@ Public Class FrmPaymentInvoiceBooking
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
-                If Val(TxtAmountCash.Text) > 0 Then
+                If Val(TxtAmoutBank.Text) > 0 Then
                     TxtVisaNote.Focus()
                     TxtVisaNote.SelectAll()
                 Else
@@ -417,7 +422,7 @@ Public Class FrmPaymentInvoiceBooking
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 End Class
