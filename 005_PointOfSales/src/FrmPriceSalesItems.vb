@@ -230,13 +230,15 @@ Public Class FrmPriceSalesItems
 
     End Sub
     Protected Overrides Function ProcessCmdKey(ByRef msg As Windows.Forms.Message, ByVal keyData As Windows.Forms.Keys) As Boolean
-        ' Enter moves focus to the next control. F7 runs the search, F4 prints and Escape closes
-        ' the form.
+        ' Enter moves focus to the next control. F7 runs the search and F4 prints, each only while
+        ' its button is enabled, and Escape closes the form.
         If keyData = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         If keyData = Keys.F7 Then
-            LoadDispaySearchAddItem()
+            If BtnShow.Enabled = True Then
+                LoadDispaySearchAddItem()
+            End If
         End If
         If keyData = Keys.F4 Then
             ' F4 obeys the same permission that enables the print button.
@@ -271,8 +273,8 @@ Public Class FrmPriceSalesItems
             STARTDATE = ""
             ENDDATE = ""
 
-            STARTDATE = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            ENDDATE = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then STARTDATE = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then ENDDATE = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             ' The date range is applied only when both date pickers hold a date. A picker whose
             ' text is just "/  /" counts as empty.
@@ -442,6 +444,7 @@ Public Class FrmPriceSalesItems
             ADDTotal()
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         ' This runs after the Try, so the wait form closes even when the query throws.
@@ -559,8 +562,8 @@ Public Class FrmPriceSalesItems
             'Parameter Fields
             Dim STARTDATE As String = ""
             Dim ENDDATE As String = ""
-            STARTDATE = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            ENDDATE = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then STARTDATE = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then ENDDATE = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             Dim str As String = ""
             Dim Titel As String = ""
@@ -603,6 +606,7 @@ Public Class FrmPriceSalesItems
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -678,7 +682,7 @@ Public Class FrmPriceSalesItems
                 FObject.Frm = "9"
                 FObject.ShowDialog()
                 If FObject.NOR <> "0" Then
-                    CmbEmpName.Text = FObject.NOR
+                    CmbEmpName.SelectedValue = FObject.NOR
                 End If
         End Select
     End Sub
