@@ -198,8 +198,8 @@ Partial Public Class FrmQuotations
     End Sub
 
     Private Sub CmbFund_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles CmbFund.SelectionChangeCommitted
-        ' With no customer selected the balance shows 0 and the masking is left unchanged.
-        If CmbNameCustomers.SelectedValue Is Nothing = True Then
+        ' With no fund selected the balance shows 0 and the masking is left unchanged.
+        If CmbFund.SelectedValue Is Nothing = True Then
             TxtCustomerBalance.Text = 0
         Else
             ' The balance is read for the account linked to the chosen fund, within this branch
@@ -374,7 +374,7 @@ Partial Public Class FrmQuotations
         Dim frm As New FrmDeviceInventory
         frm.ShowDialog()
         If frm.objRe(0) <> "" Then
-            Dim m_streamReader As System.IO.StreamReader = System.IO.File.OpenText(frm.objRe(0))
+            Using m_streamReader As System.IO.StreamReader = System.IO.File.OpenText(frm.objRe(0))
             Dim Lins As String
             Dim l As Integer = 1
             Do
@@ -397,6 +397,7 @@ Partial Public Class FrmQuotations
                 End If
 
             Loop Until Lins Is Nothing
+            End Using
 
         End If
     End Sub
