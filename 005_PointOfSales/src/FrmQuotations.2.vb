@@ -44,11 +44,12 @@ Partial Public Class FrmQuotations
     Sub GetCyrrency()
 
 
-        Dim Drr As SqlDataReader
+        Dim Drr As SqlDataReader = Nothing
         Dim SqlConn As New SqlConnection
         SqlConn.ConnectionString = SqlConstring
         Dim Sqlcomm As New SqlCommand
         Sqlcomm.Connection = SqlConn
+        Try
         SqlConn.Open()
         Sqlcomm.CommandText = "SELECT * FROM  Currency where LocalOrForiegn=0"
         Drr = Sqlcomm.ExecuteReader
@@ -63,9 +64,11 @@ Partial Public Class FrmQuotations
                 PartCurr = Drr.Item("CurrencyPartEng")
             End If
         End If
+        Finally
         Sqlcomm.Dispose()
-        Drr.Close()
+        If Drr IsNot Nothing Then Drr.Close()
         SqlConn.Close()
+        End Try
 
     End Sub
 
@@ -76,11 +79,12 @@ Partial Public Class FrmQuotations
     Sub GetSetting()
 
 
-        Dim Drr As SqlDataReader
+        Dim Drr As SqlDataReader = Nothing
         Dim SqlConn As New SqlConnection
         SqlConn.ConnectionString = SqlConstring
         Dim Sqlcomm As New SqlCommand
         Sqlcomm.Connection = SqlConn
+        Try
         SqlConn.Open()
         Sqlcomm.CommandText = "SELECT * FROM  SettingSystem"
         Drr = Sqlcomm.ExecuteReader
@@ -96,9 +100,11 @@ Partial Public Class FrmQuotations
             Price3D = Val(Len(Price3)) - 2
 
         End If
+        Finally
         Sqlcomm.Dispose()
-        Drr.Close()
+        If Drr IsNot Nothing Then Drr.Close()
         SqlConn.Close()
+        End Try
 
         ' These formats use Price3D even when SettingSystem has no row. In that case Price3D keeps
         ' whatever value it already had.
