@@ -236,11 +236,11 @@ Partial Public Class FrmQuotations
     End Function
     '/////////////////////////////////////////////////////////////////////////////////////////////////////////////
     Private Sub LoadDispayInvoices()
+        Dim SCon As New SqlConnection
         Try
 
             Dim ReQno As String
             ReQno = ""
-            Dim SCon As New SqlConnection
             SCon.ConnectionString = SqlConstring
             SCon.Open()
             Dim SCmd As New SqlCommand
@@ -299,6 +299,9 @@ Partial Public Class FrmQuotations
             ' Once a stored quotation is loaded, its price list cannot be changed.
             CmbPrice.Enabled = False
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            SCon.Dispose()
         End Try
     End Sub
 
@@ -509,7 +512,7 @@ Partial Public Class FrmQuotations
                     FrmInv.DGVINVOICE.AllowUserToAddRows = False
 
                 End If
-                FrmInv.IID = CmbItemNo.SelectedValue
+                FrmInv.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 FrmInv.ShowDialog()
                 DGVINVOICE.CurrentRow.Cells("SerialNo").Value = SerialNoR
                 DGVINVOICE.CurrentRow.Cells("NotesItem").Value = NotesItemR
