@@ -23,6 +23,7 @@ Partial Public Class FrmQuotations
             ' Delete
             If BtnDelete.Enabled = True Then
                 Call DELETERECORDmESSGE()
+                Return True
 
             Else
 
@@ -35,6 +36,7 @@ Partial Public Class FrmQuotations
             ' Add New
             If BtnNew.Enabled = True Then
                 Call NEWRECORD()
+                Return True
             Else
                 Return False
             End If
@@ -46,6 +48,7 @@ Partial Public Class FrmQuotations
             ' Undo
             If BtnUndo.Enabled = True Then
                 Call BTNUNDORECORD()
+                Return True
             Else
                 Return False
             End If
@@ -57,6 +60,7 @@ Partial Public Class FrmQuotations
             ' Find
             If BtnFind.Enabled = True Then
                 Call BTNFINDRECORD()
+                Return True
             Else
                 Return False
             End If
@@ -68,6 +72,7 @@ Partial Public Class FrmQuotations
             'Edit
             If BtnEdit.Enabled = True Then
                 Call BTNEDITRECORD()
+                Return True
             Else
                 Return False
             End If
@@ -80,6 +85,7 @@ Partial Public Class FrmQuotations
             ' Print
             If BtnPrint.Enabled = True Then
                 Call BTNPRINTED()
+                Return True
             Else
                 Return False
             End If
@@ -92,6 +98,7 @@ Partial Public Class FrmQuotations
             ' Save
             If BtnSave.Enabled = True Then
                 Call BTNSAVEANDUPDATERECORD()
+                Return True
             Else
                 Return False
             End If
@@ -102,6 +109,7 @@ Partial Public Class FrmQuotations
             ' Exit
             If BtnExit.Enabled = True Then
                 Me.Close()
+                Return True
             Else
                 Return False
             End If
@@ -113,6 +121,7 @@ Partial Public Class FrmQuotations
 
 
 
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 #Region "BTNENABLED"
     ''' <summary>
@@ -336,7 +345,7 @@ Partial Public Class FrmQuotations
             TxtInvoiceNo.SelectAll()
             PostGaid(UserLoginID)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub
@@ -497,14 +506,15 @@ Partial Public Class FrmQuotations
     Private Sub DELETERECORDmESSGE()
         If TxtID.Text <> "" Then
 
-            Dim Response As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Dim Response As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If Response = vbYes Then
                 ' Without permission 581 a PIN is required. A P of 0 from the dialog aborts the
                 ' delete.
                 If ClsPer.HasPermission(PermissionString, 581) = False Then
-                    Dim FORM1 As New FrmConfimPasswordPIN
-                    FORM1.ShowDialog()
-                    If FORM1.P = 0 Then Exit Sub
+                    Using FORM1 As New FrmConfimPasswordPIN
+                        FORM1.ShowDialog()
+                        If FORM1.P = 0 Then Exit Sub
+                    End Using
 
                 End If
 
@@ -531,13 +541,13 @@ Partial Public Class FrmQuotations
 
         Dim CnDelete As New SqlConnection
         CnDelete.ConnectionString = SqlConstring
-        ' The connection is opened outside the Try, so a failure to open reaches the caller.
-        CnDelete.Open()
+        ' The connection is opened inside the Try, so a failure to open is reported below.
         Dim CmDelete As New SqlCommand
         CmDelete.Connection = CnDelete
         CmDelete.CommandType = CommandType.StoredProcedure
 
         Try
+            CnDelete.Open()
             CmDelete.Parameters.Clear()
             CmDelete.CommandText = "Delete_AllInvioces"
 
@@ -558,9 +568,9 @@ Partial Public Class FrmQuotations
             Beep()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
-        ' Reached even after a swallowed error, so the command and connection are released either
+        ' Reached even after an error, so the command and connection are released either
         ' way.
         CmDelete.Dispose()
         CnDelete.Close()
