@@ -232,6 +232,9 @@ GoToNext:
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo GoToNext
                     Else
+                        TRAN.Rollback()
+                        cmd.Dispose()
+                        ConSave.Close()
                         Exit Sub
                     End If
                 End If
@@ -344,9 +347,10 @@ GoToNext:
                 Undo = ""
             End If
         Catch ex As Exception
-            ' Any exception undoes the header, the details and, in edit mode, the delete, so the
-            ' database keeps the state it had before the save.
-            TRAN.Rollback()
+            ' An exception before the commit undoes the header, the details and, in edit mode, the
+            ' delete, so the database keeps the state it had before the save.
+            If TRAN.Connection IsNot Nothing Then TRAN.Rollback()
+            MessageBox.Show(ex.Message, (Clsmain.GetMsg("HeaderRepN")))
         End Try
         cmd.Dispose()
         ConSave.Close()
