@@ -114,6 +114,10 @@ Partial Public Class FrmQuotations
             End With
         Next
     End Sub
+    Private Function CellText(ByVal v As Object) As Object
+        If v Is Nothing OrElse IsDBNull(v) Then Return ""
+        Return v
+    End Function
     ''' <summary>
     ''' Returns the index of the first plain row (OfferItem and ProductItem both "0") that matches,
     ''' or "" when none does. Price is compared with Val, so "10" and "10.00" match.
@@ -122,8 +126,8 @@ Partial Public Class FrmQuotations
         Try
             IsValis = ""
             For Each row As DataGridViewRow In Me.DGVINVOICE.Rows
-                If (row.Cells("OfferItem").Value = "0" And row.Cells("ProductItem").Value = "0") Then
-                    If (row.Cells("ItemID").Value = i And row.Cells("UnitID").Value = i1 And row.Cells("WareHouseID").Value = i2 And row.Cells("BatchNo").Value = i3 And Val(row.Cells("Price").Value) = Val(Price)) Then
+                If (CellText(row.Cells("OfferItem").Value) = "0" And CellText(row.Cells("ProductItem").Value) = "0") Then
+                    If (CellText(row.Cells("ItemID").Value) = i And CellText(row.Cells("UnitID").Value) = i1 And CellText(row.Cells("WareHouseID").Value) = i2 And CellText(row.Cells("BatchNo").Value) = i3 And Val(CellText(row.Cells("Price").Value)) = Val(Price)) Then
                         IsValis = row.Cells("ItemID").RowIndex.ToString
                         Exit For
                     End If
