@@ -18,7 +18,7 @@ Partial Public Class FrmQuotations
             Exit Sub
 
         End If
-        ' An exception anywhere below ends the handler with no message, and a row already added to
+        ' An exception anywhere below ends the handler with a message, and a row already added to
         ' TbD stays in the grid.
         Try
             ShowAmountPercent(TxtDiscountItems.Text)
@@ -192,7 +192,7 @@ Partial Public Class FrmQuotations
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -207,9 +207,9 @@ Partial Public Class FrmQuotations
     End Sub
 
     Sub loadDispalyItemJoin(ByVal ItemID As String, ByVal Qty As String, ByVal WarID As String, ByVal NewR As String, ByVal BatchNo As String)
+        Dim ConnectionDetails As SqlConnection = Nothing
         Try
             Dim CommandDetails As SqlCommand
-            Dim ConnectionDetails As SqlConnection
             Dim Row As DataRow
             Dim CreatTable As String
             Dim PriceItems As String
@@ -317,7 +317,10 @@ Partial Public Class FrmQuotations
 
                     ' Finds the existing component row by its own keys plus the parent batch and
                     ' parent item.
-                    NumRowIDT = IsValisJoin(ReaderDetails("ItemIDJ").ToString, ReaderDetails("UnitIDJ").ToString, ReaderDetails("WareHouseIDJ").ToString, ReaderDetails("BatchNo").ToString, BatchNo, ItemID)
+                    ' A component that was not expanded into the grid has no row to update.
+                    Dim RowJ As String = IsValisJoin(ReaderDetails("ItemIDJ").ToString, ReaderDetails("UnitIDJ").ToString, ReaderDetails("WareHouseIDJ").ToString, ReaderDetails("BatchNo").ToString, BatchNo, ItemID)
+                    If RowJ = "" Then Continue While
+                    NumRowIDT = RowJ
 
                     DGVINVOICE.Rows(NumRowIDT).Cells("Quantity").Value = Val(ReaderDetails("QuantityJ").ToString)
                     DGVINVOICE.Rows(NumRowIDT).Cells("TotalDetails").Value = Math.Round(Val(DGVINVOICE.Rows(NumRowIDT).Cells("Quantity").Value) * Val(DGVINVOICE.Rows(NumRowIDT).Cells("Price").Value), 3)
@@ -332,10 +335,14 @@ Partial Public Class FrmQuotations
 
 
             End While
-
+            ReaderDetails.Close()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If ConnectionDetails IsNot Nothing Then
+                ConnectionDetails.Dispose()
+            End If
         End Try
     End Sub
 
