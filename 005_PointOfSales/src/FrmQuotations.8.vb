@@ -148,6 +148,8 @@ Partial Public Class FrmQuotations
             Clsmain.UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "8")
             BtnPrint.Enabled = True
         Catch ex As Exception
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -193,9 +195,10 @@ Partial Public Class FrmQuotations
     ''' is found and every step completes.
     ''' </summary>
     Public Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
+        Dim cnnNew As New SqlClient.SqlConnection
+        Dim readerNew As SqlClient.SqlDataReader = Nothing
         Try
             GetBarcodeUnitItems = False
-            Dim cnnNew As New SqlClient.SqlConnection
             cnnNew.ConnectionString = SqlConstring
             Dim Command As New SqlClient.SqlCommand
             Command.Connection = cnnNew
@@ -206,7 +209,6 @@ Partial Public Class FrmQuotations
                 Command.CommandText = "SELECT ItemID,ItemName,ItemNameEng,UnitID,BatchNo,AmountVan FROM ViewIndexOfItems WHERE  BatchNo=@ItemCode and BranchID=" & BranchID & ""
             End If
             Command.Parameters.AddWithValue("@ItemCode", Me.CmbItemNo.Text)
-            Dim readerNew As SqlClient.SqlDataReader
             readerNew = Command.ExecuteReader()
             If readerNew.Read Then
                 ' The scanned barcode or batch is replaced by the item ID before the unit,
@@ -261,6 +263,9 @@ Partial Public Class FrmQuotations
             readerNew.Close()
             cnnNew.Close()
         Catch ex As Exception
+        Finally
+            If readerNew IsNot Nothing Then readerNew.Close()
+            cnnNew.Close()
         End Try
     End Function
 
