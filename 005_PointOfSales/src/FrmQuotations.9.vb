@@ -83,6 +83,7 @@ Partial Public Class FrmQuotations
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -181,7 +182,7 @@ Partial Public Class FrmQuotations
             If BtnSave.Enabled = True Then
                 Dim BanValue As String
                 BanValue = ""
-                Dim sqlConnection1 As New SqlConnection
+                Using sqlConnection1 As New SqlConnection
                 Dim cmd As New SqlCommand
                 Dim reader As SqlDataReader
                 sqlConnection1.ConnectionString = SqlConstring
@@ -217,6 +218,7 @@ Partial Public Class FrmQuotations
                 End If
                 reader.Close()
                 sqlConnection1.Close()
+                End Using
 
             End If
         Catch ex As Exception
@@ -293,12 +295,12 @@ Partial Public Class FrmQuotations
 
             '     'حاله مكافئه
             If BounsTax = "False" Then
-                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01, 3)
+                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
 
             Else
 
                 '    'حاله غير مكافئه
-                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text))) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01, 3)
+                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text))) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
             End If
 
             '     'SHOW  PERCENTP  AFTER   CHANGE PERCENT 
