@@ -290,6 +290,7 @@ Partial Public Class FrmReceiptSalesInvoices
             cmd.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
             Dim read As SqlClient.SqlDataReader
             read = cmd.ExecuteReader
+            Try
             If read.Read Then
                 TxtID.Text = read("InvoiceCode").ToString()
                 TxtInvoiceNo.Text = read("InvoiceID").ToString()
@@ -327,10 +328,14 @@ Partial Public Class FrmReceiptSalesInvoices
                 UserOldNo = read("UserID").ToString()
                 PostGaid(read("UserID").ToString())
             End If
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            End Try
             ' This opens its own connection, so the reader that is still open here does not block
             ' it.
             GetDataInvoice()
             read.Close()
+            con.Close()
             FillGridAdju()
             SUMTotal()
             FillData()
