@@ -51,6 +51,8 @@ Partial Public Class FrmReceiptSalesInvoices
                 End If
             End If
         Catch ex As Exception
+            ClearText()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     ''' <summary>
@@ -72,6 +74,7 @@ Partial Public Class FrmReceiptSalesInvoices
         If keyData = Keys.F8 Then
             If BtnDelete.Enabled Then
                 DELETERECORDmESSGE()
+                Return True
             Else
             End If
         End If
@@ -79,6 +82,7 @@ Partial Public Class FrmReceiptSalesInvoices
         If keyData = Keys.F2 Then
             If BtnNew.Enabled = True Then
                 NEWRECORD()
+                Return True
             Else
             End If
         End If
@@ -86,6 +90,7 @@ Partial Public Class FrmReceiptSalesInvoices
         If keyData = Keys.F6 Then
             If BtnUndo.Enabled Then
                 BTNUNDORECORD()
+                Return True
             Else
             End If
         End If
@@ -93,6 +98,7 @@ Partial Public Class FrmReceiptSalesInvoices
         If keyData = Keys.F7 Then
             If BtnFind.Enabled Then
                 BTNFINDRECORD()
+                Return True
             Else
             End If
         End If
@@ -100,6 +106,7 @@ Partial Public Class FrmReceiptSalesInvoices
         If keyData = Keys.F3 Then
             If BtnEdit.Enabled Then
                 BTNEDITRECORD()
+                Return True
             Else
             End If
         End If
@@ -107,6 +114,7 @@ Partial Public Class FrmReceiptSalesInvoices
         If keyData = Keys.F4 Then
             If BtnPrint.Enabled Then
                 BTNPRINTED()
+                Return True
             Else
             End If
         End If
@@ -114,6 +122,7 @@ Partial Public Class FrmReceiptSalesInvoices
         If keyData = Keys.F5 Then
             If BtnSave.Enabled Then
                 BTNSAVEANDUPDATERECORD()
+                Return True
             Else
             End If
         End If
@@ -121,10 +130,12 @@ Partial Public Class FrmReceiptSalesInvoices
         If keyData = Keys.Escape Then
             If BtnExit.Enabled = True Then
                 Me.Close()
+                Return True
             Else
             End If
         End If
 
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     ''' <summary>
     ''' View mode turns off Save and Undo, turns on the other buttons, lets the grid fill the form
@@ -276,6 +287,7 @@ Partial Public Class FrmReceiptSalesInvoices
             TxtInvoiceNo.SelectAll()
             PostGaid(ModPointOfSales.UserLoginID)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub CLEARDATA()
@@ -372,7 +384,7 @@ Partial Public Class FrmReceiptSalesInvoices
     Private Sub DELETERECORDmESSGE()
         If TxtID.Text <> "" Then
             Dim IntDelete As String
-            IntDelete = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            IntDelete = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If IntDelete = vbYes Then
                 If Not ClsPer.HasPermission(ModPointOfSales.PermissionString, 581) Then
                     Dim frm As New Classes.FrmConfimPasswordPIN
@@ -422,7 +434,8 @@ Partial Public Class FrmReceiptSalesInvoices
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
-            MyTrans.Rollback()
+            If MyTrans.Connection IsNot Nothing Then MyTrans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Command.Dispose()
         Conn.Close()
