@@ -414,9 +414,10 @@ Er:
             End If
 
         Catch ex As Exception
-            ' Any exception in the three inserts undoes all of them. No message is shown, so the
-            ' screen state is the only sign the save failed.
-            mytransaction.Rollback()
+            ' Any exception in the three inserts undoes all of them, and the error text is shown
+            ' to the user.
+            If mytransaction.Connection IsNot Nothing Then mytransaction.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         com.Dispose()
 
