@@ -222,6 +222,7 @@ Partial Public Class FrmReceiptSalesInvoices
                 Dim cn As SqlConnection
                 cn = New SqlConnection
                 cn.ConnectionString = SqlConstring
+                Try
                 cn.Open()
                 Dim cm As SqlCommand
                 cm = New SqlCommand
@@ -249,7 +250,9 @@ Partial Public Class FrmReceiptSalesInvoices
                     End If
                 End If
                 dr.Close()
+                Finally
                 cn.Close()
+                End Try
             End If
 
         Catch ex As Exception
@@ -297,6 +300,7 @@ Partial Public Class FrmReceiptSalesInvoices
             Dim dr As SqlDataReader
             cm.Connection = cn
 
+            Try
             cn.Open()
             ' Only an invoice of FrmValue 9 in the current financial period and branch is
             ' accepted.
@@ -344,8 +348,11 @@ Partial Public Class FrmReceiptSalesInvoices
             PerPrice()
             FillData()
             dr.Close()
+            Finally
             cn.Close()
+            End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
 
         End Try
     End Sub
@@ -372,7 +379,7 @@ Partial Public Class FrmReceiptSalesInvoices
         Dim RQuantity As String = "isnull((select  sum(Quantity) from       ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID " & _
         " and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FrmValue=10),0)"
 
-        Dim RQuantity_Bouns As String = "isnull((select  sum(v) from       ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID " & _
+        Dim RQuantity_Bouns As String = "isnull((select  sum(QuantityBouns) from       ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID " & _
         " and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FrmValue=10),0)"
 
         ' Remaining quantity per item, unit, warehouse and batch is what was sold minus what is
@@ -381,7 +388,7 @@ Partial Public Class FrmReceiptSalesInvoices
         ' percent of total. NULLIF leaves PerDis at 0 when the total is 0; otherwise a total of
         ' 200 with a discount of 10 gives PerDis 5.
         Ad = New SqlDataAdapter("Select 0 as ID, InvoiceCode, ItemID,Case When  BatchNo ='' then " & Itemname & " else " & Itemname & " +' # '+ BatchNo end  as CmbItemNameD, UnitID, WarehouseID,BatchNo," & _
-          " Sum(Quantity)-" & RQuantity & "-" & MQuantity & " as Quantity, sum(QuantityBouns)-" & RQuantity & "-" & M_Q_Bouns & " as QuantityBouns, min(QuantityFull) as QuantityFull, Round(ISNULL(Sum(TotalDetails)/Sum(Quantity),0),3) as Price,0 as TotalDetails,Round(ISNULL((Sum(DiscountDetails)*100)/NULLIF(Sum(TotalDetails),0),0),5) as PerDis,0 as DiscountDetails,0 as TaxDetails, 0 as NetDetails, min(CostPrice) as CostPrice,min(OtherPrice) as OtherPrice,Min(TaxPerItem) as TaxPerItem,Min(StatsTax) as StatsTax" & _
+          " Sum(Quantity)-" & RQuantity & "-" & MQuantity & " as Quantity, sum(QuantityBouns)-" & RQuantity_Bouns & "-" & M_Q_Bouns & " as QuantityBouns, min(QuantityFull) as QuantityFull, Round(ISNULL(Sum(TotalDetails)/NULLIF(Sum(Quantity),0),0),3) as Price,0 as TotalDetails,Round(ISNULL((Sum(DiscountDetails)*100)/NULLIF(Sum(TotalDetails),0),0),5) as PerDis,0 as DiscountDetails,0 as TaxDetails, 0 as NetDetails, min(CostPrice) as CostPrice,min(OtherPrice) as OtherPrice,Min(TaxPerItem) as TaxPerItem,Min(StatsTax) as StatsTax" & _
                     " from ViewAllInvoice_InvoiceDetails where InvoiceCode =@ID GROUP BY InvoiceCode, ItemID, UnitID ,WarehouseID,BatchNo," & Itemname & " Order By Min(ID)", SqlConstring)
         Ad.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
         ' @ReturnInvoiceID is the sales invoice number typed by the user. @ID is the InvoiceCode
