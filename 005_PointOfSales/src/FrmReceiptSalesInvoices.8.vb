@@ -188,6 +188,7 @@ Partial Public Class FrmReceiptSalesInvoices
                         CmbUnitName.Focus()
                         CmbBatchNo.SelectedValue = ItemSearch.BacthSearchNo
                     End If
+                    ItemSearch.Dispose()
                 End If
         End Select
     End Sub
@@ -246,6 +247,7 @@ Partial Public Class FrmReceiptSalesInvoices
                         CmbUnitName.Focus()
                         CmbBatchNo.SelectedValue = ItemSearch.BacthSearchNo
                     End If
+                    ItemSearch.Dispose()
                 End If
         End Select
     End Sub
@@ -276,6 +278,7 @@ Partial Public Class FrmReceiptSalesInvoices
 
         ItemSearch.GETITEMSNO("RSIn", CmbItemNo.Text)
         ItemSearch.ShowDialog()
+        ItemSearch.Dispose()
         ' An empty ItemsNo means no item was chosen, so the fields are left unchanged.
         If ItemsNo <> "" Then
             CmbItemNo.Text = ItemsNo
