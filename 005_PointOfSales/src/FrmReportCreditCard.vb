@@ -58,7 +58,7 @@ Public Class FrmReportCreditCard
     End Sub
     Private Sub FillGridSearch()
         ' DoEvents lets the wait form paint before the query blocks the UI thread. The form is
-        ' closed after the Try, and because the Catch swallows errors it closes even when the
+        ' closed after the Try, and because the Catch handles errors it closes even when the
         ' query fails.
         Dim Btn As New FrmPleaseWait
         Btn.Show()
@@ -76,8 +76,8 @@ Public Class FrmReportCreditCard
                 NameField = "MDDNameEng"
 
             End If
-            CmbFromT = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            CMBToT = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then CmbFromT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then CMBToT = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             ' The period filter is added only when neither date picker's text is "/  /".
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
 
@@ -151,7 +151,7 @@ Public Class FrmReportCreditCard
             ADDTotal()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         Clsmain.DBOperation()
         Btn.Close()
@@ -315,8 +315,8 @@ Public Class FrmReportCreditCard
             Dim CmbFromT = ""
             Dim CMBToT = ""
 
-            CmbFromT = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            CMBToT = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then CmbFromT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then CMBToT = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             rptName = ""
             kind = ""
             Dim Add As String = ""
@@ -339,6 +339,7 @@ Public Class FrmReportCreditCard
             Exit Function
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Function
 
