@@ -206,7 +206,7 @@ Public Class FrmReportOfBookingQuntitys
                 SearchParams.Add(New SqlParameter("@ItemNo", CmbItemNo.Text))
             End If
             If CmbItemName.Text.Trim <> "" Then
-                WhereInvoice = WhereInvoice & "  And (ItemName like @ItemName or ItemNameEng like @ItemName)"
+                WhereInvoice = WhereInvoice & "  And (max(ItemName) like @ItemName or max(ItemNameEng) like @ItemName)"
                 SearchParams.Add(New SqlParameter("@ItemName", "%" & CmbItemName.Text & "%"))
             End If
 
@@ -405,9 +405,11 @@ Public Class FrmReportOfBookingQuntitys
     End Sub
 
     Private Sub FrmReportOfBookingQuntirys_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        FillGridSearch()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled Then
+            FillGridSearch()
+        End If
     End Sub
 
     Private Sub CmbEmpName_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbEmpName.KeyUp
@@ -419,7 +421,7 @@ Public Class FrmReportOfBookingQuntitys
                 item.Frm = "9"
                 item.ShowDialog()
                 If item.NOR <> "0" Then
-                    CmbEmpName.Text = item.NOR
+                    CmbEmpName.SelectedValue = item.NOR
                 End If
         End Select
     End Sub
