@@ -69,7 +69,7 @@ Public Class FrmReportOfCustomerPoint
             MoveRow()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' This runs whether the query succeeded or not.
         Clsmain.DBOperation()
