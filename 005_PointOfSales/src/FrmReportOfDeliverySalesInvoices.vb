@@ -80,7 +80,7 @@ Public Class FrmReportOfDeliverySalesInvoices
         ' The separator row is added before the sums are taken, and its money columns are null.
         Try
             Dim newRow1 As DataRow = Tb.Tables("ViewAllInvoice").NewRow()
-            newRow1("InvoiceID") = 0
+            newRow1("InvoiceID") = DBNull.Value
             newRow1("DateGr") = "========"
             newRow1("PCName") = "=================="
             newRow1("ReturnInvoiceID") = 0
@@ -179,7 +179,7 @@ Public Class FrmReportOfDeliverySalesInvoices
             ElseIf DUOrder.SelectedIndex = 4 Then
                 ' The cast sorts number text by value, so "9" comes before "10".
                 Condition = Condition & " Order By Cast(InvoiceID as int)"
-                OrderBy = " Order By InvoiceID"
+                OrderBy = " Order By Cast(InvoiceID as int)"
             ElseIf DUOrder.SelectedIndex = 5 Then
                 Condition = Condition & " Order By DateGr,TimeIN"
                 OrderBy = " Order By DateGr,TimeIN"
@@ -212,7 +212,7 @@ Public Class FrmReportOfDeliverySalesInvoices
 
             MoveRow()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         PWForm.Close()
@@ -324,11 +324,12 @@ Public Class FrmReportOfDeliverySalesInvoices
         If Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 0 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then e.Handled = True
     End Sub
     Private Sub FrmReportOfDeliverySalesInvoices_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        ' This first search runs before permissions are read, so the show permission does not gate
-        ' it.
-        FillGridSearch()
+        ' This first search runs after permissions are read, so the show permission gates it.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then
+            FillGridSearch()
+        End If
 
     End Sub
 
