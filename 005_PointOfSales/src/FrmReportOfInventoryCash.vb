@@ -151,8 +151,8 @@ Public Class FrmReportOfInventoryCash
         End If
         Dim MyCommand As SqlClient.SqlCommand = New SqlClient.SqlCommand()
         MyCommand.Connection = MyConnection
-        ' The delete, the inserts and the BookMark update commit together; any exception rolls
-        ' them all back without a message.
+        ' The delete, the inserts and the BookMark update commit together; an exception before the
+        ' commit rolls them all back, and any exception shows its message.
         Dim MyTransaction As SqlClient.SqlTransaction = MyConnection.BeginTransaction()
         MyCommand.Transaction = MyTransaction
         MyCommand.CommandType = CommandType.Text
@@ -206,8 +206,8 @@ Public Class FrmReportOfInventoryCash
                     End If
                 End If
             Next
-            DateD1 = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            DateD2 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            DateD1 = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            DateD2 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             ' Each optional clause needs its matching parameter, which is added under the same
             ' condition further down; keep the two in step.
             If CmbUserName.SelectedValue <> 0 Then F &= " and UserID=@UserID"
@@ -239,7 +239,8 @@ Public Class FrmReportOfInventoryCash
             SendEmails()
             MessageBox.Show(Clsmain.GetMsg("FinishSave"), Clsmain.GetMsg("HeaderRepN"))
         Catch ex As Exception
-            MyTransaction.Rollback()
+            If MyTransaction.Connection IsNot Nothing Then MyTransaction.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
 
         End Try
         MyCommand.Dispose()
@@ -255,8 +256,8 @@ Public Class FrmReportOfInventoryCash
         Try
             Dim DateD1 As String = ""
             Dim DateD2 As String = ""
-            DateD1 = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            DateD2 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateD1 = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then DateD2 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             Dim strSelectionFormula As String = ""
             Dim dsRpt As New Reports.DSReport
             Dim rptDocument As String = ""
@@ -366,10 +367,10 @@ Public Class FrmReportOfInventoryCash
         Dim FrmP As New Classes.FrmPleaseWait
         FrmP.Show()
         Application.DoEvents()
+        Dim ConnClie As New SqlClient.SqlConnection
         Try
 
             Dim Adapter As SqlClient.SqlDataAdapter
-            Dim ConnClie As New SqlClient.SqlConnection
             Dim SQLCmd As New SqlClient.SqlCommand
             ConnClie.ConnectionString = SqlConstring
             ConnClie.Open()
@@ -409,6 +410,7 @@ Public Class FrmReportOfInventoryCash
         Catch ex As Exception
 
         End Try
+        ConnClie.Close()
         Clsmain.DBOperation()
         FrmP.Close()
 
@@ -420,8 +422,8 @@ Public Class FrmReportOfInventoryCash
         Dim DateD2 As String = ""
         Dim DT As DataRow
         Dim F As String = ""
-        DateD1 = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-        DateD2 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+        DateD1 = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+        DateD2 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
         F = F & " And DateGr +' '+ TimeIN  BETWEEN @DateD1 AND @DateD2"
 
         If CmbUserName.SelectedValue <> 0 Then F = F & " and UserID=@UserID"
@@ -498,7 +500,7 @@ Public Class FrmReportOfInventoryCash
         SAVERECORD()
     End Sub
     Private Sub DELETERECORDmESSGE()
-        Dim Result As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim Result As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If Result = DialogResult.Yes Then
             DeleteRecord()
         Else
