@@ -67,9 +67,9 @@ Public Class FrmReportOfInventoryCashDetails
                 ' @UserID exists only in this branch, and both WW and WW1 refer to it.
                 SelectCmd.Parameters.AddWithValue("@UserID", CmbUserName.SelectedValue)
             End If
-            ' This is always added, whatever the date check above decided. It limits the list to
-            ' users with matching invoices in AllInvoices, dated by DateGr and not DateDayin.
-            WW1 &= " and UserID in (Select UserID from AllInvoices where BranchID= @BranchID  And DateGr   BETWEEN @DateFrom AND @DateTo and FrmValue In (9,10,30,31) And PayType=0)"
+            ' This is always added. It limits the list to users with matching invoices in
+            ' AllInvoices, dated by DateGr and not DateDayin when neither picker is blank.
+            WW1 &= " and UserID in (Select UserID from AllInvoices where BranchID= @BranchID " & If(DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /", " And DateGr   BETWEEN @DateFrom AND @DateTo", "") & " and FrmValue In (9,10,30,31) And PayType=0)"
             If CmbNameSalesman.SelectedValue = 0 Then
             Else
                 WW &= "  And SalesManCode= @SalesManCode"
@@ -102,6 +102,7 @@ Public Class FrmReportOfInventoryCashDetails
             FillData()
             MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' This runs whether or not the query threw, so the wait form always closes.
         Clsmain.DBOperation()
