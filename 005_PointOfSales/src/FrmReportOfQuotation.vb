@@ -51,12 +51,12 @@ Public Class FrmReportOfQuotation
             If TxtFromNo.Text <> "" And TxtToNo.Text <> "" Then
 
                 Addjcriteria = "And InvoiceID  BETWEEN @FromNo AND @ToNo "
-                SearchParams.Add(New SqlClient.SqlParameter("@FromNo", CObj(TxtFromNo.Text)))
-                SearchParams.Add(New SqlClient.SqlParameter("@ToNo", CObj(TxtToNo.Text)))
+                SearchParams.Add(New SqlClient.SqlParameter("@FromNo", CObj(CDec(TxtFromNo.Text))))
+                SearchParams.Add(New SqlClient.SqlParameter("@ToNo", CObj(CDec(TxtToNo.Text))))
             ElseIf TxtFromNo.Text <> "" Then
                 Addjcriteria = "And InvoiceID  =@FromNo "
-                ' CDec throws on a non-numeric entry. The catch then leaves the previous results
-                ' in Tb, because Clear has not run yet.
+                ' CDec throws on a non-numeric entry. The catch then clears the previous results
+                ' from Tb.
                 SearchParams.Add(New SqlClient.SqlParameter("@FromNo", CObj(CDec(TxtFromNo.Text))))
             End If
 
@@ -70,7 +70,7 @@ Public Class FrmReportOfQuotation
             If TxtCustomerName.Text.Trim = "" Then
             Else
                 Addjcriteria = Addjcriteria & "  And (PCName like @CustName OR PCNameEng like @CustName)"
-                SearchParams.Add(New SqlClient.SqlParameter("@CustName", CObj(TxtCustomerName.Text)))
+                SearchParams.Add(New SqlClient.SqlParameter("@CustName", CObj("%" & TxtCustomerName.Text & "%")))
 
 
             End If
@@ -114,7 +114,7 @@ Public Class FrmReportOfQuotation
                 AddjcriteriaPri = " Order By NetInv ASC"
             ElseIf DUOrder.SelectedIndex = 4 Then
                 Addjcriteria = Addjcriteria & " Order By Cast(InvoiceID as int)"
-                AddjcriteriaPri = " Order By InvoiceID"
+                AddjcriteriaPri = " Order By Cast(InvoiceID as int)"
             ElseIf DUOrder.SelectedIndex = 5 Then
                 Addjcriteria = Addjcriteria & " Order By DateGr,TimeIN"
                 AddjcriteriaPri = " Order By DateGr,TimeIN"
@@ -144,6 +144,8 @@ Public Class FrmReportOfQuotation
             MoveRow()
         Catch ex As Exception
 
+            Tb.Clear()
+            MsgBox(ex.Message)
         End Try
         ' This runs even when the search fails, and so does closing the wait form.
         Clsmain.DBOperation()
@@ -183,7 +185,6 @@ Public Class FrmReportOfQuotation
             NewRow("PCName") = "================"
             NewRow("Type") = "======="
             NewRow("Customer") = "=========="
-            NewRow("InvoiceID") = 0
             Tb.Tables("ViewAllInvoice").Rows.Add(NewRow)
 
             ' The totals row leaves InvoiceID null, so a double-click on it opens nothing.
@@ -304,6 +305,7 @@ Public Class FrmReportOfQuotation
             Frm.Show()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
