@@ -127,7 +127,7 @@ Public Class FrmReportOfReturnSalesInvoices
         Try
 
             Dim row As DataRow = Tb.Tables("ViewAllInvoice").NewRow()
-            row("InvoiceID") = 0
+            row("InvoiceID") = DBNull.Value
             row("DateGr") = "========"
             row("PCName") = "=================="
             row("Customer") = "=========="
@@ -160,9 +160,6 @@ Public Class FrmReportOfReturnSalesInvoices
             sear = ""
             sear1 = ""
 
-            sear = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            sear1 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
-
 
             ' When both numbers are given, a range is used. When only From is given, an exact
             ' match is used. A To number without a From number is ignored. The values are bound as
@@ -176,6 +173,8 @@ Public Class FrmReportOfReturnSalesInvoices
             ' /". Each bound is the picker date joined to its time, compared against DateGr and
             ' TimeIN joined with a space.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
+                sear = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+                sear1 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
                 FromID = FromID & " And DateGr +' '+ TimeIN  BETWEEN '" & sear & "' AND '" & sear1 & "'"
             End If
             ' A selected value of 0 means no filter on that field. Every lookup combo is set to 0
@@ -270,7 +269,7 @@ Public Class FrmReportOfReturnSalesInvoices
                 FlagID = " Order By NetInv ASC"
             ElseIf DUOrder.SelectedIndex = 4 Then
                 FromID = FromID & " Order By Cast(InvoiceID as int)"
-                FlagID = " Order By InvoiceID"
+                FlagID = " Order By Cast(InvoiceID as int)"
             ElseIf DUOrder.SelectedIndex = 5 Then
                 FromID = FromID & " Order By DateGr,TimeIN"
                 FlagID = " Order By DateGr,TimeIN"
@@ -308,7 +307,7 @@ Public Class FrmReportOfReturnSalesInvoices
             ADDTotal()
             MoveRow()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         frmpl.Close()
@@ -395,8 +394,8 @@ Public Class FrmReportOfReturnSalesInvoices
             Dim search1 As String
             search = ""
             search1 = ""
-            search = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            search1 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then search = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then search1 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             Dim adds As String = ""
             Dim Repath As String = ""
@@ -441,12 +440,14 @@ Public Class FrmReportOfReturnSalesInvoices
     End Sub
 
     ''' <summary>
-    ''' The list loads once when the form first appears. After that, it reloads only through Show or
-    ''' F7.
+    ''' The list loads once when the form first appears, if the user may show it. After that, it
+    ''' reloads only through Show or F7.
     ''' </summary>
     Private Sub FrmReportOfReturnSalesInvoices_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        FillGridSearch()
         SetThisFormPermissions()
+        If BtnShow.Enabled Then
+            FillGridSearch()
+        End If
     End Sub
 
     Private Sub btnPrintCashier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintCashier.Click
@@ -460,8 +461,8 @@ Public Class FrmReportOfReturnSalesInvoices
             Dim search1 As String
             search = ""
             search1 = ""
-            search = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            search1 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then search = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then search1 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             Dim adds As String = ""
             Dim Repath As String = ""
