@@ -105,6 +105,10 @@ Public Class FrmReportOfSalesInvoices
         BtnShow.Enabled = ClsPer.HasPermission(PermissionString, 244)
         BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 245)
     End Sub
+    Private Function FormatBound(ByVal S As String) As String
+        If IsDate(S) Then Return Format(CDate(S), "yyyy/MM/dd HH:mm")
+        Return S
+    End Function
     Public Function GetTypeAddjR(ByVal Addj As String)
         adjuR = Addj
     End Function
@@ -121,8 +125,8 @@ Public Class FrmReportOfSalesInvoices
             Dim Fr As String = ""
             Dim TO_DGR As String = ""
 
-            Fr = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            TO_DGR = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            Fr = FormatBound(DTFrom.Text & " " & FromTime.Text)
+            TO_DGR = FormatBound(DTTo.Text & " " & ToTime.Text)
 
             ' A range needs both numbers. A To number on its own is ignored.
             If TxtFromNo.Text <> "" And TxtToNo.Text <> "" Then
@@ -235,7 +239,7 @@ Public Class FrmReportOfSalesInvoices
             ElseIf DUOrder.SelectedIndex = 4 Then
                 ' The cast sorts numerically, so 9 comes before 10 even if the column holds text.
                 Qry = Qry + " Order By Cast(InvoiceID as int)"
-                orderby = " Order By InvoiceID"
+                orderby = " Order By Cast(InvoiceID as int)"
             ElseIf DUOrder.SelectedIndex = 5 Then
                 Qry = Qry + " Order By DateGr,TimeIN"
 
@@ -282,10 +286,10 @@ Public Class FrmReportOfSalesInvoices
             ADDTotal()
             MoveRow()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         ' Placed after the Try so the wait form closes even when the search throws. Errors are
-        ' swallowed, so a failed search shows nothing.
+        ' shown, and a failed search lists nothing.
         Clsmain.DBOperation()
         F.Close()
     End Sub
@@ -325,7 +329,7 @@ Public Class FrmReportOfSalesInvoices
             dr("Type") = "======="
             dr("Customer") = "=========="
             dr("SalName") = "=========="
-            dr("InvoiceID") = 0
+            dr("InvoiceID") = DBNull.Value
             Tb.Tables("ViewAllInvoice").Rows.Add(dr)
             dr = Tb.Tables("ViewAllInvoice").NewRow
             dr("PCName") = Clsmain.GetMsg("TotalN")
@@ -420,8 +424,8 @@ Public Class FrmReportOfSalesInvoices
             Dim Fr As String = ""
             Dim TO_DGR As String = ""
 
-            Fr = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            TO_DGR = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            Fr = FormatBound(DTFrom.Text & " " & FromTime.Text)
+            TO_DGR = FormatBound(DTTo.Text & " " & ToTime.Text)
             str = ""
             Dim RptName As String = ""
             Dim HDR As String = ""
@@ -451,10 +455,10 @@ Public Class FrmReportOfSalesInvoices
     End Sub
 
     Private Sub FrmReportOfSalesInvoices_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        ' The first search runs before the buttons are enabled or disabled, so it does not depend
-        ' on permission 244.
-        FillGridSearch()
+        ' The buttons are enabled or disabled first, so the first search depends on permission
+        ' 244.
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then FillGridSearch()
     End Sub
     Private Sub btnPrintCashier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintCashier.Click
         BTNPRINTEDC()
@@ -467,8 +471,8 @@ Public Class FrmReportOfSalesInvoices
             Dim Fr As String = ""
             Dim TO_DGR As String = ""
 
-            Fr = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            TO_DGR = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            Fr = FormatBound(DTFrom.Text & " " & FromTime.Text)
+            TO_DGR = FormatBound(DTTo.Text & " " & ToTime.Text)
             str = ""
             Dim RptName As String = ""
             Dim SalesUnits As String = ""
