@@ -128,7 +128,7 @@ Public Class FrmReportOfSalesInvoicesComission
             CC4 = "isnull((Select sum(NetInv-TaxAmount) from AllInvoices where  ReturnInvoiceID=ViewAllInvoice.InvoiceID and FrmValue=10 and BranchID=ViewAllInvoice.BranchID and FinancialID=ViewAllInvoice.FinancialID),0)"
             CC5 = "isnull((Select sum(ProfitSalesman) from ViewProfitItems where  InvoiceID=ViewAllInvoice.InvoiceID and FrmValue=ViewAllInvoice.FrmValue and  BranchID=ViewAllInvoice.BranchID and FinancialID=ViewAllInvoice.FinancialID),0)"
             Dim CC6 As String
-            CC6 = "isnull((Select sum(Amount) from View_ExpenssInvoice where   InvoiceID=ViewAllInvoice.InvoiceID and BranchID=View_ExpenssInvoice.BranchID and FinancialID=ViewAllInvoice.FinancialID and TypeFrm=9),0)"
+            CC6 = "isnull((Select sum(Amount) from View_ExpenssInvoice where   InvoiceID=ViewAllInvoice.InvoiceID and BranchID=ViewAllInvoice.BranchID and FinancialID=ViewAllInvoice.FinancialID and TypeFrm=9),0)"
 
             If CmbTypeInvoice.SelectedIndex = 1 Then
                 DD = DD & "  And PayType=0"
@@ -249,10 +249,10 @@ Public Class FrmReportOfSalesInvoicesComission
             MoveRow()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         ' This still runs after an error in the Try above, and the wait form is always closed.
-        ' Errors are swallowed, so the grid may keep the previous result.
+        ' Errors are shown, and the grid may keep the previous result.
         Clsmain.DBOperation()
         WPL.Close()
     End Sub
