@@ -68,14 +68,14 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
             Dim txtc As String
             Dim FilterParams As New List(Of SqlParameter)
 
-            D1 = CStr(Format("yyyy/MM/dd HH,mm", DTFrom.Text & " " & FromTime.Text))
-            D2 = CStr(Format("yyyy/MM/dd HH,mm", DTTo.Text & " " & ToTime.Text))
+            D1 = FormatBound(DTFrom.Text & " " & FromTime.Text)
+            D2 = FormatBound(DTTo.Text & " " & ToTime.Text)
 
 
             ' A range needs both numbers. From alone gives an exact match, and To alone adds no
             ' invoice filter.
             If TxtFromNo.Text <> "" And TxtToNo.Text <> "" Then
-                FindItemIn = " And InvoiceID  BETWEEN @FromNo AND @ToNo"
+                FindItemIn = " And CAST(InvoiceID as bigint)  BETWEEN CONVERT(bigint, @FromNo) AND CONVERT(bigint, @ToNo)"
                 FilterParams.Add(New SqlParameter("@FromNo", TxtFromNo.Text))
                 FilterParams.Add(New SqlParameter("@ToNo", TxtToNo.Text))
             ElseIf TxtFromNo.Text <> "" Then
@@ -150,7 +150,7 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
             ' ChangeAmount; the other column gets 0. For a sale, NetInv = Round(NetInv,2) -
             ' BookingAmount + RoundAmount, e.g. 100.456, 20 and 0.04 give 100.46 - 20 + 0.04 =
             ' 80.50.
-            Ad = New System.Data.SqlClient.SqlDataAdapter("Select  ROW_NUMBER() OVER(ORDER BY InvoiceID) as Sr ,Case When FrmValue=9 then N'" & Clsmain.GetMsg("Sales") & "' when FrmValue=10 then N'" & Clsmain.GetMsg("RSales") & "' when FrmValue=30 then N'" & Clsmain.GetMsg("Book") & "' else N'" & Clsmain.GetMsg("RBook") & "' End as MName,InvoiceCode,InvNo as InvoiceID,DateGr,CardNoCustomer,Case When FrmValue=30 then  AmountCash When FrmValue=31 then -1 *DiscountInv  When FrmValue=10 then (Case When TypeReturn=0 then  -1*NetInv else 0 End) else (Case When UpdatePrice=3 then isnull((AmountCash),0) else NetInv End) +" & tstform & " end as AmountCash,isnull(AmountVBank,0)+" & txtc & " as AmountVBank,Case When FrmValue=10 and TypeReturn=1 then  -1*NetInv else isnull(ChangeAmount,0) End  as ChangeAmount,isnull(PointAmount,0) as PointAmount,isnull(RoundAmount,0) as RoundAmount,isnull(RemainInv,0)-" & TxtR & "   as RemainInv,Case when FrmValue=9 then Round(NetInv,2)-BookingAmount+RoundAmount when FrmValue=30 then AmountCash+AmountVBank when FrmValue=31 then -1* DiscountInv else -1*NetInv end as NetInv,ComissCard,FrmValue from dbo.ViewAllInvoice where BranchID =" & BranchID & " And FinancialID= " & FinancialID & " " & FindItemIn & " ", SqlConstring)
+            Ad = New System.Data.SqlClient.SqlDataAdapter("Select  ROW_NUMBER() OVER(ORDER BY Cast(InvoiceID as int)) as Sr ,Case When FrmValue=9 then N'" & Clsmain.GetMsg("Sales") & "' when FrmValue=10 then N'" & Clsmain.GetMsg("RSales") & "' when FrmValue=30 then N'" & Clsmain.GetMsg("Book") & "' else N'" & Clsmain.GetMsg("RBook") & "' End as MName,InvoiceCode,InvNo as InvoiceID,DateGr,CardNoCustomer,Case When FrmValue=30 then  AmountCash When FrmValue=31 then -1 *DiscountInv  When FrmValue=10 then (Case When TypeReturn=0 then  -1*NetInv else 0 End) else (Case When UpdatePrice=3 then isnull((AmountCash),0) else NetInv End) +" & tstform & " end as AmountCash,isnull(AmountVBank,0)+" & txtc & " as AmountVBank,Case When FrmValue=10 and TypeReturn=1 then  -1*NetInv else isnull(ChangeAmount,0) End  as ChangeAmount,isnull(PointAmount,0) as PointAmount,isnull(RoundAmount,0) as RoundAmount,isnull(RemainInv,0)-" & TxtR & "   as RemainInv,Case when FrmValue=9 then Round(NetInv,2)-BookingAmount+RoundAmount when FrmValue=30 then AmountCash+AmountVBank when FrmValue=31 then -1* DiscountInv else -1*NetInv end as NetInv,ComissCard,FrmValue from dbo.ViewAllInvoice where BranchID =" & BranchID & " And FinancialID= " & FinancialID & " " & FindItemIn & " ", SqlConstring)
             Ad.SelectCommand.Parameters.AddRange(FilterParams.ToArray())
             cmd = New SqlClient.SqlCommandBuilder(Ad)
 
@@ -166,12 +166,18 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
             Call ADDTotal()
             Call MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
-        ' Runs even when the search fails, because the Catch above swallows the error.
+        ' Runs even when the search fails, because the Catch above handles the error.
         Clsmain.DBOperation()
 
         frape.Close()
     End Sub
+
+    Private Function FormatBound(ByVal S As String) As String
+        If IsDate(S) Then Return Format(CDate(S), "yyyy/MM/dd HH:mm")
+        Return ""
+    End Function
 
     Private Sub MoveRow()
         Try
@@ -350,8 +356,8 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
             D2 = ""
             ' Prints the rows already in Tb, including the total rows, without running the query
             ' again.
-            D1 = CStr(Format("yyyy/MM/dd HH,mm", DTFrom.Text & " " & FromTime.Text))
-            D2 = CStr(Format("yyyy/MM/dd HH,mm", DTTo.Text & " " & ToTime.Text))
+            D1 = FormatBound(DTFrom.Text & " " & FromTime.Text)
+            D2 = FormatBound(DTTo.Text & " " & ToTime.Text)
 
             Dim A1 As String = ""
             Dim RPath As String = ""
