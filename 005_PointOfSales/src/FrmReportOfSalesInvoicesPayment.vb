@@ -259,7 +259,7 @@ Public Class FrmReportOfSalesInvoicesPayment
             ADDTotal()
             MoveRow()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         DialogPlase.Close()
