@@ -142,8 +142,8 @@ Public Class FrmReportOfSalesInvoicesProfit
             Dim Strsql As String = ""
             Dim StrFrom As String = ""
             Dim StrTo As String = ""
-            StrFrom = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            StrTo = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then StrFrom = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then StrTo = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             ' If only the "to" number is filled, no invoice number filter is applied. BETWEEN
             ' includes both ends.
             If TxtFromNo.Text <> "" And TxtToNo.Text <> "" Then
@@ -242,7 +242,7 @@ Public Class FrmReportOfSalesInvoicesProfit
                 Strsql = " Order By NetInv ASC"
             ElseIf DUOrder.SelectedIndex = 4 Then
                 TxtWhere &= " Order By Cast(InvoiceID as int)"
-                Strsql = " Order By InvoiceID"
+                Strsql = " Order By Cast(InvoiceID as int)"
             ElseIf DUOrder.SelectedIndex = 5 Then
                 TxtWhere &= " Order By DateGr,TimeIN"
                 Strsql = " Order By DateGr,TimeIN"
@@ -288,8 +288,9 @@ Public Class FrmReportOfSalesInvoicesProfit
             ADDTotal()
             MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
-        ' This runs even after a failure, because exceptions are swallowed above. The wait form is
+        ' This runs even after a failure, because exceptions are caught above. The wait form is
         ' always closed.
         Clsmain.DBOperation()
         Frm.Close()
@@ -386,8 +387,8 @@ Public Class FrmReportOfSalesInvoicesProfit
     End Function
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         Try
-            ' An empty InvoiceID text, as on the totals row, opens nothing.
-            If DGVINVOICE.CurrentRow.Cells("InvoiceID").Value.ToString <> "" Then
+            ' An empty InvoiceID text, as on the totals row, or the separator's 0, opens nothing.
+            If DGVINVOICE.CurrentRow.Cells("InvoiceID").Value.ToString <> "" AndAlso DGVINVOICE.CurrentRow.Cells("InvoiceID").Value.ToString <> "0" Then
                 Dim Company As New FrmSalesInvoices
                 ' A stored width of "0" means no saved width, so the form keeps its own width.
                 If Clsmain.GetSizeWForm("Sales") <> "0" Then
@@ -427,8 +428,8 @@ Public Class FrmReportOfSalesInvoicesProfit
         Try
             Dim StrFrom As String = ""
             Dim StrTo As String = ""
-            StrFrom = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            StrTo = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then StrFrom = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then StrTo = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             Dim strFind As String = ""
             Dim strReportPath As String = ""
             Dim Title As String = ""
@@ -462,12 +463,12 @@ Public Class FrmReportOfSalesInvoicesProfit
 
 
     ''' <summary>
-    ''' The first fill runs before permissions are applied, so it happens whatever permission 795
-    ''' allows.
+    ''' Permissions are applied first, so the first fill runs only when permission 795 allows
+    ''' showing.
     ''' </summary>
     Private Sub FrmReportOfSalesInvoicesProfit_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        FillGridSearch()
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then FillGridSearch()
     End Sub
 
     Private Sub Label10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label10.Click
