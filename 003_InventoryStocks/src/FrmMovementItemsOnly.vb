@@ -335,6 +335,7 @@ Public Class FrmMovementItemsOnly
             ' Clears the item preset by GetItem so Load does not run the query again with it.
             ItemNo = ""
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -523,7 +524,8 @@ Public Class FrmMovementItemsOnly
     ''' <summary>
     ''' Returns the net quantity of matching lines dated before DTFrom in the current FinancialID.
     ''' It uses the same filters as FillGridAccount, apart from the date range and the sort. It
-    ''' returns "0" when nothing matches, and whatever was summed so far if reading fails.
+    ''' returns "0" when nothing matches; if reading fails it shows the error and returns what was
+    ''' summed so far.
     ''' </summary>
     Public Function GetTotalPeriod()
         Dim TotalQty As Object = "0"
@@ -610,11 +612,11 @@ Public Class FrmMovementItemsOnly
             Dim nic As DataRow
             While Reader.Read
                 If Val(Reader("FrmValue").ToString) = 25 And Reader("ProductItem").ToString = "0" Then
-                    TotalQty = Val(TotalQty) - Val(Reader("QtyOut").ToString) * Val(Reader("QuantityFull").ToString)
+                    TotalQty = Val(TotalQty) + Val(Reader("QtyOut").ToString) * Val(Reader("QuantityFull").ToString)
                 ElseIf Val(Reader("FrmValue").ToString) = 26 And Reader("ProductItem").ToString = "0" Then
-                    TotalQty = Val(TotalQty) + Val(Reader("QtyIn").ToString) * Val(Reader("QuantityFull").ToString)
+                    TotalQty = Val(TotalQty) - Val(Reader("QtyIn").ToString) * Val(Reader("QuantityFull").ToString)
                 ElseIf Val(Reader("FrmValue").ToString) = 28 And Reader("ProductItem").ToString = "0" Then
-                    TotalQty = Val(TotalQty) + Val(Reader("QtyIn").ToString) * Val(Reader("QuantityFull").ToString)
+                    TotalQty = Val(TotalQty) - Val(Reader("QtyIn").ToString) * Val(Reader("QuantityFull").ToString)
                 ElseIf Val(Reader("QtyIn").ToString) > 0 Then
                     TotalQty = Val(TotalQty) + Val(Reader("QtyIn").ToString) * Val(Reader("QuantityFull").ToString)
                 ElseIf Val(Reader("QtyOut").ToString) > 0 Then
@@ -625,6 +627,7 @@ Public Class FrmMovementItemsOnly
             Reader.Close()
             con.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Return TotalQty
     End Function
@@ -719,7 +722,7 @@ Public Class FrmMovementItemsOnly
         If CmbBranchName.SelectedValue = "0" Then
             Str = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5"
         Else
-            Str = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & BranchID & ""
+            Str = "SELECT MDCode,MName,MNameEng FROM MainData where MFrmValue=5 and MBranchID=" & CmbBranchName.SelectedValue & ""
         End If
         Clsmain.filldataset(CmbCostCenter, DT, Str, "2")
         CmbCostCenter.SelectedValue = 0
@@ -730,7 +733,7 @@ Public Class FrmMovementItemsOnly
         If CmbBranchName.SelectedValue = "0" Then
             Str = "SELECT WarehouseID,BWBrWaName,BWBrWaNameEng FROM ViewWarwHouseRelted"
         Else
-            Str = "SELECT WarehouseID,BWBrWaName,BWBrWaNameEng FROM ViewWarwHouseRelted where BranchID=" & BranchID & ""
+            Str = "SELECT WarehouseID,BWBrWaName,BWBrWaNameEng FROM ViewWarwHouseRelted where BranchID=" & CmbBranchName.SelectedValue & ""
         End If
         Clsmain.filldataset(CmbWarehouse, DT, Str, "1")
         CmbWarehouse.SelectedValue = 0
