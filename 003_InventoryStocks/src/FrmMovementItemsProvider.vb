@@ -147,7 +147,7 @@ Public Class FrmMovementItemsProvider
 
             MoveRow()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         ' This runs whether or not the query failed, and the wait form is always closed.
         Clsmain.DBOperation()
@@ -537,6 +537,7 @@ Public Class FrmMovementItemsProvider
             frm.GetValue(2, Subtitel)
             frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
