@@ -402,4 +402,22 @@ Public Class InventoryTests
             Exec("DELETE FROM UserDataPermission WHERE UserID=99102")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub MovementItemsOnlyOpensTheNextDayOnTheBalanceItsMovementsReached()
+        ' A line of type 26 without product item shows as outgoing; the opening balance of a later
+        ' start must count it the same way.
+        AddDocument(93105, 26, "3", 4, "2026/02/10")
+        Exec("UPDATE AllInvoicesDetails SET ProductItem = '0' WHERE InvoiceCode = 93105")
+        Dim F = Open(New Inventory_Stocks.FrmMovementItemsOnly)
+        C(F, "CmbItemNo").Text = "3"
+        C(F, "DTFrom").Text = "2026/02/10" : C(F, "DTTo").Text = "2026/12/31"
+        Click(F, "BtnShow")
+        Dim Line = Rows(F).Single(Function(R) Convert.ToString(R.Cells("InvoiceCode").Value) = "93105")
+        Assert.Equal(4.0, Val(Line.Cells("QtyOut").Value))
+        Dim Reached = Val(Line.Cells("QtyBalance").Value)
+        C(F, "DTFrom").Text = "2026/02/11"
+        Click(F, "BtnShow")
+        Assert.Equal(Reached, Val(Rows(F).First().Cells("QtyBalance").Value))
+    End Sub
 End Class
