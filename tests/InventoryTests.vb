@@ -420,4 +420,14 @@ Public Class InventoryTests
         Click(F, "BtnShow")
         Assert.Equal(Reached, Val(Rows(F).First().Cells("QtyBalance").Value))
     End Sub
+
+    <Fact>
+    Public Sub ReceiveReportListsAReceiptChosenByNumberAndDate()
+        AddDocument(93106, 6, "3", 1, "2026/03/01")
+        Dim F = Open(New Inventory_Stocks.FrmReportOfReceiveBranches)
+        C(F, "TxtFromNo").Text = "93106" : C(F, "TxtToNo").Text = "93106"
+        C(F, "DTFrom").Text = "2026/01/01" : C(F, "DTTo").Text = "2026/12/31"
+        Click(F, "BtnShow")
+        Assert.Contains(Rows(F), Function(R) Convert.ToString(R.Cells("InvoiceID").Value) = "93106")
+    End Sub
 End Class
