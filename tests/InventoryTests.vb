@@ -430,4 +430,16 @@ Public Class InventoryTests
         Click(F, "BtnShow")
         Assert.Contains(Rows(F), Function(R) Convert.ToString(R.Cells("InvoiceID").Value) = "93106")
     End Sub
+
+    <Fact>
+    Public Sub StockInventoryCountsSpecialOfferOutLinesAsOutgoing()
+        AddDocument(93107, 31, "3", 2, "2026/03/01")
+        Exec("UPDATE AllInvoicesDetails SET OfferItem = '1' WHERE InvoiceCode = 93107")
+        Dim F = Open(New Inventory_Stocks.FrmStockInventory)
+        C(F, "DTFrom").Text = "2026/01/01" : C(F, "DTTo").Text = "2026/12/31"
+        CType(C(F, "CmbOrderDoc"), ComboBox).SelectedIndex = 18
+        Click(F, "BtnShow")
+        Dim Line = Rows(F).Single(Function(R) Convert.ToString(R.Cells("ItemID").Value) = "3")
+        Assert.Equal({0.0, 2.0}, {Val(Line.Cells("QtyIn").Value), Val(Line.Cells("QtyOut").Value)})
+    End Sub
 End Class
