@@ -130,7 +130,7 @@ Public Class FrmReportOfTransferBranches
             ' The empty picker's text is compared against "/  /". A date filter is added only when
             ' both ends are set; one date alone filters nothing.
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
-                sqlWhr = sqlWhr & "And DateGr  BETWEEN @DateFrom AND @DateTo"
+                sqlWhr = sqlWhr & " And DateGr  BETWEEN @DateFrom AND @DateTo"
             End If
 
 
