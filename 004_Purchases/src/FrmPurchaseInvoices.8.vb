@@ -457,7 +457,8 @@ Partial Public Class FrmPurchaseInvoices
 
             ' A failure before the commit undoes the delete, the header, the lines and the payment
             ' together.
-            TRN.Rollback()
+            If TRN.Connection IsNot Nothing Then TRN.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         ' Runs after both success and failure, so the connection is closed either way.
