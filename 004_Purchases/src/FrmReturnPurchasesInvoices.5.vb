@@ -307,7 +307,8 @@ GotoNext:
             End If
         Catch ex As Exception
             ' Rollback discards the delete and every insert made under this transaction.
-            SQLtrans.Rollback()
+            If SQLtrans.Connection IsNot Nothing Then SQLtrans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         cmd.Dispose()
         cn.Close()
