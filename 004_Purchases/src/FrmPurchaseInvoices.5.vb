@@ -38,8 +38,8 @@ Partial Public Class FrmPurchaseInvoices
         FillData()
     End Sub
     Private Sub LoadDispaQuotation()
+        Dim cn As New SqlConnection
         Try
-            Dim cn As New SqlConnection
             cn.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand
             cmd.Connection = cn
@@ -81,7 +81,9 @@ Partial Public Class FrmPurchaseInvoices
             dr.Close()
             cn.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            cn.Close()
         End Try
     End Sub
     ''' <summary>
