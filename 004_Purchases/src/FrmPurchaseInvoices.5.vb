@@ -293,6 +293,7 @@ Partial Public Class FrmPurchaseInvoices
                     frminvo.DGVINVOICE.AllowUserToAddRows = False
                 End If
                 frminvo.ShowDialog()
+                frminvo.Dispose()
                 ' Whatever SerialNoR and NotesItemR hold once the dialog closes is written back to
                 ' the current row.
                 DGVINVOICE.CurrentRow.Cells("SerialNo").Value = SerialNoR
