@@ -550,7 +550,7 @@ Partial Public Class FrmPurchaseInvoices
             PostGaid(UserLoginID)
             GetCurrencyDefult()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     ''' <summary>
@@ -577,7 +577,7 @@ Partial Public Class FrmPurchaseInvoices
             PostGaid(UserLoginID)
             GetCurrencyDefult()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
