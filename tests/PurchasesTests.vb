@@ -320,4 +320,19 @@ Public Class PurchasesTests
             Exec("DELETE FROM MainAccPurExp WHERE AccPurchasesID = 52")
         End Try
     End Sub
+    <Fact>
+    Public Sub PercentDiscountOfALineComesOffBeforeItsTax()
+        Dim F = Open(Of Purchases.FrmPurchaseInvoices)()
+        Click(F, "BtnNew")
+        C(F, "CmbNameProvider").Text = "General Supplier"
+        CType(C(F, "CmbItemNo"), Control).Focus()
+        C(F, "CmbItemNo").Text = "1"
+        CType(C(F, "TxtQty"), Control).Focus()
+        Application.DoEvents()
+        C(F, "TxtQty").Text = "5"
+        C(F, "TxtPrice").Text = "200"
+        C(F, "TxtDiscountItems").Text = "10%"
+        ' 5 x 200 less 10% is 900, and its 15% tax 135: the line comes to 1035.
+        Assert.Equal({135.0, 1035.0}, {Val(C(F, "TxtTaxItem").Text), Val(C(F, "TxtNetItems").Text)})
+    End Sub
 End Class
