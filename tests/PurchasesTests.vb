@@ -335,4 +335,25 @@ Public Class PurchasesTests
         ' 5 x 200 less 10% is 900, and its 15% tax 135: the line comes to 1035.
         Assert.Equal({135.0, 1035.0}, {Val(C(F, "TxtTaxItem").Text), Val(C(F, "TxtNetItems").Text)})
     End Sub
+    <Fact>
+    Public Sub FundBalanceShowsWhenNoSupplierIsChosen()
+        Dim Old = Scalar("SELECT StartDebit FROM AccountBalance WHERE AccID = '1101' AND BranchID = 1 AND FinancialID = 1")
+        Exec("UPDATE AccountBalance SET StartDebit = StartDebit + 500 WHERE AccID = '1101' AND BranchID = 1 AND FinancialID = 1")
+        Try
+            Dim Balance = CDbl(Scalar("SELECT Balance FROM ViewChartOfAccount WHERE AccID = '1101' AND BranchID = 1 AND FinancialID = 1"))
+            For Each F As Form In {Open(Of Purchases.FrmPurchaseInvoices)(), Open(Of Purchases.FrmReturnPurchasesInvoices)()}
+                Click(F, "BtnNew")
+                ' A supplier typed by name only, paid from the Main Fund picked in its list.
+                Dim Supplier As ComboBox = C(F, "CmbNameProvider")
+                Supplier.SelectedIndex = -1
+                Supplier.Text = "Walk-in supplier"
+                Dim Fund As ComboBox = C(F, "CmbFund")
+                Fund.SelectedIndex = 0
+                GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Fund, {EventArgs.Empty})
+                Assert.True(Balance = Val(CStr(C(F, "LblProviderBalance").Text).Replace(",", "")), F.Name)
+            Next
+        Finally
+            Exec("UPDATE AccountBalance SET StartDebit = @P0 WHERE AccID = '1101' AND BranchID = 1 AND FinancialID = 1", Old)
+        End Try
+    End Sub
 End Class
