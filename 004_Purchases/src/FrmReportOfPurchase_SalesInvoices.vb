@@ -209,7 +209,7 @@ Public Class FrmReportOfPurchase_SalesInvoices
             myRow("DiscountInv") = 0
             myRow("TotalInv") = 0
             myRow("NetInv") = 0
-            myRow("InvoiceID") = 0
+            myRow("InvoiceID") = DBNull.Value
 
             Tb.Tables("ViewAllInvoice").Rows.Add(myRow)
 
