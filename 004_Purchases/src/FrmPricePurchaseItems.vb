@@ -228,7 +228,7 @@ Public Class FrmPricePurchaseItems
         End If
 
         If keyData = Keys.F7 Then
-            Call LoadDispaySearchAddItem()
+            If BtnShow.Enabled = True Then Call LoadDispaySearchAddItem()
         End If
         If keyData = Keys.F4 Then
             If BtnPrint.Enabled = True Then
