@@ -153,7 +153,7 @@ Public Class FrmReportOfDeliveryQuntirys
                 MyFrm.Frm = "9"
                 MyFrm.ShowDialog()
                 If MyFrm.NOR <> "0" Then
-                    CmbEmpName.Text = MyFrm.NOR
+                    CmbEmpName.SelectedValue = MyFrm.NOR
                 Else
                 End If
             Case Keys.Enter
