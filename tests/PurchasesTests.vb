@@ -356,4 +356,23 @@ Public Class PurchasesTests
             Exec("UPDATE AccountBalance SET StartDebit = @P0 WHERE AccID = '1101' AND BranchID = 1 AND FinancialID = 1", Old)
         End Try
     End Sub
+    <Fact>
+    Public Sub ExpensesOfAPostedPurchaseInvoiceStayLockedWithoutTheRightToChangePosted()
+        ' Invoice 92101 has its ledger entry (document type 18); the user may save and delete expenses (307, 308) but not change posted ones (342).
+        Dim Today = Date.Today.ToString("yyyy/MM/dd")
+        Exec("INSERT INTO AllInvoices (InvoiceCode, InvoiceID, FrmValue, BranchID, FinancialID, DateGr, TimeIN, PrCuID, NetInv) VALUES (92101, 92101, 12, 1, 1, @P0, '10:00', 1, 20)", Today)
+        Saved.Add("92101")
+        Exec("INSERT INTO MoveGaid (MoveID, MoveCode, BranchID, FinancialID, DateGr, DocNo, GaneralType) VALUES (92101, 92101, 1, 1, @P0, '92101', 18)", Today)
+        Exec("INSERT INTO MoveGaidDetails (MovementID, AccID, DebitLocal, DocNo, GaneralType, BranchID, FinancialID) VALUES (92101, '1101', 20, '92101', 18, 1, 1)")
+        Exec("UPDATE UserDataPermission SET PermssisonString = @P0 WHERE UserID = 1 AND BranchID = 1", New String("1"c, 341) & "0" & New String("1"c, 658))
+        Try
+            Dim E = Open(New Purchases.FrmExpPurchases_Sales With {.InExp = "92101"})
+            Assert.False(CType(C(E, "BtnSave"), Button).Enabled)
+            Assert.False(CType(C(E, "BtnDelete"), Button).Enabled)
+        Finally
+            Exec("UPDATE UserDataPermission SET PermssisonString = @P0 WHERE UserID = 1 AND BranchID = 1", New String("1"c, 1000))
+            Exec("DELETE FROM MoveGaidDetails WHERE MovementID = 92101")
+            Exec("DELETE FROM MoveGaid WHERE MoveID = 92101")
+        End Try
+    End Sub
 End Class
