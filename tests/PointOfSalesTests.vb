@@ -693,4 +693,24 @@ Public Class PointOfSalesTests
         Assert.Equal({"5|B", "6|"}, G.Rows.Cast(Of DataGridViewRow)().Select(Function(R) R.Cells(0).Value & "|" & R.Cells(1).Value).ToArray())
         Assert.Equal(New SqlConnectionStringBuilder(ConString).InitialCatalog, PointOfSales.ModPointOfSales.DATABASEN)
     End Sub
+
+    <Fact>
+    Public Sub LineReadingsSavedWithF7KeepTheChosenEmployee()
+        Exec("DELETE FROM EmployeesDetails WHERE EmployeeCode='99101'")
+        Exec("INSERT INTO EmployeesDetails (EmployeeCode, EmployeeNameA, EmployeeNameE) VALUES ('99101', 'Test employee', 'Test employee')")
+        Try
+            PointOfSales.ModPointOfSales.EmpID = "0"
+            ' Opened from an editable sales line, as the sales invoice opens it.
+            Dim F As New PointOfSales.FrmInvoiceSerialNo
+            F.BtnSave.Enabled = True
+            F.CmbEmpName.Enabled = True
+            Open(F)
+            F.CmbEmpName.SelectedValue = "99101"
+            GetType(PointOfSales.FrmInvoiceSerialNo).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {New Message(), Keys.F7})
+            Application.DoEvents()
+            Assert.Equal("99101", PointOfSales.ModPointOfSales.EmpID)
+        Finally
+            Exec("DELETE FROM EmployeesDetails WHERE EmployeeCode='99101'")
+        End Try
+    End Sub
 End Class
