@@ -713,4 +713,23 @@ Public Class PointOfSalesTests
             Exec("DELETE FROM EmployeesDetails WHERE EmployeeCode='99101'")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DeliveryAfterAPartReturnKeepsTheBonus()
+        ' 3 x item 1 sold with 1 free, and 1 (not the free one) returned: 2 and the free 1 are
+        ' still to be delivered.
+        Dim Code = NewSalesInvoice()
+        Exec("UPDATE AllInvoicesDetails SET QuantityBouns=1 WHERE InvoiceCode=@P0", Code)
+        Dim Ret = Convert.ToString(CInt(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices")) + 1)
+        Saved.Add(Ret)
+        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID,DateGr) SELECT @P1,@P1,10,BranchID,FinancialID,InvoiceID,DateGr FROM AllInvoices WHERE InvoiceCode=@P0", Code, Ret)
+        Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityBouns,QuantityFull,Price,TotalDetails) SELECT @P1,ItemID,UnitID,WarehouseID,BatchNo,1,0,QuantityFull,Price,Price FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code, Ret)
+
+        Dim F = Open(Of PointOfSales.FrmReceiptSalesInvoices)()
+        Click(F, "BtnNew")
+        TakeInvoice(F, Code)
+        Dim Line = Rows(F).Single()
+        Assert.Equal(2.0, CDbl(Line.Cells("Quantity").Value))
+        Assert.Equal(1.0, CDbl(Line.Cells("QuantityBouns").Value))
+    End Sub
 End Class
