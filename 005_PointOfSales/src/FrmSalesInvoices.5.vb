@@ -331,7 +331,7 @@ Partial Public Class FrmSalesInvoices
                     Search.DGVINVOICE.AllowUserToAddRows = False
                 End If
                 Search.CID = CmbCarName.SelectedValue
-                Search.IID = CmbItemNo.SelectedValue
+                Search.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 Search.ShowDialog()
 
 
