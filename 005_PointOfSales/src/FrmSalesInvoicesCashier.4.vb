@@ -114,7 +114,7 @@ Partial Public Class FrmSalesInvoicesCashier
                     TT.BtnSave.Enabled = False
                     TT.DGVINVOICE.AllowUserToAddRows = False
                 End If
-                TT.IID = CmbItemNo.SelectedValue
+                TT.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 TT.ShowDialog()
                 ' Whatever the shared values hold after the dialog closes becomes the row's
                 ' serial, notes and employee.
