@@ -104,7 +104,7 @@ Partial Public Class FrmReturnSalesInvoices
                 End If
 
                 F.CID = CmbCarName.SelectedValue
-                F.IID = CmbItemNo.SelectedValue
+                F.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 F.ShowDialog()
                 ' The row takes SerialNoR, NotesItemR and EmpID as they are after the dialog
                 ' closes. If nothing changes them, it keeps the values read above.
