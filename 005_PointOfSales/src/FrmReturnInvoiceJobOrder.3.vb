@@ -130,7 +130,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     FromSerial.CmbEmpName.Enabled = False
                     FromSerial.DGVINVOICE.AllowUserToAddRows = False
                 End If
-                FromSerial.IID = CmbItemNo.SelectedValue
+                FromSerial.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 FromSerial.ShowDialog()
                 ' Values are written back from SerialNoR, NotesItemR and EmpID; these were loaded
                 ' from the row above, so an unchanged dialog leaves the row as it was.
