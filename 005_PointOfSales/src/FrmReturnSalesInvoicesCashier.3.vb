@@ -214,7 +214,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     mstr.DGVINVOICE.AllowUserToAddRows = False
                 End If
 
-                mstr.IID = CmbItemNo.SelectedValue
+                mstr.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 mstr.ShowDialog()
 
                 ' These values are written back to the row after the dialog closes, so the row
