@@ -232,8 +232,8 @@ Partial Public Class FrmReturnInvoiceJobOrder
     End Sub
 
     Private Sub CmbFund_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbFund.SelectionChangeCommitted
-        ' With no customer selected, the balance shows 0 and the fund's account is not looked up.
-        If CmbNameCustomers.SelectedValue Is Nothing Then
+        ' With no fund selected, the balance shows 0 and the fund's account is not looked up.
+        If CmbFund.SelectedValue Is Nothing Then
             LblCustomerBalance.Text = 0
             Exit Sub
         End If
