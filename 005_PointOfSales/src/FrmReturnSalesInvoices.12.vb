@@ -494,12 +494,12 @@ Partial Public Class FrmReturnSalesInvoices
 
     ''' <summary>
     ''' Raised only by a user choice, not when SelectedValue is set in code. The balance shown is
-    ''' the fund's account for this branch and financial period, but it is looked up only when a
-    ''' customer is selected.
+    ''' the fund's account for this branch and financial period, looked up only when a fund is
+    ''' selected.
     ''' </summary>
     Private Sub CmbFund_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbFund.SelectionChangeCommitted
 
-        If CmbNameCustomers.SelectedValue Is Nothing Then
+        If CmbFund.SelectedValue Is Nothing Then
             LblCustomerBalance.Text = 0
         Else
             Dim AccID As String = Clsmain.GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
