@@ -210,7 +210,8 @@ Partial Public Class FrmSalesInvoices
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
-            MyTransaction.Rollback()
+            If MyTransaction.Connection IsNot Nothing Then MyTransaction.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         MyCommand.Dispose()
         MyConnection.Close()
