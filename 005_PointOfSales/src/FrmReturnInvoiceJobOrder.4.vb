@@ -78,7 +78,8 @@ Partial Public Class FrmReturnInvoiceJobOrder
         Catch ex As Exception
             ' Rolling back here keeps the invoice and its journal lines together: either both are
             ' gone or both remain.
-            trans.Rollback()
+            If trans.Connection IsNot Nothing Then trans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         CmdDelete.Dispose()
         con.Close()
