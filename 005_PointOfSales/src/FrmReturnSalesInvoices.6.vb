@@ -68,8 +68,9 @@ Partial Public Class FrmReturnSalesInvoices
             BTNLASTRECORD()
             Beep()
         Catch Ex As Exception
-            ' The error is neither shown nor rethrown, so the form keeps displaying the record.
-            Trans.Rollback()
+            ' The error is shown, and the form keeps displaying the record.
+            If Trans.Connection IsNot Nothing Then Trans.Rollback()
+            MessageBox.Show(Ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
 
