@@ -117,13 +117,14 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             End If
             st.Commit()
             ' The deletion is logged only after the commit succeeds. Any exception before it rolls
-            ' back silently, with no log and no beep.
+            ' back with a message, no log and no beep.
             Clsmain.SaveAllTransfer("حذف فاتوره مردود المبيعات", 17, 2, TxtInvoiceNo.Text, BranchID)
 
             Beep()
 
         Catch ex As Exception
-            st.Rollback()
+            If st.Connection IsNot Nothing Then st.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         SqlCmd.Dispose()
         SqlCon.Close()
