@@ -439,7 +439,8 @@ NewInvoiceNo:
                 End If
 
             Catch ex As Exception
-                tran.Rollback()
+                If tran.Connection IsNot Nothing Then tran.Rollback()
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
             End Try
 
             CmdSave.Dispose()
