@@ -467,9 +467,9 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             End If
         Catch ex As Exception
             ' Any exception up to the commit undoes the header, the lines and the payment
-            ' together. The exception is neither shown nor rethrown, so the form keeps its entered
-            ' data.
-            Tran.Rollback()
+            ' together. The exception is shown, and the form keeps its entered data.
+            If Tran.Connection IsNot Nothing Then Tran.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' The command and connection are released on success and on a caught failure alike.
         Command.Dispose()
