@@ -482,7 +482,8 @@ Partial Public Class FrmInvoiceJobOrder
             ' Any failure before Commit rolls back every write of this save. That includes a
             ' non-numeric TxtID in CInt or a missing grid value. In an edit it also restores the
             ' deleted invoice.
-            tran.Rollback()
+            If tran.Connection IsNot Nothing Then tran.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Cmd.Dispose()
         Cn.Close()
