@@ -545,7 +545,8 @@ Addmax:
             End If
 
         Catch ex As Exception
-            TR.Rollback()
+            If TR.Connection IsNot Nothing Then TR.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         ' The command is disposed and the connection closed only here, after both the commit path
