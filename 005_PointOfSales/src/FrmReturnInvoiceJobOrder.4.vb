@@ -478,7 +478,8 @@ Partial Public Class FrmReturnInvoiceJobOrder
         Catch ex As Exception
             ' This also undoes the delete done for an edit, so a failed edit leaves the previous
             ' version stored.
-            Trans.Rollback()
+            If Trans.Connection IsNot Nothing Then Trans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Cmd.Dispose()
         con.Close()
