@@ -440,8 +440,9 @@ Partial Public Class FrmReturnSalesInvoices
             End If
 
         Catch Ex As Exception
-            ' The error is neither shown nor rethrown, so the form keeps its unsaved values.
-            Trans.Rollback()
+            ' The error is shown, and the form keeps its unsaved values.
+            If Trans.Connection IsNot Nothing Then Trans.Rollback()
+            MessageBox.Show(Ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
 
