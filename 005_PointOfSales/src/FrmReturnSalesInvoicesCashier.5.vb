@@ -287,7 +287,8 @@ Get_DataCode:
 
         Catch ex As Exception
             ' Rollback undoes the header and any detail rows already inserted in this attempt.
-            tran.Rollback()
+            If tran.Connection IsNot Nothing Then tran.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
 
         End Try
 
