@@ -492,10 +492,11 @@ SaveNew:
                 NEWRECORD()
             End If
         Catch ex As Exception
-            ' Rolling back drops the header, all detail rows and the payment row together. No
-            ' message is shown, and the form keeps its entries because the post-save steps never
+            ' Rolling back drops the header, all detail rows and the payment row together. The
+            ' error is shown, and the form keeps its entries because the post-save steps never
             ' ran.
-            ST.Rollback()
+            If ST.Connection IsNot Nothing Then ST.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' Reached on both the success and failure paths, so the connection is closed either way.
         Com.Dispose() : ser.Close()
