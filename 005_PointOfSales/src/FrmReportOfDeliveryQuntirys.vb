@@ -256,7 +256,7 @@ Public Class FrmReportOfDeliveryQuntirys
                 SqlTxT = SqlTxT + " And ItemID = @ItemNo "
             End If
             If (CmbItemName.Text.Trim <> "") Then
-                SqlTxT = SqlTxT + "  And (ItemName like N'%' + @ItemName + N'%' or ItemNameEng like N'%' + @ItemName + N'%')"
+                SqlTxT = SqlTxT + "  And (max(ItemName) like N'%' + @ItemName + N'%' or max(ItemNameEng) like N'%' + @ItemName + N'%')"
             End If
 
 
