@@ -532,10 +532,8 @@ Public Class FrmReportOfDeliveryQuntirys
 
     Private Sub FrmReportOfDeliveryQuntirys_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
 
-        ' The first search runs before the buttons are enabled or disabled by permission.
-        FillGridSearch()
-
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then FillGridSearch()
     End Sub
 
     Private Sub CmbItemNo_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbItemNo.GotFocus
