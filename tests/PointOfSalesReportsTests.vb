@@ -579,4 +579,12 @@ Public Class PointOfSalesReportsTests
             Exec("DELETE FROM UserDataPermission WHERE UserID=99101")
         End Try
     End Sub
+    <Fact>
+    Public Sub QuotationsReportFindsPartOfTheCustomerName()
+        AddInvoice(99155, 8)
+        Dim F = Open(Of PointOfSales.FrmReportOfQuotation)()
+        C(F, "TxtCustomerName").Text = "Cash"
+        Click(F, "BtnShow")
+        Assert.Contains("99155", Column(F, "InvoiceID"))
+    End Sub
 End Class
