@@ -126,7 +126,7 @@ Partial Public Class FrmSalesInvoices
         Dim frmpas As FrmConfimPasswordPIN
         If Me.BtnDelete.Enabled = True Then
             If TxtID.Text <> "" Then
-                Result = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                Result = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                 If Result = System.Windows.Forms.DialogResult.Yes Then
                     ' Any nonzero total of expenses linked to this invoice in this branch blocks
                     ' deletion.
