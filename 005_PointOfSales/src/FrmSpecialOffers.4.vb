@@ -47,7 +47,7 @@ Partial Public Class FrmSpecialOffers
     Private Sub DELETERECORDmESSGE()
         If TxtID.Text <> "" Then
             Dim msg As String
-            msg = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            msg = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If msg = vbYes Then
                 ' Users without permission 581 must pass the PIN dialog. The same permission
                 ' guards editing in BTNEDITRECORD.
