@@ -489,7 +489,7 @@ Partial Public Class FrmReturnSalesInvoices
     Private Sub DELETERECORDmESSGE()
 
         If Not TxtID.Text = "" Then
-            Dim RM As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, _
+            Dim RM As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, _
             MessageBoxOptions.RightAlign)
 
 
