@@ -430,7 +430,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
     Private Sub DELETERECORDmESSGE()
         If TxtID.Text <> "" Then
-            Dim MSG As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Dim MSG As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If MSG = vbYes Then
                 ' Users without permission 581 must confirm with a PIN; a failed or cancelled
                 ' check stops the delete.
