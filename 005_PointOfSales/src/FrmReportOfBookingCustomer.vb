@@ -89,7 +89,7 @@ Public Class FrmReportOfBookingCustomer
             If TxtCustomerName.Text.Trim = "" Then
             Else
                 StrSearch = StrSearch & "  And (PCName like @CustomerName OR PCNameEng like @CustomerName)"
-                Params.Add(New SqlParameter("@CustomerName", TxtCustomerName.Text))
+                Params.Add(New SqlParameter("@CustomerName", "%" & TxtCustomerName.Text & "%"))
             End If
             ' SelectedValue 0 means all users. Without permission 134 the combo is locked to the
             ' login user.
