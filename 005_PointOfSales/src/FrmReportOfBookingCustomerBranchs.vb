@@ -84,10 +84,9 @@ Public Class FrmReportOfBookingCustomerBranchs
             Wclause = Wclause & "  And FrmValue=30"
             If TxtCustomerName.Text.Trim = "" Then
             Else
-                ' The text is passed without wildcards, so LIKE matches the whole name unless the
-                ' user types % or _.
+                ' The text is passed between wildcards, so LIKE matches any name that holds it.
                 Wclause = Wclause & "  And (PCName like @CustomerName OR PCNameEng like @CustomerName)"
-                SqlParams.Add(New SqlClient.SqlParameter("@CustomerName", TxtCustomerName.Text))
+                SqlParams.Add(New SqlClient.SqlParameter("@CustomerName", "%" & TxtCustomerName.Text & "%"))
             End If
 
             ' "0" means all branches. Load selects it by default.
