@@ -137,9 +137,8 @@ Public Class FrmReportOfBookingReturnCustomer
             Ad.SelectCommand.Parameters.AddWithValue("@ToNo", TxtToNo.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@DateFrom", DTFrom.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@DateTo", DTTo.Text)
-            ' The name goes to LIKE exactly as typed. It only matches partially if the user types
-            ' wildcards.
-            Ad.SelectCommand.Parameters.AddWithValue("@CustomerName", TxtCustomerName.Text)
+            ' The name goes to LIKE as part of a name, so any customer whose name holds it matches.
+            Ad.SelectCommand.Parameters.AddWithValue("@CustomerName", "%" & TxtCustomerName.Text & "%")
             cmd = New SqlCommandBuilder(Ad)
             ' Clearing first stops rows from the previous search, including its separator and
             ' total rows, from piling up.
