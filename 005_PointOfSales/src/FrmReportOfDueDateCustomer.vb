@@ -160,7 +160,7 @@ Public Class FrmReportOfDueDateCustomer
             Ad = New SqlClient.SqlDataAdapter("Select  ROW_NUMBER() OVER(" & Str2 & ") as Sr,InvNo as InvoiceID,DateGr," & PCName & " as PCName, DueDate,Round((NetTotal-" & SumP & "),2) as NetTotal from dbo.ViewDueDate where BranchID =" & BranchID & " And FinancialID= " & FinancialID & " " & Str & "  ", Sqlconstring)
             Ad.SelectCommand.Parameters.AddWithValue("@FromNo", TxtFromNo.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@ToNo", TxtToNo.Text)
-            Ad.SelectCommand.Parameters.AddWithValue("@CustomerName", TxtCustomerName.Text)
+            Ad.SelectCommand.Parameters.AddWithValue("@CustomerName", "%" & TxtCustomerName.Text & "%")
             Ad.SelectCommand.Parameters.AddWithValue("@FromDate", DTFrom.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@ToDate", DTTo.Text)
 
