@@ -587,4 +587,33 @@ Public Class PointOfSalesReportsTests
         Click(F, "BtnShow")
         Assert.Contains("99155", Column(F, "InvoiceID"))
     End Sub
+
+    <Fact>
+    Public Sub UserWithoutShowRightSeesNoListOnOpening()
+        ' All rights but showing the sales (244), delivery (246), sales movement (248), movement profit (238) and invoice profit (795) reports.
+        Dim Rights = New String("1"c, 1000).ToCharArray()
+        For Each N In {244, 246, 248, 238, 795}
+            Rights(N - 1) = "0"c
+        Next
+        Exec("DELETE FROM UsersData WHERE UserID=99101")
+        Exec("DELETE FROM UserDataPermission WHERE UserID=99101")
+        Exec("INSERT INTO UsersData (UserID,UserName) VALUES (99101,'Test clerk')")
+        Exec("INSERT INTO UserDataPermission (UserID,BranchID,PermssisonString) VALUES (99101,1,@P0)", New String(Rights))
+        AddInvoice(99128, 9)
+        AddInvoice(99129, 10)
+        AddInvoice(99130, 20)
+        PointOfSales.ModPointOfSales.UserLoginID = "99101"
+        Try
+            For Each T In {GetType(PointOfSales.FrmReportOfSalesInvoices), GetType(PointOfSales.FrmReportOfReturnSalesInvoices), GetType(PointOfSales.FrmReportOfDeliverySalesInvoices), GetType(PointOfSales.FrmMovementsSalesInvoice), GetType(PointOfSales.FrmMovementsSalesInvoiceClasses), GetType(PointOfSales.FrmMovementsSalesInvoiceProfit), GetType(PointOfSales.FrmReportOfSalesInvoicesProfit)}
+                Dim F = Open(CType(Activator.CreateInstance(T), Form))
+                Assert.False(CType(C(F, "BtnShow"), Button).Enabled, T.Name)
+                Assert.True(Rows(F).Count = 0, T.Name)
+            Next
+        Finally
+            PointOfSales.ModPointOfSales.UserLoginID = "1"
+            Exec("DELETE FROM UsersData WHERE UserID=99101")
+            Exec("DELETE FROM UserDataPermission WHERE UserID=99101")
+        End Try
+    End Sub
+
 End Class
