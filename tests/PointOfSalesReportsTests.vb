@@ -616,4 +616,23 @@ Public Class PointOfSalesReportsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CommissionTakesOnlyTheExpensesOfTheInvoicesOwnBranch()
+        ' Sale 99128 of branch 1 and sale 99129 of branch 2 have the same number; each has expenses of its own.
+        AddInvoice(99128, 9)
+        AddInvoice(99129, 9)
+        Exec("UPDATE AllInvoices SET InvoiceID = 99128, BranchID = 2 WHERE InvoiceCode = 99129")
+        Try
+            Exec("INSERT INTO ExpensesPurchase_Sales (AccID,AccIDExp,Amount,BranchID,FinancialID,InvoiceID,TypeFrm,DateGr) VALUES ('1101','51',25,1,1,99128,9,@P0)", Today)
+            Exec("INSERT INTO ExpensesPurchase_Sales (AccID,AccIDExp,Amount,BranchID,FinancialID,InvoiceID,TypeFrm,DateGr) VALUES ('1101','51',40,2,1,99129,9,@P0)", Today)
+            Dim F = Open(Of PointOfSales.FrmReportOfSalesInvoicesComission)()
+            CType(C(F, "ChKStartBalance"), CheckBox).Checked = True
+            Click(F, "BtnShow")
+            Dim Sale = CType(CType(C(F, "DGVINVOICE"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(R) Convert.ToString(R("InvoiceID")) = "99128")
+            Assert.Equal(25.0, CDbl(Sale("ExpAmount")))
+        Finally
+            Exec("DELETE FROM ExpensesPurchase_Sales WHERE TypeFrm=9 AND InvoiceID IN (99128,99129)")
+        End Try
+    End Sub
+
 End Class
