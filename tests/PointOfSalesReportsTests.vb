@@ -635,4 +635,17 @@ Public Class PointOfSalesReportsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub WeeklySalesMovementStartsANewWeekOnItsFirstDay()
+        ' From a week ago to today: the week of seven days, then today on its own.
+        AddInvoice(99128, 9)
+        Dim WeekAgo = Date.Today.AddDays(-7).ToString("yyyy/MM/dd"), Yesterday = Date.Today.AddDays(-1).ToString("yyyy/MM/dd")
+        Dim F = Open(Of PointOfSales.FrmMovementsSalesInvoice)()
+        C(F, "DtFrom").Text = WeekAgo
+        CType(C(F, "DUPeriod"), ComboBox).SelectedIndex = 1
+        Click(F, "BtnShow")
+        Assert.Equal({WeekAgo, Today}, Column(F, "FromDate").Take(2).ToArray())
+        Assert.Equal({Yesterday, Today}, Column(F, "ToDate").Take(2).ToArray())
+        Assert.True(Val(Column(F, "CASIN")(1)) >= 85)
+    End Sub
 End Class
