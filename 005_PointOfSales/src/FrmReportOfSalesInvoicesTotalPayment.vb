@@ -207,8 +207,8 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
                 FindStr = ""
                 DtT = ""
                 DtTT = ""
-                DtT = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-                DtTT = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+                If IsDate(DTFrom.Text & " " & FromTime.Text) Then DtT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+                If IsDate(DTTo.Text & " " & ToTime.Text) Then DtTT = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
                 ' A picker whose text trims to "/  /" counts as blank, and the date filter applies
                 ' only when both dates are filled.
                 If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
@@ -396,8 +396,8 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
 
             DtT = ""
             DtTT = ""
-            DtT = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            DtTT = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DtT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then DtTT = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             Dim HeadAduitNote As String = ""
             Dim ReportPath As String = ""
             Dim HeadG As String = ""
