@@ -156,9 +156,9 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
             Dim SqlCmd As SqlCommand
             Dim Dr As SqlDataReader
             Dim CnCB As SqlConnection
-            Dim DateFrom, datetto As String
-            DateFrom = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            datetto = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            Dim DateFrom As String = "", datetto As String = ""
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateFrom = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then datetto = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             ' The date range applies only when neither date picker shows the blank mask "/  /".
             ' DateGr and TimeIN are compared as joined text.
@@ -310,8 +310,8 @@ Gd:
             Dim DateT As String = ""
             Dim DateTo As String = ""
 
-            DateT = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            DateTo = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then DateTo = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             Dim F As String = ""
             Dim RptFileName As String = ""
