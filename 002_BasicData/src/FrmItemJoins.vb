@@ -412,7 +412,7 @@ Public Class FrmItemJoins
     Private Sub DELETERECORDmESSGE()
         Dim Answer As String
         If CmbItemsMainNo.SelectedValue IsNot Nothing AndAlso CmbItemsMainNo.SelectedValue <> "0" Then
-            Answer = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
+            Answer = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))
             If Answer = vbYes Then
                 If Not ClsPer.HasPermission(PermissionString, _
                                     Classes.Permissions.EditDeleteWithoutPassword) Then
