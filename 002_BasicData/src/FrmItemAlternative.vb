@@ -331,7 +331,7 @@ Public Class FrmItemAlternative
     Private Sub DELETERECORDmESSGE()
         Dim DR As String
         If CmbItemsMainNo.SelectedValue IsNot Nothing AndAlso CmbItemsMainNo.SelectedValue <> "0" Then
-            DR = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
+            DR = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))
             If DR = vbYes Then
                 If Not ClsPer.HasPermission(PermissionString, 581) Then
                     Dim FrmC As New Classes.FrmConfimPasswordPIN
