@@ -10,7 +10,7 @@ Partial Public Class FrmEditAdjustment
         ' An empty ID means no document is loaded, so nothing is deleted.
         If Not TxtID.Text = "" Then
             Dim msg As String
-            msg = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            msg = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If msg = vbYes Then
                 ' Permission 581 skips the PIN prompt. Without it, the deletion goes ahead only if
                 ' the PIN dialog leaves P non-zero.
