@@ -362,7 +362,7 @@ Partial Public Class FrmInventoryStocks
     Private Sub DELETERECORDmESSGE()
         If TxtID.Text <> "" Then
             Dim T As String
-            T = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            T = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If T = vbYes Then
                 If ClsPer.HasPermission(PermissionString, 581) = False Then
                     Dim Frm As New Classes.FrmConfimPasswordPIN
