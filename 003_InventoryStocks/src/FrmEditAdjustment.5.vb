@@ -346,7 +346,8 @@ Head:           TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                 PostGaid(UserLoginID)
             End If
         Catch ex As Exception
-            transn.Rollback()
+            If transn.Connection IsNot Nothing Then transn.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         CMDSAVE.Dispose()
         Sqlcon.Close()
