@@ -354,7 +354,7 @@ Partial Public Class FrmInventoryStocks
                 PostGaid(UserLoginID)
             End If
         Catch ex As Exception
-            transaction.Rollback()
+            If transaction.Connection IsNot Nothing Then transaction.Rollback()
             MessageBox.Show(ex.ToString)
         End Try
 
