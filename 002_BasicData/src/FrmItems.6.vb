@@ -258,7 +258,7 @@ Partial Public Class FrmItems
             cn.Close()
 
         Catch ex As Exception
-            tr.Rollback()
+            If tr.Connection IsNot Nothing Then tr.Rollback()
             cmd.Dispose()
             cn.Close()
             MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
