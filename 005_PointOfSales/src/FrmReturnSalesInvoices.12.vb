@@ -118,9 +118,9 @@ Partial Public Class FrmReturnSalesInvoices
             ' 3, bonus 1, discount 2 and tax 15, tax is (40-2)*0.15 = 5.7 instead of (30-2)*0.15 =
             ' 4.2.
             If BounsTax = "False" Then
-                TxtTaxItem.Text = Math.Round((((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text)) * 0.01, 3)
+                TxtTaxItem.Text = Math.Round((((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text)) * 0.01, 3)
             Else
-                TxtTaxItem.Text = Math.Round((((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text))) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text)) * 0.01, 3)
+                TxtTaxItem.Text = Math.Round((((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text))) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text)) * 0.01, 3)
             End If
             Dim s1() As String = TxtDiscountItems.Text.ToString.Split("%")
             If s1.Length - 1 > 0 Then
