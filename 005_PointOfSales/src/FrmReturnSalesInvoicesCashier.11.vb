@@ -247,7 +247,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         Try
             ' TxtTaxItem is also a trigger, so this assignment re-enters the handler. The second
             ' pass writes the same text, and TextChanged does not fire again.
-            TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01, 3)
+            TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
             Dim Strr As String = TxtDiscountItems.Text
             Dim ArrStr() As String = Strr.ToString.Split("%")
             If ArrStr.Length - 1 > 0 Then
