@@ -273,7 +273,7 @@ Partial Public Class FrmSalesInvoicesCashier
     Private Sub TxtQty_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtQty.TextChanged, TxtTaxItem.TextChanged, TxtPrice.TextChanged, TxtTaxPerItem.TextChanged, TxtDiscountItems.TextChanged
         Try
             ' Line tax applies to the discounted value, e.g. (50 * 2 - 10) * 15% = 13.5.
-            TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01, 3)
+            TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
             Dim parts() As String
             Dim part As String
             part = TxtDiscountItems.Text
