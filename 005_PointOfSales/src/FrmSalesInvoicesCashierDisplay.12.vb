@@ -266,9 +266,9 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
     Private Sub TxtQty_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtQty.TextChanged, TxtPrice.TextChanged, TxtDiscountItems.TextChanged, TxtTaxItem.TextChanged, TxtTaxPerItem.TextChanged
         Try
             ' Tax is a percent of the line after discount. For example, price 10, qty 3, discount
-            ' 5 and TxtTaxPerItem 15 give (30 - 5) * 15 * 0.01 = 3.75. Val reads only the leading
-            ' number, so a discount typed as "10%" counts here as 10.
-            TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Val(TxtDiscountItems.Text)) * Val(TxtTaxPerItem.Text) * 0.01, 3)
+            ' 5 and TxtTaxPerItem 15 give (30 - 5) * 15 * 0.01 = 3.75. A discount typed as "10%"
+            ' comes off as 10 percent of price * qty.
+            TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
 
             Dim s As String = CType(TxtDiscountItems.Text, String)
             Dim strs() As String = s.ToString.Split(New [Char]() {"%"c})
