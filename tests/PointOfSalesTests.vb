@@ -732,4 +732,21 @@ Public Class PointOfSalesTests
         Assert.Equal(2.0, CDbl(Line.Cells("Quantity").Value))
         Assert.Equal(1.0, CDbl(Line.Cells("QuantityBouns").Value))
     End Sub
+    <Fact>
+    Public Sub CustomersPercentDiscountOfAQuotationLineComesOffBeforeItsTax()
+        Exec("UPDATE ProviderCustomers SET DiscountPriceValue=10 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        Try
+            Dim F = Open(Of PointOfSales.FrmQuotations)()
+            Click(F, "BtnNew")
+            F.CmbTypeInvoice.SelectedIndex = 0
+            F.CmbNameCustomers.SelectedIndex = -1
+            F.CmbNameCustomers.SelectedValue = 1
+            EnterItem(F, "1", "5")
+            Assert.Equal("10%", C(F, "TxtDiscountItems").Text)
+            ' 5 x 10 less the Cash Customer's 10% is 45, and its 15% tax 6.75: the line comes to 51.75.
+            Assert.Equal({6.75, 51.75}, {Val(C(F, "TxtTaxItem").Text), Val(C(F, "TxtNetItems").Text)})
+        Finally
+            Exec("UPDATE ProviderCustomers SET DiscountPriceValue=0 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        End Try
+    End Sub
 End Class
