@@ -211,10 +211,11 @@ Partial Public Class FrmSalesInvoices
             ' Example: price 10, qty 5, bonus 2, discount 5, tax 15%. Without bonus: (50 - 5) *
             ' 0.15 = 6.75. With bonus: (70 - 5) * 0.15 = 9.75. The net never charges for the bonus
             ' units.
+            ' A discount typed as "10%" comes off as 10 percent of price * qty.
             If BounsTax = "False" Then
-                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - (Val(TxtDiscountItems.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
+                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
             Else
-                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text))) - (Val(TxtDiscountItems.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
+                TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * (Val(TxtQty.Text) + Val(TxtBounsQty.Text))) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
             End If
 
             Dim i As String = TxtDiscountItems.Text
