@@ -47,8 +47,8 @@ Public Class FrmMovementItems
             ElseIf currentLanguage = "en-Us" Then
                 Langg = 1
             End If
-            DaTe1 = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            DaTe2 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DaTe1 = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then DaTe2 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             If CmbItemName.Text.Trim <> "" Then
                 MyQuery = MyQuery & "  And (ItemName like N'%" & CmbItemName.Text.Replace("'", "''") & "%' or ItemNameEng like N'%" & CmbItemName.Text.Replace("'", "''") & "%')"
             End If
@@ -429,8 +429,8 @@ Public Class FrmMovementItems
             ' equality test uses the untrimmed Text.
             If CmbItemFromNo.Text.Trim <> "" And CmbItemToNo.Text.Trim <> "" Then
                 If CmbItemFromNo.Text = CmbItemToNo.Text Then
-                    DaTe1 = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-                    DaTe2 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+                    If IsDate(DTFrom.Text & " " & FromTime.Text) Then DaTe1 = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+                    If IsDate(DTTo.Text & " " & ToTime.Text) Then DaTe2 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
                     If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
                         WhereStr2 = WhereStr & " And DateGr +' '+ TimeIN  BETWEEN '" & DaTe1 & "' AND '" & DaTe2 & "'"
                     End If
@@ -899,8 +899,8 @@ Public Class FrmMovementItems
             Dim DA1, DA2, TITELR As String
             DA1 = ""
             DA2 = ""
-            DA1 = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            DA2 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DA1 = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then DA2 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             Dim Report As String = ""
             TITELR = ""
             If currentLanguage = "ar-Sa" Then
