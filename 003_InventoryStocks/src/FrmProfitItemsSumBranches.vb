@@ -295,8 +295,8 @@ Public Class FrmProfitItemsSumBranches
             Dim FDT, fromdateTime, TDT, todateTime As String
             FDT = "" : TDT = ""
 
-            FDT = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            TDT = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then FDT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then TDT = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             Dim reportPath As String
 
@@ -383,8 +383,8 @@ Public Class FrmProfitItemsSumBranches
             Dim Where As String = ""
             Dim FDT, TDT, Groups2, Groups6, ItemCenterIN, CostCenterIDIN As String
             FDT = "" : TDT = ""
-            FDT = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            TDT = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then FDT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then TDT = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             ' The date filter is added only when both date boxes hold a date. The bounds are
             ' compared as text against DateGr + ' ' + TimeIN, so they must use the same layout as
             ' the stored text for BETWEEN to order them correctly.
