@@ -264,8 +264,8 @@ Public Class FrmPricePurchaseItems
             Dim FromDate1 As String = ""
             Dim ToDate1 As String = ""
             Dim StrCostCenter As String
-            FromDate1 = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            ToDate1 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then FromDate1 = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then ToDate1 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             ' ======================================================================== Start WHERE
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
@@ -519,8 +519,8 @@ Public Class FrmPricePurchaseItems
         Try
             Dim FromDate1 As String = ""
             Dim ToDate1 As String = ""
-            FromDate1 = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            ToDate1 = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then FromDate1 = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then ToDate1 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             Dim Report_name As String = ""
             Dim Hd As String = ""
             If currentLanguage = "ar-Sa" Then
