@@ -245,7 +245,9 @@ Public Class FrmProfitItemsSumBranches
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
 
         If keyData = Keys.F7 Then
-            FillGridAccount()
+            If BtnShow.Enabled = True Then
+                FillGridAccount()
+            End If
         ElseIf keyData = Keys.F4 Then
             If BtnPrint.Enabled = True Then
                 BTNPRINTED()
