@@ -166,7 +166,7 @@ Public Class FrmMovementsPurchaseInvoice
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = Keys.F7 Then
-            LoadDispaySearchAddItem()
+            If BtnShow.Enabled = True Then LoadDispaySearchAddItem()
         ElseIf keyData = Keys.F1 Then
             BTNPRINTCHART()
         ElseIf keyData = Keys.F4 Then
