@@ -158,10 +158,9 @@ Public Class FrmReportOfSalesInvoices
             Qry = Qry & "  And FrmValue=9"
             If TxtCustomerName.Text.Trim = "" Then
             Else
-                ' No wildcards are added, so LIKE matches the whole name unless the user types %
-                ' or _.
+                ' The text is passed between wildcards, so LIKE matches any name that holds it.
                 Qry = Qry & "  And (PCName like @CustName OR PCNameEng like @CustName)"
-                Prms.Add(New SqlClient.SqlParameter("@CustName", TxtCustomerName.Text))
+                Prms.Add(New SqlClient.SqlParameter("@CustName", "%" & TxtCustomerName.Text & "%"))
             End If
             If CmbCusomerBranch.SelectedValue = 0 Then
             Else
