@@ -179,8 +179,7 @@ Public Class FrmReportOfSalesInvoicesProfit
             End If
             If TxtCustomerName.Text.Trim = "" Then
             Else
-                ' The name is passed without wildcards, so LIKE matches only what the user typed,
-                ' plus any wildcards they typed themselves.
+                ' The text is passed between wildcards, so LIKE matches any name that holds it.
                 TxtWhere &= "  And (PCName like @CustomerName OR PCNameEng like @CustomerName)"
             End If
             If CmbCusomerBranch.SelectedValue = 0 Then
@@ -276,7 +275,7 @@ Public Class FrmReportOfSalesInvoicesProfit
             ' All four parameters are always added, even when the WHERE text does not use them.
             Ad.SelectCommand.Parameters.AddWithValue("@FromNo", TxtFromNo.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@ToNo", TxtToNo.Text)
-            Ad.SelectCommand.Parameters.AddWithValue("@CustomerName", TxtCustomerName.Text)
+            Ad.SelectCommand.Parameters.AddWithValue("@CustomerName", "%" & TxtCustomerName.Text & "%")
             Ad.SelectCommand.Parameters.AddWithValue("@Mobile", TxtMobileCustomer.Text)
             cmd = New SqlCommandBuilder(Ad)
             ' Clearing removes the previous rows, including the old separator and totals rows.
