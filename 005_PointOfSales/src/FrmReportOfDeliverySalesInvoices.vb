@@ -128,10 +128,9 @@ Public Class FrmReportOfDeliverySalesInvoices
             Condition = Condition + "  And FrmValue=20"
             If TxtCustomerName.Text.Trim = "" Then
             Else
-                ' No wildcards are added, so this matches the whole name unless the typed text
-                ' itself contains % or _.
+                ' The text is passed between wildcards, so LIKE matches any name that holds it.
                 Condition = Condition & "  And (PCName like @CustomerName OR PCNameEng like @CustomerName)"
-                Params.Add(New SqlParameter("@CustomerName", TxtCustomerName.Text))
+                Params.Add(New SqlParameter("@CustomerName", "%" & TxtCustomerName.Text & "%"))
             End If
             If CmbTypeInvoice.SelectedIndex = 1 Then
                 Condition = Condition & "  And PayType=0"
