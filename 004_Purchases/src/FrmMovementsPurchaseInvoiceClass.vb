@@ -185,13 +185,13 @@ Public Class FrmMovementsPurchaseInvoiceClass
         BtnPrint.Enabled = perms.HasPermission(PermissionString, FormPermissionType.Print)
     End Sub
     ''' <summary>
-    ''' F7 runs the query and F1 opens the chart without checking button state; only F4 checks
+    ''' F1 opens the chart without checking button state; F7 checks BtnShow.Enabled and F4
     ''' BtnPrint.Enabled. No value is returned, so the result is False and the key still reaches the
     ''' focused control.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
 
-        If keyData = Keys.F7 Then LoadDispaySearchAddItem()
+        If keyData = Keys.F7 Then If BtnShow.Enabled Then LoadDispaySearchAddItem()
         If keyData = Keys.F1 Then BTNPRINTCHART()
         If keyData = Keys.F4 Then If BtnPrint.Enabled Then BTNPRINTED()
         If keyData = Keys.Escape Then Close()
