@@ -217,7 +217,7 @@ Public Class FrmItemRequierdQuantity
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
 
         If keyData = Keys.F7 Then
-            LoadDispaySearchAddItem()
+            If Me.BtnShow.Enabled = True Then LoadDispaySearchAddItem()
         End If
 
         If keyData = Keys.F4 Then
