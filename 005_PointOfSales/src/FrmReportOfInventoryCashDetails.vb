@@ -247,8 +247,8 @@ Public Class FrmReportOfInventoryCashDetails
             Dim M1, M2 As String
             M1 = ""
             M2 = ""
-            M1 = Format("yyyy/MM/dd", DTFrom.Text)
-            M2 = Format("yyyy/MM/dd", DTTo.Text)
+            If IsDate(DTFrom.Text) Then M1 = Format(CDate(DTFrom.Text), "yyyy/MM/dd")
+            If IsDate(DTTo.Text) Then M2 = Format(CDate(DTTo.Text), "yyyy/MM/dd")
             Dim Wh, ReportName, stitle As String
             Wh = ""
             ReportName = ""
