@@ -532,10 +532,12 @@ Public Class FrmItemRequierdQuantitySales
 
     Private Sub FrmItemRequierdQuantitySales_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Permissions load here, after Load has filled the combos. The first fill of the grid then
-        ' runs.
+        ' runs when Show is enabled.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         Call SetThisFormPermissions()
-        FillGridAccount()
+        If BtnShow.Enabled = True Then
+            FillGridAccount()
+        End If
     End Sub
 
     Private Sub CmbItemName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemName.GotFocus
