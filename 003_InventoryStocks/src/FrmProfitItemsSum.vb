@@ -656,12 +656,14 @@ Public Class FrmProfitItemsSum
     End Sub
     ''' <summary>
     ''' Permissions are read here, after Load has filled the combos, and the first query then runs
-    ''' with the default filters.
+    ''' with the default filters when Show is enabled.
     ''' </summary>
     Private Sub FrmProfitItemsSum_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         Call SetThisFormPermissions()
-        Call LoadDispaySearchAddItem()
+        If BtnShow.Enabled = True Then
+            Call LoadDispaySearchAddItem()
+        End If
     End Sub
 
     Private Sub CmbNameSalesman_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbNameSalesman.KeyUp
