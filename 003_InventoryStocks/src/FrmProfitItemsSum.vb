@@ -313,7 +313,9 @@ Public Class FrmProfitItemsSum
         Select Case keyData
 
             Case Keys.F7
-                Call LoadDispaySearchAddItem()
+                If BtnShow.Enabled = True Then
+                    Call LoadDispaySearchAddItem()
+                End If
                 Exit Select
             Case Keys.F4
                 ' F4 honours the print permission the same way the button does.
