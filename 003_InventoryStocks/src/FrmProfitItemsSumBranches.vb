@@ -238,8 +238,8 @@ Public Class FrmProfitItemsSumBranches
     End Sub
 
     ''' <summary>
-    ''' F7 reruns the query. F4 prints only while the print button is enabled, so F4 follows
-    ''' permission 239 too. Escape closes the form. The function returns False, so keys still reach
+    ''' F7 reruns the query and F4 prints only while the matching button is enabled, so they follow
+    ''' permissions 238 and 239 too. Escape closes the form. The function returns False, so keys still reach
     ''' the focused control.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
@@ -373,7 +373,9 @@ Public Class FrmProfitItemsSumBranches
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
 
         SetThisFormPermissions()
-        FillGridAccount()
+        If BtnShow.Enabled = True Then
+            FillGridAccount()
+        End If
     End Sub
     Private Sub FillGridAccount()
         Dim frm As New FrmPleaseWait
