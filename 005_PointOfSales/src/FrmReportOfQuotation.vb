@@ -323,11 +323,10 @@ Public Class FrmReportOfQuotation
     End Sub
 
     Private Sub FrmReportOfQuotation_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        ' The first fill runs before permissions are loaded. The permission check only controls
-        ' later Show and Print.
-        FillGridSearch()
+        ' Permissions are loaded first, so the first fill runs only with the show permission.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then FillGridSearch()
     End Sub
 
     Private Sub CmbNameSalesman_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbNameSalesman.KeyUp
