@@ -446,9 +446,9 @@ Public Class FrmReportOfSalesmanDetails
     Private Sub FrmReportOfSalesInvoices_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' PermissionString has to be loaded before SetThisFormPermissions reads it.
-        FillGridSearch()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then FillGridSearch()
 
     End Sub
 
