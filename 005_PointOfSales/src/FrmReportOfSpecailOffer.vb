@@ -307,12 +307,11 @@ Public Class FrmReportOfSpecailOffer
     End Sub
 
     ''' <summary>
-    ''' The grid is filled before permissions are applied, so the first load runs even without
-    ''' permission 411.
+    ''' Permissions are applied first, so the first load runs only with permission 411.
     ''' </summary>
     Private Sub FrmReportOfSpecailOffer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        FillGridSearch()
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then FillGridSearch()
     End Sub
 
     ''' <summary>
