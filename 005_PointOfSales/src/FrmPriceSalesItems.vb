@@ -617,7 +617,9 @@ Public Class FrmPriceSalesItems
         SetThisFormPermissions()
         ' The first load runs before CuID and ItemsNo are cleared, so the presets passed in by
         ' Account and GetItem apply only to this opening.
-        LoadDispaySearchAddItem()
+        If BtnShow.Enabled = True Then
+            LoadDispaySearchAddItem()
+        End If
         CuID = ""
         ItemsNo = ""
 
