@@ -359,9 +359,11 @@ Public Class FrmReportOfBookingCustomer
     End Sub
 
     Private Sub FrmReportOfBookingCustomer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        ' The first search runs before the button permissions are applied.
-        FillGridSearch()
+        ' The button permissions are applied before the first search, which needs the show right.
         Me.SetThisFormPermissions()
+        If BtnShow.Enabled = True Then
+            FillGridSearch()
+        End If
     End Sub
 
     Private Sub CmbStatsBooking_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbStatsBooking.SelectedIndexChanged
