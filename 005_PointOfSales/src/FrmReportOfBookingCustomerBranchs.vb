@@ -323,11 +323,12 @@ Public Class FrmReportOfBookingCustomerBranchs
     End Sub
 
     Private Sub FrmReportOfBookingCustomerBranchs_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        FillGridSearch()
-        ' The first search runs before permissions load. Only later searches depend on BtnShow's
-        ' state.
+        ' Permissions load before the first search, which needs the show right like later ones.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled Then
+            FillGridSearch()
+        End If
     End Sub
 
     Private Sub CmbStatsBooking_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbStatsBooking.SelectedIndexChanged
