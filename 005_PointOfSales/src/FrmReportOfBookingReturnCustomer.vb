@@ -319,11 +319,13 @@ Public Class FrmReportOfBookingReturnCustomer
     End Sub
 
     ''' <summary>
-    ''' The first fill runs before the Show and Print buttons are set from permissions.
+    ''' The Show and Print buttons are set from permissions before the first fill, which runs only
+    ''' with the show right.
     ''' </summary>
     Private Sub FrmReportOfBookingReturnCustomer_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        FillGridSearch()
-
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then
+            FillGridSearch()
+        End If
     End Sub
 End Class
