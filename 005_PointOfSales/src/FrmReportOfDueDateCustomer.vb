@@ -311,13 +311,12 @@ Public Class FrmReportOfDueDateCustomer
 
     End Sub
     ''' <summary>
-    ''' The first fill runs before PermissionString is loaded, so it does not depend on permission
-    ''' 244.
+    ''' PermissionString is loaded before the first fill, which runs only with permission 244.
     ''' </summary>
     Private Sub FrmReportOfDueDateCustomer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        FillGridSearch()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then FillGridSearch()
     End Sub
     Private Sub TxtBalance_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtBalance.KeyPress
         ' Keys.Delete is 46, the character code of '.', so a decimal point also passes here along
