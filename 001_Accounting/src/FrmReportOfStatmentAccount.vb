@@ -823,7 +823,7 @@ Public Class FrmReportOfStatmentAccount
             PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", BranchID)
             SetThisFormPermissions()
             FillGridAdju()
-            FillGridSearch()
+            If BtnShow.Enabled Then FillGridSearch()
             CmbAccountName.Focus()
             g.GetValType("")
 
