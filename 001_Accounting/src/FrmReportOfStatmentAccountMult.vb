@@ -667,7 +667,7 @@ Public Class FrmReportOfStatmentAccountMult
             SetThisFormPermissions()
 
             FillGridAdju()
-            FillGridSearch()
+            If BtnShow.Enabled = True Then FillGridSearch()
             CmbAccountName.Focus()
 
             g.GetValType("")
