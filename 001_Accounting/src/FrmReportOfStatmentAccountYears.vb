@@ -781,7 +781,7 @@ Public Class FrmReportOfStatmentAccountYears
             PermissionStringAcc = Clsmain.GetEnter6("UserDataPermission", "PermssisonStringAcc", "UserID", UserLoginID, "BranchID", BranchID)
             SetThisFormPermissions()
             FillGridAdju()
-            GetDataAccountYear()
+            If BtnShow.Enabled Then GetDataAccountYear()
             CmbAccountName.Focus()
             G.GetValType("")
         Catch ex As Exception
