@@ -428,11 +428,9 @@ Public Class FrmItemRequierdQuantity
 #End Region
 
     Private Sub FrmItemRequierdQuantity_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        ' The first load runs before permissions are read, so it does not depend on the show
-        ' permission.
-        LoadDispaySearchAddItem()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If Me.BtnShow.Enabled = True Then LoadDispaySearchAddItem()
     End Sub
 
     Private Sub DGVINVOICE_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellContentClick
