@@ -155,8 +155,6 @@ Public Class FrmMovementsPurchaseInvoice
     Private Sub SetThisFormPermissions()
         Dim PermissionObject As New Classes.ClsPermissions
 
-        ' Show and Print are enabled only after the first load in Shown, so the initial load runs
-        ' whatever the permission is.
         BtnShow.Enabled = PermissionObject.HasPermission(PermissionString, 256)
         BtnPrint.Enabled = PermissionObject.HasPermission(PermissionString, 257)
     End Sub
@@ -597,7 +595,7 @@ Public Class FrmMovementsPurchaseInvoice
             Dim Location, Str, Str1 As String
             Str = "" : Str1 = ""
             ' This select omits NETTotal and Quantity, but ForEachItems writes them. They are
-            ' still present because Clear keeps the columns added by the first load in Shown.
+            ' present only after a load by Shown, Show or F7, because Clear keeps its columns.
             Ad = New SqlClient.SqlDataAdapter("SELECT  FromDate,ToDate , CASIN, CRSIN, CSRSIN, CRRSIN, NCACIN , NCRCIN  FROM ViewMovementsItems where BranchID=0 ", SqlConstring)
             cmd = New SqlClient.SqlCommandBuilder(Ad)
             Tb.Clear()
@@ -625,11 +623,9 @@ Public Class FrmMovementsPurchaseInvoice
         BTNPRINTCHART()
     End Sub
     Private Sub FrmMovementsPurchaseInvoice_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        LoadDispaySearchAddItem()
-        ' The permission string is read after the first load, so SetThisFormPermissions has no
-        ' effect on that load.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled = True Then LoadDispaySearchAddItem()
         ' Cleared here because Load has already used it to preselect the supplier.
         ProID = ""
     End Sub
