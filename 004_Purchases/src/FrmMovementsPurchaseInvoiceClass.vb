@@ -532,13 +532,12 @@ Public Class FrmMovementsPurchaseInvoiceClass
         BTNPRINTCHART()
     End Sub
     ''' <summary>
-    ''' The first query runs before permissions are read, so it does not depend on the Show
-    ''' permission. The buttons are enabled or disabled afterwards.
+    ''' The permissions are read first, and the first query runs only when Show is enabled.
     ''' </summary>
     Private Sub FrmMovementsPurchaseInvoiceClass_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
-        Call LoadDispaySearchAddItem()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
+        If BtnShow.Enabled Then LoadDispaySearchAddItem()
         ' Cleared so a later open of the form does not preselect the same supplier.
         ProID = ""
     End Sub
