@@ -570,7 +570,7 @@ Public Class FrmPricePurchaseItems
     Private Sub FrmPricePurchaseItems_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
-        LoadDispaySearchAddItem()
+        If BtnShow.Enabled = True Then Call LoadDispaySearchAddItem()
         ItemsNo = ""
         ProID = ""
     End Sub
