@@ -75,7 +75,7 @@ Partial Public Class FrmPurchaseInvoices
             Dim DGVR As DataGridViewRow
             For Each DGVR In DGVINVOICE.Rows
                 If Not IsDBNull(DGVR.Cells("UnitID").Value) AndAlso DGVR.Cells("UnitID").Value = ID Then
-                    SumUnit = CellQty(DGVR.Cells("Quantity").Value) + CellQty(DGVR.Cells("QuantityBouns").Value) + Val(SumUnit)
+                    SumUnit = Clsmain.CellQty(DGVR.Cells("Quantity").Value) + Clsmain.CellQty(DGVR.Cells("QuantityBouns").Value) + Val(SumUnit)
                 End If
             Next
         Catch ex As Exception
@@ -83,14 +83,6 @@ Partial Public Class FrmPurchaseInvoices
         End Try
     End Function
 
-    Private Function CellQty(ByVal V As Object) As Double
-        If V Is Nothing OrElse IsDBNull(V) Then Return 0
-        Try
-            Return Val(V)
-        Catch ex As Exception
-            Return Val(V.ToString)
-        End Try
-    End Function
     ''' <summary>
     ''' Any error before the last step leaves LblQtyUnit showing its previous text.
     ''' </summary>

@@ -293,19 +293,10 @@ Partial Public Class FrmReturnPurchasesInvoices
             SumUnit = 0
             For Each ro As DataGridViewRow In DGVINVOICE.Rows
                 If Not IsDBNull(ro.Cells("UnitID").Value) AndAlso ro.Cells("UnitID").Value = ID Then
-                    SumUnit = CellQty(ro.Cells("Quantity").Value) + CellQty(ro.Cells("QuantityBouns").Value) + Val(SumUnit)
+                    SumUnit = Clsmain.CellQty(ro.Cells("Quantity").Value) + Clsmain.CellQty(ro.Cells("QuantityBouns").Value) + Val(SumUnit)
                 End If
             Next
         Catch ex As Exception
-        End Try
-    End Function
-
-    Private Function CellQty(ByVal V As Object) As Double
-        If V Is Nothing OrElse IsDBNull(V) Then Return 0
-        Try
-            Return Val(V)
-        Catch ex As Exception
-            Return Val(V.ToString)
         End Try
     End Function
 

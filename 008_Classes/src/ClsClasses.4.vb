@@ -175,6 +175,18 @@ Partial Public Class ClsClasses
     End Function
 
     ''' <summary>
+    ''' A grid cell's quantity as a number; an empty or DBNull cell counts as 0.
+    ''' </summary>
+    Function CellQty(ByVal V As Object) As Double
+        If V Is Nothing OrElse IsDBNull(V) Then Return 0
+        Try
+            Return Val(V)
+        Catch ex As Exception
+            Return Val(V.ToString)
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Returns Nothing for an empty string.
     ''' </summary>
     Function GetDisNo(ByVal Amount As String) As Object
