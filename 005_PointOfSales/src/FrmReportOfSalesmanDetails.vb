@@ -84,7 +84,7 @@ Public Class FrmReportOfSalesmanDetails
         Dim Dcmd As SqlCommand
         Try
 
-            Dim Dcon As New SqlConnection
+            Using Dcon As New SqlConnection
             Dcmd = New SqlCommand
             Dcon.ConnectionString = SqlConstring
             Dcon.Open()
@@ -129,7 +129,9 @@ Public Class FrmReportOfSalesmanDetails
 
 
 
+            End Using
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         Clsmain.DBOperation()
         F.Close()
