@@ -62,8 +62,9 @@ Public Class FrmReturnAmount
         End If
     End Sub
     Private Sub LoadRepelcedInvoice()
+        Dim Sqlcon As New SqlConnection
+        Dim sqlDR As SqlDataReader = Nothing
         Try
-            Dim Sqlcon As New SqlConnection
             Sqlcon.ConnectionString = SqlConstring
             Dim sqlcmd As New SqlCommand
             sqlcmd.Connection = Sqlcon
@@ -72,7 +73,7 @@ Public Class FrmReturnAmount
             ' the smallest MDCode in MainData for this branch with MFrmValue=0 and MNotes='0'.
             sqlcmd.CommandText = "Select DateGr,NetInv,TimeIN,InvoiceCode,(Select min(MDCode) from MainData where  MBranchID=" & BranchID & " and MFrmValue=0 and MNotes='0') as AccID  from ViewAllInvoice where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and PayType=0 and FrmValue=10 and InvoiceID=@InvoiceID and TypeReturn=1"
             sqlcmd.Parameters.AddWithValue("@InvoiceID", TxtReturnNo.Text)
-            Dim sqlDR As SqlDataReader = sqlcmd.ExecuteReader
+            sqlDR = sqlcmd.ExecuteReader
             If sqlDR.Read Then
                 ' Math.Round uses banker's rounding, so 10.125 shows as 10.12.
                 TxtNetInvoice.Text = Math.Round(Val(sqlDR("NetInv").ToString), 2)
@@ -89,6 +90,11 @@ Public Class FrmReturnAmount
             sqlDR.Close()
             Sqlcon.Close()
         Catch ex As Exception
+            BtnSave.Enabled = False
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            If sqlDR IsNot Nothing Then sqlDR.Close()
+            Sqlcon.Close()
         End Try
     End Sub
     Public Sub ClearData()
@@ -101,6 +107,9 @@ Public Class FrmReturnAmount
     End Sub
     Private Sub FrmReturnAmount_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         GetSetting()
+    End Sub
+    Private Sub FrmReturnAmount_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Report.Dispose()
     End Sub
     Sub GetSetting()
         Dim Sqlcon As New SqlConnection
@@ -123,6 +132,8 @@ Public Class FrmReturnAmount
         ClosePaymentInvoice()
     End Sub
     Sub ClosePaymentInvoice()
+        Dim SqlCon As New SqlConnection
+        Dim SqlCoM As New SqlCommand
         Try
             Dim TyDate As String = ""
             ' With CalnderID 0 the date goes through ConvertDateCalendarH, otherwise
@@ -137,10 +148,8 @@ Public Class FrmReturnAmount
                 MessageBox.Show(Clsmain.GetMsg("AccCashSalesN"), Clsmain.GetMsg("HeaderRepN"))
                 Exit Sub
             End If
-            Dim SqlCon As New SqlConnection
             SqlCon.ConnectionString = SqlConstring
             SqlCon.Open()
-            Dim SqlCoM As New SqlCommand
             SqlCoM.Connection = SqlCon
             SqlCoM.CommandType = CommandType.Text
             ' Keyed by InvoiceCode and FrmValue only. Setting TypeReturn to 0 marks the return
@@ -159,13 +168,15 @@ Public Class FrmReturnAmount
                 If PrintAuto = True Then
                     BTNPRINTED()
                 End If
-                BTNPRINTED()
                 Me.Close()
             End If
             SqlCoM.Dispose()
             SqlCon.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            SqlCoM.Dispose()
+            SqlCon.Close()
         End Try
     End Sub
     Function BTNPRINTED()
@@ -197,6 +208,7 @@ Public Class FrmReturnAmount
             ' One collated copy. Start and end page 0 print all pages.
             Report.PrintToPrinter(1, True, 0, 0)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
     Private Sub TxtReturnNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtReturnNo.TextChanged
