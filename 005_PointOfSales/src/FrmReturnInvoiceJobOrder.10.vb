@@ -8,7 +8,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
     ''' <summary>
     ''' Prints the return receipt for the invoice in TxtID, either as an on-screen report or
-    ''' straight to the cashier printer. Any error is swallowed, so a failed print shows nothing.
+    ''' straight to the cashier printer. Any error is shown to the cashier in a message box.
     ''' </summary>
     Private Sub BTNPRINTEDC()
         Try
@@ -104,7 +104,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub TxtPayment_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtPayment.KeyUp
