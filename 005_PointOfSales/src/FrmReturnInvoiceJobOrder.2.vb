@@ -351,6 +351,8 @@ Partial Public Class FrmReturnInvoiceJobOrder
             End If
             ' The reader is closed before the grid and totals steps run their own queries.
             dr.Close()
+            command.Dispose()
+            connection.Close()
 
             FillGridAdju()
             SUMTotal()
