@@ -59,7 +59,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
     End Sub
 
     Private Sub DGVINVOICE_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
-        ' Any exception here, such as a click on the header row, is ignored.
+        ' An exception from a click on the header row is ignored; any other is shown to the user.
         Try
             '------------------------------- USED TO DELETE A ROW FROM THE GRID--------------------------------------
             '---------------------------------------------------------------------------------------------------------------
@@ -142,6 +142,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 DeleteROW = ""
             End If
         Catch ex As Exception
+            If e.RowIndex >= 0 Then MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub
@@ -364,6 +365,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
             TxtInvoiceNo.SelectAll()
             PostGaid(UserLoginID)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
