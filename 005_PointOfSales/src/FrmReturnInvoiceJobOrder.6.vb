@@ -5,7 +5,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
     ''' <summary>
     ''' Adds up the returned quantity for one item, warehouse and batch across the grid. Any
-    ''' exception is swallowed, and the sum built so far is returned.
+    ''' exception is passed on to the caller, so no partial sum is returned.
     ''' </summary>
     Public Function SumQty(ByVal i As String, ByVal i1 As String, ByVal i2 As String)
         Try
@@ -29,14 +29,20 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
             Next
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Function
     Public Function EditInvoice(ByVal ROW As Integer)
 
+        Dim OldValues() As Object = Nothing
 
         Try
+
+            ReDim OldValues(DGVINVOICE.Rows(ROW).Cells.Count - 1)
+            For c As Integer = 0 To OldValues.Length - 1
+                OldValues(c) = DGVINVOICE.Rows(ROW).Cells(c).Value
+            Next
 
             ' A non-empty DeleteROW means an existing row is being edited, so its values are
             ' replaced. An empty one means the entry is merged into ROW.
@@ -116,12 +122,17 @@ Partial Public Class FrmReturnInvoiceJobOrder
             ' after the quantity is set.
             EditJoinItems(CmbItemNo.Text, CmbBatchNo.SelectedValue, DGVINVOICE.Rows(ROW).Cells("Quantity").Value)
 
-            ' ClearText runs only if every step above succeeds. A swallowed exception leaves the
-            ' entry fields filled.
+            ' ClearText runs only if every step above succeeds. An exception restores the row,
+            ' shows a message and leaves the entry fields filled.
             ClearText()
 
         Catch ex As Exception
-
+            If OldValues IsNot Nothing Then
+                For c As Integer = 0 To OldValues.Length - 1
+                    DGVINVOICE.Rows(ROW).Cells(c).Value = OldValues(c)
+                Next
+            End If
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
 
@@ -152,7 +163,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     ''' <summary>
@@ -195,7 +206,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
         ElseIf Val(TxtQty.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
-            CmbWarehoseName.Focus()
+            TxtQty.Focus()
             ValidationsData = False
 
         ElseIf Val(TxtQtyFill.Text) = 0 Then
