@@ -312,7 +312,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 Dim Ch As String
                 Ch = ""
                 Dim cmd As New SqlClient.SqlCommand
-                Dim Mycon As New SqlClient.SqlConnection
+                Using Mycon As New SqlClient.SqlConnection
                 Dim dr As SqlClient.SqlDataReader
 
                 Mycon.ConnectionString = SqlConstring
@@ -348,6 +348,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 End If
                 dr.Close()
                 Mycon.Close()
+                End Using
             End If
         Catch ex As Exception
 
@@ -395,7 +396,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
     Function ReturnInvoice() As Boolean
         Try
             ReturnInvoice = True
-            Dim Mycon As New SqlClient.SqlConnection
+            Using Mycon As New SqlClient.SqlConnection
             Dim dr As SqlClient.SqlDataReader
             Dim cmd As New SqlClient.SqlCommand
 
@@ -423,15 +424,16 @@ Partial Public Class FrmReturnInvoiceJobOrder
             End If
             dr.Close()
             Mycon.Close()
+            End Using
         Catch ex As Exception
-
+            ReturnInvoice = False
         End Try
     End Function
 
     Function ReturnInvoiceTransfer() As Boolean
         Try
             ReturnInvoiceTransfer = True
-            Dim Mycon As New SqlClient.SqlConnection
+            Using Mycon As New SqlClient.SqlConnection
             Dim dr As SqlClient.SqlDataReader
             Dim cmd As New SqlClient.SqlCommand
 
@@ -456,8 +458,9 @@ Partial Public Class FrmReturnInvoiceJobOrder
             End If
             dr.Close()
             Mycon.Close()
+            End Using
         Catch ex As Exception
-
+            ReturnInvoiceTransfer = False
         End Try
     End Function
 
