@@ -3,11 +3,11 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
     ''' <summary>
     ''' Loads the invoice being returned into the header fields and the grid. Any exception is
-    ''' caught and ignored, so a failure shows nothing.
+    ''' caught and its message is shown, and the connection is closed.
     ''' </summary>
     Private Sub LoadDispayInvoicesReturn()
+        Dim ConnR As New SqlClient.SqlConnection
         Try
-            Dim ConnR As New SqlClient.SqlConnection
             ConnR.ConnectionString = SqlConstring
             Dim CmdR As New SqlClient.SqlCommand
             CmdR.Connection = ConnR
@@ -68,6 +68,9 @@ Partial Public Class FrmReturnInvoiceJobOrder
             ConnR.Close()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            ConnR.Close()
         End Try
     End Sub
     ''' <summary>
@@ -83,7 +86,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
             ColNames = "ItemNameEng"
         End If
         Dim msg As String
-        msg = MessageBox.Show(Clsmain.GetMsg("ReturnAllItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        msg = MessageBox.Show(Clsmain.GetMsg("ReturnAllItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If msg = vbYes Then
             ' The Yes branch loads every line of the invoice and offers the original quantity less
             ' OtherPrice, then sends OtherPrice as 0. For example, Quantity 10 and OtherPrice 3
