@@ -108,7 +108,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
     ''' </summary>
     Sub GetCurrency()
 
-        Dim connection As New SqlConnection
+        Using connection As New SqlConnection
         connection.ConnectionString = SqlConstring
         Dim cmd As New SqlCommand()
         cmd.Connection = connection
@@ -137,6 +137,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         cmd.Dispose()
         reader.Close()
         connection.Close()
+        End Using
 
     End Sub
 
@@ -159,7 +160,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
     ''' </summary>
     Sub GetSetting()
 
-        Dim connection As New SqlConnection
+        Using connection As New SqlConnection
         connection.ConnectionString = SqlConstring
         Dim cmd As New SqlCommand()
         cmd.Connection = connection
@@ -185,6 +186,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         cmd.Dispose()
         reader.Close()
         connection.Close()
+        End Using
 
         ' Price, discount, tax and net columns use this precision. Other money columns keep their
         ' designer format.
@@ -216,7 +218,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             ObIn(0) = 0
             ObIn(1) = 0
             ObIn(2) = 2
-            Dim connection As New SqlConnection
+            Using connection As New SqlConnection
             connection.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand()
             cmd.Connection = connection
@@ -235,6 +237,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             cmd.Dispose()
             reader.Close()
             connection.Close()
+            End Using
         Catch ex As Exception
 
         End Try
