@@ -5,6 +5,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
 
     'عرض العروض
     Public Sub GetOffer(ByVal QtySNo As String, ByVal SNo As String, ByVal Off As String, ByVal Pr As String)
+        Dim Sqlcon As New SqlClient.SqlConnection
         Try
 
             Dim Sumqty As String = ""
@@ -14,7 +15,6 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             Dim RowsC As Integer = 0
             Dim CountOffer As String = ""
             Dim dt As DataRow
-            Dim Sqlcon As New SqlClient.SqlConnection
             Sqlcon.ConnectionString = SqlConstring
             If Sqlcon.State = ConnectionState.Closed Then
                 Sqlcon.Open()
@@ -37,7 +37,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                 Sumqty = Math.Round(Val(SumQtyOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue)), 2)
                 ' Each whole multiple of QtySNo earns SpeciaQty offer units, because \ is integer
                 ' division. For example, 7 units with QtySNo 3 and SpeciaQty 1 give 2 offer units.
-                QtyA = Convert.ToDouble(Math.Round(Val(Sumqty) \ QtySNo, 0)) * Val(Sqldr("SpeciaQty").ToString)
+                QtyA = Convert.ToDouble(Math.Round(Math.Truncate(Val(Sumqty)) \ QtySNo, 0)) * Val(Sqldr("SpeciaQty").ToString)
 
                 ' When the offer is paid in the same item, unit and batch, the offer units come
                 ' out of the main quantity, so 7 - 2 leaves 5 on the main line. Any other offer
@@ -145,7 +145,9 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             Sqldr.Close()
             Sqlcon.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            Sqlcon.Close()
         End Try
     End Sub
 
