@@ -163,12 +163,12 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         ' zero.
         If Val(TxtQty.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
-            CmbWarehoseName.Focus()
+            TxtQty.Focus()
             Return False
         End If
         If Val(TxtPrice.Text) <= 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
-            TxtQty.Focus()
+            TxtPrice.Focus()
             Return False
         End If
         ' A zero unit factor would make the cost taken from the invoice zero.
