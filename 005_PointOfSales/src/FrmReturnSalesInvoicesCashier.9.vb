@@ -117,7 +117,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -266,7 +266,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             connn = New SqlClient.SqlConnection
             connn.ConnectionString = SqlConstring
             ' Only rows with ProductItem '0' go on the receipt.
-            strSql = "Select * from ViewAllInvoice_InvoiceDetails where InvoiceCode=@InvoiceCode and BranchID=@BranchID and ProductItem='0'"
+            strSql = "Select * from ViewAllInvoice_InvoiceDetails where InvoiceCode=@InvoiceCode and BranchID=@BranchID and FrmValue=10 and ProductItem='0'"
             da = New SqlClient.SqlDataAdapter(strSql, connn)
             da.SelectCommand.Parameters.AddWithValue("@InvoiceCode", TxtID.Text & "")
             da.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID & "")
@@ -301,6 +301,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             ' Prints one collated copy. Page bounds of 0 and 0 print all pages.
             Report.PrintToPrinter(1, True, 0, 0)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -324,7 +325,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                     ' of these are in base units.
                     SumQ = (Clsmain.GetQuantityReturnOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 9, CmbBatchNo.SelectedValue, ObOffer(1), ObOffer(5)) - Clsmain.GetQuantityReturnOfferR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 10, CmbBatchNo.SelectedValue, TxtID.Text, ObOffer(1), ObOffer(5)) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbUnitName.SelectedValue, CmbBatchNo.SelectedValue, ObOffer(1))))
                 Else
-                    SumQ = (Clsmain.GetQuantityReturnOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, 0, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 9, CmbBatchNo.SelectedValue, ObOffer(1), ObOffer(5)) - Clsmain.GetQuantityReturnOfferR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 9, CmbBatchNo.SelectedValue, TxtID.Text, ObOffer(1), ObOffer(5)) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbUnitName.SelectedValue, CmbBatchNo.SelectedValue, ObOffer(1))))
+                    SumQ = (Clsmain.GetQuantityReturnOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, 0, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 9, CmbBatchNo.SelectedValue, ObOffer(1), ObOffer(5)) - Clsmain.GetQuantityReturnOfferR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 10, CmbBatchNo.SelectedValue, TxtID.Text, ObOffer(1), ObOffer(5)) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbUnitName.SelectedValue, CmbBatchNo.SelectedValue, ObOffer(1))))
                 End If
                 If Val(TxtQtyFill.Text) = "0" Then
 
