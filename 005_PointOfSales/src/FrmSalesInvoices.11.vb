@@ -32,11 +32,11 @@ Partial Public Class FrmSalesInvoices
             ValidationsData = False
         ElseIf Val(TxtQty.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
-            CmbWarehoseName.Focus()
+            TxtQty.Focus()
             ValidationsData = False
         ElseIf Val(TxtPrice.Text) < 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
-            TxtQty.Focus()
+            TxtPrice.Focus()
             ValidationsData = False
         ElseIf Val(TxtQtyFill.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN"))
@@ -159,6 +159,7 @@ Partial Public Class FrmSalesInvoices
         Sqlconn.ConnectionString = SqlConstring
         Sqlcom = New SqlCommand
         Sqlcom.Connection = Sqlconn
+        Try
         If Sqlconn.State = ConnectionState.Closed Then
             Sqlconn.Open()
         End If
@@ -180,9 +181,11 @@ Partial Public Class FrmSalesInvoices
             GetDeliveryQty = Val(Reader(0))
         End If
 
+        Finally
         Sqlcom.Dispose()
-        Reader.Close()
+        If Reader IsNot Nothing Then Reader.Close()
         Sqlconn.Close()
+        End Try
     End Function
 
 
