@@ -205,7 +205,7 @@ Partial Public Class FrmSalesInvoices
                 End If
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
 
         End If
@@ -244,6 +244,8 @@ Partial Public Class FrmSalesInvoices
             sqlcon.ConnectionString = SqlConstring
             If sqlcon.State = ConnectionState.Closed Then sqlcon.Open()
             Dim Sqlcom As New SqlCommand
+            Dim RS As SqlDataReader = Nothing
+            Try
             Sqlcom.Connection = sqlcon
             Dim NoR As Short = 0
             ' Returns the component rows of bundle ItemID for this branch, skipping bundles whose
@@ -254,7 +256,7 @@ Partial Public Class FrmSalesInvoices
             Sqlcom.Parameters.AddWithValue("@Qty", Val(Qty))
             Sqlcom.Parameters.AddWithValue("@BranchID", BranchID)
             Sqlcom.Parameters.AddWithValue("@ItemID", ItemID)
-            Dim RS As SqlDataReader = Sqlcom.ExecuteReader()
+            RS = Sqlcom.ExecuteReader()
 
             While RS.Read()
 
@@ -332,10 +334,13 @@ Partial Public Class FrmSalesInvoices
 
 
             End While
+            Finally
+            If RS IsNot Nothing Then RS.Close()
             Sqlcom.Dispose()
-            RS.Close()
             sqlcon.Close()
+            End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
