@@ -11,12 +11,11 @@ Partial Public Class FrmSalesInvoices
     ''' ran; it stays False if anything throws.
     ''' </summary>
     Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
-
+        Dim coonal As New SqlConnection
         Try
 
             GetBarcodeUnitItems = False
             Dim Constring As String = SqlConstring
-            Dim coonal As New SqlConnection
             coonal.ConnectionString = Constring
             Dim comal As New SqlCommand()
             comal.Connection = coonal
@@ -97,6 +96,8 @@ Partial Public Class FrmSalesInvoices
             dr.Close()
             coonal.Close()
         Catch ex As Exception
+        Finally
+            coonal.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -141,9 +142,10 @@ Partial Public Class FrmSalesInvoices
                 ' An empty name is taken as "no item with this ID".
                 If eloam = "" Then
                     If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
-                        GetBarcodeUnitItems("0")
-                        CmbUnitName_SelectionChangeCommitted(sender, e)
-                        Exit Sub
+                        If GetBarcodeUnitItems("0") = True Then
+                            CmbUnitName_SelectionChangeCommitted(sender, e)
+                            Exit Sub
+                        End If
                     Else
                         ' The batch lookup runs only when the code is not a known unit barcode.
                         Dim fff As Boolean = GetBarcodeUnitItems("1")
@@ -290,6 +292,7 @@ Partial Public Class FrmSalesInvoices
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     ''' <summary>
