@@ -57,7 +57,11 @@ Partial Public Class FrmSalesInvoices
                 End If
             End If
             For Each row As DataGridViewRow In DGVINVOICE.Rows
-                row.Cells("DiscountDetails").Value = Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(row.Cells("TotalDetails").Value), 3)
+                If Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0 Then
+                    row.Cells("DiscountDetails").Value = 0
+                Else
+                    row.Cells("DiscountDetails").Value = Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(row.Cells("TotalDetails").Value), 3)
+                End If
                 row.Cells("TaxDetails").Value = Math.Round((Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value)) * Val(row.Cells("TaxPerItem").Value) * (0.01), 3)
                 row.Cells("NetDetails").Value = Math.Round(Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value) + Val(row.Cells("TaxDetails").Value), 3)
             Next
@@ -348,7 +352,7 @@ Partial Public Class FrmSalesInvoices
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
