@@ -74,8 +74,8 @@ Partial Public Class FrmSalesInvoices
                     rpt = Application.StartupPath & "\SalesInvoicesEng.rpt"
                 End If
                 Report.Load(rpt)
-                ' When a second printer is configured, the "1" layout is loaded in place of the
-                ' one above. That later Load is the one in effect for both print calls below.
+                ' When a second printer is configured, the "1" layout path is chosen here. It is
+                ' loaded after the first print call below, so each printer gets its own layout.
                 If Clsmain.GetRegValue(Clsmain.GetApplicationName, "printinvoice1") <> "" Then
 
                     If Clsmain.GetRegValue(Clsmain.GetApplicationName, "printinvoice1") <> "No Printer- بدون طابعه" Then
@@ -85,14 +85,13 @@ Partial Public Class FrmSalesInvoices
                         ElseIf currentLanguage = "en-Us" Then
                             rptDef = Application.StartupPath & "\SalesInvoicesEng1.rpt"
                         End If
-                        Report.Load(rptDef)
                     End If
 
 
                 End If
 
-                ' The data source and parameters are set after the final layout choice so that
-                ' they apply to the report actually printed.
+                ' The data source and parameters are set for the first layout here and carried
+                ' over to the second layout before the second print call.
                 Report.SetDataSource(DsReport)
                 paramFields = Report.DataDefinition.ParameterFields
                 SetParameter(paramFields, "Per", 1)
@@ -159,6 +158,15 @@ Partial Public Class FrmSalesInvoices
                 If Clsmain.GetRegValue(Clsmain.GetApplicationName, "printinvoice1") <> "" Then
 
                     If Clsmain.GetRegValue(Clsmain.GetApplicationName, "printinvoice1") <> "No Printer- بدون طابعه" Then
+                        Dim savedValues As New Dictionary(Of String, CrystalDecisions.Shared.ParameterValues)
+                        For Each fld As ParameterFieldDefinition In Report.DataDefinition.ParameterFields
+                            savedValues(fld.Name) = fld.CurrentValues
+                        Next
+                        Report.Load(rptDef)
+                        Report.SetDataSource(DsReport)
+                        For Each fld As ParameterFieldDefinition In Report.DataDefinition.ParameterFields
+                            If savedValues.ContainsKey(fld.Name) Then fld.ApplyCurrentValues(savedValues(fld.Name))
+                        Next
                         Report.PrintOptions.PrinterName = CType(Clsmain.GetRegValue(Clsmain.GetApplicationName, "printinvoice1"), String)
                         Report.PrintOptions.PaperSize = Clsmain.GetPapersizeID(Report.PrintOptions.PrinterName.ToString, "lanmebex")
                         Report.PrintToPrinter(1, True, 0, 0)
@@ -254,7 +262,8 @@ Partial Public Class FrmSalesInvoices
                 End If
             End If
         Catch ex As Exception
-
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
 
