@@ -184,7 +184,7 @@ Start:
     End Sub
     Private Sub MAlterItems_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MAlterItems.Click
         Try
-            Dim FrmH As New BasicData.FrmSearchItemsAlternative
+            Using FrmH As New BasicData.FrmSearchItemsAlternative
             FrmH.GETITEMSNO(CmbItemNo.Text)
             FrmH.ShowDialog()
             If FrmH.ItemSearchNo.Trim = "" Then
@@ -213,6 +213,7 @@ Start:
                 TxtTaxPerItem.Text = Val(FrmH.ItemTax) * Val(ProTax)
                 TxtQty.Focus()
             End If
+            End Using
         Catch ex As Exception
 
         End Try
@@ -354,11 +355,11 @@ Start:
             End With
 
             Report.Export()
-            ' Runs only after a successful export. Any failure above is swallowed and no mail is
-            ' sent.
+            ' Runs only after a successful export. Any failure above is shown to the user and no
+            ' mail is sent.
             SendSalesInvoiceEmail(strDestPath, EMail)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 End Class
