@@ -54,29 +54,37 @@ Partial Public Class FrmSalesInvoices
                 Directory.CreateDirectory("C:\Images")
             End If
             Try
-                ' Both image writes swallow their own errors. If the bytes are Nothing or the
-                ' write fails, the LinkedResource below reads whatever LogIn.png or InQR.png
-                ' already holds. If the file does not exist, it throws and the outer handler shows
-                ' SendError.
+                ' Both image writes swallow their own errors, except file write failures, which go
+                ' to the outer handler. If the bytes are Nothing, the LinkedResource below reads
+                ' whatever LogIn.png or InQR.png already holds. If the file does not exist, it
+                ' throws and the outer handler shows SendError.
                 Dim bytes1 = DirectCast(ObInformation(0), Byte())
                 If Not (bytes1 Is Nothing) Then
-                    Using streamm As New FileStream(ImageFrom, FileMode.OpenOrCreate, FileAccess.Write)
+                    Using streamm As New FileStream(ImageFrom, FileMode.Create, FileAccess.Write)
                         streamm.Write(bytes1, 0, bytes1.Length)
                         streamm.Flush()
                         streamm.Close()
                     End Using
                 End If
+            Catch ex As IOException
+                Throw
+            Catch ex As UnauthorizedAccessException
+                Throw
             Catch ex As Exception
             End Try
             Try
                 Dim bytes2 = DirectCast(AdQrCode(0), Byte())
                 If Not (bytes2 Is Nothing) Then
-                    Using stream1 As New FileStream(ImageFrom1, FileMode.OpenOrCreate, FileAccess.Write)
+                    Using stream1 As New FileStream(ImageFrom1, FileMode.Create, FileAccess.Write)
                         stream1.Write(bytes2, 0, bytes2.Length)
                         stream1.Flush()
                         stream1.Close()
                     End Using
                 End If
+            Catch ex As IOException
+                Throw
+            Catch ex As UnauthorizedAccessException
+                Throw
             Catch ex As Exception
             End Try
             Dim body As String
@@ -85,10 +93,10 @@ Partial Public Class FrmSalesInvoices
             ' (logo row and QR row). Renaming one side without the other leaves that image
             ' unresolved in the mail client.
             Dim image As New LinkedResource(ImageFrom, _
-        "image/jpeg")
+        "image/png")
             image.ContentId = "Image1"
             Dim image1 As New LinkedResource(ImageFrom1, _
-        "image/jpeg")
+        "image/png")
             image1.ContentId = "Image2"
             Dim mailMessage As New MailMessage()
             mailMessage.From = New MailAddress(EmailFrom)
@@ -179,10 +187,13 @@ Partial Public Class FrmSalesInvoices
             ' The string is converted to Integer implicitly.
             smtpClient.Port = "587"
             smtpClient.Host = Clsmain.GetSMDT(EmailFrom)
-            smtpClient.Send(mailMessage)
-            ' Disposed only after Send has returned, because the view and its linked images are
-            ' read while the message is being sent.
-            htmlView.Dispose()
+            Try
+                smtpClient.Send(mailMessage)
+            Finally
+                ' Disposed only after Send has finished, because the view and its linked images are
+                ' read while the message is being sent.
+                htmlView.Dispose()
+            End Try
             MsgBox(Clsmain.GetMsg("SendSucced"), MsgBoxStyle.Information, Clsmain.GetMsg("HeaderRepN"))
 
         Catch ex As Exception
@@ -223,7 +234,7 @@ Partial Public Class FrmSalesInvoices
                 If Not (IsDBNull(ArTritle(0))) Then
                     Dim bytes1 = DirectCast(ArTritle(0), Byte())
                     If Not (bytes1 Is Nothing) Then
-                        Using streamm As New FileStream(ImageFrom, FileMode.OpenOrCreate, FileAccess.Write)
+                        Using streamm As New FileStream(ImageFrom, FileMode.Create, FileAccess.Write)
                             streamm.Write(bytes1, 0, bytes1.Length)
                             streamm.Flush()
                             streamm.Close()
@@ -268,9 +279,14 @@ Partial Public Class FrmSalesInvoices
                 smtpClient.Credentials = New System.Net.NetworkCredential(EmailFrom, Empass)
                 smtpClient.Port = "587"
                 smtpClient.Host = Clsmain.GetSMDT(EmailFrom)
-                smtpClient.Send(mailMessage)
-                namFile.Dispose()
-                htmlView.Dispose()
+                Try
+                    smtpClient.Send(mailMessage)
+                Finally
+                    namFile.Dispose()
+                    htmlView.Dispose()
+                    mailMessage.Dispose()
+                    smtpClient.Dispose()
+                End Try
 
             Else
                 Dim image As New LinkedResource(ImageFrom, _
@@ -311,9 +327,14 @@ Partial Public Class FrmSalesInvoices
                 smtpClient.Credentials = New System.Net.NetworkCredential(EmailFrom, Empass)
                 smtpClient.Port = "587"
                 smtpClient.Host = Clsmain.GetSMDT(EmailFrom)
-                smtpClient.Send(mailMessage)
-                namFile.Dispose()
-                htmlView.Dispose()
+                Try
+                    smtpClient.Send(mailMessage)
+                Finally
+                    namFile.Dispose()
+                    htmlView.Dispose()
+                    mailMessage.Dispose()
+                    smtpClient.Dispose()
+                End Try
 
             End If
             MsgBox(Clsmain.GetMsg("SendSucced"), MsgBoxStyle.Information, Clsmain.GetMsg("HeaderRepN"))
