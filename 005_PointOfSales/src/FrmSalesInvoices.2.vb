@@ -77,6 +77,7 @@ Partial Public Class FrmSalesInvoices
         If MySqlConnection.State = ConnectionState.Closed Then MySqlConnection.Open()
         cmd.CommandText = "SELECT * FROM  SettingSystem"
         Dim dr As SqlDataReader = cmd.ExecuteReader()
+        Try
         ' Only the first settings row is used; if none exists, the globals keep their earlier
         ' values.
         If dr.Read() Then
@@ -92,9 +93,11 @@ Partial Public Class FrmSalesInvoices
             ' five-character value gives 3, so the price columns format as N3.
             Price3D = Val(Len(Price3)) - 2
         End If
-        cmd.Dispose()
-        dr.Close()
-        MySqlConnection.Close()
+        Finally
+            cmd.Dispose()
+            dr.Close()
+            MySqlConnection.Close()
+        End Try
         ' The column formats rely on Price3D, so they must be set after the settings read; with no
         ' settings row they keep whatever Price3D already held.
         DGVINVOICE.Columns("Price").DefaultCellStyle.Format = "N" & Price3D
@@ -167,6 +170,7 @@ Partial Public Class FrmSalesInvoices
         ' permission 22.
         If BtnSave.Enabled = False Then
             If ClsPer.HasPermission(PermissionString, 22) = False Then Exit Sub
+            If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
             Dim display As New BasicData.FrmItems
             display.MdiParent = Me.MdiParent
             display.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
@@ -295,8 +299,8 @@ Partial Public Class FrmSalesInvoices
         End Try
     End Sub
     Private Sub LoadDispaProduction()
+        Dim MySqlConnection As New SqlConnection
         Try
-            Dim MySqlConnection As New SqlConnection
             MySqlConnection.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand
             cmd.Connection = MySqlConnection
@@ -342,7 +346,8 @@ Partial Public Class FrmSalesInvoices
             SUMTotal()
             FillData()
         Catch ex As Exception
-
+            MySqlConnection.Close()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 End Class
