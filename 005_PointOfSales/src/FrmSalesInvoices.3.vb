@@ -35,10 +35,11 @@ Partial Public Class FrmSalesInvoices
 
         ' Column names are joined into the SQL text and come only from the fixed names chosen
         ' above. Values go in as parameters. A batched line shows as, for example, "Name # B12".
-        Ad = New SqlDataAdapter("Select 0 as ID,InvoiceCode,ItemID,Case When  BatchNo ='' then " & NameItme & " else " & NameItme & " +' # '+ BatchNo end  as CmbItemNameD,UnitID,WarehouseID,BatchNo,Quantity,QuantityBouns,QuantityFull,Price,TotalDetails,0 as DiscountDetails,0 as TaxDetails,0 as NetDetails,UnitPriceAverage as CostPrice,Round(" & PriceSalesman & ",3) as OtherPrice,0 as OfferItem,0 as ProductItem,SerialNo,NotesItem,AmountVan as TaxPerItem,EmployeeID,ItemSpID,0 as SNo,SpeciaQty as QuantityS,0.000 as PriceS,0 as St,'' as SGroNo,StatsTax from View_TransferProduction where InvoiceCode=@ProdNo", SqlConstring)
+        Ad = New SqlDataAdapter("Select 0 as ID,InvoiceCode,ItemID,Case When  BatchNo ='' then " & NameItme & " else " & NameItme & " +' # '+ BatchNo end  as CmbItemNameD,UnitID,WarehouseID,BatchNo,Quantity,QuantityBouns,QuantityFull,Price,TotalDetails,0 as DiscountDetails,0 as TaxDetails,0 as NetDetails,UnitPriceAverage as CostPrice,Round((Select " & NewPrice & " from UnitsItems where ItemID=View_TransferProduction.ItemID and UnitID=View_TransferProduction.UnitID and BranchID=@BranchID),3) as OtherPrice,0 as OfferItem,0 as ProductItem,SerialNo,NotesItem,AmountVan as TaxPerItem,EmployeeID,ItemSpID,0 as SNo,SpeciaQty as QuantityS,0.000 as PriceS,0 as St,'' as SGroNo,StatsTax from View_TransferProduction where InvoiceCode=@ProdNo", SqlConstring)
         ' Appending "" turns a Nothing ProdNo into an empty string, so the parameter is never
         ' null.
         Ad.SelectCommand.Parameters.AddWithValue("@ProdNo", ProdNo & "")
+        Ad.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID & "")
         ' The builder derives insert, update and delete commands for Ad from this select, so Ad
         ' can later save edits to TbD.
         cmd = New SqlCommandBuilder(Ad)
@@ -224,7 +225,8 @@ Partial Public Class FrmSalesInvoices
             Call SUMTotal()
             Call FillData()
         Catch ex As Exception
-
+            If DT IsNot Nothing Then DT.Close()
+            If cn IsNot Nothing Then cn.Close()
         End Try
     End Sub
     Private Sub FillBooking()
