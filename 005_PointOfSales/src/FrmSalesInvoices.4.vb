@@ -7,11 +7,11 @@ Partial Public Class FrmSalesInvoices
 #Region "Sub"
 
     Private Sub LoadDispayInvoices()
-        ' Any exception ends the load silently, and the steps after the failing one do not run,
+        ' Any exception ends the load with a message, and the steps after the failing one do not run,
         ' including the control locking and permissions.
         Try
             Dim CountRow As Int16, BarCod As String = ""
-            Dim CnnTest As New SqlClient.SqlConnection
+            Using CnnTest As New SqlClient.SqlConnection
             CnnTest.ConnectionString = SqlConstring
             ''check connect database
             If CnnTest.State = ConnectionState.Closed Then CnnTest.Open()
@@ -102,6 +102,7 @@ Partial Public Class FrmSalesInvoices
             SqlCommand.Dispose()
             SQlRead.Close()
             CnnTest.Close()
+            End Using
             ' These steps run after the reader and connection are closed. They use TxtID.Text as
             ' rewritten above, so the lines and totals belong to the invoice just read. If no
             ' header row was found, they still run with the key as typed.
@@ -119,7 +120,7 @@ Partial Public Class FrmSalesInvoices
             GetReceiNo()
             PostDone()
         Catch ex As Exception
-
+            If TxtID.Text <> "" Then MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Sub PostGaid(ByVal UserIDR As String)
@@ -172,7 +173,7 @@ Partial Public Class FrmSalesInvoices
     End Sub
     Private Sub LoadDispaQuotation()
         Try
-            Dim CnnTest As New SqlClient.SqlConnection
+            Using CnnTest As New SqlClient.SqlConnection
             CnnTest.ConnectionString = SqlConstring
             Dim SqlCommand As New SqlClient.SqlCommand
             Dim SQlRead As SqlClient.SqlDataReader
@@ -220,14 +221,15 @@ Partial Public Class FrmSalesInvoices
             SqlCommand.Dispose()
             SQlRead.Close()
             CnnTest.Close()
+            End Using
             FillQuotation(QuotNo)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub LoadDispaPreparation()
         Try
-            Dim CnnTest As New SqlClient.SqlConnection
+            Using CnnTest As New SqlClient.SqlConnection
             CnnTest.ConnectionString = SqlConstring
             Dim SqlCommand As New SqlClient.SqlCommand
             Dim SQlRead As SqlClient.SqlDataReader
@@ -270,11 +272,12 @@ Partial Public Class FrmSalesInvoices
             SqlCommand.Dispose()
             SQlRead.Close()
             CnnTest.Close()
+            End Using
             ' Preparation order lines load through the same routine as quotation lines, keyed by
             ' PreparNo.
             FillQuotation(ModPointOfSales.PreparNo)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
