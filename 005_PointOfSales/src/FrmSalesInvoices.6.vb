@@ -312,7 +312,7 @@ Partial Public Class FrmSalesInvoices
     End Sub
     Public Sub GetDataInvoice()
         Try
-            Dim ConGetInvoice As New SqlConnection
+            Using ConGetInvoice As New SqlConnection
             ConGetInvoice.ConnectionString = SqlConstring
             Dim GetInvoice As New SqlCommand
             GetInvoice.Connection = ConGetInvoice
@@ -344,6 +344,7 @@ Partial Public Class FrmSalesInvoices
             GetInvoice.Dispose()
             drInvoice.Close()
             ConGetInvoice.Close()
+            End Using
         Catch ex As Exception
 
         End Try
@@ -358,7 +359,7 @@ Partial Public Class FrmSalesInvoices
             ' Returns "0" if the invoice type is not index 1, if no unpaid row exists (Min yields
             ' NULL, which is not a date), or on any error.
             If CmbTypeInvoice.SelectedIndex = 1 Then
-                Dim ConGetPeriodCustomers As New SqlConnection
+                Using ConGetPeriodCustomers As New SqlConnection
                 ConGetPeriodCustomers.ConnectionString = SqlConstring
                 Dim GetPeriodCustomers As New SqlCommand
                 GetPeriodCustomers.Connection = ConGetPeriodCustomers
@@ -381,6 +382,7 @@ Partial Public Class FrmSalesInvoices
                 GetPeriodCustomers.Dispose()
                 drCustomers.Close()
                 ConGetPeriodCustomers.Close()
+                End Using
             End If
 
         Catch ex As Exception
