@@ -89,6 +89,7 @@ Partial Public Class FrmSalesInvoices
             Else
                 mail = New System.Net.Mail.MailMessage
             End If
+            SmtpServer = New System.Net.Mail.SmtpClient
             SmtpServer.Credentials = New Net.NetworkCredential(_From, Pss)
             ' Port 587 with EnableSsl sends the mail over STARTTLS.
             SmtpServer.Port = 587
