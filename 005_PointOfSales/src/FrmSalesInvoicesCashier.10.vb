@@ -15,7 +15,7 @@ Partial Public Class FrmSalesInvoicesCashier
     ''' </summary>
     Public Function GetOffer(ByVal ItemsID As String, ByVal UnitsID As String)
         Try
-            Dim sqlConnection1 As New SqlConnection()
+            Using sqlConnection1 As New SqlConnection()
             sqlConnection1.ConnectionString = SqlConstring
             If sqlConnection1.State = ConnectionState.Closed Then
                 sqlConnection1.Open()
@@ -56,6 +56,7 @@ Partial Public Class FrmSalesInvoicesCashier
             sqlConnection1.Close()
             reader.Close()
             Return ObOffer
+            End Using
 
 
         Catch ex As Exception
@@ -84,7 +85,7 @@ Partial Public Class FrmSalesInvoicesCashier
             ' Invariant culture keeps "." as the decimal point in the SQL text, so 1.5 is never
             ' written as "1,5".
             Dim QtySql As String = Val(Qty).ToString(CultureInfo.InvariantCulture)
-            Dim sqlConnection1 As New SqlConnection()
+            Using sqlConnection1 As New SqlConnection()
             sqlConnection1.ConnectionString = SqlConstring
             If sqlConnection1.State = ConnectionState.Closed Then
                 sqlConnection1.Open()
@@ -168,6 +169,7 @@ Partial Public Class FrmSalesInvoicesCashier
             cmd.Dispose()
             reader.Close()
             sqlConnection1.Close()
+            End Using
 
         Catch ex As Exception
 
