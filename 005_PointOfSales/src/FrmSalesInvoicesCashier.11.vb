@@ -39,8 +39,9 @@ Partial Public Class FrmSalesInvoicesCashier
                                     Pricestand = ArrayindexStand(i)
                                     If Pricestand <> "" Then
                                         ' Each line's share is the bundle price divided by the
-                                        ' bundle quantity. For example, 115 / 2 = 57.5.
-                                        disstand = (Math.Round(Val(DGVINVOICE.Rows(Pricestand).Cells("PriceS").Value) / Val(DGVINVOICE.Rows(Pricestand).Cells("QuantityS").Value), 3))
+                                        ' bundle quantity, times the line's quantity. For
+                                        ' example, 115 / 2 = 57.5 per unit.
+                                        disstand = (Math.Round(Val(DGVINVOICE.Rows(Pricestand).Cells("PriceS").Value) / Val(DGVINVOICE.Rows(Pricestand).Cells("QuantityS").Value) * Val(DGVINVOICE.Rows(Pricestand).Cells("Quantity").Value), 3))
 
                                         ' Tax is the tax part of that tax-inclusive share. With
                                         ' share 57.5 at 15%: 57.5 - 50 = 7.5.
@@ -55,6 +56,7 @@ Partial Public Class FrmSalesInvoicesCashier
                                             Net = 0
                                         Else
                                             Net = Val(Net) + Val(ListIndexStand)
+                                            ListIndexStand = "0"
                                         End If
 
 
