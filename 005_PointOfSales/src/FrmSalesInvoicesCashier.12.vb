@@ -11,6 +11,9 @@ Partial Public Class FrmSalesInvoicesCashier
     ''' price and per-unit discount into the entry fields.
     ''' </summary>
     Sub GetOffer(ByVal ItemsID As String, ByVal UnitID As String, ByVal TypeID As String, ByVal BatchNo As String)
+        Dim Sqlconn As New SqlClient.SqlConnection
+        Dim Comm As New SqlClient.SqlCommand
+        Dim dr As SqlClient.SqlDataReader = Nothing
         Try
             Dim ItemName As String = ""
             ' The chosen column name is joined into the SQL text rather than passed as a
@@ -30,11 +33,9 @@ Partial Public Class FrmSalesInvoicesCashier
             ' Returns before any connection is opened when item offers are switched off.
             If OfferItems = "0" Then Exit Sub
             Dim StrSql As String = ""
-            Dim Sqlconn As New SqlClient.SqlConnection
 
             Sqlconn.ConnectionString = SqlConstring
             If Sqlconn.State = ConnectionState.Closed Then Sqlconn.Open()
-            Dim Comm As New SqlClient.SqlCommand
             Comm.Connection = Sqlconn
             Dim StrNum As Short = 0
 
@@ -47,7 +48,6 @@ Partial Public Class FrmSalesInvoicesCashier
             Comm.Parameters.AddWithValue("@UnitID", UnitID)
             Comm.Parameters.AddWithValue("@InvoiceDate", DTInvoice.Text)
             Comm.Parameters.AddWithValue("@PayType", TypeID)
-            Dim dr As SqlClient.SqlDataReader
             dr = Comm.ExecuteReader()
             ' Only the first matching offer row is used; any further rows are ignored.
             If dr.Read() Then
@@ -247,11 +247,12 @@ Partial Public Class FrmSalesInvoicesCashier
                     End If
                 End If
             End If
-            ' These closes run only when no exception occurs.
-            Comm.Dispose()
-            dr.Close()
-            Sqlconn.Close()
         Catch ex As Exception
+        Finally
+            ' These closes run whether or not an exception occurs.
+            Comm.Dispose()
+            If dr IsNot Nothing Then dr.Close()
+            Sqlconn.Close()
         End Try
     End Sub
 
