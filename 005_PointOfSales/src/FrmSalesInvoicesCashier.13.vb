@@ -130,6 +130,7 @@ Partial Public Class FrmSalesInvoicesCashier
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Function
@@ -166,6 +167,8 @@ Partial Public Class FrmSalesInvoicesCashier
                 End If
             End If
         Catch ex As Exception
+            GetQuantity = True
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
@@ -203,13 +206,14 @@ Partial Public Class FrmSalesInvoicesCashier
             Dim l As String = ""
 
             WeightValue = 0
-            ' Each setting is a 1-based end position in the barcode. A dot goes in after that
-            ' character, and zero or empty turns that split off. Because this is an ElseIf chain,
-            ' only one dot is added when two settings share a position.
+            ' Each setting is a 1-based end position in the barcode. The flag digits are dropped,
+            ' and for the other settings a dot goes in after that character; zero or empty turns
+            ' that split off. Because this is an ElseIf chain, only one dot is added when two
+            ' settings share a position.
             For i As Integer = 1 To BarCode.Length
                 l = l + BarCode(i - 1)
                 If i = Val(POSFlag) And Val(POSFlag) > 0 Then
-                    l = l + "."
+                    l = ""
                 ElseIf i = Val(PosCode) And Val(PosCode) > 0 Then
                     l = l + "."
                 ElseIf i = Val(TotalPriceCategory) And Val(TotalPriceCategory) > 0 Then
