@@ -5,11 +5,12 @@ Partial Public Class FrmSalesInvoicesCashier
 
     '====checked Exists Barcode
     Public Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
+        Dim CN As New SqlConnection
+        Dim RD As SqlDataReader = Nothing
         Try
             ' Stays False when nothing matches or any step throws, because the catch block
             ' swallows the error.
             GetBarcodeUnitItems = False
-            Dim CN As New SqlConnection
             CN.ConnectionString = SqlConstring
             Dim CMD As New SqlCommand
             CMD.Connection = CN
@@ -28,7 +29,6 @@ Partial Public Class FrmSalesInvoicesCashier
             CMD.Parameters.AddWithValue("@Barcode", CmbItemNo.Text)
             CMD.Parameters.AddWithValue("@BranchID", BranchID)
 
-            Dim RD As SqlDataReader
             RD = CMD.ExecuteReader
             If RD.Read Then
                 CmbItemNo.Text = RD("ItemID").ToString
@@ -77,6 +77,9 @@ Partial Public Class FrmSalesInvoicesCashier
             RD.Close()
             CN.Close()
         Catch ex As Exception
+        Finally
+            If RD IsNot Nothing Then RD.Close()
+            CN.Close()
         End Try
     End Function
 
