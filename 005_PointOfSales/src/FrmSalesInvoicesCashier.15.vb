@@ -41,13 +41,13 @@ Partial Public Class FrmSalesInvoicesCashier
             ' Runs the same lookup as leaving the item box by hand, so unit, price and tax fill
             ' in.
             CmbItemNo_Leave(sender, e)
-            ' Cleared so a later search that picks nothing does not reuse this number.
-            ItemsNo = ""
             If ItemsNo <> "" Then
                 CmbUnitName.Focus()
             Else
                 CmbItemName.Focus()
             End If
+            ' Cleared so a later search that picks nothing does not reuse this number.
+            ItemsNo = ""
         End If
     End Sub
 
@@ -104,6 +104,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 cmd = New SqlClient.SqlCommand(sqlCmd, sqlCon)
                 cmd.Parameters.AddWithValue("@ItemID", CmbItemNo.Text)
 
+                Try
                 Image = cmd.ExecuteScalar
                 ' A zero-length image leaves whatever picture is already shown.
                 If Image.Length > 0 Then
@@ -114,8 +115,10 @@ Partial Public Class FrmSalesInvoicesCashier
                     ms.Close()
                 End If
 
+                Finally
                 cmd.Dispose()
                 sqlCon.Close()
+                End Try
 
 
             Else
@@ -150,6 +153,7 @@ Partial Public Class FrmSalesInvoicesCashier
 
             ' A missing company row or a NULL image throws here and is handled by the Catch with
             ' the built-in logo.
+            Try
             Image = cmd.ExecuteScalar
             If Image.Length > 0 Then
                 ms = New MemoryStream(Image, True)
@@ -161,8 +165,10 @@ Partial Public Class FrmSalesInvoicesCashier
                 PictureBox2.Image = My.Resources.LogoIn
             End If
 
+            Finally
             cmd.Dispose()
             sqlCon.Close()
+            End Try
 
 
         Catch ex As Exception
@@ -196,6 +202,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 If sqlCon.State = ConnectionState.Closed Then
                     sqlCon.Open()
                 End If
+                Try
                 sqlcmd.CommandText = "Select * from CustomersPoints where PoCustomerCardNo=@CardNo"
                 sqlcmd.Parameters.AddWithValue("@CardNo", TxtCardNo.Text)
                 Dim reader As SqlDataReader
@@ -244,9 +251,11 @@ Partial Public Class FrmSalesInvoicesCashier
                         End If
                     End If
                 End If
-                sqlcmd.Dispose()
                 reader.Close()
+                Finally
+                sqlcmd.Dispose()
                 sqlCon.Close()
+                End Try
             Else
                 If Val(Clsmain.GetDisNo(TxtTotals.Text)) >= Val(objDis(1)) Then
                     If Val(objDis(2)) = 0 Then
@@ -473,6 +482,7 @@ Partial Public Class FrmSalesInvoicesCashier
             If sqlCon.State = ConnectionState.Closed Then
                 sqlCon.Open()
             End If
+            Try
             ' Val turns the looked-up account ID into a number before it is quoted into the SQL.
             sqlcmd.CommandText = "SELECT AccPeriod,MaxBalance,isnull((Select Balance from ViewChartOfAccount where ViewChartOfAccount.AccID=TreeAccount.AccID and ViewChartOfAccount.BranchID=" & BranchID & "),0) as Balance FROM TreeAccount WHERE  AccID= '" & Val(Clsmain.GetEnter4("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameCustomers.SelectedValue)) & "' "
             Dim reader As SqlDataReader
@@ -487,12 +497,16 @@ Partial Public Class FrmSalesInvoicesCashier
                 TsMaxCreditCustomers.Text = "0"
                 TxtCustomerBalance.Text = "0"
             End If
-            sqlcmd.Dispose()
             reader.Close()
+            Finally
+            sqlcmd.Dispose()
             sqlCon.Close()
+            End Try
 
         Catch ex As Exception
-
+            TsPeriodCustomer.Text = "0"
+            TsMaxCreditCustomers.Text = "0"
+            TxtCustomerBalance.Text = "0"
 
         End Try
     End Function
