@@ -10,10 +10,11 @@ Partial Public Class FrmSalesInvoicesCashier
     ''' and any exception is swallowed, leaving CmbPrice and ProTax as they were.
     ''' </summary>
     Private Sub GetDisCustomer()
+        Dim cn As SqlClient.SqlConnection = Nothing
+        Dim RDGA As SqlClient.SqlDataReader = Nothing
         Try
             Dim MyData1 As String
             MyData1 = ""
-            Dim cn As SqlClient.SqlConnection
             cn = New SqlClient.SqlConnection
             cn.ConnectionString = SqlConstring
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -27,7 +28,6 @@ Partial Public Class FrmSalesInvoicesCashier
             cmd.CommandText = "Select DiscountPriceType,DiscountPriceValue,SalemanID,Taxable from ProviderCustomers where BranchID=@BranchID and FrmValueCust=0 and ProviderCustomerID=@CustomerID"
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             cmd.Parameters.AddWithValue("@CustomerID", CmbNameCustomers.SelectedValue)
-            Dim RDGA As SqlClient.SqlDataReader
             RDGA = cmd.ExecuteReader
             If RDGA.Read = True Then
                 ' DiscountPriceType is used directly as a list index, so it must fall within
@@ -45,6 +45,9 @@ Partial Public Class FrmSalesInvoicesCashier
             RDGA.Close()
             cn.Close()
         Catch ex As Exception
+        Finally
+            If RDGA IsNot Nothing Then RDGA.Close()
+            If cn IsNot Nothing Then cn.Close()
         End Try
 
 
