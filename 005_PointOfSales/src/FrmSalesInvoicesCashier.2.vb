@@ -36,45 +36,53 @@ Partial Public Class FrmSalesInvoicesCashier
         cn3.ConnectionString = SqlConstring
         Dim cmd3 As SqlClient.SqlCommand = New SqlClient.SqlCommand
         cmd3.Connection = cn3
-        If cn3.State = ConnectionState.Closed Then cn3.Open()
-        cmd3.CommandText = "SELECT * FROM  Currency where LocalOrForiegn=0"
-        Dim reader3 As SqlClient.SqlDataReader = cmd3.ExecuteReader
-        If reader3.Read Then
-            If currentLanguage = "ar-Sa" Then
-                CurrName = reader3!CurrencyName
-                PartCurr = reader3!CurrencyPart
-                CurrCode = reader3!CurrencyCode
-            ElseIf currentLanguage = "en-Us" Then
-                CurrName = reader3!CurrencyNameEng
-                PartCurr = reader3!CurrencyPartEng
-                CurrCode = reader3!CurrencyCodeEng
+        Dim reader3 As SqlClient.SqlDataReader = Nothing
+        Try
+            If cn3.State = ConnectionState.Closed Then cn3.Open()
+            cmd3.CommandText = "SELECT * FROM  Currency where LocalOrForiegn=0"
+            reader3 = cmd3.ExecuteReader
+            If reader3.Read Then
+                If currentLanguage = "ar-Sa" Then
+                    CurrName = reader3!CurrencyName
+                    PartCurr = reader3!CurrencyPart
+                    CurrCode = reader3!CurrencyCode
+                ElseIf currentLanguage = "en-Us" Then
+                    CurrName = reader3!CurrencyNameEng
+                    PartCurr = reader3!CurrencyPartEng
+                    CurrCode = reader3!CurrencyCodeEng
+                End If
             End If
-        End If
-        cmd3.Dispose()
-        reader3.Close()
-        cn3.Close()
+        Finally
+            cmd3.Dispose()
+            If reader3 IsNot Nothing Then reader3.Close()
+            cn3.Close()
+        End Try
     End Sub
     Public Sub GetSetting()
         Dim cn As New SqlClient.SqlConnection
         cn.ConnectionString = SqlConstring
         Dim cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand
         cmd.Connection = cn
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        cmd.CommandText = "SELECT * FROM  SettingSystem"
-        Dim reader As SqlClient.SqlDataReader = cmd.ExecuteReader
-        If reader.Read Then
-            CalnderID = Val(reader!TypeCalendarNo)
-            PriceSalesman = reader!SalesmanPrice.ToString
-            BarCodeAdd = reader!BarcodeInvoice.ToString
-            PrintAuto = reader!ChSelectPrint.ToString
-            ShowPa = reader!ShowPaymentPos.ToString
-            SelectMobile = reader!MobieCustCahsier.ToString
-            Price3 = reader!PriceDeci
-            Price3D = Val(Len(Price3)) - 2
-        End If
-        cmd.Dispose()
-        reader.Close()
-        cn.Close()
+        Dim reader As SqlClient.SqlDataReader = Nothing
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd.CommandText = "SELECT * FROM  SettingSystem"
+            reader = cmd.ExecuteReader
+            If reader.Read Then
+                CalnderID = Val(reader!TypeCalendarNo)
+                PriceSalesman = reader!SalesmanPrice.ToString
+                BarCodeAdd = reader!BarcodeInvoice.ToString
+                PrintAuto = reader!ChSelectPrint.ToString
+                ShowPa = reader!ShowPaymentPos.ToString
+                SelectMobile = reader!MobieCustCahsier.ToString
+                Price3 = reader!PriceDeci
+                Price3D = Val(Len(Price3)) - 2
+            End If
+        Finally
+            cmd.Dispose()
+            If reader IsNot Nothing Then reader.Close()
+            cn.Close()
+        End Try
         DGVINVOICE.Columns("Price").DefaultCellStyle.Format = "N" & Price3D
         DGVINVOICE.Columns("DiscountDetails").DefaultCellStyle.Format = "N" & Price3D
         DGVINVOICE.Columns("TaxDetails").DefaultCellStyle.Format = "N" & Price3D
