@@ -203,6 +203,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 End If
             End If
             PK = 1
+            Return DGVINVOICE.ContainsFocus AndAlso (keyData = Keys.Up OrElse keyData = Keys.Down)
         Else
             PK = 0
         End If
@@ -299,6 +300,7 @@ Partial Public Class FrmSalesInvoicesCashier
             Call SaveShowInvoiceOldData("D", "", "", "", "", "")
             CmbItemNo.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub CLEARDATA()
