@@ -79,7 +79,7 @@ Partial Public Class FrmSalesInvoicesCashier
             Dim UnTaxrec As String = "isnull((Select sum(VoucherAmount) from ViewAllVouchers_VouchersDetails where  ViewAllVouchers_VouchersDetails.InvoiceNo=ViewDueDate.InvoiceID and FrmValueVoucher=2 and ViewAllVouchers_VouchersDetails.BranchID=ViewDueDate.BranchID and ViewAllVouchers_VouchersDetails.FinancialID=ViewDueDate.FinancialID),0)"
             GetMinDateCustomers = "0"
             If CmbTypeInvoice.SelectedIndex = 1 Then
-                Dim Cn As New SqlConnection
+                Using Cn As New SqlConnection
                 Cn.ConnectionString = SqlConstring
                 Dim Cmd As New SqlCommand
                 Cmd.Connection = Cn
@@ -104,9 +104,11 @@ Partial Public Class FrmSalesInvoicesCashier
                 RDR.Close()
 
                 Cn.Close()
+                End Using
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            GetMinDateCustomers = Nothing
         End Try
     End Function
     ''' <summary>
@@ -158,15 +160,15 @@ Partial Public Class FrmSalesInvoicesCashier
                     ' check cannot block the save.
                     Discount = 100
                 End If
-                ' CInt rounds the limit to a whole number with banker's rounding, so a limit of
-                ' 7.5 is compared as 8.
-                If Val(TxtDiscountPer.Text) > CInt(Discount) Then
+                ' The limit is compared as is, so a limit of 7.5 stays 7.5.
+                If Val(TxtDiscountPer.Text) > Val(Discount) Then
                     MessageBox.Show(Clsmain.GetMsg("DiscountNoN") & " (" & Discount & ")%", Clsmain.GetMsg("HeaderRepN"))
                     Exit Sub
                 End If
                 If CmbTypeInvoice.SelectedIndex = 1 Then
                     MaxBalanceCustomers()
                     DateMin = GetMinDateCustomers()
+                    If DateMin Is Nothing Then Exit Sub
                     ' A ceiling of 0 means no ceiling. The payment-period check is nested inside
                     ' this branch, so it also runs only when a ceiling is set.
                     If Val(TsMaxCreditCustomers.Text) <> 0 Then
