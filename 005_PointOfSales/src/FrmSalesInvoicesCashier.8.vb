@@ -119,7 +119,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 DGVINVOICE.Rows(ROW).Cells("BatchNo").Value = CmbBatchNo.SelectedValue
                 ' Merge path: the entered quantity is added to the row's existing quantity, and
                 ' the discount is added the same way below.
-                DGVINVOICE.Rows(ROW).Cells("Quantity").Value = Math.Round(DGVINVOICE.Rows(ROW).Cells("Quantity").Value + Val(TxtQty.Text).ToString, 3)
+                DGVINVOICE.Rows(ROW).Cells("Quantity").Value = Math.Round(Val(DGVINVOICE.Rows(ROW).Cells("Quantity").Value) + Val(TxtQty.Text), 3)
                 DGVINVOICE.Rows(ROW).Cells("Price").Value = Math.Round(Val(TxtPrice.Text), 3)
                 DGVINVOICE.Rows(ROW).Cells("TotalDetails").Value = Math.Round(Val(DGVINVOICE.Rows(ROW).Cells("Quantity").Value) * Val(DGVINVOICE.Rows(ROW).Cells("Price").Value), 3)
                 DGVINVOICE.Rows(ROW).Cells("DiscountDetails").Value = Math.Round(Val(DGVINVOICE.Rows(ROW).Cells("DiscountDetails").Value + Val(TxtDiscountItems.Text)), 3)
