@@ -375,7 +375,7 @@ Partial Public Class FrmSalesInvoicesCashier
 
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, clsmain.GetMsg("HeaderRepN"))
             End Try
         End If
 
@@ -389,12 +389,12 @@ Partial Public Class FrmSalesInvoicesCashier
     ''' </summary>
     Public Function GetItemsData(ByVal ItemsID As String)
         Try
-            Dim SQLcon As New SqlConnection
+            Using SQLcon As New SqlConnection
             SQLcon.ConnectionString = SqlConstring
             If SQLcon.State = ConnectionState.Closed Then
                 SQLcon.Open()
             End If
-            Dim SqlCommand2 As New SqlCommand
+            Using SqlCommand2 As New SqlCommand
             SqlCommand2.Connection = SQLcon
             Dim sqlReader2 As SqlDataReader
             Dim bol As Int16 = 0
@@ -412,8 +412,8 @@ Partial Public Class FrmSalesInvoicesCashier
                 ObItemsData(4) = sqlReader2.Item("StatsItems").ToString()
             Else
                 ' When no row is found these defaults are used; ItemID "" makes ValidationsData
-                ' reject the item. If the query throws, ObItemsData keeps its previous values and
-                ' the function returns Nothing.
+                ' reject the item. If the query throws, the same defaults are set and the function
+                ' returns Nothing.
                 ObItemsData(0) = "False"
                 ObItemsData(1) = 0
                 ObItemsData(2) = 0
@@ -426,9 +426,15 @@ Partial Public Class FrmSalesInvoicesCashier
             SQLcon.Close()
             sqlReader2.Close()
             Return ObItemsData
+            End Using
+            End Using
 
         Catch ex As Exception
-
+            ObItemsData(0) = "False"
+            ObItemsData(1) = 0
+            ObItemsData(2) = 0
+            ObItemsData(3) = ""
+            ObItemsData(4) = 0
         End Try
 
     End Function
