@@ -11,10 +11,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
     ''' <summary>
     ''' Applies the first active offer for this item, unit and pay type to the invoice grid. PayType
     ''' 1 adds or updates a free bonus line, and PayType 0 only fills the price and discount entry
-    ''' fields. Any exception ends the method quietly, leaving whatever grid edits had already been
-    ''' made.
+    ''' fields. Any exception is shown in a message and ends the method, leaving whatever grid
+    ''' edits had already been made.
     ''' </summary>
     Sub GetOffer(ByVal ItemsID As String, ByVal UnitID As String, ByVal TypeID As String, ByVal BatchNo As String)
+        Dim ConnectionOffer As SqlConnection = Nothing
         Try
             Dim ItemNameSp As String = ""
             ' This chooses which name column the query aliases as ItemNameSp. Only these two
@@ -34,7 +35,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             Dim NotesItems As String = ""
 
 
-            Dim ConnectionOffer As New SqlConnection
+            ConnectionOffer = New SqlConnection
             ConnectionOffer.ConnectionString = SqlConstring
             ConnectionOffer.Open()
             Dim CommandOffer As New SqlCommand
@@ -289,7 +290,9 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             End If
             Reader.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+        Finally
+            If ConnectionOffer IsNot Nothing Then ConnectionOffer.Dispose()
         End Try
 
     End Sub
