@@ -148,7 +148,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             Report.PrintToPrinter(1, True, 0, 0)
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
