@@ -14,7 +14,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
         Try
             If CmbItemNo.Text.Trim <> "" Then
                 'manipulating with database
-                Dim _con As New SqlClient.SqlConnection
+                Using _con As New SqlClient.SqlConnection
                 _con.ConnectionString = SqlConstring
                 Dim sql As String
                 sql = "SELECT Images FROM Items WHERE ItemID = @ItemID"
@@ -43,6 +43,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
 
                 End If
                 _con.Close()
+                End Using
             Else
                 ' With no item number, the company picture is shown instead.
                 SHOWPHOTOCOMPANY()
@@ -56,7 +57,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
     Private Sub SHOWPHOTOCOMPANY()
         Try
             'manipulating with database
-            Dim _con As New SqlClient.SqlConnection
+            Using _con As New SqlClient.SqlConnection
             _con.ConnectionString = SqlConstring
             Dim sql As String
             ' There is no WHERE clause. ExecuteScalar takes the first column of the first row,
@@ -89,6 +90,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
 
             End If
             _con.Close()
+            End Using
         Catch ex As Exception
             ' Any failure, including no row or a NULL image, shows the built-in logo.
             PictureBox2.Image = My.Resources.Resources.LogoIn
@@ -153,11 +155,17 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                     End If
                 Else
                     ' An unknown card number clears the card and sets the percentage text to
-                    ' 0. GetDiscountPer is not called in this branch.
+                    ' 0. Under the conditions that apply a card discount, GetDiscountPer then
+                    ' recalculates the discount.
                     TxtCardNo.Text = ""
                     EmailCust = ""
 
                     TxtDiscountPer.Text = 0
+                    If Val(Clsmain.GetDisNo(TxtTotals.Text)) >= Val(objDis(1)) Then
+                        If Val(objDis(2)) = 0 Then
+                            GetDiscountPer()
+                        End If
+                    End If
                 End If
                 Cmd.Dispose()
                 Reader.Close()
@@ -173,7 +181,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub
