@@ -25,11 +25,12 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
     Public Sub BtnGetDiscountUser()
         ' The dialog opens only while the discount box is read-only.
         If TxtDiscountPer.ReadOnly Then
-            Dim FrmDiscountCashier As New FrmDiscountCashier
-            FrmDiscountCashier.TypeIn = CmbTypeInvoice.SelectedIndex
-            ' ShowDialog blocks, so DisPer is read after the dialog closes.
-            FrmDiscountCashier.ShowDialog()
-            TxtDiscountPer.Text = FrmDiscountCashier.DisPer
+            Using FrmDiscountCashier As New FrmDiscountCashier
+                FrmDiscountCashier.TypeIn = CmbTypeInvoice.SelectedIndex
+                ' ShowDialog blocks, so DisPer is read after the dialog closes.
+                FrmDiscountCashier.ShowDialog()
+                TxtDiscountPer.Text = FrmDiscountCashier.DisPer
+            End Using
             GetDiscountPer()
         End If
     End Sub
