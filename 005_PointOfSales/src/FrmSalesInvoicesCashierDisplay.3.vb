@@ -122,6 +122,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 ' StopBits.OnePointFive.
                 myPort.StopBits = CType(StopSelected, Integer)
                 myPort.Open()
+                Try
                 Dim myByteBuffer(0) As Byte
 
 
@@ -133,9 +134,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 System.Threading.Thread.Sleep(500)
                 myPort.WriteLine(MSGWelcome)
 
+                Finally
                 myPort.Close()
                 myPort.Dispose()
                 myPort = Nothing
+                End Try
             End If
         Catch ex As Exception
 
@@ -156,6 +159,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 myPort.DataBits = CType(DataSelected, Integer)
                 myPort.StopBits = CType(StopSelected, Integer)
                 myPort.Open()
+                Try
                 Dim myByteBuffer(0) As Byte
 
                 myByteBuffer(0) = 12
@@ -170,9 +174,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 myPort.WriteLine("Total =" & TxtNet.Text)
 
 
+                Finally
                 myPort.Close()
                 myPort.Dispose()
                 myPort = Nothing
+                End Try
             End If
         Catch ex As Exception
 
@@ -191,6 +197,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 myPort.DataBits = CType(DataSelected, Integer)
                 myPort.StopBits = CType(StopSelected, Integer)
                 myPort.Open()
+                Try
                 Dim myByteBuffer(0) As Byte
 
                 myByteBuffer(0) = 12
@@ -201,9 +208,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 myPort.WriteLine(TxtNet.Text)
 
 
+                Finally
                 myPort.Close()
                 myPort.Dispose()
                 myPort = Nothing
+                End Try
             End If
         Catch ex As Exception
 
