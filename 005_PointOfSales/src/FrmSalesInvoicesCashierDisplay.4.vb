@@ -249,6 +249,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                           Format(Now, "yyyy/MM/dd") & "' and DateGr<='" &
                                           Format(Now, "yyyy/MM/dd") & "'")
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub CLEARDATA()
@@ -321,7 +322,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
     End Sub
     Function MaxBalanceCustomers()
         Try
-            Dim cnn As New SqlConnection
+            Using cnn As New SqlConnection
             cnn.ConnectionString = SQLCONSTRING
             Dim cmd As New SqlCommand
             cmd.Connection = cnn
@@ -341,7 +342,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             End If
             Reader.Close()
             cnn.Close()
+            End Using
         Catch ex As Exception
+            TsPeriodCustomer.Text = ""
+            TsMaxCreditCustomers.Text = ""
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
     Function GETPERCENTINVOICEUSER()
@@ -383,7 +388,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             ' The due-date lookup runs only for the second invoice type; every other selection
             ' returns "0".
             If Me.CmbTypeInvoice.SelectedIndex = 1 Then
-                Dim cnn As New SqlConnection
+                Using cnn As New SqlConnection
                 cnn.ConnectionString = SQLCONSTRING
                 Dim cmd As New SqlCommand
                 cmd.Connection = cnn
@@ -409,6 +414,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 End If
                 Reader.Close()
                 cnn.Close()
+                End Using
             End If
         Catch ex As Exception
         End Try
