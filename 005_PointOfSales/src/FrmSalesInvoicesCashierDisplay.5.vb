@@ -42,9 +42,9 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                     ' A disabled discount box allows any percentage.
                     DisMax = 100
                 End If
-                ' CInt rounds the cap to a whole number first, e.g. 12.5 becomes 12 (rounding to
-                ' even), so 12.3% is refused.
-                If Val(TxtDiscountPer.Text) > CInt(DisMax) Then
+                ' The cap keeps its fraction, e.g. 12.5, so 12.3% is accepted and 12.6% is
+                ' refused.
+                If Val(TxtDiscountPer.Text) > CDbl(DisMax) Then
                     MessageBox.Show(Clsmain.GetMsg("DiscountNoN") & " (" & DisMax & ")" & "%", Clsmain.GetMsg("HeaderRepN"))
                 Else
 
