@@ -85,7 +85,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
     Private Sub BTNUNDORECORD()
         Dim DIE As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), _
          MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
-          MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+          MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
         ' 6 is the numeric value of DialogResult.Yes. Any other answer keeps the current record.
         If DIE = 6 Then
