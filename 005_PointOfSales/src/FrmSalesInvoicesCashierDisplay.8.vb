@@ -279,21 +279,21 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 End If
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
             End Try
         End If
     End Sub
 
     ''' <summary>
     ''' Fills ObItemsData slots 0 to 4 with serial status, type, tax status, item number and item
-    ''' status. On an exception the slots keep their earlier values.
+    ''' status. On an exception the slots get the same values as for an unknown item.
     ''' </summary>
     Function GetItemsData(ByVal ItemsID As String)
+        Dim Sqlconn As New SqlConnection
         Try
 
             Dim Sql As String
             Dim Da As SqlDataReader
-            Dim Sqlconn As New SqlConnection
             Dim SqlCom As SqlCommand
             Sqlconn.ConnectionString = SqlConstring
             Sqlconn.Open()
@@ -328,7 +328,13 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
 
             Return (ObItemsData)
         Catch x As Exception
-
+            ObItemsData(0) = "False"
+            ObItemsData(1) = 0
+            ObItemsData(2) = 0
+            ObItemsData(3) = ""
+            ObItemsData(4) = 0
+        Finally
+            Sqlconn.Dispose()
         End Try
     End Function
 
@@ -338,10 +344,10 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
     ''' 0.
     ''' </summary>
     Function GetOffer(ByVal ItemsID As String, ByVal UnitsID As String) 'ارجاع بيانات العرض
+        Dim Sqlconn As New SqlConnection
         Try
             Dim Sql As String
             Dim Da As SqlDataReader
-            Dim Sqlconn As New SqlConnection
             Dim SqlCom As SqlCommand
             Sqlconn.ConnectionString = SqlConstring
             Sqlconn.Open()
@@ -385,6 +391,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             Da.Close()
             Return (ObOffer)
         Catch ex As Exception
+            ObOffer(0) = 0
+            ObOffer(1) = 0
+            ObOffer(2) = 0
+        Finally
+            Sqlconn.Dispose()
         End Try
     End Function
 
