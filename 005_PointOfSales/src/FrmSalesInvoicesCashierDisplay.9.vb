@@ -47,6 +47,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                             DiscountCD = 0
                                         Else
                                             DiscountCD = Val(DiscountCD) + Val(newDis)
+                                            newDis = 0
                                         End If
                                         DGVINVOICE.Rows(blob).Cells("DiscountDetails").Value = Round(Val(DiscountCD), 3)
                                         DGVINVOICE.Rows(blob).Cells("TaxDetails").Value = Round(Val(TaxCD), 3)
