@@ -6,6 +6,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
 
 #Region "loading Datagridview For Add Item To Add Join Item"
     Public Sub loadDispalyItemJoin(ByVal ItemID As String, ByVal Qty As String, ByVal WarID As String, ByVal NewR As String, ByVal BatchNo As String)
+        Dim Con As New SqlConnection
         ' Any exception ends the load quietly, and rows already added stay in the grid.
         Try
             ' A zero quantity is treated as one bundle, so components are never loaded with zero
@@ -22,7 +23,6 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             Dim Pr As String = Clsmain.GetPrice("0")
 
             Dim CN As String = ""
-            Dim Con As New SqlConnection
             Con.ConnectionString = SqlConstring
             Con.Open()
             Dim com As New SqlCommand
@@ -97,6 +97,8 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 End If
             Loop
         Catch ex As Exception
+        Finally
+            Con.Dispose()
         End Try
     End Sub
 
