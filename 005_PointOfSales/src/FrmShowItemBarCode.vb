@@ -145,10 +145,15 @@ Public Class FrmShowItemBarCode
             TotalPriceCategoryValue = 0
             separator(0) = "."c
             Newstring1 = (BarCodeRed.Split(separator))
-            If Newstring1.Length > 0 Then PosCodeValue = (Newstring1(0))
-            If Newstring1.Length > 1 Then TotalPriceCategoryValue = (Newstring1(1))
-            If Newstring1.Length > 2 Then WeightValue = (Newstring1(2))
-            If Newstring1.Length > 3 Then CheckDigitValue = (Newstring1(3))
+            Dim k As Integer = 0
+            If Val(POSFlag) > 0 And Newstring1.Length > 1 Then
+                POSFlagValue = (Newstring1(0))
+                k = 1
+            End If
+            If Newstring1.Length > k Then PosCodeValue = (Newstring1(k))
+            If Newstring1.Length > k + 1 Then TotalPriceCategoryValue = (Newstring1(k + 1))
+            If Newstring1.Length > k + 2 Then WeightValue = (Newstring1(k + 2))
+            If Newstring1.Length > k + 3 Then CheckDigitValue = (Newstring1(k + 3))
 
             ItemNo.Text = PosCodeValue
             MyString = ""
@@ -217,6 +222,8 @@ Public Class FrmShowItemBarCode
     ''' because errors are swallowed.
     ''' </summary>
     Function ShowAllItems(ByVal ItemNoR As String, ByVal TyB As String) As Boolean
+        Dim ConItem As New SqlConnection
+        Dim DrItemNo As SqlDataReader = Nothing
         Try
 
 
@@ -240,7 +247,6 @@ Public Class FrmShowItemBarCode
                 MyStringUnit = "UnitsEng"
             End If
 
-            Dim ConItem As New SqlConnection
             ConItem.ConnectionString = SqlConstring
             Dim CmdItem As New SqlCommand
             CmdItem.Connection = ConItem
@@ -254,7 +260,6 @@ Public Class FrmShowItemBarCode
             End If
             CmdItem.Parameters.AddWithValue("@ItemNoR", ItemNoR)
             CmdItem.Parameters.AddWithValue("@BranchID", BranchID)
-            Dim DrItemNo As SqlDataReader
             DrItemNo = CmdItem.ExecuteReader
 
             If DrItemNo.Read Then
@@ -272,6 +277,8 @@ Public Class FrmShowItemBarCode
             DrItemNo.Close()
             ConItem.Close()
         Catch ex As Exception
+            If DrItemNo IsNot Nothing Then DrItemNo.Close()
+            ConItem.Close()
         End Try
     End Function
 
@@ -282,11 +289,11 @@ Public Class FrmShowItemBarCode
     Private Sub SHOWPHOTOITEMS()
 
         Dim PInquiry As Byte()
+        Dim conPhoto As New SqlConnection
         Try
             If ItemNo.Text.Trim <> "" Then
 
 
-                Dim conPhoto As New SqlConnection
                 conPhoto.ConnectionString = SqlConstring
                 Dim sqlcmdPhoto As SqlCommand
                 Dim strSQLPhoto As String
@@ -313,6 +320,7 @@ Public Class FrmShowItemBarCode
                 Exit Sub
             End If
         Catch ex As Exception
+            conPhoto.Close()
             SHOWPHOTOCOMPANY()
             Exit Sub
         End Try
@@ -327,10 +335,10 @@ Public Class FrmShowItemBarCode
     Private Sub SHOWPHOTOCOMPANY()
 
         Dim PInquiry As Byte()
+        Dim conPhoto As New SqlConnection
         Try
 
 
-            Dim conPhoto As New SqlConnection
             conPhoto.ConnectionString = SqlConstring
             Dim sqlcmdPhoto As SqlCommand
             Dim strSQLPhoto As String
@@ -353,6 +361,7 @@ Public Class FrmShowItemBarCode
             conPhoto.Close()
 
         Catch ex As Exception
+            conPhoto.Close()
             Images.Image = My.Resources.LogoIn
             Exit Sub
         End Try
