@@ -51,7 +51,7 @@ Public Class FrmShowItemModeNo
             ElseIf currentLanguage = "en-Us" Then
                 ItemName = "ItemNameEng" : Groups = "GroupsEng" : CompName = "CompNameEng" : ModelName = "ModelNameEng"
             End If
-            Dim scn As New SqlConnection
+            Using scn As New SqlConnection
             scn.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand
             cmd.Connection = scn
@@ -67,15 +67,22 @@ Public Class FrmShowItemModeNo
                 LblCompany.Text = dr("CompName").ToString
                 LblGroup.Text = dr("Groups").ToString
 
-                ' The grid is only refilled when the item exists; an unknown barcode leaves the
-                ' previous rows shown.
+                ' The grid is only refilled when the item exists; an unknown barcode clears the
+                ' labels and the previous rows.
                 FillData()
 
+            Else
+                LblModelNo.Text = ""
+                LblItemName.Text = ""
+                LblCompany.Text = ""
+                LblGroup.Text = ""
+                Tb.Clear()
             End If
             dr.Close()
             scn.Close()
+            End Using
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Function
 
