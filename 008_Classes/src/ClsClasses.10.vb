@@ -15,7 +15,7 @@ Partial Public Class ClsClasses
             ' This is set before the connection opens, so any error caught later still returns
             ' "0".
             GetQuantityReturnOfferBounsR = "0"
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -48,6 +48,7 @@ Partial Public Class ClsClasses
             Cmd.Dispose()
             dr.Close()
             Cn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -505,9 +506,9 @@ Partial Public Class ClsClasses
             Else
                 No4 = No4 & " " & Cur
             End If
-            ' A units group of exactly 1 is written as the currency name alone, without "One". So
-            ' tafketEng(1, Cur, PartC) returns " " & Cur.
-            If No1(3) = 0 And No1(2) = 0 And No1(1) < 2 Then
+            ' A units group of exactly 1 with no higher groups is written as the currency name
+            ' alone, without "One". So tafketEng(1, Cur, PartC) returns " " & Cur.
+            If No1(3) = 0 And No1(2) = 0 And No1(1) < 2 And St = "" Then
                 If No1(1) = 1 Then
                     No4 = " " & Cur
                 Else
