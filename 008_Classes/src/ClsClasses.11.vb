@@ -315,9 +315,9 @@ Partial Public Class ClsClasses
     End Function
 
     Public Function GetBalance(ByVal AccID As String, ByVal Filed1 As String, ByVal BraID As String)
+        Dim Conn As New SqlConnection
         Try
             GetBalance = 0
-            Dim Conn As New SqlConnection
             Dim Comm As SqlCommand
             Dim Redear As SqlDataReader
             Conn.ConnectionString = SqlConstring
@@ -338,13 +338,15 @@ Partial Public Class ClsClasses
             Redear.Close()
             Conn.Close()
         Catch ex As Exception
+        Finally
+            Conn.Close()
         End Try
     End Function
 
     Public Function GetCountNo(ByVal AccID As String, ByVal BrID As String, ByVal FinID As String)
+        Dim Conn As New SqlConnection
         Try
             GetCountNo = 0
-            Dim Conn As New SqlConnection
             Dim Comm As SqlCommand
             Dim Redear As SqlDataReader
             Conn.ConnectionString = SqlConstring
@@ -365,6 +367,9 @@ Partial Public Class ClsClasses
             Redear.Close()
             Conn.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            Conn.Close()
         End Try
     End Function
     Public Function GetMainNo(ByVal AccID As String)
@@ -500,8 +505,8 @@ Partial Public Class ClsClasses
             Comm.Connection = Conn
 
             Comm.CommandType = CommandType.StoredProcedure
+            Dim T As Integer
             Try
-                Dim T As Integer
                 Comm.Parameters.Clear()
                 Comm.CommandText = "Insert_TreeAccount"
                 Comm.Parameters.Add("@AccID", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
@@ -539,10 +544,11 @@ Partial Public Class ClsClasses
                 End If
 
             Catch ex As Exception
-                UpdateBalance("0", "0", "0", AccNo, BranchID, FinancialID)
+                If T > 0 Then UpdateBalance("0", "0", "0", AccNo, BranchID, FinancialID)
+            Finally
+                Comm.Dispose()
+                Conn.Close()
             End Try
-            Comm.Dispose()
-            Conn.Close()
 
         Catch ex As Exception
         End Try
@@ -636,9 +642,11 @@ Partial Public Class ClsClasses
             Comm.Parameters.AddWithValue("@BatchNo", BatchNo)
             T = Comm.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
+        Finally
+            Comm.Dispose()
+            Conn.Close()
         End Try
-        Comm.Dispose()
-        Conn.Close()
     End Function
 
     Public Sub FILLCOMBOBOXIN10(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD5 As String, ByVal FIELD6 As String, ByVal FIELD7 As String, ByVal COMBO As Object)
