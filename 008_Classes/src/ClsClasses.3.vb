@@ -21,7 +21,11 @@ Partial Public Class ClsClasses
             ' The upper bound is Length - 1, so the array holds exactly Length bytes; an empty
             ' file gives a zero-length array.
             Dim b() As Byte = New Byte((Fs.Length - 1)) {}
-            br.Read(b, 0, Fs.Length)
+            Try
+                br.Read(b, 0, Fs.Length)
+            Finally
+                br.Close()
+            End Try
             Dim filename As String = PathR
             Dim ArchiveName As Object = filename.Split("\")
             Dim cn = New SqlConnection()
@@ -33,6 +37,8 @@ Partial Public Class ClsClasses
             Dim Result As Integer
             command.Connection = cn
             command.CommandType = CommandType.Text
+            Dim tr As SqlTransaction = cn.BeginTransaction()
+            command.Transaction = tr
             Try
                 ' A non-empty IDR makes this a replace: the row with that ID is deleted first,
                 ' then a new row is inserted below. An empty IDR, or Nothing (which VB compares
@@ -82,7 +88,9 @@ Partial Public Class ClsClasses
                 ' across noon, and the designator text comes from the current culture.
                 command.Parameters(10).Value = Format(Now, "hh:mm:ss tt")
                 Result = command.ExecuteNonQuery()
+                tr.Commit()
             Catch ex As Exception
+                If tr.Connection IsNot Nothing Then tr.Rollback()
             End Try
             command.Dispose()
             cn.Close()
