@@ -10,7 +10,7 @@ Partial Public Class ClsClasses
     ''' index. If no row matches, the result is the number of rows read.
     ''' </summary>
     Function GetCount(ByVal IdNo As Integer, ByVal Tabl As String, ByVal Filed1 As String, ByVal Filed2 As String, ByVal Filed3 As String, ByVal Value As String) As Integer
-        Dim drr As SqlDataReader
+        Dim drr As SqlDataReader = Nothing
         Dim CNN As New SqlClient.SqlConnection
 
         CNN.ConnectionString = SqlConstring
@@ -32,6 +32,7 @@ Partial Public Class ClsClasses
             CMd.Parameters.AddWithValue("@Filed3", Filed3)
 
         End If
+        Try
         drr = CMd.ExecuteReader
 
         While drr.Read
@@ -39,10 +40,12 @@ Partial Public Class ClsClasses
             LvID = LvID + 1
         End While
 
+        Finally
         CMd.Dispose()
-        drr.Close()
+        If drr IsNot Nothing Then drr.Close()
 
         CNN.Close()
+        End Try
         Return LvID
     End Function
 
@@ -138,7 +141,7 @@ Partial Public Class ClsClasses
     Function GetDis(ByVal Amount As String) As Object
         Try
             Dim MAmount As Double = 0
-            Dim FAmount As String = Math.Round(Val(Amount))
+            Dim FAmount As String = Math.Truncate(Val(Amount))
             Dim FDAmount As Double = Math.Abs(Val(Amount))
             MAmount = Amount
             ' The length counts the minus sign, so negatives need four characters. 1234.5 becomes
@@ -348,7 +351,7 @@ Partial Public Class ClsClasses
                 If Ycount = 0 Then Ybreak = 1
 
             Catch ex As Exception
-
+                Ybreak = 1
             End Try
             CMd2.Dispose()
             CNN2.Close()
