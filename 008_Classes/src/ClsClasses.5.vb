@@ -103,7 +103,7 @@ Partial Public Class ClsClasses
             Tb1.Clear()
             Ad1.Fill(Tb1)
             If Tb1.Rows.Count = 0 Then Exit Function
-            If GetSetting(24) <> "0" Then
+            If GetSetting(24) <> "0" And (Frm = 23 Or Frm = 24 Or Frm = 28) Then
                 If Frm = 23 Then
                     ' Frm 23 summarises only rows whose ProductItem is not '0', and Frm 24 only
                     ' rows whose ProductItem is '0'. Unlike the sales summaries, these queries
