@@ -69,6 +69,7 @@ Partial Public Class ClsClasses
                 End With
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -171,6 +172,7 @@ Partial Public Class ClsClasses
             End With
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -235,6 +237,7 @@ Partial Public Class ClsClasses
             End With
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -307,6 +310,7 @@ Partial Public Class ClsClasses
             End With
             ADP.Dispose()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
