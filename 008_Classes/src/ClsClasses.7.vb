@@ -158,11 +158,11 @@ Partial Public Class ClsClasses
     ''' matches or any error occurs, and DBNull when the column is null.
     ''' </summary>
     Public Function GetEnter6(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String) As Object
+        Dim CN As SqlClient.SqlConnection = Nothing
+        Dim DR As SqlClient.SqlDataReader = Nothing
         Try
             GetEnter6 = ""
             Dim DA As SqlClient.SqlCommand
-            Dim CN As SqlClient.SqlConnection
-            Dim DR As SqlClient.SqlDataReader
             CN = New SqlClient.SqlConnection()
             CN.ConnectionString = ModClasses.SqlConstring
             DA = New SqlClient.SqlCommand
@@ -181,17 +181,20 @@ Partial Public Class ClsClasses
             DR.Close()
             CN.Close()
         Catch ex As Exception
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            If CN IsNot Nothing Then CN.Close()
         End Try
     End Function
     ''' <summary>
     ''' Same as GetEnter6 with three filters.
     ''' </summary>
     Public Function GetEnter8(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD5 As String, ByVal FIELD6 As String) As Object
+        Dim CN As SqlClient.SqlConnection = Nothing
+        Dim DR As SqlClient.SqlDataReader = Nothing
         Try
             GetEnter8 = ""
             Dim DA As SqlClient.SqlCommand
-            Dim CN As SqlClient.SqlConnection
-            Dim DR As SqlClient.SqlDataReader
             CN = New SqlClient.SqlConnection()
             CN.ConnectionString = ModClasses.SqlConstring
             DA = New SqlClient.SqlCommand
@@ -209,6 +212,9 @@ Partial Public Class ClsClasses
             DR.Close()
             CN.Close()
         Catch ex As Exception
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            If CN IsNot Nothing Then CN.Close()
         End Try
     End Function
     ''' <summary>
@@ -247,11 +253,11 @@ Partial Public Class ClsClasses
     ''' NULL, which becomes "" and Val gives 0, so the result is 1.
     ''' </summary>
     Public Function MaxRecordC2(ByVal Tab As String, ByVal Filed1 As String) As Object
+        Dim CN As SqlClient.SqlConnection = Nothing
+        Dim DR As SqlClient.SqlDataReader = Nothing
         Try
             MaxRecordC2 = 1
             Dim DA As SqlClient.SqlCommand
-            Dim CN As SqlClient.SqlConnection
-            Dim DR As SqlClient.SqlDataReader
             CN = New SqlClient.SqlConnection()
             CN.ConnectionString = ModClasses.SqlConstring
             DA = New SqlClient.SqlCommand
@@ -267,6 +273,9 @@ Partial Public Class ClsClasses
             DR.Close()
             CN.Close()
         Catch ex As Exception
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            If CN IsNot Nothing Then CN.Close()
         End Try
     End Function
     ''' <summary>
