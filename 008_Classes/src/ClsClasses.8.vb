@@ -18,8 +18,8 @@ Partial Public Class ClsClasses
   ''' it, otherwise as 0. Every failure is swallowed, and the function returns nothing.
   ''' </summary>
   Function UpadteMainAccNo(ByVal AccNo As String, ByVal MainAcco As String)
+    Dim Cn As New SqlClient.SqlConnection
     Try
-      Dim Cn As New SqlClient.SqlConnection
       Cn.ConnectionString = SqlConstring
       If Cn.State = ConnectionState.Closed Then Cn.Open()
       Dim CMD As New SqlClient.SqlCommand
@@ -52,6 +52,8 @@ Partial Public Class ClsClasses
       CMD.Dispose()
       Cn.Close()
     Catch ex As Exception
+    Finally
+      Cn.Dispose()
     End Try
   End Function
 #End Region
@@ -66,11 +68,11 @@ Partial Public Class ClsClasses
   ''' "", so it matches empty strings, never NULL.
   ''' </summary>
   Function GetCount5(ByVal TABLE As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String) As Object
+    Dim cn As New SqlClient.SqlConnection
     Try
       ' The result is the integer 0 on failure and the count as a string on success, so callers
       ' compare by value, not by type.
       GetCount5 = 0
-      Dim cn As New SqlClient.SqlConnection
       cn.ConnectionString = SqlConstring
       Dim cmd As New SqlClient.SqlCommand
       cmd.Connection = cn
@@ -90,6 +92,8 @@ Partial Public Class ClsClasses
       dr.Close()
       cn.Close()
     Catch ex As Exception
+    Finally
+      cn.Dispose()
     End Try
   End Function
 
