@@ -72,7 +72,7 @@ Partial Public Class FrmSalesInvoices
     ''' <summary>
     ''' Fills the period and maximum-balance labels that the save check reads. If no account row
     ''' exists, both are set to "0", which turns both credit checks off. If no customer is selected,
-    ''' the labels keep their previous values, and so does any exception, which is swallowed.
+    ''' the labels keep their previous values. Any exception is swallowed and sets both to "0".
     ''' </summary>
     Function MaxBalanceCustomers()
         Dim MyCommand As SqlCommand
@@ -96,11 +96,14 @@ Partial Public Class FrmSalesInvoices
                     Me.TsPeriodCustomer.Text = "0"
                     Me.TsMaxCreditCustomers.Text = "0"
                 End If
-                MyCommand.Dispose()
-                MyDataReader.Close()
-                MyConnection.Close()
             End If
         Catch ex As Exception
+            Me.TsPeriodCustomer.Text = "0"
+            Me.TsMaxCreditCustomers.Text = "0"
+        Finally
+            If MyCommand IsNot Nothing Then MyCommand.Dispose()
+            If MyDataReader IsNot Nothing Then MyDataReader.Close()
+            If MyConnection IsNot Nothing Then MyConnection.Close()
         End Try
     End Function
     ''' <summary>
