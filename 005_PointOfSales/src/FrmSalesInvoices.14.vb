@@ -37,6 +37,7 @@ Partial Public Class FrmSalesInvoices
 
                 Dim sqlcon As SqlConnection
                 sqlcon = New SqlConnection()
+                Try
                 sqlcon.ConnectionString = SqlConstring
                 If sqlcon.State = ConnectionState.Closed Then
                     sqlcon.Open()
@@ -78,7 +79,9 @@ Partial Public Class FrmSalesInvoices
                 End If
                 sqlcmd.Dispose()
                 dr.Close()
-                sqlcon.Close()
+                Finally
+                    sqlcon.Close()
+                End Try
             End If
         Catch ex As Exception
 
