@@ -28,7 +28,11 @@ Partial Public Class FrmSalesInvoices
                 ' The header discount is spread in proportion to each line's share of the invoice
                 ' total. For example, a discount of 10 on totals of 200 gives a line of 50 a
                 ' discount of 10 / 200 × 50 = 2.5.
-                row.Cells("DiscountDetails").Value = Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(row.Cells("TotalDetails").Value), 3)
+                If Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0 Then
+                    row.Cells("DiscountDetails").Value = 0
+                Else
+                    row.Cells("DiscountDetails").Value = Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(row.Cells("TotalDetails").Value), 3)
+                End If
                 ' Tax is charged on the line after its discount share. Continuing the example at
                 ' 15%: (50 − 2.5) × 15 × 0.01 = 7.125.
                 row.Cells("TaxDetails").Value = Math.Round((Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value)) * Val(row.Cells("TaxPerItem").Value) * (0.01), 3)
