@@ -290,7 +290,7 @@ Partial Public Class FrmSalesInvoices
 
             Else
                 Dim image As New LinkedResource(ImageFrom, _
-           "image/jpeg")
+           "image/png")
                 image.ContentId = "Image1"
                 Dim mailMessage As New MailMessage()
                 mailMessage.From = New MailAddress(EmailFrom, EmpName, System.Text.Encoding.UTF8)
