@@ -749,4 +749,15 @@ Public Class PointOfSalesTests
             Exec("UPDATE ProviderCustomers SET DiscountPriceValue=0 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub HeaderDoubleClickOfAnEmptySalesInvoiceListOpensNothing()
+        ' With no sales invoice yet the form shows an empty grid and Save is off.
+        Assert.Equal(0, Count("AllInvoices WHERE FrmValue=9 AND BranchID=1"))
+        Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
+        Assert.False(F.BtnSave.Enabled)
+        Assert.Null(F.DGVINVOICE.CurrentRow)
+        F.GetType().GetMethod("DGVINVOICE_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.DGVINVOICE, New DataGridViewCellEventArgs(3, -1)})
+        Assert.Empty(Application.OpenForms.OfType(Of BasicData.FrmItems)())
+    End Sub
 End Class
