@@ -760,4 +760,17 @@ Public Class PointOfSalesTests
         F.GetType().GetMethod("DGVINVOICE_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.DGVINVOICE, New DataGridViewCellEventArgs(3, -1)})
         Assert.Empty(Application.OpenForms.OfType(Of BasicData.FrmItems)())
     End Sub
+
+    <Fact>
+    Public Sub InvoiceDiscountOverFreeLinesKeepsThemAtZero()
+        ' 2 x item 1 given at price 0: the invoice totals are 0, and so must be each line's share.
+        Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
+        Click(F, "BtnNew")
+        F.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(F, "1", "2")
+        F.TxtPrice.Text = "0"
+        Click(F, "BtnAddItem")
+        F.GetType().GetMethod("TxtDiscountAmount_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Assert.Equal({0.0, 0.0, 0.0}, {"DiscountDetails", "TaxDetails", "NetDetails"}.Select(Function(X) CDbl(Rows(F).Single().Cells(X).Value)).ToArray())
+    End Sub
 End Class
