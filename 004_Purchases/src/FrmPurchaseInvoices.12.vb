@@ -610,7 +610,11 @@ Partial Public Class FrmPurchaseInvoices
                 ' totals 1,000 gives a row of 200 a share of 10. Tax at 15% on 190 is 28.5, so the
                 ' net is 218.5. Each row is rounded to 3 places, so the row shares may not add up
                 ' exactly to the header discount.
-                Tui.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Tui.Cells("TotalDetails").Value), 3)
+                If Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0 Then
+                    Tui.Cells("DiscountDetails").Value = 0
+                Else
+                    Tui.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Tui.Cells("TotalDetails").Value), 3)
+                End If
                 Tui.Cells("TaxDetails").Value = Math.Round(((Val(Tui.Cells("TotalDetails").Value) - Val(Tui.Cells("DiscountDetails").Value)) * Val(Tui.Cells("TaxPerItem").Value) * 0.01), 3)
 
                 Tui.Cells("NetDetails").Value = Math.Round(Val(Tui.Cells("TotalDetails").Value) - Val(Tui.Cells("DiscountDetails").Value) + Val(Tui.Cells("TaxDetails").Value), 3)
@@ -644,7 +648,11 @@ Partial Public Class FrmPurchaseInvoices
 
             For Each Row As DataGridViewRow In DGVINVOICE.Rows
 
-                Row.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Row.Cells("TotalDetails").Value), 3)
+                If Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0 Then
+                    Row.Cells("DiscountDetails").Value = 0
+                Else
+                    Row.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Row.Cells("TotalDetails").Value), 3)
+                End If
                 Row.Cells("TaxDetails").Value = Math.Round(((Val(Row.Cells("TotalDetails").Value) - Val(Row.Cells("DiscountDetails").Value)) * Val(Row.Cells("TaxPerItem").Value) * 0.01), 3)
 
                 Row.Cells("NetDetails").Value = Math.Round(Val(Row.Cells("TotalDetails").Value) - Val(Row.Cells("DiscountDetails").Value) + Val(Row.Cells("TaxDetails").Value), 3)
