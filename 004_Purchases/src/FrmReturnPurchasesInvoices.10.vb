@@ -19,7 +19,11 @@ Partial Public Class FrmReturnPurchasesInvoices
             ' Any exception ends this loop silently. Rows already handled keep their new values,
             ' and SUMTotal is skipped.
             For Each ro As DataGridViewRow In DGVINVOICE.Rows
-                ro.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(ro.Cells("TotalDetails").Value), 3)
+                If Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0 Then
+                    ro.Cells("DiscountDetails").Value = 0
+                Else
+                    ro.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(ro.Cells("TotalDetails").Value), 3)
+                End If
                 ' Tax is charged on the line total after its discount share. For example, (50 -
                 ' 2.5) * 15% = 7.125, giving a net of 54.625.
                 ro.Cells("TaxDetails").Value = Math.Round(((Val(ro.Cells("TotalDetails").Value) - Val(ro.Cells("DiscountDetails").Value))) * Val(ro.Cells("TaxPerItem").Value) * 0.01, 3)
@@ -206,7 +210,11 @@ Partial Public Class FrmReturnPurchasesInvoices
                 End If
             End If
             For Each ro As DataGridViewRow In DGVINVOICE.Rows
-                ro.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(ro.Cells("TotalDetails").Value), 3)
+                If Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0 Then
+                    ro.Cells("DiscountDetails").Value = 0
+                Else
+                    ro.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(ro.Cells("TotalDetails").Value), 3)
+                End If
                 ro.Cells("TaxDetails").Value = Math.Round(((Val(ro.Cells("TotalDetails").Value) - Val(ro.Cells("DiscountDetails").Value))) * Val(ro.Cells("TaxPerItem").Value) * 0.01, 3)
                 ro.Cells("NetDetails").Value = Math.Round(Val(ro.Cells("TotalDetails").Value) - Val(ro.Cells("DiscountDetails").Value) + Val(ro.Cells("TaxDetails").Value), 3)
             Next
