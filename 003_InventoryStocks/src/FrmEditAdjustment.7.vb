@@ -343,6 +343,7 @@ Partial Public Class FrmEditAdjustment
         ' The item card opens only once saving is disabled and permission 22 is held.
         If BtnSave.Enabled = False Then
             If ClsPer.HasPermission(PermissionString, 22) Then
+                If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
                 Dim itm As New FrmItems
                 itm.MdiParent = MdiParent
                 itm.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
