@@ -297,6 +297,7 @@ Partial Public Class FrmInventoryStocks
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         If BtnSave.Enabled = False Then
             If ClsPer.HasPermission(PermissionString, 22) Then
+                If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
                 Dim ChrFrm As New FrmItems
                 ChrFrm.MdiParent = Me.MdiParent
                 ChrFrm.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
