@@ -156,6 +156,7 @@ Partial Public Class FrmTransferBranches
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         If BtnSave.Enabled = False Then
             If ClsPer.HasPermission(PermissionString, 22) Then
+                If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
                 Dim Open As New BasicData.FrmItems
                 Open.MdiParent = Me.MdiParent
                 Open.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
