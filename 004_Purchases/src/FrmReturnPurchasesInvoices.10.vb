@@ -51,6 +51,7 @@ Partial Public Class FrmReturnPurchasesInvoices
         ' permission 22.
         If BtnSave.Enabled = False Then
             If ClsPer.HasPermission(PermissionString, 22) = True Then
+                If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
                 Dim Dt As New BasicData.FrmItems
                 Dt.MdiParent = Me.MdiParent
                 Dt.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
