@@ -404,6 +404,7 @@ Partial Public Class FrmInvoiceJobOrder
         ' 22.
         If BtnSave.Enabled Then Exit Sub
         If Not ClsPer.HasPermission(PermissionString, 22) Then Exit Sub
+        If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
         Dim Item As New BasicData.FrmItems
         Item.MdiParent = Me.MdiParent
         Item.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
