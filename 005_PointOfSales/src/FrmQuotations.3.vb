@@ -24,6 +24,7 @@ Partial Public Class FrmQuotations
         ' An item card opens only outside edit mode.
         If BtnSave.Enabled = True Then Exit Sub
         If (ClsPer.HasPermission(PermissionString, 22) = False) Then Exit Sub
+        If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
         Dim st As New BasicData.FrmItems
         st.MdiParent = Me.MdiParent
         st.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
