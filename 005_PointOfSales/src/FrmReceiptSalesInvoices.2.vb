@@ -136,6 +136,7 @@ Partial Public Class FrmReceiptSalesInvoices
         ' sibling of this form.
         If BtnSave.Enabled = False Then
             If ClsPer.HasPermission(PermissionString, 22) = True Then
+                If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
                 Dim FrmItem As New BasicData.FrmItems()
                 FrmItem.MdiParent = Me.MdiParent
                 FrmItem.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
