@@ -31,6 +31,7 @@ Partial Public Class FrmPurchaseInvoices
             ' With no sender address configured, no email is sent.
             If Emailof = "" Then Exit Function
             Dim Mail As New System.Net.Mail.MailMessage()
+            SmtpServer = New System.Net.Mail.SmtpClient
             SmtpServer.Credentials = New Net.NetworkCredential(Emailof, Passof)
             ' Port 587 combined with EnableSsl uses STARTTLS.
             SmtpServer.Port = 587
@@ -65,8 +66,7 @@ Partial Public Class FrmPurchaseInvoices
             Mail.IsBodyHtml = True
             Mail.DeliveryNotificationOptions = System.Net.Mail.DeliveryNotificationOptions.OnFailure
             SmtpServer.EnableSsl = True
-            ' SendAsync returns before delivery, so delivery failures never reach this Try. A
-            ' second call while a send is still in progress throws, and this Catch swallows it.
+            ' SendAsync returns before delivery, so delivery failures never reach this Try.
             SmtpServer.SendAsync(Mail, Nothing)
         Catch ex As Exception
 
