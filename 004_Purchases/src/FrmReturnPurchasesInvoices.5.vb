@@ -374,6 +374,7 @@ GotoNext:
 
 
             Dim Message As New System.Net.Mail.MailMessage
+            SmtpServer = New System.Net.Mail.SmtpClient
             SmtpServer.Credentials = New Net.NetworkCredential(UserSend, PasswordSend)
             ' Port 587 with EnableSsl makes SmtpClient upgrade the connection with STARTTLS.
             SmtpServer.Port = 587
