@@ -25,6 +25,7 @@ Partial Public Class FrmInvoiceJobOrder
             ' recipient below.
             If UID = "" Then Exit Sub
             Dim MyMailMessage As New System.Net.Mail.MailMessage()
+            SmtpServer = New System.Net.Mail.SmtpClient
             SmtpServer.Credentials = New System.Net.NetworkCredential(UID, PWD)
             SmtpServer.Port = 587
             SmtpServer.Host = Clsmain.GetSMDT(UID)
