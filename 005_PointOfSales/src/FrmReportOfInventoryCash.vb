@@ -519,6 +519,7 @@ Public Class FrmReportOfInventoryCash
             Dim PassWord As String = ArrayEmailData(2)
             If EmailFrom = "" Then Exit Sub
             Dim mail As New MailMessage()
+            SmtpServer = New System.Net.Mail.SmtpClient
             SmtpServer.Credentials = New Net.NetworkCredential(EmailFrom, PassWord)
             ' Uses port 587 with SSL; the host comes from GetSMDT for the sender address.
             SmtpServer.Port = 587
@@ -545,8 +546,6 @@ Public Class FrmReportOfInventoryCash
             mail.IsBodyHtml = True
             mail.DeliveryNotificationOptions = DeliveryNotificationOptions.OnFailure
             SmtpServer.EnableSsl = True
-            ' SendAsync on the shared client throws if an earlier send is still pending, and the
-            ' catch then drops this mail.
             SmtpServer.SendAsync(mail, Nothing)
         Catch ex As Exception
 
