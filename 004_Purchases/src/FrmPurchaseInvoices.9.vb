@@ -350,7 +350,7 @@ Partial Public Class FrmPurchaseInvoices
             Return False
         ElseIf Val(TxtQty.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
-            CmbWarehoseName.Focus()
+            TxtQty.Focus()
             Return False
 
         ElseIf ClsPer.HasPermission(PermissionString, 545) Then
@@ -358,12 +358,12 @@ Partial Public Class FrmPurchaseInvoices
             ' refused. Without it, the ElseIf below requires a price above zero.
             If Val(TxtPrice.Text) < 0 Then
                 MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
-                TxtQty.Focus()
+                TxtPrice.Focus()
                 Return False
             End If
         ElseIf Val(TxtPrice.Text) <= 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
-            TxtQty.Focus()
+            TxtPrice.Focus()
             Return False
         End If
         ' This check sits outside the ElseIf chain, so it also runs after the permission 545
