@@ -254,7 +254,7 @@ Partial Public Class FrmReceiptSalesInvoices
             Validat = False
         ElseIf Val(TxtQty.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
-            CmbWarehoseName.Focus()
+            TxtQty.Focus()
             Validat = False
         ElseIf Val(TxtQtyFill.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN"))
