@@ -52,13 +52,13 @@ Partial Public Class FrmSalesInvoicesCashier
         ArchiveFiles()
     End Sub
     Public Sub DisplayDiscount()
+        Dim A As New SqlConnection
         Try
             ' These defaults (0, 0, 2, 0) stay in place when no row matches or the query fails.
             objDis(0) = 0
             objDis(1) = 0
             objDis(2) = 2
             objDis(3) = 0
-            Dim A As New SqlConnection
             A.ConnectionString = SqlConstring
             Dim B As New SqlCommand
             B.Connection = A
@@ -79,6 +79,8 @@ Partial Public Class FrmSalesInvoicesCashier
             A.Close()
         Catch ex As Exception
 
+        Finally
+            A.Close()
         End Try
     End Sub
 
