@@ -143,12 +143,12 @@ Partial Public Class FrmSalesInvoicesCashier
     End Sub
 
     Private Sub LoadDispayInvoices()
+        Dim SqlCn As New SqlConnection
+        Dim SqlDR As SqlDataReader = Nothing
         Try
             Dim ID As String = ""
-            Dim SqlCn As New SqlConnection
             Dim cnt As Short
             Dim SqlCm As SqlCommand
-            Dim SqlDR As SqlDataReader
             SqlCn.ConnectionString = SqlConstring
             If SqlCn.State = ConnectionState.Closed Then
                 SqlCn.Open()
@@ -210,7 +210,8 @@ Partial Public Class FrmSalesInvoicesCashier
             SUMTotal()
             FillData()
         Catch ex As Exception
-
+            If SqlDR IsNot Nothing Then SqlDR.Close()
+            SqlCn.Close()
         End Try
     End Sub
 
