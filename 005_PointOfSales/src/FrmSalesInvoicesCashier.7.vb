@@ -265,7 +265,7 @@ SaveNew:
             Bulk = Com.ExecuteNonQuery
             ' The retry starts again from SaveNew and recomputes both numbers before the header is
             ' sent again.
-            If Bulk <= 0 Then GoTo SaveNew
+            If Bulk <= 0 Then ST.Rollback() : Com.Dispose() : ser.Close() : GoTo SaveNew
 
             ' Insert All Details  ---------------------------------
             Com.Parameters.Clear()
