@@ -773,4 +773,37 @@ Public Class PointOfSalesTests
         F.GetType().GetMethod("TxtDiscountAmount_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
         Assert.Equal({0.0, 0.0, 0.0}, {"DiscountDetails", "TaxDetails", "NetDetails"}.Select(Function(X) CDbl(Rows(F).Single().Cells(X).Value)).ToArray())
     End Sub
+
+    ''' <summary>Adds a special offer (document 21) selling Qty units of the Items for Price with tax, in force from 2000 to 2999; Dispose takes it away again.</summary>
+    Private Sub AddBundleOffer(Qty As Double, Price As Double, ParamArray Items() As String)
+        Dim Code = CInt(Scalar("SELECT IFNULL(MAX(InvoiceCode),0)+1 FROM AllInvoices"))
+        Saved.Add(Convert.ToString(Code))
+        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,PayType,DateGr,DateEnd) VALUES(@P0,@P0,21,1,1,2,'2000/01/01','2999/12/31')", Code)
+        For Each Item In Items
+            Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,WarehouseID,Quantity,Price) VALUES(@P0,@P1,2,2,@P2,@P3)", Code, Item, Qty, Price)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CashierLineOfTwoOnATwoForOneOfferCostsTheOfferPrice()
+        ' 2 x item 3 for 46: one line of 2 comes to 46, not to one unit's 23.
+        AddBundleOffer(2, 46, "3")
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+        EnterItem(F, "3", "2")
+        Click(F, "BtnAddItem")
+        Assert.Equal(46.0, CDbl(Rows(F).Single().Cells("NetDetails").Value))
+    End Sub
+
+    <Fact>
+    Public Sub CashierOfferShortfallOfALineComesOffTheNextLineOnce()
+        ' 3 items for 41.4 (12 each before tax): item 1 at 10 is 2 short, which item 2 absorbs;
+        ' item 3 then pays its own share, and the three lines come to 41.4.
+        AddBundleOffer(3, 41.4, "1", "2", "3")
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+        For Each Item In {"1", "2", "3"}
+            EnterItem(F, Item, "1")
+            Click(F, "BtnAddItem")
+        Next
+        Assert.Equal(41.4, Math.Round(Rows(F).Sum(Function(R) CDbl(R.Cells("NetDetails").Value)), 3))
+    End Sub
 End Class
