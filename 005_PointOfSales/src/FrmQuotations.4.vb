@@ -458,9 +458,9 @@ Partial Public Class FrmQuotations
             Else
                 PriceMOOR = TxtPerCu.Text
             End If
-            ' The check is strictly greater, so a discount equal to the limit is saved. CInt
-            ' rounds the limit to a whole number, so a limit of 7.5 becomes 8.
-            If Val(TxtDiscountPer.Text) > CInt(PriceMOOR) Then
+            ' The check is strictly greater, so a discount equal to the limit is saved. The
+            ' limit is compared as is, so a limit of 7.5 stays 7.5.
+            If Val(TxtDiscountPer.Text) > Val(PriceMOOR) Then
                 MessageBox.Show(Clsmain.GetMsg("DiscountNoN") + " (" + PriceMOOR + ")%", Clsmain.GetMsg("HeaderRepN"))
 
             Else
