@@ -806,4 +806,20 @@ Public Class PointOfSalesTests
         Next
         Assert.Equal(41.4, Math.Round(Rows(F).Sum(Function(R) CDbl(R.Cells("NetDetails").Value)), 3))
     End Sub
+    <Fact>
+    Public Sub DownOnTheCashiersFocusedGridMovesOneLine()
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+        For Each Item In {"1", "2", "3"}
+            EnterItem(F, Item, "1")
+            Click(F, "BtnAddItem")
+        Next
+        Dim Grid As DataGridView = C(F, "DGVINVOICE")
+        Grid.Focus()
+        Grid.CurrentCell = Rows(F)(0).Cells("ItemID")
+        ' The key goes as the message loop sends it: through the form's shortcuts first, then to the grid.
+        Dim Down = Message.Create(Grid.Handle, &H100, New IntPtr(Keys.Down), IntPtr.Zero)
+        If Not Grid.PreProcessMessage(Down) Then GetType(DataGridView).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {Down})
+        Application.DoEvents()
+        Assert.Equal(1, Grid.CurrentRow.Index)
+    End Sub
 End Class
