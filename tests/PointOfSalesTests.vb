@@ -846,4 +846,23 @@ Public Class PointOfSalesTests
             End Using
         End Try
     End Sub
+    <Fact>
+    Public Sub CashierRefusesADiscountAboveAFractionalLimit()
+        ' The cash discount allowed is 7.5%: 8% off is refused and nothing is saved.
+        Exec("UPDATE SettingSystem SET DisPercent=7.5")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+            EnterItem(F, "1", "3")
+            Click(F, "BtnAddItem")
+            C(F, "TxtDiscountPer").Text = "8"
+            F.GetType().GetMethod("TxtDiscountPer_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+            Dim Before = LastCode(9)
+            Click(F, "BtnSave")
+            If LastCode(9) <> Before Then Saved.Add(LastCode(9))
+            Assert.Equal(Before, LastCode(9))
+            Assert.Contains(Shown, Function(S) S.Contains(New Classes.ClsClasses().GetMsg("DiscountNoN")))
+        Finally
+            Exec("UPDATE SettingSystem SET DisPercent=0")
+        End Try
+    End Sub
 End Class
