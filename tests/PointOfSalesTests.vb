@@ -865,4 +865,59 @@ Public Class PointOfSalesTests
             Exec("UPDATE SettingSystem SET DisPercent=0")
         End Try
     End Sub
+
+    ' The cashier display: a credit sale to the Cash Customer, item 2 (20 before tax) on one line.
+    Private Shared Sub CreditLineOnCashierDisplay(F As PointOfSales.FrmSalesInvoicesCashierDisplay)
+        F.CmbTypeInvoice.SelectedIndex = 1
+        F.CmbNameCustomers.SelectedValue = 1
+        F.GetType().GetMethod("CmbNameCustomers_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        EnterItem(F, "2", "1")
+    End Sub
+
+    <Fact>
+    Public Sub CashierDisplayTaxesNoLineOfACustomerFreeOfTax()
+        Exec("UPDATE ProviderCustomers SET Taxable='False' WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
+            CreditLineOnCashierDisplay(F)
+            Assert.Equal({0.0, 20.0}, {Val(F.TxtTaxPerItem.Text), Val(F.TxtNetItems.Text)})
+        Finally
+            Exec("UPDATE ProviderCustomers SET Taxable='True' WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CashierDisplayTakesADiscountWithinTheFractionOfTheCustomersCap()
+        Exec("UPDATE ProviderCustomers SET DiscountPriceValue=12.5 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
+            Dim Before = LastCode(9)
+            CreditLineOnCashierDisplay(F)
+            F.BtnAddItems()
+            F.TxtDiscountPer.Text = "12.3"
+            F.GetDiscountPer()
+            Click(F, "BtnSave")
+            Dim Code = LastCode(9)
+            Assert.NotEqual(Before, Code)
+            Saved.Add(Code)
+            ' 20 less 12.3% is 17.54, and with its 15% tax of 2.631 the net comes to 20.17.
+            Assert.Equal(20.17, CDbl(Scalar("SELECT NetInv FROM AllInvoices WHERE InvoiceCode=@P0", Code)))
+        Finally
+            Exec("UPDATE ProviderCustomers SET DiscountPriceValue=0 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CashierDisplayUnknownCardTakesTheDiscountOffTheLines()
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
+        EnterItem(F, "2", "1")
+        F.BtnAddItems()
+        F.TxtDiscountPer.Text = "10"
+        F.GetDiscountPer()
+        Assert.Equal(2.0, Val(F.TxtDiscountAmount.Text))
+        F.TxtCardNo.Text = "987654"
+        F.GetType().GetMethod("TxtCardNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        ' With the discount gone, 20 and its 15% tax come to 23.
+        Assert.Equal({0.0, 0.0, 23.0}, {Val(F.TxtDiscountAmount.Text), Val(Rows(F)(0).Cells("DiscountDetails").Value), Val(F.TxtNet.Text)})
+    End Sub
 End Class
