@@ -230,7 +230,7 @@ Partial Public Class FrmInvoiceJobOrder
     End Sub
     'BTNUNDORECORD
     Private Sub BTNUNDORECORD()
-        Dim Answer = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim Answer = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If Answer = DialogResult.Yes Then
             ' Yes leaves edit mode, re-enables the buttons and reloads the last record, discarding
             ' unsaved changes shown on screen.
