@@ -477,7 +477,7 @@ GoToNext:
     Private Sub BTNUNDORECORD()
 
         Dim a As String
-        a = MessageBox.Show((Clsmain.GetMsg("UndoDocNo")), (Clsmain.GetMsg("HeaderRepN")), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        a = MessageBox.Show((Clsmain.GetMsg("UndoDocNo")), (Clsmain.GetMsg("HeaderRepN")), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If a = vbYes Then
             X = False
             BTNENABLEDTRUE()
