@@ -50,7 +50,7 @@ Partial Public Class FrmReceiptSalesInvoices
 
     Private Sub BTNUNDORECORD()
         Dim undo As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
-        MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         ' Yes discards the pending changes and reloads the last record. No leaves the form as it
         ' is.
         If undo = vbYes Then
