@@ -9,7 +9,7 @@ Partial Public Class FrmInventoryStocks
 
     Private Sub BTNUNDORECORD()
         Dim j As String
-        j = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        j = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If j = vbYes Then
             X = False
             DGVINVOICE.Dock = DockStyle.Fill
