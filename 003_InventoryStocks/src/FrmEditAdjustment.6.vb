@@ -77,7 +77,7 @@ Partial Public Class FrmEditAdjustment
     End Sub
 
     Private Sub BTNUNDORECORD()
-        Dim i As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim i As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
         ' 6 is the value of DialogResult.Yes. The result is held as a string and compared as a
         ' number.
