@@ -128,7 +128,7 @@ Partial Public Class FrmTransferBranches
     End Sub
 
     Private Sub BTNUNDORECORD()
-        Dim Result As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim Result As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If Result = vbYes Then
             ' Leaves edit mode first, then restores buttons, clears the form, reloads the list and
             ' shows the last record.
