@@ -570,7 +570,7 @@ Public Class FrmItemJoins
     ''' </summary>
     Private Sub BTNUNDORECORD()
         Dim Answer As String
-        Answer = CStr(MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
+        Answer = CStr(MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))
         If Answer = vbYes Then
             X = False
             BTNENABLEDTRUE()
