@@ -468,7 +468,7 @@ Public Class FrmItemAlternative
     ''' Discards unsaved grid changes by reloading the stored list.
     ''' </summary>
     Private Sub BTNUNDORECORD()
-        Dim DR As String = CStr(MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
+        Dim DR As String = CStr(MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))
         If DR = vbYes Then
             X = False
             Call BTNENABLEDTRUE()
