@@ -182,7 +182,7 @@ Partial Public Class FrmReturnPurchasesInvoices
         ' This local X holds the dialog result and hides the field, so Me.X is needed to reset the
         ' add/edit flag.
         Dim X As String
-        X = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        X = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If X = DialogResult.Yes Then
             Me.X = False
 
