@@ -249,7 +249,7 @@ Partial Public Class FrmPurchaseInvoices
         BTNEDITRECORD()
     End Sub
     Private Sub BTNUNDORECORD()
-        Dim IsSave As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim IsSave As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         ' Yes leaves edit mode and reloads the last record in place of the one being edited.
         If IsSave = DialogResult.Yes Then
             IsUpdate = False
