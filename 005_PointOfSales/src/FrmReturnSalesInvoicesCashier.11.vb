@@ -75,9 +75,9 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         Return Result
     End Function
     Private Sub LoadDispayInvoicesReturn()
+        Dim Con As SqlConnection = Nothing
         Try
             Dim cmd As SqlCommand
-            Dim Con As SqlConnection
             Con = New SqlConnection()
             Con.ConnectionString = SqlConstring
             cmd = New SqlCommand
@@ -99,6 +99,9 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                             TxtCardNo.Text = ""
                             TxtInvoiceSalesNo.Focus()
                             TbD.Clear()
+                            cmd.Dispose()
+                            reader.Close()
+                            Con.Close()
                             SUMTotal()
                             FillData()
                             Exit Sub
@@ -146,6 +149,11 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             SUMTotal()
             FillData()
         Catch ex As Exception
+            If Con IsNot Nothing Then Con.Close()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            TxtInvoiceSalesNo.Text = ""
+            TxtCardNo.Text = ""
+            TbD.Clear()
         End Try
     End Sub
     Private Sub FillGridAdjuReturn(ByVal ID As String)
@@ -159,7 +167,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         ' Counts what earlier returns (FrmValue 10) that point at this sale already took back,
         ' matched on item, unit, warehouse, batch, product, special state and offer flag. A
         ' missing match counts as 0.
-        Dim SumQty = "isnull((select  sum(Quantity) from  ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID  and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem and SpeciaState=ViewAllInvoice_InvoiceDetails.SpeciaState and OfferItem=ViewAllInvoice_InvoiceDetails.OfferItem and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FrmValue=10),0)"
+        Dim SumQty = "isnull((select  sum(Quantity) from  ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID  and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem and SpeciaState=ViewAllInvoice_InvoiceDetails.SpeciaState and OfferItem=ViewAllInvoice_InvoiceDetails.OfferItem and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FinancialID=@FinancialID and FrmValue=10),0)"
         ' ID is a comma-separated list of detail row IDs, and each value gets its own @IDn
         ' parameter.
         Dim IdValues() As String = ID.Split(","c)
@@ -174,6 +182,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
         Ad = New SqlDataAdapter("Select 0 as ID,InvoiceCode,ItemID,Case When  BatchNo ='' then " & FildName & " else " & FildName & " +' # '+ BatchNo end  as CmbItemNameD,UnitID,WarehouseID,BatchNo,Sum(Quantity)-" & SumQty & " as Quantity, 0 as QuantityBouns, min(QuantityFull) as QuantityFull, Round(ISNULL(Sum(TotalDetails)/NULLIF(Sum(Quantity),0),0),3) as Price,0 as TotalDetails,Round(ISNULL((Sum(DiscountDetails)*100)/NULLIF(Sum(TotalDetails),0),0),5) as PerDis,0 as DiscountDetails,0 as TaxDetails, 0 as NetDetails, min(CostPrice) as CostPrice,min(OtherPrice) as OtherPrice,OfferItem,ProductItem,'' as SerialNo,'' as ItemSpID,'' as NotesItem,Min(TaxPerItem) as TaxPerItem,Min(StatsTax) as StatsTax,SpecialNo as SNo,SpeciaQty as QuantityS,SpeciaPrice as PriceS,SpeciaState as St from ViewAllInvoice_InvoiceDetails where ID in (" & String.Join(",", IdParams) & ")  GROUP BY InvoiceCode, ItemID, UnitID ,WarehouseID,BatchNo," & FildName & ",SpecialNo,SpeciaQty,SpeciaPrice,SpeciaState,ProductItem,OfferItem Order By Min(ID)", SqlConstring)
         Ad.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
         Ad.SelectCommand.Parameters.AddWithValue("@ReturnInvoiceID", TxtInvoiceSalesNo.Text)
+        Ad.SelectCommand.Parameters.AddWithValue("@FinancialID", FinancialID)
         For n As Integer = 0 To IdValues.Length - 1
             Ad.SelectCommand.Parameters.AddWithValue(IdParams(n), IdValues(n).Trim())
         Next
