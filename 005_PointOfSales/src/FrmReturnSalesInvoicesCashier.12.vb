@@ -236,7 +236,8 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                         DGVINVOICE.Rows.RemoveAt(DeleteROW)
                         ' Removes every offer line (OfferItem not "0") that has the same item ID
                         ' as the deleted line.
-                        For Each dvrOffer As DataGridViewRow In DGVINVOICE.Rows
+                        For i As Integer = DGVINVOICE.Rows.Count - 1 To 0 Step -1
+                            Dim dvrOffer As DataGridViewRow = DGVINVOICE.Rows(i)
                             If dvrOffer.Cells("OfferItem").Value <> "0" And dvrOffer.Cells("ItemID").Value = ItemsID Then
                                 DGVINVOICE.Rows.Remove(dvrOffer)
                             End If
@@ -347,7 +348,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                 End If
             End If
             For Each dv As DataGridViewRow In DGVINVOICE.Rows
-                dv.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(dv.Cells("TotalDetails").Value), 3)
+                dv.Cells("DiscountDetails").Value = If(Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0, 0, Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(dv.Cells("TotalDetails").Value), 3))
                 dv.Cells("TaxDetails").Value = Math.Round((Val(dv.Cells("TotalDetails").Value) - Val(dv.Cells("DiscountDetails").Value)) * Val(dv.Cells("TaxPerItem").Value) * 0.01, 3)
                 dv.Cells("NetDetails").Value = Math.Round(Val(dv.Cells("TotalDetails").Value) - Val(dv.Cells("DiscountDetails").Value) + Val(dv.Cells("TaxDetails").Value), 3)
             Next
