@@ -297,7 +297,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                 ' Spreads the invoice discount over the lines by their share of the base and
                 ' replaces any per-line discount. Example: 10 over a base of 200 gives a line of
                 ' 50 a discount of 2.5.
-                rows.Cells("DiscountDetails").Value = Math.Round(((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(rows.Cells("TotalDetails").Value)), 3)
+                rows.Cells("DiscountDetails").Value = If(Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0, 0, Math.Round(((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(rows.Cells("TotalDetails").Value)), 3))
                 rows.Cells("TaxDetails").Value = Math.Round((((Val(rows.Cells("TotalDetails").Value)) - (Val(rows.Cells("DiscountDetails").Value))) * Val(rows.Cells("TaxPerItem").Value)) * 0.01, 3)
                 rows.Cells("NetDetails").Value = Math.Round((Val(rows.Cells("TotalDetails").Value)) - (Val(rows.Cells("DiscountDetails").Value)) + (Val(rows.Cells("TaxDetails").Value)), 3)
             Next
