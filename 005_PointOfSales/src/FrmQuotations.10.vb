@@ -110,7 +110,7 @@ Partial Public Class FrmQuotations
             End If
             For Each r As DataGridViewRow In DGVINVOICE.Rows
 
-                r.Cells("DiscountDetails").Value = Math.Round((Val(Me.TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(Me.TxtTotals.Text))) * Val(r.Cells("TotalDetails").Value), 3)
+                r.Cells("DiscountDetails").Value = If(Val(Clsmain.GetDisNo(Me.TxtTotals.Text)) = 0, 0, Math.Round((Val(Me.TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(Me.TxtTotals.Text))) * Val(r.Cells("TotalDetails").Value), 3))
                 ' Tax is charged on the line after its share of the discount, so the discount must
                 ' be set first.
                 r.Cells("TaxDetails").Value = Math.Round((Val(r.Cells("TotalDetails").Value) - Val(r.Cells("DiscountDetails").Value)) * Val(r.Cells("TaxPerItem").Value) * 0.01, 3)
@@ -144,7 +144,7 @@ Partial Public Class FrmQuotations
                 End If
             End If
             For Each r As DataGridViewRow In DGVINVOICE.Rows
-                r.Cells("DiscountDetails").Value = Math.Round((Val(Me.TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(Me.TxtTotals.Text))) * Val(r.Cells("TotalDetails").Value), 3)
+                r.Cells("DiscountDetails").Value = If(Val(Clsmain.GetDisNo(Me.TxtTotals.Text)) = 0, 0, Math.Round((Val(Me.TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(Me.TxtTotals.Text))) * Val(r.Cells("TotalDetails").Value), 3))
                 r.Cells("TaxDetails").Value = Math.Round((Val(r.Cells("TotalDetails").Value) - Val(r.Cells("DiscountDetails").Value)) * Val(r.Cells("TaxPerItem").Value) * 0.01, 3)
                 r.Cells("NetDetails").Value = Math.Round(Val(r.Cells("TotalDetails").Value) - Val(r.Cells("DiscountDetails").Value) + Val(r.Cells("TaxDetails").Value), 3)
             Next
