@@ -235,7 +235,7 @@ Partial Public Class FrmSpecialOffers
         ElseIf Val(TxtQty.Text) = 0 Then
 
             MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
-            CmbWarehoseName.Focus()
+            TxtQty.Focus()
             ValidationsData = False
 
         Else
@@ -268,7 +268,7 @@ Partial Public Class FrmSpecialOffers
 
             If Val(TxtPrice.Text) < 0 Then
                 MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
-                TxtQty.Focus()
+                TxtPrice.Focus()
                 ValidationsData = False
             ElseIf Val(TxtNetItems.Text) < 0 Then
 
