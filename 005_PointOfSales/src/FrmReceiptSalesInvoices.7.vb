@@ -377,10 +377,10 @@ Partial Public Class FrmReceiptSalesInvoices
            " and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FrmValue=20 and InvoiceCode<>@InvoiceCode),0)"
 
         Dim RQuantity As String = "isnull((select  sum(Quantity) from       ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID " & _
-        " and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FrmValue=10),0)"
+        " and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FinancialID=@FinancialID and FrmValue=10),0)"
 
         Dim RQuantity_Bouns As String = "isnull((select  sum(QuantityBouns) from       ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID " & _
-        " and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FrmValue=10),0)"
+        " and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FinancialID=@FinancialID and FrmValue=10),0)"
 
         ' Remaining quantity per item, unit, warehouse and batch is what was sold minus what is
         ' already returned. For example, 10 sold with 3 already returned gives 3 below, and the
@@ -396,6 +396,7 @@ Partial Public Class FrmReceiptSalesInvoices
         Ad.SelectCommand.Parameters.AddWithValue("@ReturnInvoiceID", TxtInvoiceSalesNo.Text)
         Ad.SelectCommand.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
         Ad.SelectCommand.Parameters.AddWithValue("@ID", ID)
+        Ad.SelectCommand.Parameters.AddWithValue("@FinancialID", FinancialID)
 
         cmd = New SqlCommandBuilder(Ad)
         TbD.Clear()
