@@ -920,4 +920,54 @@ Public Class PointOfSalesTests
         ' With the discount gone, 20 and its 15% tax come to 23.
         Assert.Equal({0.0, 0.0, 23.0}, {Val(F.TxtDiscountAmount.Text), Val(Rows(F)(0).Cells("DiscountDetails").Value), Val(F.TxtNet.Text)})
     End Sub
+
+    <Fact>
+    Public Sub CashierReturnOffersTheSaleAgainstAnotherYearsReturnOfItsNumber()
+        ' A return of an earlier financial year took back 3 x item 1 of that year's sale of the same number.
+        Dim Code = NewSalesInvoice()
+        Dim Ret = Convert.ToString(CInt(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices")) + 1)
+        Saved.Add(Ret)
+        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID,DateGr) SELECT @P1,@P1,10,BranchID,FinancialID-1,InvoiceID,DateGr FROM AllInvoices WHERE InvoiceCode=@P0", Code, Ret)
+        Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState) SELECT @P1,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code, Ret)
+
+        Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
+        TakeInvoice(F, Code)
+        Assert.Equal(3.0, CDbl(Rows(F).Single().Cells("Quantity").Value))
+    End Sub
+
+    <Fact>
+    Public Sub CashierReturnOfFreeItemsKeepsItsFiguresUnderAnInvoiceDiscount()
+        Dim Code = NewSalesInvoice()
+        Exec("UPDATE AllInvoicesDetails SET Price=0,TotalDetails=0,DiscountDetails=0,TaxDetails=0,NetDetails=0 WHERE InvoiceCode=@P0", Code)
+
+        Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
+        TakeInvoice(F, Code)
+        C(F, "TxtDiscountPer").Text = "10"
+        F.GetType().GetMethod("TxtDiscountPer_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Dim Line = Rows(F).Single()
+        Assert.Equal({0.0, 0.0, 0.0}, {"DiscountDetails", "TaxDetails", "NetDetails"}.Select(Function(X) CDbl(Line.Cells(X).Value)).ToArray())
+    End Sub
+    <Fact>
+    Public Sub CashierReturnOfAVanSalesmansSaleCountsTheEarlierReturns()
+        ' The van salesman sold 3 x item 1 from his own goods, and an earlier return took 2 back.
+        AddSecondChoices()
+        Dim Code = NewSalesInvoice()
+        Exec("UPDATE AllInvoices SET SalesManCode=2 WHERE InvoiceCode=@P0", Code)
+        Exec("UPDATE AllInvoicesDetails SET WarehouseID=0 WHERE InvoiceCode=@P0", Code)
+        Dim Ret = Convert.ToString(CInt(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices")) + 1)
+        Saved.Add(Ret)
+        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID,DateGr) SELECT @P1,@P1,10,BranchID,FinancialID,InvoiceID,DateGr FROM AllInvoices WHERE InvoiceCode=@P0", Code, Ret)
+        Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState) SELECT @P1,ItemID,UnitID,2,BatchNo,2,QuantityFull,Price,Price*2,OfferItem,ProductItem,SpeciaState FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code, Ret)
+
+        Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
+        TakeInvoice(F, Code)
+        Dim Lines = Rows(F).Count
+        Shown.Clear()
+        ' 2 more cannot go back: 1 is left.
+        EnterItem(F, "1", "2")
+        C(F, "TxtPrice").Text = "10"
+        Click(F, "BtnAddItem")
+        Assert.Contains(Shown, Function(M) M.Contains(New Classes.ClsClasses().GetMsg("QrtChekSales")))
+        Assert.Equal(Lines, Rows(F).Count)
+    End Sub
 End Class
