@@ -291,6 +291,8 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 CheckQty = True
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            CheckQty = True
         End Try
     End Function
     Private Sub TxtAdjuNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtInvoiceNo.KeyPress, TxtInvoiceSalesNo.KeyPress
