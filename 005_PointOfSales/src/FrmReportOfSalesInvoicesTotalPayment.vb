@@ -171,7 +171,8 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
 
             BtnShow.Enabled = True
         Catch ex As Exception
-
+            BtnShow.Enabled = True
+            MsgBox(ex.Message)
         End Try
         Clsmain.DBOperation()
         FRMP.Close()
@@ -228,6 +229,7 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
 
                 Cn = New SqlConnection
                 Cn.ConnectionString = SqlConstring
+                Try
                 If Cn.State = ConnectionState.Closed Then
                     Cn.Open()
                 End If
@@ -282,13 +284,15 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
                 End If
                 DR.Close()
 
+                Finally
                 Cn.Dispose()
                 Cn.Close()
+                End Try
             Next
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
