@@ -93,6 +93,7 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
             ' Moves to the total row, which is always last.
             Call MoveRow()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         Clsmain.DBOperation()
         MyFrm.Close()
@@ -150,12 +151,12 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
     ''' T leaves CommandText empty, the reader call throws, and 0 is returned.
     ''' </summary>
     Function SumTotalInvoice(ByVal T As String, ByVal BraID As String)
+        Dim CnCB As SqlConnection = Nothing
         Try
             SumTotalInvoice = 0
             Dim CWhere As String = ""
             Dim SqlCmd As SqlCommand
             Dim Dr As SqlDataReader
-            Dim CnCB As SqlConnection
             Dim DateFrom As String = "", datetto As String = ""
             If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateFrom = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
             If IsDate(DTTo.Text & " " & ToTime.Text) Then datetto = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
@@ -219,6 +220,7 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
             CnCB.Close()
             Return SumTotalInvoice
         Catch ex As Exception
+            If CnCB IsNot Nothing Then CnCB.Close()
             GoTo Gd
         End Try
 Gd:
@@ -283,12 +285,12 @@ Gd:
     End Sub
 
     ''' <summary>
-    ''' The first fill runs before permissions are applied, so it uses the selections made in
-    ''' FillComboBoxes.
+    ''' Permissions are applied before the first fill, so it uses the selections made in
+    ''' FillComboBoxes as restricted by SetThisFormPermissions.
     ''' </summary>
     Private Sub FrmReportOfSalesInvoicesTotalPaymentBranches_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        FillGrid()
         SetThisFormPermissions()
+        FillGrid()
     End Sub
     Private Sub SetThisFormPermissions()
         CmbBranchName.Enabled = ClsPer.HasPermission(PermissionString, 814)
