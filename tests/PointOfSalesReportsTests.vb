@@ -648,4 +648,16 @@ Public Class PointOfSalesReportsTests
         Assert.Equal({Yesterday, Today}, Column(F, "ToDate").Take(2).ToArray())
         Assert.True(Val(Column(F, "CASIN")(1)) >= 85)
     End Sub
+
+    <Fact>
+    Public Sub ItemByModelNumberClearsTheItemWhenAnUnknownNumberFollows()
+        Dim F = Open(Of PointOfSales.FrmShowItemModeNo)()
+        C(F, "TxtBarcodeNo").Text = "1"
+        F.ShowItems()
+        Assert.Equal("Item One", C(F, "LblItemName").Text)
+        C(F, "TxtBarcodeNo").Text = "99999"
+        F.ShowItems()
+        Assert.Equal("", C(F, "LblItemName").Text)
+        Assert.Empty(Column(F, "QuantityAv"))
+    End Sub
 End Class
