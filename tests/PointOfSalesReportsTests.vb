@@ -660,4 +660,26 @@ Public Class PointOfSalesReportsTests
         Assert.Equal("", C(F, "LblItemName").Text)
         Assert.Empty(Column(F, "QuantityAv"))
     End Sub
+
+    <Fact>
+    Public Sub ItemByBarcodeReadsTheItemOfAWeighedBarcodeAfterItsFlag()
+        ' Flag "22" ends at 2, item "1" at 3, price "00500" at 8.
+        Dim Cls As New Classes.ClsClasses()
+        Dim Names = {"PostFlag", "PosCode", "Price", "Weight", "CheckDigit"}
+        Dim Kept = Names.Select(Function(N) Cls.GetRegValue(Cls.GetApplicationName, N)).ToArray()
+        Try
+            For Each Pair In Names.Zip({"2", "3", "8", "0", "0"}, Function(N, V) {N, V})
+                Cls.SetCommCurrentUserVar(Cls.GetApplicationName, Pair(0), Pair(1))
+            Next
+            Dim F = Open(Of PointOfSales.FrmShowItemBarCode)()
+            C(F, "TxtBarcodeNo").Text = "22100500"
+            F.ShowItems()
+            Assert.Equal("1", C(F, "ItemNo").Text)
+            Assert.Equal("Item One", C(F, "ItemName").Text)
+        Finally
+            For I = 0 To Names.Length - 1
+                Cls.SetCommCurrentUserVar(Cls.GetApplicationName, Names(I), Kept(I))
+            Next
+        End Try
+    End Sub
 End Class
