@@ -682,4 +682,25 @@ Public Class PointOfSalesReportsTests
             Next
         End Try
     End Sub
+
+    <Fact>
+    Public Sub BranchCashTotalsOpenOnTheOwnCashierWithoutTheRightToPickOne()
+        ' All rights but picking the cashier (134): the clerk has sold nothing, another user has.
+        Dim Rights = New String("1"c, 1000).ToCharArray()
+        Rights(134 - 1) = "0"c
+        Exec("DELETE FROM UsersData WHERE UserID=99101")
+        Exec("DELETE FROM UserDataPermission WHERE UserID=99101")
+        Exec("INSERT INTO UsersData (UserID,UserName) VALUES (99101,'Test clerk')")
+        Exec("INSERT INTO UserDataPermission (UserID,BranchID,PermssisonString) VALUES (99101,1,@P0)", New String(Rights))
+        AddInvoice(99128, 9)
+        PointOfSales.ModPointOfSales.UserLoginID = "99101"
+        Try
+            Dim B = Open(Of PointOfSales.FrmReportOfSalesInvoicesTotalPaymentBranches)()
+            Assert.Equal(0.0, Val(Column(B, "NetInv").Last()))
+        Finally
+            PointOfSales.ModPointOfSales.UserLoginID = "1"
+            Exec("DELETE FROM UsersData WHERE UserID=99101")
+            Exec("DELETE FROM UserDataPermission WHERE UserID=99101")
+        End Try
+    End Sub
 End Class
