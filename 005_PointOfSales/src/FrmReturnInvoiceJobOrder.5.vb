@@ -270,7 +270,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
     ''' </summary>
     Private Sub BTNUNDORECORD()
         Dim Res As String
-        Res = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Res = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If Res = vbYes Then
             X = False
             BTNENABLEDTRUE()
