@@ -90,7 +90,7 @@ Partial Public Class FrmInvoiceJobOrder
                 ' from this order (FrmValue 9), and the user must confirm making another.
                 Dim CodeNumber As String = Val(Clsmain.GetEnter10("AllInvoices", "InvoiceID", "BranchID", BranchID, "FinancialID", FinancialID, "FrmValue", "9", "BookingID", TxtInvoiceNo.Text))
                 If CodeNumber <> "0" Then
-                    Dim C As String = MessageBox.Show(Clsmain.GetMsg("QuTrnsferBook") & CodeNumber & vbCrLf & Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+                    Dim C As String = MessageBox.Show(Clsmain.GetMsg("QuTrnsferBook") & CodeNumber & vbCrLf & Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If C = vbYes Then
                     Else
                         Exit Function
