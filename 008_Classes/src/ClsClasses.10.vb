@@ -60,7 +60,7 @@ Partial Public Class ClsClasses
     Public Function GetEnter4(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String)
         Try
             GetEnter4 = ""
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -75,13 +75,14 @@ Partial Public Class ClsClasses
             Cmd.Dispose()
             dr.Close()
             Cn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
     Public Function GetCampanyData()
         Try
             GetCampanyData = ""
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -103,13 +104,14 @@ Partial Public Class ClsClasses
             Cmd.Dispose()
             dr.Close()
             Cn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
     Public Function GetEnter2(ByVal TABLE As String, ByVal FIELD As String)
         Try
             GetEnter2 = ""
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -124,6 +126,7 @@ Partial Public Class ClsClasses
             Cmd.Dispose()
             dr.Close()
             Cn.Close()
+            End Using
         Catch ex As Exception
             ' Any error returns "2", while an empty table returns "".
             GetEnter2 = "2"
@@ -136,7 +139,7 @@ Partial Public Class ClsClasses
     Public Function GetQrCodeIn(ByVal ID As String)
         Try
             Dim arr(0) As Object
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -154,13 +157,14 @@ Partial Public Class ClsClasses
             dr.Close()
             Cn.Close()
             GetQrCodeIn = arr
+            End Using
         Catch ex As Exception
         End Try
     End Function
     Public Function GetEmailCompany()
         Try
             Dim arr(4) As Object
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -191,6 +195,7 @@ Partial Public Class ClsClasses
             dr.Close()
             Cn.Close()
             GetEmailCompany = arr
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -201,7 +206,7 @@ Partial Public Class ClsClasses
     Public Function GetEmailTritle()
         Try
             Dim arr(2) As Object
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -223,6 +228,7 @@ Partial Public Class ClsClasses
             dr.Close()
             Cn.Close()
             GetEmailTritle = arr
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -234,7 +240,7 @@ Partial Public Class ClsClasses
     Public Function GetEmailData()
         Try
             Dim arr(2) As Object
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -255,6 +261,7 @@ Partial Public Class ClsClasses
             dr.Close()
             Cn.Close()
             GetEmailData = arr
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -265,7 +272,7 @@ Partial Public Class ClsClasses
     Public Function DocmentPost(ByVal Br As String, ByVal Fin As String, ByVal DoNo As String, ByVal FrmType As String)
         Try
             DocmentPost = 0
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -283,6 +290,7 @@ Partial Public Class ClsClasses
             Cmd.Dispose()
             dr.Close()
             Cn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -293,7 +301,7 @@ Partial Public Class ClsClasses
     Public Function TestQuantitySalesman(ByVal ItemNo As String, ByVal BraNo As String, ByVal SaleID As String)
         Try
             TestQuantitySalesman = "0"
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -310,13 +318,14 @@ Partial Public Class ClsClasses
             Cmd.Dispose()
             dr.Close()
             Cn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
     Public Function GetBalanceCurrent(ByVal AccID As String)
         Try
             GetBalanceCurrent = "0"
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand
@@ -337,6 +346,7 @@ Partial Public Class ClsClasses
             Cmd.Dispose()
             dr.Close()
             Cn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -346,7 +356,7 @@ Partial Public Class ClsClasses
     ''' </summary>
     Public Function GetSalesmanHisGoods(ByVal SaleNo As String, ByVal BraID As String)
         Try
-            Dim Cn As New SqlConnection
+            Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
             If Cn.State = ConnectionState.Closed Then Cn.Open()
             Dim Cmd As New SqlCommand
@@ -361,6 +371,7 @@ Partial Public Class ClsClasses
             Cmd.Dispose()
             dr.Close()
             Cn.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
