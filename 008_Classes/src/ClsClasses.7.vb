@@ -221,11 +221,11 @@ Partial Public Class ClsClasses
     ''' Same as GetEnter6 with four filters.
     ''' </summary>
     Public Function GetEnter10(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD5 As String, ByVal FIELD6 As String, ByVal FIELD7 As String, ByVal FIELD8 As String) As Object
+        Dim CN As SqlClient.SqlConnection = Nothing
+        Dim DR As SqlClient.SqlDataReader = Nothing
         Try
             GetEnter10 = ""
             Dim DA As SqlClient.SqlCommand
-            Dim CN As SqlClient.SqlConnection
-            Dim DR As SqlClient.SqlDataReader
             CN = New SqlClient.SqlConnection()
             CN.ConnectionString = ModClasses.SqlConstring
             DA = New SqlClient.SqlCommand
@@ -245,6 +245,9 @@ Partial Public Class ClsClasses
             DR.Close()
             CN.Close()
         Catch ex As Exception
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            If CN IsNot Nothing Then CN.Close()
         End Try
     End Function
 
