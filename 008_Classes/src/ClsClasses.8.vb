@@ -99,9 +99,9 @@ Partial Public Class ClsClasses
 
 
   Function GetCount7(ByVal TABLE As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD5 As String, ByVal FIELD6 As String) As Object
+    Dim cn As New SqlClient.SqlConnection
     Try
       GetCount7 = 0
-      Dim cn As New SqlClient.SqlConnection
       cn.ConnectionString = SqlConstring
       Dim cmd As New SqlClient.SqlCommand
       cmd.Connection = cn
@@ -122,13 +122,15 @@ Partial Public Class ClsClasses
       dr.Close()
       cn.Close()
     Catch ex As Exception
+    Finally
+      cn.Dispose()
     End Try
   End Function
 
   Function GetCountNot7(ByVal TABLE As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD5 As String, ByVal FIELD6 As String) As Object
+    Dim cn As New SqlClient.SqlConnection
     Try
       GetCountNot7 = 0
-      Dim cn As New SqlClient.SqlConnection
       cn.ConnectionString = SqlConstring
       Dim cmd As New SqlClient.SqlCommand
       cmd.Connection = cn
@@ -150,14 +152,16 @@ Partial Public Class ClsClasses
       dr.Close()
       cn.Close()
     Catch ex As Exception
+    Finally
+      cn.Dispose()
     End Try
   End Function
 
 
   Function GetCountGaid(ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD5 As String) As Object
+    Dim cn As New SqlClient.SqlConnection
     Try
       GetCountGaid = 0
-      Dim cn As New SqlClient.SqlConnection
       cn.ConnectionString = SqlConstring
       Dim cmd As New SqlClient.SqlCommand
       cmd.Connection = cn
@@ -183,6 +187,8 @@ Partial Public Class ClsClasses
       dr.Close()
       cn.Close()
     Catch ex As Exception
+    Finally
+      cn.Dispose()
     End Try
   End Function
 
@@ -191,9 +197,9 @@ Partial Public Class ClsClasses
   ''' FIELD5 and FIELD6, which is always last.
   ''' </summary>
   Function GetCountNot9(ByVal TABLE As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD15 As String, ByVal FIELD16 As String, ByVal FIELD5 As String, ByVal FIELD6 As String) As Object
+    Dim cn As New SqlClient.SqlConnection
     Try
       GetCountNot9 = 0
-      Dim cn As New SqlClient.SqlConnection
       cn.ConnectionString = SqlConstring
       Dim cmd As New SqlClient.SqlCommand
       cmd.Connection = cn
@@ -215,13 +221,15 @@ Partial Public Class ClsClasses
       dr.Close()
       cn.Close()
     Catch ex As Exception
+    Finally
+      cn.Dispose()
     End Try
   End Function
 
   Function GetCountNot11(ByVal TABLE As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD15 As String, ByVal FIELD16 As String, ByVal FIELD17 As String, ByVal FIELD18 As String, ByVal FIELD5 As String, ByVal FIELD6 As String) As Object
+    Dim cn As New SqlClient.SqlConnection
     Try
       GetCountNot11 = 0
-      Dim cn As New SqlClient.SqlConnection
       cn.ConnectionString = SqlConstring
       Dim cmd As New SqlClient.SqlCommand
       cmd.Connection = cn
@@ -244,13 +252,15 @@ Partial Public Class ClsClasses
       dr.Close()
       cn.Close()
     Catch ex As Exception
+    Finally
+      cn.Dispose()
     End Try
   End Function
 
   Function GetCountNot5(ByVal TABLE As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD5 As String, ByVal FIELD6 As String) As Object
+    Dim cn As New SqlClient.SqlConnection
     Try
       GetCountNot5 = 0
-      Dim cn As New SqlClient.SqlConnection
       cn.ConnectionString = SqlConstring
       Dim cmd As New SqlClient.SqlCommand
       cmd.Connection = cn
@@ -270,14 +280,16 @@ Partial Public Class ClsClasses
       dr.Close()
       cn.Close()
     Catch ex As Exception
+    Finally
+      cn.Dispose()
     End Try
   End Function
 
 
   Function GetCount9(ByVal TABLE As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal FIELD3 As String, ByVal FIELD4 As String, ByVal FIELD5 As String, ByVal FIELD6 As String, ByVal FIELD7 As String, ByVal FIELD8 As String) As Object
+    Dim cn As New SqlClient.SqlConnection
     Try
       GetCount9 = 0
-      Dim cn As New SqlClient.SqlConnection
       cn.ConnectionString = SqlConstring
       Dim cmd As New SqlClient.SqlCommand
       cmd.Connection = cn
@@ -299,6 +311,8 @@ Partial Public Class ClsClasses
       dr.Close()
       cn.Close()
     Catch ex As Exception
+    Finally
+      cn.Dispose()
     End Try
   End Function
 
