@@ -71,4 +71,40 @@ Public Class ClassesTests
             Exec("UPDATE SMSSettings SET TypeID=0,UserName='',Password='',SenderName=''")
         End Try
     End Sub
+
+    ''' <summary>An amount of one thousand and one is spelled with its one, not as one thousand.</summary>
+    <Fact>
+    Public Sub AmountInWordsKeepsTheUnitsAfterThousands()
+        Assert.Contains("Thousand One", Cls.tafketEng(1001, "Riyal", "Halala"))
+    End Sub
+
+    ''' <summary>An amount just below a hundred comes back as given, without a leading zero.</summary>
+    <Fact>
+    Public Sub AmountJustBelowHundredShownWithoutLeadingZero()
+        Assert.Equal("99.7", Cls.GetDis("99.7"))
+    End Sub
+
+    ''' <summary>Replacing an archived document keeps the old one when the new one cannot be saved.</summary>
+    <Fact>
+    Public Sub ArchivedDocumentKeptWhenItsReplacementFails()
+        Exec("DELETE FROM DocumentArchive WHERE FrmValue=9 AND DocNo=99052")
+        Dim Path = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(Path, "scan")
+        Cls.SaveDocmentArchvie("99052", "Contract", "signed", "9", Path, "")
+        Dim ID = Scalar("SELECT ID FROM DocumentArchive WHERE FrmValue=9 AND DocNo=99052")
+        Cls.SaveDocmentArchvie("99052A", "Contract", "signed again", "9", Path, ID.ToString)
+        Assert.Equal(1, Count("DocumentArchive WHERE FrmValue=9 AND DocNo=99052"))
+        Exec("DELETE FROM DocumentArchive WHERE FrmValue=9 AND DocNo=99052")
+        IO.File.Delete(Path)
+    End Sub
+
+    ''' <summary>An account that could not be saved gets no balance rows.</summary>
+    <Fact>
+    Public Sub AccountNotSavedGetsNoBalanceRows()
+        Exec("DELETE FROM AccountBalance WHERE AccID='99881'")
+        Exec("DELETE FROM TreeAccount WHERE AccID='99881'")
+        Cls.SaveAcc("99881", "Test account", "0", "True", "", "Test account", 0, 0)
+        Assert.Equal(0, Count("TreeAccount WHERE AccID='99881'"))
+        Assert.Equal(0, Count("AccountBalance WHERE AccID='99881'"))
+    End Sub
 End Class
