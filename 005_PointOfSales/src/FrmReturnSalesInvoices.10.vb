@@ -3,10 +3,11 @@ Partial Public Class FrmReturnSalesInvoices
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Prints the return invoice report. Any exception ends it silently, and the copy counter has
-    ''' already gone up by then.
+    ''' Prints the return invoice report. Any exception is shown, the copy counter is put back and
+    ''' the print button is enabled again.
     ''' </summary>
     Public Function BTNPRINTED()
+        Dim OldCopyNo As String = LblCopyNo.Text
         Try
             Dim ProductItem As String = ""
             Dim Valid As String = ""
@@ -86,7 +87,9 @@ Partial Public Class FrmReturnSalesInvoices
                 End If
             End If
         Catch ex As Exception
-
+            LblCopyNo.Text = OldCopyNo
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
     ''' <summary>
@@ -110,7 +113,7 @@ Partial Public Class FrmReturnSalesInvoices
                 Else
                     ' For a salesman who holds his own goods, the sold quantity is looked up with
                     ' warehouse 0.
-                    Qty = (Clsmain.GetQuantityReturnOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, 0, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 9, CmbBatchNo.SelectedValue, ObOffer(1), ObOffer(5)) - Clsmain.GetQuantityReturnOfferR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 9, CmbBatchNo.SelectedValue, TxtID.Text, ObOffer(1), ObOffer(5))) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbUnitName.SelectedValue, CmbBatchNo.SelectedValue, ObOffer(1)))
+                    Qty = (Clsmain.GetQuantityReturnOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, 0, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 9, CmbBatchNo.SelectedValue, ObOffer(1), ObOffer(5)) - Clsmain.GetQuantityReturnOfferR(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtInvoiceSalesNo.Text, FinancialID, 10, CmbBatchNo.SelectedValue, TxtID.Text, ObOffer(1), ObOffer(5))) - Val(SumQty(CmbItemNo.Text, CmbWarehoseName.SelectedValue, CmbUnitName.SelectedValue, CmbBatchNo.SelectedValue, ObOffer(1)))
                 End If
                 ' With a zero divisor, ItemNetQty stays "0", so any positive quantity is cut down
                 ' to 0.
@@ -174,9 +177,9 @@ Partial Public Class FrmReturnSalesInvoices
     ''' only when a row is found, and only the first row is used.
     ''' </summary>
     Public Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
+        Dim conn As New SqlConnection
         Try
             GetBarcodeUnitItems = False
-            Dim conn As New SqlConnection
             conn.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand
             cmd.Connection = conn
@@ -239,6 +242,7 @@ Partial Public Class FrmReturnSalesInvoices
             Rs.Close()
             conn.Close()
         Catch ex As Exception
+            conn.Close()
 
         End Try
     End Function
