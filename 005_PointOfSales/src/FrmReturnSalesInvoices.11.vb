@@ -273,7 +273,7 @@ Partial Public Class FrmReturnSalesInvoices
 
                 Dim Tnot As String = ""
 
-                Dim ConnectionServer As New SqlConnection
+                Using ConnectionServer As New SqlConnection
                 ConnectionServer.ConnectionString = SqlConstring
 
                 If ConnectionServer.State = ConnectionState.Closed Then
@@ -308,6 +308,7 @@ Partial Public Class FrmReturnSalesInvoices
 
                 Tables.Close()
                 ConnectionServer.Close()
+                End Using
             End If
         Catch ex As Exception
 
@@ -396,7 +397,7 @@ Partial Public Class FrmReturnSalesInvoices
             ' "YES" is set before the query, so when SettingSystem has no row with the return
             ' check switched on, the return is allowed.
             GETRETURNSALES = "YES"
-            Dim ConnectionServer As New SqlConnection
+            Using ConnectionServer As New SqlConnection
             ConnectionServer.ConnectionString = SqlConstring
 
             If ConnectionServer.State = ConnectionState.Closed Then
@@ -428,13 +429,14 @@ Partial Public Class FrmReturnSalesInvoices
 
             Tables.Close()
             ConnectionServer.Close()
+            End Using
         Catch ex As Exception
-
+            GETRETURNSALES = "NO"
         End Try
     End Function
     Private Sub LoadDispayInvoicesReturn()
         Try
-            Dim ConnectionServer As New SqlConnection
+            Using ConnectionServer As New SqlConnection
             ConnectionServer.ConnectionString = SqlConstring
 
             Dim Sql As New SqlCommand
@@ -509,6 +511,7 @@ Partial Public Class FrmReturnSalesInvoices
             Sql.Dispose()
             Tables.Close()
             ConnectionServer.Close()
+            End Using
             ' Totals and FillData run after every outcome, including rejection, and only after the
             ' connection is closed.
             SUMTotal()
