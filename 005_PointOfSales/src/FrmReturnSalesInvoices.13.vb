@@ -10,7 +10,7 @@ Partial Public Class FrmReturnSalesInvoices
 
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         ' The item screen opens only while BtnSave is disabled and permission 22 is granted.
-        If BtnSave.Enabled = False Then
+        If BtnSave.Enabled = False AndAlso DGVINVOICE.CurrentRow IsNot Nothing Then
             If ClsPer.HasPermission(PermissionString, 22) = True Then
                 Dim FRMC As New FrmItems
                 FRMC.MdiParent = Me.MdiParent
@@ -186,7 +186,7 @@ Partial Public Class FrmReturnSalesInvoices
                 ' With a discount of 10 on a total of 200, a row of 80 gets 4. Each share is
                 ' rounded to 3 decimals, so the shares may not add up to the header amount
                 ' exactly.
-                R.Cells("DiscountDetails").Value = Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(R.Cells("TotalDetails").Value), 3)
+                R.Cells("DiscountDetails").Value = IIf(Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0, 0, Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(R.Cells("TotalDetails").Value), 3))
 
                 ' Tax is charged on the row total after its discount share. (80 - 4) * 15% = 11.4.
                 R.Cells("TaxDetails").Value = Math.Round((Val(R.Cells("TotalDetails").Value) - Val(R.Cells("DiscountDetails").Value)) * Val(R.Cells("TaxPerItem").Value) * 0.01, 3)
@@ -295,7 +295,7 @@ Partial Public Class FrmReturnSalesInvoices
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
