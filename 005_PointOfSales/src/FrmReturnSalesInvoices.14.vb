@@ -238,11 +238,11 @@ Partial Public Class FrmReturnSalesInvoices
                 .FormatOptions = objFormatOptions
             End With
             ' The export must finish before sending, because the email is given this file path.
-            ' Any failure up to here lands in the empty Catch with no message.
+            ' Any failure up to here lands in the Catch, which shows the SendError message.
             Report.Export()
             SendSalesInvoiceEmail(DestinationPath, Email)
         Catch ex As Exception
-
+            MsgBox(Clsmain.GetMsg("SendError"), MsgBoxStyle.Information, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     ''' <summary>
@@ -304,7 +304,7 @@ Partial Public Class FrmReturnSalesInvoices
             Try
                 Dim arrImage As Byte() = CType(ObInformation(0), Byte())
                 If Not arrImage Is Nothing Then
-                    Using fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+                    Using fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
                         fs.Write(arrImage, 0, arrImage.Length)
                         fs.Flush()
                         fs.Close()
@@ -316,7 +316,7 @@ Partial Public Class FrmReturnSalesInvoices
             Try
                 Dim arrImage As Byte() = CType(Obj(0), Byte())
                 If Not arrImage Is Nothing Then
-                    Using fs As New FileStream(filenameQR, FileMode.OpenOrCreate, FileAccess.Write)
+                    Using fs As New FileStream(filenameQR, FileMode.Create, FileAccess.Write)
                         fs.Write(arrImage, 0, arrImage.Length)
                         fs.Flush()
                         fs.Close()
@@ -329,11 +329,11 @@ Partial Public Class FrmReturnSalesInvoices
             Dim Sbject As String = Nothing
             ' If either file does not exist this constructor throws, and the outer Catch reports
             ' SendError.
-            Dim ImageLink As LinkedResource = New LinkedResource(filename, "image/jpeg")
+            Dim ImageLink As LinkedResource = New LinkedResource(filename, "image/png")
             ' These ContentId values must match the cid:Image1 and cid:Image2 references in the
             ' HTML.
             ImageLink.ContentId = "Image1"
-            Dim ImageLinkQR As LinkedResource = New LinkedResource(filenameQR, "image/jpeg")
+            Dim ImageLinkQR As LinkedResource = New LinkedResource(filenameQR, "image/png")
             ImageLinkQR.ContentId = "Image2"
             Dim email_msg As MailMessage = New MailMessage()
             email_msg.From = New MailAddress(FromMsg)
@@ -409,7 +409,14 @@ Partial Public Class FrmReturnSalesInvoices
             ' the login uses that address with the stored password.
             SMTP.Port = "587"
             SMTP.Host = Clsmain.GetSMDT(FromMsg) 'SMTP
-            SMTP.Send(email_msg)
+            Try
+                SMTP.Send(email_msg)
+            Finally
+                ' Disposing the message also disposes its view and linked resources, so the
+                ' image files are released even when the send fails.
+                email_msg.Dispose()
+                SMTP.Dispose()
+            End Try
             ' Disposing the view also disposes its linked resources, which releases the image
             ' files so the next send can rewrite them.
             MyView.Dispose()
