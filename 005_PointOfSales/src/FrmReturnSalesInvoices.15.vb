@@ -39,7 +39,7 @@ Partial Public Class FrmReturnSalesInvoices
                     Dim MyData As Byte()
                     MyData = CType(Arr1(0), Byte())
                     If Not (MyData Is Nothing) Then
-                        Using fs As New FileStream(PathImg, FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+                        Using fs As New FileStream(PathImg, FileMode.Create, System.IO.FileAccess.Write)
                             fs.Write(MyData, 0, MyData.Length)
                             fs.Flush()
                             fs.Close()
@@ -49,10 +49,11 @@ Partial Public Class FrmReturnSalesInvoices
                     PathImg = ""
                 End If
             Catch ex As Exception
+                PathImg = ""
             End Try
 
-            ' PathImg is cleared only when no image is stored. If writing the file fails, the
-            ' path stays set and the image branch is still taken.
+            ' PathImg is cleared when no image is stored or when writing the file fails, so the
+            ' image branch is taken only with a freshly written file.
             If PathImg = "" Then
                 Dim mail As New MailMessage()
                 mail.From = New MailAddress(MailSender, UserName, System.Text.Encoding.UTF8)
@@ -78,6 +79,7 @@ Partial Public Class FrmReturnSalesInvoices
 
                 ' Create an instance of the Attachment class to read from a stream '
                 Dim tf As FileStream = File.OpenRead(NamPdf)
+                Try
                 ' The attachment name uses the same pattern as the subject. For example,
                 ' branch 2 and invoice 150 give ReturnSalesInvoiceNo2-150.pdf.
                 Dim at As New Attachment(tf, "ReturnSalesInvoiceNo" & ModPointOfSales.BranchCodeNo & "-" & TxtInvoiceNo.Text & ".pdf")
@@ -93,10 +95,12 @@ Partial Public Class FrmReturnSalesInvoices
                 sm.Port = "587"
                 sm.Host = Clsmain.GetSMDT(MailSender)
                 sm.Send(mail)
+                Finally
                 ' The PDF stream must stay open until Send returns, because the attachment
                 ' reads from it while the message is sent.
                 tf.Dispose()
                 htmlView__1.Dispose()
+                End Try
             Else
                 Dim imgLink As New LinkedResource(PathImg, "image/jpeg")
                 ' This ContentId must match the cid:Image1 reference in the img tag of the
@@ -131,6 +135,7 @@ Partial Public Class FrmReturnSalesInvoices
 
                 ' Create an instance of the Attachment class to read from a stream '
                 Dim tf As FileStream = File.OpenRead(NamPdf)
+                Try
                 Dim at As New Attachment(tf, "ReturnSalesInvoiceNo" & ModPointOfSales.BranchCodeNo & "-" & TxtInvoiceNo.Text & ".pdf")
                 ' Add the attachment '
                 mail.Attachments.Add(at)
@@ -143,8 +148,10 @@ Partial Public Class FrmReturnSalesInvoices
                 sm.Port = "587"
                 sm.Host = Clsmain.GetSMDT(MailSender)
                 sm.Send(mail)
+                Finally
                 tf.Dispose()
                 htmlView__1.Dispose()
+                End Try
             End If
 
             ' This is reached only when Send returns without an exception. Any failure in the
