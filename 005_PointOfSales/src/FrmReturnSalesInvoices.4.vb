@@ -227,9 +227,9 @@ Partial Public Class FrmReturnSalesInvoices
         End Try
     End Sub
     Private Sub LoadDispayInvoices()
+        Dim ObjConnection As New SqlConnection
         Try
             Dim Nosalesfrom As String = ""
-            Dim ObjConnection As New SqlConnection
             Dim ObjCommand As SqlCommand
             Dim ObjDrD As SqlDataReader
             ObjConnection.ConnectionString = SqlConstring
@@ -308,6 +308,8 @@ Partial Public Class FrmReturnSalesInvoices
             SetThisFormPermissions()
             PostDone()
         Catch ex As Exception
+        Finally
+            ObjConnection.Dispose()
         End Try
     End Sub
 
