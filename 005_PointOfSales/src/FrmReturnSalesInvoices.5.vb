@@ -106,6 +106,7 @@ Partial Public Class FrmReturnSalesInvoices
                 F.CID = CmbCarName.SelectedValue
                 F.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 F.ShowDialog()
+                F.Dispose()
                 ' The row takes SerialNoR, NotesItemR and EmpID as they are after the dialog
                 ' closes. If nothing changes them, it keeps the values read above.
                 DGVINVOICE.CurrentRow.Cells("SerialNo").Value = SerialNoR
