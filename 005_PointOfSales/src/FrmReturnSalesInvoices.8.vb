@@ -230,12 +230,12 @@ Partial Public Class FrmReturnSalesInvoices
             ValidationsData = False
         ElseIf Val(TxtQty.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterQunatityN"), Clsmain.GetMsg("HeaderRepN"))
-            CmbWarehoseName.Focus()
+            TxtQty.Focus()
             ValidationsData = False
 
         ElseIf Val(TxtPrice.Text) < 0 Then
             MessageBox.Show(Clsmain.GetMsg("EnterPriceItemN"), Clsmain.GetMsg("HeaderRepN"))
-            TxtQty.Focus()
+            TxtPrice.Focus()
             ValidationsData = False
         ElseIf Val(TxtQtyFill.Text) = 0 Then
             MessageBox.Show(Clsmain.GetMsg("NotAddQuelZeroN"), Clsmain.GetMsg("HeaderRepN"))
