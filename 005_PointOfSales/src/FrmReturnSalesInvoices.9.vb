@@ -84,7 +84,7 @@ Partial Public Class FrmReturnSalesInvoices
                     Else
                         ' Without a source invoice, a repeated line may be added separately (Yes)
                         ' or merged (No). With a source invoice, repeats are always merged.
-                        If TxtInvoiceSalesNo.Text = 0 Then
+                        If Val(TxtInvoiceSalesNo.Text) = 0 Then
                             Dim Msg1 As String = MessageBox.Show(Clsmain.GetMsg("ItemRepetN") & vbNewLine & Clsmain.GetMsg("AddItemsN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                             If Msg1 = vbYes Then
                                 Dim Row As DataRow = TbD.NewRow
@@ -152,6 +152,7 @@ Partial Public Class FrmReturnSalesInvoices
                 CmbBatchNo.Visible = False
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -159,6 +160,7 @@ Partial Public Class FrmReturnSalesInvoices
     ''' invoice, taking only FrmValue 9 lines as the cost lookup does.
     ''' </summary>
     Public Function GetOffer()
+        Dim Conn As New SqlConnection
         Try
             ' Val makes empty or non-numeric text count as "no source invoice", which gives zero
             ' offers and an empty state.
@@ -171,7 +173,6 @@ Partial Public Class FrmReturnSalesInvoices
                 ObOffer(5) = ""
                 Return ObOffer
             End If
-            Dim Conn As New SqlConnection
             Conn.ConnectionString = SqlConstring
             If Conn.State = ConnectionState.Closed Then Conn.Open()
             Dim Rs As SqlDataReader
@@ -210,6 +211,13 @@ Partial Public Class FrmReturnSalesInvoices
             Conn.Close()
             Return ObOffer
         Catch ex As Exception
+            ObOffer(0) = 0
+            ObOffer(1) = 0
+            ObOffer(2) = 0
+            ObOffer(3) = 0
+            ObOffer(4) = 0
+            ObOffer(5) = ""
+            Conn.Close()
             Exit Function
         End Try
     End Function
@@ -335,7 +343,7 @@ Partial Public Class FrmReturnSalesInvoices
         Try
             IsValisProPrint = ""
             For Each row As DataGridViewRow In DGVINVOICE.Rows
-                If row.Cells("ProductItem").Value <> "0" Then
+                If Not row.IsNewRow AndAlso row.Cells("ProductItem").Value <> "0" Then
                     IsValisProPrint = "1"
                     Exit For
                 End If
