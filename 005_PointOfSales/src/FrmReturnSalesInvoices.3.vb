@@ -169,7 +169,8 @@ Partial Public Class FrmReturnSalesInvoices
         command = New SqlCommand
         command.Connection = conn
 
-        Dim reader As SqlDataReader
+        Dim reader As SqlDataReader = Nothing
+        Try
         If conn.State = ConnectionState.Closed Then
             conn.Open()
 
@@ -189,9 +190,11 @@ Partial Public Class FrmReturnSalesInvoices
                 PartCurr = reader("CurrencyPartEng")
             End If
         End If
-        command.Dispose()
-        reader.Close()
-        conn.Close()
+        Finally
+            command.Dispose()
+            If reader IsNot Nothing Then reader.Close()
+            conn.Close()
+        End Try
 
     End Sub
 
