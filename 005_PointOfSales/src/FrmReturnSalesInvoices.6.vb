@@ -305,7 +305,13 @@ Partial Public Class FrmReturnSalesInvoices
             ' fresh codes and inserts again. With a typed number it leaves the method. An edit
             ' goes on to the item lines.
             If RowsCounter <= 0 Then
-                If X = False Then If TxtInvoiceNo.ReadOnly = True Then GoTo 1 Else Exit Sub
+                If X = False Then
+                    If TxtInvoiceNo.ReadOnly = True Then GoTo 1
+                    Trans.Rollback()
+                    Com.Dispose()
+                    Con.Close()
+                    Exit Sub
+                End If
             End If
 
             Com.Parameters.Clear()
