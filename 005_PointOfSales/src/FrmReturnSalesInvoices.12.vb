@@ -180,7 +180,7 @@ Partial Public Class FrmReturnSalesInvoices
                 ' Each line's share follows its part of the invoice total: total 200, discount 20,
                 ' line total 50 gives 5. Shares are rounded to 3 decimals, so they can sum to a
                 ' few thousandths off the entered amount.
-                Row.Cells("DiscountDetails").Value = Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Row.Cells("TotalDetails").Value), 3)
+                Row.Cells("DiscountDetails").Value = IIf(Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0, 0, Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(Row.Cells("TotalDetails").Value), 3))
                 Row.Cells("TaxDetails").Value = Math.Round(((Val(Row.Cells("TotalDetails").Value)) - ((Val(Row.Cells("DiscountDetails").Value)))) * (Val(Row.Cells("TaxPerItem").Value)) * 0.01, 3)
                 Row.Cells("NetDetails").Value = Math.Round((Val(Row.Cells("TotalDetails").Value)) - (Val(Row.Cells("DiscountDetails").Value)) + (Val(Row.Cells("TaxDetails").Value)), 3)
             Next
