@@ -102,7 +102,7 @@ Partial Public Class FrmReturnSalesInvoices
                 htmlView__1.Dispose()
                 End Try
             Else
-                Dim imgLink As New LinkedResource(PathImg, "image/jpeg")
+                Dim imgLink As New LinkedResource(PathImg, "image/png")
                 ' This ContentId must match the cid:Image1 reference in the img tag of the
                 ' body.
                 imgLink.ContentId = "Image1"
