@@ -970,4 +970,17 @@ Public Class PointOfSalesTests
         Assert.Contains(Shown, Function(M) M.Contains(New Classes.ClsClasses().GetMsg("QrtChekSales")))
         Assert.Equal(Lines, Rows(F).Count)
     End Sub
+
+    <Fact>
+    Public Sub ReturnWithoutASalesInvoiceTakesARepeatedItemAgain()
+        Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
+        Click(F, "BtnNew")
+        F.CmbTypeReturn.SelectedIndex = 1
+        ' With no sales invoice to return from, item 2 typed twice is asked about, and Yes adds it again.
+        EnterItem(F, "2", "1")
+        Click(F, "BtnAddItem")
+        EnterItem(F, "2", "1")
+        Click(F, "BtnAddItem")
+        Assert.Equal(2, Rows(F).Count)
+    End Sub
 End Class
