@@ -289,7 +289,7 @@ Partial Public Class FrmReturnSalesInvoices
     End Sub
 
     Private Sub BTNUNDORECORD()
-        Dim Result As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim Result As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If Result = DialogResult.Yes Then
             ' Answering Yes drops edit mode and reloads the last record, discarding unsaved
             ' changes.
