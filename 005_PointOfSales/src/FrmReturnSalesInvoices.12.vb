@@ -15,7 +15,7 @@ Partial Public Class FrmReturnSalesInvoices
         ElseIf currentLanguage = "en-Us" Then
             billItem = "ItemNameEng"
         End If
-        Dim ch As String = MessageBox.Show(Clsmain.GetMsg("ReturnAllItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim ch As String = MessageBox.Show(Clsmain.GetMsg("ReturnAllItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If ch = vbYes Then
 
             ' Quantity already returned against this sales invoice by other return invoices
