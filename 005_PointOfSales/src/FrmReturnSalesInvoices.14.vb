@@ -125,7 +125,7 @@ Partial Public Class FrmReturnSalesInvoices
     Private Sub FrmInvoiceSendEmail_Click(sender As Object, e As EventArgs) Handles FrmInvoiceSendEmail.Click
         ' Both email actions run only after the internet check passes and the user answers Yes.
         If Clsmain.ConnectToInternet() = True Then
-            Dim X As String = MessageBox.Show(Clsmain.GetMsg("SendEmail"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Dim X As String = MessageBox.Show(Clsmain.GetMsg("SendEmail"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If X = vbYes Then
                 BtnSendEmail_Click()
             End If
@@ -133,7 +133,7 @@ Partial Public Class FrmReturnSalesInvoices
     End Sub
     Private Sub FrmCashierSendEmail_Click(sender As Object, e As EventArgs) Handles FrmCashierSendEmail.Click
         If Clsmain.ConnectToInternet() = True Then
-            Dim X As String = MessageBox.Show(Clsmain.GetMsg("SendEmail"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Dim X As String = MessageBox.Show(Clsmain.GetMsg("SendEmail"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If X = vbYes Then
                 SendSalesInvoiceCashierEmail()
             End If
