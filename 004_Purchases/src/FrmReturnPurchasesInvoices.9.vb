@@ -77,7 +77,7 @@ Partial Public Class FrmReturnPurchasesInvoices
         End If
         ' Yes loads the invoice's remaining lines. No loads an empty grid with the same columns so
         ' lines can be added by hand.
-        Dim TT As String = MessageBox.Show(Clsmain.GetMsg("ReturnAllItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim TT As String = MessageBox.Show(Clsmain.GetMsg("ReturnAllItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If TT = vbYes Then
 
             Dim Retunqty As String
