@@ -983,4 +983,18 @@ Public Class PointOfSalesTests
         Click(F, "BtnAddItem")
         Assert.Equal(2, Rows(F).Count)
     End Sub
+
+    <Fact>
+    Public Sub PercentDiscountOfAReturnOfNothingLeavesItsLinesAtZero()
+        Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
+        Click(F, "BtnNew")
+        F.CmbTypeReturn.SelectedIndex = 1
+        ' Item 2 given back free: the return comes to 0, and 10% off 0 is 0.
+        EnterItem(F, "2", "1")
+        C(F, "TxtPrice").Text = "0"
+        Click(F, "BtnAddItem")
+        C(F, "TxtDiscountPer").Text = "10"
+        F.GetDiscountPer()
+        Assert.Equal({0.0, 0.0}, {CDbl(Rows(F).Single().Cells("DiscountDetails").Value), CDbl(Rows(F).Single().Cells("NetDetails").Value)})
+    End Sub
 End Class
