@@ -700,7 +700,7 @@ Partial Public Class FrmPurchaseInvoices
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         ' An item card opens only when the invoice is not being edited and the user has permission
         ' 22.
-        If BtnSave.Enabled = False Then
+        If BtnSave.Enabled = False AndAlso DGVINVOICE.CurrentRow IsNot Nothing Then
 
             If ClsPer.HasPermission(PermissionString, 22) Then
                 Dim Frm As New FrmItems
