@@ -515,6 +515,7 @@ Partial Public Class FrmQuotations
                 End If
                 FrmInv.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 FrmInv.ShowDialog()
+                FrmInv.Dispose()
                 DGVINVOICE.CurrentRow.Cells("SerialNo").Value = SerialNoR
                 DGVINVOICE.CurrentRow.Cells("NotesItem").Value = NotesItemR
                 DGVINVOICE.CurrentRow.Cells("EmployeeID").Value = EmpID
