@@ -8,6 +8,7 @@ Partial Public Class FrmSpecialOffers
         cmd2 = New SqlClient.SqlCommand()
         cmd2.Connection = ConC
         ConC.Open()
+        Try
         cmd2.CommandText = "SELECT * FROM  SettingSystem"
         Dim dr As SqlClient.SqlDataReader = cmd2.ExecuteReader()
         If dr.Read Then
@@ -19,6 +20,9 @@ Partial Public Class FrmSpecialOffers
             Price3 = dr.Item("PriceDeci") : Price3D = Val(Len(Price3)) - 2
         End If
         cmd2.Dispose() : dr.Close() : ConC.Close()
+        Finally
+            ConC.Close()
+        End Try
 
         ' "N" plus the decimal count is a standard numeric format, so 3 shows a price of 12.5 as
         ' 12.500. If SettingSystem has no row, the earlier global values are used here.
@@ -114,6 +118,7 @@ Partial Public Class FrmSpecialOffers
             Dim conDs As New SqlClient.SqlConnection
             conDs.ConnectionString = SqlConstring
             conDs.Open()
+            Try
             cmdd = New SqlClient.SqlCommand() : cmdd.Connection = conDs
             chkpayment = 0
             cmdd.CommandText = "Select * from AllInvoices where BranchID=@BranchID and FinancialID=@FinancialID and FrmValue=21 and InvoiceCode=@InvoiceCode"
@@ -133,7 +138,9 @@ Partial Public Class FrmSpecialOffers
                 UserOldNo = dr.Item("UserID").ToString
             End If
             dr.Close()
+            Finally
             conDs.Close()
+            End Try
             FillGridAdju()
             FillData()
         Catch ex As Exception
@@ -151,6 +158,7 @@ Partial Public Class FrmSpecialOffers
             Dim conDs As New SqlClient.SqlConnection
             conDs.ConnectionString = SqlConstring
             conDs.Open()
+            Try
             cmdd = New SqlClient.SqlCommand() : cmdd.Connection = conDs
             chkpayment = 0
             cmdd.CommandText = "Select * from AllInvoices where FinancialID=@FinancialID and FrmValue=21 and InvoiceCode=@InvoiceCode and BranchID=@BranchID"
@@ -166,7 +174,9 @@ Partial Public Class FrmSpecialOffers
                 TxtPriceIn.Text = Val(dr.Item("PofitInvoice").ToString) : TxtQtyIn.Text = Val(dr.Item("BonusPercent").ToString) : CmbPrice.SelectedIndex = Val(dr.Item("UpdatePrice").ToString)
             End If
             dr.Close()
+            Finally
             conDs.Close()
+            End Try
             FillGridBranch(IDR)
             FillData()
         Catch ex As Exception
