@@ -72,9 +72,9 @@ Partial Public Class FrmSpecialOffers
     ''' matching row is used. Returns True only when a row was found, and False if anything throws.
     ''' </summary>
     Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
+        Dim ConnectionString As New SqlClient.SqlConnection
         Try
             Dim FoundItem = False
-            Dim ConnectionString As New SqlClient.SqlConnection
             ConnectionString.ConnectionString = SqlConstring
 
             Dim CMD As New SqlCommand
@@ -116,14 +116,16 @@ Partial Public Class FrmSpecialOffers
             Return FoundItem
 
         Catch ex As Exception
+        Finally
+            ConnectionString.Dispose()
         End Try
 
     End Function
 
     Function GetBarcodeUnitItemSp(ByVal Ty As String) As Boolean
+        Dim ConnectionString As New SqlClient.SqlConnection
         Try
             Dim FoundItem = False
-            Dim ConnectionString As New SqlClient.SqlConnection
             ConnectionString.ConnectionString = SqlConstring
 
             Dim CMD As New SqlCommand
@@ -166,6 +168,8 @@ Partial Public Class FrmSpecialOffers
             Return FoundItem
 
         Catch ex As Exception
+        Finally
+            ConnectionString.Dispose()
         End Try
 
     End Function
