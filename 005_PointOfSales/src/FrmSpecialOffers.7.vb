@@ -87,6 +87,7 @@ Partial Public Class FrmSpecialOffers
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Sub AddItemsSerach()
@@ -264,7 +265,7 @@ Partial Public Class FrmSpecialOffers
                         CmbItemSpNo.Text = x.ItemSearchNo
                         CmbItemSpName.Text = x.ItemSearchName
                         CmbUnitSpName.Focus()
-                        CmbBatchNo.SelectedValue = x.BacthSearchNo
+                        CmbBatchNoSp.SelectedValue = x.BacthSearchNo
                     End If
 
                 End If
@@ -308,7 +309,7 @@ Partial Public Class FrmSpecialOffers
                         CmbItemSpNo.Text = x.ItemSearchNo
                         CmbItemSpName.Text = x.ItemSearchName
                         CmbItemSpNo.Focus()
-                        CmbBatchNo.SelectedValue = x.BacthSearchNo
+                        CmbBatchNoSp.SelectedValue = x.BacthSearchNo
                     End If
                 Else
                     CmbItemSpName.Text = BothIDS
@@ -327,6 +328,7 @@ Partial Public Class FrmSpecialOffers
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -353,7 +355,7 @@ Partial Public Class FrmSpecialOffers
                         CmbItemSpNo.Text = x.ItemSearchNo
                         CmbItemSpName.Text = x.ItemSearchName
                         CmbUnitSpName.Focus()
-                        CmbBatchNo.SelectedValue = x.BacthSearchNo
+                        CmbBatchNoSp.SelectedValue = x.BacthSearchNo
                     End If
                 End If
         End Select
@@ -385,7 +387,7 @@ Partial Public Class FrmSpecialOffers
                         CmbItemSpName.Text = x.ItemSearchName
                         CmbItemSpNo.Focus()
                         CmbUnitSpName.Focus()
-                        CmbBatchNo.SelectedValue = x.BacthSearchNo
+                        CmbBatchNoSp.SelectedValue = x.BacthSearchNo
 
 
                     End If
