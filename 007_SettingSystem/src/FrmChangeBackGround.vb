@@ -13,11 +13,14 @@ Public Class FrmChangeBackGround
         If keyData = Keys.Enter Then
             ' Enter moves focus to the next control.
             SendKeys.Send("{TAB}")
+            ' Enter on a button still clicks it.
+            If Not TypeOf ActiveControl Is Button Then Return True
         End If
         If keyData = Keys.Escape Then
             Me.Close()
-            Exit Function
+            Return True
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
  
     Sub ChangeBachground()
@@ -30,9 +33,11 @@ Public Class FrmChangeBackGround
             With OpenFileDialog1
                 .FilterIndex = 1
                 .Title = "SelectIamge"
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
                 If Len(.FileName) > 0 Then
+                    Dim OldImage As Image = PBImage.Image
                     PBImage.Image = Image.FromFile(OpenFileDialog1.FileName)
+                    If OldImage IsNot Nothing Then OldImage.Dispose()
                 End If
           
             End With
@@ -65,7 +70,7 @@ Public Class FrmChangeBackGround
 
 
         Catch Ex As Exception
-
+            MsgBox(Ex.Message)
         End Try
     End Sub
 
