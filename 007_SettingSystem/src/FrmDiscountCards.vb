@@ -34,8 +34,8 @@ Public Class FrmDiscountCards
 
     End Function
     Function ShowSetting()
+        Dim sqlconmian As New SqlConnection
         Try
-            Dim sqlconmian As New SqlConnection
             sqlconmian.ConnectionString = ModSetting.SqlConstring
             Dim sqlcomm As New SqlCommand
             sqlcomm.Connection = sqlconmian
@@ -66,6 +66,10 @@ Public Class FrmDiscountCards
             lobjrecord.Close()
             sqlconmian.Close()
         Catch ex As Exception
+            Me.BtnSave.Enabled = False
+            MsgBox(ex.Message)
+        Finally
+            sqlconmian.Close()
         End Try
 
     End Function
@@ -112,6 +116,7 @@ Public Class FrmDiscountCards
                 Call Me.Close()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         sqlcomm.Dispose()
         sqlconmian.Close()
