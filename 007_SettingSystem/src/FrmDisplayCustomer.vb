@@ -46,9 +46,15 @@ Public Class FrmDisplayCustomer
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = Keys.Enter Then
             SendKeys.Send("{TAB}")
+            ' Enter on a button still clicks it.
+            If Not TypeOf ActiveControl Is Button Then Return True
         End If
-        ' The function returns False, so the key still goes on to normal processing.
-        If keyData = Keys.Escape Then Me.Close()
+        ' Other keys go on to normal processing.
+        If keyData = Keys.Escape Then
+            Me.Close()
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Me.Close()
