@@ -82,11 +82,15 @@ Public Class FrmSettingEmail
                         If OpenFileDialog1.FileName <> "-1" Then
                             Dim FS As New System.IO.FileStream(OpenFileDialog1.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                             Dim BR As New System.IO.BinaryReader(FS)
-                            ' VB array bounds are inclusive, so a 2048-byte file gives indexes 0
-                            ' to 2047, exactly 2048 bytes.
-                            Dim Imgdata() As Byte = New Byte(CInt(FS.Length - 1)) {}
-                            BR.Read(Imgdata, 0, CInt(FS.Length))
-                            cmd.Parameters(3).Value = Imgdata
+                            Try
+                                ' VB array bounds are inclusive, so a 2048-byte file gives indexes 0
+                                ' to 2047, exactly 2048 bytes.
+                                Dim Imgdata() As Byte = New Byte(CInt(FS.Length - 1)) {}
+                                BR.Read(Imgdata, 0, CInt(FS.Length))
+                                cmd.Parameters(3).Value = Imgdata
+                            Finally
+                                BR.Close()
+                            End Try
                         Else
                             cmd.Parameters(3).Value = DBNull.Value
                         End If
@@ -113,9 +117,13 @@ Public Class FrmSettingEmail
                         If OpenFileDialog1.FileName <> "-1" Then
                             Dim FS2 As New System.IO.FileStream(OpenFileDialog1.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                             Dim BR2 As New System.IO.BinaryReader(FS2)
-                            Dim imgData2() As Byte = New Byte(CInt(FS2.Length - 1)) {}
-                            BR2.Read(imgData2, 0, CInt(FS2.Length))
-                            cmd.Parameters(3).Value = imgData2
+                            Try
+                                Dim imgData2() As Byte = New Byte(CInt(FS2.Length - 1)) {}
+                                BR2.Read(imgData2, 0, CInt(FS2.Length))
+                                cmd.Parameters(3).Value = imgData2
+                            Finally
+                                BR2.Close()
+                            End Try
                         Else
 
                             cmd.Parameters(3).Value = DBNull.Value
@@ -137,12 +145,13 @@ Public Class FrmSettingEmail
                     End If
 
                 End If
-                ' The form closes only when a row was written; any failure leaves it open with no
-                ' message.
+                ' The form closes only when a row was written; any failure leaves it open and shows
+                ' the error.
                 If rowAffected > 0 Then
                     Me.Close()
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
             cmd.Dispose()
@@ -154,8 +163,8 @@ Public Class FrmSettingEmail
 
     End Sub
     ''' <summary>
-    ''' ExecuteScalar returns the first column of the first row. Called only from ShowDataEmail,
-    ''' whose Try absorbs failures here, such as a missing row or a null image.
+    ''' ExecuteScalar returns the first column of the first row. Called only from ShowDataEmail;
+    ''' a missing row or a null image clears the preview.
     ''' </summary>
     Private Sub SHOWPHOTO()
         Dim cn As New System.Data.SqlClient.SqlConnection
@@ -163,19 +172,25 @@ Public Class FrmSettingEmail
         Dim sql As String = "SELECT BGImage FROM SettingEmailInvoice"
         If cn.State = ConnectionState.Open Then cn.Close()
         cn.Open()
-        Dim cmd As New SqlClient.SqlCommand(sql, cn)
-        Dim MyData() As Byte
-        MyData = cmd.ExecuteScalar
-        ' A zero-length value clears the preview rather than building a bitmap.
-        If MyData.Length > 0 Then
-            Dim ms As New System.IO.MemoryStream(MyData, True)
-            ms.Write(MyData, 0, MyData.Length)
-            PCBLog.Image = New System.Drawing.Bitmap(ms)
-            ms.Close()
-        Else
-            PCBLog.Image = Nothing
-        End If
-        cn.Close()
+        Try
+            Dim cmd As New SqlClient.SqlCommand(sql, cn)
+            Dim MyData() As Byte
+            MyData = TryCast(cmd.ExecuteScalar, Byte())
+            ' A zero-length value clears the preview rather than building a bitmap.
+            If MyData IsNot Nothing AndAlso MyData.Length > 0 Then
+                Dim ms As New System.IO.MemoryStream(MyData, True)
+                ms.Write(MyData, 0, MyData.Length)
+                ms.Position = 0
+                Using src As New System.Drawing.Bitmap(ms)
+                    PCBLog.Image = New System.Drawing.Bitmap(src)
+                End Using
+                ms.Close()
+            Else
+                PCBLog.Image = Nothing
+            End If
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
@@ -189,9 +204,9 @@ Public Class FrmSettingEmail
     End Sub
 
     Function ShowDataEmail()
+        Dim cnString = New SqlConnection
         Try
 
-            Dim cnString = New SqlConnection
             cnString.ConnectionString = SqlConstring
             Dim cmdstring = New SqlCommand
             cmdstring.Connection = cnString
@@ -208,7 +223,9 @@ Public Class FrmSettingEmail
             cnString.Close()
             SHOWPHOTO()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            cnString.Close()
         End Try
 
     End Function
@@ -220,9 +237,9 @@ Public Class FrmSettingEmail
                 .Filter = "JPEGFILES(*.jpg)|*.jpg |ALLFILES(*.*)|*.*"
                 .FilterIndex = 1
                 .Title = Clsmain.GetMsg("SelectImageN")
-                .ShowDialog()
+                If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
                 If Len(.FileName) > 0 Then
-                    PCBLog.Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+                    PCBLog.Image = LoadImageCopy(OpenFileDialog1.FileName)
                     TxtImageLog.Text = OpenFileDialog1.FileName
                 End If
 
@@ -248,13 +265,14 @@ Public Class FrmSettingEmail
                 imgpath = "\Images\" & str
 
                 If System.IO.File.Exists(Application.StartupPath & "\Images\" & TxtImageLog.Text) Then
-                    PCBLog.Image = System.Drawing.Image.FromFile(NewFolder & TxtImageLog.Text)
+                    PCBLog.Image = LoadImageCopy(NewFolder & TxtImageLog.Text)
                 End If
                 Dim lfile As New IO.FileInfo(.FileName)
                 ' The limit is 1024 * 1024 = 1,048,576 bytes; a larger file clears the preview and
                 ' shows a message.
                 If lfile.Length > 1024 * 1024 Then
                     PCBLog.Image = Nothing
+                    .FileName = ""
                     MessageBox.Show(Clsmain.GetMsg("SelectImage"), Clsmain.GetMsg("HeaderRep"))
                 End If
 
@@ -264,9 +282,16 @@ Public Class FrmSettingEmail
                 TxtImageLog.Text = imgpath
             End With
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
+    Private Function LoadImageCopy(ByVal path As String) As System.Drawing.Image
+        Using fs As New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            Using img As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                Return New System.Drawing.Bitmap(img)
+            End Using
+        End Using
+    End Function
     ''' <summary>
     ''' An unknown culture name throws, so callers wrap this in Try.
     ''' </summary>
