@@ -97,6 +97,7 @@ Partial Public Class FrmSpecialOffers
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' Cleanup runs after the Try block, so the connection is closed whether or not the delete
         ' failed.
@@ -326,6 +327,9 @@ NewInvoiceNo:
                         If TxtInvoiceNo.ReadOnly = True Then
                             GoTo NewInvoiceNo
                         End If
+                        tran.Rollback()
+                        CmdSave.Dispose()
+                        ConSave.Close()
                         Exit Sub
                     End If
 
