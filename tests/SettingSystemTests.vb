@@ -11,6 +11,8 @@ Public Class SettingSystemTests
     Private ReadOnly Clsmain As New Classes.ClsClasses
     ''' <summary>The picture the file dialog hands back when a test picks one.</summary>
     Private Picked As String
+    ''' <summary>The ticks the file dialog has been open.</summary>
+    Private DialogTicks As Integer
 
     Public Overrides Sub Dispose()
         MyBase.Dispose()
@@ -18,9 +20,14 @@ Public Class SettingSystemTests
         Exec("DELETE FROM SettingEmailInvoice WHERE ID=@P0", 1)
     End Sub
 
-    ''' <summary>Answers the file dialog with the picture in Picked.</summary>
+    ''' <summary>Answers the file dialog with the picture in Picked, through its Open button as a user picks it.</summary>
     Protected Overrides Sub AnswerForm(F As Form)
-        If F.GetType().Name.Contains("Dialog") AndAlso Picked IsNot Nothing Then F.DialogResult = DialogResult.OK
+        If F.GetType().Name.Contains("Dialog") AndAlso Picked IsNot Nothing Then
+            ' Mono closes a file dialog whose DialogResult is set as cancelled, and hangs when it closes
+            ' before its thread has made the folder's thumbnails: Open is pressed after about a second.
+            DialogTicks += 1
+            If DialogTicks Mod 20 = 0 Then CType(F.AcceptButton, Button).PerformClick()
+        End If
     End Sub
 
     ''' <summary>Raises a control's event as the user's click on it or leaving it does.</summary>
