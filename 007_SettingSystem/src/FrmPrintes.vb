@@ -73,7 +73,10 @@ Public Class FrmPrintes
         Try
             ' The background chosen in FrmChangeBackGround; its Default is the program's own picture.
             Dim Clsmain As New Classes.ClsClasses
-            BackgroundImage = Image.FromFile(Clsmain.GetRegValue(Clsmain.GetApplicationName, "BG"))
+            ' A copy, so that the picture's file in Images is not held open and can be picked again.
+            Using Img As Image = Image.FromFile(Clsmain.GetRegValue(Clsmain.GetApplicationName, "BG"))
+                BackgroundImage = New Bitmap(Img)
+            End Using
         Catch Ex As Exception
             BackgroundImage = My.Resources.BgroundIn
         End Try
