@@ -13,6 +13,8 @@ Public Class SettingSystemTests
     Private Picked As String
     ''' <summary>The ticks the file dialog has been open.</summary>
     Private DialogTicks As Integer
+    ''' <summary>Whether the file dialog is answered with Cancel.</summary>
+    Private PickCancelled As Boolean
 
     Public Overrides Sub Dispose()
         MyBase.Dispose()
@@ -26,7 +28,7 @@ Public Class SettingSystemTests
             ' Mono closes a file dialog whose DialogResult is set as cancelled, and hangs when it closes
             ' before its thread has made the folder's thumbnails: Open is pressed after about a second.
             DialogTicks += 1
-            If DialogTicks Mod 20 = 0 Then CType(F.AcceptButton, Button).PerformClick()
+            If DialogTicks Mod 20 = 0 Then CType(If(PickCancelled, F.CancelButton, F.AcceptButton), Button).PerformClick()
         End If
     End Sub
 
@@ -142,5 +144,20 @@ Public Class SettingSystemTests
         Assert.Equal("Edited", CStr(Scalar("SELECT DetailEng FROM SettingEmailInvoice")))
         Assert.IsType(Of DBNull)(Scalar("SELECT BGImage FROM SettingEmailInvoice"))
         Assert.Null(Open(Of SettingSystem.FrmSettingEmail)().PCBLog.Image)
+    End Sub
+
+    <Fact>
+    Public Sub CancelledBackgroundPickKeepsTheDefault()
+        Picked = Picture("SettingBackground.jpg", 37)
+        Dim F = Open(Of SettingSystem.FrmChangeBackGround)()
+        F.OpenFileDialog1.FileName = Picked
+        Raise(F.PBImage, "OnClick")
+        Dim Copy = Clsmain.GetRegValue(Clsmain.GetApplicationName, "BG")
+        Click(F, "BtnDefualt")
+        ' The picture is clicked again and the dialog cancelled: the default stays.
+        PickCancelled = True
+        Raise(F.PBImage, "OnClick")
+        Assert.Equal("", Clsmain.GetRegValue(Clsmain.GetApplicationName, "BG"))
+        IO.File.Delete(Copy)
     End Sub
 End Class
