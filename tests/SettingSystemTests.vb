@@ -160,4 +160,20 @@ Public Class SettingSystemTests
         Assert.Equal("", Clsmain.GetRegValue(Clsmain.GetApplicationName, "BG"))
         IO.File.Delete(Copy)
     End Sub
+
+    <Fact>
+    Public Sub EmailImageOverOneMegabyteIsNotStored()
+        Exec("DELETE FROM SettingEmailInvoice WHERE ID=@P0", 1)
+        Picked = IO.Path.Combine(IO.Path.GetDirectoryName(Picture("SettingEmail.jpg", 21)), "SettingEmailLarge.jpg")
+        Using B As New Bitmap(600, 600)
+            B.Save(Picked, Imaging.ImageFormat.Bmp)
+        End Using
+        Dim F = Open(Of SettingSystem.FrmSettingEmail)()
+        F.OpenFileDialog1.FileName = Picked
+        Raise(F.PCBLog, "OnClick")
+        Click(F, "BtnSave")
+        Assert.IsType(Of DBNull)(Scalar("SELECT BGImage FROM SettingEmailInvoice"))
+        IO.File.Delete(IO.Path.Combine(Application.StartupPath, "Images", "SettingEmailLarge.jpg"))
+        IO.File.Delete(Picked)
+    End Sub
 End Class
