@@ -16,11 +16,14 @@ Public Class FrmDiscountCards
         Call Me.SAVERECORDSETTING()
     End Sub
     ''' <summary>
-    ''' Nothing is returned, so the result is False and the key is still handled normally after
-    ''' this.
+    ''' Keys other than Enter off a button go on to normal processing.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
-        If keyData = Keys.Enter Then SendKeys.Send("{TAB}")
+        If keyData = Keys.Enter Then
+            SendKeys.Send("{TAB}")
+            ' Enter on a button still clicks it.
+            If Not TypeOf ActiveControl Is Button Then Return True
+        End If
         If keyData = Keys.F5 Then
             If BtnSave.Enabled Then
                 Call Me.SAVERECORDSETTING()
@@ -31,7 +34,7 @@ Public Class FrmDiscountCards
                 Call Me.Close()
             End If
         End If
-
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Function ShowSetting()
         Dim sqlconmian As New SqlConnection
