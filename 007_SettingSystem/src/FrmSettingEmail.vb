@@ -17,10 +17,11 @@ Public Class FrmSettingEmail
         End Try
     End Sub
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
-        ' Enter moves focus like Tab. The function returns False, so every key still reaches
-        ' normal processing.
+        ' Enter moves focus like Tab. Other keys go on to normal processing.
         If keyData = Keys.Enter Then
             SendKeys.Send("{TAB}")
+            ' Enter on a button still clicks it.
+            If Not TypeOf ActiveControl Is Button Then Return True
         End If
         If keyData = Keys.F8 Then
             ' "-1" marks the image as cleared, so the next save writes a null BGImage instead of
@@ -44,6 +45,7 @@ Public Class FrmSettingEmail
 
             End If
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     Private Sub BTNSAVEANDUPDATERECORD()
