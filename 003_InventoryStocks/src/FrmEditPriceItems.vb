@@ -542,7 +542,7 @@ Public Class FrmEditPriceItems
         ' automatic-update setting, the save applies to the current branch only.
         Dim CopayBranches As String = 7
         If UpdateWarehouseAuto = "True" Then
-            CopayBranches = MessageBox.Show(Clsmain.GetMsg("CopayBranches"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            CopayBranches = MessageBox.Show(Clsmain.GetMsg("CopayBranches"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         End If
         Dim Cnn As New SqlConnection
         Cnn.ConnectionString = SqlConstring
