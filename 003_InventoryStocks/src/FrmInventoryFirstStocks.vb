@@ -359,7 +359,7 @@ Public Class FrmInventoryFirstStocks
         Dim [GET] As String
         If DGVINVOICE.Rows.Count > 0 Then
 
-            [GET] = MessageBox.Show(Clsmain.GetMsg("EditOpenQty"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+            [GET] = MessageBox.Show(Clsmain.GetMsg("EditOpenQty"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             If [GET] = vbYes Then
 
                 UpdateQtyBalance()
