@@ -452,7 +452,7 @@ Public Class FrmItemRequierdQuantity
             ' The grid always holds the two rows added by ADDTotal, so more than 2 rows means at
             ' least one real item is listed.
             If Me.DGVINVOICE.Rows.Count > 2 Then
-                Bufrr = MessageBox.Show(Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+                Bufrr = MessageBox.Show(Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 If Bufrr = Windows.Forms.DialogResult.Yes Then
                 Else
                     Exit Function
