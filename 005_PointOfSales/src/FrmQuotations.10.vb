@@ -279,7 +279,7 @@ Partial Public Class FrmQuotations
                 ' in this branch and year. Val turns a missing result into "0".
                 Dim IDNol As String = Val(Clsmain.GetEnter10("AllInvoices", "InvoiceID", "BranchID", BranchID, "FinancialID", FinancialID, "FrmValue", "9", "OrderPurchase", Me.TxtInvoiceNo.Text))
                 If IDNol <> "0" Then
-                    Dim Answer As String = MessageBox.Show(Clsmain.GetMsg("QuTrnsfer") & IDNol & vbNewLine & Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+                    Dim Answer As String = MessageBox.Show(Clsmain.GetMsg("QuTrnsfer") & IDNol & vbNewLine & Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     ' Only an explicit Yes lets a quote that already has an invoice be transferred
                     ' again.
                     If Answer = vbYes Then
