@@ -175,7 +175,7 @@ Partial Public Class FrmPurchaseInvoices
             If CmbUpdatePrice.SelectedIndex = 0 Then
                 Dim rr As String = MessageBox.Show(Clsmain.GetMsg("UpdatePriceItems"), Clsmain.GetMsg("HeaderRepN"), _
                        MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
-                       MessageBoxDefaultButton.Button3, _
+                       MessageBoxDefaultButton.Button2, _
                        MessageBoxOptions.RightAlign)
 
 
