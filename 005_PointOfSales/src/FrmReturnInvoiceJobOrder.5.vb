@@ -31,6 +31,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
             smtpPass = MainEmail(2)
             If Email = "" Then Exit Sub
             MyMessage3 = New MailMessage
+            SmtpServer = New System.Net.Mail.SmtpClient
             SmtpServer.Credentials = New Net.NetworkCredential(Email, smtpPass)
             SmtpServer.Port = 587
             SmtpServer.Host = Clsmain.GetSMDT(Email)
