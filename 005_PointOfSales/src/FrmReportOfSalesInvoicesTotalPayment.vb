@@ -454,6 +454,7 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
             End If
             Dim Message As New System.Net.Mail.MailMessage
 
+            SmtpServer = New System.Net.Mail.SmtpClient
             SmtpServer.Credentials = New Net.NetworkCredential(myNameAdd, PasswordAdd)
             ' On port 587 with EnableSsl, SmtpClient upgrades the connection with STARTTLS.
             SmtpServer.Port = 587
@@ -484,8 +485,6 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
             Message.DeliveryNotificationOptions = DeliveryNotificationOptions.OnFailure
 
             SmtpServer.EnableSsl = True
-            ' SendAsync returns before delivery. A second call while one is still pending throws,
-            ' and the catch below drops that mail.
             SmtpServer.SendAsync(Message, Nothing)
         Catch ex As Exception
 
