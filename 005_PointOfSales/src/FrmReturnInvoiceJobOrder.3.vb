@@ -132,6 +132,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 End If
                 FromSerial.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 FromSerial.ShowDialog()
+                FromSerial.Dispose()
                 ' Values are written back from SerialNoR, NotesItemR and EmpID; these were loaded
                 ' from the row above, so an unchanged dialog leaves the row as it was.
                 DGVINVOICE.CurrentRow.Cells.Item("SerialNo").Value = SerialNoR
