@@ -229,6 +229,7 @@ Partial Public Class FrmSpecialOffers
         ' ViewItemprice permission.
         If BtnSave.Enabled = False Then
             If ClsPer.HasPermission(PermissionString, ClsPer.Permissions.ViewItemprice) Then
+                If DGVINVOICE.CurrentRow Is Nothing Then Exit Sub
                 Dim X As New BasicData.FrmItems()
                 X.MdiParent = MdiParent
                 X.GetItemNo(DGVINVOICE.CurrentRow.Cells("ItemID").Value)
