@@ -69,7 +69,7 @@ Partial Public Class FrmSpecialOffers
         Dim Answer As String
         ' Yes resets X, re-enables the buttons and reloads the last record, dropping unsaved
         ' edits. No leaves everything as it is.
-        Answer = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Answer = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If Answer = vbYes Then
             X = False
             BTNENABLEDTRUE()
