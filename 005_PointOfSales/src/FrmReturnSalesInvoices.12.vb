@@ -19,14 +19,14 @@ Partial Public Class FrmReturnSalesInvoices
         If ch = vbYes Then
 
             ' Quantity already returned against this sales invoice by other return invoices
-            ' (FrmValue 10, same branch), for the same item, unit, warehouse, batch and product
+            ' (FrmValue 10, same branch and year), for the same item, unit, warehouse, batch and product
             ' line. InvoiceCode<>@CurrentInvoiceID leaves out the current return, so reopening a
             ' saved return does not subtract its own lines twice.
-            Dim ReturnBeforeStr1 As String = "isnull((select  sum(Quantity) from  ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID  and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem  and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FrmValue=10 and InvoiceCode<>@CurrentInvoiceID),0)"
+            Dim ReturnBeforeStr1 As String = "isnull((select  sum(Quantity) from  ViewAllInvoice_InvoiceDetails As Av where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID  and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem  and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FinancialID=@FinancialID and FrmValue=10 and InvoiceCode<>@CurrentInvoiceID),0)"
 
             ' Same subtraction for bonus quantity. It must use the same filters as the quantity
             ' subquery, or the two remaining amounts drift apart.
-            Dim ReturnBeforeStr2 As String = "isnull((select sum(QuantityBouns) from  ViewAllInvoice_InvoiceDetails As AV where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID  and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem  and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FrmValue=10 and InvoiceCode<>@CurrentInvoiceID),0)"
+            Dim ReturnBeforeStr2 As String = "isnull((select sum(QuantityBouns) from  ViewAllInvoice_InvoiceDetails As AV where ItemID=ViewAllInvoice_InvoiceDetails.ItemID and UnitID=ViewAllInvoice_InvoiceDetails.UnitID  and WarehouseID=ViewAllInvoice_InvoiceDetails.WarehouseID and BatchNo=ViewAllInvoice_InvoiceDetails.BatchNo and ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem  and BranchID=@BranchID and ReturnInvoiceID=@ReturnInvoiceID and FinancialID=@FinancialID and FrmValue=10 and InvoiceCode<>@CurrentInvoiceID),0)"
 
 
             ' Lines of one item are merged into one group, so Price is the average unit price. For
@@ -37,6 +37,7 @@ Partial Public Class FrmReturnSalesInvoices
             Ad.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
             Ad.SelectCommand.Parameters.AddWithValue("@ReturnInvoiceID", TxtInvoiceSalesNo.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@CurrentInvoiceID", TxtID.Text)
+            Ad.SelectCommand.Parameters.AddWithValue("@FinancialID", FinancialID)
             Ad.SelectCommand.Parameters.AddWithValue("@InvoiceCode", If(ID, ""))
             cmd = New SqlClient.SqlCommandBuilder(Ad)
             TbD.Clear()
