@@ -58,6 +58,7 @@ Partial Public Class FrmReturnSalesInvoices
                 Exit Sub
             End If
             Dim Sender As New MailMessage()
+            SmtpServer = New System.Net.Mail.SmtpClient
             SmtpServer.Credentials = New Net.NetworkCredential(EmailBranch, PasswordBranch)
             ' Port 587 with EnableSsl uses STARTTLS on the submission port.
             SmtpServer.Port = 587
@@ -95,8 +96,7 @@ Partial Public Class FrmReturnSalesInvoices
             Sender.IsBodyHtml = True
             Sender.DeliveryNotificationOptions = Net.Mail.DeliveryNotificationOptions.OnFailure
             SmtpServer.EnableSsl = True
-            ' SendAsync returns before delivery. A second send on the shared SmtpServer while one
-            ' is still running throws, and the Catch below swallows it.
+            ' SendAsync returns before delivery, so delivery failures never reach this Try.
             SmtpServer.SendAsync(Sender, Nothing)
         Catch ex As Exception
         End Try
