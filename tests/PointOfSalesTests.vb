@@ -997,4 +997,20 @@ Public Class PointOfSalesTests
         F.GetDiscountPer()
         Assert.Equal({0.0, 0.0}, {CDbl(Rows(F).Single().Cells("DiscountDetails").Value), CDbl(Rows(F).Single().Cells("NetDetails").Value)})
     End Sub
+
+    <Fact>
+    Public Sub ReturnOffersTheSaleAgainstAnotherYearsReturnOfItsNumber()
+        ' A return of an earlier financial year took back 3 x item 1 of that year's sale of the same number.
+        Dim Code = NewSalesInvoice()
+        Dim Ret = Convert.ToString(CInt(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices")) + 1)
+        Saved.Add(Ret)
+        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID,DateGr) SELECT @P1,@P1,10,BranchID,FinancialID-1,InvoiceID,DateGr FROM AllInvoices WHERE InvoiceCode=@P0", Code, Ret)
+        Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState) SELECT @P1,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code, Ret)
+
+        Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
+        Click(F, "BtnNew")
+        F.CmbTypeReturn.SelectedIndex = 0
+        TakeInvoice(F, Code)
+        Assert.Equal(3.0, CDbl(Rows(F).Single().Cells("Quantity").Value))
+    End Sub
 End Class
