@@ -104,13 +104,13 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             Dim RString As String = ""
             WeightValue = 0
             ' Each nonzero setting among POSFlag, PosCode, TotalPriceCategory, Weight and
-            ' CheckDigit is a 1-based position after which a "." is inserted. Val of an empty
-            ' setting is 0, so that cut is skipped. With PosCode 5 and TotalPriceCategory 10,
-            ' "123450150049" becomes "12345.01500.49".
+            ' CheckDigit is a 1-based position. The flag digits are dropped; after the others a
+            ' "." is inserted. Val of an empty setting is 0, so that cut is skipped. With PosCode 5
+            ' and TotalPriceCategory 10, "123450150049" becomes "12345.01500.49".
             For i As Integer = 1 To BarCode.Length
                 RString += BarCode(i - 1)
                 If (i = Val(POSFlag)) And Val(POSFlag) > 0 Then
-                    RString += "."
+                    RString = ""
                 ElseIf (i = Val(PosCode)) And Val(PosCode) > 0 Then
                     RString += "."
                 ElseIf (i = Val(TotalPriceCategory)) And Val(TotalPriceCategory) > 0 Then
