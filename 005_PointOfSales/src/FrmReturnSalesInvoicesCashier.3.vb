@@ -239,8 +239,8 @@ Partial Public Class FrmReturnSalesInvoicesCashier
     End Sub
     ''' <summary>
     ''' PK flips between 0 and 1 on every call, so keys are handled only when PK is 0 and every
-    ''' second call does nothing. The function never sets a return value, so it returns False and
-    ''' the key still goes on to normal processing.
+    ''' second call does nothing. Up and Down on the focused grid, already moved here, return True;
+    ''' every other key still goes on to normal processing.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
         If PK = 0 Then
@@ -385,6 +385,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                 End If
             End If
             PK = 1
+            Return DGVINVOICE.ContainsFocus AndAlso (keyData = Keys.Up OrElse keyData = Keys.Down)
         Else
             PK = 0
         End If
