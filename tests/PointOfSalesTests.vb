@@ -1013,4 +1013,29 @@ Public Class PointOfSalesTests
         TakeInvoice(F, Code)
         Assert.Equal(3.0, CDbl(Rows(F).Single().Cells("Quantity").Value))
     End Sub
+
+    <Fact>
+    Public Sub CashierReturnReadsAScaleBarcodeAfterItsFlag()
+        ' Flag "20", item 1, price 002.30 and a check digit: 0.23 of item 1 at 10.
+        Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
+        Dim Key = "Software\" & New Classes.ClsClasses().GetApplicationName()
+        Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
+            For Each L In Layout
+                K.SetValue(L(0), L(1))
+            Next
+        End Using
+        Try
+            Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
+            C(F, "CmbItemNo").Text = "201002305"
+            F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+            Application.DoEvents()
+            Assert.Equal({"1", "0.23"}, {C(F, "CmbItemNo").Text, C(F, "TxtQty").Text})
+        Finally
+            Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
+                For Each L In Layout
+                    K.DeleteValue(L(0), False)
+                Next
+            End Using
+        End Try
+    End Sub
 End Class
