@@ -328,7 +328,7 @@ Partial Public Class FrmSalesInvoicesCashier
             'ToDiscount
             For Each row As DataGridViewRow In DGVINVOICE.Rows
 
-                row.Cells("DiscountDetails").Value = Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(row.Cells("TotalDetails").Value), 3)
+                row.Cells("DiscountDetails").Value = If(Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0, 0, Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(row.Cells("TotalDetails").Value), 3))
                 ' Tax is charged after the discount. Example: (100 - 4) at 15% gives 14.400, so
                 ' the line net is 110.400.
                 row.Cells("TaxDetails").Value = Math.Round((Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value)) * Val(row.Cells("TaxPerItem").Value) * 0.01, 3)
@@ -367,7 +367,7 @@ Partial Public Class FrmSalesInvoicesCashier
             'ToDiscount
             For Each row As DataGridViewRow In DGVINVOICE.Rows
 
-                row.Cells("DiscountDetails").Value = Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(row.Cells("TotalDetails").Value), 3)
+                row.Cells("DiscountDetails").Value = If(Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0, 0, Math.Round((Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text))) * Val(row.Cells("TotalDetails").Value), 3))
                 row.Cells("TaxDetails").Value = Math.Round((Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value)) * Val(row.Cells("TaxPerItem").Value) * 0.01, 3)
                 row.Cells("NetDetails").Value = Math.Round(Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value) + Val(row.Cells("TaxDetails").Value), 3)
             Next
