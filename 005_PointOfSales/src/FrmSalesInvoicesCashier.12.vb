@@ -62,7 +62,7 @@ Partial Public Class FrmSalesInvoicesCashier
                             ' For example, a total of 7 with Quantity 3 and QuantityBouns 1 gives
                             ' 7 \ 3 = 2, times 1 = 2 free units. A zero Quantity throws, and the
                             ' method then ends through the Catch with nothing changed.
-                            QtyOfferTotalEdit = Math.Round(Val(QtyOfferTotal) \ dr("Quantity").ToString, 0) * Val(dr("QuantityBouns").ToString)
+                            QtyOfferTotalEdit = Math.Round(Math.Truncate(Val(QtyOfferTotal)) \ dr("Quantity").ToString, 0) * Val(dr("QuantityBouns").ToString)
                             ' The paid part of the same item. For example, 7 - 2 = 5 units stay on
                             ' the bought row.
                             QtyOff = Math.Round(Val(QtyOfferTotal) - Val(QtyOfferTotalEdit), 2)
@@ -168,7 +168,7 @@ Partial Public Class FrmSalesInvoicesCashier
                             ' For a different free item, the whole summed quantity stays paid.
                             ' Only the bonus line is added, for example 7 \ 3 * 1 = 2 units of the
                             ' offer item.
-                            QtyOfferTotalEdit = Math.Round(Val(SumQtyOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue)) \ dr("Quantity").ToString, 0) * Val(dr("QuantityBouns").ToString)
+                            QtyOfferTotalEdit = Math.Round(Math.Truncate(Val(SumQtyOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue))) \ dr("Quantity").ToString, 0) * Val(dr("QuantityBouns").ToString)
                             X = IsValis(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue)
                             ' The lookup uses the offer item's ID, unit and batch, because the
                             ' bonus line carries those rather than the bought item's.
