@@ -70,7 +70,7 @@ Partial Public Class FrmSalesInvoicesCashier
     End Function
     Private Sub BTNUNDORECORD()
         Dim ddd As String
-        ddd = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        ddd = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         ' Yes discards the current invoice by starting a new record.
         If ddd = vbYes Then
             NEWRECORD()
