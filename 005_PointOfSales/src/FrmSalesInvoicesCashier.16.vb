@@ -59,12 +59,13 @@ Partial Public Class FrmSalesInvoicesCashier
         ' The discount dialog opens only when the box is read-only, meaning the cashier cannot
         ' type a discount directly.
         If TxtDiscountPer.ReadOnly Then
-            Dim FrmDiscountCashier = New FrmDiscountCashier
-            FrmDiscountCashier.TypeIn = CmbTypeInvoice.SelectedIndex
-            FrmDiscountCashier.ShowDialog()
-            ' DisPer is read after the modal dialog closes, then GetDiscountPer recomputes from
-            ' the new percentage.
-            TxtDiscountPer.Text = FrmDiscountCashier.DisPer
+            Using FrmDiscountCashier As New FrmDiscountCashier
+                FrmDiscountCashier.TypeIn = CmbTypeInvoice.SelectedIndex
+                FrmDiscountCashier.ShowDialog()
+                ' DisPer is read after the modal dialog closes, then GetDiscountPer recomputes from
+                ' the new percentage.
+                TxtDiscountPer.Text = FrmDiscountCashier.DisPer
+            End Using
             GetDiscountPer()
         End If
 
