@@ -284,6 +284,7 @@ Partial Public Class FrmSalesInvoicesCashier
 
 
                 ComPort.Open()
+                Try
                 ByteArray(0) = &HC
 
                 'Sends a control character to the customer pole display to clear the screen.
@@ -292,9 +293,11 @@ Partial Public Class FrmSalesInvoicesCashier
                 'Provides enough of a pause before sending additional data to the serial port.
                 System.Threading.Thread.Sleep(500)
                 ComPort.WriteLine(MSGWelcome)
+                Finally
                 ComPort.Close()
                 ComPort.Dispose()
                 ComPort = Nothing
+                End Try
             End If
         Catch ex As Exception
 
@@ -317,6 +320,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 Dim ByteArray(0) As Byte
 
                 ComPort.Open()
+                Try
                 ByteArray(0) = &HC
 
                 'Sends a control character to the customer pole display to clear the screen.
@@ -333,10 +337,12 @@ Partial Public Class FrmSalesInvoicesCashier
                 ComPort.WriteLine(Price.ToString)
                 ComPort.WriteLine("Total =" & TxtNet.Text)
 
+                Finally
                 'Disposing of the connection after we exit the function.
                 ComPort.Close()
                 ComPort.Dispose()
                 ComPort = Nothing
+                End Try
 
             End If
         Catch ex As Exception
@@ -356,6 +362,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 Dim ByteArray(0) As Byte
 
                 ComPort.Open()
+                Try
                 ByteArray(0) = &HC
 
                 'Sends a control character to the customer pole display to clear the screen.
@@ -371,10 +378,12 @@ Partial Public Class FrmSalesInvoicesCashier
                 ComPort.WriteLine(TxtNet.Text)
 
 
+                Finally
                 'Disposing of the connection after we exit the function.
                 ComPort.Close()
                 ComPort.Dispose()
                 ComPort = Nothing
+                End Try
 
             End If
         Catch ex As Exception
