@@ -268,7 +268,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 ' 5, its 15% tax is 6.75 on 45, and its net is 51.75. Each figure is rounded
                 ' to 3 places, so the row discounts can add up to a few thousandths more or
                 ' less than TxtDiscountAmount.
-                row.Cells("DiscountDetails").Value = (Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(row.Cells("TotalDetails").Value), 3))
+                row.Cells("DiscountDetails").Value = If(Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0, 0, (Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(row.Cells("TotalDetails").Value), 3)))
                 row.Cells("TaxDetails").Value = Math.Round((Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value)) * Val(row.Cells("TaxPerItem").Value) * 0.01, 3)
                 row.Cells("NetDetails").Value = Math.Round(Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value) + Val(row.Cells("TaxDetails").Value), 3)
             Next
@@ -301,7 +301,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 ' Same proportional spread as GetDiscountPer, but it starts from the typed
                 ' amount. TxtDiscountPer is not recalculated, so it can stop matching the
                 ' amount.
-                row.Cells("DiscountDetails").Value = (Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(row.Cells("TotalDetails").Value), 3))
+                row.Cells("DiscountDetails").Value = If(Val(Clsmain.GetDisNo(TxtTotals.Text)) = 0, 0, (Math.Round(Val(TxtDiscountAmount.Text) / Val(Clsmain.GetDisNo(TxtTotals.Text)) * Val(row.Cells("TotalDetails").Value), 3)))
                 row.Cells("TaxDetails").Value = Math.Round((Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value)) * Val(row.Cells("TaxPerItem").Value) * 0.01, 3)
                 row.Cells("NetDetails").Value = Math.Round(Val(row.Cells("TotalDetails").Value) - Val(row.Cells("DiscountDetails").Value) + Val(row.Cells("TaxDetails").Value), 3)
             Next
