@@ -190,7 +190,8 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 End If
             End If
         Catch ex As Exception
-
+            GetQuantity = True
+            System.Windows.Forms.MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
@@ -225,7 +226,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             For chrLoop = 1 To BarCode.Length
                 strResult = strResult & BarCode(chrLoop - 1)
                 If chrLoop = Val(POSFlag) And Val(POSFlag) > 0 Then
-                    strResult = strResult & "."
+                    strResult = ""
                 ElseIf chrLoop = Val(PosCode) And Val(PosCode) > 0 Then
                     strResult = strResult & "."
                 ElseIf chrLoop = Val(TotalPriceCategory) And Val(TotalPriceCategory) > 0 Then
@@ -287,7 +288,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 Exit Sub
             End If
             Me.CmbItemName.Text = ItemName
-            TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", Me.CmbItemNo.Text))
+            TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", Me.CmbItemNo.Text)) * Val(ProTax)
 
             If currentLanguage = "ar-Sa" Then
                 Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", Me.CmbItemNo.Text, "BranchID", ModPointOfSales.BranchID, "Qty", Me.CmbUnitName)
