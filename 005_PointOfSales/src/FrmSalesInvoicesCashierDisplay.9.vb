@@ -36,7 +36,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                     ' An empty entry is skipped, since the list can keep a
                                     ' trailing separator after a row was dropped.
                                     If Not blob = "" Then
-                                        Dim TttCD As String = Round(Val(DGVINVOICE.Rows(blob).Cells("PriceS").Value) / Val(DGVINVOICE.Rows(blob).Cells("QuantityS").Value), 3) ' 3 per one
+                                        Dim TttCD As String = Round(Val(DGVINVOICE.Rows(blob).Cells("PriceS").Value) / Val(DGVINVOICE.Rows(blob).Cells("QuantityS").Value) * Val(DGVINVOICE.Rows(blob).Cells("Quantity").Value), 3) ' 3 per one
                                         ' Tax inside one share, e.g. 38.333 - 38.333 / 1.15 = 5.
                                         Dim TaxCD As String = Round(Val(TttCD) - Val(TttCD) / (Val(DGVINVOICE.Rows(blob).Cells("TaxPerItem").Value) * 0.01 + 1), 3)
                                         Dim DiscountCD As String = Val(DGVINVOICE.Rows(blob).Cells("TotalDetails").Value) - Val(TttCD) + Val(TaxCD)
