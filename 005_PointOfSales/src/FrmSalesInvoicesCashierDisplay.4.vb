@@ -6,8 +6,8 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         ' PK alternates between 0 and 1 on every call, so the shortcuts below run only on every
-        ' other call; the call after a handled one just resets PK to 0. The function never returns
-        ' True, so no key is consumed and the focused control still receives it.
+        ' other call; the call after a handled one just resets PK to 0. Only Up and Down in the
+        ' grid are consumed; any other key still reaches the focused control.
         If PK = 0 Then
             If keyData = Keys.Up Then
                 If DGVINVOICE.Rows.Count > 0 Then
@@ -156,6 +156,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 Panel6.Location = New System.Drawing.Point(1342, 13)
             End If
             PK = 1
+            Return DGVINVOICE.ContainsFocus AndAlso (keyData = Keys.Up OrElse keyData = Keys.Down)
         Else
             PK = 0
         End If
@@ -417,6 +418,8 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 End Using
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            GetMinDateCustomers = Nothing
         End Try
     End Function
 End Class
