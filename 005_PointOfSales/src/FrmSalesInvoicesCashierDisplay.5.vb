@@ -52,6 +52,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                     If CmbTypeInvoice.SelectedIndex = 1 Then
                         MaxBalanceCustomers()
                         MinDateCus = GetMinDateCustomers()
+                        If MinDateCus Is Nothing Then Return
 
                         ' A limit of 0 skips both the limit check and the payment-period check
                         ' nested under it.
