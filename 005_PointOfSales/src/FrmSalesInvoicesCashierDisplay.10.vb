@@ -64,12 +64,12 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                         ' quantity to buy.
                         If Val(Reader("QuantityBouns").ToString) <= Val(Reader("Quantity").ToString) Then
                             QuantityBuy = Math.Round(Val(SumQtyOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue)), 2)
-                            ' Buy-X-get-Y. The summed quantity is rounded, then integer-divided by
+                            ' Buy-X-get-Y. The summed quantity is cut to whole units, then integer-divided by
                             ' the offer's Quantity and multiplied by QuantityBouns. For example,
                             ' 25 bought with an offer of 2 free per 10 gives 25 \ 10 = 2, so 2 * 2
                             ' = 4 free. A zero offer Quantity throws here, before the grid is
                             ' touched.
-                            QuantityBonus = CDbl(Math.Round(CDbl(Math.Round(Val(QuantityBuy))) \ CDbl(Reader("Quantity").ToString), 0)) * Val(Reader("QuantityBouns").ToString)
+                            QuantityBonus = CDbl(Math.Round(CDbl(Math.Truncate(Val(QuantityBuy))) \ CDbl(Reader("Quantity").ToString), 0)) * Val(Reader("QuantityBouns").ToString)
                             ' The free units come out of the same line, so the paid line keeps the
                             ' rest: 25 - 4 = 21. The total stays 25.
                             Quantityitem = (CDbl(Math.Round(Val(QuantityBuy) - Val(QuantityBonus), 2)))
@@ -191,7 +191,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                             ' Here the bonus does not reduce the bought line, so the paid quantity
                             ' stays as entered. For example, 25 bought with 2 free per 10 still
                             ' gives 4 free.
-                            QuantityBonus = Math.Round(CDbl(Math.Round(Val(SumQtyOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue)))) \ CDbl(Reader("Quantity").ToString), 0) * Val(Reader("QuantityBouns").ToString)
+                            QuantityBonus = Math.Round(CDbl(Math.Truncate(Val(SumQtyOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue)))) \ CDbl(Reader("Quantity").ToString), 0) * Val(Reader("QuantityBouns").ToString)
 
                             Row1 = IsValis(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue)
                             ' The existing bonus line is matched on the offer's free item, unit
