@@ -1038,4 +1038,45 @@ Public Class PointOfSalesTests
             End Using
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CashierInvoiceDiscountOverFreeLinesKeepsThemAtZero()
+        ' 2 x item 1 given at price 0: the invoice totals are 0, and so must be each line's share.
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+        EnterItem(F, "1", "2")
+        C(F, "TxtPrice").Text = "0"
+        Click(F, "BtnAddItem")
+        F.GetType().GetMethod("TxtDiscountAmount_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Assert.Equal({0.0, 0.0, 0.0}, {"DiscountDetails", "TaxDetails", "NetDetails"}.Select(Function(X) CDbl(Rows(F).Single().Cells(X).Value)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub CashierScaleBarcodeTaxesNoLineOfACustomerFreeOfTax()
+        ' A credit sale to the Cash Customer, free of tax, scans flag "20", item 1, price 002.30 and a check digit.
+        Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
+        Dim Key = "Software\" & New Classes.ClsClasses().GetApplicationName()
+        Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
+            For Each L In Layout
+                K.SetValue(L(0), L(1))
+            Next
+        End Using
+        Exec("UPDATE ProviderCustomers SET Taxable='False' WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+            CType(C(F, "CmbTypeInvoice"), ComboBox).SelectedIndex = 1
+            CType(C(F, "CmbNameCustomers"), ComboBox).SelectedValue = 1
+            F.GetType().GetMethod("CmbNameCustomers_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+            C(F, "CmbItemNo").Text = "201002305"
+            F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+            Application.DoEvents()
+            Assert.Equal({"1", "0"}, {C(F, "CmbItemNo").Text, C(F, "TxtTaxPerItem").Text})
+        Finally
+            Exec("UPDATE ProviderCustomers SET Taxable='True' WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+            Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
+                For Each L In Layout
+                    K.DeleteValue(L(0), False)
+                Next
+            End Using
+        End Try
+    End Sub
 End Class
