@@ -1079,4 +1079,17 @@ Public Class PointOfSalesTests
             End Using
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CashierBonusOfferGivesOneFreeUnitPerWholeStepOfAFractionalQuantity()
+        ' Every 3 x item 1 earn 1 free: 5.5 bought hold one whole step, so 4.5 are paid and 1 is free.
+        Dim Code = CInt(Scalar("SELECT IFNULL(MAX(InvoiceCode),0)+1 FROM AllInvoices"))
+        Saved.Add(Convert.ToString(Code))
+        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,PayType,DateGr,DateEnd) VALUES(@P0,@P0,21,1,1,1,'2000/01/01','2999/12/31')", Code)
+        Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,ItemSpID,UnitSpID,WarehouseID,Quantity,QuantityBouns,Price) VALUES(@P0,'1',2,'1',2,2,3,1,0)", Code)
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+        EnterItem(F, "1", "5.5")
+        Click(F, "BtnAddItem")
+        Assert.Equal({4.5, 1.0}, Rows(F).Select(Function(R) Val(R.Cells("Quantity").Value)).ToArray())
+    End Sub
 End Class
