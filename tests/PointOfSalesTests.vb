@@ -1092,4 +1092,14 @@ Public Class PointOfSalesTests
         Click(F, "BtnAddItem")
         Assert.Equal({4.5, 1.0}, Rows(F).Select(Function(R) Val(R.Cells("Quantity").Value)).ToArray())
     End Sub
+
+    <Fact>
+    Public Sub CashierDisplayLineOfTwoOnATwoForOneOfferCostsTheOfferPrice()
+        ' 2 x item 3 for 46: one line of 2 on the cashier display comes to 46, not to one unit's 23.
+        AddBundleOffer(2, 46, "3")
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
+        EnterItem(F, "3", "2")
+        F.BtnAddItems()
+        Assert.Equal(46.0, CDbl(Rows(F).Single().Cells("NetDetails").Value))
+    End Sub
 End Class
