@@ -1102,4 +1102,16 @@ Public Class PointOfSalesTests
         F.BtnAddItems()
         Assert.Equal(46.0, CDbl(Rows(F).Single().Cells("NetDetails").Value))
     End Sub
+
+    <Fact>
+    Public Sub CashierDisplayDiscountOverAFreeLineKeepsItAtZero()
+        ' Item 2 given free on the cashier display: the invoice comes to 0, and 10% off 0 is 0.
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
+        EnterItem(F, "2", "1")
+        F.TxtPrice.Text = "0"
+        F.BtnAddItems()
+        F.TxtDiscountPer.Text = "10"
+        F.GetDiscountPer()
+        Assert.Equal({0.0, 0.0}, {CDbl(Rows(F).Single().Cells("DiscountDetails").Value), CDbl(Rows(F).Single().Cells("NetDetails").Value)})
+    End Sub
 End Class
