@@ -1114,4 +1114,29 @@ Public Class PointOfSalesTests
         F.GetDiscountPer()
         Assert.Equal({0.0, 0.0}, {CDbl(Rows(F).Single().Cells("DiscountDetails").Value), CDbl(Rows(F).Single().Cells("NetDetails").Value)})
     End Sub
+
+    <Fact>
+    Public Sub CashierDisplayReadsAScaleBarcodeAfterItsFlag()
+        ' Flag "20", item 1, price 002.30 and a check digit: 0.23 of item 1 at 10.
+        Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
+        Dim Key = "Software\" & New Classes.ClsClasses().GetApplicationName()
+        Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
+            For Each L In Layout
+                K.SetValue(L(0), L(1))
+            Next
+        End Using
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
+            F.CmbItemNo.Text = "201002305"
+            F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+            Application.DoEvents()
+            Assert.Equal({"1", "0.23"}, {F.CmbItemNo.Text, F.TxtQty.Text})
+        Finally
+            Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
+                For Each L In Layout
+                    K.DeleteValue(L(0), False)
+                Next
+            End Using
+        End Try
+    End Sub
 End Class
