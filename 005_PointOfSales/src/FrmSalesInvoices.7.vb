@@ -30,7 +30,7 @@ Partial Public Class FrmSalesInvoices
                 Else
                     Per = 100
                 End If
-                If Val(TxtDiscountPer.Text) > CInt(Per) Then
+                If Val(TxtDiscountPer.Text) > Val(Per) Then
                     MessageBox.Show(Clsmain.GetMsg("DiscountNoN") & " (" & Per & ")%", Clsmain.GetMsg("HeaderRepN"))
                     Exit Sub
                 End If
