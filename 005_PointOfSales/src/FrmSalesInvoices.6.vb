@@ -356,8 +356,8 @@ Partial Public Class FrmSalesInvoices
                 " ViewAllVouchers_VouchersDetails.InvoiceNo=ViewDueDate.InvoiceID and FrmValueVoucher=2 and ViewAllVouchers_VouchersDetails.BranchID=ViewDueDate.BranchID and ViewAllVouchers_VouchersDetails.FinancialID=ViewDueDate.FinancialID),0)"
 
             MDate = "0"
-            ' Returns "0" if the invoice type is not index 1, if no unpaid row exists (Min yields
-            ' NULL, which is not a date), or on any error.
+            ' Returns "0" if the invoice type is not index 1 or if no unpaid row exists (Min yields
+            ' NULL, which is not a date), and Nothing on an error.
             If CmbTypeInvoice.SelectedIndex = 1 Then
                 Using ConGetPeriodCustomers As New SqlConnection
                 ConGetPeriodCustomers.ConnectionString = SqlConstring
@@ -386,7 +386,8 @@ Partial Public Class FrmSalesInvoices
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            MDate = Nothing
         End Try
         Return MDate
     End Function
