@@ -36,6 +36,7 @@ Partial Public Class FrmSalesInvoices
                 End If
                 If CmbTypeInvoice.SelectedIndex = 1 Then
                     FromDate = GetMinDateCustomers()
+                    If FromDate Is Nothing Then Exit Sub
                     PerID = Val(TsPeriodCustomer.Text)
                     MaxBalanceID = Val(TsMaxCreditCustomers.Text)
                     ' A maximum balance of 0 means the customer has no credit limit. The credit
