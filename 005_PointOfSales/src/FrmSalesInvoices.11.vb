@@ -191,7 +191,7 @@ Partial Public Class FrmSalesInvoices
 
     ''' <summary>
     ''' Returns True when the quantity plus the bonus quantity exceeds the available stock. Items
-    ''' whose TypeItems is "1" are never checked. Any exception leaves the result False.
+    ''' whose TypeItems is "1" are never checked. Any exception shows its message and returns True.
     ''' </summary>
     Public Function GetQuantity() As Boolean
         GetQuantity = False
@@ -258,7 +258,8 @@ Partial Public Class FrmSalesInvoices
                     End If
                 End If
             Catch ex As Exception
-
+                GetQuantity = True
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
             End Try
         End If
     End Function
