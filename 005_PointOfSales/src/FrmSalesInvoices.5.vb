@@ -333,6 +333,7 @@ Partial Public Class FrmSalesInvoices
                 Search.CID = CmbCarName.SelectedValue
                 Search.IID = DGVINVOICE.CurrentRow.Cells("ItemID").Value
                 Search.ShowDialog()
+                Search.Dispose()
 
 
                 DGVINVOICE.CurrentRow.Cells("SerialNo").Value = SerialNoR
