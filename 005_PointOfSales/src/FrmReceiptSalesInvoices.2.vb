@@ -66,23 +66,26 @@ Partial Public Class FrmReceiptSalesInvoices
         con.ConnectionString = SqlConstring
         Dim cmd As New SqlCommand
         cmd.Connection = con
-        con.Open()
-        cmd.CommandText = "SELECT * FROM  SettingSystem"
-        Dim read As SqlClient.SqlDataReader
-        read = cmd.ExecuteReader
-        ' Only the first SettingSystem row is used. If no row exists, the grid formats keep the
-        ' previous Price3D.
-        If read.Read Then
-            PriceSalesman = Val(read("SalesmanPrice"))
-            ChangeUserNo = read("ChangeUserDoc")
-            Price3 = read("PriceDeci")
-            ' The decimal count comes from the length of the PriceDeci pattern minus 2. For
-            ' example, "0.000" has length 5, which gives "N3".
-            Price3D = Val(Len(Price3)) - 2
-        End If
-        cmd.Dispose()
-        read.Close()
-        con.Close()
+        Dim read As SqlClient.SqlDataReader = Nothing
+        Try
+            con.Open()
+            cmd.CommandText = "SELECT * FROM  SettingSystem"
+            read = cmd.ExecuteReader
+            ' Only the first SettingSystem row is used. If no row exists, the grid formats keep the
+            ' previous Price3D.
+            If read.Read Then
+                PriceSalesman = Val(read("SalesmanPrice"))
+                ChangeUserNo = read("ChangeUserDoc")
+                Price3 = read("PriceDeci")
+                ' The decimal count comes from the length of the PriceDeci pattern minus 2. For
+                ' example, "0.000" has length 5, which gives "N3".
+                Price3D = Val(Len(Price3)) - 2
+            End If
+        Finally
+            cmd.Dispose()
+            If read IsNot Nothing Then read.Close()
+            con.Close()
+        End Try
         DGVINVOICE.Columns("Price").DefaultCellStyle.Format = "N" & Price3D
         DGVINVOICE.Columns("DiscountDetails").DefaultCellStyle.Format = "N" & Price3D
         DGVINVOICE.Columns("TaxDetails").DefaultCellStyle.Format = "N" & Price3D
@@ -275,9 +278,10 @@ Partial Public Class FrmReceiptSalesInvoices
         End Try
     End Sub
     Private Sub LoadDispayInvoices()
+        Dim con As New SqlConnection
+        Dim read As SqlClient.SqlDataReader = Nothing
         Try
             Dim strgetData As String = ""
-            Dim con As New SqlConnection
             con.ConnectionString = SqlConstring
             con.Open()
             Dim cmd As New SqlCommand
@@ -289,7 +293,6 @@ Partial Public Class FrmReceiptSalesInvoices
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             cmd.Parameters.AddWithValue("@FinancialID", FinancialID)
             cmd.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
-            Dim read As SqlClient.SqlDataReader
             read = cmd.ExecuteReader
             Try
             If read.Read Then
@@ -349,6 +352,8 @@ Partial Public Class FrmReceiptSalesInvoices
             PostDone()
 
         Catch ex As Exception
+            If read IsNot Nothing Then read.Close()
+            con.Close()
         End Try
     End Sub
     Sub GetDataInvoice()
