@@ -84,10 +84,10 @@ Partial Public Class FrmReceiptSalesInvoices
 
     End Sub
     Public Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
-
+        Dim Con As New SqlConnection
+        Dim dr As SqlDataReader = Nothing
         Try
             GetBarcodeUnitItems = False
-            Dim Con As New SqlConnection
             Con.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand
             cmd.Connection = Con
@@ -100,7 +100,6 @@ Partial Public Class FrmReceiptSalesInvoices
             End If
             cmd.Parameters.AddWithValue("@Code", CmbItemNo.Text)
 
-            Dim dr As SqlDataReader
             dr = cmd.ExecuteReader()
             If dr.Read Then
                 CmbItemNo.Text = dr.Item("ItemID").ToString
@@ -141,6 +140,9 @@ Partial Public Class FrmReceiptSalesInvoices
             dr.Close()
             Con.Close()
         Catch ex As Exception
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            Con.Close()
         End Try
 
 
