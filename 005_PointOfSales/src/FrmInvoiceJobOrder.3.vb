@@ -124,25 +124,28 @@ Partial Public Class FrmInvoiceJobOrder
         cn.ConnectionString = SqlConstring
         Dim cmd As New SqlCommand()
         cmd.Connection = cn
-        cn.Open()
-        cmd.CommandText = "SELECT * FROM  SettingSystem"
-        Dim dr As SqlDataReader
-        dr = cmd.ExecuteReader
-        If (dr.Read()) Then
-            CalnderID = Val(dr("TypeCalendarNo"))
-            PriceSalesman = Val(dr("SalesmanPrice"))
-            ' ToString turns a null setting into an empty string, which Val reads as 0.
-            PostDayNo = Val(dr("DayNoEditInvoice").ToString())
-            ChangeUserNo = dr("ChangeUserDoc")
-            CloseOrder = dr("CashierUnder")
-            Price3 = dr("PriceDeci")
-            ' The decimal count is taken from the length of PriceDeci less two. For example,
-            ' "0.000" has length 5, which gives 3 and the format "N3".
-            Price3D = Val(Len(Price3)) - 2
-        End If
-        cmd.Dispose()
-        dr.Close()
-        cn.Close()
+        Dim dr As SqlDataReader = Nothing
+        Try
+            cn.Open()
+            cmd.CommandText = "SELECT * FROM  SettingSystem"
+            dr = cmd.ExecuteReader
+            If (dr.Read()) Then
+                CalnderID = Val(dr("TypeCalendarNo"))
+                PriceSalesman = Val(dr("SalesmanPrice"))
+                ' ToString turns a null setting into an empty string, which Val reads as 0.
+                PostDayNo = Val(dr("DayNoEditInvoice").ToString())
+                ChangeUserNo = dr("ChangeUserDoc")
+                CloseOrder = dr("CashierUnder")
+                Price3 = dr("PriceDeci")
+                ' The decimal count is taken from the length of PriceDeci less two. For example,
+                ' "0.000" has length 5, which gives 3 and the format "N3".
+                Price3D = Val(Len(Price3)) - 2
+            End If
+        Finally
+            cmd.Dispose()
+            If dr IsNot Nothing Then dr.Close()
+            cn.Close()
+        End Try
         ' Prices, taxes and net amounts in the items grid show the configured number of decimals.
         DGVINVOICE.Columns("Price").DefaultCellStyle.Format = "N" & Price3D
         DGVINVOICE.Columns("TaxDetails").DefaultCellStyle.Format = "N" & Price3D
