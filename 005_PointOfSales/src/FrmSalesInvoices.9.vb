@@ -275,7 +275,7 @@ Partial Public Class FrmSalesInvoices
     Private Sub BTNUNDORECORD()
 
         Dim P As String
-        P = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        P = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         ' 6 is DialogResult.Yes. Undo leaves edit mode and reloads the last record, discarding the
         ' changes.
         If P = 6 Then
