@@ -349,7 +349,7 @@ Partial Public Class FrmSalesInvoices
             Dim MsgS As String
             ' RightAlign suits the right-to-left text of the prompt. The result is compared with
             ' vbYes after implicit conversion.
-            MsgS = MessageBox.Show(Clsmain.GetMsg("SendEmail"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            MsgS = MessageBox.Show(Clsmain.GetMsg("SendEmail"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If MsgS = vbYes Then
                 BtnSendEmail_Click()
             End If
@@ -358,7 +358,7 @@ Partial Public Class FrmSalesInvoices
     Private Sub FrmCashierSendEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrmCashierSendEmail.Click
         If Clsmain.ConnectToInternet() Then
             Dim MsgS As String
-            MsgS = MessageBox.Show(Clsmain.GetMsg("SendEmail"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            MsgS = MessageBox.Show(Clsmain.GetMsg("SendEmail"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If MsgS = vbYes Then
                 SendSalesInvoiceCashierEmail()
             End If
