@@ -1139,4 +1139,28 @@ Public Class PointOfSalesTests
             End Using
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SalesInvoiceRefusesADiscountAboveTheCustomersFractionalCap()
+        ' The customer may have 7.5% off: 7.8% off is refused and nothing is saved.
+        Exec("UPDATE ProviderCustomers SET DiscountPriceValue=7.5 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoices)()
+            Click(F, "BtnNew")
+            F.CmbTypeInvoice.SelectedIndex = 0
+            F.CmbNameCustomers.SelectedIndex = -1
+            F.CmbNameCustomers.SelectedValue = 1
+            EnterItem(F, "1", "3")
+            Click(F, "BtnAddItem")
+            F.TxtDiscountPer.Text = "7.8"
+            F.GetDiscountPer()
+            Dim Before = LastCode(9)
+            Click(F, "BtnSave")
+            If LastCode(9) <> Before Then Saved.Add(LastCode(9))
+            Assert.Equal(Before, LastCode(9))
+            Assert.Contains(Shown, Function(S) S.Contains(New Classes.ClsClasses().GetMsg("DiscountNoN")))
+        Finally
+            Exec("UPDATE ProviderCustomers SET DiscountPriceValue=0 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        End Try
+    End Sub
 End Class
