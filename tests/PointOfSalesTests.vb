@@ -88,6 +88,33 @@ Public Class PointOfSalesTests
         C(F, "TxtQty").Text = Qty
     End Sub
 
+    ''' <summary>Runs Job with the scale barcode layout in the registry (flag at 2, item code to 3, price to 8, check digit 9), then takes the layout away.</summary>
+    Private Shared Sub WithScaleLayout(Job As Action)
+        Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
+        Dim Key = "Software\" & New Classes.ClsClasses().GetApplicationName()
+        Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
+            For Each L In Layout
+                K.SetValue(L(0), L(1))
+            Next
+        End Using
+        Try
+            Job()
+        Finally
+            Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
+                For Each L In Layout
+                    K.DeleteValue(L(0), False)
+                Next
+            End Using
+        End Try
+    End Sub
+
+    ''' <summary>Scans 201002305 into the item box: flag "20", item 1, price 002.30 and a check digit, that is 0.23 of item 1 at 10.</summary>
+    Private Shared Sub ScanWeighedItem(F As Form)
+        C(F, "CmbItemNo").Text = "201002305"
+        F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>The newest document of a form value: its code, or "" when there is none.</summary>
     ''' <summary>Enters the number of the invoice Code in the form's invoice box and leaves it, as a user does.</summary>
     Private Shared Sub TakeInvoice(F As Form, Code As String)
@@ -825,26 +852,11 @@ Public Class PointOfSalesTests
     <Fact>
     Public Sub CashierReadsAScaleBarcodeAfterItsFlag()
         ' Flag "20", item 1, price 002.30 and a check digit: 0.23 of item 1 at 10.
-        Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
-        Dim Key = "Software\" & New Classes.ClsClasses().GetApplicationName()
-        Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
-            For Each L In Layout
-                K.SetValue(L(0), L(1))
-            Next
-        End Using
-        Try
-            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
-            C(F, "CmbItemNo").Text = "201002305"
-            F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
-            Application.DoEvents()
-            Assert.Equal({"1", "0.23"}, {C(F, "CmbItemNo").Text, C(F, "TxtQty").Text})
-        Finally
-            Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
-                For Each L In Layout
-                    K.DeleteValue(L(0), False)
-                Next
-            End Using
-        End Try
+        WithScaleLayout(Sub()
+                            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+                            ScanWeighedItem(F)
+                            Assert.Equal({"1", "0.23"}, {C(F, "CmbItemNo").Text, C(F, "TxtQty").Text})
+                        End Sub)
     End Sub
     <Fact>
     Public Sub CashierRefusesADiscountAboveAFractionalLimit()
@@ -1017,26 +1029,11 @@ Public Class PointOfSalesTests
     <Fact>
     Public Sub CashierReturnReadsAScaleBarcodeAfterItsFlag()
         ' Flag "20", item 1, price 002.30 and a check digit: 0.23 of item 1 at 10.
-        Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
-        Dim Key = "Software\" & New Classes.ClsClasses().GetApplicationName()
-        Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
-            For Each L In Layout
-                K.SetValue(L(0), L(1))
-            Next
-        End Using
-        Try
-            Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
-            C(F, "CmbItemNo").Text = "201002305"
-            F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
-            Application.DoEvents()
-            Assert.Equal({"1", "0.23"}, {C(F, "CmbItemNo").Text, C(F, "TxtQty").Text})
-        Finally
-            Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
-                For Each L In Layout
-                    K.DeleteValue(L(0), False)
-                Next
-            End Using
-        End Try
+        WithScaleLayout(Sub()
+                            Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
+                            ScanWeighedItem(F)
+                            Assert.Equal({"1", "0.23"}, {C(F, "CmbItemNo").Text, C(F, "TxtQty").Text})
+                        End Sub)
     End Sub
 
     <Fact>
@@ -1053,30 +1050,18 @@ Public Class PointOfSalesTests
     <Fact>
     Public Sub CashierScaleBarcodeTaxesNoLineOfACustomerFreeOfTax()
         ' A credit sale to the Cash Customer, free of tax, scans flag "20", item 1, price 002.30 and a check digit.
-        Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
-        Dim Key = "Software\" & New Classes.ClsClasses().GetApplicationName()
-        Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
-            For Each L In Layout
-                K.SetValue(L(0), L(1))
-            Next
-        End Using
         Exec("UPDATE ProviderCustomers SET Taxable='False' WHERE ProviderCustomerID=1 AND FrmValueCust=0")
         Try
-            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
-            CType(C(F, "CmbTypeInvoice"), ComboBox).SelectedIndex = 1
-            CType(C(F, "CmbNameCustomers"), ComboBox).SelectedValue = 1
-            F.GetType().GetMethod("CmbNameCustomers_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
-            C(F, "CmbItemNo").Text = "201002305"
-            F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
-            Application.DoEvents()
-            Assert.Equal({"1", "0"}, {C(F, "CmbItemNo").Text, C(F, "TxtTaxPerItem").Text})
+            WithScaleLayout(Sub()
+                                Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+                                CType(C(F, "CmbTypeInvoice"), ComboBox).SelectedIndex = 1
+                                CType(C(F, "CmbNameCustomers"), ComboBox).SelectedValue = 1
+                                F.GetType().GetMethod("CmbNameCustomers_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+                                ScanWeighedItem(F)
+                                Assert.Equal({"1", "0"}, {C(F, "CmbItemNo").Text, C(F, "TxtTaxPerItem").Text})
+                            End Sub)
         Finally
             Exec("UPDATE ProviderCustomers SET Taxable='True' WHERE ProviderCustomerID=1 AND FrmValueCust=0")
-            Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
-                For Each L In Layout
-                    K.DeleteValue(L(0), False)
-                Next
-            End Using
         End Try
     End Sub
 
@@ -1118,26 +1103,11 @@ Public Class PointOfSalesTests
     <Fact>
     Public Sub CashierDisplayReadsAScaleBarcodeAfterItsFlag()
         ' Flag "20", item 1, price 002.30 and a check digit: 0.23 of item 1 at 10.
-        Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
-        Dim Key = "Software\" & New Classes.ClsClasses().GetApplicationName()
-        Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
-            For Each L In Layout
-                K.SetValue(L(0), L(1))
-            Next
-        End Using
-        Try
-            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
-            F.CmbItemNo.Text = "201002305"
-            F.GetType().GetMethod("CmbItemNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
-            Application.DoEvents()
-            Assert.Equal({"1", "0.23"}, {F.CmbItemNo.Text, F.TxtQty.Text})
-        Finally
-            Using K = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key)
-                For Each L In Layout
-                    K.DeleteValue(L(0), False)
-                Next
-            End Using
-        End Try
+        WithScaleLayout(Sub()
+                            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
+                            ScanWeighedItem(F)
+                            Assert.Equal({"1", "0.23"}, {F.CmbItemNo.Text, F.TxtQty.Text})
+                        End Sub)
     End Sub
 
     <Fact>
