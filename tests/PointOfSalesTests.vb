@@ -142,6 +142,16 @@ Public Class PointOfSalesTests
         Return Code
     End Function
 
+    ''' <summary>A sales invoice of 3 x item 1, and a return of an earlier financial year under the same number that took back all 3; returns the sale's code.</summary>
+    Private Function SaleWithAnotherYearsReturn() As String
+        Dim Code = NewSalesInvoice()
+        Dim Ret = Convert.ToString(CInt(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices")) + 1)
+        Saved.Add(Ret)
+        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID,DateGr) SELECT @P1,@P1,10,BranchID,FinancialID-1,InvoiceID,DateGr FROM AllInvoices WHERE InvoiceCode=@P0", Code, Ret)
+        Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState) SELECT @P1,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code, Ret)
+        Return Code
+    End Function
+
     ''' <summary>The sales (before tax) of the Salesman up to today as Account Salesman Balance shows them.</summary>
     Private Function SalesmanSales() As Double
         Dim F = Open(Of PointOfSales.FrmAccountSalesmanBalance)()
@@ -936,12 +946,7 @@ Public Class PointOfSalesTests
     <Fact>
     Public Sub CashierReturnOffersTheSaleAgainstAnotherYearsReturnOfItsNumber()
         ' A return of an earlier financial year took back 3 x item 1 of that year's sale of the same number.
-        Dim Code = NewSalesInvoice()
-        Dim Ret = Convert.ToString(CInt(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices")) + 1)
-        Saved.Add(Ret)
-        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID,DateGr) SELECT @P1,@P1,10,BranchID,FinancialID-1,InvoiceID,DateGr FROM AllInvoices WHERE InvoiceCode=@P0", Code, Ret)
-        Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState) SELECT @P1,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code, Ret)
-
+        Dim Code = SaleWithAnotherYearsReturn()
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoicesCashier)()
         TakeInvoice(F, Code)
         Assert.Equal(3.0, CDbl(Rows(F).Single().Cells("Quantity").Value))
@@ -1013,12 +1018,7 @@ Public Class PointOfSalesTests
     <Fact>
     Public Sub ReturnOffersTheSaleAgainstAnotherYearsReturnOfItsNumber()
         ' A return of an earlier financial year took back 3 x item 1 of that year's sale of the same number.
-        Dim Code = NewSalesInvoice()
-        Dim Ret = Convert.ToString(CInt(Scalar("SELECT MAX(InvoiceCode) FROM AllInvoices")) + 1)
-        Saved.Add(Ret)
-        Exec("INSERT INTO AllInvoices(InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID,DateGr) SELECT @P1,@P1,10,BranchID,FinancialID-1,InvoiceID,DateGr FROM AllInvoices WHERE InvoiceCode=@P0", Code, Ret)
-        Exec("INSERT INTO AllInvoicesDetails(InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState) SELECT @P1,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,Price,TotalDetails,OfferItem,ProductItem,SpeciaState FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code, Ret)
-
+        Dim Code = SaleWithAnotherYearsReturn()
         Dim F = Open(Of PointOfSales.FrmReturnSalesInvoices)()
         Click(F, "BtnNew")
         F.CmbTypeReturn.SelectedIndex = 0
