@@ -56,6 +56,8 @@ Partial Public Class ClsClasses
             ' not affect it.
             DbRead_Sales.Close()
             ConstrSales.Close()
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -117,6 +119,8 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -157,9 +161,9 @@ Partial Public Class ClsClasses
     Public Function GetQuantity(ByVal ItemNo As String, ByVal WareNo As String, ByVal BraNo As String, ByVal BachNo As String)
         Try
             GetQuantity = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
-            Dim DbComm_Sales As New SqlClient.SqlCommand
+            Using DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
             If ConstrSales.State = ConnectionState.Closed Then ConstrSales.Open()
             ' Only the first matching row is read, so if several Quantity rows match, the others
@@ -176,6 +180,10 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -219,6 +227,8 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
