@@ -330,36 +330,39 @@ Partial Public Class ClsClasses
         Dim con As New SqlConnection
         con.ConnectionString = SqlConstring
         Dim cmd As New SqlCommand
-        Dim reader As SqlDataReader
+        Dim reader As SqlDataReader = Nothing
         cmd.Connection = con
-        If con.State = ConnectionState.Closed Then
-            con.Open()
-        End If
-        cmd.CommandText = "SELECT OpenPeriodOne,OpenPeriodTwo,ClosePeriodOne,ClosePeriodTwo FROM SettingSystemHR "
-        reader = cmd.ExecuteReader()
-        ' Only the first settings row is used; with no row the period fields keep their previous
-        ' values.
-        If reader.Read Then
-            ' Val turns empty or non-numeric text, including NULL read as "", into 0, and the
-            ' number is stored back as text, e.g. "3".
-            PO1 = Val(reader.Item("OpenPeriodOne").ToString)
-            PO2 = Val(reader.Item("OpenPeriodTwo").ToString)
-            PC1 = Val(reader.Item("ClosePeriodOne").ToString)
-            PC2 = Val(reader.Item("ClosePeriodTwo").ToString)
-        End If
-        cmd.Dispose()
-        reader.Close()
-        con.Close()
+        Try
+            If con.State = ConnectionState.Closed Then
+                con.Open()
+            End If
+            cmd.CommandText = "SELECT OpenPeriodOne,OpenPeriodTwo,ClosePeriodOne,ClosePeriodTwo FROM SettingSystemHR "
+            reader = cmd.ExecuteReader()
+            ' Only the first settings row is used; with no row the period fields keep their previous
+            ' values.
+            If reader.Read Then
+                ' Val turns empty or non-numeric text, including NULL read as "", into 0, and the
+                ' number is stored back as text, e.g. "3".
+                PO1 = Val(reader.Item("OpenPeriodOne").ToString)
+                PO2 = Val(reader.Item("OpenPeriodTwo").ToString)
+                PC1 = Val(reader.Item("ClosePeriodOne").ToString)
+                PC2 = Val(reader.Item("ClosePeriodTwo").ToString)
+            End If
+        Finally
+            cmd.Dispose()
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
     End Sub
     Public Function GetAttandancePriod(ByVal EmpID As String _
                                        , ByVal PeriodNo As String _
                                        , ByVal DateDayIn As String)
+        Dim con As New SqlConnection
+        Dim cmd As New SqlCommand
+        Dim reader As SqlDataReader = Nothing
         Try
             GetAttandancePriod = ""
-            Dim con As New SqlConnection
             con.ConnectionString = SqlConstring
-            Dim cmd As New SqlCommand
-            Dim reader As SqlDataReader
             cmd.Connection = con
             If con.State = ConnectionState.Closed Then
                 con.Open()
@@ -387,10 +390,11 @@ Partial Public Class ClsClasses
                 Obj(4) = Val(reader.Item("ToTime24").ToString)
                 GetAttandancePriod = Obj(0)
             End If
-            cmd.Dispose()
-            reader.Close()
-            con.Close()
         Catch ex As Exception
+        Finally
+            cmd.Dispose()
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
         End Try
     End Function
 #End Region
