@@ -30,7 +30,7 @@ Partial Public Class ClsClasses
             COMBO.DataSource = brDt.Tables("TBL")
             brCom.Dispose()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 End Class
@@ -125,7 +125,7 @@ Public Class ClsItems
 
     Public Sub GetItemsData(ByVal ItemID As String)
         Try
-            Dim br_sql As New SqlClient.SqlConnection
+            Using br_sql As New SqlClient.SqlConnection
             br_sql.ConnectionString = SQlConstring
             Dim sql_com As New SqlClient.SqlCommand
             sql_com.Connection = br_sql
@@ -134,7 +134,7 @@ Public Class ClsItems
             End If
             sql_com.CommandText = "SELECT ItemID,TypeItems,StatsItems  FROM Items WHERE  ItemID = @ItemID"
             sql_com.Parameters.AddWithValue("@ItemID", If(ItemID, ""))
-            Dim dt_sql As SqlClient.SqlDataReader = sql_com.ExecuteReader
+            Using dt_sql As SqlClient.SqlDataReader = sql_com.ExecuteReader
             ' Only the first matching row is read; with no row, the fields keep their earlier
             ' values.
             If dt_sql.Read Then
@@ -147,7 +147,9 @@ Public Class ClsItems
 
             sql_com.Dispose()
             dt_sql.Close()
+            End Using
             br_sql.Close()
+            End Using
         Catch ex As Exception
 
         End Try
