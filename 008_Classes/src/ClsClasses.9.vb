@@ -9,7 +9,7 @@ Partial Public Class ClsClasses
     Public Function PricsItems(ByVal ItemID As String, ByVal UnID As String, ByVal BraID As String, ByVal Val As String)
         Try
             PricsItems = 0
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -56,19 +56,20 @@ Partial Public Class ClsClasses
             ' not affect it.
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
         Catch ex As SqlException
             Throw
         Catch ex As Exception
         End Try
     End Function
     ''' <summary>
-    ''' Any failure, including a failed connection, is caught and returns the value assigned so far,
-    ''' which is 0.
+    ''' A database error is passed on to the caller; any other failure is caught and returns the
+    ''' value assigned so far, which is 0.
     ''' </summary>
     Public Function PricsCustomerItems(ByVal ItemID As String, ByVal UnID As String, ByVal BraID As String, ByVal CustID As String)
         Try
             PricsCustomerItems = 0
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -89,6 +90,9 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -104,7 +108,7 @@ Partial Public Class ClsClasses
                 GetUnitBarcode = "0"
                 Exit Function
             End If
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -119,6 +123,7 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
         Catch ex As SqlException
             Throw
         Catch ex As Exception
@@ -131,7 +136,7 @@ Partial Public Class ClsClasses
     Public Function GetQuantityCurrentInvoice(ByVal ItemNo As String, ByVal WareNo As String, ByVal InvoiceNo As String, ByVal BatchNo As String)
         Try
             GetQuantityCurrentInvoice = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -151,6 +156,9 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -195,7 +203,7 @@ Partial Public Class ClsClasses
     Public Function GetQuantityReturn(ByVal ItemNo As String, ByVal UnitID As String, ByVal WareNo As String, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal BachNo As String)
         Try
             GetQuantityReturn = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -227,6 +235,7 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
         Catch ex As SqlException
             Throw
         Catch ex As Exception
@@ -238,7 +247,7 @@ Partial Public Class ClsClasses
     Public Function GetQuantityReturnBouns(ByVal ItemNo As String, ByVal UnitID As String, ByVal WareNo As String, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal BachNo As String)
         Try
             GetQuantityReturnBouns = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -263,6 +272,9 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -274,7 +286,7 @@ Partial Public Class ClsClasses
     Public Function GetQuantityReturnR(ByVal ItemNo As String, ByVal UnitID As String, ByVal WareNo As String, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal BachNo As String, ByVal InvoiceCode As String)
         Try
             GetQuantityReturnR = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -303,6 +315,9 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -312,7 +327,7 @@ Partial Public Class ClsClasses
     Public Function GetQuantityReturnBounsR(ByVal ItemNo As String, ByVal UnitID As String, ByVal WareNo As String, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal BachNo As String, ByVal InvoiceCode As String)
         Try
             GetQuantityReturnBounsR = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -338,6 +353,9 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -348,7 +366,7 @@ Partial Public Class ClsClasses
     Public Function GetQuantityReturnOffer(ByVal ItemNo As String, ByVal UnitID As String, ByVal WareNo As String, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal BachNo As String, ByVal ProductItem As String, ByVal SpeciaState As String)
         Try
             GetQuantityReturnOffer = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -375,6 +393,9 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -384,7 +405,7 @@ Partial Public Class ClsClasses
     Public Function GetQuantityReturnOfferR(ByVal ItemNo As String, ByVal UnitID As String, ByVal WareNo As String, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal BachNo As String, ByVal InvoiceCode As String, ByVal ProductItem As String, ByVal SpeciaState As String)
         Try
             GetQuantityReturnOfferR = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -413,6 +434,9 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -423,7 +447,7 @@ Partial Public Class ClsClasses
     Public Function GetQuantityReturnOfferBouns(ByVal ItemNo As String, ByVal UnitID As String, ByVal WareNo As String, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal BachNo As String, ByVal ProductItem As String)
         Try
             GetQuantityReturnOfferBouns = "0"
-            Dim ConstrSales As New SqlClient.SqlConnection
+            Using ConstrSales As New SqlClient.SqlConnection
             ConstrSales.ConnectionString = SqlConstring
             Dim DbComm_Sales As New SqlClient.SqlCommand
             DbComm_Sales.Connection = ConstrSales
@@ -449,6 +473,9 @@ Partial Public Class ClsClasses
             DbComm_Sales.Dispose()
             DbRead_Sales.Close()
             ConstrSales.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
