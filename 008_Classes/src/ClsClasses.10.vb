@@ -12,8 +12,8 @@ Partial Public Class ClsClasses
     ''' </summary>
     Public Function GetQuantityReturnOfferBounsR(ByVal ItemNo As String, ByVal UnitID As String, ByVal WareNo As String, ByVal BraNo As String, ByVal InvoiceNo As String, ByVal Fy As String, ByVal Frm As String, ByVal BachNo As String, ByVal InvoiceCode As String, ByVal ProductItem As String)
         Try
-            ' This is set before the connection opens, so any error caught later still returns
-            ' "0".
+            ' This is set before the connection opens, so any other error caught later still
+            ' returns "0".
             GetQuantityReturnOfferBounsR = "0"
             Using Cn As New SqlConnection
             Cn.ConnectionString = SqlConstring
@@ -49,6 +49,8 @@ Partial Public Class ClsClasses
             dr.Close()
             Cn.Close()
             End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
@@ -319,6 +321,8 @@ Partial Public Class ClsClasses
             dr.Close()
             Cn.Close()
             End Using
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         End Try
     End Function
