@@ -107,4 +107,17 @@ Public Class ClassesTests
         Assert.Equal(0, Count("TreeAccount WHERE AccID='99881'"))
         Assert.Equal(0, Count("AccountBalance WHERE AccID='99881'"))
     End Sub
+
+    ''' <summary>With the database out of reach, the price and stock look-ups fail instead of giving 0.</summary>
+    <Fact>
+    Public Sub PriceAndStockLookUpsFailWhenTheDatabaseIsOutOfReach()
+        Dim Saved = Classes.ModClasses.SqlConstring
+        Classes.ModClasses.SqlConstring = New System.Data.SqlClient.SqlConnectionStringBuilder(Saved) With {.DataSource = "127.0.0.1,1", .ConnectTimeout = 1}.ConnectionString
+        Try
+            Assert.Throws(Of System.Data.SqlClient.SqlException)(Function() Cls.PricsItems("1", "1", "1", "0"))
+            Assert.Throws(Of System.Data.SqlClient.SqlException)(Function() Cls.GetQuantity("1", "1", "1", ""))
+        Finally
+            Classes.ModClasses.SqlConstring = Saved
+        End Try
+    End Sub
 End Class
