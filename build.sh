@@ -6,11 +6,11 @@ set -e
 cd "$(dirname "$0")"
 B="dotnet build -nologo -v:q -clp:ErrorsOnly -p:WarningLevel=0"
 for p in stubs/*/*.vbproj; do $B "$p"; done
-$B 008_Classes/src/Classes.vbproj
-$B 006_Reports/src/Reports.vbproj
-CYCLIC="001_Accounting/src/Accounting.vbproj 002_BasicData/src/BasicData.vbproj 003_InventoryStocks/src/InventoryStocks.vbproj 004_Purchases/src/Purchases.vbproj 005_PointOfSales/src/PointOfSales.vbproj"
+$B Classes/Classes.vbproj
+$B Reports/Reports.vbproj
+CYCLIC="Accounting/Accounting.vbproj BasicData/BasicData.vbproj Inventory_Stocks/InventoryStocks.vbproj Purchases/Purchases.vbproj PointOfSales/PointOfSales.vbproj"
 for p in $CYCLIC; do $B -p:RefPass=true "$p" >/dev/null || true; done
 for p in $CYCLIC; do $B -p:RefPass=true "$p"; done
 for p in $CYCLIC; do $B "$p"; done
-$B 007_SettingSystem/src/SettingSystem.vbproj
+$B SettingSystem/SettingSystem.vbproj
 if [ -d tests ]; then $B tests/Tests.vbproj; fi
