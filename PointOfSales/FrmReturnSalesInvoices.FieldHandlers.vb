@@ -241,7 +241,7 @@ Partial Public Class FrmReturnSalesInvoices
                 Dim ClsReport As New ClsReport
                 ClsReport.SetvaluesForReport(sqlst, DSReport, Rptype, "ViewAllInvoice_InvoiceDetails")
                 Dim FrmR As New FrmMainReport
-                Dim Ha2 As String = CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CashierFooter"))
+                Dim Ha2 As String = Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CashierFooter")
                 FrmR.GetValue3(11, Ha, Ha2)
                 FrmR.Show()
             Else

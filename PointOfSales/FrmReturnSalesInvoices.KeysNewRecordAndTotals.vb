@@ -328,10 +328,10 @@ Partial Public Class FrmReturnSalesInvoices
         For Each ctrl As Control In root.Controls
             EnableFalseTextBox(ctrl)
             If TypeOf (ctrl) Is TextBox Then
-                CType(ctrl, TextBox).Enabled = False
+                ctrl.Enabled = False
             End If
             If TypeOf (ctrl) Is ComboBox Then
-                CType(ctrl, ComboBox).Enabled = False
+                ctrl.Enabled = False
             End If
         Next
     End Sub
@@ -339,10 +339,10 @@ Partial Public Class FrmReturnSalesInvoices
         For Each ctrl As Control In root.Controls
             EnableTrueTextBox(ctrl)
             If TypeOf (ctrl) Is TextBox Then
-                CType(ctrl, TextBox).Enabled = True
+                ctrl.Enabled = True
             End If
             If TypeOf (ctrl) Is ComboBox Then
-                CType(ctrl, ComboBox).Enabled = True
+                ctrl.Enabled = True
             End If
         Next
 

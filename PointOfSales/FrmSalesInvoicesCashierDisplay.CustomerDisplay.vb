@@ -8,20 +8,20 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
     Public Sub GetScaleSetting()
         Dim x As Boolean
         ' A zero or non-numeric DSH keeps the designer size. DSW is only read when DSH is set.
-        x = Val(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "DSH"))) = 0
+        x = Val(Clsmain.GetRegValue(Clsmain.GetApplicationName, "DSH")) = 0
         If x = True Then
 
         Else
-            Me.Height = CInt(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "DSH")))
-            Me.Width = CInt(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "DSW")))
+            Me.Height = CInt(Clsmain.GetRegValue(Clsmain.GetApplicationName, "DSH"))
+            Me.Width = CInt(Clsmain.GetRegValue(Clsmain.GetApplicationName, "DSW"))
         End If
-        x = CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "BGDisplay")) = ""
+        x = Clsmain.GetRegValue(Clsmain.GetApplicationName, "BGDisplay") = ""
         If x = True Then
 
         Else
             ' An unreadable or missing background file is ignored and the current image stays.
             Try
-                Me.PictureBox3.Image = Image.FromFile(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "BGDisplay")))
+                Me.PictureBox3.Image = Image.FromFile(Clsmain.GetRegValue(Clsmain.GetApplicationName, "BGDisplay"))
 
             Catch ex As Exception
             End Try
@@ -115,7 +115,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 myPort = New SerialPort
                 myPort.PortName = PortNo
                 myPort.BaudRate = Speed
-                myPort.Parity = CType(ParitySelected, Parity)
+                myPort.Parity = ParitySelected
                 myPort.DataBits = CType(DataSelected, Integer)
                 ' StopSelected holds a Parity value, so the cast relies on matching enum numbers:
                 ' Odd (1) gives StopBits.One, Even (2) gives StopBits.Two, and Mark (3) gives
@@ -155,7 +155,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 myPort = New SerialPort
                 myPort.PortName = PortNo
                 myPort.BaudRate = Speed
-                myPort.Parity = CType(ParitySelected, Parity)
+                myPort.Parity = ParitySelected
                 myPort.DataBits = CType(DataSelected, Integer)
                 myPort.StopBits = CType(StopSelected, Integer)
                 myPort.Open()
@@ -193,7 +193,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 myPort = New SerialPort
                 myPort.PortName = PortNo
                 myPort.BaudRate = Speed
-                myPort.Parity = CType(ParitySelected, Parity)
+                myPort.Parity = ParitySelected
                 myPort.DataBits = CType(DataSelected, Integer)
                 myPort.StopBits = CType(StopSelected, Integer)
                 myPort.Open()

@@ -18,7 +18,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 ' barcode when GetUnitBarcode returns 1, otherwise as a batch number. If both
                 ' fail, the item is weighed by code and the method exits before the automatic add
                 ' below.
-                If CStr(s) = "" Then
+                If s = "" Then
                     If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                         GetBarcodeUnitItems("0")
                         CmbUnitName_SelectionChangeCommitted(sender, e)
@@ -173,7 +173,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 End If
                 ' An unknown name clears both item fields and keeps focus on the name, so no line
                 ' is built from it.
-                If CStr(s) = "" Then
+                If s = "" Then
                     MessageBox.Show(Clsmain.GetMsg("CmbItemNameNotN"), Clsmain.GetMsg("HeaderRepN"))
                     CmbItemNo.Text = ""
                     CmbItemName.Text = ""

@@ -72,7 +72,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                             QuantityBonus = CDbl(Math.Round(CDbl(Math.Truncate(Val(QuantityBuy))) \ CDbl(Reader("Quantity").ToString), 0)) * Val(Reader("QuantityBouns").ToString)
                             ' The free units come out of the same line, so the paid line keeps the
                             ' rest: 25 - 4 = 21. The total stays 25.
-                            Quantityitem = (CDbl(Math.Round(Val(QuantityBuy) - Val(QuantityBonus), 2)))
+                            Quantityitem = (Math.Round(Val(QuantityBuy) - Val(QuantityBonus), 2))
                             Row1 = IsValis(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue)
                             ' An empty result means no bonus line exists yet for this item and
                             ' batch. Otherwise the result is that line's row index, used as Row2.
@@ -93,21 +93,21 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                     newrow.Item("Quantity") = Val(QuantityBonus)
                                     newrow.Item("QuantityBouns") = 0
 
-                                    newrow.Item("Price") = CDbl(Math.Round(Val(Reader("Price").ToString), 3))
-                                    newrow.Item("TotalDetails") = CDbl(Math.Round(Val(newrow.Item("Quantity")) * Val(newrow.Item("Price")), 3))
+                                    newrow.Item("Price") = Math.Round(Val(Reader("Price").ToString), 3)
+                                    newrow.Item("TotalDetails") = Math.Round(Val(newrow.Item("Quantity")) * Val(newrow.Item("Price")), 3)
 
-                                    newrow.Item("DiscountDetails") = CDbl(Math.Round(Val(newrow.Item("Quantity")) * Val(Reader("DiscountDetails").ToString), 3))
+                                    newrow.Item("DiscountDetails") = Math.Round(Val(newrow.Item("Quantity")) * Val(Reader("DiscountDetails").ToString), 3)
 
                                     ' Tax is a percentage of the net of discount. For example,
                                     ' total 40, discount 4 and AmountVan 15 give (40 - 4) * 15 *
                                     ' 0.01 = 5.4.
-                                    newrow.Item("TaxDetails") = CDbl(Math.Round((Val(newrow.Item("TotalDetails") - Val(newrow.Item("DiscountDetails")))) * Val(Reader("AmountVan").ToString) * 0.01, 3))
-                                    newrow.Item("TaxPerItem") = CDbl(Math.Round(Val(Reader("AmountVan").ToString), 3))
+                                    newrow.Item("TaxDetails") = Math.Round((Val(newrow.Item("TotalDetails") - Val(newrow.Item("DiscountDetails")))) * Val(Reader("AmountVan").ToString) * 0.01, 3)
+                                    newrow.Item("TaxPerItem") = Math.Round(Val(Reader("AmountVan").ToString), 3)
 
-                                    newrow.Item("NetDetails") = CDbl(Math.Round(Val(newrow.Item("TotalDetails")) - Val(newrow.Item("DiscountDetails")) + Val(newrow.Item("TaxDetails")), 3))
+                                    newrow.Item("NetDetails") = Math.Round(Val(newrow.Item("TotalDetails")) - Val(newrow.Item("DiscountDetails")) + Val(newrow.Item("TaxDetails")), 3)
                                     newrow.Item("QuantityFull") = (Val(Me.TxtQtyFill.Text)).ToString
-                                    newrow.Item("CostPrice") = CDbl(Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3))
-                                    newrow.Item("OtherPrice") = CDbl(Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3))
+                                    newrow.Item("CostPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
+                                    newrow.Item("OtherPrice") = Math.Round(Val(Clsmain.PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, PriceSalesman)), 3)
                                     newrow.Item("OfferItem") = newrow.Item("ItemID")
                                     newrow.Item("ProductItem") = 0
 
@@ -135,14 +135,14 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                     ' it was.
                                     If CDbl(Quantityitem) <> 0 Then
                                         Me.DGVINVOICE.Rows(Row1).Cells("Quantity").Value = Val(Quantityitem)
-                                        Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("Quantity").Value) * Val(Me.DGVINVOICE.Rows(Row1).Cells("Price").Value), 3))
+                                        Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("Quantity").Value) * Val(Me.DGVINVOICE.Rows(Row1).Cells("Price").Value), 3)
                                         ' The discount is held as a line total, so it is scaled by
                                         ' the share still paid. For example, 25.000 on 25 units
                                         ' becomes 25 * 21 / 25 = 21.000.
-                                        Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value) * Val(Quantityitem) / Val(QuantityBuy), 3))
+                                        Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value) * Val(Quantityitem) / Val(QuantityBuy), 3)
 
-                                        Me.DGVINVOICE.Rows(Row1).Cells("TaxDetails").Value = CDbl(Math.Round((Val(Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value)) * Val(Reader("AmountVan").ToString) * 0.01, 3))
-                                        Me.DGVINVOICE.Rows(Row1).Cells("NetDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value) + Val(Me.DGVINVOICE.Rows(Row1).Cells("TaxDetails").Value), 3))
+                                        Me.DGVINVOICE.Rows(Row1).Cells("TaxDetails").Value = Math.Round((Val(Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value)) * Val(Reader("AmountVan").ToString) * 0.01, 3)
+                                        Me.DGVINVOICE.Rows(Row1).Cells("NetDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value) + Val(Me.DGVINVOICE.Rows(Row1).Cells("TaxDetails").Value), 3)
                                         Me.DGVINVOICE.Rows(Row1).Cells("SGroNo").Value = "FR" & Row1
                                         Me.DGVINVOICE.Rows(Row1).Cells("St").Value = 2
                                         ' On the bought line QuantityS holds the offer's buy
@@ -154,11 +154,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                             Else
                                 If CDbl(Quantityitem) <> 0 Then
                                     Me.DGVINVOICE.Rows(Row1).Cells("Quantity").Value = Val(Quantityitem)
-                                    Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("Quantity").Value) * Val(Me.DGVINVOICE.Rows(Row1).Cells("Price").Value), 3))
-                                    Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value) * Val(Quantityitem) / Val(QuantityBuy), 3))
-                                    Me.DGVINVOICE.Rows(Row1).Cells("TaxDetails").Value = CDbl(Math.Round((Val(Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value)) * Val(Reader("AmountVan").ToString) * 0.01, 3))
+                                    Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("Quantity").Value) * Val(Me.DGVINVOICE.Rows(Row1).Cells("Price").Value), 3)
+                                    Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value) * Val(Quantityitem) / Val(QuantityBuy), 3)
+                                    Me.DGVINVOICE.Rows(Row1).Cells("TaxDetails").Value = Math.Round((Val(Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value)) * Val(Reader("AmountVan").ToString) * 0.01, 3)
 
-                                    Me.DGVINVOICE.Rows(Row1).Cells("NetDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value) + Val(Me.DGVINVOICE.Rows(Row1).Cells("TaxDetails").Value), 3))
+                                    Me.DGVINVOICE.Rows(Row1).Cells("NetDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row1).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row1).Cells("DiscountDetails").Value) + Val(Me.DGVINVOICE.Rows(Row1).Cells("TaxDetails").Value), 3)
 
                                 End If
                                 ' The bonus line is looked up again after the bought line has been
@@ -166,11 +166,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                 Row2 = IsValisOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue, CmbItemNo.Text, BatchNo)
                                 If CDbl(QuantityBonus) <> 0 Then
                                     Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value = Val(QuantityBonus)
-                                    Me.DGVINVOICE.Rows(Row2).Cells("Price").Value = CDbl(Math.Round(Val(Reader("Price").ToString), 3))
-                                    Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value) * Val(Me.DGVINVOICE.Rows(Row2).Cells("Price").Value), 3))
-                                    Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value) * Val(Reader("DiscountDetails").ToString), 3))
-                                    Me.DGVINVOICE.Rows(Row2).Cells("TaxDetails").Value = CDbl(Math.Round((Val(Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value)) * Val(Reader("AmountVan").ToString) * 0.01, 3))
-                                    Me.DGVINVOICE.Rows(Row2).Cells("NetDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value) + Val(Me.DGVINVOICE.Rows(Row2).Cells("TaxDetails").Value), 3))
+                                    Me.DGVINVOICE.Rows(Row2).Cells("Price").Value = Math.Round(Val(Reader("Price").ToString), 3)
+                                    Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value) * Val(Me.DGVINVOICE.Rows(Row2).Cells("Price").Value), 3)
+                                    Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value) * Val(Reader("DiscountDetails").ToString), 3)
+                                    Me.DGVINVOICE.Rows(Row2).Cells("TaxDetails").Value = Math.Round((Val(Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value)) * Val(Reader("AmountVan").ToString) * 0.01, 3)
+                                    Me.DGVINVOICE.Rows(Row2).Cells("NetDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value) + Val(Me.DGVINVOICE.Rows(Row2).Cells("TaxDetails").Value), 3)
                                 Else
                                     ' The bonus fell to zero, so its line is dropped and the
                                     ' bought line loses its group tag and threshold.
@@ -214,20 +214,20 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                     newrow.Item("Quantity") = Val(QuantityBonus)
                                     newrow.Item("QuantityBouns") = 0
 
-                                    newrow.Item("Price") = CDbl(Math.Round(Val(Reader("Price").ToString), 3))
-                                    newrow.Item("TotalDetails") = CDbl(Math.Round(Val(newrow.Item("Quantity")) * Val(newrow.Item("Price")), 3))
+                                    newrow.Item("Price") = Math.Round(Val(Reader("Price").ToString), 3)
+                                    newrow.Item("TotalDetails") = Math.Round(Val(newrow.Item("Quantity")) * Val(newrow.Item("Price")), 3)
 
-                                    newrow.Item("DiscountDetails") = CDbl(Math.Round(Val(newrow.Item("Quantity")) * Val(Reader("DiscountDetails").ToString), 3))
+                                    newrow.Item("DiscountDetails") = Math.Round(Val(newrow.Item("Quantity")) * Val(Reader("DiscountDetails").ToString), 3)
 
-                                    newrow.Item("TaxDetails") = CDbl(Math.Round((Val(newrow.Item("TotalDetails") - Val(newrow.Item("DiscountDetails")))) * Val(Reader("AmountVan").ToString) * 0.01, 3))
-                                    newrow.Item("TaxPerItem") = CDbl(Math.Round(Val(Reader("AmountVan").ToString), 3))
+                                    newrow.Item("TaxDetails") = Math.Round((Val(newrow.Item("TotalDetails") - Val(newrow.Item("DiscountDetails")))) * Val(Reader("AmountVan").ToString) * 0.01, 3)
+                                    newrow.Item("TaxPerItem") = Math.Round(Val(Reader("AmountVan").ToString), 3)
 
-                                    newrow.Item("NetDetails") = CDbl(Math.Round(Val(newrow.Item("TotalDetails")) - Val(newrow.Item("DiscountDetails")) + Val(newrow.Item("TaxDetails")), 3))
+                                    newrow.Item("NetDetails") = Math.Round(Val(newrow.Item("TotalDetails")) - Val(newrow.Item("DiscountDetails")) + Val(newrow.Item("TaxDetails")), 3)
                                     newrow.Item("QuantityFull") = (Val(Me.TxtQtyFill.Text)).ToString
                                     ' Cost and other price are those of the free item, not the
                                     ' bought one.
-                                    newrow.Item("CostPrice") = CDbl(Math.Round(Val(Clsmain.PricsItems(newrow.Item("ItemID"), newrow.Item("UnitID"), BranchID, 2)), 3))
-                                    newrow.Item("OtherPrice") = CDbl(Math.Round(Val(Clsmain.PricsItems(newrow.Item("ItemID"), newrow.Item("UnitID"), BranchID, PriceSalesman)), 3))
+                                    newrow.Item("CostPrice") = Math.Round(Val(Clsmain.PricsItems(newrow.Item("ItemID"), newrow.Item("UnitID"), BranchID, 2)), 3)
+                                    newrow.Item("OtherPrice") = Math.Round(Val(Clsmain.PricsItems(newrow.Item("ItemID"), newrow.Item("UnitID"), BranchID, PriceSalesman)), 3)
                                     ' OfferItem records which bought item produced this bonus
                                     ' line.
                                     newrow.Item("OfferItem") = Reader("ItemID").ToString
@@ -261,11 +261,11 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                 Row2 = IsValisOffer(Reader("ItemSpID").ToString, Reader("UnitSpID").ToString, CmbWarehoseName.SelectedValue, Reader("BatchNo").ToString, CmbItemNo.Text, BatchNo)
                                 If CDbl(QuantityBonus) <> 0 Then
                                     Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value = Val(QuantityBonus)
-                                    Me.DGVINVOICE.Rows(Row2).Cells("Price").Value = CDbl(Math.Round(Val(Reader("Price").ToString), 3))
-                                    Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value) * Val(Me.DGVINVOICE.Rows(Row2).Cells("Price").Value), 3))
-                                    Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value) * Val(Reader("DiscountDetails").ToString), 3))
-                                    Me.DGVINVOICE.Rows(Row2).Cells("TaxDetails").Value = CDbl(Math.Round((Val(Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value)) * Val(Reader("AmountVan").ToString) * 0.01, 3))
-                                    Me.DGVINVOICE.Rows(Row2).Cells("NetDetails").Value = CDbl(Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value) + Val(Me.DGVINVOICE.Rows(Row2).Cells("TaxDetails").Value), 3))
+                                    Me.DGVINVOICE.Rows(Row2).Cells("Price").Value = Math.Round(Val(Reader("Price").ToString), 3)
+                                    Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value) * Val(Me.DGVINVOICE.Rows(Row2).Cells("Price").Value), 3)
+                                    Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("Quantity").Value) * Val(Reader("DiscountDetails").ToString), 3)
+                                    Me.DGVINVOICE.Rows(Row2).Cells("TaxDetails").Value = Math.Round((Val(Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value)) * Val(Reader("AmountVan").ToString) * 0.01, 3)
+                                    Me.DGVINVOICE.Rows(Row2).Cells("NetDetails").Value = Math.Round(Val(Me.DGVINVOICE.Rows(Row2).Cells("TotalDetails").Value) - Val(Me.DGVINVOICE.Rows(Row2).Cells("DiscountDetails").Value) + Val(Me.DGVINVOICE.Rows(Row2).Cells("TaxDetails").Value), 3)
                                 Else
                                     Me.DGVINVOICE.Rows.RemoveAt(Row2)
                                     Me.DGVINVOICE.Rows(Row1).Cells("SGroNo").Value = ""
@@ -282,7 +282,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                         ' A price-type offer only prefills the entry fields. The discount is the
                         ' per-unit amount times the quantity typed at this moment.
                         TxtPrice.Text = Val(Reader("Price").ToString)
-                        TxtDiscountItems.Text = CDbl(Math.Round(Val(Reader("DiscountDetails").ToString) * Val(TxtQty.Text), 3))
+                        TxtDiscountItems.Text = Math.Round(Val(Reader("DiscountDetails").ToString) * Val(TxtQty.Text), 3)
 
                     End If
                 End If

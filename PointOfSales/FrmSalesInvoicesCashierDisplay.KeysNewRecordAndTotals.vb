@@ -200,10 +200,10 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
         For Each ctrl As Control In root.Controls
             EnableFalseTextBox(ctrl)
             If TypeOf ctrl Is TextBox Then
-                CType(ctrl, TextBox).Enabled = False
+                ctrl.Enabled = False
             End If
             If TypeOf ctrl Is ComboBox Then
-                CType(ctrl, ComboBox).Enabled = False
+                ctrl.Enabled = False
             End If
         Next
     End Sub
@@ -211,10 +211,10 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
         For Each ctrl As Control In root.Controls
             EnableTrueTextBox(ctrl)
             If TypeOf ctrl Is TextBox Then
-                CType(ctrl, TextBox).Enabled = True
+                ctrl.Enabled = True
             End If
             If TypeOf ctrl Is ComboBox Then
-                CType(ctrl, ComboBox).Enabled = True
+                ctrl.Enabled = True
             End If
         Next
     End Sub
@@ -403,7 +403,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                                         " and FinancialID=" & FinancialID & _
                                                         " And Round((NetTotal-" & StrPayProvideCustomers & "),2)>0" & _
                                                         " and PrCuID=@PrCuID"
-                cmd.Parameters.AddWithValue("@PrCuID", CStr("" & Me.CmbNameCustomers.SelectedValue))
+                cmd.Parameters.AddWithValue("@PrCuID", "" & Me.CmbNameCustomers.SelectedValue)
                 Dim Reader As SqlDataReader = cmd.ExecuteReader
                 If Reader.Read Then
                     GetMinDateCustomers = Reader.Item("Date").ToString
