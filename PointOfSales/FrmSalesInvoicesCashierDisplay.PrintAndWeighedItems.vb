@@ -163,7 +163,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             Dim SubCat As String = ""
             Dim PerQty As String = "0"
 
-            If ClsPer.HasPermission(PermissionString, 283) = True Then
+            If ClsPer.HasPermission(PermissionString, Programs.NegativeBalanceItems) = True Then
                 Exit Function
             End If
             ' Quantities already on this invoice are subtracted, so stock is not counted twice for
