@@ -249,8 +249,7 @@ Partial Public Class FrmReturnSalesInvoices
     Private Sub MoveRow(ByVal i As Integer)
         Try
             If (DGVINVOICE.Rows.Count > 0) Then
-                Dim rowIndex As Int32 = DGVINVOICE.Rows.Count - 1
-                DGVINVOICE.CurrentCell = DGVINVOICE(0, rowIndex)
+                DGVINVOICE.CurrentCell = DGVINVOICE(0, DGVINVOICE.Rows.Count - 1)
             End If
         Catch ex As Exception
         End Try

@@ -450,8 +450,7 @@ Partial Public Class FrmReturnSalesInvoices
             If DGVINVOICE.Rows.Count > 0 Then
                 ' With lines entered, a change of salesman is undone if any line has warehouse 0.
                 ' It is also undone if the new salesman's HisWarhouse is not 0.
-                Dim GetWt As Boolean = GetWareHouseT()
-                If GetWt = True Then
+                If GetWareHouseT() = True Then
                     CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                     Exit Sub
                 Else

@@ -48,9 +48,6 @@ Partial Public Class FrmReturnSalesInvoices
 
         For Each c As Control In Controls
 
-            Dim ctrl As Control = c
-            ctrl = Nothing
-
             If TypeOf c Is Panel Then
                 For Each c1 As Control In c.Controls
                     Dim ctrlc1 As Control

@@ -353,8 +353,7 @@ Partial Public Class FrmReturnSalesInvoices
             Result = ""
             For Each Row As DataGridViewRow In DGVINVOICE.Rows
                 If Row.Cells("ItemID").Value = It And Row.Cells("UnitID").Value = Un And Row.Cells("WareHouseID").Value = Wa And Row.Cells("BatchNo").Value = Ba And Val(Row.Cells("Price").Value) = Val(Price) And Row.Cells("ProductItem").Value = Pr Then
-                    Dim RowIndex As Integer = Row.Cells("ItemID").RowIndex
-                    Result = RowIndex.ToString()
+                    Result = Row.Cells("ItemID").RowIndex.ToString()
                     Exit For
                 End If
             Next

@@ -193,8 +193,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
     Public Function OpenCashDrower()
         Try
             If Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier") <> "" Then
-                Dim ReportPath As String = Application.StartupPath & "\OpenCashDrower.rpt"
-                Report.Load(ReportPath)
+                Report.Load(Application.StartupPath & "\OpenCashDrower.rpt")
                 Report.PrintOptions.PrinterName = Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier")
                 Report.PrintToPrinter(1, True, 0, 0)
             End If

@@ -18,8 +18,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
                 If (DGVINVOICE.Rows.Count > 0) Then
                     ' Users with right 633 just confirm. Without it, a supervisor must approve
                     ' through FrmDeleteItemCashier.
-                    Dim SavePer As Boolean = ClsPer.HasPermission(PermissionString, 633)
-                    If SavePer = True Then
+                    If ClsPer.HasPermission(PermissionString, 633) = True Then
                         Dim result As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If result = vbYes Then
                             Exit Sub
@@ -53,8 +52,6 @@ Partial Public Class FrmReturnSalesInvoicesCashier
     ''' </summary>
     Public Sub flipflop()
         For Each _control As Control In Me.Controls
-            Dim cont As Control = _control
-            cont = Nothing
             If TypeOf _control Is Panel Then
                 For Each itm As Control In _control.Controls
                     Dim c As Control = itm

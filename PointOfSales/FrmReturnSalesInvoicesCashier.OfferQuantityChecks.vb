@@ -108,8 +108,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             X = ""
             For Each Row As DataGridViewRow In Me.DGVINVOICE.Rows
                 If Row.Cells("ItemID").Value = It And Row.Cells("UnitID").Value = Un And Row.Cells("WareHouseID").Value = Wa And Row.Cells("BatchNo").Value = Ba And Row.Cells("OfferItem").Value = Off And Row.Cells("ProductItem").Value = Pr Then
-                    Dim dd As Integer = Row.Cells("ItemID").RowIndex
-                    X = dd.ToString
+                    X = Row.Cells("ItemID").RowIndex.ToString
                     Exit For
                 End If
             Next
@@ -179,8 +178,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             For Each Row As DataGridViewRow In Me.DGVINVOICE.Rows
                 If Row.Cells("OfferItem").Value <> "0" Then
                     If Row.Cells("ItemID").Value = It And Row.Cells("UnitID").Value = Un And Row.Cells("WareHouseID").Value = Wa And Row.Cells("BatchNo").Value = Ba And Row.Cells("OfferItem").Value = Off And Row.Cells("ItemSpID").Value = ItSp Then
-                        Dim dd As Integer = Row.Cells("ItemID").RowIndex
-                        X = dd.ToString
+                        X = Row.Cells("ItemID").RowIndex.ToString
                         Exit For
                     End If
                 End If

@@ -229,8 +229,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
     ''' are text comparisons.
     ''' </summary>
     Public Function ShowAmountPercent(ByVal s As String)
-        Dim Strr = s.ToString
-        Dim ArrStr() As String = Strr.Split("%")
+        Dim ArrStr() As String = s.Split("%")
         If ArrStr.Length - 1 > 0 Then
             If ArrStr(0) > "0" Then
                 TxtDiscountItems.Text = Math.Round(((Val(TxtQty.Text) * Val(TxtPrice.Text)) * ArrStr(0) * 0.01), 3)
@@ -257,8 +256,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             ' TxtTaxItem is also a trigger, so this assignment re-enters the handler. The second
             ' pass writes the same text, and TextChanged does not fire again.
             TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
-            Dim Strr As String = TxtDiscountItems.Text
-            Dim ArrStr() As String = Strr.ToString.Split("%")
+            Dim ArrStr() As String = TxtDiscountItems.Text.Split("%")
             If ArrStr.Length - 1 > 0 Then
                 ' Text comparison: the part before % is used unless it sorts below "0". An empty
                 ' prefix such as in "%10" falls to the part after %.

@@ -129,8 +129,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 ' The single byte 12 always goes out first, with a 500 ms pause before the text.
                 ' All three display routines keep this same order.
                 myByteBuffer(0) = 12
-                Dim ByteList As Byte() = myByteBuffer
-                myPort.Write(ByteList, 0, 1)
+                myPort.Write(myByteBuffer, 0, 1)
                 System.Threading.Thread.Sleep(500)
                 myPort.WriteLine(MSGWelcome)
 
@@ -163,8 +162,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 Dim myByteBuffer(0) As Byte
 
                 myByteBuffer(0) = 12
-                Dim ByteList As Byte() = myByteBuffer
-                myPort.Write(ByteList, 0, 1)
+                myPort.Write(myByteBuffer, 0, 1)
                 System.Threading.Thread.Sleep(500)
                 ' Val keeps only the leading number, so "12.5abc" sends 12.5 and an empty box
                 ' sends 0.
@@ -201,8 +199,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 Dim myByteBuffer(0) As Byte
 
                 myByteBuffer(0) = 12
-                Dim ByteList As Byte() = myByteBuffer
-                myPort.Write(ByteList, 0, 1)
+                myPort.Write(myByteBuffer, 0, 1)
                 System.Threading.Thread.Sleep(500)
                 myPort.Write("Total =")
                 myPort.WriteLine(TxtNet.Text)

@@ -270,8 +270,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             ' comes off as 10 percent of price * qty.
             TxtTaxItem.Text = Math.Round(((Val(TxtPrice.Text) * Val(TxtQty.Text)) - Clsmain.ItemDiscountValue(TxtDiscountItems.Text, Val(TxtPrice.Text) * Val(TxtQty.Text))) * Val(TxtTaxPerItem.Text) * 0.01, 3)
 
-            Dim s As String = CType(TxtDiscountItems.Text, String)
-            Dim strs() As String = s.ToString.Split(New [Char]() {"%"c})
+            Dim strs() As String = TxtDiscountItems.Text.Split(New [Char]() {"%"c})
             ' When the discount holds a "%", the net takes that percent of price * qty instead of
             ' a flat amount. For example, qty 2, price 50 and "10%" give 100 - 10 + tax. With
             ' "%10" the first part is empty, and "" compares below "0", so strs(1) is used.

@@ -591,8 +591,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printcashier") = "" Then
             Else
                 ' The drawer is opened by printing this report to the cashier printer.
-                Dim reportPath As String = Application.StartupPath & "\OpenCashDrower.rpt"
-                Report.Load(reportPath)
+                Report.Load(Application.StartupPath & "\OpenCashDrower.rpt")
                 Report.PrintOptions.PrinterName = Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printcashier")
 
                 ' One copy, collated. Page 0 to 0 prints every page.
