@@ -87,8 +87,8 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
          MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
           MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
-        ' 6 is the numeric value of DialogResult.Yes. Any other answer keeps the current record.
-        If DIE = 6 Then
+        ' Any other answer than Yes keeps the current record.
+        If DIE = vbYes Then
 
             NEWRECORD()
 
