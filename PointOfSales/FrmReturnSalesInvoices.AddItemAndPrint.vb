@@ -322,10 +322,10 @@ Partial Public Class FrmReturnSalesInvoices
     ''' closed, so its entries survive the search.
     ''' </summary>
     Public Sub BTNFINDRECORD()
-        Dim siF As New FrmReportOfReturnSalesInvoices
-        siF.GetTypeAddjR(1)
-        siF.MdiParent = Me.MdiParent
-        siF.Show()
+        Dim theForm As New FrmReportOfReturnSalesInvoices
+        theForm.GetTypeAddjR(1)
+        theForm.MdiParent = Me.MdiParent
+        theForm.Show()
         Me.Hide()
     End Sub
     Private Sub BtnFind_Click(sender As Object, e As EventArgs) Handles BtnFind.Click

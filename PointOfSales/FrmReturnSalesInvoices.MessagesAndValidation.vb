@@ -47,12 +47,12 @@ Partial Public Class FrmReturnSalesInvoices
                     Exit Sub
                 End If
             End If
-            Dim mals(2)
-            mals = Clsmain.GetEmailData()
+            Dim EmailData(2)
+            EmailData = Clsmain.GetEmailData()
             Dim UserNameBranch, EmailBranch, PasswordBranch As String
-            UserNameBranch = mals(0)
-            EmailBranch = mals(1)
-            PasswordBranch = mals(2)
+            UserNameBranch = EmailData(0)
+            EmailBranch = EmailData(1)
+            PasswordBranch = EmailData(2)
             ' Without a branch address there is no sender or recipient, so nothing is sent.
             If EmailBranch = "" Then
                 Exit Sub

@@ -72,8 +72,8 @@ Partial Public Class FrmReturnSalesInvoices
                 'End Column 1 row 1 and 2
                 Body = Body & "</table></body></html>"
 
-                Dim htmlView__1 As AlternateView = AlternateView.CreateAlternateViewFromString(Body, Nothing, "text/html")
-                mail.AlternateViews.Add(htmlView__1)
+                Dim HtmlView As AlternateView = AlternateView.CreateAlternateViewFromString(Body, Nothing, "text/html")
+                mail.AlternateViews.Add(HtmlView)
                 ' Add HTML to e-mail
                 mail.IsBodyHtml = True
 
@@ -99,7 +99,7 @@ Partial Public Class FrmReturnSalesInvoices
                 ' The PDF stream must stay open until Send returns, because the attachment
                 ' reads from it while the message is sent.
                 tf.Dispose()
-                htmlView__1.Dispose()
+                HtmlView.Dispose()
                 End Try
             Else
                 Dim imgLink As New LinkedResource(PathImg, "image/png")
@@ -125,11 +125,11 @@ Partial Public Class FrmReturnSalesInvoices
                 'End Column 1 row 1 and 2
                 Body = Body & "</table></body></html>"
 
-                Dim htmlView__1 As AlternateView = AlternateView.CreateAlternateViewFromString(Body, Nothing, "text/html")
+                Dim HtmlView As AlternateView = AlternateView.CreateAlternateViewFromString(Body, Nothing, "text/html")
                 ' Adding the image to the HTML view sends it inline, so the body can show it
                 ' without a separate attachment.
-                htmlView__1.LinkedResources.Add(imgLink)
-                mail.AlternateViews.Add(htmlView__1)
+                HtmlView.LinkedResources.Add(imgLink)
+                mail.AlternateViews.Add(HtmlView)
                 ' Add HTML to e-mail
                 mail.IsBodyHtml = True
 
@@ -150,7 +150,7 @@ Partial Public Class FrmReturnSalesInvoices
                 sm.Send(mail)
                 Finally
                 tf.Dispose()
-                htmlView__1.Dispose()
+                HtmlView.Dispose()
                 End Try
             End If
 

@@ -252,7 +252,7 @@ Partial Public Class FrmReturnSalesInvoicesCashier
 
     Function BTNPRINTED()
         Dim da As SqlClient.SqlDataAdapter
-        Dim reconnn As SqlClient.SqlDataAdapter
+        Dim CompanyAdapter As SqlClient.SqlDataAdapter
 
         Dim strSql As String
         Dim connn As SqlClient.SqlConnection
@@ -275,9 +275,9 @@ Partial Public Class FrmReturnSalesInvoicesCashier
             ' company image when it is not null. The branch VAT number replaces the company one
             ' unless it is an empty string.
             strSql = "SELECT CompanyCode,CountryID,CityID,Phone +' - '+ (Select BWPhone from BranchsAndWarehouse where BWCode=@BranchID) as Phone,Fax +' - ' +(Select BWFax from BranchsAndWarehouse where BWCode=@BranchID) as Fax,Emails,PBox,Case when (Select BWImage from BranchsAndWarehouse where BWCode=@BranchID) IS NOT Null then (Select BWImage from BranchsAndWarehouse where BWCode=@BranchID) else CIImage End  as CIImage,CityNameArb,CityNameEng,CINameArb,CINameEng as CINameEng,CIAddressEng,CConNameEng,CConNameArb,CIAddressArb,Case When (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID)='' then CIVATNo else (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID) End as CIVATNo FROM ViewCompanyData"
-            reconnn = New SqlClient.SqlDataAdapter(strSql, connn)
-            reconnn.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID & "")
-            reconnn.Fill(DS, "ViewCompanyData")
+            CompanyAdapter = New SqlClient.SqlDataAdapter(strSql, connn)
+            CompanyAdapter.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID & "")
+            CompanyAdapter.Fill(DS, "ViewCompanyData")
             CR = ""
             Footer = ""
             ' Each language has its own report layout. Any other language leaves CR empty.

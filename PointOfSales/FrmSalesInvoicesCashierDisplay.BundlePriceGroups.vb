@@ -9,7 +9,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             Dim PS As String = "0"
             Dim Arr As String = ""
             Dim Qty As String = "0"
-            Dim blob As String = "0"
+            Dim RowNo As String = "0"
             Dim PriceSB As String = "0"
             For Each Rw As DataGridViewRow In DGVINVOICE.Rows
                 ' Rows with St = 1 already belong to a group and are never counted again.
@@ -32,14 +32,14 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                 Dim newDis As String = "0"
                                 Dim D As Array = Arr.Split("&")
                                 For Itm As Integer = 0 To D.Length - 1
-                                    blob = D(Itm)
+                                    RowNo = D(Itm)
                                     ' An empty entry is skipped, since the list can keep a
                                     ' trailing separator after a row was dropped.
-                                    If Not blob = "" Then
-                                        Dim TttCD As String = Round(Val(DGVINVOICE.Rows(blob).Cells("PriceS").Value) / Val(DGVINVOICE.Rows(blob).Cells("QuantityS").Value) * Val(DGVINVOICE.Rows(blob).Cells("Quantity").Value), 3) ' 3 per one
+                                    If Not RowNo = "" Then
+                                        Dim TotalCD As String = Round(Val(DGVINVOICE.Rows(RowNo).Cells("PriceS").Value) / Val(DGVINVOICE.Rows(RowNo).Cells("QuantityS").Value) * Val(DGVINVOICE.Rows(RowNo).Cells("Quantity").Value), 3) ' 3 per one
                                         ' Tax inside one share, e.g. 38.333 - 38.333 / 1.15 = 5.
-                                        Dim TaxCD As String = Round(Val(TttCD) - Val(TttCD) / (Val(DGVINVOICE.Rows(blob).Cells("TaxPerItem").Value) * 0.01 + 1), 3)
-                                        Dim DiscountCD As String = Val(DGVINVOICE.Rows(blob).Cells("TotalDetails").Value) - Val(TttCD) + Val(TaxCD)
+                                        Dim TaxCD As String = Round(Val(TotalCD) - Val(TotalCD) / (Val(DGVINVOICE.Rows(RowNo).Cells("TaxPerItem").Value) * 0.01 + 1), 3)
+                                        Dim DiscountCD As String = Val(DGVINVOICE.Rows(RowNo).Cells("TotalDetails").Value) - Val(TotalCD) + Val(TaxCD)
                                         ' A negative discount is carried forward into the next
                                         ' line's discount, so no line gets a negative discount.
                                         If Val(DiscountCD) + Val(newDis) < 0 Then
@@ -49,20 +49,20 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                                             DiscountCD = Val(DiscountCD) + Val(newDis)
                                             newDis = 0
                                         End If
-                                        DGVINVOICE.Rows(blob).Cells("DiscountDetails").Value = Round(Val(DiscountCD), 3)
-                                        DGVINVOICE.Rows(blob).Cells("TaxDetails").Value = Round(Val(TaxCD), 3)
-                                        DGVINVOICE.Rows(blob).Cells("NetDetails").Value = Round(Val(DGVINVOICE.Rows(blob).Cells("TotalDetails").Value) - Val(DGVINVOICE.Rows(blob).Cells("DiscountDetails").Value) + Val(DGVINVOICE.Rows(blob).Cells("TaxDetails").Value), 3)
+                                        DGVINVOICE.Rows(RowNo).Cells("DiscountDetails").Value = Round(Val(DiscountCD), 3)
+                                        DGVINVOICE.Rows(RowNo).Cells("TaxDetails").Value = Round(Val(TaxCD), 3)
+                                        DGVINVOICE.Rows(RowNo).Cells("NetDetails").Value = Round(Val(DGVINVOICE.Rows(RowNo).Cells("TotalDetails").Value) - Val(DGVINVOICE.Rows(RowNo).Cells("DiscountDetails").Value) + Val(DGVINVOICE.Rows(RowNo).Cells("TaxDetails").Value), 3)
 
-                                        DGVINVOICE.Rows(blob).Cells("St").Value = 1
+                                        DGVINVOICE.Rows(RowNo).Cells("St").Value = 1
                                         ' Every row in the group gets the same id, "PS" plus the
                                         ' first row's index, e.g. "PS4".
-                                        DGVINVOICE.Rows(blob).Cells("SGroNo").Value = "PS" & D(0)
+                                        DGVINVOICE.Rows(RowNo).Cells("SGroNo").Value = "PS" & D(0)
                                     End If
                                 Next
                                 ' Reset so later matching rows start a new group.
                                 PS = 0
                                 Qty = 0
-                                blob = 0
+                                RowNo = 0
                                 Arr = ""
                             Else
 

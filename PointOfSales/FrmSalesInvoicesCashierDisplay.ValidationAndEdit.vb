@@ -83,12 +83,12 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
         End If
     End Function
     Private Sub BTNUNDORECORD()
-        Dim DIE As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), _
+        Dim Answer As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), _
          MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
           MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
         ' Any other answer than Yes keeps the current record.
-        If DIE = vbYes Then
+        If Answer = vbYes Then
 
             NEWRECORD()
 
