@@ -233,7 +233,6 @@ Partial Public Class FrmInvoiceJobOrder
         End If
     End Function
     Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
-        Dim s As Integer = 0
         Dim ItemJoin As String = Clsmain.GetItemJoin(CmbItemNo.Text)
         Dim Answer1 As String = ""
         If CmbItemNo.Text.Trim = "" Then

@@ -52,7 +52,6 @@ Partial Public Class FrmInvoiceJobOrder
             Dim Cmd As SqlCommand
             Cmd = New SqlCommand()
             Cmd.Connection = Sqlconn
-            Dim Posid As Int16 = 0
 
             Cmd.CommandText = "SELECT ItemID  As ItemIDJ,UnitID as UnitIDJ," + MName + " as ItemName,"
 

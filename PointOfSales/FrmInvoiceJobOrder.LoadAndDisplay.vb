@@ -279,12 +279,10 @@ Partial Public Class FrmInvoiceJobOrder
     Private Sub LoadDispayInvoices()
         Dim cn As New SqlConnection()
         Try
-            Dim Query As String = ""
             cn.ConnectionString = SqlConstring
             cn.Open()
             Dim cmd As New SqlCommand()
             cmd.Connection = cn
-            Dim i As Int16 = 0
             cmd.CommandText = "Select * from AllInvoices where BranchID=@BranchID and FinancialID=@FinancialID and FrmValue=30 and InvoiceCode=@InvoiceCode"
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             cmd.Parameters.AddWithValue("@FinancialID", FinancialID)

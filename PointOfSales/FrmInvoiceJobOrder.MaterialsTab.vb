@@ -281,7 +281,6 @@ Partial Public Class FrmInvoiceJobOrder
 
     End Function
     Sub BtnAddItemsMr()
-        Dim Row As Integer = 0
 
         If CmbItemNoMr.Text.Trim = "" Then
 

@@ -5,7 +5,6 @@ Partial Public Class FrmQuotations
 
     Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
         Dim Result As String
-        Dim Result_1 As Integer = 0
         ' Read later as a count: above zero means the item has component items and the user is
         ' offered to expand them.
         Result = Clsmain.GetItemJoin(CmbItemNo.Text)
@@ -230,7 +229,6 @@ Partial Public Class FrmQuotations
             ' text, not passed as a parameter.
             PriceItems = Clsmain.GetPrice(CmbPrice.SelectedIndex)
 
-            Dim FlagNum As Short
             Dim Result As String
             Result = ""
 
@@ -240,7 +238,6 @@ Partial Public Class FrmQuotations
             ConnectionDetails.Open()
             CommandDetails = New SqlCommand
             CommandDetails.Connection = ConnectionDetails
-            FlagNum = 0
 
             ' QuantityJ is the component quantity per parent multiplied by @Qty. Join items of
             ' TypeItems 5 are excluded.

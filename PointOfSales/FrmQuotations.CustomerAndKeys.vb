@@ -180,8 +180,6 @@ Partial Public Class FrmQuotations
         Try
             ' Customer settings are applied only while the form allows saving.
             If BtnSave.Enabled = True Then
-                Dim BanValue As String
-                BanValue = ""
                 Using sqlConnection1 As New SqlConnection
                 Dim cmd As New SqlCommand
                 Dim reader As SqlDataReader

@@ -133,8 +133,6 @@ Partial Public Class FrmQuotations
 
         Try
 
-            Dim DiscountAmount As String = "0"
-            Dim damount As String = "0"
 
             If BtnSave.Enabled = True Then
                 If Val(TxtDiscountAmount.Text) > Val(Clsmain.GetDisNo(Me.TxtTotals.Text)) Then
@@ -315,7 +313,6 @@ Partial Public Class FrmQuotations
         If TxtNetItems.ReadOnly = False Then
 
             Dim PriceNo As String = "0"
-            Dim QtyPriceNo As String = "0"
             ' With a zero or empty quantity no price can be derived, so it is set to 0.
             If Val(TxtQty.Text) > 0 Then
 
@@ -331,7 +328,6 @@ Partial Public Class FrmQuotations
                 ' 15) / 3 = 35. Qty is above 0 here, so the division cannot be by zero.
                 Dim PriceValue As String = Math.Round((Val(TTNo) + Val(DisNo) - Val(TAx)) / Val(Me.TxtQty.Text), 3)
                 PriceNo = "0"
-                QtyPriceNo = "0"
 
                 ' This check recomputes the net from the derived price; if rounding keeps it from
                 ' matching, the typed discount is dropped and the price is searched for upward
@@ -376,7 +372,6 @@ Partial Public Class FrmQuotations
         If frm.objRe(0) <> "" Then
             Using m_streamReader As System.IO.StreamReader = System.IO.File.OpenText(frm.objRe(0))
             Dim Lins As String
-            Dim l As Integer = 1
             Do
                 Lins = m_streamReader.ReadLine()
 

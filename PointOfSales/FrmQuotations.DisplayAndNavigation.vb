@@ -240,14 +240,10 @@ Partial Public Class FrmQuotations
         Dim SCon As New SqlConnection
         Try
 
-            Dim ReQno As String
-            ReQno = ""
             SCon.ConnectionString = SqlConstring
             SCon.Open()
             Dim SCmd As New SqlCommand
             SCmd.Connection = SCon
-            Dim CountColum1 As Int16
-            CountColum1 = 0
             ' FinancialID is part of the filter, so a code outside the current financial year
             ' loads no header. FrmValue 8 matches the list filled in Shown.
             SCmd.CommandText = "Select * from AllInvoices where BranchID=@BranchID and FinancialID=@FinancialID and FrmValue=8 and InvoiceCode=@InvoiceCode"

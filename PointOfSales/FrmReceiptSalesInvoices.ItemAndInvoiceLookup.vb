@@ -218,7 +218,6 @@ Partial Public Class FrmReceiptSalesInvoices
     Private Sub GetDisCustomer()
         Try
             If BtnSave.Enabled = True Then
-                Dim Status As String = ""
                 Dim cn As SqlConnection
                 cn = New SqlConnection
                 cn.ConnectionString = SqlConstring
@@ -227,7 +226,6 @@ Partial Public Class FrmReceiptSalesInvoices
                 Dim cm As SqlCommand
                 cm = New SqlCommand
                 cm.Connection = cn
-                Dim Return2 As Int16 = 0
                 cm.CommandText = "Select DiscountPriceType,DiscountPriceValue,SalemanID,Taxable from ProviderCustomers where BranchID=@BranchID and " & _
                 "FrmValueCust=0 and ProviderCustomerID=@ProviderCustomerID"
                 cm.Parameters.AddWithValue("@BranchID", BranchID)

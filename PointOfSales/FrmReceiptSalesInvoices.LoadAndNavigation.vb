@@ -281,12 +281,10 @@ Partial Public Class FrmReceiptSalesInvoices
         Dim con As New SqlConnection
         Dim read As SqlClient.SqlDataReader = Nothing
         Try
-            Dim strgetData As String = ""
             con.ConnectionString = SqlConstring
             con.Open()
             Dim cmd As New SqlCommand
             cmd.Connection = con
-            Dim IfPay As Short = 0
             ' FrmValue 20 selects this screen's document type. Only invoices in the current branch
             ' and financial year are found.
             cmd.CommandText = "Select * from AllInvoices where BranchID=@BranchID and FinancialID=@FinancialID and FrmValue=20 and InvoiceCode=@InvoiceCode"

@@ -7,7 +7,6 @@ Partial Public Class FrmReceiptSalesInvoices
         Try
 
             CheckQty = False
-            Dim StrQty As String = ""
             Dim CheckQty1 As String
             Dim Qt As String = "0"
 

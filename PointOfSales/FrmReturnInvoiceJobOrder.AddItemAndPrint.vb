@@ -272,7 +272,6 @@ Partial Public Class FrmReturnInvoiceJobOrder
         Try
             CheckQty = False
             Dim Qtt As String = ""
-            Dim Total As String = ""
             Dim Check As String = "0"
             ' Returnable base quantity is what the sales invoice allows back for this item,
             ' warehouse and batch, minus what the grid already holds for the same key.

@@ -309,8 +309,6 @@ Partial Public Class FrmReturnInvoiceJobOrder
             ' This runs only while the form can still save, so viewing a saved invoice does not
             ' change its salesman.
             If BtnSave.Enabled = True Then
-                Dim Ch As String
-                Ch = ""
                 Dim cmd As New SqlClient.SqlCommand
                 Using Mycon As New SqlClient.SqlConnection
                 Dim dr As SqlClient.SqlDataReader
@@ -320,8 +318,6 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
                 cmd.Connection = Mycon
 
-                Dim I As Int16
-                I = 0
 
                 ' Only rows with FrmValueCust 0 are read. If none matches, the salesman and ProTax
                 ' are left unchanged.

@@ -288,13 +288,11 @@ Partial Public Class FrmReturnInvoiceJobOrder
     Private Sub LoadDispayInvoices()
         Try
 
-            Dim _search As String = ""
             Dim connection As New SqlConnection()
             connection.ConnectionString = SqlConstring
             connection.Open()
             Dim command As New SqlCommand()
             command.Connection = connection
-            Dim k As Short = 0
 
             ' TxtID holds the list's selected value, which is matched against InvoiceCode. The
             ' same query limits to the current branch, financial year and FrmValue 31.

@@ -112,15 +112,12 @@ Partial Public Class FrmSpecialOffers
     End Function
     Private Sub LoadDispayInvoices()
         Try
-            Dim chkpayment As Short
-            Dim SqlCon As String = ""
             Dim cmdd As SqlClient.SqlCommand
             Dim conDs As New SqlClient.SqlConnection
             conDs.ConnectionString = SqlConstring
             conDs.Open()
             Try
             cmdd = New SqlClient.SqlCommand() : cmdd.Connection = conDs
-            chkpayment = 0
             cmdd.CommandText = "Select * from AllInvoices where BranchID=@BranchID and FinancialID=@FinancialID and FrmValue=21 and InvoiceCode=@InvoiceCode"
             cmdd.Parameters.AddWithValue("@BranchID", BranchID)
             cmdd.Parameters.AddWithValue("@FinancialID", FinancialID)
@@ -152,15 +149,12 @@ Partial Public Class FrmSpecialOffers
     ''' </summary>
     Private Sub LoadDispayInvoicesBranch(ByVal IDR As String, ByVal BrIDR As String)
         Try
-            Dim chkpayment As Short
-            Dim SqlCon As String = ""
             Dim cmdd As SqlClient.SqlCommand
             Dim conDs As New SqlClient.SqlConnection
             conDs.ConnectionString = SqlConstring
             conDs.Open()
             Try
             cmdd = New SqlClient.SqlCommand() : cmdd.Connection = conDs
-            chkpayment = 0
             cmdd.CommandText = "Select * from AllInvoices where FinancialID=@FinancialID and FrmValue=21 and InvoiceCode=@InvoiceCode and BranchID=@BranchID"
             cmdd.Parameters.AddWithValue("@FinancialID", FinancialID)
             cmdd.Parameters.AddWithValue("@InvoiceCode", IDR)

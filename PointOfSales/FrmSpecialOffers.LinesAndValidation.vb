@@ -305,7 +305,6 @@ Partial Public Class FrmSpecialOffers
         End If
     End Function
     Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
-        Dim Row2 As Integer = 0
         If CmbItemNo.Text.Trim = "" Then
             CmbItemNo.Focus()
             Exit Sub
