@@ -163,23 +163,17 @@ Partial Public Class FrmInvoiceJobOrder
         Dim ctl2 As Control
         Dim ctl3 As Control
         For Each ctl In Me.Controls
-            Dim x As Control = ctl
-            x = Nothing
             For Each ctl2 In ctl.Controls
                 If TypeOf (ctl2) Is TabPage Then
                     For Each ctl3 In ctl2.Controls
-                        Dim y As Control = ctl3
                         ' Mirrors each control horizontally as new Left = container width - (Left
                         ' + Width). For example, with width 500, Left 20 and Width 100, the new
                         ' Left is 380. Only controls on tab pages, and one level of panels inside
                         ' them, are moved.
-                        y.Location = New Point(Val(ctl2.Width - (ctl3.Left + ctl3.Width)), ctl3.Top)
-                        y = Nothing
+                        ctl3.Location = New Point(Val(ctl2.Width - (ctl3.Left + ctl3.Width)), ctl3.Top)
                         If TypeOf (ctl3) Is Panel Then
                             For Each ctl4 As Control In ctl3.Controls
-                                Dim z As Control = ctl4
-                                z.Location = New Point(Val(ctl3.Width - (ctl4.Left + ctl4.Width)), ctl4.Top)
-                                z = Nothing
+                                ctl4.Location = New Point(Val(ctl3.Width - (ctl4.Left + ctl4.Width)), ctl4.Top)
                             Next
                         End If
                     Next

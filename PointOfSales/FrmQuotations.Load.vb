@@ -128,18 +128,16 @@ Partial Public Class FrmQuotations
     ''' </summary>
     Sub flipflop()
         For Each Ctrl As Control In Me.Controls
-            Dim CtrlLoc As Control = Ctrl
             ' Only direct children of top-level panels move. Controls placed straight on the form,
             ' and the children of panels nested inside another panel, keep their positions.
             If TypeOf Ctrl Is Panel Then
 
 
                 For Each e As Control In Ctrl.Controls
-                    Dim CrrC As Control = e
                     ' Mirrors each child across the panel's vertical centre line, keeping Top.
                     ' Example: a 400-wide panel with a child at Left 10, Width 100 moves it to
                     ' Left 290.
-                    CrrC.Location = New Point(Val(Ctrl.Width - (e.Left + e.Width)), e.Top)
+                    e.Location = New Point(Val(Ctrl.Width - (e.Left + e.Width)), e.Top)
                 Next
             End If
         Next

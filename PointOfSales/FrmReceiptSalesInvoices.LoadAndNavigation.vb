@@ -19,17 +19,13 @@ Partial Public Class FrmReceiptSalesInvoices
 
     Sub flipflop()
         For Each ctrl As Control In Me.Controls
-            Dim wtf As Control = ctrl
-            wtf = Nothing
             If TypeOf ctrl Is Panel Then
                 For Each c As Control In ctrl.Controls
-                    Dim ww As Control = c
                     ' This mirrors each direct child of a top-level Panel horizontally. For
                     ' example, in a 500-wide panel a control at Left 20 with Width 100 moves to
                     ' Left 380. Running it twice restores the layout, and nested panels are not
                     ' touched.
-                    ww.Location = New Point(Val(ctrl.Width - (c.Left + c.Width)), c.Top)
-                    ww = Nothing
+                    c.Location = New Point(Val(ctrl.Width - (c.Left + c.Width)), c.Top)
                 Next
             End If
         Next

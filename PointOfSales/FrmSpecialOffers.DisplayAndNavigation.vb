@@ -32,15 +32,12 @@ Partial Public Class FrmSpecialOffers
     End Sub
     Sub flipflop()
         For Each c As Control In Controls
-            Dim xx As Control = c : xx = Nothing
             If (TypeOf (c) Is Panel) Then
                 For Each h As Control In c.Controls
-                    Dim xx2 As Control = h
                     ' This mirrors each direct child of a top-level panel horizontally. For a
                     ' panel 500 wide, a child at left 20 and width 100 moves to 380. Nested
                     ' controls are not moved.
-                    xx2.Location = New Point(Val(c.Width - (h.Left + h.Width)), h.Top)
-                    xx2 = Nothing
+                    h.Location = New Point(Val(c.Width - (h.Left + h.Width)), h.Top)
                 Next
             End If
         Next
