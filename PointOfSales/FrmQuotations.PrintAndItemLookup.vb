@@ -20,7 +20,7 @@ Partial Public Class FrmQuotations
             Dim ReportName As String = ""
             ' The viewer path is taken when ChprintQuotation is exactly "True" or Chprintinvoice
             ' is exactly "False". Otherwise the quotation goes straight to the configured printer.
-            Dim NewReport As Boolean = (CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintQuotation")) = "True") Or (CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "Chprintinvoice")) = "False")
+            Dim NewReport As Boolean = (Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintQuotation") = "True") Or (Clsmain.GetRegValue(Clsmain.GetApplicationName(), "Chprintinvoice") = "False")
             If NewReport Then
                 Dim InvoiceKey As String = InvoiceCodeLiteral()
                 ' Only when IsValisProPrint returns "1" does the user choose. Answering No keeps
@@ -47,7 +47,7 @@ Partial Public Class FrmQuotations
                 newRep.SetvaluesForReport(MySQL, CR, RPath, "ViewAllInvoice_InvoiceDetails")
                 ' The report name depends only on ChprintQuotation, so the viewer path entered
                 ' through Chprintinvoice uses "14".
-                If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintQuotation")) = "True" Then
+                If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintQuotation") = "True" Then
                     ReportName = "2"
                 Else
                     ReportName = "14"

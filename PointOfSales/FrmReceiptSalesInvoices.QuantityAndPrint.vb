@@ -159,7 +159,7 @@ Partial Public Class FrmReceiptSalesInvoices
             Dim Ds As Reports.DSReport = New Reports.DSReport
             Dim Frm As Reports.FrmMainReport = New Reports.FrmMainReport
             Dim Rpt As String = ""
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintReceipt")) = "True" Or CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "Chprintinvoice")) = "False" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintReceipt") = "True" Or Clsmain.GetRegValue(Clsmain.GetApplicationName(), "Chprintinvoice") = "False" Then
                 strSQLString = "Select InvNo as InvoiceID, RInvNo as ReturnInvoiceID ,* from ViewAllInvoice_InvoiceDetails where InvoiceCode=" & TxtID.Text & " Order By ID"
                 Dim Path As String = ""
                 Dim S As Reports.ClsReport = New Reports.ClsReport
@@ -170,7 +170,7 @@ Partial Public Class FrmReceiptSalesInvoices
                     Path = Application.StartupPath & "\DeliverySalesInvoicesEng.rpt"
                 End If
                 S.SetvaluesForReport(strSQLString, Ds, Path, "ViewAllInvoice_InvoiceDetails")
-                If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintReceipt")) = "True" Then
+                If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintReceipt") = "True" Then
                     Rpt = "2"
 
                 Else
@@ -242,7 +242,7 @@ Partial Public Class FrmReceiptSalesInvoices
                 Catch ex As Exception
 
                 End Try
-                Report.PrintOptions.PrinterName = CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printinvoice"))
+                Report.PrintOptions.PrinterName = Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printinvoice")
                 Report.PrintOptions.PaperSize = Clsmain.GetPapersizeID(Report.PrintOptions.PrinterName.ToString, "lanmebex")
 
                 Report.PrintToPrinter(1, True, 0, 0)

@@ -49,13 +49,13 @@ Er:
             ' calls, which the procedure maps by name.
             com.CommandText = "Insert_AllInvoices"
             com.Parameters.Add("@InvoiceCode", SqlDbType.Int).Direction = ParameterDirection.Input
-            com.Parameters(0).Value = CStr(TxtID.Text)
+            com.Parameters(0).Value = TxtID.Text
 
             com.Parameters.Add("@InvoiceID", SqlDbType.Int).Direction = ParameterDirection.Input
-            com.Parameters(1).Value = CStr(TxtInvoiceNo.Text)
+            com.Parameters(1).Value = TxtInvoiceNo.Text
 
             com.Parameters.Add("@CashierID", SqlDbType.Int).Direction = ParameterDirection.Input
-            com.Parameters(2).Value = CInt(0)
+            com.Parameters(2).Value = 0
 
             com.Parameters.Add("@BranchID", SqlDbType.Int).Direction = ParameterDirection.Input
             com.Parameters(3).Value = BranchID
@@ -260,40 +260,40 @@ Er:
 
                 If Not rw.IsNewRow Then
 
-                    com.Parameters(0).Value = CStr(TxtID.Text)
+                    com.Parameters(0).Value = TxtID.Text
                     ' Cells read with .Value.ToString must not hold Nothing. A Nothing value
                     ' raises an exception, and the Catch then rolls back the whole save, header
                     ' included.
-                    com.Parameters(1).Value = CStr(rw.Cells("ItemID").Value.ToString)
-                    com.Parameters(2).Value = CStr(rw.Cells("UnitID").Value.ToString)
-                    com.Parameters(3).Value = CStr(rw.Cells("WarehouseID").Value.ToString)
+                    com.Parameters(1).Value = rw.Cells("ItemID").Value.ToString
+                    com.Parameters(2).Value = rw.Cells("UnitID").Value.ToString
+                    com.Parameters(3).Value = rw.Cells("WarehouseID").Value.ToString
                     ' Val reads the leading number and gives 0 for empty or non-numeric text. For
                     ' example, "3.5kg" becomes 3.5.
-                    com.Parameters(4).Value = CDbl(Val(rw.Cells("Quantity").Value))
-                    com.Parameters(5).Value = CDbl(Val(rw.Cells("QuantityBouns").Value))
-                    com.Parameters(6).Value = CDbl(Val(rw.Cells("QuantityFull").Value))
-                    com.Parameters(7).Value = CDbl(Val(rw.Cells("Price").Value.ToString))
-                    com.Parameters(8).Value = CDbl(Val(rw.Cells("TotalDetails").Value.ToString))
-                    com.Parameters(9).Value = CDbl(Val(rw.Cells("DiscountDetails").Value.ToString))
-                    com.Parameters(10).Value = CDbl(Val(rw.Cells("NetDetails").Value.ToString))
-                    com.Parameters(11).Value = CDbl(Val(rw.Cells("CostPrice").Value.ToString))
-                    com.Parameters(12).Value = CDbl(Val(rw.Cells("OtherPrice").Value.ToString))
-                    com.Parameters(13).Value = CStr(rw.Cells("OfferItem").Value.ToString)
-                    com.Parameters(14).Value = CStr(rw.Cells("ProductItem").Value.ToString)
-                    com.Parameters(15).Value = CStr(rw.Cells("SerialNo").Value.ToString)
-                    com.Parameters(16).Value = CStr(rw.Cells("NotesItem").Value.ToString)
-                    com.Parameters(17).Value = CDbl(Val(rw.Cells("TaxDetails").Value.ToString))
-                    com.Parameters(18).Value = CDbl(Val(rw.Cells("TaxPerItem").Value.ToString))
+                    com.Parameters(4).Value = Val(rw.Cells("Quantity").Value)
+                    com.Parameters(5).Value = Val(rw.Cells("QuantityBouns").Value)
+                    com.Parameters(6).Value = Val(rw.Cells("QuantityFull").Value)
+                    com.Parameters(7).Value = Val(rw.Cells("Price").Value.ToString)
+                    com.Parameters(8).Value = Val(rw.Cells("TotalDetails").Value.ToString)
+                    com.Parameters(9).Value = Val(rw.Cells("DiscountDetails").Value.ToString)
+                    com.Parameters(10).Value = Val(rw.Cells("NetDetails").Value.ToString)
+                    com.Parameters(11).Value = Val(rw.Cells("CostPrice").Value.ToString)
+                    com.Parameters(12).Value = Val(rw.Cells("OtherPrice").Value.ToString)
+                    com.Parameters(13).Value = rw.Cells("OfferItem").Value.ToString
+                    com.Parameters(14).Value = rw.Cells("ProductItem").Value.ToString
+                    com.Parameters(15).Value = rw.Cells("SerialNo").Value.ToString
+                    com.Parameters(16).Value = rw.Cells("NotesItem").Value.ToString
+                    com.Parameters(17).Value = Val(rw.Cells("TaxDetails").Value.ToString)
+                    com.Parameters(18).Value = Val(rw.Cells("TaxPerItem").Value.ToString)
                     com.Parameters(19).Value = ""
                     com.Parameters(20).Value = 0
                     com.Parameters(21).Value = 0
-                    com.Parameters(22).Value = CStr(rw.Cells("EmployeeID").Value.ToString)
-                    com.Parameters(23).Value = CInt(0)
-                    com.Parameters(24).Value = CStr(rw.Cells("BatchNo").Value.ToString)
+                    com.Parameters(22).Value = rw.Cells("EmployeeID").Value.ToString
+                    com.Parameters(23).Value = 0
+                    com.Parameters(24).Value = rw.Cells("BatchNo").Value.ToString
                     com.Parameters(25).Value = 0
                     com.Parameters(26).Value = 0
                     com.Parameters(27).Value = 0
-                    com.Parameters(28).Value = CStr("")
+                    com.Parameters(28).Value = ""
 
                     i = com.ExecuteNonQuery()
 
@@ -344,44 +344,44 @@ Er:
 
             com.Parameters(0).Value = BranchID
             com.Parameters(1).Value = FinancialID
-            com.Parameters(2).Value = CStr(TxtID.Text)
-            com.Parameters(3).Value = CStr(TxtInvoiceNo.Text)
-            com.Parameters(4).Value = CStr(TxtNameSale.Text)
-            com.Parameters(5).Value = CStr("")
-            com.Parameters(6).Value = CStr("")
-            com.Parameters(7).Value = CInt(0)
-            com.Parameters(8).Value = CInt(0)
-            com.Parameters(9).Value = CInt(0)
-            com.Parameters(10).Value = CInt(0)
-            com.Parameters(11).Value = CInt(0)
-            com.Parameters(12).Value = CInt(0)
+            com.Parameters(2).Value = TxtID.Text
+            com.Parameters(3).Value = TxtInvoiceNo.Text
+            com.Parameters(4).Value = TxtNameSale.Text
+            com.Parameters(5).Value = ""
+            com.Parameters(6).Value = ""
+            com.Parameters(7).Value = 0
+            com.Parameters(8).Value = 0
+            com.Parameters(9).Value = 0
+            com.Parameters(10).Value = 0
+            com.Parameters(11).Value = 0
+            com.Parameters(12).Value = 0
 
             ' Indexes follow the Add order above, so index 13 is @FrmValue. The payment row uses
             ' 3, not 20. Every amount is zero and CurrencyID is null, so this row carries only
             ' branch, year, invoice identity and seller name.
-            com.Parameters(13).Value = CInt(3)
-            com.Parameters(14).Value = CStr("")
-            com.Parameters(15).Value = CStr("")
-            com.Parameters(16).Value = CStr("")
-            com.Parameters(17).Value = CStr("")
-            com.Parameters(18).Value = CStr("")
-            com.Parameters(19).Value = CInt(0)
-            com.Parameters(20).Value = CInt(0)
-            com.Parameters(21).Value = CInt(0)
-            com.Parameters(22).Value = CInt(0)
-            com.Parameters(23).Value = CInt(0)
-            com.Parameters(24).Value = CInt(0)
+            com.Parameters(13).Value = 3
+            com.Parameters(14).Value = ""
+            com.Parameters(15).Value = ""
+            com.Parameters(16).Value = ""
+            com.Parameters(17).Value = ""
+            com.Parameters(18).Value = ""
+            com.Parameters(19).Value = 0
+            com.Parameters(20).Value = 0
+            com.Parameters(21).Value = 0
+            com.Parameters(22).Value = 0
+            com.Parameters(23).Value = 0
+            com.Parameters(24).Value = 0
             com.Parameters(25).Value = ""
             com.Parameters(26).Value = ""
             com.Parameters(27).Value = ""
             com.Parameters(28).Value = ""
-            com.Parameters(29).Value = CInt(0)
-            com.Parameters(30).Value = CInt(0)
-            com.Parameters(31).Value = CInt(0)
-            com.Parameters(32).Value = CInt(0)
-            com.Parameters(33).Value = CInt(0)
-            com.Parameters(34).Value = CInt(0)
-            com.Parameters(35).Value = CInt(0)
+            com.Parameters(29).Value = 0
+            com.Parameters(30).Value = 0
+            com.Parameters(31).Value = 0
+            com.Parameters(32).Value = 0
+            com.Parameters(33).Value = 0
+            com.Parameters(34).Value = 0
+            com.Parameters(35).Value = 0
             com.Parameters(36).Value = DBNull.Value
             i = com.ExecuteNonQuery()
             ' The commit runs before the result is checked, so the header, detail and payment rows

@@ -17,7 +17,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
 
             ' Only the exact text "False" opens the on-screen report. Any other value, including
             ' an empty one, prints straight to the printer.
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintCashier")) = "False" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintCashier") = "False" Then
                 Dim strSql As String = ""
 
                 Dim ds As DSReport = New DSReport()
@@ -83,7 +83,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     CompanyData = Clsmain.GetEnter2("CompanyInformation", "CINameEng") & vbCrLf & Clsmain.GetCampanyData()
                 End If
                 ' EndData starts empty, so it ends up equal to the footer value.
-                EndData = EndData & CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CashierFooter"))
+                EndData = EndData & Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CashierFooter")
 
                 Report.Load(FNameRpt)
                 Report.SetDataSource(ds)

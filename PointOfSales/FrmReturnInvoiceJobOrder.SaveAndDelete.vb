@@ -55,8 +55,8 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     CmdDelete.Parameters.Add("@DocNo ", SqlDbType.Int).Direction = ParameterDirection.Input
                     CmdDelete.Parameters.Add("@GT ", SqlDbType.Int).Direction = ParameterDirection.Input
                     CmdDelete.Parameters(0).Value = CInt(movid)
-                    CmdDelete.Parameters(1).Value = CStr(TxtInvoiceNo.Text)
-                    CmdDelete.Parameters(2).Value = CInt(31)
+                    CmdDelete.Parameters(1).Value = TxtInvoiceNo.Text
+                    CmdDelete.Parameters(2).Value = 31
 
                     ValueReturn = CmdDelete.ExecuteNonQuery
                 End If
@@ -178,24 +178,24 @@ Partial Public Class FrmReturnInvoiceJobOrder
             Cmd.Parameters(6).Value = CInt(FinancialID)
 
             Cmd.Parameters.Add("@DueDate", SqlDbType.NVarChar, 20).Direction = ParameterDirection.Input
-            Cmd.Parameters(7).Value = CStr("")
+            Cmd.Parameters(7).Value = ""
 
             Cmd.Parameters.Add("@ProvInvNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(8).Value = CStr("")
+            Cmd.Parameters(8).Value = ""
 
             Cmd.Parameters.Add("@ProvInvDate", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(9).Value = CStr("")
+            Cmd.Parameters(9).Value = ""
 
             Cmd.Parameters.Add("@DateGr", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(10).Value = CStr(DTInvoice.Text)
+            Cmd.Parameters(10).Value = DTInvoice.Text
 
             Cmd.Parameters.Add("@DateHi", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
             ' CalnderID 0 sends ConvertDateCalendarH of the invoice date, and any other value
             ' sends ConvertDateCalendarG. @DateGr always gets the date text as shown.
             If CalnderID = 0 Then
-                Cmd.Parameters(11).Value = CStr(Clsmain.ConvertDateCalendarH(DTInvoice.Text))
+                Cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarH(DTInvoice.Text)
             Else
-                Cmd.Parameters(11).Value = CStr(Clsmain.ConvertDateCalendarG(DTInvoice.Text))
+                Cmd.Parameters(11).Value = Clsmain.ConvertDateCalendarG(DTInvoice.Text)
             End If
 
             Cmd.Parameters.Add("@TotalInv", SqlDbType.Money).Direction = ParameterDirection.Input
@@ -208,44 +208,44 @@ Partial Public Class FrmReturnInvoiceJobOrder
             Cmd.Parameters(14).Value = Clsmain.GetDisNo(TxtNet.Text)
 
             Cmd.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
-            Cmd.Parameters(15).Value = CStr(TxtNote.Text)
+            Cmd.Parameters(15).Value = TxtNote.Text
 
             Cmd.Parameters.Add("@Done", SqlDbType.Bit).Direction = ParameterDirection.Input
-            Cmd.Parameters(16).Value = CBool(False)
+            Cmd.Parameters(16).Value = False
 
             Cmd.Parameters.Add("@UpdatePrice", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(17).Value = CInt(0)
+            Cmd.Parameters(17).Value = 0
 
             Cmd.Parameters.Add("@PayType", SqlDbType.Int).Direction = ParameterDirection.Input
             Cmd.Parameters(18).Value = CInt(CmbTypeInvoice.SelectedIndex)
 
             Cmd.Parameters.Add("@OrderPurchase", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(19).Value = CInt(0)
+            Cmd.Parameters(19).Value = 0
 
             Cmd.Parameters.Add("@FrmValue", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(20).Value = CInt(31)
+            Cmd.Parameters(20).Value = 31
 
             Cmd.Parameters.Add("@CustomerName", SqlDbType.NVarChar, 100).Direction = ParameterDirection.Input
-            Cmd.Parameters(21).Value = CStr(CmbNameCustomers.Text)
+            Cmd.Parameters(21).Value = CmbNameCustomers.Text
 
             Cmd.Parameters.Add("@PriceID", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(22).Value = CInt(0)
+            Cmd.Parameters(22).Value = 0
 
             Cmd.Parameters.Add("@QutationID", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(23).Value = CInt(0)
+            Cmd.Parameters(23).Value = 0
 
             Cmd.Parameters.Add("@ReturnInvoiceID", SqlDbType.Int).Direction = ParameterDirection.Input
             ' Val turns an empty or non-numeric sales invoice number into 0 instead of throwing.
             Cmd.Parameters(24).Value = Val(TxtInvoiceSalesNo.Text)
 
             Cmd.Parameters.Add("@DateEnd", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(25).Value = CStr("")
+            Cmd.Parameters(25).Value = ""
 
             Cmd.Parameters.Add("@SalesManCode", SqlDbType.Int).Direction = ParameterDirection.Input
             Cmd.Parameters(26).Value = CmbNameSalesman.SelectedValue
 
             Cmd.Parameters.Add("@Bookmark", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(27).Value = CBool(False)
+            Cmd.Parameters(27).Value = False
 
             Cmd.Parameters.Add("@PofitInvoice", SqlDbType.Money).Direction = ParameterDirection.Input
             Cmd.Parameters(28).Value = 0
@@ -254,52 +254,52 @@ Partial Public Class FrmReturnInvoiceJobOrder
             Cmd.Parameters(29).Value = Clsmain.GetDisNo(TxtLoan.Text)
 
             Cmd.Parameters.Add("@CopyNo", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(30).Value = CInt(0)
+            Cmd.Parameters(30).Value = 0
 
             Cmd.Parameters.Add("@TimeIN", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(31).Value = CStr(TxtTime.Text)
+            Cmd.Parameters(31).Value = TxtTime.Text
 
             Cmd.Parameters.Add("@CostCenterID", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(32).Value = CInt(0)
+            Cmd.Parameters(32).Value = 0
 
             Cmd.Parameters.Add("@AccID", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
             Cmd.Parameters(33).Value = 0
 
             Cmd.Parameters.Add("@CarID", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(34).Value = CInt(0)
+            Cmd.Parameters(34).Value = 0
 
             Cmd.Parameters.Add("@EmployeeID", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(35).Value = CInt(0)
+            Cmd.Parameters(35).Value = 0
 
             Cmd.Parameters.Add("@PostionID", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(36).Value = CInt(0)
+            Cmd.Parameters(36).Value = 0
 
             Cmd.Parameters.Add("@DeliveryID ", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(37).Value = CInt(0)
+            Cmd.Parameters(37).Value = 0
 
             Cmd.Parameters.Add("@PointActive", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(38).Value = CInt(0)
+            Cmd.Parameters(38).Value = 0
 
             Cmd.Parameters.Add("@OrderPosNo", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(39).Value = CInt(0)
+            Cmd.Parameters(39).Value = 0
 
             Cmd.Parameters.Add("@TablePosNo", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(40).Value = CInt(0)
+            Cmd.Parameters(40).Value = 0
 
             Cmd.Parameters.Add("@TypeOrderPos", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(41).Value = CInt(0)
+            Cmd.Parameters(41).Value = 0
 
             Cmd.Parameters.Add("@TypeReturn", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(42).Value = CInt(0)
+            Cmd.Parameters(42).Value = 0
 
             Cmd.Parameters.Add("@DateDelivery", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(43).Value = CStr("")
+            Cmd.Parameters(43).Value = ""
 
             Cmd.Parameters.Add("@TimeDelivery", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(44).Value = CStr("")
+            Cmd.Parameters(44).Value = ""
 
             Cmd.Parameters.Add("@BookingID", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(45).Value = CInt(0)
+            Cmd.Parameters(45).Value = 0
 
             Cmd.Parameters.Add("@TaxAmount", SqlDbType.Money).Direction = ParameterDirection.Input
             Cmd.Parameters(46).Value = Clsmain.GetDisNo(TxtTaxTotal.Text)
@@ -308,16 +308,16 @@ Partial Public Class FrmReturnInvoiceJobOrder
             Cmd.Parameters(47).Value = 0
 
             Cmd.Parameters.Add("@PCTaxNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(48).Value = CStr("")
+            Cmd.Parameters(48).Value = ""
 
             Cmd.Parameters.Add("@CustPoint", SqlDbType.Money).Direction = ParameterDirection.Input
             Cmd.Parameters(49).Value = 0
 
             Cmd.Parameters.Add("@PreparationID", SqlDbType.Int).Direction = ParameterDirection.Input
-            Cmd.Parameters(50).Value = CInt(0)
+            Cmd.Parameters(50).Value = 0
 
             Cmd.Parameters.Add("@WaybillNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Cmd.Parameters(51).Value = CStr("")
+            Cmd.Parameters(51).Value = ""
 
             '@QrCode
             Cmd.Parameters.Add("@QrCode", SqlDbType.Image).Direction = ParameterDirection.Input
@@ -419,16 +419,16 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     Cmd.Parameters(19).Value = RowItem.Cells("ItemSpID").Value.ToString
 
                     '###############################################
-                    Cmd.Parameters(20).Value = CInt(0)
-                    Cmd.Parameters(21).Value = CInt(0)
+                    Cmd.Parameters(20).Value = 0
+                    Cmd.Parameters(21).Value = 0
                     Cmd.Parameters(22).Value = RowItem.Cells("EmployeeID").Value.ToString 'SalesManCode
                     Cmd.Parameters(23).Value = 0
                     Cmd.Parameters(24).Value = RowItem.Cells("BatchNo").Value.ToString
                     '###############################################
-                    Cmd.Parameters(25).Value = CInt(0)
+                    Cmd.Parameters(25).Value = 0
                     Cmd.Parameters(26).Value = Val(RowItem.Cells("SpeciaQty").Value.ToString)
                     Cmd.Parameters(27).Value = 0
-                    Cmd.Parameters(28).Value = CStr("")
+                    Cmd.Parameters(28).Value = ""
                     ValueReturn = Cmd.ExecuteNonQuery()
                 End If
             Next
@@ -443,10 +443,10 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 If P Then
                     ' The amount passed for posting is the TxtPayment value, the same one stored
                     ' as @DiscountInv.
-                    Clsmain.ValdationPostDoc(31, CStr(TxtID.Text), CStr(Clsmain.GetDisNo(TxtPayment.Text)))
+                    Clsmain.ValdationPostDoc(31, TxtID.Text, CStr(Clsmain.GetDisNo(TxtPayment.Text)))
                 Else
                     If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", CStr(31)).ToString <> "" Then
-                        Clsmain.ValdationPostDoc(31, CStr(TxtID.Text), CStr(Clsmain.GetDisNo(TxtPayment.Text)))
+                        Clsmain.ValdationPostDoc(31, TxtID.Text, CStr(Clsmain.GetDisNo(TxtPayment.Text)))
                     End If
                 End If
                 BtnNew.Focus()
