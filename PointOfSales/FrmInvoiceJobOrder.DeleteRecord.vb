@@ -49,8 +49,8 @@ Partial Public Class FrmInvoiceJobOrder
         Try
             Dim daT12 As SqlClient.SqlDataAdapter
             Dim comT12 As SqlClient.SqlCommandBuilder
-            Dim CmdT12 As String
-            Dim CmdT123 As String
+            Dim ReturnedQtySql As String
+            Dim InvoicedQtySql As String
             Dim ds12 As DataSet
             GetReturnNo = ""
             ' Doubling quotes keeps the invoice number a valid SQL string literal. A result of "0"
@@ -67,15 +67,15 @@ Partial Public Class FrmInvoiceJobOrder
             ' Sums Quantity plus bonus over FrmValue 9 rows whose BookingID points at this
             ' invoice. Rows must match on item, warehouse, branch, unit, product and financial
             ' period.
-            CmdT123 = "(Select isnull(sum(Quantity+QuantityBouns),0) from ViewAllInvoice_InvoiceDetails as ViewAllInvoice_InvoiceDetailsR where ViewAllInvoice_InvoiceDetailsR.ItemID =ViewAllInvoice_InvoiceDetails.ItemID and ViewAllInvoice_InvoiceDetailsR.WarehouseID =ViewAllInvoice_InvoiceDetails.WarehouseID and ViewAllInvoice_InvoiceDetailsR.BranchID=ViewAllInvoice_InvoiceDetails.BranchID and ViewAllInvoice_InvoiceDetailsR.UnitID=ViewAllInvoice_InvoiceDetails.UnitID and ViewAllInvoice_InvoiceDetailsR.ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem and ViewAllInvoice_InvoiceDetailsR.FinancialID =ViewAllInvoice_InvoiceDetails.FinancialID and ViewAllInvoice_InvoiceDetailsR.BookingID=ViewAllInvoice_InvoiceDetails.InvoiceID and ViewAllInvoice_InvoiceDetailsR.FrmValue=9)"
+            InvoicedQtySql = "(Select isnull(sum(Quantity+QuantityBouns),0) from ViewAllInvoice_InvoiceDetails as ViewAllInvoice_InvoiceDetailsR where ViewAllInvoice_InvoiceDetailsR.ItemID =ViewAllInvoice_InvoiceDetails.ItemID and ViewAllInvoice_InvoiceDetailsR.WarehouseID =ViewAllInvoice_InvoiceDetails.WarehouseID and ViewAllInvoice_InvoiceDetailsR.BranchID=ViewAllInvoice_InvoiceDetails.BranchID and ViewAllInvoice_InvoiceDetailsR.UnitID=ViewAllInvoice_InvoiceDetails.UnitID and ViewAllInvoice_InvoiceDetailsR.ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem and ViewAllInvoice_InvoiceDetailsR.FinancialID =ViewAllInvoice_InvoiceDetails.FinancialID and ViewAllInvoice_InvoiceDetailsR.BookingID=ViewAllInvoice_InvoiceDetails.InvoiceID and ViewAllInvoice_InvoiceDetailsR.FrmValue=9)"
             ' Sums Quantity plus bonus over FrmValue 31 rows whose ReturnInvoiceID points at this
-            ' invoice. Rows must match on the same keys as CmdT123.
-            CmdT12 = "(Select isnull(sum(Quantity+QuantityBouns),0) from ViewAllInvoice_InvoiceDetails as ViewAllInvoice_InvoiceDetailsD where ViewAllInvoice_InvoiceDetailsD.ItemID =ViewAllInvoice_InvoiceDetails.ItemID and ViewAllInvoice_InvoiceDetailsD.WarehouseID =ViewAllInvoice_InvoiceDetails.WarehouseID and ViewAllInvoice_InvoiceDetailsD.BranchID=ViewAllInvoice_InvoiceDetails.BranchID and ViewAllInvoice_InvoiceDetailsD.UnitID=ViewAllInvoice_InvoiceDetails.UnitID and ViewAllInvoice_InvoiceDetailsD.ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem and ViewAllInvoice_InvoiceDetailsD.FinancialID =ViewAllInvoice_InvoiceDetails.FinancialID and ViewAllInvoice_InvoiceDetailsD.ReturnInvoiceID=ViewAllInvoice_InvoiceDetails.InvoiceID and ViewAllInvoice_InvoiceDetailsD.FrmValue=31)"
+            ' invoice. Rows must match on the same keys as InvoicedQtySql.
+            ReturnedQtySql = "(Select isnull(sum(Quantity+QuantityBouns),0) from ViewAllInvoice_InvoiceDetails as ViewAllInvoice_InvoiceDetailsD where ViewAllInvoice_InvoiceDetailsD.ItemID =ViewAllInvoice_InvoiceDetails.ItemID and ViewAllInvoice_InvoiceDetailsD.WarehouseID =ViewAllInvoice_InvoiceDetails.WarehouseID and ViewAllInvoice_InvoiceDetailsD.BranchID=ViewAllInvoice_InvoiceDetails.BranchID and ViewAllInvoice_InvoiceDetailsD.UnitID=ViewAllInvoice_InvoiceDetails.UnitID and ViewAllInvoice_InvoiceDetailsD.ProductItem=ViewAllInvoice_InvoiceDetails.ProductItem and ViewAllInvoice_InvoiceDetailsD.FinancialID =ViewAllInvoice_InvoiceDetails.FinancialID and ViewAllInvoice_InvoiceDetailsD.ReturnInvoiceID=ViewAllInvoice_InvoiceDetails.InvoiceID and ViewAllInvoice_InvoiceDetailsD.FrmValue=31)"
             ' NetQuantity is the sum of (Quantity - OtherPrice), minus the returned quantity
-            ' (CmdT12), minus the FrmValue 9 quantity (CmdT123). For example, 10 - 3 - 7 = 0,
+            ' (ReturnedQtySql), minus the FrmValue 9 quantity (InvoicedQtySql). For example, 10 - 3 - 7 = 0,
             ' which locks the invoice. FrmValue, BranchID and ProductItem are in GROUP BY only so
             ' that HAVING can filter on them.
-            daT12 = New SqlClient.SqlDataAdapter("Select InvoiceCode,InvoiceID,DateGr, ItemID,Round(Sum(Quantity-OtherPrice)-" & CmdT12 & ",2) as QuantityT,Round(" & CmdT123 & ",2) as QuantityR,Round(sum(Quantity-OtherPrice)-" & CmdT12 & "-" & CmdT123 & ",2) as NetQuantity from ViewAllInvoice_InvoiceDetails  GROUP BY InvoiceCode, InvoiceID, DateGr, ItemID,PayType,BranchID,FinancialID,WarehouseID,UnitID,FrmValue,EmployeeID,SalesManCode,CostCenterID,PrCuID,MDCodeGroup1,ProductItem HAVING  FrmValue =30 and BranchID=" & BranchID & " and FinancialID=" & FinancialID & " And InvoiceID= @InvoiceID and ProductItem='0'  Order By InvoiceID ", SqlConstring)
+            daT12 = New SqlClient.SqlDataAdapter("Select InvoiceCode,InvoiceID,DateGr, ItemID,Round(Sum(Quantity-OtherPrice)-" & ReturnedQtySql & ",2) as QuantityT,Round(" & InvoicedQtySql & ",2) as QuantityR,Round(sum(Quantity-OtherPrice)-" & ReturnedQtySql & "-" & InvoicedQtySql & ",2) as NetQuantity from ViewAllInvoice_InvoiceDetails  GROUP BY InvoiceCode, InvoiceID, DateGr, ItemID,PayType,BranchID,FinancialID,WarehouseID,UnitID,FrmValue,EmployeeID,SalesManCode,CostCenterID,PrCuID,MDCodeGroup1,ProductItem HAVING  FrmValue =30 and BranchID=" & BranchID & " and FinancialID=" & FinancialID & " And InvoiceID= @InvoiceID and ProductItem='0'  Order By InvoiceID ", SqlConstring)
             daT12.SelectCommand.Parameters.AddWithValue("@InvoiceID", TxtInvoiceNo.Text)
             comT12 = New SqlClient.SqlCommandBuilder(daT12)
             ds12.Clear()

@@ -185,9 +185,9 @@ Partial Public Class FrmInvoiceJobOrder
         ' The prompt appears only while Save is enabled. Yes closes the form; any other answer
         ' cancels the close.
         If BtnSave.Enabled = True Then
-            Dim A As String
-            A = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
-            If A = vbYes Then
+            Dim Answer As String
+            Answer = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+            If Answer = vbYes Then
             Else
                 e.Cancel = True
             End If

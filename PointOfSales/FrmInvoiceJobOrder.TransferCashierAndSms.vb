@@ -213,10 +213,10 @@ Partial Public Class FrmInvoiceJobOrder
                 End If
                 Dim RepDesign As New ClsReport
                 RepDesign.SetvaluesForReport(SqlCashier, RepD, NameReport, "ViewAllInvoice_InvoiceDetails")
-                Dim Rsl As New FrmMainReport
+                Dim ReportForm As New FrmMainReport
                 Dim Footer As String = Clsmain.GetRegValue(Clsmain.GetApplicationName, "CashierFooter")
-                Rsl.GetValue3(11, CompDataR, Footer)
-                Rsl.Show()
+                ReportForm.GetValue3(11, CompDataR, Footer)
+                ReportForm.Show()
             Else
                 Dim SqlCashier As String = ""
                 Dim Conn As New SqlConnection

@@ -4,15 +4,15 @@ Partial Public Class FrmReceiptSalesInvoices
 
     Private Sub DGVINVOICE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
         Try
-            Dim Msgb As String
+            Dim Answer As String
             ' Rows can be removed or loaded into the entry fields only while a document is being
             ' edited, which is when Save is enabled.
             If BtnSave.Enabled = True Then
                 DeleteROW = ""
                 DeleteROW = e.RowIndex.ToString
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                    Msgb = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
-                    If Msgb = vbYes Then
+                    Answer = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+                    If Answer = vbYes Then
                         DeleteROW = e.RowIndex.ToString
                         ' Totals are recomputed right after the removal so the footer matches the
                         ' rows that remain.

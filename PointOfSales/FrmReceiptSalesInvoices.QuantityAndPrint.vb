@@ -43,12 +43,12 @@ Partial Public Class FrmReceiptSalesInvoices
         Dim Con As New SqlConnection
         Con.ConnectionString = SqlConstring
         cmd.Connection = Con
-        Dim XXX As String = "isnull(" & "(select  Sum(Quantity*QuantityFull) from       ViewAllInvoice_InvoiceDetails where ItemID=AllInvoicesDetails.ItemID and UnitID=AllInvoicesDetails.UnitID " & _
+        Dim DeliveredQtySql As String = "isnull(" & "(select  Sum(Quantity*QuantityFull) from       ViewAllInvoice_InvoiceDetails where ItemID=AllInvoicesDetails.ItemID and UnitID=AllInvoicesDetails.UnitID " & _
         " and WarehouseID=AllInvoicesDetails.WarehouseID and BatchNo=AllInvoicesDetails.BatchNo and BranchID=" & BranchID & " and ReturnInvoiceID=@InvoiceSalesNo and FrmValue=20 and InvoiceCode<>@InvoiceCode)" & ",0)"
-        Dim XXX1 As String = "isnull(" & "(select  Sum(Quantity*QuantityFull) from       ViewAllInvoice_InvoiceDetails where ItemID=AllInvoicesDetails.ItemID and UnitID=AllInvoicesDetails.UnitID " & _
+        Dim ReturnedQtySql As String = "isnull(" & "(select  Sum(Quantity*QuantityFull) from       ViewAllInvoice_InvoiceDetails where ItemID=AllInvoicesDetails.ItemID and UnitID=AllInvoicesDetails.UnitID " & _
                 " and WarehouseID=AllInvoicesDetails.WarehouseID and BatchNo=AllInvoicesDetails.BatchNo and BranchID=" & BranchID & " and ReturnInvoiceID=@InvoiceSalesNo and FrmValue=10)" & ",0)"
         Con.Open()
-        cmd.CommandText = "Select " & XXX1 & "+" & XXX & " as Quantity from AllInvoicesDetails where ItemID = @ItemID And UnitID=@UnitID" & _
+        cmd.CommandText = "Select " & ReturnedQtySql & "+" & DeliveredQtySql & " as Quantity from AllInvoicesDetails where ItemID = @ItemID And UnitID=@UnitID" & _
         " And  WareHouseID = @WarehouseID And BatchNo=@BatchNo " & _
         " And InvoiceCode in (Select InvoiceCode from AllInvoices where  BranchID= " & BranchID & " And InvoiceID =@InvoiceSalesNo And FrmValue=9)"
         cmd.Parameters.AddWithValue("@InvoiceSalesNo", TxtInvoiceSalesNo.Text)

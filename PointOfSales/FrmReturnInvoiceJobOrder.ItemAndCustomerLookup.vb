@@ -237,14 +237,14 @@ Partial Public Class FrmReturnInvoiceJobOrder
             LblCustomerBalance.Text = 0
             Exit Sub
         End If
-        Dim AA As String
+        Dim AccID As String
         ' The fund code maps to its account through MainData. The balance shown is for the current
         ' branch and financial year.
-        AA = Clsmain.GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
-        LblCustomerBalance.Text = Clsmain.GetDis(Val(Clsmain.GetEnter8("ViewChartOfAccount", "Balance", "AccID", AA, "BranchID", BranchID, "FinancialID", FinancialID)))
+        AccID = Clsmain.GetEnter4("MainData", "MAccID", "MDCode", CmbFund.SelectedValue)
+        LblCustomerBalance.Text = Clsmain.GetDis(Val(Clsmain.GetEnter8("ViewChartOfAccount", "Balance", "AccID", AccID, "BranchID", BranchID, "FinancialID", FinancialID)))
         ' The colour follows GetBalanceAcc for the account and PermissionStringAcc: white when it
         ' returns True, navy otherwise.
-        If Clsmain.GetBalanceAcc(AA, PermissionStringAcc) = True Then
+        If Clsmain.GetBalanceAcc(AccID, PermissionStringAcc) = True Then
             LblCustomerBalance.ForeColor = Color.White
         Else
             LblCustomerBalance.ForeColor = Color.Navy
@@ -265,10 +265,10 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 LblCustomerBalance.Text = 0
                 Exit Sub
             End If
-            Dim AA As String
-            AA = Clsmain.GetEnter4("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameCustomers.SelectedValue)
-            LblCustomerBalance.Text = Clsmain.GetDis(Val(Clsmain.GetEnter8("ViewChartOfAccount", "Balance", "AccID", AA, "BranchID", BranchID, "FinancialID", FinancialID)))
-            If Clsmain.GetBalanceAcc(AA, PermissionStringAcc) = True Then
+            Dim AccID As String
+            AccID = Clsmain.GetEnter4("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameCustomers.SelectedValue)
+            LblCustomerBalance.Text = Clsmain.GetDis(Val(Clsmain.GetEnter8("ViewChartOfAccount", "Balance", "AccID", AccID, "BranchID", BranchID, "FinancialID", FinancialID)))
+            If Clsmain.GetBalanceAcc(AccID, PermissionStringAcc) = True Then
                 LblCustomerBalance.ForeColor = Color.White
             Else
                 LblCustomerBalance.ForeColor = Color.Navy
