@@ -43,7 +43,6 @@ Partial Public Class FrmInvoiceJobOrder
 
             Dim Price As String = Clsmain.GetPrice(0)
 
-            Dim ItemName As String = ""
 
 
             Sqlconn.ConnectionString = SqlConstring
@@ -338,7 +337,6 @@ Partial Public Class FrmInvoiceJobOrder
             ' The receipt report prints only when the receipt grid has rows, and it lists only
             ' rows whose OfferItem is '1'.
             If DGVINVOICER.Rows.Count > 0 Then
-                Dim PrintSelect As String = ""
 
                 Dim PrintQu As String = ""
 

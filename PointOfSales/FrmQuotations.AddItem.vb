@@ -229,8 +229,6 @@ Partial Public Class FrmQuotations
             ' text, not passed as a parameter.
             PriceItems = Clsmain.GetPrice(CmbPrice.SelectedIndex)
 
-            Dim Result As String
-            Result = ""
 
 
             ConnectionDetails = New SqlConnection

@@ -187,7 +187,6 @@ Partial Public Class FrmQuotations
 
                 sqlConnection1.Open()
                 cmd.Connection = sqlConnection1
-                Dim X As Short = 0
 
                 ' Only rows with FrmValueCust=0 in the current branch are read. With no row, price
                 ' tier, salesman and ProTax keep their current values.

@@ -312,7 +312,6 @@ Partial Public Class FrmReceiptSalesInvoices
     End Sub
 
     Private Sub BtnAddItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
-        Dim i As Integer = 0
         If CmbItemNo.Text.Trim = "" Then
             CmbItemNo.Focus()
         Else

@@ -215,7 +215,6 @@ Partial Public Class FrmReturnInvoiceJobOrder
     End Function
     Public Function BTNPRINTED()
         Try
-            Dim II As String = ""
             Dim Qu As String = ""
             Dim RPT As New DSReport
             ' The copy number is raised before the report is built so the printout carries this
