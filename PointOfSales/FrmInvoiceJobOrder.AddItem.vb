@@ -59,8 +59,7 @@ Partial Public Class FrmInvoiceJobOrder
 
                         ' Returns the index of the first matching row as text, or "" when there is
                         ' no match or an error occurs.
-                        Dim Row1 As Integer = row.Cells("ItemID").RowIndex
-                        Exist = Row1.ToString
+                        Exist = row.Cells("ItemID").RowIndex.ToString
                         Exit For
 
                     End If
@@ -84,8 +83,7 @@ Partial Public Class FrmInvoiceJobOrder
                             And row.Cells("BatchNoR").Value = (i3)) Then
 
 
-                    Dim Row1 As Integer = row.Cells("ItemIDR").RowIndex
-                    Exist = Row1.ToString
+                    Exist = row.Cells("ItemIDR").RowIndex.ToString
                     Exit For
 
                 End If

@@ -304,8 +304,7 @@ Partial Public Class FrmInvoiceJobOrder
             ' no discount. With a "%", Words(0) is compared as a string, so an empty front part
             ' ("%10") sorts below "0" and the rate after the sign is used. "10%" uses the rate
             ' before it.
-            Dim words1 As String = S.ToString
-            Dim Words() As String = words1.Split(CChar("%"))
+            Dim Words() As String = S.ToString.Split(CChar("%"))
             If Words.Length - 1 > 0 Then
                 If Words(0) >= "0" Then
                     ' Net = gross − gross × rate/100 + tax, rounded to 3 places. Tax is taken on

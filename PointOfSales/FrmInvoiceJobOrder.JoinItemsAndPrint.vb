@@ -207,8 +207,7 @@ Partial Public Class FrmInvoiceJobOrder
     Private Sub MoveRow(ByVal i As Integer)
         Try
             If Me.DGVINVOICE.Rows.Count > 0 Then
-                Dim m As Integer = Me.DGVINVOICE.Rows.Count - 1
-                Me.DGVINVOICE.CurrentCell = Me.DGVINVOICE(0, m)
+                Me.DGVINVOICE.CurrentCell = Me.DGVINVOICE(0, Me.DGVINVOICE.Rows.Count - 1)
             End If
         Catch ex As Exception
 
@@ -218,8 +217,7 @@ Partial Public Class FrmInvoiceJobOrder
     Private Sub MoveRow1(ByVal i As Integer)
         Try
             If Me.DGVINVOICER.Rows.Count > 0 Then
-                Dim m As Integer = Me.DGVINVOICER.Rows.Count - 1
-                Me.DGVINVOICER.CurrentCell = Me.DGVINVOICER(0, m)
+                Me.DGVINVOICER.CurrentCell = Me.DGVINVOICER(0, Me.DGVINVOICER.Rows.Count - 1)
             End If
         Catch ex As Exception
 

@@ -48,14 +48,12 @@ Partial Public Class FrmInvoiceJobOrder
         If BtnSave.Enabled Then
             If DGVINVOICE.Rows.Count > 0 Then
 
-                Dim flag1 As Boolean = GetWareHouseT()
-                If flag1 = True Then
+                If GetWareHouseT() = True Then
                     ' Setting SelectedValue here raises this event again. That second pass assigns
                     ' the value already selected, so it does not raise it a third time.
                     CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                 Else
-                    flag1 = Clsmain.MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & CmbNameSalesman.SelectedValue & "") = 0
-                    If flag1 = True Then
+                    If Clsmain.MaxAccount("SELECT HisWarhouse FROM SalesManInfo where  BranchID=" & BranchID & " and SalesManCode=" & CmbNameSalesman.SelectedValue & "") = 0 Then
                     Else
                         CmbNameSalesman.SelectedValue = CInt(Val(SaID))
                     End If
@@ -67,12 +65,10 @@ Partial Public Class FrmInvoiceJobOrder
     Public Function GetWareHouseT() As Boolean
         Dim Rflag As Boolean = False
         Try
-            Dim flag As Boolean
             For Each r As DataGridViewRow In DGVINVOICE.Rows
                 ' A zero WarehouseID marks a line with no warehouse chosen. Any error in the loop
                 ' is swallowed and the function returns False.
-                flag = r.Cells("WarehouseID").Value = 0
-                If flag = True Then
+                If r.Cells("WarehouseID").Value = 0 Then
                     Rflag = True
                     Exit For
                 End If
@@ -88,15 +84,12 @@ Partial Public Class FrmInvoiceJobOrder
     'open form 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Try
-            Dim flag As Boolean
             ' An empty cell means the line has no sales invoice to open. A Nothing value throws,
             ' and the handler swallows it.
-            flag = DataGridView1.CurrentRow.Cells("InvoiceID1").Value.ToString <> ""
-            If flag = True Then
+            If DataGridView1.CurrentRow.Cells("InvoiceID1").Value.ToString <> "" Then
                 Dim Frm As New FrmSalesInvoices
                 ' A stored width of "0" keeps the form's own width.
-                flag = Clsmain.GetSizeWForm("Sales") <> "0"
-                If flag = True Then
+                If Clsmain.GetSizeWForm("Sales") <> "0" Then
                     Frm.Width = Clsmain.GetSizeWForm("Sales")
                 End If
                 Frm.GetTypeAddj(0, Clsmain.GetInvoiceRef(DataGridView1.CurrentRow.Cells("InvoiceID1").Value.ToString))
@@ -120,10 +113,8 @@ Partial Public Class FrmInvoiceJobOrder
     Public Function SumUnit(ByVal ID As String)
         Try
             SumUnit = 0
-            Dim flag As Boolean
             For Each r As DataGridViewRow In DGVINVOICE.Rows
-                flag = r.Cells("UnitID").Value = ID
-                If flag = True Then
+                If r.Cells("UnitID").Value = ID Then
                     SumUnit = Val(r.Cells("Quantity").Value) + Val(SumUnit)
                 End If
             Next
@@ -172,21 +163,18 @@ Partial Public Class FrmInvoiceJobOrder
             Frm.GETITEMSNO(CmbItemNo.Text)
             Frm.ShowDialog()
 
-            Dim flag As Boolean = Frm.ItemSearchNo.Trim = ""
-            If flag = True Then
+            If Frm.ItemSearchNo.Trim = "" Then
                 CmbItemNo.Focus()
             Else
                 CmbItemNo.Text = Frm.ItemSearchNo
                 CmbItemName.Text = Frm.ItemSearchName
-                flag = currentLanguage = "ar-Sa"
-                If flag = True Then
+                If currentLanguage = "ar-Sa" Then
                     ' Units and warehouses are refilled only for ar-Sa or en-Us. Any other
                     ' language leaves the previous item's lists in place.
                     Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MName", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
                     Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaName", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 Else
-                    flag = currentLanguage = "en-Us"
-                    If flag = True Then
+                    If currentLanguage = "en-Us" Then
                         Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
                         Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                     End If
@@ -215,8 +203,7 @@ Partial Public Class FrmInvoiceJobOrder
 
         ' The search dialog reports its pick through the shared ItemsNo, not through a property of
         ' the form.
-        Dim flag As Boolean = ItemsNo <> ""
-        If flag = True Then
+        If ItemsNo <> "" Then
             CmbItemNo.Text = ItemsNo
             ' Runs the same handler as leaving the item field.
             CmbItemNo_Leave(sender, e)
@@ -233,8 +220,7 @@ Partial Public Class FrmInvoiceJobOrder
             Frm.GETITEMSNO("", CmbItemNo.Text)
             Frm.ShowDialog()
 
-            Dim flag As Boolean = Frm.ItemSearchNo.Trim = ""
-            If flag = True Then
+            If Frm.ItemSearchNo.Trim = "" Then
                 CmbItemNo.Focus()
             Else
                 CmbItemNo.Text = Frm.ItemSearchNo

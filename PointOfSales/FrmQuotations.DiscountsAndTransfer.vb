@@ -412,8 +412,7 @@ Partial Public Class FrmQuotations
             If DGVINVOICE.Rows.Count > 0 Then
 
                 ' A salesman change is refused while any line has WarehouseID 0.
-                Dim Flage As Boolean = GetWareHouseT()
-                If Flage = True Then
+                If GetWareHouseT() = True Then
                     CmbNameSalesman.SelectedValue = CInt(Val(SaID))
 
                 Else

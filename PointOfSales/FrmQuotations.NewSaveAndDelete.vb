@@ -558,7 +558,7 @@ Partial Public Class FrmQuotations
             CmDelete.Parameters(0).Value = CInt(TxtID.Text)
 
 
-            Dim RowAffect = CmDelete.ExecuteNonQuery()
+            CmDelete.ExecuteNonQuery()
             ' Logging reads TxtNet, the row count and the date before BTNLASTRECORD reloads the
             ' form. This order keeps the logged values those of the deleted quote. The log runs
             ' only if the procedure did not throw.

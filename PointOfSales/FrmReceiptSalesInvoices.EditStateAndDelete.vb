@@ -422,7 +422,7 @@ Partial Public Class FrmReceiptSalesInvoices
             Command.CommandText = "Delete_AllInvioces"
             Command.Parameters.Add("@InvoiceCode", SqlDbType.Int).Direction = ParameterDirection.Input
             Command.Parameters(0).Value = CInt(TxtID.Text)
-            Dim RE As Integer = Command.ExecuteNonQuery()
+            Command.ExecuteNonQuery()
 
             MyTrans.Commit()
             ' This log entry and the list refresh run only after the commit, so they record only

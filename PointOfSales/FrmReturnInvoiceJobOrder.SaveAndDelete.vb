@@ -439,8 +439,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 ' With posting switched on for type "31", the document is always posted. Otherwise
                 ' it is reposted only if a journal entry already exists for it, so an edited
                 ' return keeps an existing entry in step.
-                Dim P As Boolean = Clsmain.GetPostDoc("31")
-                If P Then
+                If Clsmain.GetPostDoc("31") Then
                     ' The amount passed for posting is the TxtPayment value, the same one stored
                     ' as @DiscountInv.
                     Clsmain.ValdationPostDoc(31, TxtID.Text, CStr(Clsmain.GetDisNo(TxtPayment.Text)))

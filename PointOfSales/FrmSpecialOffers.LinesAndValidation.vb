@@ -191,8 +191,7 @@ Partial Public Class FrmSpecialOffers
             Dim Row As DataGridViewRow
             For Each Row In DGVINVOICE.Rows
                 If Row.Cells("ItemID").Value = i And Row.Cells("UnitID").Value = i1 And Row.Cells("WareHouseID").Value = i2 And Row.Cells("BatchNo").Value = i3 Then
-                    Dim Row1 As Integer = Row.Cells("ItemID").RowIndex
-                    IsValis = Row1.ToString
+                    IsValis = Row.Cells("ItemID").RowIndex.ToString
                     Exit For
                 End If
             Next
@@ -382,8 +381,7 @@ Partial Public Class FrmSpecialOffers
         Try
             ' Guards against setting a current cell on an empty grid.
             If DGVINVOICE.Rows.Count > 0 Then
-                Dim Move As Integer = DGVINVOICE.Rows.Count - 1
-                DGVINVOICE.CurrentCell = DGVINVOICE(0, Move)
+                DGVINVOICE.CurrentCell = DGVINVOICE(0, DGVINVOICE.Rows.Count - 1)
             End If
         Catch Ex As Exception
         End Try

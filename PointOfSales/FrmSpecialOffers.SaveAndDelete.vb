@@ -89,7 +89,7 @@ Partial Public Class FrmSpecialOffers
             ' CInt throws on a non-numeric TxtID. That exception is caught below, so nothing is
             ' deleted or logged.
             CmdDeleteSub.Parameters(0).Value = CInt(TxtID.Text)
-            Dim RowsEffect As Integer = CmdDeleteSub.ExecuteNonQuery
+            CmdDeleteSub.ExecuteNonQuery()
             ' The audit entry and list refresh run after the delete call whatever row count it
             ' returned. They are skipped only if an exception is thrown.
             Clsmain.SaveAllTransferDoc("حذف عرض خاص", 88, 2, TxtInvoiceNo.Text, BranchID, 0, 0, DGVINVOICE.Rows.Count, 0, DTInvoice.Text, "")
