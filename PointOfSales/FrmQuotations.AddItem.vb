@@ -85,8 +85,7 @@ Partial Public Class FrmQuotations
                         FillData()
                         If Val(Result) > 0 Then
                             R = MessageBox.Show(Clsmain.GetMsg("ItemJoinAdd"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                            ' 6 is DialogResult.Yes.
-                            If R = 6 Then
+                            If R = vbYes Then
                                 ' Components are expanded by base-unit quantity. For example, 2
                                 ' units with a fill of 12 gives 24. "0" asks for new rows.
                                 loadDispalyItemJoin(CmbItemNo.Text, Val(TxtQty.Text) * Val(TxtQtyFill.Text), CmbWarehoseName.SelectedValue, "0", CmbBatchNo.SelectedValue)
@@ -105,7 +104,7 @@ Partial Public Class FrmQuotations
                         If IsValisJoinItem(CmbItemNo.Text) = True Then
                             Dim R1 As String = MessageBox.Show(Clsmain.GetMsg("ItemRepetN") & vbCrLf & Clsmain.GetMsg("AddItemsN"), _
                                             Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                            If R1 = 6 Then
+                            If R1 = vbYes Then
 
                                 ' This block mirrors the new-row block above; a change to one must
                                 ' be made in both.
@@ -147,7 +146,7 @@ Partial Public Class FrmQuotations
                                 FillData()
                                 If Val(Result) > 0 Then
                                     R = MessageBox.Show(Clsmain.GetMsg("ItemJoinAdd"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                                    If R = 6 Then
+                                    If R = vbYes Then
                                         loadDispalyItemJoin(CmbItemNo.Text, Val(TxtQty.Text) * Val(TxtQtyFill.Text), CmbWarehoseName.SelectedValue, "0", CmbBatchNo.SelectedValue)
 
                                     End If
