@@ -224,13 +224,10 @@ Public Class FrmCommissarySalesmanSales
             If CmbNameSalesman.SelectedValue <> "0" Then
                 If CmbCostCenter.SelectedValue = "0" Then
                 Else
-                    Dim List As String
                     ' The selected cost centre is replaced by the id list LoadTreeCostCenter
                     ' returns, used with IN.
-                    Dim result As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                    List = result
-                    Dim F As String = " And CostCenterID  in (" & List & ") "
-                    Str += F
+                    Dim List As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
+                    Str += " And CostCenterID  in (" & List & ") "
                 End If
 
                 Dim cn As New SqlClient.SqlConnection
@@ -269,11 +266,8 @@ Public Class FrmCommissarySalesmanSales
             End If
             If CmbCostCenter.SelectedValue = "0" Then
             Else
-                Dim List As String
-                Dim result As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                List = result
-                Dim F As String = " And CostCenterID  in (" & List & ") "
-                Str += F
+                Dim List As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
+                Str += " And CostCenterID  in (" & List & ") "
             End If
             If Ty = "A" Then
 
@@ -350,11 +344,8 @@ Public Class FrmCommissarySalesmanSales
             End If
             If CmbCostCenter.SelectedValue = "0" Then
             Else
-                Dim List As String
-                Dim result As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                List = result
-                Dim F As String = " And CostCenterID  in (" & List & ") "
-                StrrCommiss += F
+                Dim List As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
+                StrrCommiss += " And CostCenterID  in (" & List & ") "
             End If
             Dim cn As New SqlClient.SqlConnection
             cn.ConnectionString = SqlConstring
@@ -396,11 +387,8 @@ Public Class FrmCommissarySalesmanSales
             End If
             If CmbCostCenter.SelectedValue = "0" Then
             Else
-                Dim List As String
-                Dim result As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                List = result
-                Dim F As String = " And CostCenterID  in (" & List & ") "
-                StrrCommiss += F
+                Dim List As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
+                StrrCommiss += " And CostCenterID  in (" & List & ") "
             End If
             ' As with card commissions, these line-level filters select whole expense invoices
             ' that contain at least one matching line.
@@ -770,25 +758,18 @@ Public Class FrmCommissarySalesmanSales
             End If
             If CmbGroups.SelectedValue = "0" Then
             Else
-                Dim List As String
-                Dim result As String = Clsmain.LoadTreeGroup(CmbGroups.SelectedValue, "", 2)
-                List = result
+                Dim List As String = Clsmain.LoadTreeGroup(CmbGroups.SelectedValue, "", 2)
                 StrAdd = StrAdd & " And MDCodeGroup  in (" & List & ") "
             End If
             If CmbCompany.SelectedValue = "0" Then
             Else
-                Dim List As String
-                Dim result As String = Clsmain.LoadTreeGroup(CmbCompany.SelectedValue, "", 6)
-                List = result
+                Dim List As String = Clsmain.LoadTreeGroup(CmbCompany.SelectedValue, "", 6)
                 StrAdd = StrAdd & " And MDCodeGroup1  in (" & List & ") "
             End If
             If CmbCostCenter.SelectedValue = "0" Then
             Else
-                Dim List As String
-                Dim result As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                List = result
-                Dim F As String = " And CostCenterID  in (" & List & ") "
-                StrAdd += F
+                Dim List As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
+                StrAdd += " And CostCenterID  in (" & List & ") "
             End If
             If CmbItemNo.Text.Trim <> "" Then
                 StrAdd = StrAdd & " And ItemID = @ItemID "

@@ -430,8 +430,7 @@ Public Class FrmMovementsSalesInvoiceProfit
                     ' The chosen cost centre is expanded into an IN list, matching the filter
                     ' SumNet applies.
                     Dim StrCostCenter As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                    Dim Str As String = " And CostCenterID  in (" & StrCostCenter & ") "
-                    sqlstring4 = sqlstring4 & Str
+                    sqlstring4 = sqlstring4 & " And CostCenterID  in (" & StrCostCenter & ") "
                 End If
 
                 If Type = 0 Then
@@ -507,8 +506,7 @@ Public Class FrmMovementsSalesInvoiceProfit
             If CmbCostCenter.SelectedValue = "0" Then
             Else
                 Dim StrCostCenter As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                Dim Str As String = " And CostCenterID  in (" & StrCostCenter & ") "
-                sqlstring4 = sqlstring4 & Str
+                sqlstring4 = sqlstring4 & " And CostCenterID  in (" & StrCostCenter & ") "
             End If
 
             ' Index 0 takes FrmValue 5, 9 and 10; index 1 only 9 and 10; index 2 only 5.

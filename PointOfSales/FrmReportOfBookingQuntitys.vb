@@ -227,8 +227,7 @@ Public Class FrmReportOfBookingQuntitys
             If CmbCostCenter.SelectedValue = "0" Then
             Else
                 Dim treeIDs As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                Dim Sql1C As String = " And CostCenterID  in (" & treeIDs & ") "
-                WhereInvoice &= Sql1C
+                WhereInvoice &= " And CostCenterID  in (" & treeIDs & ") "
             End If
             If CmbNameSalesman.SelectedValue = "0" Then
             Else

@@ -110,8 +110,7 @@ Public Class FrmReportOfDueDateCustomer
                 ' The returned text is placed inside IN (...), so it must be a comma-separated
                 ' list of IDs.
                 Dim CUrentValue As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                Dim Str3 As String = " And CostCenterID  in (" & CUrentValue & ") "
-                Str = Str & Str3
+                Str = Str & " And CostCenterID  in (" & CUrentValue & ") "
             End If
 
             ' A non-zero balance box keeps only invoices whose rounded balance equals it exactly.

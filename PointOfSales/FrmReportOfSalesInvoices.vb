@@ -151,8 +151,7 @@ Public Class FrmReportOfSalesInvoices
             Else
                 Dim MA As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
                 ' MA goes straight into IN (...), so it must be a comma-separated list of IDs.
-                Dim MC As String = " And CostCenterID  in (" & MA & ") "
-                Qry = Qry + MC
+                Qry = Qry + " And CostCenterID  in (" & MA & ") "
             End If
             ' Appended on every search, so results are always limited to rows with FrmValue 9.
             Qry = Qry & "  And FrmValue=9"

@@ -113,8 +113,7 @@ Public Class FrmReportOfSalesInvoicesComission
                 ' The chosen cost center is expanded to a list for the IN clause, so its
                 ' sub-centres are included.
                 Dim ListOfCostCenterPOS As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
-                Dim ForSearchCostCenter As String = " And CostCenterID  in (" & ListOfCostCenterPOS & ") "
-                DD = DD & ForSearchCostCenter
+                DD = DD & " And CostCenterID  in (" & ListOfCostCenterPOS & ") "
             End If
             Dim CC1, CC2, CC3, CC4, CC5 As String
             ' TotalInv holds receipt vouchers dated on or before the invoice due date.

@@ -163,8 +163,7 @@ Public Class FrmReportOfSalesInvoicesPayment
                 Dim where As String = ""
                 Dim CostCenterSons As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, where)
                 ' The cost center and the IDs returned for it are placed in an IN list.
-                Dim WhereCostCenter As String = " And CostCenterID  in (" & CostCenterSons & ") "
-                Condition = Condition & WhereCostCenter
+                Condition = Condition & " And CostCenterID  in (" & CostCenterSons & ") "
             End If
             If CmbUserName.SelectedValue = 0 Then
             Else

@@ -161,13 +161,10 @@ Public Class FrmReportOfSalesInvoicesProfit
             If CmbCostCenter.SelectedValue = "0" Then
             Else
                 'ID Cost Center Branch
-                Dim pnsID As String = CmbCostCenter.SelectedValue
-                Dim pnsTreeC As String = ""
                 ' The returned string goes straight inside IN (...), so it must be a
                 ' comma-separated list of ids.
-                Dim CentercostAccID As String = Clsmain.LoadTreeCostCenter(pnsID, pnsTreeC)
-                Dim s1 As String = " And CostCenterID  in (" & CentercostAccID & ") "
-                TxtWhere &= s1
+                Dim CentercostAccID As String = Clsmain.LoadTreeCostCenter(CmbCostCenter.SelectedValue, "")
+                TxtWhere &= " And CostCenterID  in (" & CentercostAccID & ") "
             End If
             ' Document type index 0, 1 and 2 map to FrmValue 9, 10 and 5.
             If CmbDocType.SelectedIndex = 0 Then
