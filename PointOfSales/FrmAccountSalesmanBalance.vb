@@ -135,24 +135,24 @@ Public Class FrmAccountSalesmanBalance
     Sub SumQty()
         For I As Integer = 0 To Tb.Tables("SalesmanMovementSales").Rows.Count - 1
             If Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionType")) = 0 Then
-                Dim Firxstr As String = "", Foursr As String = ""
+                Dim SalesCommission As String = "", ReceiptCommission As String = ""
                 '------Cal Case All Sales
-                Firxstr = Math.Round(((Val(Tb.Tables("SalesmanMovementSales").Rows(I)("SalesCash")) - Val(Tb.Tables("SalesmanMovementSales").Rows(I)("ExpAmount"))) * Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionValue"))) / 100, 2)
+                SalesCommission = Math.Round(((Val(Tb.Tables("SalesmanMovementSales").Rows(I)("SalesCash")) - Val(Tb.Tables("SalesmanMovementSales").Rows(I)("ExpAmount"))) * Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionValue"))) / 100, 2)
                 ' A target of zero or less means no target. Otherwise the cash part is dropped
                 ' entirely when SalesCash falls below the target, with no partial amount.
                 If Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TargetIncomeRequired")) > 0 Then
                     If Val(Tb.Tables("SalesmanMovementSales").Rows(I)("SalesCash")) < Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TargetIncomeRequired")) Then
-                        Firxstr = 0
+                        SalesCommission = 0
                     End If
                 End If
                 '-----Cal Case All Recipt 
-                Foursr = Math.Round((Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TotalRecipt")) * Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionOthersValue"))) / 100, 2)
+                ReceiptCommission = Math.Round((Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TotalRecipt")) * Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionOthersValue"))) / 100, 2)
                 If Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TargetSalesMonthly")) > 0 Then
                     If Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TotalRecipt")) < Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TargetSalesMonthly")) Then
-                        Foursr = 0
+                        ReceiptCommission = 0
                     End If
                 End If
-                Tb.Tables("SalesmanMovementSales").Rows(I)("CommisAmount") = Math.Round(Val(Firxstr) + Val(Foursr), 2)
+                Tb.Tables("SalesmanMovementSales").Rows(I)("CommisAmount") = Math.Round(Val(SalesCommission) + Val(ReceiptCommission), 2)
             ElseIf Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionType")) = 1 Then
                 ' Type 1 pays on ProfitSales minus ExpAmount, but its target is tested against
                 ' TotalSales.
@@ -164,12 +164,12 @@ Public Class FrmAccountSalesmanBalance
                 End If
             ElseIf Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionType")) = 2 Then
                 ' Type 2 pays on receipts due instead of all receipts and applies no targets.
-                Dim Firxstr As String = "", Foursr As String = ""
+                Dim SalesCommission As String = "", ReceiptCommission As String = ""
                 '------Cal Case All Sales
-                Firxstr = Math.Round(((Val(Tb.Tables("SalesmanMovementSales").Rows(I)("SalesCash")) - Val(Tb.Tables("SalesmanMovementSales").Rows(I)("ExpAmount"))) * Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionValue"))) / 100, 2)
+                SalesCommission = Math.Round(((Val(Tb.Tables("SalesmanMovementSales").Rows(I)("SalesCash")) - Val(Tb.Tables("SalesmanMovementSales").Rows(I)("ExpAmount"))) * Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionValue"))) / 100, 2)
                 '-----Cal Case All Recipt 
-                Foursr = Math.Round((Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TotalReciptDue")) * Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionOthersValue"))) / 100, 2)
-                Tb.Tables("SalesmanMovementSales").Rows(I)("CommisAmount") = Math.Round(Val(Firxstr) + Val(Foursr), 2)
+                ReceiptCommission = Math.Round((Val(Tb.Tables("SalesmanMovementSales").Rows(I)("TotalReciptDue")) * Val(Tb.Tables("SalesmanMovementSales").Rows(I)("CommissionOthersValue"))) / 100, 2)
+                Tb.Tables("SalesmanMovementSales").Rows(I)("CommisAmount") = Math.Round(Val(SalesCommission) + Val(ReceiptCommission), 2)
             End If
         Next
     End Sub

@@ -437,8 +437,8 @@ Public Class FrmMovementCustomerPoint
 
 
             ' The from-date defaults to the start of the current financial year.
-            Dim DateTo As DateTime = Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID)
-            Me.DTFrom.Text = DateTo
+            Dim YearStart As DateTime = Clsmain.GetEnter4("FinancialYear", "BeginingFYGr", "FinancialID", FinancialID)
+            Me.DTFrom.Text = YearStart
         Catch ex As Exception
 
         End Try

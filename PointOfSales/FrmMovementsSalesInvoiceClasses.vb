@@ -236,16 +236,16 @@ Public Class FrmMovementsSalesInvoiceClasses
 
         Try
 
-            Dim Str, StrDate1, StrCASIN, StrCRSIN, StrCSRSIN, StrCRRSIN As String
+            Dim Str, StrDate1, StrDate2, StrCRSIN, StrCSRSIN, StrCRRSIN As String
 
             Dim CostCenterStr, SortType, GroupStr, GroupStr1, GroupStr2, ITEMSTRR, CUSTSTR, SALESMSTR, NYPE1, SortStr1, M0 As String
 
             Str = "" : ITEMSTRR = ""
 
-            StrDate1 = "" : StrCASIN = ""
+            StrDate1 = "" : StrDate2 = ""
 
             If IsDate(DtFrom.Text & " " & FromTime.Text) Then StrDate1 = Format(CDate(DtFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
-            If IsDate(DTTo.Text & " " & ToTime.Text) Then StrCASIN = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then StrDate2 = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
 
             If CmbGroups.SelectedValue = "0" Then
@@ -369,7 +369,7 @@ Public Class FrmMovementsSalesInvoiceClasses
             End If
 
             Ad.SelectCommand.Parameters.AddWithValue("@DateFrom", StrDate1)
-            Ad.SelectCommand.Parameters.AddWithValue("@DateTo", StrCASIN)
+            Ad.SelectCommand.Parameters.AddWithValue("@DateTo", StrDate2)
             Ad.SelectCommand.Parameters.AddWithValue("@ItemFromNo", CmbItemFromNo.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@ItemToNo", CmbItemToNo.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@ItemName", CmbItemName.Text)

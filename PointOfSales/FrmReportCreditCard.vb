@@ -67,8 +67,8 @@ Public Class FrmReportCreditCard
             Dim NameField As String = "", TotalVouchers As String = "", TotalBankNet As String = ""
             Dim JoinBank As String = ""
             Dim JoinBank1 As String = ""
-            Dim CmbFromT = ""
-            Dim CMBToT = ""
+            Dim FromDate = ""
+            Dim ToDate = ""
             Dim Params As New List(Of SqlParameter)
             If currentLanguage = "ar-Sa" Then
                 NameField = "MDDName"
@@ -76,8 +76,8 @@ Public Class FrmReportCreditCard
                 NameField = "MDDNameEng"
 
             End If
-            If IsDate(DTFrom.Text & " " & FromTime.Text) Then CmbFromT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
-            If IsDate(DTTo.Text & " " & ToTime.Text) Then CMBToT = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then FromDate = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then ToDate = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             ' The period filter is added only when neither date picker's text is "/  /".
             If DTFrom.Text.Trim <> "/  /" And DTTo.Text.Trim <> "/  /" Then
 
@@ -86,8 +86,8 @@ Public Class FrmReportCreditCard
                 ' car filter is applied to invoices only.
                 JoinBank = JoinBank & " And DateGr +' '+ TimeIN  BETWEEN @FromT AND @ToT"
                 JoinBank1 = JoinBank1 & " And DateGr +' '+ DateVoucher  BETWEEN @FromT AND @ToT"
-                Params.Add(New SqlParameter("@FromT", CmbFromT))
-                Params.Add(New SqlParameter("@ToT", CMBToT))
+                Params.Add(New SqlParameter("@FromT", FromDate))
+                Params.Add(New SqlParameter("@ToT", ToDate))
             End If
             ' A SelectedValue of 0 means no filter. FillComboBoxes selects 0 in every combo on
             ' load.
@@ -312,21 +312,21 @@ Public Class FrmReportCreditCard
             Dim FrmMainRp As Reports.FrmMainReport
             Dim myRptClass As Reports.ClsReport
             Dim rptName As String, kind As String
-            Dim CmbFromT = ""
-            Dim CMBToT = ""
+            Dim FromDate = ""
+            Dim ToDate = ""
 
-            If IsDate(DTFrom.Text & " " & FromTime.Text) Then CmbFromT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
-            If IsDate(DTTo.Text & " " & ToTime.Text) Then CMBToT = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then FromDate = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTTo.Text & " " & ToTime.Text) Then ToDate = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
             rptName = ""
             kind = ""
             Dim Add As String = ""
             If currentLanguage = "ar-Sa" Then
                 rptName = Application.StartupPath + "\RptOfCreditCard.rpt"
-                kind = "كشف الشبكةالبنكية " & vbNewLine & CmbFromT & " - " & CMBToT
+                kind = "كشف الشبكةالبنكية " & vbNewLine & FromDate & " - " & ToDate
                 Add = Clsmain.GetEnter2("CompanyInformation", "CINameArb") & vbNewLine & Clsmain.GetEnter4("BranchsAndWarehouse", "BWBrWaName", "BWCode", BranchID)
             ElseIf currentLanguage = "en-Us" Then
                 rptName = Application.StartupPath + "\RptOfCreditCardEng.rpt"
-                kind = " Report Of Sales Network Bank " & CmbFromT & " - " & CMBToT & ""
+                kind = " Report Of Sales Network Bank " & FromDate & " - " & ToDate & ""
                 Add = Clsmain.GetEnter2("CompanyInformation", "CINameEng") & vbNewLine & Clsmain.GetEnter4("BranchsAndWarehouse", "BWBrWaNameEng", "BWCode", BranchID)
             End If
             myRptClass = New Reports.ClsReport

@@ -174,7 +174,7 @@ Public Class FrmReportOfSalesInvoicesComission
                 iLang = "PCNameEng"
             End If
 
-            Dim ialCommissCard As String = ""
+            Dim CardCommissionColumn As String = ""
             ' When ChKStartBalance is unchecked, ExpAmount is a literal 0 and no expense is
             ' deducted from commission.
             If Not Me.ChKStartBalance.Checked = True Then
@@ -184,13 +184,13 @@ Public Class FrmReportOfSalesInvoicesComission
             ' When ChCom is unchecked, ComissCard is a literal 0 and card commission is not
             ' deducted.
             If Not Me.ChCom.Checked = True Then
-                ialCommissCard = "0"
+                CardCommissionColumn = "0"
             Else
-                ialCommissCard = "ComissCard"
+                CardCommissionColumn = "ComissCard"
             End If
 
             Ad = New SqlClient.SqlDataAdapter("Select InvoiceCode,InvNo as InvoiceID,DateGr," & iLang & " as PCName, Case when PayType =0 then N'" & Clsmain.GetMsg("Cash") & "'else N'" & Clsmain.GetMsg("Credit") & "' End as Type,NetInv-TaxAmount-" & CC4 & " as NetInv," & CC1 & "  as TotalInv," & CC2 & " as PaymentAmount,0.00 as RemainInv,0.00 as DiscountInv,PayType,DueDate," & _
-                                              "CommissionType,TargetIncomeRequired,TargetSalesMonthly,CommissionValue,CommissionOthersValue," & CC5 & " as ProfitSales ," & CC6 & " as ExpAmount," & ialCommissCard & " as ComissCard from dbo.ViewAllInvoice where BranchID =" & BranchID & " And FinancialID= " & FinancialID & " And FrmValue=9" & DD & "  ", SqlConstring)
+                                              "CommissionType,TargetIncomeRequired,TargetSalesMonthly,CommissionValue,CommissionOthersValue," & CC5 & " as ProfitSales ," & CC6 & " as ExpAmount," & CardCommissionColumn & " as ComissCard from dbo.ViewAllInvoice where BranchID =" & BranchID & " And FinancialID= " & FinancialID & " And FrmValue=9" & DD & "  ", SqlConstring)
             For Each SqlParam As KeyValuePair(Of String, Object) In SqlParams
                 Ad.SelectCommand.Parameters.AddWithValue(SqlParam.Key, SqlParam.Value)
             Next

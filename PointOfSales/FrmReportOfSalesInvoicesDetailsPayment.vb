@@ -56,8 +56,8 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
     End Sub
 
     Private Sub FillGridSearch()
-        Dim frape As New FrmPleaseWait
-        frape.Show()
+        Dim FrmWait As New FrmPleaseWait
+        FrmWait.Show()
         Windows.Forms.Application.DoEvents()
         Try
             Dim FindItemIn As String = ""
@@ -171,7 +171,7 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
         ' Runs even when the search fails, because the Catch above handles the error.
         Clsmain.DBOperation()
 
-        frape.Close()
+        FrmWait.Close()
     End Sub
 
     Private Function FormatBound(ByVal S As String) As String

@@ -43,11 +43,11 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
         Application.DoEvents()
         Dim CWhere As String = ""
         Try
-            Dim bcolumnBWHr As String = ""
+            Dim BranchNameColumn As String = ""
             If currentLanguage = "ar-Sa" Then
-                bcolumnBWHr = "BWBrWaName"
+                BranchNameColumn = "BWBrWaName"
             ElseIf currentLanguage = "en-Us" Then
-                bcolumnBWHr = "BWBrWaNameEng"
+                BranchNameColumn = "BWBrWaNameEng"
             End If
             If CmbBranchName.SelectedValue = 0 Then
             Else
@@ -58,7 +58,7 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
             ' Amount columns start as 0.00 placeholders so the table has them to write into; the
             ' loop below fills them. With a branch value of 0 the branch condition is left out and
             ' every BWType=0 branch except BWCode 0 is listed.
-            Ad = New SqlDataAdapter("Select ROW_NUMBER() OVER(ORDER BY BWCode) as Sr,BWCode," & bcolumnBWHr & " as MName,0.00 as AmountCash,0.00 as ReturnAmountCash,0.00 as RoundAmount,0.00 as AmountVBank,0.00 as ChangeAmount,0.00 as PointAmount,0.00 as RemainInv,0.00 as NetInv from BranchsAndWarehouse where BWCode <>0 and BWType=0 " & CWhere & " Order By BwCodeID", SqlConstring)
+            Ad = New SqlDataAdapter("Select ROW_NUMBER() OVER(ORDER BY BWCode) as Sr,BWCode," & BranchNameColumn & " as MName,0.00 as AmountCash,0.00 as ReturnAmountCash,0.00 as RoundAmount,0.00 as AmountVBank,0.00 as ChangeAmount,0.00 as PointAmount,0.00 as RemainInv,0.00 as NetInv from BranchsAndWarehouse where BWCode <>0 and BWType=0 " & CWhere & " Order By BwCodeID", SqlConstring)
             ' The parameter is always added; when the branch condition is left out it goes unused.
             Ad.SelectCommand.Parameters.AddWithValue("@BWCode", If(CmbBranchName.SelectedValue, DBNull.Value))
 
