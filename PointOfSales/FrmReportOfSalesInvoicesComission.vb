@@ -273,7 +273,7 @@ Public Class FrmReportOfSalesInvoicesComission
             ' RemainInv is computed here, not in SQL, where it is selected as 0.00. Example:
             ' NetInv 1000, paid by due date (TotalInv) 600, paid later (PaymentAmount) 150, so
             ' RemainInv is 250.00.
-            Tb.Tables("ViewAllInvoice").Rows(I)("RemainInv") = Math.Round(CDbl(CDbl(Val(Tb.Tables("ViewAllInvoice").Rows(I)("NetInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("TotalInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("PaymentAmount")))), 2)
+            Tb.Tables("ViewAllInvoice").Rows(I)("RemainInv") = Math.Round(Val(Tb.Tables("ViewAllInvoice").Rows(I)("NetInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("TotalInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("PaymentAmount")), 2)
 
             ' CommissionType 0 pays cash invoices on the net amount and credit invoices on what
             ' was collected, each with its own rate and target. Other type values leave
@@ -284,7 +284,7 @@ Public Class FrmReportOfSalesInvoicesComission
                 If Tb.Tables("ViewAllInvoice").Rows(I)("PayType") = 0 Then
                     ' Cash commission is (NetInv - ExpAmount - ComissCard) * CommissionValue /
                     ' 100. Example: (1000 - 50 - 10) * 5 / 100 = 47.00.
-                    DiscountInv = Math.Round(CDbl(CDbl(Val(Tb.Tables("ViewAllInvoice").Rows(I)("NetInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ExpAmount")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ComissCard"))) * Val(Tb.Tables("ViewAllInvoice").Rows(I)("CommissionValue")) / 100), 2)
+                    DiscountInv = Math.Round((Val(Tb.Tables("ViewAllInvoice").Rows(I)("NetInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ExpAmount")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ComissCard"))) * Val(Tb.Tables("ViewAllInvoice").Rows(I)("CommissionValue")) / 100, 2)
                     ' A TargetIncomeRequired of zero or less turns the target check off. Otherwise
                     ' an invoice whose NetInv is below it earns no commission.
                     If Val(Tb.Tables("ViewAllInvoice").Rows(I)("TargetIncomeRequired")) > 0 Then
@@ -304,7 +304,7 @@ Public Class FrmReportOfSalesInvoicesComission
                         End If
                     End If
                 End If
-                Tb.Tables("ViewAllInvoice").Rows(I)("DiscountInv") = Math.Round(CDbl(Val(DiscountInv) + Val(DiscountInvOthers)), 2)
+                Tb.Tables("ViewAllInvoice").Rows(I)("DiscountInv") = Math.Round(Val(DiscountInv) + Val(DiscountInvOthers), 2)
 
             ElseIf Val(Tb.Tables("ViewAllInvoice").Rows(I)("CommissionType")) = "1" Then
                 Dim DiscountInv As String = ""
@@ -320,14 +320,14 @@ Public Class FrmReportOfSalesInvoicesComission
             ElseIf Val(Tb.Tables("ViewAllInvoice").Rows(I)("CommissionType")) = "2" Then
                 Dim DiscountInv As String = ""
                 If Tb.Tables("ViewAllInvoice").Rows(I)("PayType") = 0 Then
-                    DiscountInv = Math.Round(CDbl(CDbl(Val(Tb.Tables("ViewAllInvoice").Rows(I)("NetInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ExpAmount")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ComissCard"))) * Val(Tb.Tables("ViewAllInvoice").Rows(I)("CommissionValue")) / 100), 2)
+                    DiscountInv = Math.Round((Val(Tb.Tables("ViewAllInvoice").Rows(I)("NetInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ExpAmount")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ComissCard"))) * Val(Tb.Tables("ViewAllInvoice").Rows(I)("CommissionValue")) / 100, 2)
                 Else
                     ' Type 2 credit invoices count only payments made on or before the due date,
                     ' and no target applies.
-                    DiscountInv = Math.Round(CDbl(CDbl(Val(Tb.Tables("ViewAllInvoice").Rows(I)("TotalInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ExpAmount")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ComissCard"))) * Val(Tb.Tables("ViewAllInvoice").Rows(I)("CommissionOthersValue")) / 100), 2)
+                    DiscountInv = Math.Round((Val(Tb.Tables("ViewAllInvoice").Rows(I)("TotalInv")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ExpAmount")) - Val(Tb.Tables("ViewAllInvoice").Rows(I)("ComissCard"))) * Val(Tb.Tables("ViewAllInvoice").Rows(I)("CommissionOthersValue")) / 100, 2)
                 End If
 
-                Tb.Tables("ViewAllInvoice").Rows(I)("DiscountInv") = Math.Round(CDbl(Val(DiscountInv)), 2)
+                Tb.Tables("ViewAllInvoice").Rows(I)("DiscountInv") = Math.Round(Val(DiscountInv), 2)
             End If
         Next
     End Sub

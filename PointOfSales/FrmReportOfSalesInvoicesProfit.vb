@@ -15,7 +15,7 @@ Public Class FrmReportOfSalesInvoicesProfit
     ''' </summary>
     Private Sub FrmReportOfSalesInvoicesProfit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
-        DTFrom.Text = CType(Clsmain.GetSetting("D"), String)
+        DTFrom.Text = Clsmain.GetSetting("D")
         CmbStatus.SelectedIndex = 0
         CmbTypeInvoice.SelectedIndex = 0
         CmbDocType.SelectedIndex = 0

@@ -68,11 +68,7 @@ Module ModPointOfSales
     Public FinancialID As String
     Public paramFields As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinitions
 
-    ''' <summary>
-    ''' The string "2" is converted to the Integer 2 when the module loads. This compiles only
-    ''' because this file does not turn Option Strict on.
-    ''' </summary>
-    Public Price3D As Integer = "2"
+    Public Price3D As Integer = 2
     Public DateBefer As String = ""
     Public AmountBefer As String = ""
     Public RecordBefer As Integer = 0
