@@ -28,7 +28,7 @@ Public Class FrmEditPaymentSalesInovice
         CmbNameSalesman.SelectedValue = 0
         ' Without permission 134, the user is locked to their own login, so the grid shows only
         ' their invoices.
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = UserLoginID
         End If

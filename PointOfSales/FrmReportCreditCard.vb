@@ -45,7 +45,7 @@ Public Class FrmReportCreditCard
         Clsmain.filldataset(CmbNameSalesman, dt, CmdStr, "1")
         CmbNameSalesman.SelectedValue = 0
         ' Without permission 134 the user filter is locked to the logged-in user.
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If

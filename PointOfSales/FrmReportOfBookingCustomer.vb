@@ -41,15 +41,15 @@ Public Class FrmReportOfBookingCustomer
 
         Clsmain.filldataset(Me.CmbUserName, DSCMB, strCMB, "1")
         CmbUserName.SelectedValue = 0
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, FrmPermission.RUser) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
 
         End If
     End Sub
     Private Sub SetThisFormPermissions()
-        BtnShow.Enabled = ClsPer.HasPermission(PermissionString, 561)
-        BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 562)
+        BtnShow.Enabled = ClsPer.HasPermission(PermissionString, FrmPermission.RShow)
+        BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, FrmPermission.RPrint)
 
     End Sub
     Public Function GetTypeAddjR(ByVal Addj As String)

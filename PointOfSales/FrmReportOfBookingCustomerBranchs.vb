@@ -50,7 +50,7 @@ Public Class FrmReportOfBookingCustomerBranchs
 #End Region
     Private Sub SetThisFormPermissions()
         Dim SpecificPermissions As New ClsPermissions
-        BtnShow.Enabled = SpecificPermissions.HasPermission(PermissionString, 561)
+        BtnShow.Enabled = SpecificPermissions.HasPermission(PermissionString, FrmPermission.RShow)
     End Sub
     Private Sub FillGridSearch()
         Dim Wclause As String

@@ -88,7 +88,7 @@ Public Class FrmReportOfDeliveryQuntirys
         Clsmain.filldataset(CmbUserName, DT, SqlS, "1")
         CmbUserName.SelectedValue = 0
         ' Without permission 134, the user filter is locked to the logged-in user.
-        If Not ClsPer.HasPermission(PermissionString, 134) Then
+        If Not ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If

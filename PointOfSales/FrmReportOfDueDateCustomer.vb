@@ -70,8 +70,8 @@ Public Class FrmReportOfDueDateCustomer
     End Sub
     Private Sub SetThisFormPermissions()
         Dim userPerm As New Classes.ClsPermissions
-        BtnShow.Enabled = userPerm.HasPermission(PermissionString, 244)
-        BtnPrint.Enabled = userPerm.HasPermission(PermissionString, 245)
+        BtnShow.Enabled = userPerm.HasPermission(PermissionString, PermissionsEnumInterface.ShowScreen)
+        BtnPrint.Enabled = userPerm.HasPermission(PermissionString, PermissionsEnumInterface.ReportSalesInvoice)
     End Sub
 
     Function GetTypeAddjR(ByVal Addj As String)

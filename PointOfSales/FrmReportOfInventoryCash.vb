@@ -41,7 +41,7 @@ Public Class FrmReportOfInventoryCash
         Clsmain.filldataset(CmbNameSalesman, ds, SqlSearch, "1")
         CmbNameSalesman.SelectedValue = 0
         ' Without permission 134 the user list is locked to the logged-in user.
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If

@@ -78,7 +78,7 @@ Public Class FrmReportOfSalesInvoices
         Clsmain.filldataset(CmbUserName, Ds, Sql, "1")
         CmbUserName.SelectedValue = 0
         ' Without permission 134 the user filter is locked to the logged-in user.
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, PermissionsEnumInterface.ViewAllInvoiceSales) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
@@ -102,8 +102,8 @@ Public Class FrmReportOfSalesInvoices
         End If
     End Sub
     Private Sub SetThisFormPermissions()
-        BtnShow.Enabled = ClsPer.HasPermission(PermissionString, 244)
-        BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 245)
+        BtnShow.Enabled = ClsPer.HasPermission(PermissionString, PermissionsEnumInterface.ShowScreen)
+        BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, PermissionsEnumInterface.ReportSalesInvoice)
     End Sub
     Private Function FormatBound(ByVal S As String) As String
         If IsDate(S) Then Return Format(CDate(S), "yyyy/MM/dd HH:mm")

@@ -39,7 +39,7 @@ Public Class FrmReportOfSalesInvoicesDetailsPayment
         CmbNameSalesman.SelectedValue = 0
 
         ' Without permission 134 the user filter is locked to the logged-in user.
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If

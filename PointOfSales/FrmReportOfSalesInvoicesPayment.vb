@@ -96,7 +96,7 @@ Public Class FrmReportOfSalesInvoicesPayment
         CmbUserName.SelectedValue = 0
         ' Without permission 134 the list is locked to the logged-in user, which limits the report
         ' to that user's invoices.
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If

@@ -100,7 +100,7 @@ Public Class FrmReportOfSalesInvoicesProfit
         CmbUserName.SelectedValue = 0
         ' Without permission 134, the user filter is fixed to the logged-in user and cannot be
         ' changed.
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If

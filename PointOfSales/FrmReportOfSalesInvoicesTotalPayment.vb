@@ -56,7 +56,7 @@ Public Class FrmReportOfSalesInvoicesTotalPayment
 
 
         ' Without permission 134 the filter is locked to the logged-in user.
-        If ClsPer.HasPermission(PermissionString, 134) = False Then
+        If ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) = False Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If

@@ -296,7 +296,7 @@ Gd:
         CmbBranchName.Enabled = ClsPer.HasPermission(PermissionString, 814)
 
         ' Without permission 134, the cashier filter is fixed to the logged-in user.
-        If Not ClsPer.HasPermission(PermissionString, 134) Then
+        If Not ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If

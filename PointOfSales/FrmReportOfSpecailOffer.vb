@@ -32,7 +32,7 @@ Public Class FrmReportOfSpecailOffer
 
         Clsmain.SetAutoComplete(Me.CmbItemNo, Me.CmbItemName, "")
 
-        If Not ClsPer.HasPermission(PermissionString, 134) Then
+        If Not ClsPer.HasPermission(PermissionString, Permissions.AllowViewUsersAllUsers) Then
             CmbUserName.Enabled = False
             CmbUserName.SelectedValue = CInt(UserLoginID)
         End If
