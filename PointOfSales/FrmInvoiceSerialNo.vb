@@ -285,7 +285,7 @@ Public Class FrmInvoiceSerialNo
         Dim AmountSTR() As String
         Dim lenghtSTR() As String
         Try
-            lenghtSTR = s.ToString().Split("#")
+            lenghtSTR = s.Split("#")
             If T = "1" Then
                 Dim row As DataGridViewRow
                 For Each row In DGVINVOICE.Rows

@@ -398,17 +398,17 @@ Public Class FrmPaymentInvoiceBooking
                     If (result = 0) Then
 
                         ' An unlisted scheme ID leaves the card type selection unchanged.
-                        If CardType.ToString = "VC" Then
+                        If CardType = "VC" Then
                             ListTypeCard.SelectedValue = 2
-                        ElseIf CardType.ToString = "AX" Then
+                        ElseIf CardType = "AX" Then
                             ListTypeCard.SelectedValue = 6
-                        ElseIf CardType.ToString = "MC" Then
+                        ElseIf CardType = "MC" Then
                             ListTypeCard.SelectedValue = 3
-                        ElseIf CardType.ToString = "P1" Then
+                        ElseIf CardType = "P1" Then
                             ListTypeCard.SelectedValue = 1
-                        ElseIf CardType.ToString = "DM" Then
+                        ElseIf CardType = "DM" Then
                             ListTypeCard.SelectedValue = 7
-                        ElseIf CardType.ToString = "GN" Then
+                        ElseIf CardType = "GN" Then
                             ListTypeCard.SelectedValue = 5
                         End If
 
