@@ -569,22 +569,22 @@ Public Class FrmCommissarySalesmanSales
                 ' and card commissions, times the sales rate. For example, cash 5000, expenses
                 ' 200, card commissions 100 and rate 2 give (5000 - 200 - 100) * 2 / 100 = 94.
                 If Val(Obj(2)) = 0 Then
-                    Dim Hi1 As String = ""
-                    Dim Hi2 As String = ""
+                    Dim SalesCommission As String = ""
+                    Dim RevenueCommission As String = ""
 
                     dataRowrr = Tb.Tables("ViewProfitISalesman").NewRow()
                     dataRowrr("ItemID") = "-"
                     dataRowrr("ItemName") = Clsmain.GetMsg("RateSalesCash")
-                    Hi1 = Math.Round((Val(DgvNetTotalCash) - Val(ExpressInvoice) - Val(CommissInvoice)) * Val(Obj(3)) / 100, 2)
+                    SalesCommission = Math.Round((Val(DgvNetTotalCash) - Val(ExpressInvoice) - Val(CommissInvoice)) * Val(Obj(3)) / 100, 2)
                     If Val(Obj(0)) > 0 Then
                         ' The cash part drops to 0 when a positive TargetIncomeRequired is not
                         ' reached. The target is compared with the cash total before the
                         ' deductions, not with the deducted base used for the rate.
                         If Val(DgvNetTotalCash) < Val(Obj(0)) Then
-                            Hi1 = 0
+                            SalesCommission = 0
                         End If
                     End If
-                    dataRowrr("Profit") = Math.Round(Val(Hi1), 2)
+                    dataRowrr("Profit") = Math.Round(Val(SalesCommission), 2)
                     dataRowrr("DateGr") = "(" & Obj(3) & " %)"
                     Tb.Tables("ViewProfitISalesman").Rows.Add(dataRowrr)
 
@@ -595,20 +595,20 @@ Public Class FrmCommissarySalesmanSales
                     ' CommissionOthersValue percent. It drops to 0 when a positive
                     ' TargetSalesMonthly is not reached. For example, 3000 at 1.5 gives 45, so the
                     ' total row shows 94 + 45 = 139.
-                    Hi2 = Math.Round(Val(NetTotalRevenues) * Val(Obj(4)) / 100, 2)
+                    RevenueCommission = Math.Round(Val(NetTotalRevenues) * Val(Obj(4)) / 100, 2)
                     If Val(Obj(1)) > 0 Then
                         If Val(NetTotalRevenues) < Val(Obj(1)) Then
-                            Hi2 = 0
+                            RevenueCommission = 0
                         End If
                     End If
-                    dataRowrr("Profit") = Math.Round(Val(Hi2), 2)
+                    dataRowrr("Profit") = Math.Round(Val(RevenueCommission), 2)
                     dataRowrr("DateGr") = "(" & Obj(4) & " %)"
                     Tb.Tables("ViewProfitISalesman").Rows.Add(dataRowrr)
 
                     dataRowrr = Tb.Tables("ViewProfitISalesman").NewRow()
                     dataRowrr("ItemID") = "-"
                     dataRowrr("ItemName") = Clsmain.GetMsg("RateSales")
-                    TotalRate = Math.Round(Val(Hi1) + Val(Hi2), 2)
+                    TotalRate = Math.Round(Val(SalesCommission) + Val(RevenueCommission), 2)
                     dataRowrr("Profit") = Math.Round(Val(TotalRate), 2)
                     dataRowrr("DateGr") = "(" & Obj(3) & " %/" & Obj(4) & " %)"
                     Tb.Tables("ViewProfitISalesman").Rows.Add(dataRowrr)
@@ -627,28 +627,28 @@ Public Class FrmCommissarySalesmanSales
                     Tb.Tables("ViewProfitISalesman").Rows.Add(dataRowrr)
                 ElseIf Obj(2) = 2 Then
 
-                    Dim Hi1 As String = ""
-                    Dim Hi2 As String = ""
+                    Dim SalesCommission As String = ""
+                    Dim RevenueCommission As String = ""
                     dataRowrr = Tb.Tables("ViewProfitISalesman").NewRow()
                     dataRowrr("ItemID") = "-"
                     dataRowrr("ItemName") = Clsmain.GetMsg("RateSalesCash")
-                    Hi1 = Math.Round((Val(DgvNetTotalCash) - Val(ExpressInvoice) - Val(CommissInvoice)) * Val(Obj(3)) / 100, 2)
-                    dataRowrr("Profit") = Math.Round(Val(Hi1), 2)
+                    SalesCommission = Math.Round((Val(DgvNetTotalCash) - Val(ExpressInvoice) - Val(CommissInvoice)) * Val(Obj(3)) / 100, 2)
+                    dataRowrr("Profit") = Math.Round(Val(SalesCommission), 2)
                     dataRowrr("DateGr") = "(" & Obj(3) & " %)"
                     Tb.Tables("ViewProfitISalesman").Rows.Add(dataRowrr)
 
                     dataRowrr = Tb.Tables("ViewProfitISalesman").NewRow()
                     dataRowrr("ItemID") = "-"
                     dataRowrr("ItemName") = Clsmain.GetMsg("RateSalesReve")
-                    Hi2 = Math.Round(Val(NetTotalRevenuesDue) * Val(Obj(4)) / 100, 2)
-                    dataRowrr("Profit") = Math.Round(Val(Hi2), 2)
+                    RevenueCommission = Math.Round(Val(NetTotalRevenuesDue) * Val(Obj(4)) / 100, 2)
+                    dataRowrr("Profit") = Math.Round(Val(RevenueCommission), 2)
                     dataRowrr("DateGr") = "(" & Obj(4) & " %)"
                     Tb.Tables("ViewProfitISalesman").Rows.Add(dataRowrr)
 
                     dataRowrr = Tb.Tables("ViewProfitISalesman").NewRow()
                     dataRowrr("ItemID") = "-"
                     dataRowrr("ItemName") = Clsmain.GetMsg("RateSales")
-                    TotalRate = Math.Round(Val(Hi1) + Val(Hi2), 2)
+                    TotalRate = Math.Round(Val(SalesCommission) + Val(RevenueCommission), 2)
                     dataRowrr("Profit") = Math.Round(Val(TotalRate), 2)
                     dataRowrr("DateGr") = "(" & Obj(3) & " %/" & Obj(4) & " %)"
                     Tb.Tables("ViewProfitISalesman").Rows.Add(dataRowrr)

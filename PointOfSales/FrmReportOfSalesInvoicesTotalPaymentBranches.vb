@@ -309,10 +309,10 @@ Gd:
     Function BTNPRINTED()
 
         Try
-            Dim DateT As String = ""
+            Dim DateFrom As String = ""
             Dim DateTo As String = ""
 
-            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateT = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
+            If IsDate(DTFrom.Text & " " & FromTime.Text) Then DateFrom = Format(CDate(DTFrom.Text & " " & FromTime.Text), "yyyy/MM/dd HH:mm")
             If IsDate(DTTo.Text & " " & ToTime.Text) Then DateTo = Format(CDate(DTTo.Text & " " & ToTime.Text), "yyyy/MM/dd HH:mm")
 
             Dim F As String = ""
@@ -320,10 +320,10 @@ Gd:
             Dim RpHTitle As String = ""
             If currentLanguage = "ar-Sa" Then
                 RptFileName = Application.StartupPath + "\ReportOfSalesInvoicePaymentsBranch.rpt"
-                RpHTitle = "كشف فواتير مجمع الكاشير تحليلي من تاريخ : " & DateT & " إلى تاريخ : " & DateTo & ""
+                RpHTitle = "كشف فواتير مجمع الكاشير تحليلي من تاريخ : " & DateFrom & " إلى تاريخ : " & DateTo & ""
             ElseIf currentLanguage = "en-Us" Then
                 RptFileName = Application.StartupPath + "\ReportOfSalesInvoicePaymentsBranchEng.rpt"
-                RpHTitle = "Report Cash Sales Invoice Analytical From Date : " & DateT & " To Date : " & DateTo & ""
+                RpHTitle = "Report Cash Sales Invoice Analytical From Date : " & DateFrom & " To Date : " & DateTo & ""
 
             End If
             Dim T As New ClsReport
