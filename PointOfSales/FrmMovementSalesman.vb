@@ -422,8 +422,7 @@ DTTo.Text & ""
             ' The report gets the whole DataSet, including the separator and totals rows.
             Cls.SetvaluesForReport(H1, Tb, PathR, "ViewItemsMoveSalesman")
             Dim FRPT As New Reports.FrmMainReport
-            Dim Salesmaname = CmbNameSalesman.Text
-            FRPT.GetValue3(3, H2, Salesmaname)
+            FRPT.GetValue3(3, H2, CmbNameSalesman.Text)
             FRPT.Show()
         Catch ex As Exception
 
