@@ -1,4 +1,0 @@
-Partial Class FrmReturnPurchasesInvoices
-    Inherits System.Windows.Forms.Form
-
-End Class
