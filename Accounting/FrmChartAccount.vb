@@ -274,7 +274,7 @@ Public Class FrmChartAccount
             ' Clears text boxes and combos on the form and one level inside containers. Deeper
             ' nesting is not reached.
             If TypeOf c Is TextBox Or TypeOf c Is ComboBox Then
-                CType(c, Object).Text = ""
+                c.Text = ""
             End If
 
             ctl = Nothing

@@ -309,7 +309,7 @@ Head:           TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                     If Clsmain.GetPostDoc("1") = True Then
                         Clsmain.ValdationPostDoc(1, TxtID.Text, sum)
                     Else
-                        If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", CStr(TxtInvoiceNo.Text), "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 1).ToString <> "" Then
+                        If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 1).ToString <> "" Then
                             Clsmain.ValdationPostDoc(1, TxtID.Text, sum)
                         End If
                     End If
@@ -329,7 +329,7 @@ Head:           TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                     If Clsmain.GetPostDoc("2") = True Then
                         Clsmain.ValdationPostDoc(2, TxtID.Text, sum)
                     Else
-                        If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", CStr(TxtInvoiceNo.Text), "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 2).ToString <> "" Then
+                        If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 2).ToString <> "" Then
                             Clsmain.ValdationPostDoc(2, TxtID.Text, sum)
                         End If
                     End If

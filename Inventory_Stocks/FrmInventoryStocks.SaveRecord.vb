@@ -319,7 +319,7 @@ Partial Public Class FrmInventoryStocks
                 If Clsmain.GetEnter2("SettingSystem", "PostType") = True Then
                     Clsmain.ValdationPostDoc(7, TxtID.Text, MYTOTALNET)
                 Else
-                    If CType(Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 7), Object).ToString <> "" Then
+                    If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 7).ToString <> "" Then
                         Clsmain.ValdationPostDoc(7, TxtID.Text, MYTOTALNET)
                     End If
                 End If

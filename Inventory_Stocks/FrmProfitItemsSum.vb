@@ -14,7 +14,7 @@ Public Class FrmProfitItemsSum
     ''' </summary>
     Private Sub FrmProfitItemsSum_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            DTFrom.Text = CStr(Clsmain.GetSetting("D"))
+            DTFrom.Text = Clsmain.GetSetting("D")
             CmbOrderDoc.SelectedIndex = 0
             DUOrder.SelectedIndex = 1
             CmbTypeInvoice.SelectedIndex = 0

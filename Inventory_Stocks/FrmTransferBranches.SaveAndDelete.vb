@@ -50,7 +50,7 @@ Partial Public Class FrmTransferBranches
                     Command.Parameters.Add("@DocNo ", SqlDbType.Int).Direction = ParameterDirection.Input
                     Command.Parameters.Add("@GT ", SqlDbType.Int).Direction = ParameterDirection.Input
                     Command.Parameters(0).Value = CInt(CodeGaid)
-                    Command.Parameters(1).Value = CStr(TxtInvoiceNo.Text)
+                    Command.Parameters(1).Value = TxtInvoiceNo.Text
                     Command.Parameters(2).Value = CInt(5)
                     Ty = Command.ExecuteNonQuery
                 End If
@@ -154,16 +154,16 @@ IdMax:
             Command.Parameters(6).Value = FinancialID
 
             Command.Parameters.Add("@DueDate", SqlDbType.NVarChar, 20).Direction = ParameterDirection.Input
-            Command.Parameters(7).Value = CStr("")
+            Command.Parameters(7).Value = ""
 
             Command.Parameters.Add("@ProvInvNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
             Command.Parameters(8).Value = CInt(0)
 
             Command.Parameters.Add("@ProvInvDate", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Command.Parameters(9).Value = CStr("")
+            Command.Parameters(9).Value = ""
 
             Command.Parameters.Add("@DateGr", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Command.Parameters(10).Value = CStr(DTInvoice.Text)
+            Command.Parameters(10).Value = DTInvoice.Text
 
             Command.Parameters.Add("@DateHi", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
             ' CalnderID 0 fills @DateHi with ConvertDateCalendarH of the invoice date. Any other
@@ -186,7 +186,7 @@ IdMax:
             Command.Parameters(14).Value = Clsmain.GetDisNo(TxtTotal.Text)
 
             Command.Parameters.Add("@Note", SqlDbType.NText).Direction = ParameterDirection.Input
-            Command.Parameters(15).Value = CStr(TxtNote.Text)
+            Command.Parameters(15).Value = TxtNote.Text
 
             Command.Parameters.Add("@Done", SqlDbType.Bit).Direction = ParameterDirection.Input
             Command.Parameters(16).Value = CBool(0)
@@ -233,7 +233,7 @@ IdMax:
             End If
 
             Command.Parameters.Add("@DateEnd", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Command.Parameters(25).Value = CStr("")
+            Command.Parameters(25).Value = ""
 
             Command.Parameters.Add("@SalesManCode", SqlDbType.Int).Direction = ParameterDirection.Input
             Command.Parameters(26).Value = CInt(0)
@@ -306,7 +306,7 @@ IdMax:
             Command.Parameters(47).Value = CInt(0)
 
             Command.Parameters.Add("@PCTaxNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
-            Command.Parameters(48).Value = CStr("")
+            Command.Parameters(48).Value = ""
 
             Command.Parameters.Add("@CustPoint", SqlDbType.Money).Direction = ParameterDirection.Input
             Command.Parameters(49).Value = CInt(0)
