@@ -228,8 +228,7 @@ Public Class FrmChartAccount
                 cmd.Parameters(9).Value = Tb.Rows(i)("AccNameEng").ToString
                 cmd.Parameters(10).Value = Tb.Rows(i)("TaxNo").ToString
                 cmd.Parameters(11).Value = Tb.Rows(i)("TypeCash").ToString
-                Dim EXEINsert As Integer = cmd.ExecuteNonQuery()
-                If EXEINsert > 0 Then
+                If cmd.ExecuteNonQuery() > 0 Then
                     ' Each inserted account gets a zero balance row for the current branch and
                     ' year. A row that fails to insert is skipped without a message.
                     Clsmain.UpdateBalance(0, 0, 0, Tb.Rows(i)("AccID").ToString, BranchID, FinancialID)
@@ -845,8 +844,7 @@ Public Class FrmChartAccount
                     cmd.Parameters.Add("@FinancialID", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
                     cmd.Parameters(0).Value = Me.TxtAccountNo.Text
                     cmd.Parameters(1).Value = FinancialID
-                    Dim EXEINsert As Integer = cmd.ExecuteNonQuery()
-                    If EXEINsert > 0 Then
+                    If cmd.ExecuteNonQuery() > 0 Then
                         Clsmain.UpadteMainAccNo(Me.TxtAccountNo.Text, Me.TxtMainAccountNo.Text)
                         Clsmain.SaveAllTransfer("حذف حساب", 9, 2, Me.TxtAccountNo.Text, 0)
                         Clsmain.FILLCOMBOBOXACC4("TreeAccount", LisNo)

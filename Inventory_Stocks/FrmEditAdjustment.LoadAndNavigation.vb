@@ -121,8 +121,6 @@ Partial Public Class FrmEditAdjustment
     End Sub
     Sub flipflop()
         For Each cnt As Control In Me.Controls
-            Dim par As Control = cnt
-            par = Nothing
             If TypeOf cnt Is Panel Then
                 For Each crt As Control In cnt.Controls
                     Dim myChild As Control = crt

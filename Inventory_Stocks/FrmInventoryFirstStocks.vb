@@ -22,8 +22,6 @@ Public Class FrmInventoryFirstStocks
     End Sub
     Sub flipflop()
         For Each c As Control In Me.Controls
-            Dim d As Control = c
-            d = Nothing
             If TypeOf c Is Panel Then
                 For Each c1 As Control In c.Controls
                     Dim d1 As Control = c1

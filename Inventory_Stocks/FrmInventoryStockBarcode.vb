@@ -40,8 +40,6 @@ Public Class FrmInventoryStockBarcode
     End Sub
     Sub flipflop()
         For Each Ctrl As Control In Me.Controls
-            Dim Ctrl2 As Control = Ctrl
-            Ctrl2 = Nothing
             If TypeOf (Ctrl) Is Panel Then
                 For Each Ctrl3 As Control In Ctrl.Controls
                     Dim Ctrl4 As Control = Ctrl3
@@ -241,8 +239,7 @@ Public Class FrmInventoryStockBarcode
             cmd.Parameters.Add("@BatchNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
             cmd.Parameters(10).Value = Me.CmbBatchNo.SelectedValue
 
-            Dim Reslt As Integer = cmd.ExecuteNonQuery
-            If Reslt > 0 Then
+            If cmd.ExecuteNonQuery > 0 Then
 
             End If
         Catch ex As Exception
@@ -285,8 +282,7 @@ Public Class FrmInventoryStockBarcode
             cmd.Parameters.Add("@BatchNo", SqlDbType.NVarChar, 50).Direction = ParameterDirection.Input
             cmd.Parameters(7).Value = Me.CmbBatchNo.SelectedValue
 
-            Dim Reslt As Integer = cmd.ExecuteNonQuery
-            If Reslt > 0 Then
+            If cmd.ExecuteNonQuery > 0 Then
 
             End If
         Catch ex As Exception

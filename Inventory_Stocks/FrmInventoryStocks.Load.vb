@@ -70,8 +70,6 @@ Partial Public Class FrmInventoryStocks
     End Sub
     Public Sub flipflop()
         For Each ctrl As Control In Me.Controls
-            Dim btn As Control = ctrl
-            btn = Nothing
             If TypeOf ctrl Is Panel Then
                 ' Only direct children of top-level panels are moved. Controls outside a panel,
                 ' and children of nested containers, keep their places.
@@ -104,8 +102,7 @@ Partial Public Class FrmInventoryStocks
         ' Price types at index 1, 2 or 5 hide the three totals unless the user holds permission
         ' 344.
         If CmbPrice.SelectedIndex = 2 Or CmbPrice.SelectedIndex = 1 Or CmbPrice.SelectedIndex = 5 Then
-            Dim perBt As Boolean = ClsPer.HasPermission(PermissionString, 344)
-            If perBt = True Then
+            If ClsPer.HasPermission(PermissionString, 344) = True Then
                 ' With permission, the method leaves the password characters exactly as they were.
                 Exit Sub
             Else

@@ -91,8 +91,7 @@ Partial Public Class FrmInventoryStocks
             Dim PreviousI As Boolean = False
             Dim NextI As Boolean = False
             Dim Totals As Integer = LisNo.Items.Count
-            Dim CurrentRow As Integer = LisNo.SelectedIndex + 1
-            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") & CurrentRow.ToString & Clsmain.GetMsg("ToN") & Totals.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") & (LisNo.SelectedIndex + 1).ToString & Clsmain.GetMsg("ToN") & Totals.ToString
 
             If LisNo.SelectedIndex > 0 Then
                 PreviousI = True
@@ -192,8 +191,7 @@ Partial Public Class FrmInventoryStocks
             IsValis = ""
             For Each rowG As DataGridViewRow In DGVINVOICE.Rows
                 If rowG.Cells!ItemID.Value = i And rowG.Cells!WareHouseID.Value = i2 And rowG.Cells!BatchNo.Value = i3 Then
-                    Dim ROW1 As Integer = rowG.Cells!ItemID.RowIndex
-                    Return ROW1.ToString
+                    Return rowG.Cells!ItemID.RowIndex.ToString
                 End If
             Next
         Catch ex As Exception

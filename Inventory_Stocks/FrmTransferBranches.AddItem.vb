@@ -242,8 +242,7 @@ Partial Public Class FrmTransferBranches
     Private Sub MoveRow(ByVal i As Integer)
         Try
             If DGVINVOICE.Rows.Count > 0 Then
-                Dim LastRowIndex As Integer = DGVINVOICE.Rows.Count - 1
-                DGVINVOICE.CurrentCell = DGVINVOICE.Item(0, LastRowIndex)
+                DGVINVOICE.CurrentCell = DGVINVOICE.Item(0, DGVINVOICE.Rows.Count - 1)
             End If
         Catch ex As Exception
         End Try

@@ -147,8 +147,6 @@ Partial Public Class FrmTransferBranches
     End Sub
     Sub flipflop()
         For Each c As Control In Me.Controls
-            Dim n As Control = c
-            n = Nothing
             If TypeOf c Is Panel Then
                 For Each c2 As Control In c.Controls
                     Dim n2 As Control = c2

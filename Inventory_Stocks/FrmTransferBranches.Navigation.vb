@@ -100,8 +100,7 @@ Partial Public Class FrmTransferBranches
             Dim Count As Integer = LisNo.Items.Count
             ' The position is 1-based, so index 4 of 10 items shows 5 and 10. With no selection it
             ' shows 0.
-            Dim recno As Integer = LisNo.SelectedIndex + 1
-            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") & recno.ToString & Clsmain.GetMsg("ToN") & Count.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") & (LisNo.SelectedIndex + 1).ToString & Clsmain.GetMsg("ToN") & Count.ToString
             If LisNo.SelectedIndex > 0 Then
                 VarFirst = True
             End If

@@ -390,8 +390,7 @@ Public Class FrmExpPurchases_Sales
             If IntRecordDetails > 0 Then
                 ' With automatic posting on for document type 18, the entry is always posted.
                 ' Otherwise an entry is updated only when one already exists for this document.
-                Dim SaveAutomaticGaid As Boolean = Clsmain.GetPostDoc("18")
-                If SaveAutomaticGaid = True Then
+                If Clsmain.GetPostDoc("18") = True Then
                     Clsmain.ValdationPostDoc(18, TxtID.Text, Clsmain.GetDisNo(TxtTotals.Text))
                 Else
                     If Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 18).ToString <> "" Then

@@ -242,8 +242,7 @@ Partial Public Class FrmPurchaseInvoices
         Try
             If DGVINVOICE.Rows.Count > 0 Then
                 ' An empty grid is skipped. Otherwise column 0 of the last row becomes current.
-                Dim CurentRows As Integer = DGVINVOICE.Rows.Count - 1
-                DGVINVOICE.CurrentCell = DGVINVOICE(0, CurentRows)
+                DGVINVOICE.CurrentCell = DGVINVOICE(0, DGVINVOICE.Rows.Count - 1)
             End If
         Catch ex As Exception
 

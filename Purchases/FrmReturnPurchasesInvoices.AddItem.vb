@@ -228,8 +228,7 @@ Partial Public Class FrmReturnPurchasesInvoices
     Private Sub MoveRow(ByVal i As Integer)
         Try
             If DGVINVOICE.Rows.Count > 0 Then
-                Dim MAX As Integer = DGVINVOICE.Rows.Count - 1
-                Me.DGVINVOICE.CurrentCell = Me.DGVINVOICE(0, MAX)
+                Me.DGVINVOICE.CurrentCell = Me.DGVINVOICE(0, DGVINVOICE.Rows.Count - 1)
             End If
         Catch ex As Exception
 

@@ -204,8 +204,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             ' A discount ending or starting with '%' is a percentage, and a plain number is an
             ' amount. Text such as "10%" splits so that words(0)="10". Text such as "%10" gives
             ' words(0)="", which compares below "0" as a string, so words(1) is used.
-            Dim st As String = TxtDiscountItems.Text
-            Dim words As String() = st.ToString.Split(New Char() {"%"c})
+            Dim words As String() = TxtDiscountItems.Text.Split(New Char() {"%"c})
             If words.Length - 1 > 0 Then
                 If words(0) >= "0" Then
                     ' For example, price 20, qty 5 and "10%" gives 100-10=90, plus the tax.

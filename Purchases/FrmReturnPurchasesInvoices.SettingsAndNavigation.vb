@@ -295,8 +295,7 @@ Partial Public Class FrmReturnPurchasesInvoices
             Dim Aa As Boolean = False
             Dim Bb As Boolean = False
             Dim SSS As Integer = LisNo.Items.Count
-            Dim CID As Integer = LisNo.SelectedIndex + 1
-            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") + CID.ToString + Clsmain.GetMsg("ToN") + SSS.ToString
+            RECORDSLABEL.Text = Clsmain.GetMsg("FromN") + (LisNo.SelectedIndex + 1).ToString + Clsmain.GetMsg("ToN") + SSS.ToString
             If LisNo.SelectedIndex > 0 Then
                 Aa = True
             End If
