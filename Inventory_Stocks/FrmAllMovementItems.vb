@@ -173,7 +173,7 @@ Public Class FrmAllMovementItems
         Dim clsp As New ClsPermissions
         ' CostHide is False when the user lacks permission 344. CellFormatting then masks
         ' PriceCost and Net cells with one asterisk per character.
-        CostHide = clsp.HasPermission(PermissionString, 344)
+        CostHide = clsp.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices)
         ' Without permission 402 the branch stays fixed at the login branch set in FillComboBoxes.
         If clsp.HasPermission(PermissionString, 402) = False Then
             CmbBranchName.Enabled = False

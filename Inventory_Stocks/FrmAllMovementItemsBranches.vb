@@ -93,7 +93,7 @@ Public Class FrmAllMovementItemsBranches
     ''' stays locked on the session BranchID set in FillComboBoxes.
     ''' </summary>
     Private Sub SetThisFormPermissions()
-        CostHide = ClsPer.HasPermission(PermissionString, 344)
+        CostHide = ClsPer.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices)
 
         If ClsPer.HasPermission(PermissionString, 402) = False Then
             CmbBranchName.Enabled = False

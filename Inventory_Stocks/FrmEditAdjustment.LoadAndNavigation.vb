@@ -220,7 +220,7 @@ Partial Public Class FrmEditAdjustment
     End Sub
     Public Sub PerPrice()
         Dim AllPer As New ClsPermissions
-        If AllPer.HasPermission(PermissionString, 344) = True Then
+        If AllPer.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices) = True Then
         Else
             ' Without permission 344 the price and total boxes show asterisks; their values stay
             ' unchanged.

@@ -215,7 +215,7 @@ Public Class FrmEditPriceItems
         BtnEdit.Enabled = ClsPer.HasPermission(PermissionString, 292)
         ' Permission 344 controls whether cost columns are visible, not whether they can be
         ' edited.
-        CostHide = ClsPer.HasPermission(PermissionString, 344)
+        CostHide = ClsPer.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices)
     End Sub
     ''' <summary>
     ''' Without permission 581 the user must confirm a PIN. A result of P = 0 means not confirmed,

@@ -229,7 +229,7 @@ Public Class FrmInderxOfItems
 
         ' CostHide drives the cost masking in CellFormatting and the flag passed to the report in
         ' BTNPRINTED.
-        CostHide = ClsPerm.HasPermission(PermissionString, 344)
+        CostHide = ClsPerm.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices)
 
     End Sub
 

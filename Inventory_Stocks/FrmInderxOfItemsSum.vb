@@ -232,7 +232,7 @@ Public Class FrmInderxOfItemsSum
         CmbBranchName.Enabled = Securities.HasPermission(PermissionString, 403)
         BtnShow.Enabled = Securities.HasPermission(PermissionString, 236)
         BtnPrint.Enabled = Securities.HasPermission(PermissionString, 237)
-        CostHide = Securities.HasPermission(PermissionString, 344)
+        CostHide = Securities.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices)
     End Sub
     Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
 

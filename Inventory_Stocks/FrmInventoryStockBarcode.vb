@@ -732,7 +732,7 @@ Public Class FrmInventoryStockBarcode
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         ' The cost field is masked before FillGridAdju runs, so CellFormatting already hides costs
         ' when the grid is first filled.
-        If ClsPer.HasPermission(PermissionString, 344) = True Then
+        If ClsPer.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices) = True Then
 
         Else
             Me.TxtPriceCost.PasswordChar = "*"

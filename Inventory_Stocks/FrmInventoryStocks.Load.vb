@@ -102,7 +102,7 @@ Partial Public Class FrmInventoryStocks
         ' Price types at index 1, 2 or 5 hide the three totals unless the user holds permission
         ' 344.
         If CmbPrice.SelectedIndex = 2 Or CmbPrice.SelectedIndex = 1 Or CmbPrice.SelectedIndex = 5 Then
-            If ClsPer.HasPermission(PermissionString, 344) = True Then
+            If ClsPer.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices) = True Then
                 ' With permission, the method leaves the password characters exactly as they were.
                 Exit Sub
             Else

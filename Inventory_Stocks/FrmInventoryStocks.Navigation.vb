@@ -11,7 +11,7 @@ Partial Public Class FrmInventoryStocks
         BtnPrint.Enabled = ClsPer.HasPermission(PermissionString, 138)
         BtnFind.Enabled = ClsPer.HasPermission(PermissionString, 56)
         ' CostHide follows permission 344.
-        CostHide = ClsPer.HasPermission(PermissionString, 344)
+        CostHide = ClsPer.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices)
 
     End Sub
 

@@ -178,7 +178,7 @@ Public Class FrmItemStagnant
 
     Private Sub SetThisFormPermissions()
         Dim P As New Classes.ClsPermissions
-        CostHide = P.HasPermission(PermissionString, 344)
+        CostHide = P.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices)
     End Sub
 
     Public Function SumTotal(ByVal T As String)

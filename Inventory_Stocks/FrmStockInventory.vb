@@ -9,7 +9,7 @@ Public Class FrmStockInventory
         Dim TempPerm As New Classes.ClsPermissions
         ' The value fills CostHide. Cost columns are masked only when it is False, and it is also
         ' passed to the printed report.
-        CostHide = TempPerm.HasPermission(PermissionString, 344)
+        CostHide = TempPerm.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices)
 
     End Sub
     Private Sub FillGridAccount()

@@ -132,7 +132,7 @@ Partial Public Class FrmTransferBranches
         ' Cost and average prices are masked unless the user has permission 344. Any other price
         ' type removes the mask.
         If CmbPrice.SelectedIndex = 2 Or CmbPrice.SelectedIndex = 1 Then
-            If ClsPer.HasPermission(PermissionString, 344) Then
+            If ClsPer.HasPermission(PermissionString, PermissionsEnum.CostOfPriceIvoices) Then
 
             Else
                 TxtPrice.PasswordChar = "*"
