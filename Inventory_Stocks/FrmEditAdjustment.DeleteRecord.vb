@@ -114,12 +114,12 @@ Partial Public Class FrmEditAdjustment
             ' Gets an empty MoveID when no entry was found or adjuR is neither "0" nor "1".
             Clsmain.UPDATERECORDGAIDDEBITORCREDIT(MoveID)
             If adjuR = "0" Then
-                Clsmain.SaveAllTransferDoc("حذف تعديل بالزياده", 29, 2, TxtInvoiceNo.Text, BranchID, CStr(Clsmain.GetDisNo(TxtTotal.Text)), CStr(0), CStr(DGVINVOICE.Rows.Count), CStr(0), DTInvoice.Text, "")
+                Clsmain.SaveAllTransferDoc("حذف تعديل بالزياده", 29, EnumDoc.Delete, TxtInvoiceNo.Text, BranchID, CStr(Clsmain.GetDisNo(TxtTotal.Text)), CStr(0), CStr(DGVINVOICE.Rows.Count), CStr(0), DTInvoice.Text, "")
                 ' The FrmValue filter must match the adjustment kind, or the list would show the
                 ' other kind's documents.
                 Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "1", LisNo, "", PermissionString)
             ElseIf adjuR = "1" Then
-                Clsmain.SaveAllTransferDoc("حذف تعديل بالنقصان", 30, 2, TxtInvoiceNo.Text, BranchID, CStr(Clsmain.GetDisNo(TxtTotal.Text)), CStr(0), CStr(DGVINVOICE.Rows.Count), CStr(0), DTInvoice.Text, "")
+                Clsmain.SaveAllTransferDoc("حذف تعديل بالنقصان", 30, EnumDoc.Delete, TxtInvoiceNo.Text, BranchID, CStr(Clsmain.GetDisNo(TxtTotal.Text)), CStr(0), CStr(DGVINVOICE.Rows.Count), CStr(0), DTInvoice.Text, "")
                 Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "2", LisNo, "", PermissionString)
             End If
 

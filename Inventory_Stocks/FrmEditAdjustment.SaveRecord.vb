@@ -316,13 +316,13 @@ Head:           TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                     ' A new document is logged as an addition. The list of numbers is then
                     ' refreshed and the form moves to the new record.
                     If X = False Then
-                        Clsmain.SaveAllTransfer("إضافة تعديل بالزياده", 29, 0, TxtInvoiceNo.Text, BranchID)
+                        Clsmain.SaveAllTransfer("إضافة تعديل بالزياده", 29, EnumDoc.Save, TxtInvoiceNo.Text, BranchID)
                         Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "1", LisNo, TxtInvoiceNo.Text, PermissionString)
                         BTNLASTRECORD()
                     Else
                         ' An edit is logged with the amount, line count and date captured in
                         ' BTNEDITRECORD next to the new values, so the log shows both states.
-                        Clsmain.SaveAllTransferDoc("تعديل تعديل بالزياده", 29, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotal.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                        Clsmain.SaveAllTransferDoc("تعديل تعديل بالزياده", 29, EnumDoc.Edit, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotal.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
                     End If
                 ElseIf adjuR = "1" Then
                     ' Same posting rule as for increases, using document kind 2.
@@ -334,11 +334,11 @@ Head:           TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
                         End If
                     End If
                     If X = False Then
-                        Clsmain.SaveAllTransfer("إضافة تعديل بالنقصان", 30, 0, TxtInvoiceNo.Text, BranchID)
+                        Clsmain.SaveAllTransfer("إضافة تعديل بالنقصان", 30, EnumDoc.Save, TxtInvoiceNo.Text, BranchID)
                         Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "2", LisNo, TxtInvoiceNo.Text, PermissionString)
                         BTNLASTRECORD()
                     Else
-                        Clsmain.SaveAllTransferDoc("تعديل تعديل بالنقصان", 30, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotal.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                        Clsmain.SaveAllTransferDoc("تعديل تعديل بالنقصان", 30, EnumDoc.Edit, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotal.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
                     End If
                 End If
                 Beep()

@@ -570,7 +570,7 @@ Public Class FrmEditPriceItems
                         Cmd.ExecuteNonQuery()
                         ' One log entry is written per row, tagged with the current branch even
                         ' when all branches were updated.
-                        Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, 1, RowQ.Cells("ItemID").Value.ToString, BranchID)
+                        Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, EnumDoc.Edit, RowQ.Cells("ItemID").Value.ToString, BranchID)
                     End If
                 Next
             Else
@@ -583,7 +583,7 @@ Public Class FrmEditPriceItems
                         Cmd.Parameters.AddWithValue("@UnitBarcode", RowQ.Cells("UnitBarcode").Value.ToString)
                         Cmd.Parameters.AddWithValue("@ItemID", RowQ.Cells("ItemID").Value.ToString)
                         Cmd.ExecuteNonQuery()
-                        Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, 1, RowQ.Cells("ItemID").Value.ToString, BranchID)
+                        Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, EnumDoc.Edit, RowQ.Cells("ItemID").Value.ToString, BranchID)
                     End If
                 Next
             End If

@@ -396,7 +396,7 @@ Public Class FrmInventoryFirstStocks
                 SqlComanR.Parameters.AddWithValue("@ItemID", row.Cells("ItemID").Value.ToString)
                 SqlComanR.Parameters.AddWithValue("@BranchID", BranchID)
                 SqlComanR.ExecuteNonQuery()
-                Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, 1, row.Cells("ItemID").Value.ToString, BranchID)
+                Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, EnumDoc.Edit, row.Cells("ItemID").Value.ToString, BranchID)
             End If
         Next
         SqlComanR.Dispose()
@@ -454,7 +454,7 @@ Public Class FrmInventoryFirstStocks
                     SqlComanR.Parameters.AddWithValue("@BranchID", BranchID)
                     SqlComanR.Parameters.AddWithValue("@BatchNo", row.Cells("BatchNo").Value.ToString)
                     SqlComanR.ExecuteNonQuery()
-                    Clsmain.SaveAllTransfer("تعديل الكمية الافتتاحية للأصناف", 53, 1, row.Cells("ItemID").Value.ToString, BranchID)
+                    Clsmain.SaveAllTransfer("تعديل الكمية الافتتاحية للأصناف", 53, EnumDoc.Edit, row.Cells("ItemID").Value.ToString, BranchID)
                 Catch ex As Exception
                     SaveError = ex.Message
                 End Try

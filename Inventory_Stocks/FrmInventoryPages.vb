@@ -504,7 +504,7 @@ Public Class FrmInventoryPages
                             srCommand.ExecuteNonQuery()
                             ' Every row with a date is rewritten and logged, whether or not it was
                             ' edited.
-                            Clsmain.SaveAllTransfer("تحديث تاريخ الصلاحية", 14, 1, Row.Cells("ItemID").Value.ToString, BranchID)
+                            Clsmain.SaveAllTransfer("تحديث تاريخ الصلاحية", 14, EnumDoc.Edit, Row.Cells("ItemID").Value.ToString, BranchID)
 
                         End If
                     End If

@@ -451,7 +451,7 @@ Partial Public Class FrmInventoryStocks
             Committed = True
             Clsmain.UPDATERECORDGAIDDEBITORCREDIT(MovID)
             ' Logs the deletion with the document total and row count.
-            Clsmain.SaveAllTransferDoc("حذف جرد مخزني", 15, 2, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(TxtTotalInventory.Text), 0, DGVINVOICE.Rows.Count, 0, Me.DTInvoice.Text, "")
+            Clsmain.SaveAllTransferDoc("حذف جرد مخزني", 15, EnumDoc.Delete, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(TxtTotalInventory.Text), 0, DGVINVOICE.Rows.Count, 0, Me.DTInvoice.Text, "")
             ' Refreshes the document list so that it no longer offers the deleted number.
             Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", "7", LisNo, "", PermissionString)
             BTNLASTRECORD()

@@ -339,7 +339,7 @@ Partial Public Class FrmInventoryStocks
                 ' For a new document, the add is logged, the number list is refreshed and the form
                 ' moves to the last record.
                 If X = False Then
-                    Clsmain.SaveAllTransfer("إضافة جرد مخزني", 15, 0, TxtInvoiceNo.Text, BranchID)
+                    Clsmain.SaveAllTransfer("إضافة جرد مخزني", 15, EnumDoc.Save, TxtInvoiceNo.Text, BranchID)
                     Clsmain.FILLCOMBOBOXUSER8("AllInvoices", "InvoiceID", "InvoiceCode", "BranchID", BranchID, "FrmValue", 7, LisNo, TxtInvoiceNo.Text, PermissionString)
                     BTNLASTRECORD()
                     Beep()
@@ -347,7 +347,7 @@ Partial Public Class FrmInventoryStocks
                 Else
                     ' The before-values were captured in BTNEDITRECORD, so the log records the old
                     ' and new amount, line count and date side by side.
-                    Clsmain.SaveAllTransferDoc("تعديل جرد مخزني", 15, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotalInventory.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل جرد مخزني", 15, EnumDoc.Edit, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtTotalInventory.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
 
                 End If
                 ' This runs after both a new save and an edit.
@@ -446,7 +446,7 @@ Partial Public Class FrmInventoryStocks
                     Command.ExecuteNonQuery()
                     ' The change is logged per item as type 14, and only if the update did not
                     ' throw.
-                    Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, 1, dgvnewcell.Cells("ItemID").Value.ToString, BranchID)
+                    Clsmain.SaveAllTransfer("تعديل أسعار الاصناف", 14, EnumDoc.Edit, dgvnewcell.Cells("ItemID").Value.ToString, BranchID)
                 Catch ex As Exception
 
 

@@ -548,7 +548,7 @@ Public Class FrmManCostPriceItems
                     ' Each item is written on its own. If one fails, earlier items stay updated
                     ' and the grid is reloaded after the error is shown.
                     CMD.ExecuteNonQuery()
-                    Clsmain.SaveAllTransfer("تحديث أسعار الاصناف", 14, 1, row.Cells("ItemID").Value.ToString, CmbBranchName.SelectedValue)
+                    Clsmain.SaveAllTransfer("تحديث أسعار الاصناف", 14, EnumDoc.Edit, row.Cells("ItemID").Value.ToString, CmbBranchName.SelectedValue)
                 End If
             Next row
             ' The reload makes CostPriceOld show the values just written.
