@@ -113,7 +113,7 @@ Public Class FrmGroupsCustomer
         ' The ID is taken across all MainData rows, while the number is scoped to rows with
         ' MFrmValue 7.
         TxtUnitID.Text = Clsmain.MaxRecord2("MainData", "MDCode")
-        TxtUnitNo.Text = Clsmain.MaxRecord4("MainData", "MDCodeID", "MFrmValue", CStr(7))
+        TxtUnitNo.Text = Clsmain.MaxRecord4("MainData", "MDCodeID", "MFrmValue", "7")
         TxtUnitArb.Focus()
     End Sub
     Public Sub EnableFalseTextBox(ByVal root As Control)

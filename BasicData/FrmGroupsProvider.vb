@@ -108,7 +108,7 @@ Public Class FrmGroupsProvider
         TxtUnitNo.ReadOnly = False
         ' MDCode is taken over all of MainData, MDCodeID only over rows with MFrmValue 20.
         TxtUnitID.Text = Clsmain.MaxRecord2("MainData", "MDCode")
-        TxtUnitNo.Text = Clsmain.MaxRecord4("MainData", "MDCodeID", "MFrmValue", CStr(20))
+        TxtUnitNo.Text = Clsmain.MaxRecord4("MainData", "MDCodeID", "MFrmValue", "20")
         TxtUnitArb.Focus()
     End Sub
     Public Sub EnableFalseTextBox(ByVal root As Control)
@@ -513,12 +513,12 @@ Public Class FrmGroupsProvider
         ' Index 0 searches on the number, index 1 on the name in the current language; Load
         ' selects index 1.
         If CmbSearch.SelectedIndex = 0 Then
-            Clsmain.SearchTabNo8("MainData", If(currentLanguage = "en-Us", "MNameEng", "MName"), "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", CStr(20), LisBSearch)
+            Clsmain.SearchTabNo8("MainData", If(currentLanguage = "en-Us", "MNameEng", "MName"), "MDCode", "MDCodeID", TxtSearch.Text, "MFrmValue", "20", LisBSearch)
         ElseIf CmbSearch.SelectedIndex = 1 Then
             If currentLanguage = "ar-Sa" Then
-                Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MName", TxtSearch.Text, "MFrmValue", CStr(20), LisBSearch)
+                Clsmain.SearchTabNo8("MainData", "MName", "MDCode", "MName", TxtSearch.Text, "MFrmValue", "20", LisBSearch)
             ElseIf currentLanguage = "en-Us" Then
-                Clsmain.SearchTabNo8("MainData", "MNameEng", "MDCode", "MNameEng", TxtSearch.Text, "MFrmValue", CStr(20), LisBSearch)
+                Clsmain.SearchTabNo8("MainData", "MNameEng", "MDCode", "MNameEng", TxtSearch.Text, "MFrmValue", "20", LisBSearch)
             End If
         End If
     End Sub

@@ -329,7 +329,7 @@ Partial Public Class FrmItems
             For Each ctrlType As Control In ctrl.Controls
                 If TypeOf ctrlType Is TabPage Then
                     For Each c As Control In ctrlType.Controls
-                        DirectCast(c, Control).Location = New Point(Val(ctrlType.Width - (c.Left + c.Width)), c.Top)
+                        c.Location = New Point(Val(ctrlType.Width - (c.Left + c.Width)), c.Top)
                     Next
                 End If
 

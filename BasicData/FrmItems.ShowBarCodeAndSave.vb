@@ -79,7 +79,7 @@ Partial Public Class FrmItems
                 If iType <> [TYPE].UNSPECIFIED Then
                     With b
                         .IncludeLabel = True
-                        .Alignment = CType(la, AlignmentPositions)
+                        .Alignment = la
                         .RotateFlipType = CType([Enum].Parse(GetType(System.Drawing.RotateFlipType), "RotateNoneFlipNone", True), System.Drawing.RotateFlipType)
 
                         ' The index maps as 0 top-center, 1 bottom-left, 2 bottom-right, 4

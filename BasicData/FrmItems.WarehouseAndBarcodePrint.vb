@@ -192,7 +192,7 @@ Partial Public Class FrmItems
         Try
             ' Label printing needs the printbarcode registry setting. Without it nothing is
             ' printed.
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printbarcode")) = "" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printbarcode") = "" Then
                 MessageBox.Show("الرجاء تحديد طابعة الباركود في خيارات النظام - please select print barcode", "")
                 Exit Sub
             End If
@@ -232,7 +232,7 @@ Partial Public Class FrmItems
             WithTax = "Round(UnitSalesPrice,2)"
         End If
 
-        If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName")) = "" Then
+        If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName") = "" Then
             WithLocation = ""
         Else
             WithLocation = Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName")
@@ -297,7 +297,7 @@ Partial Public Class FrmItems
             Else
                 WithTax = "Round(UnitSalesPrice,2)"
             End If
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName")) = "" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName") = "" Then
                 WithLocation = ""
             Else
                 WithLocation = Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName")
@@ -311,7 +311,7 @@ Partial Public Class FrmItems
             ReportName = ""
             ' The direct-print layouts are the files whose names end in "1". The preview path uses
             ' the same names without the "1".
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "StandBarcode")) = "True" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "StandBarcode") = "True" Then
 
                 ReportName = Application.StartupPath & "\BarcodeItemsStandGroup1.rpt"
             Else
@@ -356,7 +356,7 @@ Partial Public Class FrmItems
             Else
                 WithTax = "Round(UnitSalesPrice,2)"
             End If
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName")) = "" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName") = "" Then
                 WithLocation = ""
             Else
                 WithLocation = Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CompanyName")
@@ -370,7 +370,7 @@ Partial Public Class FrmItems
             Dim defsho As String = ""
             Dim DSR As New Reports.DSReport
             Dim ReportNameReport As String = ""
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "StandBarcode")) = "True" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "StandBarcode") = "True" Then
                 ReportNameReport = Application.StartupPath & "\BarcodeItemsStandGroup.rpt"
             Else
                 ReportNameReport = Application.StartupPath & "\BarcodeItemsStand.rpt"
@@ -466,7 +466,7 @@ Partial Public Class FrmItems
 
     Private Sub BtnPrintMBar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintMBar.Click
         If TxtItemNo.Text.Trim <> "" Then
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printbarcode")) = "" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printbarcode") = "" Then
                 MessageBox.Show("الرجاء تحديد طابعة الباركود في خيارات النظام - please select print barcode", "")
                 Exit Sub
             End If
@@ -485,10 +485,10 @@ Partial Public Class FrmItems
                 ' ChprintBarcode "True" opens a preview, which needs no barcode printer. Otherwise
                 ' the labels go straight to the printer, which must be configured. A value that
                 ' CBool cannot read ends in the Catch.
-                If CBool(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintBarcode"))) Then
+                If CBool(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintBarcode")) Then
                     BTNPRINTEDBARCODEREPORT()
                 Else
-                    If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printbarcode")) = "" Then
+                    If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printbarcode") = "" Then
                         MessageBox.Show("الرجاء تحديد طابعة الباركود في خيارات النظام - please select print barcode", "")
                         Exit Sub
                     End If
