@@ -622,7 +622,7 @@ Public Class FrmBranches
 
             ' Without permission 581, the PIN form must confirm the action. Frm.P = 0 means it was
             ' not confirmed and nothing changes.
-            If Not ClsPer.HasPermission(PermissionString, 581) Then
+            If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
                 Dim Frm As New FrmConfimPasswordPIN()
                 Frm.ShowDialog()
                 If Frm.P = 0 Then Exit Sub
@@ -721,7 +721,7 @@ Public Class FrmBranches
 
                     ' The PIN check comes after the Yes answer, so the PIN is asked for only when
                     ' the user has really confirmed the delete.
-                    If Not ClsPer.HasPermission(PermissionString, 581) Then
+                    If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
                         Dim Frm As New FrmConfimPasswordPIN()
                         Frm.ShowDialog()
                         If Frm.P = 0 Then Exit Sub

@@ -305,7 +305,7 @@ Public Class FrmCarsData
     Sub BTNUPDATERECORD()
         If TxtID.Text = "" Then MessageBox.Show(Clsmain.GetMsg("SelectEditN"), Clsmain.GetMsg("HeaderRepN")) : Exit Sub
         ' Without permission 581 the user must pass the PIN dialog; P = 0 cancels the edit.
-        If ClsPer.HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
             Dim ff As New FrmConfimPasswordPIN
             ff.ShowDialog()
             If ff.P = 0 Then Exit Sub
@@ -366,7 +366,7 @@ Public Class FrmCarsData
 
         Dim RES As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If RES = vbYes Then
-            If ClsPer.HasPermission(PermissionString, 581) = False Then
+            If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                 Dim ff As New FrmConfimPasswordPIN
                 ff.ShowDialog()
                 If ff.P = 0 Then Exit Sub

@@ -364,7 +364,7 @@ Public Class FrmCompanys
         Else
             Dim P As Integer
             ' Users without permission 581 must confirm with a PIN; a P of 0 cancels the edit.
-            If ClsPer.HasPermission(PermissionString, 581) = False Then
+            If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                 Dim frm As New Classes.FrmConfimPasswordPIN
                 frm.ShowDialog()
                 P = frm.P
@@ -447,7 +447,7 @@ Public Class FrmCompanys
             Dim IMsg As String
             IMsg = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If IMsg = vbYes Then
-                If ClsPer.HasPermission(PermissionString, 581) = False Then
+                If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                     Dim frm As New Classes.FrmConfimPasswordPIN
                     frm.ShowDialog()
                     Dim P As Integer = frm.P

@@ -344,7 +344,7 @@ Public Class FrmCostCenters
         End If
         ' Without permission 581, a PIN dialog has to succeed first. P = 0 means it did not, and
         ' the edit is abandoned.
-        If ClsPer.HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
             Dim frm As New FrmConfimPasswordPIN
             frm.ShowDialog()
             If frm.P = 0 Then Exit Sub
@@ -433,7 +433,7 @@ Public Class FrmCostCenters
             If msgrst = vbYes Then
                 ' The same PIN gate as editing, placed after the Yes answer, so a refusal deletes
                 ' nothing.
-                If ClsPer.HasPermission(PermissionString, 581) = False Then
+                If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                     Dim frm As New FrmConfimPasswordPIN
                     frm.ShowDialog()
                     If frm.P = 0 Then Exit Sub

@@ -371,7 +371,7 @@ Public Class FrmCurrency
         End If
         ' Users without permission 581 must pass the PIN dialog. A result of 0 in P cancels the
         ' edit.
-        If Not ClsPer.HasPermission(PermissionString, 581) Then
+        If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
             FrmP = New FrmConfimPasswordPIN
             FrmP.ShowDialog()
             If FrmP.P = 0 Then
@@ -458,7 +458,7 @@ Public Class FrmCurrency
         If STR = vbYes Then
             ' Permission 581 is checked after the user confirms. Without it, the PIN dialog must
             ' return a nonzero P before anything is deleted.
-            If Not ClsPer.HasPermission(PermissionString, 581) Then
+            If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
                 Dim FrmP As New FrmConfimPasswordPIN
                 FrmP.ShowDialog()
                 If FrmP.P = 0 Then

@@ -13,7 +13,7 @@ Partial Public Class FrmCustomers
         If x = vbYes Then
             ' Users without permission 581 must pass the PIN dialog. A P value of 0 abandons the
             ' delete before any connection is opened.
-            If ClsPer.HasPermission(PermissionString, 581) = False Then
+            If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                 Dim FCP As New Classes.FrmConfimPasswordPIN()
                 FCP.ShowDialog()
                 If FCP.P = 0 Then Exit Sub

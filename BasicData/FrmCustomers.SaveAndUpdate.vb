@@ -411,7 +411,7 @@ Partial Public Class FrmCustomers
     Sub BTNUPDATERECORD()
         If TxtCustomerNo.Text = "" Then MessageBox.Show(Clsmain.GetMsg("SelectEditN"), Clsmain.GetMsg("HeaderRepN")) : Exit Sub
         ' Without permission 581 a PIN dialog is shown, and a P of 0 cancels the edit.
-        If Not ClsPer.HasPermission(PermissionString, 581) Then
+        If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
             Dim aa As New Classes.FrmConfimPasswordPIN : aa.ShowDialog()
             If aa.P = 0 Then Exit Sub
         End If

@@ -422,7 +422,7 @@ Public Class FrmCustomersBranches
         End If
 
         'Check Permission
-        If ClsPer.HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
             Dim cf As New Classes.FrmConfimPasswordPIN
             cf.ShowDialog()
             If cf.P = 0 Then
@@ -521,7 +521,7 @@ Public Class FrmCustomersBranches
             Q = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If Q = DialogResult.Yes Then
                 'Check Permission
-                If ClsPer.HasPermission(PermissionString, 581) = False Then
+                If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                     Dim cf As New Classes.FrmConfimPasswordPIN
                     cf.ShowDialog()
                     If cf.P = 0 Then

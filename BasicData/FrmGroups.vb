@@ -358,7 +358,7 @@ Public Class FrmGroups
         Else
             ' Holders of right 581 skip the PIN; for others a P of 0 from the dialog cancels the
             ' edit.
-            If Not ClsPer.HasPermission(PermissionString, 581) Then
+            If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
                 Dim PIN As New Classes.FrmConfimPasswordPIN
                 PIN.ShowDialog()
                 If PIN.P = 0 Then
@@ -460,7 +460,7 @@ Public Class FrmGroups
 
             ' The confirmation comes before the PIN, so answering No never opens the PIN dialog.
             ' Right 581 skips the PIN as in edit.
-            If Not ClsPer.HasPermission(PermissionString, 581) Then
+            If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
                 Dim PIN As New Classes.FrmConfimPasswordPIN
                 PIN.ShowDialog()
                 If PIN.P = 0 Then

@@ -349,7 +349,7 @@ Public Class FrmGroupsCustomer
         End If
         ' Users without permission 581 must pass the PIN dialog. A P of 0 cancels the edit before
         ' the form leaves browse mode.
-        If Not ClsPer.HasPermission(PermissionString, 581) Then
+        If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
 
 
             Dim y As New Classes.FrmConfimPasswordPIN()
@@ -471,7 +471,7 @@ Public Class FrmGroupsCustomer
 
             ' Same permission 581 and PIN gate as editing, asked only after the user confirms the
             ' delete.
-            If Not ClsPer.HasPermission(PermissionString, 581) Then
+            If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
 
 
                 Dim F As New Classes.FrmConfimPasswordPIN()

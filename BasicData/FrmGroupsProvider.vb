@@ -347,7 +347,7 @@ Public Class FrmGroupsProvider
         If TxtUnitNo.Text = "" Then
             MessageBox.Show(Clsmain.GetMsg("SelectEditN"), Clsmain.GetMsg("HeaderRepN"))
         Else
-            If ClsPer.HasPermission(PermissionString, 581) = False Then
+            If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                 Dim FrmConfimPasswordPINnn As New Classes.FrmConfimPasswordPIN
                 FrmConfimPasswordPINnn.ShowDialog()
                 If FrmConfimPasswordPINnn.P = 0 Then Exit Sub
@@ -429,7 +429,7 @@ Public Class FrmGroupsProvider
             If result = DialogResult.Yes Then
                 ' Users without permission 581 must pass the PIN dialog; P = 0 means it was not
                 ' confirmed and nothing is deleted.
-                If ClsPer.HasPermission(PermissionString, 581) = False Then
+                If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                     Dim FrmConfimPasswordPINnn As New Classes.FrmConfimPasswordPIN
                     FrmConfimPasswordPINnn.ShowDialog()
                     If FrmConfimPasswordPINnn.P = 0 Then Exit Sub

@@ -333,7 +333,7 @@ Public Class FrmItemAlternative
         If CmbItemsMainNo.SelectedValue IsNot Nothing AndAlso CmbItemsMainNo.SelectedValue <> "0" Then
             DR = CStr(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))
             If DR = vbYes Then
-                If Not ClsPer.HasPermission(PermissionString, 581) Then
+                If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
                     Dim FrmC As New Classes.FrmConfimPasswordPIN
                     FrmC.ShowDialog()
                     If FrmC.P = 0 Then
@@ -449,7 +449,7 @@ Public Class FrmItemAlternative
             MessageBox.Show(Clsmain.GetMsg("SelectEditItems"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
         End If
-        If Not ClsPer.HasPermission(PermissionString, 581) Then
+        If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
             Dim FrmC As New Classes.FrmConfimPasswordPIN
             FrmC.ShowDialog()
             If FrmC.P = 0 Then

@@ -708,7 +708,7 @@ Partial Public Class FrmItems
     Private Sub BtnDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDeleteAll.Click
         ' Users without permission 581 must pass the PIN form first. A P of 0 from that form
         ' cancels the bulk delete.
-        If ClsPer.HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
             Dim PForm As New FrmConfimPasswordPIN
             PForm.ShowDialog()
             If PForm.P = 0 Then

@@ -220,7 +220,7 @@ Partial Public Class FrmItems
             TxtUCostSales.ReadOnly = True
         End If
         ' Masking hides the displayed values without blocking edits.
-        If Not ClsPer.HasPermission(PermissionString, 344) Then
+        If Not ClsPer.HasPermission(PermissionString, ePermissions.EditDeleteProductCost) Then
             TxtCostOpen.PasswordChar = "*"
             TxtUAvaragePrice.PasswordChar = "*"
         End If

@@ -210,7 +210,7 @@ Partial Public Class FrmItems
             MessageBox.Show(Clsmain.GetMsg("SelectEditN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
         End If
-        If ClsPer.HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
             Dim FormPassword As New Classes.FrmConfimPasswordPIN
             FormPassword.ShowDialog()
             ' P = 0 from the PIN dialog means it was not confirmed, so editing does not start.
@@ -389,7 +389,7 @@ Partial Public Class FrmItems
         ' Confirmation is asked before the permission or PIN check.
         Dim ssss As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If ssss = vbYes Then
-            If ClsPer.HasPermission(PermissionString, 581) = False Then
+            If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                 Dim FormPassword As New Classes.FrmConfimPasswordPIN
                 FormPassword.ShowDialog()
                 If FormPassword.P = 0 Then Exit Sub

@@ -589,7 +589,7 @@ Public Class FrmProviders
             Exit Sub
         End If
 
-        If Not ClsPer.HasPermission(PermissionString, 581) Then
+        If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
             Dim myFrmConfirm1 As New Classes.FrmConfimPasswordPIN
             myFrmConfirm1.ShowDialog()
             If myFrmConfirm1.P = 0 Then Exit Sub
@@ -689,7 +689,7 @@ Public Class FrmProviders
         End If
         z = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If z = vbYes Then
-            If Not ClsPer.HasPermission(PermissionString, 581) Then
+            If Not ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) Then
                 Dim myFrmConfirm1 As New Classes.FrmConfimPasswordPIN
                 myFrmConfirm1.ShowDialog()
                 If myFrmConfirm1.P = 0 Then Exit Sub

@@ -78,7 +78,7 @@ Public Class FrmSearchItemsAlternative
             Dim ClsPer As New ClsPermissions
             ' Without permission 344, the three cost columns show one asterisk for each character
             ' of the raw value.
-            If Not ClsPer.HasPermission(PermissionString, 344) Then
+            If Not ClsPer.HasPermission(PermissionString, ePermissions.EditDeleteProductCost) Then
                 If DataGridViewUnit.Columns(e.ColumnIndex).Name.Equals("UnitPriceAverage") Or DataGridViewUnit.Columns(e.ColumnIndex).Name.Equals("UnitPriceCost") Or DataGridViewUnit.Columns(e.ColumnIndex).Name.Equals("UnitPriceCostOpen") Then
 
                     If e.Value IsNot Nothing Then

@@ -343,7 +343,7 @@ Public Class FrmUnits
 
         ' Without permission 581 the user must confirm with a PIN; a result of 0 cancels the
         ' action.
-        If ClsPer.HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
             Dim ConFrm As New Classes.FrmConfimPasswordPIN
             ConFrm.ShowDialog()
             If ConFrm.P = 0 Then Exit Sub
@@ -440,7 +440,7 @@ Public Class FrmUnits
             Exit Sub
         End If
 
-        If ClsPer.HasPermission(PermissionString, 581) = False Then
+        If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
             Dim ConFrm As New Classes.FrmConfimPasswordPIN
             ConFrm.ShowDialog()
             If ConFrm.P = 0 Then Exit Sub

@@ -422,7 +422,7 @@ Public Class FrmWarehouse
         Else
             Dim _FrmConfimPasswordPIN As FrmConfimPasswordPIN
             ' Users without permission 581 must pass the PIN dialog. A P of 0 cancels the edit.
-            If ClsPer.HasPermission(PermissionString, 581) = False Then
+            If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                 _FrmConfimPasswordPIN = New FrmConfimPasswordPIN
                 _FrmConfimPasswordPIN.ShowDialog()
                 If _FrmConfimPasswordPIN.P = 0 Then Exit Sub
@@ -519,7 +519,7 @@ Public Class FrmWarehouse
         ElseIf CStr(MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)) = vbYes Then
 
             ' The PIN is requested only after the user confirms the delete.
-            If ClsPer.HasPermission(PermissionString, 581) = False Then
+            If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                 Dim _FrmConfimPasswordPIN = New FrmConfimPasswordPIN
                 _FrmConfimPasswordPIN.ShowDialog()
                 If _FrmConfimPasswordPIN.P = 0 Then Exit Sub
