@@ -174,7 +174,7 @@ Public Class FrmBarcodeSetting
 
 
         Dim graph As Graphics = e.Graphics
-        Dim gg As Font = New Font("Arial", 9)
+        Dim TextFont As Font = New Font("Arial", 9)
 
         ' Picks the number printed and priced: the batch if one is chosen, else the unit barcode,
         ' else the typed item number. The result is written into ModBaiscData.ItemNo.
@@ -191,42 +191,42 @@ Public Class FrmBarcodeSetting
         If ChItemName.Checked = True Then
             ' Each text is drawn one label height above its preview label's position, and the
             ' panel pixels are used directly as page coordinates.
-            graph.DrawString(ItemName, gg, Brushes.Black, lblBarcodeName.Location.X, lblBarcodeName.Location.Y - lblBarcodeName.Height)
+            graph.DrawString(ItemName, TextFont, Brushes.Black, lblBarcodeName.Location.X, lblBarcodeName.Location.Y - lblBarcodeName.Height)
         End If
 
         If ChkTextInBarcode.Checked = True Then
-            graph.DrawString(TxtBelow.Text, gg, Brushes.Black, lblBarcodeNote.Location.X, lblBarcodeNote.Location.Y - lblBarcodeNote.Height)
+            graph.DrawString(TxtBelow.Text, TextFont, Brushes.Black, lblBarcodeNote.Location.X, lblBarcodeNote.Location.Y - lblBarcodeNote.Height)
         End If
 
         If ChPrice.Checked = True Then
             If CmbUnit.SelectedValue = 0 Then
-                graph.DrawString(CurrencyLocal() & " " & GetPrice(ModBaiscData.ItemNo, "0"), gg, Brushes.Black, lblPrice.Location.X, lblPrice.Location.Y - lblPrice.Height)
+                graph.DrawString(CurrencyLocal() & " " & GetPrice(ModBaiscData.ItemNo, "0"), TextFont, Brushes.Black, lblPrice.Location.X, lblPrice.Location.Y - lblPrice.Height)
 
             Else
-                graph.DrawString(CurrencyLocal() & " " & GetPrice(CmbUnit.SelectedValue, "1"), gg, Brushes.Black, lblPrice.Location.X, lblPrice.Location.Y - lblPrice.Height)
+                graph.DrawString(CurrencyLocal() & " " & GetPrice(CmbUnit.SelectedValue, "1"), TextFont, Brushes.Black, lblPrice.Location.X, lblPrice.Location.Y - lblPrice.Height)
             End If
         End If
 
         If CkShowItemNo.Checked = True Then
-            graph.DrawString(ModBaiscData.ItemNo, gg, Brushes.Black, lblCategoryID.Location.X, lblCategoryID.Location.Y - lblCategoryID.Height)
+            graph.DrawString(ModBaiscData.ItemNo, TextFont, Brushes.Black, lblCategoryID.Location.X, lblCategoryID.Location.Y - lblCategoryID.Height)
         End If
 
         If ChOther.Checked = True Then
-            graph.DrawString(TxtOtherData.Text, gg, Brushes.Black, LblOtherDate.Location.X, LblOtherDate.Location.Y - LblOtherDate.Height)
+            graph.DrawString(TxtOtherData.Text, TextFont, Brushes.Black, LblOtherDate.Location.X, LblOtherDate.Location.Y - LblOtherDate.Height)
         End If
 
         If ChWeight.Checked = True Then
-            graph.DrawString(IteWeight, gg, Brushes.Black, LblWeight.Location.X, LblWeight.Location.Y - LblWeight.Height)
+            graph.DrawString(IteWeight, TextFont, Brushes.Black, LblWeight.Location.X, LblWeight.Location.Y - LblWeight.Height)
         End If
         If ChExpireDate.Checked = True Then
 
-            graph.DrawString(ExpiredData, gg, Brushes.Black, LblExpired.Location.X, LblExpired.Location.Y - LblExpired.Height)
+            graph.DrawString(ExpiredData, TextFont, Brushes.Black, LblExpired.Location.X, LblExpired.Location.Y - LblExpired.Height)
 
         End If
 
 
 
-        gg.Dispose()
+        TextFont.Dispose()
         e.HasMorePages = False
 
     End Sub

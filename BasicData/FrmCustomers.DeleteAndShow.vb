@@ -403,33 +403,33 @@ Partial Public Class FrmCustomers
     End Sub
 
     Private Sub BtnReportStatment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReportStatment.Click
-        Dim PQRCA As New Accounting.FrmReportOfStatmentAccount
-        PQRCA.AccNID = TxtAccountNo.Text
-        PQRCA.BrID = BranchID
-        PQRCA.CoID = 0
-        PQRCA.MdiParent = Me.MdiParent
-        PQRCA.Show()
+        Dim FrmStatement As New Accounting.FrmReportOfStatmentAccount
+        FrmStatement.AccNID = TxtAccountNo.Text
+        FrmStatement.BrID = BranchID
+        FrmStatement.CoID = 0
+        FrmStatement.MdiParent = Me.MdiParent
+        FrmStatement.Show()
     End Sub
 
     Private Sub BtnReportOpeningBalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReportOpeningBalance.Click
-        Dim UXP As New Accounting.FrmOpeningBalance
-        UXP.AccRID = TxtAccountNo.Text
-        UXP.MdiParent = Me.MdiParent
-        UXP.Show()
+        Dim FrmOpening As New Accounting.FrmOpeningBalance
+        FrmOpening.AccRID = TxtAccountNo.Text
+        FrmOpening.MdiParent = Me.MdiParent
+        FrmOpening.Show()
     End Sub
 
     Private Sub BtnPurchasesPriceItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPurchasesPriceItems.Click
-        Dim CYILA As New PointOfSales.FrmPriceSalesItems
-        CYILA.Account(TxtCustomerID.Text)
-        CYILA.MdiParent = Me.MdiParent
-        CYILA.Show()
+        Dim FrmPrices As New PointOfSales.FrmPriceSalesItems
+        FrmPrices.Account(TxtCustomerID.Text)
+        FrmPrices.MdiParent = Me.MdiParent
+        FrmPrices.Show()
     End Sub
 
     Private Sub BtnReportPurchasesMovement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReportPurchasesMovement.Click
-        Dim SZSL As New PointOfSales.FrmMovementsSalesInvoice
-        SZSL.Account(TxtCustomerID.Text)
-        SZSL.MdiParent = Me.MdiParent
-        SZSL.Show()
+        Dim FrmMovements As New PointOfSales.FrmMovementsSalesInvoice
+        FrmMovements.Account(TxtCustomerID.Text)
+        FrmMovements.MdiParent = Me.MdiParent
+        FrmMovements.Show()
     End Sub
 
     Private Sub FrmCustomers_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -441,11 +441,11 @@ Partial Public Class FrmCustomers
     End Sub
 
     Private Sub BtnDebitLimieCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDebitLimieCustomer.Click
-        Dim Pmdr As New Accounting.FrmDebitLimit
-        Pmdr.TypeAccNo = TxtAccountNo.Text
-        Pmdr.TypeAccID = 0
-        Pmdr.MdiParent = Me.MdiParent
-        Pmdr.Show()
+        Dim FrmLimit As New Accounting.FrmDebitLimit
+        FrmLimit.TypeAccNo = TxtAccountNo.Text
+        FrmLimit.TypeAccID = 0
+        FrmLimit.MdiParent = Me.MdiParent
+        FrmLimit.Show()
     End Sub
 
     Private Sub TxtCustomerNameArb_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtCustomerNameArb.GotFocus
@@ -459,8 +459,8 @@ Partial Public Class FrmCustomers
     Private Sub BtnBranchCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBranchCustomer.Click
         ' The selected customer is handed to the branches dialog through the shared CustomerID.
         CustomerID = TxtCustomerID.Text
-        Dim POUP As New FrmCustomersBranches
-        POUP.ShowDialog()
+        Dim FrmCustBranches As New FrmCustomersBranches
+        FrmCustBranches.ShowDialog()
         ' CustomerID is cleared afterwards so a form opened later does not preselect this
         ' customer.
         CustomerID = ""
@@ -523,10 +523,10 @@ Partial Public Class FrmCustomers
         ' Scanned documents are keyed by the customer code, so nothing opens until a customer is
         ' loaded.
         If TxtCustomerNo.Text <> "" Then
-            Dim UU As New FrmScanerDoc
-            UU.DocNoR = TxtCustomerNo.Text
-            UU.FrmR = 8
-            UU.ShowDialog()
+            Dim FrmScan As New FrmScanerDoc
+            FrmScan.DocNoR = TxtCustomerNo.Text
+            FrmScan.FrmR = 8
+            FrmScan.ShowDialog()
         End If
     End Sub
 

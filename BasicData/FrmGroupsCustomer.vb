@@ -464,9 +464,9 @@ Public Class FrmGroupsCustomer
             MessageBox.Show(Clsmain.GetMsg("SelectDeleteN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
         End If
-        Dim YY As String
-        YY = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
-        If YY = vbYes Then
+        Dim Answer As String
+        Answer = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+        If Answer = vbYes Then
 
 
             ' Same permission 581 and PIN gate as editing, asked only after the user confirms the

@@ -557,17 +557,17 @@ Public Class FrmGroupsProvider
                 End If
             End If
 
-            Dim bbs As String = ""
+            Dim ReportPath As String = ""
             If currentLanguage = "ar-Sa" Then
-                bbs = Application.StartupPath & "\GroupsProvider.rpt"
+                ReportPath = Application.StartupPath & "\GroupsProvider.rpt"
 
             ElseIf currentLanguage = "en-Us" Then
-                bbs = Application.StartupPath & "\GroupsProviderEng.rpt"
+                ReportPath = Application.StartupPath & "\GroupsProviderEng.rpt"
 
 
             End If
             Dim RPTView As New Reports.ClsReport
-            RPTView.SetvaluesForReport(strsql, DS, bbs, "ViewMainData")
+            RPTView.SetvaluesForReport(strsql, DS, ReportPath, "ViewMainData")
 
             Dim report As New Reports.FrmMainReport
             report.Show()

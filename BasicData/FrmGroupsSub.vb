@@ -410,10 +410,10 @@ Public Class FrmGroupsSub
             Try
                 CMD.CommandText = "Delete from dbo.MainData   where  MDCodeID =@MDCodeID And MFrmValue=17"
                 CMD.Parameters.AddWithValue("@MDCodeID", TxtUnitNo.Text)
-                Dim ron As Integer
-                ron = CMD.ExecuteNonQuery()
+                Dim RowsAffected As Integer
+                RowsAffected = CMD.ExecuteNonQuery()
                 Call Clsmain.SaveAllTransfer("حذف مجموعة", 221, 2, TxtUnitNo.Text, 0)
-                If ron > 0 Then
+                If RowsAffected > 0 Then
                     CLEARDATA()
                     FillCom()
                 End If

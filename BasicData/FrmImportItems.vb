@@ -246,12 +246,12 @@ Public Class FrmImportItems
         End If
     End Sub
     Private Sub SAVERECORD()
-        Dim Mang As New SqlConnection
-        Mang.ConnectionString = SqlConstring
-        Mang.Open()
+        Dim Conn As New SqlConnection
+        Conn.ConnectionString = SqlConstring
+        Conn.Open()
         Dim comm As New SqlCommand
         Dim r As Integer
-        comm.Connection = Mang
+        comm.Connection = Conn
         comm.CommandType = CommandType.StoredProcedure
         comm.Parameters.Clear()
         comm.CommandText = "Insert_Items"
@@ -337,15 +337,15 @@ Public Class FrmImportItems
         Next
 
         comm.Dispose()
-        Mang.Close()
+        Conn.Close()
     End Sub
     Private Sub InsertUnitDefualet()
-        Dim Mang As New SqlConnection
-        Mang.ConnectionString = SqlConstring
-        Mang.Open()
+        Dim Conn As New SqlConnection
+        Conn.ConnectionString = SqlConstring
+        Conn.Open()
         Dim comm As New SqlCommand
         Dim r As Integer
-        comm.Connection = Mang
+        comm.Connection = Conn
         comm.CommandType = CommandType.Text
         For Each row As DataGridViewRow In DataGridView1.Rows
             If Not row.IsNewRow Then
@@ -371,15 +371,15 @@ Public Class FrmImportItems
             End If
         Next
         comm.Dispose()
-        Mang.Close()
+        Conn.Close()
     End Sub
     Private Sub InsertWareDefualet()
-        Dim Mang As New SqlConnection
-        Mang.ConnectionString = SqlConstring
-        Mang.Open()
+        Dim Conn As New SqlConnection
+        Conn.ConnectionString = SqlConstring
+        Conn.Open()
         Dim comm As New SqlCommand
         Dim r As Integer
-        comm.Connection = Mang
+        comm.Connection = Conn
         comm.CommandType = CommandType.Text
         comm.Parameters.Clear()
         For Each row As DataGridViewRow In DataGridView1.Rows
@@ -400,7 +400,7 @@ Public Class FrmImportItems
             End If
         Next
         comm.Dispose()
-        Mang.Close()
+        Conn.Close()
     End Sub
     Private Sub BtnOpenFile_Click(sender As System.Object, e As System.EventArgs) Handles BtnOpenFile.Click
         Try

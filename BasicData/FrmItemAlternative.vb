@@ -837,12 +837,12 @@ Public Class FrmItemAlternative
                 SqlConn.Open()
                 CmdSql.CommandText = "SELECT MDCodeUnit,MDCodeGroup FROM Items WHERE  ItemID=@ItemID "
                 CmdSql.Parameters.Add("@ItemID", SqlDbType.NVarChar).Value = Convert.ToString(CmbItemsMainNo.SelectedValue)
-                Dim TRdR As SqlDataReader = CmdSql.ExecuteReader
-                If TRdR.Read Then
-                    CmbGruopName.SelectedValue = TRdR("MDCodeGroup")
+                Dim GroupReader As SqlDataReader = CmdSql.ExecuteReader
+                If GroupReader.Read Then
+                    CmbGruopName.SelectedValue = GroupReader("MDCodeGroup")
                 End If
                 CmdSql.Dispose()
-                TRdR.Close()
+                GroupReader.Close()
                 SqlConn.Close()
             End If
         Catch ex As Exception

@@ -387,8 +387,8 @@ Partial Public Class FrmItems
     End Function
     Public Sub DELETEDRECORD()
         ' Confirmation is asked before the permission or PIN check.
-        Dim ssss As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
-        If ssss = vbYes Then
+        Dim Answer As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+        If Answer = vbYes Then
             If ClsPer.HasPermission(PermissionString, ePermissions.LISTEditMainDatas) = False Then
                 Dim FormPassword As New Classes.FrmConfimPasswordPIN
                 FormPassword.ShowDialog()

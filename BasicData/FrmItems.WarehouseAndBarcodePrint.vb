@@ -367,7 +367,7 @@ Partial Public Class FrmItems
             Dim cmdbp As New SqlClient.SqlCommandBuilder(cp)
             DS.Clear()
             cp.Fill(DS, "ViewIndexOfItems")
-            Dim defsho As String = ""
+            Dim SelText As String = ""
             Dim DSR As New Reports.DSReport
             Dim ReportNameReport As String = ""
             If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "StandBarcode") = "True" Then
@@ -376,8 +376,8 @@ Partial Public Class FrmItems
                 ReportNameReport = Application.StartupPath & "\BarcodeItemsStand.rpt"
 
             End If
-            Dim RoptISR As New Reports.ClsReport
-            RoptISR.SetvaluesForReport(defsho, DS, ReportNameReport, "ViewIndexOfItems")
+            Dim RptCls As New Reports.ClsReport
+            RptCls.SetvaluesForReport(SelText, DS, ReportNameReport, "ViewIndexOfItems")
             Dim FormRP As New Reports.FrmMainReport
             FormRP.Show()
         Catch ex As Exception
