@@ -136,16 +136,13 @@ Partial Public Class FrmCustomers
     End Sub
     Private Sub CLEARDATA()
         Dim ctl As Object
-        Dim XRef
         Dim Ctl1 As Control
         For Each ctl In Me.Controls
-            XRef = ctl
             ' Top-level TextBoxes and ComboBoxes are blanked. Inside tab pages only TextBoxes are
             ' blanked, one level deep.
             If TypeOf (ctl) Is TextBox Or TypeOf (ctl) Is ComboBox Then
                 ctl.Text = ""
             End If
-            XRef = Nothing
             For Each Ctl1 In ctl.Controls
                 If TypeOf (Ctl1) Is TabPage Then
                     For Each cntr As Control In Ctl1.Controls
