@@ -102,13 +102,13 @@ Partial Public Class ClsClasses
             TheYear = GrC.GetYear(DGC)
 
         Else
-            Dim GrC As New System.Globalization.UmAlQuraCalendar()
+            Dim UqC As New System.Globalization.UmAlQuraCalendar()
             ' The stored parts are read as Gregorian and shown as their Umm al-Qura date.
             Dim DGC As New Date(MyDate.Year, MyDate.Month, MyDate.Day, New System.Globalization.GregorianCalendar)
 
-            TheDate = GrC.GetDayOfMonth(DGC)
-            TheMonth = GrC.GetMonth(DGC)
-            TheYear = GrC.GetYear(DGC)
+            TheDate = UqC.GetDayOfMonth(DGC)
+            TheMonth = UqC.GetMonth(DGC)
+            TheYear = UqC.GetYear(DGC)
 
         End If
 

@@ -318,15 +318,15 @@ Partial Public Class ClsClasses
         'The mycalendar = G means convert Gregorian to Hijri
         'The mycalendar = H means convert Hijri to Gregorian 
         If MyCalendar = "G" Then
-            Dim HijriCalender As New System.Globalization.GregorianCalendar
-            ' Despite the variable names, the entered year, month and day are read as an Umm
+            Dim GregorianCalender As New System.Globalization.GregorianCalendar
+            ' The entered year, month and day are read as an Umm
             ' al-Qura date and the Gregorian parts are taken out, so "G" gives a Gregorian result,
             ' e.g. 1445/09/01 becomes 2024/03/11. Hijri years outside 1318 to 1500 throw here, and
             ' nothing in this method catches it.
-            Dim GregorianDate As New DateTime(MyDate.Year, MyDate.Month, MyDate.Day, New System.Globalization.UmAlQuraCalendar)
-            DayNo = HijriCalender.GetDayOfMonth(GregorianDate)
-            MonthNo = HijriCalender.GetMonth(GregorianDate)
-            YearNo = HijriCalender.GetYear(GregorianDate)
+            Dim HijriDate As New DateTime(MyDate.Year, MyDate.Month, MyDate.Day, New System.Globalization.UmAlQuraCalendar)
+            DayNo = GregorianCalender.GetDayOfMonth(HijriDate)
+            MonthNo = GregorianCalender.GetMonth(HijriDate)
+            YearNo = GregorianCalender.GetYear(HijriDate)
         Else
             Dim HijriCalender As New System.Globalization.UmAlQuraCalendar
             ' Here the parts are read as Gregorian and the Umm al-Qura parts are taken out, e.g.

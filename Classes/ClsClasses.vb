@@ -187,15 +187,15 @@ Partial Public Class ClsClasses
             End If
 
             GetAnyDays = 0
-            Dim month As Integer, day As Integer
+            Dim month As Integer, year As Integer
             With Dt
-                ' The variable named day receives the year, and GetDaysInMonth takes year then
+                ' GetDaysInMonth takes year then
                 ' month. A date outside the range the chosen calendar supports throws, and the
                 ' empty Catch then leaves the result at 0.
-                day = myCals.GetYear(Dt)
+                year = myCals.GetYear(Dt)
                 month = myCals.GetMonth(Dt)
 
-                GetAnyDays = myCals.GetDaysInMonth(day, month)
+                GetAnyDays = myCals.GetDaysInMonth(year, month)
             End With
         Catch ex As Exception
 
