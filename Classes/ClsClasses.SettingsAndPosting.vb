@@ -33,7 +33,7 @@ Partial Public Class ClsClasses
             End Using
             Dim R As DataRow = Tb.NewRow
             For I As Integer = 0 To 2
-                R(I) = If(I > 0 And Tb.Columns(I).DataType Is GetType(String), If(CStr(T) = "1", GetMsg("AllN"), ""), CObj(0))
+                R(I) = If(I > 0 And Tb.Columns(I).DataType Is GetType(String), If(T = "1", GetMsg("AllN"), ""), CObj(0))
             Next
             Tb.Rows.InsertAt(R, 0)
             COMBO.DataSource = Nothing

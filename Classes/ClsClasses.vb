@@ -162,9 +162,9 @@ Partial Public Class ClsClasses
         Dim IntRan As New Random()
         ' Random.Next excludes its upper bound, so each part has exactly 9 digits (100000000 to
         ' 999999998).
-        num0 = CInt(IntRan.Next(100000000, 999999999))
-        num1 = CInt(IntRan.Next(100000000, 999999999))
-        num2 = CInt(IntRan.Next(100000000, 999999999))
+        num0 = IntRan.Next(100000000, 999999999)
+        num1 = IntRan.Next(100000000, 999999999)
+        num2 = IntRan.Next(100000000, 999999999)
         num3 = num0 & num1 & num2
         ' The first 6 characters come from num0 alone, e.g. 123456789 gives "123456", so the code
         ' never starts with 0.
