@@ -288,9 +288,7 @@ Partial Public Class ClsClasses
     End Function
 
     Private Function ConvertDigit(ByVal MyDigit) As Object
-        Dim MyNo As Double
-        MyNo = Val(MyDigit)
-        Select Case MyNo
+        Select Case Val(MyDigit)
             Case 1
                 Return "One"
             Case 2

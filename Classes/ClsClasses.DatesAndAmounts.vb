@@ -61,7 +61,6 @@ Partial Public Class ClsClasses
         Dim TheMonthT As String = ""
         Dim TheYearT As String = ""
         Dim TheNewD As String = ""
-        Dim FinalDate As String = ""
 
         If GetEnter2("SettingSystem", "TypeCalendarNo") = 0 Then
             TheNewD = "G"
@@ -89,7 +88,6 @@ Partial Public Class ClsClasses
         TheDateT = ""
         TheMonthT = ""
         TheYearT = ""
-        FinalDate = ""
 
         If TheNewD = "G" Then
             Dim GrC As New System.Globalization.GregorianCalendar()
@@ -129,9 +127,7 @@ Partial Public Class ClsClasses
             TheYearT = "0" & TheYearT
         End While
 
-        FinalDate = "" & TheYearT & "/" & TheMonthT & "/" & TheDateT & ""
-
-        Return FinalDate
+        Return "" & TheYearT & "/" & TheMonthT & "/" & TheDateT & ""
     End Function
 
     ''' <summary>
@@ -213,7 +209,6 @@ Partial Public Class ClsClasses
         Dim MyDay As String = Mid(MyDate, 1, 2)
         Dim MyMonth As String = Mid(MyDate, 4, 2)
         Dim MyYear As String = Mid(MyDate, 7, 4)
-        Dim FinalDate As String
 
         If Val(MyYear) < 1000 Then
             Return MyDate
@@ -230,9 +225,7 @@ Partial Public Class ClsClasses
                 MyYear = "0" & MyYear
             End While
 
-            FinalDate = "" & MyYear & "/" & MyMonth & "/" & MyDay & ""
-
-            Return FinalDate
+            Return "" & MyYear & "/" & MyMonth & "/" & MyDay & ""
         End If
 
     End Function
@@ -245,7 +238,6 @@ Partial Public Class ClsClasses
         Dim MyDay As String = Mid(MyDate, 9, 2)
         Dim MyMonth As String = Mid(MyDate, 6, 2)
         Dim MyYear As String = Mid(MyDate, 1, 4)
-        Dim FinalDate As String
 
         If Val(MyYear) < 1000 Then
             Return MyDate
@@ -263,9 +255,7 @@ Partial Public Class ClsClasses
                 MyYear = "0" & MyYear
             End While
 
-            FinalDate = "" & MyDay & "/" & MyMonth & "/" & MyYear & ""
-
-            Return FinalDate
+            Return "" & MyDay & "/" & MyMonth & "/" & MyYear & ""
         End If
 
     End Function

@@ -309,11 +309,10 @@ Partial Public Class ClsClasses
         DayNo = 0
         MonthNo = 0
         YearNo = 0
-        Dim DayString, MonthString, YearString, DateString As String
+        Dim DayString, MonthString, YearString As String
         DayString = ""
         MonthString = ""
         YearString = ""
-        DateString = ""
 
         'The mycalendar = G means convert Gregorian to Hijri
         'The mycalendar = H means convert Hijri to Gregorian 
@@ -354,8 +353,7 @@ Partial Public Class ClsClasses
         End While
 
         'change the string formate to be YYY,MM,DD
-        DateString = YearString & "/" & MonthString & "/" & DayString
-        Return (DateString)
+        Return (YearString & "/" & MonthString & "/" & DayString)
     End Function
     Public Sub Setvalues(ByVal ConStringR As String, ByVal UserIDR As String, ByVal BranchIDR As String, ByVal FinancialIDR As String, ByVal FYearR As String, ByVal currentLanguageR As String, ByVal BGR As String, ByVal ENR As String)
         SqlConstring = ConStringR
@@ -389,14 +387,10 @@ Partial Public Class ClsClasses
                     paperSize = PaperSizeName
                     If .PrinterSettings.PaperSizes.Item(i).PaperName = paperSize Then
 
-                        Dim valueKind As Integer
-
-
                         ' The non-public "kind" field is read by name through reflection. If the
                         ' framework has no such field, GetField returns Nothing, GetValue throws
                         ' and the catch returns 0.
-                        valueKind = CInt(.PrinterSettings.PaperSizes.Item(i).GetType().GetField("kind", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(.PrinterSettings.PaperSizes.Item(i)))
-                        papersizeID = valueKind
+                        papersizeID = CInt(.PrinterSettings.PaperSizes.Item(i).GetType().GetField("kind", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(.PrinterSettings.PaperSizes.Item(i)))
                         Exit For
 
                     End If

@@ -153,7 +153,6 @@ Partial Public Class ClsClasses
     End Sub
     'Create random to Product code
     Public Function RandProduct() As String
-        Dim num4 As String = ""
         Dim num3 As String
         Dim num2 As Double
         Dim num1 As Double
@@ -168,8 +167,7 @@ Partial Public Class ClsClasses
         num3 = num0 & num1 & num2
         ' The first 6 characters come from num0 alone, e.g. 123456789 gives "123456", so the code
         ' never starts with 0.
-        num4 = num3.Substring(0, 6)
-        Return (num4)
+        Return (num3.Substring(0, 6))
     End Function
     Public Function GetLang() As String
         Return currentLanguage
