@@ -60,19 +60,19 @@ Partial Public Class ClsClasses
         Dim TheDateT As String = ""
         Dim TheMonthT As String = ""
         Dim TheYearT As String = ""
-        Dim TheNewD As String = ""
+        Dim TargetCalendar As String = ""
 
         If GetEnter2("SettingSystem", "TypeCalendarNo") = 0 Then
-            TheNewD = "G"
+            TargetCalendar = "G"
         Else
-            TheNewD = "H"
+            TargetCalendar = "H"
         End If
 
-        If TheNewD = "G" Then
+        If TargetCalendar = "G" Then
             If MyDate.Year > 1700 Then
                 Return Format(MyDate, "yyyy/MM/dd")
             End If
-        ElseIf TheNewD = "H" Then
+        ElseIf TargetCalendar = "H" Then
             If MyDate.Year < 1700 Then
                 Return Format(MyDate, "yyyy/MM/dd")
             End If
@@ -89,7 +89,7 @@ Partial Public Class ClsClasses
         TheMonthT = ""
         TheYearT = ""
 
-        If TheNewD = "G" Then
+        If TargetCalendar = "G" Then
             Dim GrC As New System.Globalization.GregorianCalendar()
             ' The stored year, month and day are read as Umm al-Qura parts, then shown as their
             ' Gregorian date.
