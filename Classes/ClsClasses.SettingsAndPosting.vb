@@ -406,8 +406,8 @@ Partial Public Class ClsClasses
     End Function
 
     ''' <summary>TypeID 2: "100" is the reply of a sent text; unless T is "C" the reply is also shown through ShowResult4jawaly.</summary>
-    Public Function GetBalance4Jawaly(ByVal UserName As String, ByVal Password As String, ByVal Msg As String, ByVal Sender As String, ByVal Numbers As String, ByVal T As String) As String
-        GetBalance4Jawaly = SendToGateway(Sms4Jawaly, UserName, Password, Msg, Sender, Numbers)
-        If T <> "C" Then ShowResult4jawaly(GetBalance4Jawaly)
+    Public Function SendMessage4Jawaly(ByVal UserName As String, ByVal Password As String, ByVal Msg As String, ByVal Sender As String, ByVal Numbers As String, ByVal T As String) As String
+        SendMessage4Jawaly = SendToGateway(Sms4Jawaly, UserName, Password, Msg, Sender, Numbers)
+        If T <> "C" Then ShowResult4jawaly(SendMessage4Jawaly)
     End Function
 End Class

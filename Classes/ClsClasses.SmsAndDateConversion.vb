@@ -150,11 +150,11 @@ Partial Public Class ClsClasses
                 End If
             ElseIf GetEnter2("SMSSettings", "TypeID") = 2 Then
                 If GetEnter2("SMSSettings", "SenderName") <> "" Then
-                    x = GetBalance4Jawaly(GetEnter2("SMSSettings", "UserName"), GetEnter2("SMSSettings", "Password"), Msg, GetEnter2("SMSSettings", "SenderName"), MobileNo, T)
+                    x = SendMessage4Jawaly(GetEnter2("SMSSettings", "UserName"), GetEnter2("SMSSettings", "Password"), Msg, GetEnter2("SMSSettings", "SenderName"), MobileNo, T)
                 End If
             ElseIf GetEnter2("SMSSettings", "TypeID") = 3 Then
                 If GetEnter2("SMSSettings", "SenderName") <> "" Then
-                    x = GetBalanceMshastra(GetEnter2("SMSSettings", "UserName"), GetEnter2("SMSSettings", "Password"), Msg, GetEnter2("SMSSettings", "SenderName"), MobileNo, T)
+                    x = SendMessageMshastra(GetEnter2("SMSSettings", "UserName"), GetEnter2("SMSSettings", "Password"), Msg, GetEnter2("SMSSettings", "SenderName"), MobileNo, T)
                 End If
             End If
             Return x
@@ -162,7 +162,7 @@ Partial Public Class ClsClasses
 
         End Try
     End Function
-    Public Function GetBalanceMshastra(ByVal username As String, ByVal password As String, ByVal msg As String, ByVal sender As String, ByVal numbers As String, ByVal T As String) As String
+    Public Function SendMessageMshastra(ByVal username As String, ByVal password As String, ByVal msg As String, ByVal sender As String, ByVal numbers As String, ByVal T As String) As String
         Try
             Dim sURL As String
             sURL = SmsMshastra + "?user=" + username + "&pwd=" + password + "&sender=" + sender + "&mobileno=" + numbers + "&msgtext=" + msg + "&priority=High&CountryCode=ALL&ShowError=c"
@@ -176,7 +176,7 @@ Partial Public Class ClsClasses
             ' With T = "C" the trimmed gateway reply is returned to the caller. Otherwise it is
             ' shown through ShowResultMshastra and the function returns Nothing.
             If T = "C" Then
-                GetBalanceMshastra = sLine.Trim
+                SendMessageMshastra = sLine.Trim
             Else
                 ShowResultMshastra(sLine.Trim)
 

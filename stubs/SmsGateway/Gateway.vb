@@ -1,5 +1,5 @@
 ' Stand-in for the SMS gateways the program sends its texts through (ClsClasses.SendMessageMobiley,
-' SendMessageResalty, GetBalance4Jawaly and GetBalanceMshastra: SMSSettings.TypeID 0, 1, 2 and 3), outside
+' SendMessageResalty, SendMessage4Jawaly and SendMessageMshastra: SMSSettings.TypeID 0, 1, 2 and 3), outside
 ' services that can't be reached here. An HTTP listener on 127.0.0.1 takes a text at /mobiley, /resalty or
 ' /4jawaly, its query carrying user, password, sender, numbers and msg, or at /mshastra, carrying user, pwd,
 ' sender, mobileno and msgtext; it appends the gateway, sender, numbers and text to a file and replies as the
