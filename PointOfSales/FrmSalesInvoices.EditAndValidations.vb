@@ -199,13 +199,13 @@ Partial Public Class FrmSalesInvoices
                 ' Cash sales need both the cash-sales posting account and an account on the chosen
                 ' fund. Credit sales need the credit-sales account and an account on the customer.
                 If CmbTypeInvoice.SelectedIndex = 0 Then
-                    If Clsmain.GetAccountPost(CStr(0)) = "0" Or Clsmain.GetEnter8("MainData", "MAccID", "MDCode", CmbFund.SelectedValue, "MFrmValue", CInt(0), "MBranchID", BranchID) = "0" Then
+                    If Clsmain.GetAccountPost(CStr(0)) = "0" Or Clsmain.GetEnter8("MainData", "MAccID", "MDCode", CmbFund.SelectedValue, "MFrmValue", 0, "MBranchID", BranchID) = "0" Then
                         Validations = False
                         MessageBox.Show(Clsmain.GetMsg("AccCashSalesN"), Clsmain.GetMsg("HeaderRepN"))
                         Exit Function
                     End If
                 Else
-                    If Clsmain.GetAccountPost(CStr(1)) = "0" Or Clsmain.GetEnter8("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameCustomers.SelectedValue, "FrmValueCust", CInt(0), "BranchID", BranchID) = "0" Then
+                    If Clsmain.GetAccountPost(CStr(1)) = "0" Or Clsmain.GetEnter8("ProviderCustomers", "AccID", "ProviderCustomerID", CmbNameCustomers.SelectedValue, "FrmValueCust", 0, "BranchID", BranchID) = "0" Then
                         Validations = False
                         MessageBox.Show(Clsmain.GetMsg("AccCreditSalesN"), Clsmain.GetMsg("HeaderRepN"))
                         Exit Function

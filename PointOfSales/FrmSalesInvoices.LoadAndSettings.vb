@@ -230,7 +230,7 @@ Partial Public Class FrmSalesInvoices
             TxtID.Text = LisNo.SelectedValue
             ' If the requested number is not in the user's list, a message is shown and the last
             ' invoice is displayed instead.
-            If LisNo.Text.ToString = DocNoR.ToString And TxtID.Text <> "" Then
+            If LisNo.Text = DocNoR.ToString And TxtID.Text <> "" Then
                 GetInvoiceShow()
             Else
                 MessageBox.Show(Clsmain.GetMsg("NotShowInvoie"), Clsmain.GetMsg("HeaderRepN"))

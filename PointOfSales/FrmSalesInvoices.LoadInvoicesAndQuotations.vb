@@ -183,7 +183,7 @@ Partial Public Class FrmSalesInvoices
             ' TxtID.Text. Only the header is copied into the form, and TxtID and the invoice
             ' number are left alone.
             SqlCommand.CommandText = "Select * from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and FrmValue=8 and InvoiceCode=@InvoiceCode"
-            SqlCommand.Parameters.AddWithValue("@InvoiceCode", CStr(QuotNo))
+            SqlCommand.Parameters.AddWithValue("@InvoiceCode", QuotNo)
             SQlRead = SqlCommand.ExecuteReader
             If SQlRead.Read Then
                 TxtQutNo.Text = SQlRead.Item("InvoiceID").ToString
@@ -237,7 +237,7 @@ Partial Public Class FrmSalesInvoices
             If CnnTest.State = ConnectionState.Closed Then CnnTest.Open()
             ' FrmValue=38 limits the query to preparation orders, looked up by PreparNo.
             SqlCommand.CommandText = "Select * from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and FrmValue=38 and InvoiceCode=@InvoiceCode"
-            SqlCommand.Parameters.AddWithValue("@InvoiceCode", CStr(PreparNo))
+            SqlCommand.Parameters.AddWithValue("@InvoiceCode", PreparNo)
             SQlRead = SqlCommand.ExecuteReader
             If SQlRead.Read Then
                 TxtPreparaNo.Text = SQlRead.Item("InvoiceID").ToString

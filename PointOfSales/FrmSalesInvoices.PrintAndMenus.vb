@@ -167,7 +167,7 @@ Partial Public Class FrmSalesInvoices
                         For Each fld As ParameterFieldDefinition In Report.DataDefinition.ParameterFields
                             If savedValues.ContainsKey(fld.Name) Then fld.ApplyCurrentValues(savedValues(fld.Name))
                         Next
-                        Report.PrintOptions.PrinterName = CType(Clsmain.GetRegValue(Clsmain.GetApplicationName, "printinvoice1"), String)
+                        Report.PrintOptions.PrinterName = Clsmain.GetRegValue(Clsmain.GetApplicationName, "printinvoice1")
                         Report.PrintOptions.PaperSize = Clsmain.GetPapersizeID(Report.PrintOptions.PrinterName.ToString, "lanmebex")
                         Report.PrintToPrinter(1, True, 0, 0)
                     End If

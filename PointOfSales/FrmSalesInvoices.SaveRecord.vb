@@ -526,7 +526,7 @@ Addmax:
                     BTNLASTRECORD()
                     Beep()
                 Else
-                    Clsmain.SaveAllTransferDoc("تعديل فاتورة مبيعات", 16, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtNet.Text), RecordBefer, CInt(DGVINVOICE.Rows.Count), DateBefer, DTInvoice.Text)
+                    Clsmain.SaveAllTransferDoc("تعديل فاتورة مبيعات", 16, 1, TxtInvoiceNo.Text, BranchID, Clsmain.GetDisNo(AmountBefer), Clsmain.GetDisNo(TxtNet.Text), RecordBefer, DGVINVOICE.Rows.Count, DateBefer, DTInvoice.Text)
                     LisNo.Text = TxtInvoiceNo.Text
                     ListNoShow()
                 End If

@@ -105,7 +105,7 @@ Partial Public Class FrmSalesInvoicesCashier
 
                 End If
             End If
-            HeaderPrint = HeaderPrint & CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "CashierFooter"))
+            HeaderPrint = HeaderPrint & Clsmain.GetRegValue(Clsmain.GetApplicationName, "CashierFooter")
 
             Report.Load(sqlSTRComPan1)
             Report.SetDataSource(DS)
@@ -118,8 +118,8 @@ Partial Public Class FrmSalesInvoicesCashier
             Report.PrintToPrinter(1, True, 0, 0)
             ' The second copy prints only in Arabic, and only when a second printer is set and is
             ' not the "no printer" entry.
-            If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier1")) <> "" Then
-                If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier1")) <> "No Printer- بدون طابعه" Then
+            If Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier1") <> "" Then
+                If Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier1") <> "No Printer- بدون طابعه" Then
                     If currentLanguage = "ar-Sa" Then
                         Report.PrintOptions.PrinterName = Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier1")
                         Report.PrintToPrinter(1, True, 0, 0)
