@@ -299,8 +299,7 @@ Partial Public Class FrmSalesInvoices
                 ClsRep.SetvaluesForReport(RptSql, DsReports, BarSql, "ViewAllInvoice_InvoiceDetails")
 
                 Dim Re As New FrmMainReport
-                Dim Foo As String = Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CashierFooter")
-                Re.GetValue3(11, ReportTitle, Foo)
+                Re.GetValue3(11, ReportTitle, Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CashierFooter"))
                 Re.Show()
             Else
                 Dim RptSql As String = ""

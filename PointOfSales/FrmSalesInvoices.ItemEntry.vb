@@ -15,8 +15,7 @@ Partial Public Class FrmSalesInvoices
         Try
 
             GetBarcodeUnitItems = False
-            Dim Constring As String = SqlConstring
-            coonal.ConnectionString = Constring
+            coonal.ConnectionString = SqlConstring
             Dim comal As New SqlCommand()
             comal.Connection = coonal
 
@@ -148,8 +147,7 @@ Partial Public Class FrmSalesInvoices
                         End If
                     Else
                         ' The batch lookup runs only when the code is not a known unit barcode.
-                        Dim fff As Boolean = GetBarcodeUnitItems("1")
-                        If fff = True Then
+                        If GetBarcodeUnitItems("1") = True Then
                             CmbUnitName_SelectionChangeCommitted(sender, e)
                             Exit Sub
                         End If
@@ -407,8 +405,7 @@ Partial Public Class FrmSalesInvoices
         If Not Val(TxtPerCu.Text) = 0 Then
             PerValue = TxtPerCu.Text
         Else
-            Dim glsmm As Object = GETPERCENTINVOICEUSER()
-            PerValue = Val(glsmm)
+            PerValue = Val(GETPERCENTINVOICEUSER())
         End If
         Dim RowPr As String = Math.Round(Val(TxtQty.Text) * Val(TxtPrice.Text) * Val(PerValue) * 0.01, 3)
         ' A discount above the cap is replaced by the cap, and focus stays on the field.

@@ -220,9 +220,7 @@ Partial Public Class FrmSalesInvoicesCashier
             ' With no receipt printer stored in the registry, the drawer is not opened and no
             ' error is raised.
             If Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier") <> "" Then
-                Dim Dr As String
-                Dr = Application.StartupPath & "\OpenCashDrower.rpt"
-                Report.Load(Dr)
+                Report.Load(Application.StartupPath & "\OpenCashDrower.rpt")
                 Report.PrintOptions.PrinterName = Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier")
                 ' One copy, collated. Page numbers 0 and 0 print every page of the report.
                 Report.PrintToPrinter(1, True, 0, 0)
