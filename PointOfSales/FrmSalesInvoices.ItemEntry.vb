@@ -11,26 +11,26 @@ Partial Public Class FrmSalesInvoices
     ''' ran; it stays False if anything throws.
     ''' </summary>
     Function GetBarcodeUnitItems(ByVal Ty As String) As Boolean
-        Dim coonal As New SqlConnection
+        Dim SqlCon As New SqlConnection
         Try
 
             GetBarcodeUnitItems = False
-            coonal.ConnectionString = SqlConstring
-            Dim comal As New SqlCommand()
-            comal.Connection = coonal
+            SqlCon.ConnectionString = SqlConstring
+            Dim SqlCmd As New SqlCommand()
+            SqlCmd.Connection = SqlCon
 
-            If coonal.State = ConnectionState.Closed Then coonal.Open()
+            If SqlCon.State = ConnectionState.Closed Then SqlCon.Open()
 
             If Ty = "0" Then
-                comal.CommandText = "SELECT ItemID,ItemName,ItemNameEng,UnitID,BatchNo,AmountVan FROM ViewIndexOfItems WHERE  UnitBarcode=@Code and BranchID=@BranchID"
+                SqlCmd.CommandText = "SELECT ItemID,ItemName,ItemNameEng,UnitID,BatchNo,AmountVan FROM ViewIndexOfItems WHERE  UnitBarcode=@Code and BranchID=@BranchID"
             Else
-                comal.CommandText = "SELECT ItemID,ItemName,ItemNameEng,UnitID,BatchNo,AmountVan FROM ViewIndexOfItems WHERE  BatchNo=@Code and BranchID=@BranchID"
+                SqlCmd.CommandText = "SELECT ItemID,ItemName,ItemNameEng,UnitID,BatchNo,AmountVan FROM ViewIndexOfItems WHERE  BatchNo=@Code and BranchID=@BranchID"
             End If
             ' The typed code goes in as a parameter, never spliced into the SQL.
-            comal.Parameters.AddWithValue("@Code", CmbItemNo.Text)
-            comal.Parameters.AddWithValue("@BranchID", BranchID)
+            SqlCmd.Parameters.AddWithValue("@Code", CmbItemNo.Text)
+            SqlCmd.Parameters.AddWithValue("@BranchID", BranchID)
 
-            Dim dr As SqlDataReader = comal.ExecuteReader
+            Dim dr As SqlDataReader = SqlCmd.ExecuteReader
             ' Only the first matching row is used. With no ORDER BY, which row comes first when
             ' several items share a code is not fixed.
             If dr.Read Then
@@ -91,12 +91,12 @@ Partial Public Class FrmSalesInvoices
 
                 GetBarcodeUnitItems = True
             End If
-            comal.Dispose()
+            SqlCmd.Dispose()
             dr.Close()
-            coonal.Close()
+            SqlCon.Close()
         Catch ex As Exception
         Finally
-            coonal.Dispose()
+            SqlCon.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -131,15 +131,15 @@ Partial Public Class FrmSalesInvoices
 
             If Not CmbItemNo.Text.Trim = "" Then
                 GetPerCus()
-                Dim eloam As String = ""
+                Dim FoundItemName As String = ""
                 If currentLanguage = "ar-Sa" Then
-                    eloam = Clsmain.GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
+                    FoundItemName = Clsmain.GetEnter4("Items", "ItemName", "ItemID", CmbItemNo.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    eloam = Clsmain.GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
+                    FoundItemName = Clsmain.GetEnter4("Items", "ItemNameEng", "ItemID", CmbItemNo.Text)
                 End If
 
                 ' An empty name is taken as "no item with this ID".
-                If eloam = "" Then
+                If FoundItemName = "" Then
                     If Clsmain.GetUnitBarcode(CmbItemNo.Text) = 1 Then
                         If GetBarcodeUnitItems("0") = True Then
                             CmbUnitName_SelectionChangeCommitted(sender, e)
@@ -248,7 +248,7 @@ Partial Public Class FrmSalesInvoices
                 Else
                     ' Direct ItemID hit: the name comes from the lookup, and the tax, units and
                     ' warehouse are filled from that ItemID.
-                    CmbItemName.Text = eloam
+                    CmbItemName.Text = FoundItemName
                     TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
 
                     If currentLanguage = "ar-Sa" Then
@@ -314,14 +314,14 @@ Partial Public Class FrmSalesInvoices
 
             If Not CmbItemName.Text.Trim = "" Then
                 GetPerCus()
-                Dim eloam As String = ""
+                Dim FoundItemNo As String = ""
                 If currentLanguage = "ar-Sa" Then
-                    eloam = Clsmain.GetEnter4("Items", "ItemID", "ItemName", CmbItemName.Text)
+                    FoundItemNo = Clsmain.GetEnter4("Items", "ItemID", "ItemName", CmbItemName.Text)
                 ElseIf currentLanguage = "en-Us" Then
-                    eloam = Clsmain.GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemName.Text)
+                    FoundItemNo = Clsmain.GetEnter4("Items", "ItemID", "ItemNameEng", CmbItemName.Text)
                 End If
 
-                If eloam = "" Then
+                If FoundItemNo = "" Then
                     Dim frmItem As New FrmSearchItemsAll
                     frmItem.GETITEMSNO(CmbItemName.Text, "")
                     frmItem.ShowDialog()
@@ -343,7 +343,7 @@ Partial Public Class FrmSalesInvoices
 
                     End If
                 Else
-                    CmbItemNo.Text = eloam
+                    CmbItemNo.Text = FoundItemNo
                     TxtTaxPerItem.Text = Val(Clsmain.GetEnter4("Items", "AmountVan", "ItemID", CmbItemNo.Text)) * Val(ProTax)
 
                     If currentLanguage = "ar-Sa" Then

@@ -141,9 +141,9 @@ Partial Public Class FrmSalesInvoicesCashier
                     ' FrmDeleteItemCashier, and the close is cancelled while DeleteDone stays
                     ' empty.
                     If ClsPer.HasPermission(PermissionString, 633) Then
-                        Dim AA As String
-                        AA = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
-                        If AA = vbYes Then
+                        Dim Answer As String
+                        Answer = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+                        If Answer = vbYes Then
 
                         Else
                             e.Cancel = True

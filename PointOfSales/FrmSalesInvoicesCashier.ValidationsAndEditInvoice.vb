@@ -69,10 +69,10 @@ Partial Public Class FrmSalesInvoicesCashier
         End If
     End Function
     Private Sub BTNUNDORECORD()
-        Dim ddd As String
-        ddd = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+        Dim Answer As String
+        Answer = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         ' Yes discards the current invoice by starting a new record.
-        If ddd = vbYes Then
+        If Answer = vbYes Then
             NEWRECORD()
         End If
     End Sub
