@@ -35,7 +35,7 @@ Partial Public Class FrmSalesInvoices
         Dim ItemNameNo As String = ""
         ' Users without permission 283 have each line capped at stock on hand. StrQuantity stays
         ' "0" for users who have it, and the capping loop below is skipped.
-        If ClsPer.HasPermission(PermissionString, 283) = False Then
+        If ClsPer.HasPermission(PermissionString, Programs.NegativeBalanceItems) = False Then
             StrQuantity = "(Select QuantityAv from Quantity Where ItemID=ViewTransferQuotationSales.ItemID and WareHouseID=ViewTransferQuotationSales.WareHouseID and BatchNo=ViewTransferQuotationSales.BatchNo And  BranchID=" & BranchID & ")"
         End If
 

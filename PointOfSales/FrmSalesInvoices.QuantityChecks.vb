@@ -225,7 +225,7 @@ Partial Public Class FrmSalesInvoices
                         Dim ClsPermissions As New Classes.ClsPermissions
                         ' With permission 283 the user may sell beyond warehouse stock by
                         ' answering Yes.
-                        If ClsPermissions.HasPermission(PermissionString, 283) = True Then
+                        If ClsPermissions.HasPermission(PermissionString, Programs.NegativeBalanceItems) = True Then
                             Dim Arr As String = MessageBox.Show(Clsmain.GetMsg("NotQtyINWarN") + vbNewLine + Clsmain.GetMsg("AtualQtyN") + ReturnQty, Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                             If Arr = vbYes Then
                                 GetQuantity = False
