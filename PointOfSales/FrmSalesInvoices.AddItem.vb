@@ -448,7 +448,7 @@ Partial Public Class FrmSalesInvoices
     End Sub
 
 
-    Private Sub TxtAdjuNo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtInvoiceNo.KeyPress, TxtSalesmanNo.KeyPress
+    Private Sub TxtInvoiceNo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtInvoiceNo.KeyPress, TxtSalesmanNo.KeyPress
         ' Enter, Backspace and character 0 pass through, as do characters IsNumeric accepts. Every
         ' other key is discarded.
         If Not (Asc(e.KeyChar) = CInt(Keys.Enter)) AndAlso Not (Asc(e.KeyChar) = 0) AndAlso Not (Asc(e.KeyChar) = CInt(Keys.Back)) AndAlso Not (IsNumeric(e.KeyChar)) Then

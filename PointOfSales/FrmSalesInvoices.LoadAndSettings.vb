@@ -148,7 +148,7 @@ Partial Public Class FrmSalesInvoices
             End If
         Next
     End Sub
-    Private Sub FrmReturnSalesInvoices_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmSalesInvoices_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' The close prompt appears only while saving is still possible, and answering No cancels
         ' the close.

@@ -175,7 +175,7 @@ Partial Public Class FrmSalesInvoicesCashier
             PictureBox2.Image = My.Resources.LogoIn
         End Try
     End Sub
-    Private Sub TxtNote_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCardNo.KeyUp
+    Private Sub TxtCardNo_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCardNo.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter

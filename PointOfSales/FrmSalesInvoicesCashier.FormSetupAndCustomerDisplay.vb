@@ -128,7 +128,7 @@ Partial Public Class FrmSalesInvoicesCashier
 
         End Try
     End Sub
-    Private Sub FrmReturnSalesInvoices_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmSalesInvoicesCashier_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' The prompt appears only when save is enabled and the grid has lines. A form that
             ' cannot save closes without asking.
@@ -185,7 +185,7 @@ Partial Public Class FrmSalesInvoicesCashier
         ' Tax per item stays editable whatever the permissions.
         TxtTaxItem.ReadOnly = False
     End Sub
-    Private Sub FrmQuotation_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub FrmSalesInvoicesCashier_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Loaded first on show; PriceType, DeletePermission and the closing check all read this
         ' string.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)

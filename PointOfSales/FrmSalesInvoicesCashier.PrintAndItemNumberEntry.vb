@@ -181,7 +181,7 @@ Partial Public Class FrmSalesInvoicesCashier
             e.SuppressKeyPress = True
         End If
     End Sub
-    Private Sub TxtAdjuNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtInvoiceNo.KeyPress, TxtSeachInNo.KeyPress
+    Private Sub TxtInvoiceNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtInvoiceNo.KeyPress, TxtSeachInNo.KeyPress
         ' Only digits, Enter, Backspace and character 0 get through.
         If Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 0 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then
             e.Handled = True
