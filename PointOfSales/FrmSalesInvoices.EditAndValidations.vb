@@ -274,11 +274,10 @@ Partial Public Class FrmSalesInvoices
     End Sub
     Private Sub BTNUNDORECORD()
 
-        Dim P As String
-        P = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
-        ' 6 is DialogResult.Yes. Undo leaves edit mode and reloads the last record, discarding the
-        ' changes.
-        If P = 6 Then
+        Dim Answer As String
+        Answer = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+        ' Undo leaves edit mode and reloads the last record, discarding the changes.
+        If Answer = vbYes Then
             X = False
             BTNENABLEDTRUE()
             BTNLASTRECORD()
