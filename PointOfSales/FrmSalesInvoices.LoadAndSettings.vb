@@ -134,16 +134,12 @@ Partial Public Class FrmSalesInvoices
     End Sub
     Public Sub flipflop()
         For Each ctl As Control In Me.Controls
-            Dim p As Control = ctl
-            p = Nothing
             If TypeOf ctl Is Panel Then
                 For Each box As Control In ctl.Controls
-                    Dim b As Control = box
                     ' Each control is mirrored inside its panel: in a 500-wide panel, a box at
                     ' Left 20 with Width 100 moves to Left 380. Only direct children of top-level
                     ' panels move.
-                    b.Location = New System.Drawing.Point(Val(ctl.Width - (box.Left + box.Width)), box.Top)
-                    b = Nothing
+                    box.Location = New System.Drawing.Point(Val(ctl.Width - (box.Left + box.Width)), box.Top)
                 Next
             End If
         Next

@@ -110,13 +110,9 @@ Partial Public Class FrmSalesInvoicesCashier
     Public Sub flipflop()
         Dim c As Control, d As Control
         For Each c In Me.Controls
-            d = c
-            d = Nothing
             If TypeOf c Is Panel Then
                 For Each d In c.Controls
-                    Dim f = d
-                    f.Location = New Point(Val(c.Width - (d.Left + d.Width)), d.Top)
-                    f = Nothing
+                    d.Location = New Point(Val(c.Width - (d.Left + d.Width)), d.Top)
                 Next
             End If
         Next
