@@ -96,8 +96,8 @@ Partial Public Class FrmSalesInvoices
         ' Recursion reaches controls inside nested containers.
         For Each c As Control In root.Controls
             EnableFalseTextBox(c)
-            If TypeOf c Is TextBox Then DirectCast(c, TextBox).Enabled = False
-            If TypeOf c Is ComboBox Then DirectCast(c, ComboBox).Enabled = False
+            If TypeOf c Is TextBox Then c.Enabled = False
+            If TypeOf c Is ComboBox Then c.Enabled = False
         Next
         CmbPrice.Enabled = False
     End Sub
@@ -105,8 +105,8 @@ Partial Public Class FrmSalesInvoices
     Public Sub EnableTrueTextBox(ByVal root As Control)
         For Each c As Control In root.Controls
             EnableTrueTextBox(c)
-            If TypeOf c Is TextBox Then DirectCast(c, TextBox).Enabled = True
-            If TypeOf c Is ComboBox Then DirectCast(c, ComboBox).Enabled = True
+            If TypeOf c Is TextBox Then c.Enabled = True
+            If TypeOf c Is ComboBox Then c.Enabled = True
         Next
         ' After enabling everything, payments stay locked for a type index 1 invoice when X is
         ' True.

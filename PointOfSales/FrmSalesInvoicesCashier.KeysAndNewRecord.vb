@@ -259,10 +259,10 @@ Partial Public Class FrmSalesInvoicesCashier
         For Each ctl As Control In root.Controls
             EnableFalseTextBox(ctl)
             If TypeOf ctl Is TextBox Then
-                CType(ctl, TextBox).Enabled = False
+                ctl.Enabled = False
             End If
             If TypeOf ctl Is ComboBox Then
-                CType(ctl, ComboBox).Enabled = False
+                ctl.Enabled = False
             End If
         Next
     End Sub
@@ -271,10 +271,10 @@ Partial Public Class FrmSalesInvoicesCashier
         For Each ctl As Control In root.Controls
             EnableTrueTextBox(ctl)
             If TypeOf ctl Is TextBox Then
-                CType(ctl, TextBox).Enabled = True
+                ctl.Enabled = True
             End If
             If TypeOf ctl Is ComboBox Then
-                CType(ctl, ComboBox).Enabled = True
+                ctl.Enabled = True
             End If
         Next
     End Sub
