@@ -239,7 +239,6 @@ Partial Public Class FrmSalesInvoices
             ' The price column is taken from the selected price list and concatenated into the
             ' query.
             Dim TypePrice As String = Clsmain.GetPrice(CmbPrice.SelectedIndex)
-            Dim NoItem As String = ""
             Dim sqlcon As New SqlClient.SqlConnection
             sqlcon.ConnectionString = SqlConstring
             If sqlcon.State = ConnectionState.Closed Then sqlcon.Open()
@@ -247,7 +246,6 @@ Partial Public Class FrmSalesInvoices
             Dim RS As SqlDataReader = Nothing
             Try
             Sqlcom.Connection = sqlcon
-            Dim NoR As Short = 0
             ' Returns the component rows of bundle ItemID for this branch, skipping bundles whose
             ' item has TypeItems 5. QuantityJ is the per-bundle quantity times @Qty, so 3 per
             ' bundle with @Qty 24 gives 72.

@@ -33,7 +33,6 @@ Partial Public Class FrmSalesInvoices
             ' This does nothing while BtnSave is disabled. Any error is swallowed, leaving price
             ' list, salesman and ProTax as they were.
             If BtnSave.Enabled = True Then
-                Dim Condition As String = ""
 
                 Dim sqlcon As SqlConnection
                 sqlcon = New SqlConnection()
@@ -48,7 +47,6 @@ Partial Public Class FrmSalesInvoices
                 sqlcmd.Connection = sqlcon
 
 
-                Dim ItemIndex As Short = 0
 
                 sqlcmd.CommandText = "Select DiscountPriceType,DiscountPriceValue,SalemanID,Taxable from ProviderCustomers where BranchID=@BranchID and FrmValueCust=0 and ProviderCustomerID=@CustomerID"
                 sqlcmd.Parameters.AddWithValue("@BranchID", BranchID)

@@ -27,7 +27,6 @@ Partial Public Class FrmSalesInvoices
                 ' to 3 decimals.
                 QtyNo = Math.Round(((Val(PriceWithTax) + Val(DiscountNo) - Val(TaxItems)) / Val(TxtQty.Text)), 3)
                 Dim RemDis As String = "0"
-                Dim RemPer As String = "0"
                 ' Rebuilds the total from the rounded unit price. If rounding means it no longer
                 ' equals the entered total, the typed discount is dropped and a price plus a small
                 ' balancing discount is searched for instead.

@@ -239,7 +239,6 @@ Partial Public Class FrmSalesInvoicesCashier
         BtnAddItems()
     End Sub
     Public Sub BtnAddItems()
-        Dim Counter As Integer = 0
         Dim IsJoin As String
         ' IsJoin is read before the empty check; it is used only after a new row is added.
         IsJoin = clsmain.GetItemJoin(Me.CmbItemNo.Text)
@@ -397,7 +396,6 @@ Partial Public Class FrmSalesInvoicesCashier
             Using SqlCommand2 As New SqlCommand
             SqlCommand2.Connection = SQLcon
             Dim sqlReader2 As SqlDataReader
-            Dim bol As Int16 = 0
             SqlCommand2.CommandText = "Select ItemID,StatusSerialNo,TypeItems,StatsTax,StatsItems from Items where ItemID=@ItemID"
             ' A Nothing id is sent as "", which matches no item.
             SqlCommand2.Parameters.AddWithValue("@ItemID", If(ItemsID, ""))

@@ -32,12 +32,10 @@ Partial Public Class FrmSalesInvoicesCashier
             Dim EditQty As Integer = 0
             ' Returns before any connection is opened when item offers are switched off.
             If OfferItems = "0" Then Exit Sub
-            Dim StrSql As String = ""
 
             Sqlconn.ConnectionString = SqlConstring
             If Sqlconn.State = ConnectionState.Closed Then Sqlconn.Open()
             Comm.Connection = Sqlconn
-            Dim StrNum As Short = 0
 
             ' An offer matches only when the invoice date falls between DateGr and DateEnd
             ' inclusive, and only for the requested PayType.

@@ -352,10 +352,6 @@ Partial Public Class FrmSalesInvoicesCashier
     ''' </summary>
     Private Sub GetDiscountAmount()
         Try
-            Dim Pro As String
-            Pro = "0"
-            Dim NPer As String
-            NPer = "0"
             If BtnSave.Enabled = True Then
                 If Val(TxtDiscountAmount.Text) > Val(Clsmain.GetDisNo(TxtTotals.Text)) Then
                     MessageBox.Show(Clsmain.GetMsg("MaxDiscN"), Clsmain.GetMsg("HeaderRepN"))

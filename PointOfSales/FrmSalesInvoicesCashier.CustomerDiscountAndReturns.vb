@@ -13,18 +13,12 @@ Partial Public Class FrmSalesInvoicesCashier
         Dim cn As SqlClient.SqlConnection = Nothing
         Dim RDGA As SqlClient.SqlDataReader = Nothing
         Try
-            Dim MyData1 As String
-            MyData1 = ""
             cn = New SqlClient.SqlConnection
             cn.ConnectionString = SqlConstring
             If cn.State = ConnectionState.Closed Then cn.Open()
-            Dim Berror As Boolean
             Dim cmd As SqlClient.SqlCommand
-            Dim tr As SqlClient.SqlTransaction
             cmd = New SqlClient.SqlCommand
             cmd.Connection = cn
-            Dim KKK As Int16
-            KKK = 0
             cmd.CommandText = "Select DiscountPriceType,DiscountPriceValue,SalemanID,Taxable from ProviderCustomers where BranchID=@BranchID and FrmValueCust=0 and ProviderCustomerID=@CustomerID"
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             cmd.Parameters.AddWithValue("@CustomerID", CmbNameCustomers.SelectedValue)

@@ -146,8 +146,6 @@ Partial Public Class FrmSalesInvoicesCashier
         Dim SqlCn As New SqlConnection
         Dim SqlDR As SqlDataReader = Nothing
         Try
-            Dim ID As String = ""
-            Dim cnt As Short
             Dim SqlCm As SqlCommand
             SqlCn.ConnectionString = SqlConstring
             If SqlCn.State = ConnectionState.Closed Then
@@ -155,7 +153,6 @@ Partial Public Class FrmSalesInvoicesCashier
             End If
             SqlCm = New SqlCommand
             SqlCm.Connection = SqlCn
-            cnt = 0
             ' Only an invoice with FrmValue 9 in the current branch and financial period matches.
             ' Only the first row read is used.
             SqlCm.CommandText = "Select * from AllInvoices where BranchID=@BranchID and FinancialID=@FinancialID and FrmValue=9 and InvoiceID=@InvoiceID"

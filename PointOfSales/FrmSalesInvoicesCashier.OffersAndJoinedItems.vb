@@ -25,7 +25,6 @@ Partial Public Class FrmSalesInvoicesCashier
             Dim reader As SqlDataReader
 
             cmd.Connection = sqlConnection1
-            Dim CountUnit As Int16 = 0
 
             cmd.CommandText = "Select Quantity,Price,InvoiceID,UpdatePrice from ViewAllInvoice_InvoiceDetails where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and " & _
                                 "FrmValue=21 and ItemID=@ItemsID and " & _
@@ -81,7 +80,6 @@ Partial Public Class FrmSalesInvoicesCashier
                 ItemName = "ItemNameEng"
             End If
             Dim CMBP As String = Clsmain.GetPrice(CmbPrice.SelectedIndex) 'هل هو بيع بالجملة او التجزئة
-            Dim BatchNoJ As String = "" 'رقم الرف في الفاتورة
             ' Invariant culture keeps "." as the decimal point in the SQL text, so 1.5 is never
             ' written as "1,5".
             Dim QtySql As String = Val(Qty).ToString(CultureInfo.InvariantCulture)
@@ -95,7 +93,6 @@ Partial Public Class FrmSalesInvoicesCashier
             Dim reader As SqlDataReader
 
             cmd.Connection = sqlConnection1
-            Dim CountUnit As Int16 = 0
 
             ' Each component's quantity is its per-bundle quantity times Qty, e.g. 3 per bundle
             ' and Qty 2 give 6. A bundle item with TypeItems 5 returns no rows.

@@ -71,7 +71,6 @@ Partial Public Class FrmSalesInvoicesCashier
             Dim DS As New Reports.DSReport
             Dim sqlSTR As String = ""
             Dim sqlSTRComPan1 As String = ""
-            Dim SqlCom As String = ""
             Dim nameCom As String = ""
             Dim HeaderPrint As String = ""
             Dim Sqlcon As New SqlConnection
@@ -138,7 +137,6 @@ Partial Public Class FrmSalesInvoicesCashier
         Try
             GetQuantity = False
             Dim qty As String = ""
-            Dim Counts As String = ""
             Dim totaldis As String = "0"
 
             ' Users with the NegativeBalanceItems permission skip the check, and the function then
