@@ -4,13 +4,13 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 
 ''' <summary>
-''' This is a typed wrapper over the embedded GroupsCustomerEng.rpt. Its setters ignore their
-''' values, so the resource name is fixed.
+''' This is the default-language customer layout from the embedded GroupsCustomer.rpt. Unlike the
+''' English one, it exposes only Parameter_Per.
 ''' </summary>
-Public Class GroupsCustomerEng : Inherits ReportClass
+Public Class GroupsCustomer : Inherits ReportClass
     Public Overrides Property ResourceName() As String
         Get
-            Return "GroupsCustomerEng.rpt"
+            Return "GroupsCustomer.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing
@@ -28,9 +28,8 @@ Public Class GroupsCustomerEng : Inherits ReportClass
 
     Public Overrides Property FullResourceName() As String
         Get
-            ' This is built as "Reports." + ResourceName and must match the embedded resource
-            ' name, or the layout will not load.
-            Return "Reports.GroupsCustomerEng.rpt"
+            ' This must equal "Reports." plus ResourceName for the embedded layout to be found.
+            Return "Reports.GroupsCustomer.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing
@@ -38,14 +37,12 @@ Public Class GroupsCustomerEng : Inherits ReportClass
     End Property
 
     ''' <summary>
-    ''' This is kept out of the property grid and out of designer code, because the values come live
-    ''' from the loaded layout.
+    ''' Section1 to Section5 read indices 0 to 4 of the layout. Adding or removing sections in the
+    ''' .rpt shifts them.
     ''' </summary>
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
     Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
         Get
-            ' The one-based names map to zero-based indices, Section1 to 0 through Section5 to 4.
-            ' They rely on the layout keeping that order.
             Return ReportDefinition.Sections(0)
         End Get
     End Property
@@ -81,27 +78,19 @@ Public Class GroupsCustomerEng : Inherits ReportClass
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
     Public ReadOnly Property Parameter_Per() As CrystalDecisions.Shared.IParameterField
         Get
-            ' Per is parameter 0 and User is parameter 1. Reordering the parameters in the .rpt
-            ' swaps what these return.
+            ' Only parameter field 0 is exposed here, and the .rpt must keep Per in that position.
             Return DataDefinition.ParameterFields(0)
-        End Get
-    End Property
-
-    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Public ReadOnly Property Parameter_User() As CrystalDecisions.Shared.IParameterField
-        Get
-            Return DataDefinition.ParameterFields(1)
         End Get
     End Property
 
 End Class
 
 ''' <summary>
-''' This cached wrapper gives a viewer a new GroupsCustomerEng. Caching is always on and database
-''' logons are never shared.
+''' This is the cached wrapper for GroupsCustomer. Its setters are ignored, so cacheability, logon
+''' sharing and the timeout are fixed.
 ''' </summary>
 <ToolboxBitmap(GetType([Shared].ExportOptions), "report.bmp")>
-Public Class CachedGroupsCustomerEng
+Public Class CachedGroupsCustomer
     Inherits System.ComponentModel.Component
     Implements ReportSource.ICachedReport
 
@@ -133,15 +122,15 @@ Public Class CachedGroupsCustomerEng
     End Property
 
     Public Overridable Function CreateReport() As ReportDocument Implements ReportSource.ICachedReport.CreateReport
-        Dim rpt As New GroupsCustomerEng
+        ' Each call returns a new report that carries this component's site.
+        Dim rpt As New GroupsCustomer
 
-        ' The new report gets this component's site, so it joins the same container.
         rpt.Site = Me.Site
         Return rpt
     End Function
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As [Shared].RequestContext) As String Implements ReportSource.ICachedReport.GetCustomizedCacheKey
-        ' The request is ignored, so the key never varies from one request to another.
+        ' The request is never read, so every request gets the same key.
         Dim key As String = Nothing
         Return key
     End Function

@@ -4,13 +4,13 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 
 ''' <summary>
-''' This is the default-language customer layout from the embedded GroupsCustomer.rpt. Unlike the
-''' English one, it exposes only Parameter_Per.
+''' This is a typed wrapper over the embedded GroupsCustomerEng.rpt. Its setters ignore their
+''' values, so the resource name is fixed.
 ''' </summary>
-Public Class GroupsCustomer : Inherits ReportClass
+Public Class GroupsCustomerEng : Inherits ReportClass
     Public Overrides Property ResourceName() As String
         Get
-            Return "GroupsCustomer.rpt"
+            Return "GroupsCustomerEng.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing
@@ -28,8 +28,9 @@ Public Class GroupsCustomer : Inherits ReportClass
 
     Public Overrides Property FullResourceName() As String
         Get
-            ' This must equal "Reports." plus ResourceName for the embedded layout to be found.
-            Return "Reports.GroupsCustomer.rpt"
+            ' This is built as "Reports." + ResourceName and must match the embedded resource
+            ' name, or the layout will not load.
+            Return "Reports.GroupsCustomerEng.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing
@@ -37,12 +38,14 @@ Public Class GroupsCustomer : Inherits ReportClass
     End Property
 
     ''' <summary>
-    ''' Section1 to Section5 read indices 0 to 4 of the layout. Adding or removing sections in the
-    ''' .rpt shifts them.
+    ''' This is kept out of the property grid and out of designer code, because the values come live
+    ''' from the loaded layout.
     ''' </summary>
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
     Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
         Get
+            ' The one-based names map to zero-based indices, Section1 to 0 through Section5 to 4.
+            ' They rely on the layout keeping that order.
             Return ReportDefinition.Sections(0)
         End Get
     End Property
@@ -78,19 +81,27 @@ Public Class GroupsCustomer : Inherits ReportClass
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
     Public ReadOnly Property Parameter_Per() As CrystalDecisions.Shared.IParameterField
         Get
-            ' Only parameter field 0 is exposed here, and the .rpt must keep Per in that position.
+            ' Per is parameter 0 and User is parameter 1. Reordering the parameters in the .rpt
+            ' swaps what these return.
             Return DataDefinition.ParameterFields(0)
+        End Get
+    End Property
+
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+    Public ReadOnly Property Parameter_User() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return DataDefinition.ParameterFields(1)
         End Get
     End Property
 
 End Class
 
 ''' <summary>
-''' This is the cached wrapper for GroupsCustomer. Its setters are ignored, so cacheability, logon
-''' sharing and the timeout are fixed.
+''' This cached wrapper gives a viewer a new GroupsCustomerEng. Caching is always on and database
+''' logons are never shared.
 ''' </summary>
 <ToolboxBitmap(GetType([Shared].ExportOptions), "report.bmp")>
-Public Class CachedGroupsCustomer
+Public Class CachedGroupsCustomerEng
     Inherits System.ComponentModel.Component
     Implements ReportSource.ICachedReport
 
@@ -122,15 +133,15 @@ Public Class CachedGroupsCustomer
     End Property
 
     Public Overridable Function CreateReport() As ReportDocument Implements ReportSource.ICachedReport.CreateReport
-        ' Each call returns a new report that carries this component's site.
-        Dim rpt As New GroupsCustomer
+        Dim rpt As New GroupsCustomerEng
 
+        ' The new report gets this component's site, so it joins the same container.
         rpt.Site = Me.Site
         Return rpt
     End Function
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As [Shared].RequestContext) As String Implements ReportSource.ICachedReport.GetCustomizedCacheKey
-        ' The request is never read, so every request gets the same key.
+        ' The request is ignored, so the key never varies from one request to another.
         Dim key As String = Nothing
         Return key
     End Function
