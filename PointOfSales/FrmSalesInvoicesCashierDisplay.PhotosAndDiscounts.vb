@@ -96,7 +96,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
             PictureBox2.Image = My.Resources.Resources.LogoIn
         End Try
     End Sub
-    Private Sub TxtNote_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtCardNo.KeyUp
+    Private Sub TxtCardNo_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtCardNo.KeyUp
         On Error Resume Next
         Select Case (e.KeyCode)
             Case Keys.Enter
