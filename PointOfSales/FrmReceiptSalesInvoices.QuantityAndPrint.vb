@@ -160,7 +160,10 @@ Partial Public Class FrmReceiptSalesInvoices
             Dim Frm As Reports.FrmMainReport = New Reports.FrmMainReport
             Dim Rpt As String = ""
             If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintReceipt") = "True" Or Clsmain.GetRegValue(Clsmain.GetApplicationName(), "Chprintinvoice") = "False" Then
-                strSQLString = "Select InvNo as InvoiceID, RInvNo as ReturnInvoiceID ,* from ViewAllInvoice_InvoiceDetails where InvoiceCode=" & TxtID.Text & " Order By ID"
+                strSQLString = "Select InvNo as InvoiceID, RInvNo as ReturnInvoiceID ,* from ViewAllInvoice_InvoiceDetails where InvoiceCode=@InvoiceCode Order By ID"
+                Dim Da As SqlDataAdapter = New SqlDataAdapter(strSQLString, SqlConstring)
+                Da.SelectCommand.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
+                Da.Fill(Ds, "ViewAllInvoice_InvoiceDetails")
                 Dim Path As String = ""
                 Dim S As Reports.ClsReport = New Reports.ClsReport
 
@@ -169,7 +172,7 @@ Partial Public Class FrmReceiptSalesInvoices
                 ElseIf currentLanguage = "en-Us" Then
                     Path = Application.StartupPath & "\DeliverySalesInvoicesEng.rpt"
                 End If
-                S.SetvaluesForReport(strSQLString, Ds, Path, "ViewAllInvoice_InvoiceDetails")
+                S.SetvaluesForReport("", Ds, Path, "ViewAllInvoice_InvoiceDetails")
                 If Clsmain.GetRegValue(Clsmain.GetApplicationName(), "ChprintReceipt") = "True" Then
                     Rpt = "2"
 
