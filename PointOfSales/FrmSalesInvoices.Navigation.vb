@@ -36,7 +36,7 @@ Partial Public Class FrmSalesInvoices
         ' Users without permission 283 have each line capped at stock on hand. StrQuantity stays
         ' "0" for users who have it, and the capping loop below is skipped.
         If ClsPer.HasPermission(PermissionString, Programs.NegativeBalanceItems) = False Then
-            StrQuantity = "(Select QuantityAv from Quantity Where ItemID=ViewTransferQuotationSales.ItemID and WareHouseID=ViewTransferQuotationSales.WareHouseID and BatchNo=ViewTransferQuotationSales.BatchNo And  BranchID=" & BranchID & ")"
+            StrQuantity = "isnull((Select QuantityAv from Quantity Where ItemID=ViewTransferQuotationSales.ItemID and WareHouseID=ViewTransferQuotationSales.WareHouseID and BatchNo=ViewTransferQuotationSales.BatchNo And  BranchID=" & BranchID & "),0)"
         End If
 
         Ad = New SqlDataAdapter("Select 0 as ID,InvoiceCode,ItemID,Case When  BatchNo =''" & _

@@ -525,6 +525,30 @@ Public Class PointOfSalesTests
         Assert.Equal("Second Fund", F.CmbFund.Text)
     End Sub
 
+    <Fact>
+    Public Sub QuotationLineOfABatchWithNoStockIsLeftOutOfTheSalesInvoice()
+        ' A user without permission 283 transfers a quotation of item 1 in batch B1, which the warehouse has no stock of.
+        Dim F = Open(Of PointOfSales.FrmQuotations)()
+        Click(F, "BtnNew")
+        F.CmbTypeInvoice.SelectedIndex = 0
+        EnterItem(F, "1", "2")
+        Click(F, "BtnAddItem")
+        Click(F, "BtnSave")
+        Dim Code = LastCode(8)
+        Saved.Add(Code)
+        Exec("UPDATE AllInvoicesDetails SET BatchNo='B1' WHERE InvoiceCode=@P0", Code)
+        Dim Perm = CStr(Scalar("SELECT PermssisonString FROM UserDataPermission WHERE UserID=1 AND BranchID=1"))
+        Exec("UPDATE UserDataPermission SET PermssisonString=@P0 WHERE UserID=1 AND BranchID=1", Perm.Remove(282, 1).Insert(282, "0"))
+        Try
+            PointOfSales.ModPointOfSales.QuotNo = Code
+            Dim S = Open(Of PointOfSales.FrmSalesInvoices)()
+            Assert.Empty(Rows(S))
+            Assert.Contains(Shown, Function(M) M.Contains(New Classes.ClsClasses().GetMsg("ItemNotTransferZero")))
+        Finally
+            Exec("UPDATE UserDataPermission SET PermssisonString=@P0 WHERE UserID=1 AND BranchID=1", Perm)
+        End Try
+    End Sub
+
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
