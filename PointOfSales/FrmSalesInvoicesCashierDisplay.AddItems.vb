@@ -45,7 +45,7 @@ Partial Public Class FrmSalesInvoicesCashierDisplay
                 CmbItemNo.Focus()
             End If
             ValidationsData = False
-        ElseIf ObItemsData(3) = "" Then '"الصنف موقوف التعامل عليه"
+        ElseIf ObItemsData(4) = "1" Then '"الصنف موقوف التعامل عليه"
             MessageBox.Show(Clsmain.GetMsg("NotActive"), Clsmain.GetMsg("HeaderRepN"))
             If BarCodeAdd = "True" Then
             Else

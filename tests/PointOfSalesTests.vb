@@ -933,6 +933,20 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub CashierDisplayRefusesAnItemStoppedFromSale()
+        Exec("UPDATE Items SET StatsItems=1 WHERE ItemID='2'")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashierDisplay)()
+            EnterItem(F, "2", "1")
+            F.BtnAddItems()
+            Assert.Empty(Rows(F))
+            Assert.Contains(Shown, Function(S) S.Contains(New Classes.ClsClasses().GetMsg("NotActive")))
+        Finally
+            Exec("UPDATE Items SET StatsItems=0 WHERE ItemID='2'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CashierDisplayTakesADiscountWithinTheFractionOfTheCustomersCap()
         Exec("UPDATE ProviderCustomers SET DiscountPriceValue=12.5 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
         Try
