@@ -6,8 +6,8 @@ Partial Public Class FrmSalesInvoicesCashier
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads the selected customer's price level and tax flag. Only the first matching row is used,
-    ''' and any exception is swallowed, leaving CmbPrice and ProTax as they were.
+    ''' Loads the selected customer's tax flag and price level. Only the first matching row is used,
+    ''' and an error is shown, leaving CmbPrice as it was.
     ''' </summary>
     Private Sub GetDisCustomer()
         Dim cn As SqlClient.SqlConnection = Nothing
@@ -24,21 +24,22 @@ Partial Public Class FrmSalesInvoicesCashier
             cmd.Parameters.AddWithValue("@CustomerID", CmbNameCustomers.SelectedValue)
             RDGA = cmd.ExecuteReader
             If RDGA.Read = True Then
-                ' DiscountPriceType is used directly as a list index, so it must fall within
-                ' CmbPrice's items. If it is out of range, the throw skips the tax flag below.
-                CmbPrice.SelectedIndex = CInt(RDGA.Item("DiscountPriceType").ToString)
-                ' The flag is read through ToString, so a null Taxable value gives "", which CBool
-                ' rejects, and ProTax stays unchanged.
-                If CBool(RDGA.Item("Taxable").ToString) Then
+                ' The flag is read through ToString, so a null Taxable value gives "", which counts
+                ' as not taxable.
+                If RDGA.Item("Taxable").ToString <> "" AndAlso CBool(RDGA.Item("Taxable").ToString) Then
                     ProTax = "1"
                 Else
                     ProTax = "0"
                 End If
+                ' DiscountPriceType is used directly as a list index, so it must fall within
+                ' CmbPrice's items. The tax flag is set first, so a level out of range leaves it right.
+                CmbPrice.SelectedIndex = CInt(RDGA.Item("DiscountPriceType").ToString)
             End If
             cmd.Dispose()
             RDGA.Close()
             cn.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         Finally
             If RDGA IsNot Nothing Then RDGA.Close()
             If cn IsNot Nothing Then cn.Close()

@@ -1104,6 +1104,23 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub CashierTaxesNoLineOfACustomerFreeOfTaxAtAPriceLevelItLacks()
+        ' The Cash Customer, free of tax, buys at the customer price, a level the cashier's list lacks: it says so and still taxes nothing.
+        Exec("UPDATE ProviderCustomers SET Taxable='False',DiscountPriceType=5 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+            CType(C(F, "CmbTypeInvoice"), ComboBox).SelectedIndex = 1
+            CType(C(F, "CmbNameCustomers"), ComboBox).SelectedValue = 1
+            F.GetType().GetMethod("CmbNameCustomers_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+            EnterItem(F, "2", "1")
+            Assert.Equal("0", C(F, "TxtTaxPerItem").Text)
+            Assert.NotEmpty(Shown)
+        Finally
+            Exec("UPDATE ProviderCustomers SET Taxable='True',DiscountPriceType=0 WHERE ProviderCustomerID=1 AND FrmValueCust=0")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CashierBonusOfferGivesOneFreeUnitPerWholeStepOfAFractionalQuantity()
         ' Every 3 x item 1 earn 1 free: 5.5 bought hold one whole step, so 4.5 are paid and 1 is free.
         Dim Code = CInt(Scalar("SELECT IFNULL(MAX(InvoiceCode),0)+1 FROM AllInvoices"))
