@@ -294,11 +294,11 @@ Partial Public Class FrmReturnInvoiceJobOrder
                 ProTax = "1"
             Else
                 GetDisCustomer()
+                ' This overwrites ProTax set inside GetDisCustomer. ProTax becomes the count of
+                ' taxable rows for this customer and branch, so it is 1 for a taxable customer
+                ' and 0 otherwise.
+                ProTax = Val(Clsmain.GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameCustomers.SelectedValue))
             End If
-            ' This runs for every non-empty customer name, so it overwrites ProTax set just above
-            ' or inside GetDisCustomer. ProTax becomes the count of taxable rows for this customer
-            ' and branch, so it is 1 for a taxable customer and 0 otherwise.
-            ProTax = Val(Clsmain.GetCount7("ProviderCustomers", "Taxable", "True", "BranchID", BranchID, "ProviderCustomerID", CmbNameCustomers.SelectedValue))
         Else
             ProTax = "1"
         End If

@@ -492,6 +492,19 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub JobOrderReturnTaxesTheLinesOfATypedCustomer()
+        ' A cash return to a buyer typed by name, not in the list: item 1 carries its tax of 15.
+        Dim R = Open(Of PointOfSales.FrmReturnInvoiceJobOrder)()
+        Click(R, "BtnNew")
+        R.CmbTypeInvoice.SelectedIndex = 0
+        R.CmbNameCustomers.SelectedIndex = -1
+        R.CmbNameCustomers.Text = "Walk-in buyer"
+        R.GetType().GetMethod("CmbNameCustomers_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(R, {R, EventArgs.Empty})
+        EnterItem(R, "1", "1")
+        Assert.Equal(15.0, Val(R.TxtTaxPerItem.Text))
+    End Sub
+
+    <Fact>
     Public Sub ClosedYearLocksEditing()
         PointOfSales.ModPointOfSales.FYear = True
         Try
