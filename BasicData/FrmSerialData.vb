@@ -17,7 +17,7 @@ Public Class FrmSerialData
     End Sub
 
     Private Sub LoadData()
-        Ad = New SqlDataAdapter("Select  MDCodeID,MName,OprType,WeightAdd,ChAddQty from MainData where MFrmValue=16", SqlConstring)
+        Ad = New SqlDataAdapter("Select  MDCodeID,MName,OprType,WeightAdd,ChAddQty from MainData where MFrmValue=16 Order By MDCodeID", SqlConstring)
         cmd = New SqlCommandBuilder(Ad)
         ' Clearing first stops a reload from appending to the rows already shown.
         Tb.Clear()

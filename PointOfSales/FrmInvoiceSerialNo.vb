@@ -75,7 +75,7 @@ Public Class FrmInvoiceSerialNo
 
             ' RunOpertion and the edit locks go by row position, so the order these rows come back
             ' in decides which reading is which.
-            Dim MyView As String = "SELECT MName,'' as SerialNo,OprType,WeightAdd,ChAddQty FROM MainData where MFrmValue=16"
+            Dim MyView As String = "SELECT MName,'' as SerialNo,OprType,WeightAdd,ChAddQty FROM MainData where MFrmValue=16 Order By MDCodeID"
             Dim Adapter As New SqlDataAdapter(MyView, Cn)
             Myds.Clear()
             Adapter.Fill(Myds, "MainData")

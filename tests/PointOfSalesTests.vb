@@ -789,6 +789,18 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub LineReadingsComeInTheOrderTheyWereSetUp()
+        ' Readings 1 and 2 and their result, set up in that order, held by the server in another.
+        Exec("INSERT INTO MainData(MDCode,MDCodeID,MBranchID,MName,MFrmValue,OprType) VALUES(9903,3,1,'Result',16,2),(9901,1,1,'First reading',16,2),(9902,2,1,'Second reading',16,2)")
+        Try
+            Dim F = Open(New PointOfSales.FrmInvoiceSerialNo)
+            Assert.Equal({"First reading", "Second reading", "Result"}, Rows(F).Select(Function(R) CStr(R.Cells("MName").Value)).ToArray())
+        Finally
+            Exec("DELETE FROM MainData WHERE MFrmValue=16 AND MDCode IN (9901,9902,9903)")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DeliveryAfterAPartReturnKeepsTheBonus()
         ' 3 x item 1 sold with 1 free, and 1 (not the free one) returned: 2 and the free 1 are
         ' still to be delivered.
