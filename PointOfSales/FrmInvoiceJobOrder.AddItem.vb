@@ -414,6 +414,7 @@ Partial Public Class FrmInvoiceJobOrder
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub

@@ -313,6 +313,7 @@ Partial Public Class FrmInvoiceJobOrder
             ' The quantity passed is row quantity times QuantityFull, so 5 × 12 gives 60.
             loadDispalyItemJoin(CmbItemNo.Text, (Val(DGVINVOICE.Rows(ROW).Cells("Quantity").Value) * Val(DGVINVOICE.Rows(ROW).Cells("QuantityFull").Value)), CmbWarehoseName.SelectedValue, "1", CmbBatchNo.SelectedValue)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
     'Define Function ClearText
