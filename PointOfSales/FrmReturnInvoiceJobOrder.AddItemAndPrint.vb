@@ -120,6 +120,7 @@ Partial Public Class FrmReturnInvoiceJobOrder
                     CmbBatchNo.Visible = False
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
             End Try
         End If
     End Sub
