@@ -353,9 +353,9 @@ Partial Public Class FrmSpecialOffers
         ShowAmountPercent(TxtDiscountItems.Text)
         Dim AllowedDiscount As String
         Dim DiscountUser As String = Clsmain.DiscountUser(UserLoginID, BranchID, 0)
-        ' The cap is the user's discount percent of the whole line, rounded to 3 places. Example:
-        ' qty 2, price 50, user percent 10 gives 2 * 50 * 10 * 0.01 = 10.000.
-        AllowedDiscount = Math.Round((Val(TxtQty.Text) * Val(TxtPrice.Text) * Val(DiscountUser)) * 0.01, 3)
+        ' The discount comes off each unit's price, so the cap is the user's discount percent of
+        ' the unit price, rounded to 3 places. Example: price 50, user percent 10 gives 5.000.
+        AllowedDiscount = Math.Round((Val(TxtPrice.Text) * Val(DiscountUser)) * 0.01, 3)
 
         If Val(TxtDiscountItems.Text) > Val(AllowedDiscount) Then
             MessageBox.Show(Clsmain.GetMsg("DiscountNoN") & AllowedDiscount & "")

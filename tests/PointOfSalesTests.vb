@@ -441,6 +441,24 @@ Public Class PointOfSalesTests
         Assert.Equal("3", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
     End Sub
 
+    <Fact>
+    Public Sub SpecialOfferCapsTheUnitDiscountAtTheUsersPercentOfThePrice()
+        ' The discount comes off each unit: 10% of a price of 50 allows 5, whatever the quantity.
+        Dim Limit = Scalar("SELECT DiscountCash FROM UsersData WHERE UserID=1")
+        Exec("UPDATE UsersData SET DiscountCash=10 WHERE UserID=1")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSpecialOffers)()
+            Click(F, "BtnNew")
+            EnterItem(F, "3", "2")
+            F.TxtPrice.Text = "50"
+            F.TxtDiscountItems.Text = "6"
+            F.GetType().GetMethod("TxtDiscountItems_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+            Assert.Equal("5", F.TxtDiscountItems.Text)
+        Finally
+            Exec("UPDATE UsersData SET DiscountCash=@P0 WHERE UserID=1", Limit)
+        End Try
+    End Sub
+
     <Theory>
     <InlineData(True)>
     <InlineData(False)>
