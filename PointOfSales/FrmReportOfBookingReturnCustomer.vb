@@ -149,6 +149,7 @@ Public Class FrmReportOfBookingReturnCustomer
             ADDTotal()
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
