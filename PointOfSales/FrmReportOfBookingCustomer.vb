@@ -185,11 +185,11 @@ Public Class FrmReportOfBookingCustomer
             ADDTotal()
             Me.MoveRow()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
-        ' This runs whether the search succeeded or not, because the Catch above swallows all
-        ' errors.
+        ' This runs whether the search succeeded or not, because the Catch above shows the error
+        ' and goes on.
         Clsmain.DBOperation()
         ddd.Close()
     End Sub

@@ -180,7 +180,7 @@ Public Class FrmReportOfBookingCustomerBranchs
                 MoveRow()
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
             Clsmain.DBOperation()
             FPleaseWait.Close()

@@ -277,6 +277,7 @@ Public Class FrmReportOfBookingQuntitys
             ADDTotal()
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         FM.Close()
