@@ -320,7 +320,7 @@ Public Class FrmReportOfDeliveryQuntirys
 
             Dim Unit As String = ""
             ' Only these two culture names are handled. Any other leaves the column names empty,
-            ' and the resulting query error is swallowed by the Catch below.
+            ' and the resulting query error is shown by the Catch below.
             If currentLanguage = "ar-Sa" Then
 
                 ItemR = "ItemName"
@@ -373,6 +373,7 @@ Public Class FrmReportOfDeliveryQuntirys
             ' the bottom.
             MoveRow()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         Myfrm.Close()
