@@ -276,7 +276,7 @@ Public Class FrmImportEmployees
                         SqlCommandclass.Parameters(31).Value = (1)
                         SqlCommandclass.Parameters(32).Value = (0)
                         SqlCommandclass.Parameters(33).Value = (0)
-                        SqlCommandclass.Parameters(34).Value = (0)
+                        SqlCommandclass.Parameters(34).Value = (RowDGV.Cells("AccID").Value.ToString())
                         SqlCommandclass.Parameters(35).Value = (RowDGV.Cells("AccID").Value.ToString())
                         SqlCommandclass.Parameters(36).Value = (RowDGV.Cells("AccID").Value.ToString())
                         SqlCommandclass.Parameters(37).Value = (RowDGV.Cells("AccID").Value.ToString())

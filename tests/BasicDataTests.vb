@@ -848,6 +848,7 @@ Public Class BasicDataTests
         F.BtnOkDevice.PerformClick()
         Assert.Equal({"1410/10/22", "1445/09/02"}, {CStr(Scalar("SELECT DOBHI FROM EmployeesDetails WHERE EmployeeCode='TE991'")), CStr(Scalar("SELECT DOBHI FROM EmployeesDetails WHERE EmployeeCode='TE992'"))})
         Assert.Equal({6200.5, 4800.25}, {CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE991'")), CDbl(Scalar("SELECT BasicSalary FROM Contracts WHERE EmployeeCode='TE992'"))})
+        Assert.Equal({"330991", "330992"}, {CStr(Scalar("SELECT AccID FROM EmployeesDetails WHERE EmployeeCode='TE991'")), CStr(Scalar("SELECT AccID FROM EmployeesDetails WHERE EmployeeCode='TE992'"))})
         Clean()
     End Sub
 
