@@ -198,18 +198,20 @@ Public Class FrmImportCustomer
             ' preview shows.
             For Each Row As DataGridViewRow In DataGridView1.Rows
                 If Not Row.IsNewRow Then
+                    Dim AccSaved As Boolean = False
                     Try
                         ' Zero and positive balances go in the seventh argument with 0 in the
                         ' eighth. Negative balances go in the eighth and keep their minus sign. A
                         ' blank or non-numeric cell makes CDbl throw, so the row is skipped.
                         If CDbl(Row.Cells("OpenBalance").Value.ToString) >= 0 Then
                             ' The ledger account is saved before the customer insert. If anything
-                            ' later in this Try throws, that account stays and the row is skipped
-                            ' with a message naming the row.
+                            ' later in this Try throws, the row is skipped with a message naming
+                            ' the row, and that account and its opening balance are taken back.
                             Clsmain.SaveAcc(Row.Cells("AccID").Value.ToString, Row.Cells("PCName").Value.ToString, MainAcc, "True", Row.Cells("TaxNo").Value.ToString, Row.Cells("PCNameEng").Value.ToString, Row.Cells("OpenBalance").Value.ToString, 0)
                         Else
                             Clsmain.SaveAcc(Row.Cells("AccID").Value.ToString, Row.Cells("PCName").Value.ToString, MainAcc, "True", Row.Cells("TaxNo").Value.ToString, Row.Cells("PCNameEng").Value.ToString, 0, Row.Cells("OpenBalance").Value.ToString)
                         End If
+                        AccSaved = True
                         ' Both IDs are looked up again for each row, so each insert must commit
                         ' before the next row reads the maximum.
                         cmd.Parameters(0).Value = Clsmain.MaxRecord2("ProviderCustomers", "ProviderCustomerID")
@@ -243,6 +245,14 @@ Public Class FrmImportCustomer
                         iResult = cmd.ExecuteNonQuery
                     Catch ex As Exception
                         MessageBox.Show((Row.Index + 1).ToString & ": " & ex.Message)
+                        If AccSaved Then
+                            Clsmain.UpdateBalance("0", "0", Row.Cells("AccID").Value.ToString, BranchID)
+                            Dim DelAcc As New SqlCommand("Delete_CardAcc", Cn)
+                            DelAcc.CommandType = CommandType.StoredProcedure
+                            DelAcc.Parameters.AddWithValue("@AccID", Row.Cells("AccID").Value.ToString)
+                            DelAcc.Parameters.AddWithValue("@FinancialID", FinancialID)
+                            DelAcc.ExecuteNonQuery()
+                        End If
                     End Try
                 End If
             Next
