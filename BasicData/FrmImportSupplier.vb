@@ -234,6 +234,7 @@ Public Class FrmImportSupplier
 
                 If Not gridrow.IsNewRow Then
 
+                    Dim AccSaved As Boolean = False
                     Try
                         ' The string is compared with 0 as a number. A balance of zero or more
                         ' goes in the last SaveAcc argument with 0 in the one before it; a
@@ -249,6 +250,7 @@ Public Class FrmImportSupplier
                                                 gridrow.Cells("TaxNo").Value.ToString, gridrow.Cells("PCNameEng").Value.ToString, _
                                                  gridrow.Cells("OpenBalance").Value.ToString, 0)
                         End If
+                        AccSaved = True
 
                         ' Parameters are set by index, so their order must match the Add calls
                         ' above. Reordering either list sends values to the wrong parameters.
@@ -282,11 +284,20 @@ Public Class FrmImportSupplier
                         GetcmdSql2.Parameters(27).Value = ""
 
                         ' A failing row is skipped with a message naming the row and the loop goes
-                        ' on. Its ledger account, already saved, stays in place.
+                        ' on. Its ledger account, already saved, is taken back with its opening
+                        ' balance.
                         Saving2 = GetcmdSql2.ExecuteNonQuery()
 
                     Catch ex As Exception
                         MessageBox.Show((gridrow.Index + 1).ToString & ": " & ex.Message)
+                        If AccSaved Then
+                            Clsmain.UpdateBalance("0", "0", gridrow.Cells("AccID").Value.ToString, BranchID)
+                            Dim DelAcc As New SqlCommand("Delete_CardAcc", MyConn2)
+                            DelAcc.CommandType = CommandType.StoredProcedure
+                            DelAcc.Parameters.AddWithValue("@AccID", gridrow.Cells("AccID").Value.ToString)
+                            DelAcc.Parameters.AddWithValue("@FinancialID", FinancialID)
+                            DelAcc.ExecuteNonQuery()
+                        End If
                     End Try
 
 
