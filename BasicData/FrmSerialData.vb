@@ -93,8 +93,8 @@ Public Class FrmSerialData
         Dim Ret As Integer
         Try
             ' The whole list is replaced: every MFrmValue=16 row is deleted, then each named grid
-            ' row is inserted again. If an insert throws, the empty catch hides it, so rows
-            ' deleted here may not come back.
+            ' row is inserted again. If an insert throws, its message is shown and the screen stays
+            ' in edit mode with the grid's rows, so saving again puts back the rows deleted here.
             SqlComStr = "Delete from dbo.MainData  where MFrmValue=16"
             SqlComm.CommandText = SqlComStr
             Ret = SqlComm.ExecuteNonQuery()
@@ -138,6 +138,7 @@ Public Class FrmSerialData
             ' mode.
             BTNENABLEDTRUE()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         SqlComm.Dispose()
         SqlConn.Close()
