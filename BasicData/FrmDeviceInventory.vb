@@ -121,7 +121,7 @@ Public Class FrmDeviceInventory
                 Current_Field = Temp_File.ReadLine
                 If IsNothing(Current_Field) = False Then
                     ' A line with no separator has no strs(1); the exception then ends the whole
-                    ' read at that line, keeping only the rows already added.
+                    ' read at that line with its message, keeping only the rows already added.
                     Dim strs As String() = Current_Field.Split("" & TxtIntreval.Text & "")
                     ' Codes are tried in a fixed order: item number in this warehouse, then unit
                     ' barcode, then batch barcode. A code that matches as an item number is never
@@ -153,6 +153,7 @@ Public Class FrmDeviceInventory
             FileClose(1)
             Exit Function
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             If Temp_File IsNot Nothing Then Temp_File.Close()
         End Try

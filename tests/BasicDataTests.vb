@@ -904,4 +904,16 @@ Public Class BasicDataTests
         Assert.Equal(2, Count("EmployeesDetails WHERE EmployeeCode LIKE 'TE9_'"))
         Clean()
     End Sub
+
+    <Fact>
+    Public Sub DeviceFileLineWithoutTheSeparatorIsReported()
+        Dim Path = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(Path, {"1,5", "2", "3,4"})
+        Dim F = Open(Of BasicData.FrmDeviceInventory)()
+        C(F, "TxtPath").Text = Path
+        C(F, "TxtIntreval").Text = ","
+        F.ReadFileSql()
+        Assert.Single(Shown)
+        IO.File.Delete(Path)
+    End Sub
 End Class
