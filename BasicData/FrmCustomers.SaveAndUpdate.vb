@@ -129,7 +129,7 @@ Partial Public Class FrmCustomers
         If X = False Then
             ' This check runs only for new records. The helpers return text, so a pass needs the
             ' exact string "0".
-            If Clsmain.GetCount7("ProviderCustomers", "PCName", "ProviderCustomerID", "FrmValueCust", "0", "BranchID", BranchID) = "0" Then
+            If Clsmain.GetCount7("ProviderCustomers", "ProviderCustomerCode", TxtCustomerNo.Text, "FrmValueCust", "0", "BranchID", BranchID) = "0" Then
             Else : MessageBox.Show(Clsmain.GetMsg("NoFoundN"), Clsmain.GetMsg("HeaderRepN")) : TxtCustomerNo.Focus() : Return False : End If
         End If
         If currentLanguage = "ar-Sa" Then

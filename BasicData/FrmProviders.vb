@@ -299,7 +299,7 @@ Public Class FrmProviders
         Else
             If X = False Then
                 ' This check runs only when adding. Any count other than "0" stops the save.
-                If Clsmain.GetCount7("ProviderCustomers", "PCName", "ProviderCustomerID", "FrmValueCust", "1", "BranchID", BranchID) = "0" Then
+                If Clsmain.GetCount7("ProviderCustomers", "ProviderCustomerCode", TxtCustomerNo.Text, "FrmValueCust", "1", "BranchID", BranchID) = "0" Then
 
                 Else
                     MessageBox.Show(Clsmain.GetMsg("NoFoundN"), Clsmain.GetMsg("HeaderRepN"))

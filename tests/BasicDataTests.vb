@@ -356,6 +356,24 @@ Public Class BasicDataTests
         DropAccounts("AccID=@P0", Acc)
     End Sub
 
+    <Theory>
+    <InlineData(GetType(BasicData.FrmCustomers), 0)>
+    <InlineData(GetType(BasicData.FrmProviders), 1)>
+    Public Sub CustomerOrSupplierWithACodeInUseIsRefused(FormType As Type, FrmValueCust As Integer)
+        DropAccounts("AccNameEng='Test twice coded'")
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test%coded'")
+        Scalar("INSERT INTO ProviderCustomers (ProviderCustomerID,ProviderCustomerCode,BranchID,PCName,PCNameEng,FrmValueCust) VALUES (99131,99131,@P0,'Test coded','Test coded',@P1)", CInt(BasicData.ModBaiscData.BranchID), FrmValueCust)
+        Dim F = Open(CType(Activator.CreateInstance(FormType), Form))
+        Click(F, "BtnNew")
+        C(F, "TxtCustomerNo").Text = "99131"
+        C(F, "TxtCustomerNameEng").Text = "Test twice coded"
+        Click(F, "BtnSave")
+        Assert.Contains(New Classes.ClsClasses().GetMsg("NoFoundN"), Shown.Single())
+        Assert.Equal(1, Count("ProviderCustomers WHERE FrmValueCust=@P0 AND ProviderCustomerCode=99131", FrmValueCust))
+        Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng LIKE 'Test%coded'")
+        DropAccounts("AccNameEng='Test twice coded'")
+    End Sub
+
     <Fact>
     Public Sub CustomersPrintedByTaxNumber()
         Scalar("DELETE FROM ProviderCustomers WHERE PCNameEng='Test taxed customer'")
