@@ -178,10 +178,10 @@ Partial Public Class FrmItems
             SqlConnection1.Open()
             Dim cmd As New SqlCommand(SqlSHOW, SqlConnection1)
             cmd.Parameters.AddWithValue("@ItemID", TxtItemNo.Text)
-            mybyte = cmd.ExecuteScalar
-            ' A NULL column or a missing row leaves mybyte unusable here. The resulting exception
-            ' is caught below and clears the picture, as an empty array does.
-            If mybyte.Length > 0 Then
+            mybyte = TryCast(cmd.ExecuteScalar, Byte())
+            ' A NULL column or a missing row leaves mybyte Nothing and clears the picture, as an
+            ' empty array does, so the connection is still closed below.
+            If mybyte IsNot Nothing AndAlso mybyte.Length > 0 Then
 
                 Dim mystr As New IO.MemoryStream(mybyte, True)
                 mystr.Write(mybyte, 0, mybyte.Length)

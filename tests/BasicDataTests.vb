@@ -201,6 +201,18 @@ Public Class BasicDataTests
     End Sub
 
     <Fact>
+    Public Sub ItemWithoutAnImageShownLeavesNoConnectionOpen()
+        ' The items of the start data have no image; each display of one reads it.
+        Dim F = Open(Of BasicData.FrmItems)()
+        Click(F, "BtnFirst")
+        Dim Before = Count("information_schema.PROCESSLIST")
+        For I = 1 To 3
+            Click(F, "BtnLast") : Click(F, "BtnFirst")
+        Next
+        Assert.True(Count("information_schema.PROCESSLIST") < Before + 3)
+    End Sub
+
+    <Fact>
     Public Sub ItemOpenedAndSavedKeepsItsTax()
         ' Item 1 of the start data, taxable at 15%, opened, edited and saved as it stands.
         Dim F As New BasicData.FrmItems
