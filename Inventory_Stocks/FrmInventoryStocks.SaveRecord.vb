@@ -264,7 +264,7 @@ Partial Public Class FrmInventoryStocks
                 ' The grid's blank new-entry row is never saved.
                 If dgvnewcell.IsNewRow = False Then
                     ' A row that throws, for example on an empty cell whose Value is Nothing, is
-                    ' skipped without a message. The remaining rows and the header still commit.
+                    ' passed on to the Catch below, which rolls back the header and every row.
                     Try
 
 
@@ -301,7 +301,7 @@ Partial Public Class FrmInventoryStocks
                         Command.Parameters(28).Value = ""
                         Rowsaffected = Command.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        Throw
                     End Try
                 End If
 

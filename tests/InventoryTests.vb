@@ -199,6 +199,20 @@ Public Class InventoryTests
     End Sub
 
     <Fact>
+    Public Sub StockCountWithAnEmptyCellInALineIsNotSaved()
+        Dim F = Open(New Inventory_Stocks.FrmInventoryStocks)
+        Click(F, "BtnNew")
+        Dim Code As String = C(F, "TxtID").Text
+        Saved.Add(Code)
+        Click(F, "BtnInventorySearchItems")
+        Rows(F).First(Function(X) Convert.ToString(X.Cells("ItemID").Value) = "1").Cells("QuantityFull").Value = DBNull.Value
+        Shown.Clear()
+        Click(F, "BtnSave")
+        Assert.NotEmpty(Shown)
+        Assert.Equal(0, Count("AllInvoices WHERE InvoiceCode = @P0", Code))
+    End Sub
+
+    <Fact>
     Public Sub IndexesOfItemsSplitEachBalanceOverItsOwnUnitsInGroupOrder()
         ' Items 1 and 2, of one group, come in boxes of 12 too, and item 1 has a unit in another branch.
         Exec("INSERT INTO UnitsItems (BranchID, ItemID, UnitID, Qty) VALUES (1, '1', 3, 12), (1, '2', 3, 12), (9, '1', 2, 1)")
