@@ -202,13 +202,16 @@ Head:           TxtID.Text = Clsmain.MaxRecord2("AllInvoices", "InvoiceCode")
             r = CMDSAVE.ExecuteNonQuery
 
             ' When the header insert affects no rows on a new auto-numbered document, the save
-            ' starts again from Head with new numbers. A new document with a typed number leaves
-            ' the method instead.
+            ' starts again from Head with new numbers. A new document with a typed number is
+            ' rolled back and the method left instead.
             If r <= 0 Then
                 If X = False Then
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo Head
                     Else
+                        transn.Rollback()
+                        CMDSAVE.Dispose()
+                        Sqlcon.Close()
                         Exit Sub
                     End If
                 End If
