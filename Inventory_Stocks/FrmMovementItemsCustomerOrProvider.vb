@@ -110,7 +110,7 @@ Public Class FrmMovementItemsCustomerOrProvider
 
             ' Diff and Net come back as 0.00 placeholders and are filled in by SumQty. Orderd and
             ' ArabicEngName must both be non-empty here, or the ROW_NUMBER and column text is
-            ' invalid and the empty Catch leaves the grid unchanged.
+            ' invalid and the Catch shows the error with the grid unchanged.
             Ad = New SqlDataAdapter("select ROW_NUMBER() OVER(ORDER BY " & Orderd & ") as S,ItemID," & ArabicEngName & " as ItemName,Round(isnull((Select sum(QuantityIn) from Quantity where Quantity.ItemID=Items.ItemID and BranchID=" & BranchID & "),0),2) as OtyO, Round(" & GetSum(12) & "-" & GetSum(13) & ",2) as QtyIn,Round(" & GetSum(9) & "-" & GetSum(10) & ",2) as QtyOut , 0.00 as Diff,(isnull((select max(UnitPriceAverage) from UnitsItems where UnitsItems.ItemID=Items.ItemID and UnitsItems.UnitID=Items.MDCodeUnit and UnitsItems.BranchID=" & BranchID & "),0)) as PriceCost,0.00 as Net from Items where  ID<>0 " & NewFilter & "", SqlConstring)
             Ad.SelectCommand.Parameters.AddWithValue("@ItemFrom", CmbItemFromNo.Text)
             Ad.SelectCommand.Parameters.AddWithValue("@ItemTo", CmbItemToNo.Text)
@@ -149,7 +149,7 @@ Public Class FrmMovementItemsCustomerOrProvider
             MoveRow()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         Clsmain.DBOperation()
         Fr.Close()
