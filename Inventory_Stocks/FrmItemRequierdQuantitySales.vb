@@ -160,7 +160,7 @@ Public Class FrmItemRequierdQuantitySales
             ADDTotal()
             Call MoveRow()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         BtnShow.Enabled = True
         Clsmain.DBOperation()
@@ -532,10 +532,11 @@ Public Class FrmItemRequierdQuantitySales
 
     Private Sub FrmItemRequierdQuantitySales_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Permissions load here, after Load has filled the combos. The first fill of the grid then
-        ' runs when Show is enabled.
+        ' runs when Show is enabled. DTTo starts empty, and the fill fails without a date, so the
+        ' first fill waits for one.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         Call SetThisFormPermissions()
-        If BtnShow.Enabled = True Then
+        If BtnShow.Enabled = True And IsDate(DTTo.Text) Then
             FillGridAccount()
         End If
     End Sub

@@ -322,8 +322,12 @@ Public Class InventoryTests
         AddDocument(93102, 12, "3", 10, "2026/03/01")
         AddDocument(93103, 9, "3", 2, "2026/03/01")
         Dim F = Open(New Inventory_Stocks.FrmItemRequierdQuantitySales)
-        ' The fill as the form opens, with To still blank, leaves Show to be clicked.
+        ' With To still blank, no fill runs as the form opens, and Show is left to be clicked.
         Assert.True(CType(C(F, "BtnShow"), Button).Enabled)
+        Assert.Empty(Shown)
+        ' Show with To blank says why the grid stays empty.
+        Click(F, "BtnShow")
+        Assert.NotEmpty(Shown)
         C(F, "DTFrom").Text = "2026/01/01" : C(F, "DTTo").Text = "2026/12/31"
         C(F, "CmbItemFromNo").Text = "3"
         Click(F, "BtnShow")
