@@ -186,7 +186,7 @@ Partial Public Class FrmCustomers
 
         Dim Cnt As Integer
 
-        ' Errors from the procedure or the log are caught with no message. The connection is still
+        ' Errors from the procedure or the log are caught and shown. The connection is still
         ' closed below. Open is outside the Try, so a connection failure reaches the caller.
         Try
             mycmd.CommandText = "Insert_Customers"
