@@ -200,6 +200,8 @@ Public Class FrmImportCustomer
                 If Not Row.IsNewRow Then
                     Dim AccSaved As Boolean = False
                     Try
+                        ' Only an account that this row creates is taken back if its insert fails.
+                        Dim AccNew As Boolean = Clsmain.GetCount3("TreeAccount", "AccID", Row.Cells("AccID").Value.ToString) = "0"
                         ' Zero and positive balances go in the seventh argument with 0 in the
                         ' eighth. Negative balances go in the eighth and keep their minus sign. A
                         ' blank or non-numeric cell makes CDbl throw, so the row is skipped.
@@ -211,7 +213,7 @@ Public Class FrmImportCustomer
                         Else
                             Clsmain.SaveAcc(Row.Cells("AccID").Value.ToString, Row.Cells("PCName").Value.ToString, MainAcc, "True", Row.Cells("TaxNo").Value.ToString, Row.Cells("PCNameEng").Value.ToString, 0, Row.Cells("OpenBalance").Value.ToString)
                         End If
-                        AccSaved = True
+                        AccSaved = AccNew
                         ' Both IDs are looked up again for each row, so each insert must commit
                         ' before the next row reads the maximum.
                         cmd.Parameters(0).Value = Clsmain.MaxRecord2("ProviderCustomers", "ProviderCustomerID")

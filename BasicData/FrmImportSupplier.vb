@@ -236,6 +236,8 @@ Public Class FrmImportSupplier
 
                     Dim AccSaved As Boolean = False
                     Try
+                        ' Only an account that this row creates is taken back if its insert fails.
+                        Dim AccNew As Boolean = Clsmain.GetCount3("TreeAccount", "AccID", gridrow.Cells("AccID").Value.ToString) = "0"
                         ' The string is compared with 0 as a number. A balance of zero or more
                         ' goes in the last SaveAcc argument with 0 in the one before it; a
                         ' negative balance goes the other way round.
@@ -250,7 +252,7 @@ Public Class FrmImportSupplier
                                                 gridrow.Cells("TaxNo").Value.ToString, gridrow.Cells("PCNameEng").Value.ToString, _
                                                  gridrow.Cells("OpenBalance").Value.ToString, 0)
                         End If
-                        AccSaved = True
+                        AccSaved = AccNew
 
                         ' Parameters are set by index, so their order must match the Add calls
                         ' above. Reordering either list sends values to the wrong parameters.
