@@ -366,6 +366,7 @@ Public Class FrmImportEmployees
                 Clsmain.SaveAllTransfer("إضافة عقد موظف", 104, 0, MaxRecord, 0)
             End If
         Catch ex As Exception
+            MessageBox.Show(Emp & ": " & ex.Message)
         End Try
         SqlCommandclass.Dispose()
         SqlConnectionclass.Close()
