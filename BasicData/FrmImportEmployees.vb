@@ -222,13 +222,17 @@ Public Class FrmImportEmployees
             MaxRecord = Clsmain.MaxAccount("Select MainAccountNo from TreeAccount where AccID=(Select TOP 1 AccIDDe as Max from EmployeesDetails)")
             ' Each row has its own Try, so a failing row is skipped and the rows after it are
             ' still saved. The steps for a row are not in a transaction. If the insert fails after
-            ' SaveAcc, the account remains without an employee record.
+            ' SaveAcc, the account that this row created is deleted again.
             For Each RowDGV As DataGridViewRow In DataGridView1.Rows
                 If Not RowDGV.IsNewRow Then
+                    Dim AccSaved As Boolean = False
                     Try
+                        ' Only an account that this row creates is taken back if its insert fails.
+                        Dim AccNew As Boolean = Clsmain.GetCount3("TreeAccount", "AccID", RowDGV.Cells("AccID").Value.ToString()) = "0"
                         ' The account is created first, then the employee, the log entry and the
                         ' contract, in that order.
                         Clsmain.SaveAcc(RowDGV.Cells("AccID").Value.ToString(), RowDGV.Cells("EmployeeNameA").Value.ToString(), MaxRecord, "True", "", RowDGV.Cells("EmployeeNameE").Value.ToString(), (0), (0))
+                        AccSaved = AccNew
                         ' Parameters are set by position. Each index must match the order of the
                         ' Add calls above, not the order of the INSERT column list.
                         SqlCommandclass.Parameters(0).Value = (RowDGV.Cells("EmployeeCode").Value.ToString())
@@ -284,12 +288,21 @@ Public Class FrmImportEmployees
                         SqlCommandclass.Parameters(39).Value = (0)
                         SqlCommandclass.Parameters(40).Value = ("")
                         Dim RowsAffected As Integer = SqlCommandclass.ExecuteNonQuery()
+                        ' The employee now holds the account, so it stays.
+                        AccSaved = False
                         Clsmain.SaveAllTransfer("إضافة موظف", 7, 0, RowDGV.Cells("EmployeeCode").Value.ToString(), 0)
                         ' Salary reaches SAVERECORDCON as invariant text and is parsed again there
                         ' with Val.
                         SAVERECORDCON(RowDGV.Cells("EmployeeCode").Value.ToString(), Convert.ToString(RowDGV.Cells("Salary").Value, System.Globalization.CultureInfo.InvariantCulture))
                     Catch ex As Exception
                         MessageBox.Show((RowDGV.Index + 1).ToString & ": " & ex.Message)
+                        If AccSaved Then
+                            Dim DelAcc As New SqlCommand("Delete_CardAcc", SqlConnectionclass)
+                            DelAcc.CommandType = CommandType.StoredProcedure
+                            DelAcc.Parameters.AddWithValue("@AccID", RowDGV.Cells("AccID").Value.ToString())
+                            DelAcc.Parameters.AddWithValue("@FinancialID", FinancialID)
+                            DelAcc.ExecuteNonQuery()
+                        End If
                     End Try
                 End If
             Next
