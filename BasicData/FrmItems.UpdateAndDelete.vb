@@ -269,7 +269,7 @@ Partial Public Class FrmItems
     End Sub
     ''' <summary>
     ''' Returns 1 when the summed available quantity for this item in the current branch is above
-    ''' zero, else 0. With no rows SUM gives NULL, CDbl of "" throws, and the preset 0 is returned.
+    ''' zero, else 0. With no rows SUM gives NULL, which isnull turns into 0.
     ''' </summary>
     Public Function GetWarehouseQty()
         Try
@@ -279,7 +279,7 @@ Partial Public Class FrmItems
             Dim cmd As New SqlCommand()
             cmd.Connection = SqlConnection1
             SqlConnection1.Open()
-            cmd.CommandText = "SELECT sum(QuantityAv) as QuantityAv  FROM Quantity WHERE ItemID =@ItemID And  BranchID=@BranchID "
+            cmd.CommandText = "SELECT isnull(sum(QuantityAv),0) as QuantityAv  FROM Quantity WHERE ItemID =@ItemID And  BranchID=@BranchID "
             cmd.Parameters.AddWithValue("@ItemID", TxtItemNo.Text)
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             Dim DR As SqlDataReader

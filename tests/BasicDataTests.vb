@@ -212,6 +212,24 @@ Public Class BasicDataTests
         Assert.True(Count("information_schema.PROCESSLIST") < Before + 3)
     End Sub
 
+    ''' <summary>An item with no quantity rows in the branch has no stock, and its look-up hands its connection back.</summary>
+    <Fact>
+    Public Sub ItemWithoutQuantityRowsHasNoStockAndLeavesNoConnectionOpen()
+        Dim F = Open(Of BasicData.FrmItems)()
+        F.TxtItemNo.Text = "99059"
+        Dim Saved = BasicData.ModBaiscData.SqlConstring
+        ' A pool of one connection: a second opening fails while the first is left open.
+        BasicData.ModBaiscData.SqlConstring = New System.Data.SqlClient.SqlConnectionStringBuilder(Saved) With {.MaxPoolSize = 1, .ConnectTimeout = 1}.ConnectionString
+        Try
+            Assert.Equal(0, CInt(F.GetWarehouseQty()))
+            Using C As New System.Data.SqlClient.SqlConnection(BasicData.ModBaiscData.SqlConstring)
+                C.Open()
+            End Using
+        Finally
+            BasicData.ModBaiscData.SqlConstring = Saved
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ItemOpenedAndSavedKeepsItsTax()
         ' Item 1 of the start data, taxable at 15%, opened, edited and saved as it stands.
