@@ -10,8 +10,7 @@ Partial Public Class ClsClasses
     ''' <summary>
     ''' Archives the file at PathR as a binary value in DocumentArchive, together with its title,
     ''' notes, form value and document number and the current BranchID, FinancialID and UserLoginID.
-    ''' It returns Nothing in every case, and any exception ends the method without reaching the
-    ''' caller.
+    ''' It returns Nothing in every case; any exception is shown in a message and ends the method.
     ''' </summary>
     Function SaveDocmentArchvie(ByVal InvoiceNoR As String, ByVal TitleR As String _
                                , ByVal NotesR As String, ByVal FrmR As String, ByVal PathR As String, ByVal IDR As String)
@@ -91,10 +90,12 @@ Partial Public Class ClsClasses
                 tr.Commit()
             Catch ex As Exception
                 If tr.Connection IsNot Nothing Then tr.Rollback()
+                MessageBox.Show(ex.Message)
             End Try
             command.Dispose()
             cn.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function

@@ -84,7 +84,7 @@ Public Class ClassesTests
         Assert.Equal("99.7", Cls.GetDis("99.7"))
     End Sub
 
-    ''' <summary>Replacing an archived document keeps the old one when the new one cannot be saved.</summary>
+    ''' <summary>Replacing an archived document keeps the old one when the new one cannot be saved, and says why.</summary>
     <Fact>
     Public Sub ArchivedDocumentKeptWhenItsReplacementFails()
         Exec("DELETE FROM DocumentArchive WHERE FrmValue=9 AND DocNo=99052")
@@ -93,6 +93,7 @@ Public Class ClassesTests
         Cls.SaveDocmentArchvie("99052", "Contract", "signed", "9", Path, "")
         Dim ID = Scalar("SELECT ID FROM DocumentArchive WHERE FrmValue=9 AND DocNo=99052")
         Cls.SaveDocmentArchvie("99052A", "Contract", "signed again", "9", Path, ID.ToString)
+        Assert.Single(Shown)
         Assert.Equal(1, Count("DocumentArchive WHERE FrmValue=9 AND DocNo=99052"))
         Exec("DELETE FROM DocumentArchive WHERE FrmValue=9 AND DocNo=99052")
         IO.File.Delete(Path)
