@@ -151,7 +151,7 @@ Public Class ClsItems
             br_sql.Close()
             End Using
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
