@@ -320,7 +320,7 @@ Partial Public Class FrmSpecialOffers
                 If DeleteROW = "" Then
                     ' A line with the same item, unit, warehouse and batch is merged into rather
                     ' than duplicated.
-                    If IsValis(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue) = "" Then
+                    If IsValis(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNoSp.SelectedValue) = "" Then
                         Row1 = TbD.NewRow()
                         Row1("ItemID") = CmbItemNo.Text
                         Row1("ItemName") = CmbItemName.Text
@@ -363,7 +363,7 @@ Partial Public Class FrmSpecialOffers
                         MoveRow(1)
                     Else
 
-                        EditInvoice(IsValis(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNo.SelectedValue))
+                        EditInvoice(IsValis(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, CmbBatchNoSp.SelectedValue))
                     End If
                 End If
                 ' Display columns are refreshed after any add or merge. DeleteROW is then cleared,

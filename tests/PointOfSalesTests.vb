@@ -88,6 +88,12 @@ Public Class PointOfSalesTests
         C(F, "TxtQty").Text = Qty
     End Sub
 
+    ''' <summary>Types the offer's special item number and leaves the box, as the user does.</summary>
+    Private Shared Sub EnterSpecialItem(F As PointOfSales.FrmSpecialOffers, Item As String)
+        F.CmbItemSpNo.Text = Item
+        F.GetType().GetMethod("CmbItemSpNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+    End Sub
+
     ''' <summary>Runs Job with the scale barcode layout in the registry (flag at 2, item code to 3, price to 8, check digit 9), then takes the layout away.</summary>
     Private Shared Sub WithScaleLayout(Job As Action)
         Dim Layout = {({"PostFlag", "2"}), ({"PosCode", "3"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
@@ -439,6 +445,26 @@ Public Class PointOfSalesTests
         Assert.NotEqual(Before, Code)
         Saved.Add(Code)
         Assert.Equal("3", Convert.ToString(Scalar("SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=@P0", Code)))
+    End Sub
+
+    <Fact>
+    Public Sub SpecialOfferBonusLineOfABatchAddedAgainIsMerged()
+        Exec("INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) VALUES('1',1,2,'B1',10,10)")
+        Try
+            Dim F = Open(Of PointOfSales.FrmSpecialOffers)()
+            Click(F, "BtnNew")
+            F.CmbTypeInvoice.SelectedIndex = 1
+            For Each Qty In {"2", "3"}
+                EnterItem(F, "3", Qty)
+                EnterSpecialItem(F, "1")
+                F.CmbBatchNoSp.SelectedValue = "B1"
+                F.TxtPrice.Text = "25"
+                Click(F, "BtnAddItem")
+            Next
+            Assert.Equal(5.0, CDbl(Rows(F).Single().Cells("Quantity").Value))
+        Finally
+            Exec("DELETE FROM Quantity WHERE BatchNo='B1'")
+        End Try
     End Sub
 
     <Fact>
