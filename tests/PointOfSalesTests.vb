@@ -448,6 +448,21 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub SpecialOfferBonusLineAddedAgainTotalsWithItsNewDiscount()
+        Dim F = Open(Of PointOfSales.FrmSpecialOffers)()
+        Click(F, "BtnNew")
+        F.CmbTypeInvoice.SelectedIndex = 1
+        For Each Discount In {"0", "5"}
+            EnterItem(F, "3", "2")
+            EnterSpecialItem(F, "1")
+            F.TxtPrice.Text = "25"
+            F.TxtDiscountItems.Text = Discount
+            Click(F, "BtnAddItem")
+        Next
+        Assert.Equal(20.0, CDbl(Rows(F).Single().Cells("TotalDetails").Value))
+    End Sub
+
+    <Fact>
     Public Sub SpecialOfferBonusLineOfABatchAddedAgainIsMerged()
         Exec("INSERT INTO Quantity(ItemID,BranchID,WareHouseID,BatchNo,QuantityIn,QuantityAv) VALUES('1',1,2,'B1',10,10)")
         Try
