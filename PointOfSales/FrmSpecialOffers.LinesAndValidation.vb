@@ -103,9 +103,9 @@ Partial Public Class FrmSpecialOffers
             DGVINVOICE.Rows(ROW).Cells("ItemName").Value = CmbItemName.Text
             DGVINVOICE.Rows(ROW).Cells("ItemNameSp").Value = CmbItemSpName.Text
             DGVINVOICE.Rows(ROW).Cells("UnitID").Value = CmbUnitName.SelectedValue
-            DGVINVOICE.Rows(ROW).Cells("UnitSpID").Value = CmbUnitSpName.SelectedValue
+            DGVINVOICE.Rows(ROW).Cells("UnitSpID").Value = Val(CmbUnitSpName.SelectedValue & "")
             DGVINVOICE.Rows(ROW).Cells("WarehouseID").Value = CmbWarehoseName.SelectedValue
-            DGVINVOICE.Rows(ROW).Cells("BatchNo").Value = CmbBatchNoSp.SelectedValue
+            DGVINVOICE.Rows(ROW).Cells("BatchNo").Value = CmbBatchNoSp.SelectedValue & ""
             If DeleteROW <> "" Then
                 DGVINVOICE.Rows(ROW).Cells("Quantity").Value = Val(TxtQty.Text)
                 DGVINVOICE.Rows(ROW).Cells("QuantityBouns").Value = Val(TxtQtyBouns.Text)

@@ -448,6 +448,19 @@ Public Class PointOfSalesTests
     End Sub
 
     <Fact>
+    Public Sub SpecialOfferDiscountLineAddedAgainIsMerged()
+        Dim F = Open(Of PointOfSales.FrmSpecialOffers)()
+        Click(F, "BtnNew")
+        F.CmbTypeInvoice.SelectedIndex = 0
+        For Each Qty In {"2", "1"}
+            EnterItem(F, "3", Qty)
+            F.TxtPrice.Text = "25"
+            Click(F, "BtnAddItem")
+        Next
+        Assert.Equal(3.0, CDbl(Rows(F).Single().Cells("Quantity").Value))
+    End Sub
+
+    <Fact>
     Public Sub SpecialOfferBonusLineAddedAgainTotalsWithItsNewDiscount()
         Dim F = Open(Of PointOfSales.FrmSpecialOffers)()
         Click(F, "BtnNew")
