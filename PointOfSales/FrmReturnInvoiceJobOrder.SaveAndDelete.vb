@@ -328,13 +328,16 @@ Partial Public Class FrmReturnInvoiceJobOrder
             ValueReturn = Cmd.ExecuteNonQuery()
 
             ' ValueReturn is the affected-row count. For a new auto-numbered invoice, a count of 0
-            ' or less retries with fresh numbers. For a manually numbered one it leaves the method
-            ' before any lines are written.
+            ' or less retries with fresh numbers. For a manually numbered one it is rolled back and
+            ' the method left before any lines are written.
             If ValueReturn <= 0 Then
                 If X = False Then
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo 1
                     Else
+                        Trans.Rollback()
+                        Cmd.Dispose()
+                        con.Close()
                         Exit Sub
                     End If
                 End If
