@@ -214,8 +214,12 @@ Er:
                     ' jumps back to Er, takes a fresh code and number, and runs the header insert
                     ' again. The retry also passes through Parameters.Clear, so the header
                     ' parameters are rebuilt rather than added twice. If the number can be edited,
-                    ' the method leaves without inserting details or payment.
+                    ' the save is rolled back and the method leaves without inserting details or
+                    ' payment.
                     If TxtInvoiceNo.ReadOnly = True Then GoTo Er
+                    mytransaction.Rollback()
+                    com.Dispose()
+                    Sqlcon.Close()
                     Exit Sub
                 End If
 

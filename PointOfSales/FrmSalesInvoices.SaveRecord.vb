@@ -274,6 +274,9 @@ Addmax:
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo Addmax
                     Else
+                        TR.Rollback()
+                        CMD.Dispose()
+                        CN.Close()
                         Exit Sub
                     End If
                 End If
@@ -549,8 +552,8 @@ Addmax:
             MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
-        ' The command is disposed and the connection closed only here, after both the commit path
-        ' and the rollback path.
+        ' The command is disposed and the connection closed here, after both the commit path and
+        ' the rollback path.
         CMD.Dispose()
 
         CN.Close()

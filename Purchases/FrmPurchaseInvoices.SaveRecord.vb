@@ -230,6 +230,9 @@ Partial Public Class FrmPurchaseInvoices
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo 1
                     Else
+                        TRN.Rollback()
+                        cmd.Dispose()
+                        cn.Close()
                         Exit Sub
                     End If
                 End If

@@ -182,13 +182,16 @@ GotoNext:
             cmd.Parameters(52).Value = DBNull.Value
             rowaffect = cmd.ExecuteNonQuery
             ' Only a new invoice reacts to zero rows affected: with a generated number it retries,
-            ' and with a typed number it returns before any detail line is written. When X is
-            ' True, a zero count falls through and the lines are still inserted.
+            ' and with a typed number it is rolled back and returns before any detail line is
+            ' written. When X is True, a zero count falls through and the lines are still inserted.
             If rowaffect <= 0 Then
                 If X = False Then
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo GotoNext
                     Else
+                        SQLtrans.Rollback()
+                        cmd.Dispose()
+                        cn.Close()
                         Exit Sub
                     End If
                 End If
