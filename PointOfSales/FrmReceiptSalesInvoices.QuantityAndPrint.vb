@@ -35,7 +35,7 @@ Partial Public Class FrmReceiptSalesInvoices
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
     Public Function GetDeliveryQty()
