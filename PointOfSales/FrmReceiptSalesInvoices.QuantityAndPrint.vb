@@ -253,6 +253,8 @@ Partial Public Class FrmReceiptSalesInvoices
             Clsmain.UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "20")
             BtnPrint.Enabled = True
         Catch ex As Exception
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Function
 
