@@ -398,7 +398,7 @@ Partial Public Class FrmEditAdjustment
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub

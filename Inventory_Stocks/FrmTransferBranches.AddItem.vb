@@ -232,6 +232,7 @@ Partial Public Class FrmTransferBranches
                 CmbBatchNo.Visible = False
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
