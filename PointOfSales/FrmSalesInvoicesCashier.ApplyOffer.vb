@@ -59,7 +59,8 @@ Partial Public Class FrmSalesInvoicesCashier
                             ' The \ operator rounds both sides to whole numbers before dividing.
                             ' For example, a total of 7 with Quantity 3 and QuantityBouns 1 gives
                             ' 7 \ 3 = 2, times 1 = 2 free units. A zero Quantity throws, and the
-                            ' method then ends through the Catch with nothing changed.
+                            ' method then ends through the Catch, which shows the error, with
+                            ' nothing changed.
                             QtyOfferTotalEdit = Math.Round(Math.Truncate(Val(QtyOfferTotal)) \ dr("Quantity").ToString, 0) * Val(dr("QuantityBouns").ToString)
                             ' The paid part of the same item. For example, 7 - 2 = 5 units stay on
                             ' the bought row.
@@ -246,6 +247,7 @@ Partial Public Class FrmSalesInvoicesCashier
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         Finally
             ' These closes run whether or not an exception occurs.
             Comm.Dispose()
