@@ -209,6 +209,7 @@ Partial Public Class FrmSalesInvoicesCashier
         Catch ex As Exception
             If SqlDR IsNot Nothing Then SqlDR.Close()
             SqlCn.Close()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 

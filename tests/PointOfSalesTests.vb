@@ -680,6 +680,18 @@ Public Class PointOfSalesTests
         End If
     End Sub
 
+    <Fact>
+    Public Sub CashierSearchSaysWhyASaleAtTheCustomersPriceDoesNotLoad()
+        ' A sales invoice at the customer's price, a price the cashier's list lacks, cannot be shown there.
+        Dim Code = NewSalesInvoice(Sub(S) S.CmbPrice.SelectedIndex = 5)
+        Dim F = Open(Of PointOfSales.FrmSalesInvoicesCashier)()
+        Shown.Clear()
+        C(F, "TxtSeachInNo").Text = Convert.ToString(Scalar("SELECT InvoiceID FROM AllInvoices WHERE InvoiceCode=@P0", Code))
+        F.GetType().GetMethod("TxtSeachInNo_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+        Application.DoEvents()
+        Assert.NotEmpty(Shown)
+    End Sub
+
     ''' <summary>Cashier sales to card 99103 earn 15% of their net before tax (item 1 x 3: 30 gives 4.5, item 2 x 1: 20 gives 3); the report of customer points adds them to the opening 10, a point counting 2, and deleting the second sale takes its 3 off; a sale without a card credits no customer without one.</summary>
     <Fact>
     Public Sub CardPointsOfCashierSalesAddUpInTheReportOfCustomerPoints()
