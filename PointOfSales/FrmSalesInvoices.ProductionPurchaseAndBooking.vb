@@ -155,7 +155,7 @@ Partial Public Class FrmSalesInvoices
             DT.Close()
             cn.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub LoadDispaBooking()
@@ -227,6 +227,7 @@ Partial Public Class FrmSalesInvoices
         Catch ex As Exception
             If DT IsNot Nothing Then DT.Close()
             If cn IsNot Nothing Then cn.Close()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Private Sub FillBooking()
