@@ -148,7 +148,7 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
     End Sub
     ''' <summary>
     ''' Returns the sum for one figure kind T for branch BraID. A NULL sum gives 0. An unrecognised
-    ''' T leaves CommandText empty, the reader call throws, and 0 is returned.
+    ''' T leaves CommandText empty, the reader call throws, the error is shown and 0 is returned.
     ''' </summary>
     Function SumTotalInvoice(ByVal T As String, ByVal BraID As String)
         Dim CnCB As SqlConnection = Nothing
@@ -221,6 +221,7 @@ Public Class FrmReportOfSalesInvoicesTotalPaymentBranches
             Return SumTotalInvoice
         Catch ex As Exception
             If CnCB IsNot Nothing Then CnCB.Close()
+            MsgBox(ex.Message)
             GoTo Gd
         End Try
 Gd:
